@@ -1,0 +1,3 @@
+namespace _Library_CreateThumbnail_aspx
+{
+}

@@ -1,0 +1,7 @@
+using System.Web;
+using iMSConfig;
+
+
+public partial class Panels_Computer_Assistants_Energy_ConfigEnergyFlow : ConfigOptionsPage
+{
+}

@@ -1,0 +1,90 @@
+using System;
+using System.Linq;
+using System.Web;
+using System.Web.SessionState;
+using System.Web.UI;
+using System.Web.UI.WebControls;
+using HouseBaseData;
+using HouseBaseData.Controls;
+using HouseBaseData.Enum;
+using Newtonsoft.Json.Linq;
+
+public partial class Panels_Computer_Assistants_Groups_Groups : Visi2PageBase, IRequiresSessionState
+{
+    protected void Page_Init(object sender, EventArgs e)
+    {
+        SecurityHelper.CheckRight(Assistants.GROUPS, false, UserRightCategory.READ);
+        if (SecurityHelper.HasRight(Assistants.GROUPS, false, UserRightCategory.WRITE))
+            Master.SaveClicked += MasterOnSaveClicked;
+        else
+        {
+            DimmerTab.HideSave = true;
+            RelaisTab.HideSave = true;
+            ShutterTab.HideSave = true;
+            MediaTab.HideSave = true;
+        }
+
+        Master.DontShowMessageOnSave = true;
+        InitTabs();
+    }
+
+    private void MasterOnSaveClicked(object sender, EventArgs eventArgs)
+    {
+        DimmerTab.RequestSave();
+        RelaisTab.RequestSave();
+        ShutterTab.RequestSave();
+        MediaTab.RequestSave();
+    }
+
+    /// <summary>
+    /// Init of all tabs
+    /// </summary>
+    protected void InitTabs()
+    {
+        DimmerTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.DIMMER);
+        DimmerTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.DIMMER).Where(device => !device.DontShowInGroups).ToList();
+        DimmerTab.ParentUpdatePanel = MainUpdatePanel;
+
+        RelaisTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.RELAIS);
+        RelaisTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.RELAIS).Where(device => !device.DontShowInGroups).ToList();
+        RelaisTab.ParentUpdatePanel = MainUpdatePanel;
+
+        ShutterTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.SHUTTER);
+        ShutterTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.SHUTTER).Where(device => !device.DontShowInGroups).ToList();
+        ShutterTab.ParentUpdatePanel = MainUpdatePanel;
+
+        MediaTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.AUDIOZONE);
+        MediaTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.AUDIOZONE).Where(device => !device.DontShowInGroups).ToList();
+        MediaTab.ParentUpdatePanel = MainUpdatePanel;
+
+        if (IsPostBack || !SecurityHelper.HasRight(Assistants.GROUPS, false, UserRightCategory.READ) || Request.RawUrl.Contains("selectedTab")) return;
+        if (!DimmerTab.HouseBaseDevices.Any() && RelaisTab.HouseBaseDevices.Any()) Response.Redirect(Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", "1"));
+        else if (!DimmerTab.HouseBaseDevices.Any() && ShutterTab.HouseBaseDevices.Any()) Response.Redirect(Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", "2"));
+        else if (!DimmerTab.HouseBaseDevices.Any() && MediaTab.HouseBaseDevices.Any()) Response.Redirect(Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", "3"));
+    }
+
+    [System.Web.Services.WebMethod(EnableSession = true)]
+
+    public static void UpdateGrouEntry(object data)
+    {
+        var pars = JObject.Parse(data.ToString());
+
+        var entrytoken = pars["entry"];
+        var groupstoken = pars["groups"];
+        var typetoken = pars["type"];
+
+        if (entrytoken == null || groupstoken == null || typetoken == null)
+            return;
+
+        var entry = entrytoken.ToString();
+        var groups = groupstoken.ToString();
+        var groupArr = !string.IsNullOrWhiteSpace(groups) ? groups.Split(new [] {","}, StringSplitOptions.RemoveEmptyEntries) : new string[] {};
+        HouseBaseType houseBaseType;
+
+        if (Enum.TryParse(typetoken.ToString(), true, out houseBaseType))
+        {
+            var deviceList = HBDevice.FindByHouseBaseType(houseBaseType);
+            deviceList.First(o => o.EntryName.Equals(entry, StringComparison.CurrentCultureIgnoreCase)).InGroups = groupArr.ToList();
+        }
+    }
+}

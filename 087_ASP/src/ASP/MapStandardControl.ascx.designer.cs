@@ -1,0 +1,78 @@
+namespace ASP
+{
+    public class usercontrols_map_mapstandardcontrol_ascx : global::UserControls_Map_MapStandardControl
+    {
+        private static bool @__initialized;
+
+		private static object @__stringResource;
+
+		[global::System.Diagnostics.DebuggerNonUserCode()]
+        public usercontrols_map_mapstandardcontrol_ascx()
+        {
+            this.AppRelativeVirtualPath = "~/UserControls/Map/MapStandardControl.ascx";
+			if ((global::ASP.usercontrols_map_mapstandardcontrol_ascx.@__initialized == false))
+			{
+				global::ASP.usercontrols_map_mapstandardcontrol_ascx.@__stringResource = this.ReadStringResource();
+				global::ASP.usercontrols_map_mapstandardcontrol_ascx.@__initialized = true;
+			}
+        }
+        
+        [global::System.Diagnostics.DebuggerNonUserCode()]
+        private global::System.Web.UI.HtmlControls.HtmlImage @__BuildControlImg()
+        {
+            global::System.Web.UI.HtmlControls.HtmlImage @__ctrl;
+			global::System.Web.UI.IParserAccessor @__parser;
+            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            {
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
+            }
+            else
+            {
+                @__ctrl = new global::System.Web.UI.HtmlControls.HtmlImage();
+            }
+            this.Img = @__ctrl;
+            @__parser = ((global::System.Web.UI.IParserAccessor)(@__ctrl));
+            @__ctrl.ID = "Img";
+            @__ctrl.Src = "";
+            @__ctrl.Attributes["style"] = "display:none;";
+            @__ctrl.Alt = "";
+            return @__ctrl;
+        }
+        
+        [global::System.Diagnostics.DebuggerNonUserCode()]
+        private global::System.Web.UI.HtmlControls.HtmlGenericControl @__BuildControlFuncElementContainer()
+        {
+            global::System.Web.UI.HtmlControls.HtmlGenericControl @__ctrl;
+			global::System.Web.UI.IParserAccessor @__parser;
+            @__ctrl = new global::System.Web.UI.HtmlControls.HtmlGenericControl("div");
+            this.FuncElementContainer = @__ctrl;
+            @__parser = ((global::System.Web.UI.IParserAccessor)(@__ctrl));
+            @__ctrl.ID = "FuncElementContainer";
+            @__ctrl.Attributes["class"] = "FunctionalElementContainer";
+            global::System.Web.UI.HtmlControls.HtmlImage __ctrl1;
+            __ctrl1 = this.@__BuildControlImg();
+            @__parser.AddParsedSubObject(this.CreateResourceBasedLiteralControl(0, 289, true));
+            @__parser.AddParsedSubObject(__ctrl1);
+            @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n"));
+            return @__ctrl;
+        }
+        
+        [global::System.Diagnostics.DebuggerNonUserCode()]
+        private void @__BuildControlTree(global::ASP.usercontrols_map_mapstandardcontrol_ascx @__ctrl)
+        {
+            global::System.Web.UI.HtmlControls.HtmlGenericControl __ctrl1;
+			global::System.Web.UI.IParserAccessor @__parser;
+            __ctrl1 = this.@__BuildControlFuncElementContainer();
+            @__parser = ((global::System.Web.UI.IParserAccessor)(@__ctrl));
+            @__parser.AddParsedSubObject(__ctrl1);
+        }
+        
+        [global::System.Diagnostics.DebuggerNonUserCode()]
+        protected override void FrameworkInitialize()
+        {
+            base.FrameworkInitialize();
+			this.SetStringResourcePointer(global::ASP.usercontrols_map_mapstandardcontrol_ascx.@__stringResource, 0);
+            this.@__BuildControlTree(this);
+        }
+    }
+}

@@ -1,0 +1,2 @@
+<%@ Control Language="C#" AutoEventWireup="true" CodeFile="FloatControl.ascx.cs" Inherits="UserControls_Config_FloatControl" %><asp:TextBox ID="TextBox" runat="server" Width="80px" style="text-align:right"></asp:TextBox>
+<asp:Label ID="LabelUnit" runat="server"></asp:Label>

@@ -1,0 +1,46 @@
+using System;
+using System.Web;
+using System.Web.UI;
+using System.Web.UI.WebControls;
+using System.Web.UI.HtmlControls;
+using HouseBaseData.Actors;
+
+/// <summary>
+/// Popup panel for a tunable-white dimmer. It feeds one node to both the brightness and
+/// colour-temperature widgets.
+/// </summary>
+public class Mobile_UserControls_MobileMapPopupTunableWhiteDimmer : System.Web.UI.UserControl
+{
+    #region Members
+
+    private HBDimmer _hbNode;
+
+    protected ASP.panels_computer_dashboard_widgetdimmer_ascx WidgetDimmer;
+    protected HtmlGenericControl DivValue;
+    protected ASP.panels_computer_dashboard_widgetcolortemperature_ascx WidgetColorTemperature;
+    protected HtmlGenericControl DivTemperature;
+
+    #endregion
+
+    #region Eventhandlers
+
+    /// <summary>
+    /// HbNode must be assigned before this runs, because both widgets read it from here.
+    /// </summary>
+    protected void Page_Load(object sender, EventArgs e)
+    {
+        WidgetDimmer.Dimmer = _hbNode;
+         WidgetColorTemperature.Dimmer = _hbNode;
+    }
+
+    #endregion
+
+    #region Instance Properties
+
+    public HBDimmer HbNode
+    {
+        get { return _hbNode; }
+        set { _hbNode = value; }
+    }
+    #endregion
+}

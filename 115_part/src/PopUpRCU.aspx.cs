@@ -1,0 +1,35 @@
+using System;
+using Resources;
+
+public partial class Panels_Computer_Assistants_SetRCU_PopUpRCU : Visi2PageBase
+{
+    private static string referer = string.Empty;
+
+    private InterfacesAndClasses.HouseBaseAccess houseBaseAccess;
+
+    protected void Page_Load(object sender, EventArgs e)
+    {
+        houseBaseAccess = new InterfacesAndClasses.HouseBaseAccess(Visi2Helper.HouseBasePath + System.Web.HttpUtility.UrlDecode(Request.QueryString["path"]));
+
+        if (!IsPostBack)
+        {
+            referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+        }
+
+        if (!SecurityHelper.HasRight("SensorSettings_Edit"))
+        {
+            ButtonCfg.Visible = false;
+        }
+    }
+
+    #region button handler
+
+    protected void ButtonCfgClicked(object sender, EventArgs e)
+    {
+        string configurl = PopUpInfo.Get(PopUpType.RcU).ConfigPage;
+        configurl += "?entryname=" + Visi2Helper.UrlEncode(houseBaseAccess.EntryName);
+        configurl += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        ClientScript.RegisterStartupScript(GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + configurl + "');", true);
+    }
+    #endregion
+}

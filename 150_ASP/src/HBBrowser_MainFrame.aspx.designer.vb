@@ -1,0 +1,7 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Class Panels_Computer_Assistants_HouseBaseBrowser_HBBrowser_MainFrame
+
+End Class

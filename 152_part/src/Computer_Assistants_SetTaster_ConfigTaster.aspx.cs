@@ -1,0 +1,8 @@
+using System.Web;
+using System.Web.UI;
+using System.Web.UI.WebControls;
+
+public partial class Panels_Computer_Assistants_SetTaster_ConfigTaster : System.Web.UI.Page
+{	
+
+}

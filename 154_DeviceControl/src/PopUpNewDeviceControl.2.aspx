@@ -1,0 +1,15 @@
+<%@ Page Language="C#" MasterPageFile="~/MasterPages/Frame.master" AutoEventWireup="true" %>
+<asp:Content ID="MainContent" ContentPlaceHolderID="ContentPlaceHolder" runat="server">
+    <form id="form1">
+                
+        <asp:ScriptManagerProxy ID="ScriptManagerProxy1" runat="server">
+        <Services>
+            <asp:ServiceReference Path="DeviceControl.asmx" />
+        </Services>
+    </asp:ScriptManagerProxy>
+    
+    <div id="CtlDlgContainer">
+    </div>
+    
+        </form>
+</asp:Content>

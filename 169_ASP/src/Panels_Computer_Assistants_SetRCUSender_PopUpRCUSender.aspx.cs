@@ -1,0 +1,29 @@
+using System;
+using System.Web;
+using InterfacesAndClasses;
+
+public partial class Panels_Computer_Assistants_SetRCUSender_PopUpRCUSender : Visi2PageBase, System.Web.SessionState.IRequiresSessionState {
+    private HouseBaseAccess houseBaseAccess;
+
+    private string Referer {
+        get { return (string)ViewState["Referer"] ?? string.Empty; }
+        set { ViewState["Referer"] = value; }
+    }
+
+    protected void Page_Load(object sender, EventArgs e) {
+        houseBaseAccess = new HouseBaseAccess(Visi2Helper.HouseBasePath + HttpUtility.UrlDecode(Request.QueryString["path"]));
+        if (!IsPostBack) {
+            Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+        }
+        if (!SecurityHelper.HasRight("ActorSettings_Edit", null)) {
+            ButtonCfg.Visible = false;
+        }
+    }
+
+    protected void ButtonCfgClicked(object sender, EventArgs e) {
+        string url = PopUpInfo.Get(PopUpType.RCUSender).ConfigPage;
+        url = url + "?entryname=" + Visi2Helper.UrlEncode(houseBaseAccess.EntryName);
+        url = url + "&BackAds=" + Visi2Helper.UrlEncode(Referer);
+        ClientScript.RegisterStartupScript(GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + url + "');", true);
+    }
+}

@@ -1,0 +1,31 @@
+using System;
+using System.Web;
+using System.Web.UI;
+using System.Web.UI.WebControls;
+using System.Web.Security;
+using ScriptRunner;
+using System.Web.Configuration;
+using System.Data.SqlTypes;
+using HB = HouseBaseData;
+using Visi2Classes;
+
+public partial class Panels_Computer_Map_PopUpPlanBuyIntegrate : Visi2PageBase
+{
+     #region Page_Load
+
+    protected void Page_Load(object sender, EventArgs e)
+    {
+        SecurityHelper.CheckRight(HB.Enum.TopLevelCategories.Maps, HB.Enum.UserRightCategory.Write);       
+    }
+    #endregion
+
+    protected void IntegrateButton_OnClick(object sender, EventArgs e)
+    {
+
+    }
+
+    protected void ButtonCancel_OnClick(object sender, EventArgs e)
+    {
+        
+    }
+}

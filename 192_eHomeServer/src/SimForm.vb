@@ -1,0 +1,17 @@
+Partial Public Class SimForm
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+    End Sub
+
+    Private Sub BtSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtSend.Click
+        ' Hide rather than close, so the caller can still read TxNummer and TxMag.
+        Me.Hide()
+    End Sub
+
+End Class

@@ -1,0 +1,20 @@
+namespace AxMiriTra
+{
+    /// <summary>
+    /// Carries a server failure response for a line, with its status code and reason phrase as
+    /// received.
+    /// </summary>
+    public class _DZalvinorSIPUserAgentOCXEvents_OnServerFailureResponseEvent
+    {
+        public int lineNo;
+        public int statusCode;
+        public string reasonPhrase;
+
+        public _DZalvinorSIPUserAgentOCXEvents_OnServerFailureResponseEvent(int lineNo, int statusCode, string reasonPhrase)
+        {
+            this.lineNo = lineNo;
+            this.statusCode = statusCode;
+            this.reasonPhrase = reasonPhrase;
+        }
+    }
+}

@@ -1,0 +1,3 @@
+Partial Friend Class MyApplication
+    Inherits Microsoft.VisualBasic.ApplicationServices.ApplicationBase
+End Class

@@ -1,0 +1,60 @@
+Imports System
+Imports VB = Microsoft.VisualBasic
+
+Imports System.IO
+
+Imports System.Drawing
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Imaging
+Imports System.Drawing.Text
+
+
+Imports System.Web
+Imports System.Web.HttpServerUtility
+
+Public Class Panels_Computer_Assistants_HouseBaseBrowser_GetBrowserIcon
+    Inherits Visi2PageBase
+    Implements System.Web.SessionState.IRequiresSessionState
+
+    Protected ReadOnly Property Profile As System.Web.Profile.DefaultProfile
+        Get
+            Return CType(Me.Context.Profile, System.Web.Profile.DefaultProfile)
+        End Get
+    End Property
+
+    Protected ReadOnly Property ApplicationInstance As Global.ASP.global_asax
+        Get
+            Return CType(Me.Context.ApplicationInstance, Global.ASP.global_asax)
+        End Get
+    End Property
+
+    Public Sub SendImage(ByVal Path As String)
+
+        Dim str As New MemoryStream
+
+        If System.IO.Directory.Exists(Path) Then
+
+            If System.IO.File.Exists(Path & "\$BrowserIcon.ICO") Then
+
+                Dim oBmp As New Bitmap(16, 16)
+                Dim oIcon As New Icon(Path & "\$BrowserIcon.ICO", New Size(16, 16))
+                Dim oGraphic As Graphics = Graphics.FromImage(oBmp)
+
+                oGraphic.FillRectangle(New SolidBrush(Color.FromArgb(255, 238, 238, 238)), 0, 0, 16, 16)
+                oGraphic.DrawIcon(oIcon, 0, 0)
+
+                oBmp.Save(str, ImageFormat.Jpeg)
+
+                Me.Response.BinaryWrite(str.ToArray())
+
+            Else
+
+                SendImage(Path & "\..\")
+
+            End If
+
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,6 @@
+Option Strict On
+Option Explicit On
+
+
+Partial Public Class Panels_Computer_Assistants_HouseBaseBrowser_BHBrowser_NewNode
+End Class

@@ -1,0 +1,1 @@
+[assembly: System.Reflection.AssemblyVersion("6.8.6586.6017")]
