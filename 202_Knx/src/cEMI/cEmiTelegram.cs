@@ -502,7 +502,8 @@ namespace Knx.cEMI
 		/// </summary>
 		public void InitializeFromEmi2Frame( byte[] emi2Data)
 		{
-			Initialize( emi2Data.Length );
+			// One byte more than the EMI2 frame: EMI2 byte 7 splits into control field 2 and the length.
+			Initialize( emi2Data.Length + 1 );
 
 			// EMI 2 is Data.Service oriented
 			this.Service = (cEmiTelegram.cEmiService)emi2Data[1];

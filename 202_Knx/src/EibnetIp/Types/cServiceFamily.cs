@@ -73,7 +73,7 @@ namespace Knx.EibnetIp.Types
 
 			// check for service family id range
 			if (!System.Enum.IsDefined(typeof(SvcFamily), nSvcFamIdInPackage) ||
-				nSvcFamIdInPackage == (int) SvcFamily.SvcFamilyUndefined)
+				nSvcFamIdInPackage == (int) SvcFamily.ServiceFamilyUndefined)
 			{
 				throw new EnumOutOfRangeException("(SvcFamily)CServiceFamily::m_eServiceFamilyId", nSvcFamIdInPackage);
 			}

@@ -7,4 +7,11 @@ namespace BradeTix.Net
 	/// Signature for handlers that receive an error along with its sender.
 	/// </summary>
 	public delegate void ErrorEventHandler(object sender, Error_EventArgs e);
+
+	/// <summary>
+	/// Carries an error to ErrorEventHandler subscribers.
+	/// </summary>
+	public class Error_EventArgs : System.EventArgs
+	{
+	}
 }
