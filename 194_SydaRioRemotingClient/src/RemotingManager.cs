@@ -6,6 +6,8 @@ using System.Text;
 using System.Runtime.Remoting;
 using System.Runtime.Remoting.Channels;
 using System.Runtime.Remoting.Channels.Ipc;
+// The client's error codes are the command line's WurcError (235).
+using RemotingErrorCode = SydaRio.Remoting.Client.Cli.WurcError;
 
 namespace SydaRio.Remoting.Client
 {
@@ -251,7 +253,7 @@ namespace SydaRio.Remoting.Client
             {
               using (Microsoft.Win32.RegistryKey retryWUKey = retryBaseKey.OpenSubKey(uninstallKey, false))
               {
-                sydaRioInstallDir = retryWUKey.GetValue("InstallLocation").ToString();
+                sydaRioInstallDir = retryWUKey?.GetValue("InstallLocation")?.ToString();
               }
             }
           }
