@@ -277,8 +277,8 @@ namespace HouseBaseData
             DirectoryInfo dInfo = new DirectoryInfo(HouseBasePath);
             if (dInfo.Parent != null)
             {
-               // determine parent-node-name
-               string parentNodeName = dInfo.Parent.ToString();
+               // determine parent-node-name (Name, not ToString(), which is the full path on Mono)
+               string parentNodeName = dInfo.Parent.Name;
 
                // A trailing "s" is dropped from the parent folder name, so "Dimmers" maps to
                // Dimmer. Names starting with "relai" are left whole so that "Relais" is not cut to
@@ -1255,7 +1255,7 @@ namespace HouseBaseData
             throw new IOException("Destination directory already exists!");
 
          IOAccess.DirectoryCreate(destFolder);
-         IOAccess.DirectoryCopy(sourceFolder, destFolder, saveFolderPrefix: "$");
+         IOAccess.DirectoryCopy(sourceFolder, destFolder, prefixToIgnore: "$");
 
          HBNode dstNode = new HBNode(destFolder);
 

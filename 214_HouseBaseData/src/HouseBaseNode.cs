@@ -83,7 +83,7 @@ namespace HouseBaseData
                     // The enum is taken from the parent folder name, so a node at
                     // ...\classes\dimmer\kitchen yields Dimmer; the parse ignores case and an
                     // unmatched name gives Unknown.
-                    string parentName = dirInfo.Parent.ToString().EndsWith(@"\") ?  dirInfo.Parent.ToString().Remove(dirInfo.Parent.ToString().Length - 1) : dirInfo.Parent.ToString();
+                    string parentName = dirInfo.Parent.Name;
                     // TryParse also accepts numeric text, so a parent folder named with digits
                     // maps to the enum member with that value.
                     if (!System.Enum.TryParse<HouseBaseType>(parentName, true, out htype))
@@ -129,24 +129,24 @@ namespace HouseBaseData
         [MethodImpl(MethodImplOptions.NoInlining)]
         public bool ExistsText(string propName)
         {
-            var result = File.Exists(Path.Combine(_folderPath, propName + ".TXT"));
+            var result = File.Exists(Path.Combine(_folderPath, propName + ".txt"));
             return result;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public void DeleteText(string propName)
         {
-            File.Delete(Path.Combine(HouseBasePath, propName + ".TXT"));
+            File.Delete(Path.Combine(HouseBasePath, propName + ".txt"));
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public void WriteText(string propName, string value)
         {
             var fullPath = Path.Combine(_folderPath, propName);
-            ProvideFilename(fullPath, E_AccessType.Write);
+            ProvideFilename(fullPath, EAccessType.Write);
             if (!Exists())
                 Directory.CreateDirectory(_folderPath);
-            string dataFileName = Path.Combine(_folderPath, propName + ".TXT");
+            string dataFileName = Path.Combine(_folderPath, propName + ".txt");
 		    
             // Up to 10 attempts 100 ms apart, about one second in total, to ride out a file held
             // open by another process. If every attempt fails the write is silently dropped and no
@@ -170,8 +170,8 @@ namespace HouseBaseData
         {
             try
             {
-                ProvideFilename(Path.Combine(_folderPath, propName), E_AccessType.Read);
-                var dataFileName = Path.Combine(_folderPath, propName + ".TXT");
+                ProvideFilename(Path.Combine(_folderPath, propName), EAccessType.Read);
+                var dataFileName = Path.Combine(_folderPath, propName + ".txt");
                 if (!File.Exists(dataFileName))
                     return defaultValue;
                 string erg = defaultValue;
@@ -278,8 +278,8 @@ namespace HouseBaseData
         {
             try
             {
-                var dataFileName = Path.Combine(_folderPath, propName + ".TXT");
-                ProvideFilename(Path.Combine(_folderPath, propName), E_AccessType.Status);
+                var dataFileName = Path.Combine(_folderPath, propName + ".txt");
+                ProvideFilename(Path.Combine(_folderPath, propName), EAccessType.Status);
                 if (File.Exists(dataFileName))
                 {
                     if (ReadFileTimeChanged.ContainsKey(dataFileName))
@@ -350,13 +350,13 @@ namespace HouseBaseData
         #region Public Methods (utility)
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        private static void ProvideFilename(string path, E_AccessType accessType)
+        private static void ProvideFilename(string path, EAccessType accessType)
         {
             // The shared counter table is updated without locking, so concurrent first access to
             // the same path can race on Add.
             if (!AccessCounter.Contains(path))
-                AccessCounter.Add(path, new C_AccessCounter());
-            ((C_AccessCounter) AccessCounter[path]).CountUp(accessType);
+                AccessCounter.Add(path, new HBNode.AccessCounterEntry());
+            ((HBNode.AccessCounterEntry) AccessCounter[path]).CountUp(accessType);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]

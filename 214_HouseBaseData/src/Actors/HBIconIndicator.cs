@@ -1,6 +1,5 @@
 using HouseBaseData.Enum;
 using System.Collections.Generic;
-using System.Device.Location;
 using System.Linq;
 
 namespace HouseBaseData.Actors

@@ -1,7 +1,6 @@
 using HouseBaseData.Enum;
 using System;
 using System.Collections.Generic;
-using System.Device.Location;
 using System.Linq;
 
 namespace HouseBaseData.Actors

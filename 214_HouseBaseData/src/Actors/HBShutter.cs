@@ -2,7 +2,6 @@ using HouseBaseData.Actors.Shutter;
 using HouseBaseData.Enum;
 using System;
 using System.Collections.Generic;
-using System.Device.Location;
 using System.IO;
 using System.Linq;
 using System.Text.RegularExpressions;

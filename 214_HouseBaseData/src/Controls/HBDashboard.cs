@@ -267,12 +267,12 @@ namespace HouseBaseData.Controls
                 WidgetType type = WidgetType.Unknown;
                 if(fileName.Contains('_'))
                 {
-                    Enum.TryParse(fileName.Substring(0, fileName.IndexOf('_')), true, out type);
+                    System.Enum.TryParse(fileName.Substring(0, fileName.IndexOf('_')), true, out type);
                     items.Add(new DashboardItem() { Description = dashboardItem.Description, Index = dashboardItem.Index, Type = type, NodeName = fileName.Substring(fileName.IndexOf('_') + 1), ShowVisibility = dashboardItem.ShowVisibility });
                 }
                 else
                 {
-                    Enum.TryParse(fileName, true, out type);
+                    System.Enum.TryParse(fileName, true, out type);
                     items.Add(new DashboardItem() { Description = dashboardItem.Description, Index = dashboardItem.Index, Type = type, ShowVisibility = dashboardItem.ShowVisibility});
                 }                                
             }
@@ -294,7 +294,7 @@ namespace HouseBaseData.Controls
                 WidgetType typeTo = WidgetType.Unknown;
                 if(fileName.Contains('_'))
                 {
-                    Enum.TryParse(fileName.Substring(0, fileName.IndexOf('_')), true, out typeTo);
+                    System.Enum.TryParse(fileName.Substring(0, fileName.IndexOf('_')), true, out typeTo);
                     if(typeTo == type)
                     {
                         items.Add(new DashboardItem() { Description = dashboardItem.Description, Index = dashboardItem.Index, Type = typeTo, NodeName = fileName.Substring(fileName.IndexOf('_') + 1), ShowVisibility = dashboardItem.ShowVisibility });
@@ -302,7 +302,7 @@ namespace HouseBaseData.Controls
                 }
                 else
                 {
-                    Enum.TryParse(fileName, true, out typeTo);
+                    System.Enum.TryParse(fileName, true, out typeTo);
                     if(typeTo == type)
                     {
                         items.Add(new DashboardItem() { Description = dashboardItem.Description, Index = dashboardItem.Index, Type = typeTo, ShowVisibility = dashboardItem.ShowVisibility });
@@ -327,7 +327,7 @@ namespace HouseBaseData.Controls
                 if(!fileName.Contains('_'))
                     continue;
 
-                Enum.TryParse(fileName.Substring(0, fileName.IndexOf('_')), true, out typeTo);
+                System.Enum.TryParse(fileName.Substring(0, fileName.IndexOf('_')), true, out typeTo);
                 if (typeTo != WidgetType.Symbol) continue;
                 // VisibilityPrg is persisted in the file "ShowPrg". A missing Index file is read
                 // through ReadIntegerText's default.
@@ -338,7 +338,7 @@ namespace HouseBaseData.Controls
                         Symbol = dashboardItem.ReadText("Symbol"),
                         Color = dashboardItem.ReadText("Color"),
                         VisibilityPrg = dashboardItem.ReadText("ShowPrg"),
-                        Index = dashboardItem.ReadIntegerText("Index")
+                        Index = dashboardItem.ReadIntegerText("Index", 0)
                     });
 
             }

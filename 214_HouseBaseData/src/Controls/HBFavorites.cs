@@ -40,7 +40,7 @@ namespace HouseBaseData.Controls
 
         public int Index
         {
-            get { return ReadIntegerText("Index"); }
+            get { return ReadIntegerText("Index", 0); }
             set { WriteText("Index", value.ToString()); }
         }
 

@@ -1,6 +1,5 @@
 using System.Diagnostics.CodeAnalysis;
 using System.IO;
-using HouseBaseData.Elements;
 
 namespace HouseBaseData.Controls
 {

@@ -254,7 +254,7 @@ namespace HouseBaseData.Controls
                         var parts = trimmedLine.Split('=');
                         // TreatType is parsed case-insensitively. Temperature defaults to 2700 and
                         // is clamped to 0..10000, so a six-field line reads with temperature 2700.
-                        if (parts.Length > 5 && Enum.TryParse<DimmerScene.TreatColorType>(parts[5], true, out var treatAsColorType))
+                        if (parts.Length > 5 && System.Enum.TryParse<DimmerScene.TreatColorType>(parts[5], true, out var treatAsColorType))
                         {
                             dimmerScene = new DimmerScene
                             {

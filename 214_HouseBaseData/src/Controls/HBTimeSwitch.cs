@@ -670,7 +670,7 @@ namespace HouseBaseData.Controls
         public static string GetNumberFromDay(string day)
         {
             DayOfWeek newday;
-            if (Enum.TryParse(day, true, out newday))
+            if (System.Enum.TryParse(day, true, out newday))
                 switch (newday)
                 {
                     case DayOfWeek.Sunday:

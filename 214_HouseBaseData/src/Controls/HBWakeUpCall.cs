@@ -1,5 +1,4 @@
 using HouseBaseData.Interface;
-using HouseBaseData.LogManagement;
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -75,7 +74,7 @@ namespace HouseBaseData.Controls
             get
             {
                 // Remaining snooze in minutes; CountDownAlarmSnooze counts it down.
-                return ReadIntegerText("Snooze");
+                return ReadIntegerText("Snooze", 0);
             }
             set
             {
@@ -87,7 +86,7 @@ namespace HouseBaseData.Controls
         {
             get
             {
-                return ReadIntegerText("StdSnoozeTime");
+                return ReadIntegerText("StdSnoozeTime", 0);
             }
             set
             {
@@ -99,7 +98,7 @@ namespace HouseBaseData.Controls
         {
             get
             {
-                return ReadIntegerText("TimeHour");
+                return ReadIntegerText("TimeHour", 0);
             }
             set
             {
@@ -112,7 +111,7 @@ namespace HouseBaseData.Controls
         {
             get
             {
-                return ReadIntegerText("TimeMinute");
+                return ReadIntegerText("TimeMinute", 0);
             }
             set
             {
@@ -124,7 +123,7 @@ namespace HouseBaseData.Controls
         {
             get
             {
-                return ReadIntegerText("Volume");
+                return ReadIntegerText("Volume", 0);
             }
             set
             {
@@ -274,7 +273,7 @@ namespace HouseBaseData.Controls
         {
             get
             {
-                return ReadIntegerText("FromDayOfYear");
+                return ReadIntegerText("FromDayOfYear", 0);
             }
             set
             {

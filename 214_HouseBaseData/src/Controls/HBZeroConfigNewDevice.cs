@@ -1,9 +1,6 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
-using HouseBaseData.Types;
-using HouseBaseData.LogManagement;
-using HouseBaseData.Exceptions;
 using HouseBaseData.Interface;
 using HouseBaseData.Enum;
 using System.Runtime.InteropServices;

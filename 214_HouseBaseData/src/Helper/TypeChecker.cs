@@ -65,12 +65,12 @@ namespace HouseBaseData.Helper
 
         public static bool IsIPv4(string entry)
         {
-            return entry.IpV4IsValid();
+            return IPAddressExtended.IpV4IsValid(entry);
         }
 
         public static bool IsMacAddress(string entry)
         {
-            return entry.MacIsValid();
+            return PhysicalAddressExtended.MacIsValid(entry);
         }
 
         public static bool IsPhoneNumber(string entry)

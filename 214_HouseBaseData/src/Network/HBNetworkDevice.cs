@@ -352,7 +352,7 @@ namespace HouseBaseData.Network
                     PhysicalAddress mac;
                     // Returns the first device in directory order whose folder name holds this IP
                     // and parses as a MAC.
-                    if (hbnd.EntryName.CheckAndStandardizeMac(out mac)) return mac;
+                    if (PhysicalAddressExtended.CheckAndStandardizeMac(hbnd.EntryName, out mac)) return mac;
                 }
             }
             // Address not found
@@ -367,7 +367,7 @@ namespace HouseBaseData.Network
         public static PhysicalAddress GetMacPerIP(string ip)
         {
             // Only valid IPv4 text is parsed. Anything else returns null.
-            if (ip.IpV4IsValid()) return GetMacPerIP(IPAddress.Parse(ip));
+            if (IPAddressExtended.IpV4IsValid(ip)) return GetMacPerIP(IPAddress.Parse(ip));
             return null;
         }
 

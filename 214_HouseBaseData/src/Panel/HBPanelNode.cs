@@ -6,7 +6,6 @@ using System.Threading;
 using System.Web;
 using System.Web.UI.WebControls;
 using HouseBaseData.App_GlobalResources;
-using HouseBaseData.Common;
 using HouseBaseData.Enum;
 
 namespace HouseBaseData.Panel
@@ -161,6 +160,18 @@ namespace HouseBaseData.Panel
         public virtual ListItem[] GetCommandsForType(string nonHbType)
         {
             // Same empty default for types outside HouseBaseType.
+            var items = (new ListItemCollection());
+            return items.Cast<ListItem>().ToArray();
+        }
+
+        /// <summary>
+        /// Gets the list of commands for a specified HouseBase node.
+        /// </summary>
+        /// <param name="houseBaseNode">The HouseBase node.</param>
+        /// <returns>An array of <see cref="ListItem"/> representing the commands.</returns>
+        public virtual ListItem[] GetCommandsForType(HBNode houseBaseNode)
+        {
+            // Same empty default for commands that depend on the node itself.
             var items = (new ListItemCollection());
             return items.Cast<ListItem>().ToArray();
         }

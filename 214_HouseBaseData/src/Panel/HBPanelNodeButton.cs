@@ -586,7 +586,7 @@ namespace HouseBaseData.Panel
                 HBRCUSender sender = new HBRCUSender(houseBaseNode.HouseBasePath);
                 // Each RCU command key and value are joined with ';' inside one quoted argument. A
                 // key or value containing ';' or a quote would change how that argument reads.
-                Dictionary<string, string> items = sender.CommandList;
+                List<KeyValuePair<string, string>> items = sender.CommandList;
                 foreach (var item in items)
                 {
                     ret.Add(new ListItem(Command +": "+ item.Key + ": " + item.Value + " " + Run, "SendRCUCommand %device% , \"" + item.Key + ";" + item.Value + "\""));

@@ -2,7 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using HouseBaseData;
-using HouseBaseData.Exceptions;
 using HouseBaseData.Systems.ProcessControl;
 
 namespace HouseBaseData.Sensors

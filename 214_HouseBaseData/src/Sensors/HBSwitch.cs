@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.IO;
 using System.Linq;
 using HouseBaseData.Actors;
-using HouseBaseData.Exceptions;
 
 namespace HouseBaseData.Sensors
 {

@@ -1,6 +1,5 @@
 using System.IO;
 using HouseBaseData.Actors;
-using HouseBaseData.Exceptions;
 
 namespace HouseBaseData.Sensors
 {

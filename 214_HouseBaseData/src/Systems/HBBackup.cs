@@ -96,7 +96,7 @@ namespace HouseBaseData.Systems
         {
           // Case-insensitive parse, so "running" also maps to Running; any text that does not
           // parse falls back to Unknow through the empty catch.
-          result = (ProcessorStateEnum)Enum.Parse(typeof(ProcessorStateEnum), ReadText("ProcessorState", "Unknow"), true);
+          result = (ProcessorStateEnum)System.Enum.Parse(typeof(ProcessorStateEnum), ReadText("ProcessorState", "Unknow"), true);
         }
         catch (Exception)
         {

@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.IO;
 using System.Text;
 using System.Text.RegularExpressions;
-using HouseBaseData.Controls.Scenario;
 using Newtonsoft.Json;
 
 namespace HouseBaseData.Controls.EnergyMonitor

@@ -1,4 +1,3 @@
-using HouseBaseData.LogManagement;
 using System;
 using System.Collections.Generic;
 using System.IO;

@@ -47,7 +47,7 @@ namespace HouseBaseData.Controls.ReadyToAssign
 
         private DateTime ReadyToAssignLastInsert
         {
-            get { return ReadDateTimeText("LastInsert"); }
+            get { return ReadDateTimeText("LastInsert", DateTime.MinValue); }
             set { WriteDateTimeText("LastInsert", value); }
         }
 
@@ -58,7 +58,7 @@ namespace HouseBaseData.Controls.ReadyToAssign
             get
             {
                 UpdateCounter();
-                return ReadIntegerText("Counter");
+                return ReadIntegerText("Counter", 0);
             }
             set { WriteText("Counter", value.ToString()); }
         }

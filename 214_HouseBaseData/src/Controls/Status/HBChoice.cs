@@ -1,5 +1,3 @@
-using HouseBaseData.Exceptions;
-using HouseBaseData.LogManagement;
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -67,7 +65,7 @@ namespace HouseBaseData.Controls.Status
             {
                 // Sort key; how a missing or unparsable file is read depends on
                 // HBNode.ReadIntegerText.
-                return ReadIntegerText("Index");
+                return ReadIntegerText("Index", 0);
             }
             set
             {

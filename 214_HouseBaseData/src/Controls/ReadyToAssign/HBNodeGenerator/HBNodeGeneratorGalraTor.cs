@@ -4,11 +4,7 @@ using System.Linq;
 using HouseBaseData.Actors;
 using HouseBaseData.LocalFunction;
 using HouseBaseData.Sensors;
-using HouseBaseData.Sensors.Timer;
 using HouseBaseData.Enum;
-using HouseBaseData.Actors.Const;
-using HouseBaseData.Homematic.Cmd;
-using HouseBaseData.Controls.Scenario;
 using System.IO;
 
 namespace HouseBaseData.Controls.ReadyToAssign.HBNodeGenerator

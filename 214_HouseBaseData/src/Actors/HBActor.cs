@@ -1,0 +1,39 @@
+using System;
+using System.Linq;
+
+namespace HouseBaseData.Actors
+{
+    /// <summary>
+    /// Base of the actor nodes (relais, dimmers, shutters, indicators, ...).
+    /// </summary>
+    public class HBActor : HBDevice
+    {
+        public HBActor(string houseBasePath)
+            : base(houseBasePath)
+        {
+        }
+
+        public HBActor(HBNode node)
+            : base(node)
+        {
+        }
+
+        /// <summary>
+        /// Emergency-off setting: "Off" switches the actor off in an emergency, empty leaves it
+        /// as it is.
+        /// </summary>
+        public string EmgOff
+        {
+            get { return ReadText("EmgOff"); }
+            set { WriteText("EmgOff", value); }
+        }
+
+        /// <summary>
+        /// Whether an actor with this zero-config identifier exists under the data root.
+        /// </summary>
+        public static new bool HasDevice(string zeroConfigIdentifier)
+        {
+            return FindAllActors().Any(device => device.ZeroConfigIdentifier.Equals(zeroConfigIdentifier, StringComparison.CurrentCultureIgnoreCase));
+        }
+    }
+}

@@ -1,0 +1,197 @@
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.Drawing;
+using System.IO;
+using System.Text;
+using HouseBaseData;
+
+namespace InterfacesAndClasses
+{
+    /// <summary>
+    /// The node access of the desktop and web parts. It is a <see cref="HouseBaseNode"/> (the same
+    /// file store) and adds what those callers use beyond it: the old path name, the map position,
+    /// templates and the ".desc" descriptions of properties.
+    /// </summary>
+    public class HouseBaseAccess : HouseBaseNode
+    {
+        /// <summary>
+        /// Access counts per property path (HBNode.AccessCounterEntry), shared by all nodes.
+        /// </summary>
+        public static readonly Hashtable AccessCounter = new Hashtable();
+
+        public HouseBaseAccess(string houseBasePath) : base(houseBasePath)
+        {
+        }
+
+        /// <summary>
+        /// The node folder under its old name.
+        /// </summary>
+        public string HauseBasePath
+        {
+            get { return HouseBasePath; }
+            set { HouseBasePath = value; }
+        }
+
+        /// <summary>
+        /// Creates the folder when it is missing. With createParents off, a missing parent folder
+        /// leaves it uncreated.
+        /// </summary>
+        public static void CheckAndMake(string path, bool createParents)
+        {
+            var fullPath = Path.GetFullPath(path);
+            if (Directory.Exists(fullPath))
+                return;
+            var parent = Path.GetDirectoryName(fullPath.TrimEnd('\\', '/'));
+            if (createParents || parent == null || Directory.Exists(parent))
+                Directory.CreateDirectory(fullPath);
+        }
+
+        /// <summary>
+        /// Reads a flag whose default is given as text, e.g. "0" or "1".
+        /// </summary>
+        public bool ReadBooleanText(string propName, string defaultValue)
+        {
+            var result = ReadText(propName, defaultValue ?? string.Empty).Trim().ToLower();
+            return result == "1" || result == "true";
+        }
+
+        /// <summary>
+        /// The map position stored in "PosX" and "PosY"; a missing or unreadable value is 0.
+        /// </summary>
+        public Point ReadPosXY()
+        {
+            return new Point(ReadIntegerText("PosX", 0), ReadIntegerText("PosY", 0));
+        }
+
+        public void WritePosXY(Point position)
+        {
+            WriteText("PosX", position.X.ToString());
+            WriteText("PosY", position.Y.ToString());
+        }
+
+        /// <summary>
+        /// Copies this node with all its properties and sub nodes into the template folder.
+        /// </summary>
+        public void MakeTemplate(string templatePath)
+        {
+            CopyFolder(HouseBasePath, templatePath);
+        }
+
+        /// <summary>
+        /// Reads the description of a property file from "&lt;fileName&gt;.desc" in this node, e.g.
+        /// "Level.txt.desc"; "$Dir" names the description of the node itself. A missing file gives
+        /// an empty description.
+        /// </summary>
+        public HBPropDescription ReadDescription(string fileName)
+        {
+            var description = new HBPropDescription();
+            var descFile = Path.Combine(HouseBasePath, fileName + ".desc");
+            if (!File.Exists(descFile))
+                return description;
+            foreach (var line in File.ReadAllLines(descFile, Encoding.Default))
+            {
+                var separator = line.IndexOf('=');
+                if (separator < 0)
+                    continue;
+                description.Add(line.Substring(0, separator).Trim(), line.Substring(separator + 1).Trim());
+            }
+            return description;
+        }
+
+        /// <summary>
+        /// The description of one property as written by the HouseBase browser: "Key=Value" lines
+        /// (Desc, LongDesc, Prg, Color, ConfigPageEntry, ConfigPageExt, MakeDir, CopyDir) and any
+        /// number of "Option=value=text" lines.
+        /// </summary>
+        public class HBPropDescription
+        {
+            private readonly List<HBPropOption> _options = new List<HBPropOption>();
+
+            public string Description { get; set; }
+            public string RealLongDescription { get; private set; }
+            public string ColorKey { get; set; }
+            public string ConfigPageEntry { get; private set; }
+            public string ConfigPageExt { get; private set; }
+            public bool IsPrg { get; private set; }
+            public bool MakeDir { get; private set; }
+            public bool CopyDir { get; private set; }
+
+            /// <summary>
+            /// The long description, or the short one when no long one is written.
+            /// </summary>
+            public string LongDescription
+            {
+                get { return string.IsNullOrEmpty(RealLongDescription) ? Description : RealLongDescription; }
+            }
+
+            public List<HBPropOption> Options
+            {
+                get { return _options; }
+            }
+
+            public bool HasOption()
+            {
+                return _options.Count > 0;
+            }
+
+            /// <summary>
+            /// The HTML colour of the colour key: G green, Y yellow, R red, B blue, M magenta,
+            /// C cyan; any other key gives an empty string.
+            /// </summary>
+            public string WebColor()
+            {
+                switch ((ColorKey ?? string.Empty).Trim().ToUpper())
+                {
+                    case "G": return "#C0FFC0";
+                    case "Y": return "#FFFFC0";
+                    case "R": return "#FFC0C0";
+                    case "B": return "#C0C0FF";
+                    case "M": return "#FFC0FF";
+                    case "C": return "#C0FFFF";
+                    default: return string.Empty;
+                }
+            }
+
+            internal void Add(string key, string value)
+            {
+                switch (key.ToLower())
+                {
+                    case "desc": Description = value; break;
+                    case "longdesc": RealLongDescription = value; break;
+                    case "color": ColorKey = value; break;
+                    case "configpageentry": ConfigPageEntry = value; break;
+                    case "configpageext": ConfigPageExt = value; break;
+                    case "prg": IsPrg = IsTrue(value); break;
+                    case "makedir": MakeDir = IsTrue(value); break;
+                    case "copydir": CopyDir = IsTrue(value); break;
+                    case "option": _options.Add(new HBPropOption(value)); break;
+                }
+            }
+
+            private static bool IsTrue(string value)
+            {
+                var text = value.Trim().ToLower();
+                return text == "1" || text == "true";
+            }
+        }
+
+        /// <summary>
+        /// One "value=text" option of a property; Term is the line as written.
+        /// </summary>
+        public class HBPropOption
+        {
+            public HBPropOption(string term)
+            {
+                Term = term;
+                var separator = term.IndexOf('=');
+                Key = separator < 0 ? term.Trim() : term.Substring(0, separator).Trim();
+                Description = separator < 0 ? term.Trim() : term.Substring(separator + 1).Trim();
+            }
+
+            public string Term { get; private set; }
+            public string Key { get; private set; }
+            public string Description { get; private set; }
+        }
+    }
+}

@@ -1,0 +1,297 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using HouseBaseData.Sensors.Meteo;
+
+namespace HouseBaseData.Sensors
+{
+    /// <summary>
+    /// A meteo sensor (temperature, humidity, wind, brightness, ...): the current value, its type,
+    /// unit and display format, the correction of incoming values and the reception timeout.
+    /// </summary>
+    public class HBMeteo : HBSensor
+    {
+        /// <summary>
+        /// The kinds of value a meteo sensor measures, as named by its ValueType text.
+        /// </summary>
+        public enum MeteoType
+        {
+            UNKNOWN,
+            TEMPERATURE,
+            HUMIDITY,
+            WIND_SPEED,
+            LUMINOSITY,
+            POWER,
+            VOC,
+            SETPOINT
+        }
+
+        public HBMeteo(string houseBasePath)
+            : base(houseBasePath)
+        {
+        }
+
+        public HBMeteo(HBNode node)
+            : base(node)
+        {
+        }
+
+        [Obsolete("Do not use static variables for houseBasePath!")]
+        public static List<HBMeteo> FindAll()
+        {
+            return HBNode.GetNode(Enum.HouseBaseType.Meteo).SubNodes.Select(subNode => new HBMeteo(subNode.HouseBasePath)).ToList();
+        }
+
+        public static List<HBMeteo> FindAll(string houseBaseRoot)
+        {
+            return HBDevice.GetNode(Enum.HouseBaseType.Meteo, houseBaseRoot).SubNodes.Select(subNode => new HBMeteo(subNode.HouseBasePath)).ToList();
+        }
+
+        public virtual float ActValue
+        {
+            get { return ReadFloatText("ActValue", 0); }
+            set { WriteText("ActValue", value.ToString()); }
+        }
+
+        /// <summary>
+        /// The kind of value as text, e.g. "Temp", "Hum", "Wind" or "Luminosity".
+        /// </summary>
+        public string ValueType
+        {
+            get { return ReadText("ValueType"); }
+            set { WriteText("ValueType", value); }
+        }
+
+        public string Unit
+        {
+            get { return ReadText("Unit"); }
+            set { WriteText("Unit", value); }
+        }
+
+        public string ValueFormat
+        {
+            get { return ReadText("ValueFormat"); }
+            set { WriteText("ValueFormat", value); }
+        }
+
+        /// <summary>
+        /// Minutes between two diagram points.
+        /// </summary>
+        public float DiagramInterval
+        {
+            get { return ReadFloatText("DiagramInterval", 10.0f); }
+            set { WriteText("DiagramInterval", value.ToString()); }
+        }
+
+        public bool UseAutoMinMax
+        {
+            get { return ReadBooleanText("UseAutoMinMax", false); }
+            set { WriteText("UseAutoMinMax", value.ToString()); }
+        }
+
+        /// <summary>
+        /// Rule applied to each incoming value before it is stored.
+        /// </summary>
+        public string AdjustRule
+        {
+            get { return ReadText("AdjustRule"); }
+            set { WriteText("AdjustRule", value); }
+        }
+
+        /// <summary>
+        /// Program run when a value comes in, stored under "Prg_Input".
+        /// </summary>
+        public string PrgInput
+        {
+            get { return ReadText("Prg_Input"); }
+            set { WriteText("Prg_Input", value); }
+        }
+
+        /// <summary>
+        /// Factor applied to incoming values; 1 when unset.
+        /// </summary>
+        public float ValueFactor
+        {
+            get { return ReadFloatText("ValueFactor", 1.0f); }
+            set { WriteText("ValueFactor", value.ToString()); }
+        }
+
+        /// <summary>
+        /// Offset added to incoming values; 0 when unset.
+        /// </summary>
+        public float ValueOffset
+        {
+            get { return ReadFloatText("ValueOffset", 0.0f); }
+            set { WriteText("ValueOffset", value.ToString()); }
+        }
+
+        public int ReceptionTimeoutTimeInSec
+        {
+            get { return ReadIntegerText("ReceptionTimeoutTimeInSec", 3600); }
+            set { WriteText("ReceptionTimeoutTimeInSec", value.ToString()); }
+        }
+
+        public bool IsReceptionTimeoutHidden
+        {
+            get { return ReadBooleanText("IsReceptionTimeoutHidden", false); }
+            set { WriteText("IsReceptionTimeoutHidden", value.ToString()); }
+        }
+
+        /// <summary>
+        /// Program run when no value came in within the reception timeout.
+        /// </summary>
+        public string PrgReceptionTimeout
+        {
+            get { return ReadText("Prg_ReceptionTimeout"); }
+            set { WriteText("Prg_ReceptionTimeout", value); }
+        }
+
+        /// <summary>
+        /// Program run when values come in again after a reception timeout.
+        /// </summary>
+        public string PrgReceptionTimeoutReset
+        {
+            get { return ReadText("Prg_ReceptionTimeoutReset"); }
+            set { WriteText("Prg_ReceptionTimeoutReset", value); }
+        }
+
+        /// <summary>
+        /// Version of the value history format; 0 when unset.
+        /// </summary>
+        public int HistoryVersion
+        {
+            get { return ReadIntegerText("HistoryVersion", 0); }
+            set { WriteText("HistoryVersion", value.ToString()); }
+        }
+
+        public int Width
+        {
+            get { return ReadIntegerText("Width", 50); }
+            set { WriteText("Width", value.ToString()); }
+        }
+
+        /// <summary>
+        /// Time the last value came in.
+        /// </summary>
+        public DateTime LastUpdate
+        {
+            get { return ReadDateTimeText("LastUpdate", DateTime.MinValue); }
+            set { WriteDateTimeText("LastUpdate", value); }
+        }
+
+        /// <summary>
+        /// The Avro value history (HistoryVersion 10 and above), kept in the "History" sub node.
+        /// </summary>
+        public HBMeteoHistoryAvro HistoryDataAvro
+        {
+            get { return new HBMeteoHistoryAvro(GetSubNode("History")); }
+        }
+
+        /// <summary>
+        /// Adds the current value to the Avro history; sensors below HistoryVersion 10 keep no
+        /// Avro history.
+        /// </summary>
+        public void UpdateHistoryValues()
+        {
+            if (HistoryVersion < 10)
+                return;
+            var history = HistoryDataAvro;
+            history.MakePath();
+            var now = DateTime.UtcNow;
+            history.WriteRecord(new HBValueRecord { Timestamp = now, Value = ActValue }, now);
+        }
+
+        public bool TriggersExists()
+        {
+            return GetSubNode("Triggers").Exists();
+        }
+
+        /// <summary>
+        /// The triggers, one sub node of "Triggers" each.
+        /// </summary>
+        public List<HBMeteoTriggers> FindAllTriggers()
+        {
+            return GetSubNode("Triggers").SubNodes.Select(trigger => new HBMeteoTriggers(trigger.HouseBasePath)).ToList();
+        }
+
+        /// <summary>
+        /// The file names of the diagrams in the "Graphics" sub node.
+        /// </summary>
+        public List<string> GetAllGraphics()
+        {
+            var graphics = GetSubNode("Graphics");
+            if (!graphics.Exists())
+                return new List<string>();
+            return Directory.GetFiles(graphics.HouseBasePath).Select(Path.GetFileName).ToList();
+        }
+
+        /// <summary>
+        /// The meteo type of a ValueType text, ignoring case: "Temp", "Hum", "Wind", "Luminosity",
+        /// "Power", "VOC" and "SetPoint"; any other text is UNKNOWN.
+        /// </summary>
+        public MeteoType GetMeteoTypeEnum(string valueType)
+        {
+            switch ((valueType ?? string.Empty).Trim().ToLower())
+            {
+                case "temp": return MeteoType.TEMPERATURE;
+                case "hum": return MeteoType.HUMIDITY;
+                case "wind": return MeteoType.WIND_SPEED;
+                case "luminosity": return MeteoType.LUMINOSITY;
+                case "power": return MeteoType.POWER;
+                case "voc": return MeteoType.VOC;
+                case "setpoint": return MeteoType.SETPOINT;
+                default: return MeteoType.UNKNOWN;
+            }
+        }
+
+        /// <summary>
+        /// Writes the unit and display format of the meteo type. A given unit replaces the type's
+        /// own; an existing unit or format is only replaced when overwriteUnit or overwriteFormat
+        /// is set.
+        /// </summary>
+        public void SetAttributesBasedOnType(MeteoType meteoType, string unit, bool overwriteUnit, bool overwriteFormat)
+        {
+            string typeUnit;
+            string typeFormat;
+            switch (meteoType)
+            {
+                case MeteoType.TEMPERATURE:
+                case MeteoType.SETPOINT:
+                    typeUnit = "°C";
+                    typeFormat = "0.0";
+                    break;
+                case MeteoType.HUMIDITY:
+                    typeUnit = "%";
+                    typeFormat = "0";
+                    break;
+                case MeteoType.WIND_SPEED:
+                    typeUnit = "m/s";
+                    typeFormat = "0.0";
+                    break;
+                case MeteoType.LUMINOSITY:
+                    typeUnit = "lx";
+                    typeFormat = "0";
+                    break;
+                case MeteoType.POWER:
+                    typeUnit = "W";
+                    typeFormat = "0";
+                    break;
+                case MeteoType.VOC:
+                    typeUnit = "ppm";
+                    typeFormat = "0";
+                    break;
+                default:
+                    typeUnit = string.Empty;
+                    typeFormat = "0.0";
+                    break;
+            }
+            if (!string.IsNullOrEmpty(unit))
+                typeUnit = unit;
+            if (overwriteUnit || string.IsNullOrEmpty(Unit))
+                Unit = typeUnit;
+            if (overwriteFormat || string.IsNullOrEmpty(ValueFormat))
+                ValueFormat = typeFormat;
+        }
+    }
+}
