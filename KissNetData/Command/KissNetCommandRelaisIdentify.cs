@@ -1,0 +1,31 @@
+namespace KissNetData.Command
+{
+    /// <summary>
+    /// Makes a relais channel show itself (blink) for a number of seconds, so the user can find it:
+    /// <c>channel;seconds</c>.
+    /// </summary>
+    public class KissNetCommandRelaisIdentify : KissNetCommandTelegram
+    {
+        private readonly uint _seconds;
+
+        public KissNetCommandRelaisIdentify(string addressFrom, string addressTo, int channel, uint seconds)
+            : base(addressFrom, addressTo)
+        {
+            Channel = channel;
+            _seconds = seconds;
+        }
+
+        internal KissNetCommandRelaisIdentify(string addressFrom, string addressTo, string[] p)
+            : base(addressFrom, addressTo)
+        {
+            TelegramText.Expect(p, 2);
+            Channel = TelegramText.ParseInt(p[0]);
+            _seconds = TelegramText.ParseUInt(p[1]);
+        }
+
+        protected override string[] Params
+        {
+            get { return new[] { TelegramText.Int(Channel), TelegramText.Int(_seconds) }; }
+        }
+    }
+}
