@@ -82,7 +82,7 @@ public partial class Errors_GeneralError : Page
         }
 
         // The error is raised again with the values read from storage before the page renders it.
-        ErrorHandler.RaiseError(0, message, stacktrace, url);
+        ErrorHandler.RaiseError(url, 0, message, stacktrace);
 
         title.InnerText = Resources.Resource.MSG_ERR_ERROR_IN_VISI;
 

@@ -16,7 +16,6 @@ using HouseBaseData.Panel;
 using HouseBaseData.Panel.PC_InfoWeb;
 using InterfacesAndClasses;
 using ButtonS = ASP.usercontrols_button_ascx;
-using ScriptRunner;
 using System.IO;
 using System.Web.Services;
 
@@ -101,14 +100,15 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
     protected System.Web.UI.HtmlControls.HtmlGenericControl altaVio_InfoBar_IconSecurityAlert_New;
     protected System.Web.UI.WebControls.Button ButtonLogout;
     protected System.Web.UI.HtmlControls.HtmlGenericControl altaVio_InfoBar_IconLogout_New;
-    protected System.Web.UI.HtmlControls.HtmlIframe Anzeige;
-    protected System.Web.UI.HtmlControls.HtmlIframe Anzeige2;
+    // The iframes are HtmlGenericControls: Mono 6.8 has no HtmlIframe and makes them so.
+    protected System.Web.UI.HtmlControls.HtmlGenericControl Anzeige;
+    protected System.Web.UI.HtmlControls.HtmlGenericControl Anzeige2;
     protected ButtonS ButtonUp;
     protected System.Web.UI.HtmlControls.HtmlGenericControl DivButtonUp;
     protected ButtonS ButtonDown;
     protected System.Web.UI.HtmlControls.HtmlGenericControl DivButtonDown;
     protected System.Web.UI.HtmlControls.HtmlGenericControl body3;
-    protected System.Web.UI.HtmlControls.HtmlIframe SidePanel;
+    protected System.Web.UI.HtmlControls.HtmlGenericControl SidePanel;
     protected System.Web.UI.HtmlControls.HtmlGenericControl body4;
     protected System.Web.UI.HtmlControls.HtmlImage AniamtedLoading;
     protected ButtonS ButtonContinue;
@@ -147,7 +147,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
 
         if (CloudDataStoreHelper.IsCloud)
         {
-            HBRoot root = new HBRoot(GlobalParameters.HousBaseRoot);
+            HBRoot root = new HBRoot(InterfacesAndClasses.GlobalParameters.HousBaseRoot);
             DivWelcomeVersion9.Visible = !root.HideWelcomeV9;
         }
 
@@ -290,22 +290,22 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
 
     protected void InitMainTabs()
     {
-        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Favorites))
+        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Dashboard))
         {
             altaVio_Main_Menu_MenuElementsContainer.Controls.Add(CreateTab("Star", Resources.Resource.TAB_DASHBOARD, true,
-                Visi2Helper.GetMainMenuIcon(TopLevelCategories.Favorites.ToString("G"))));
+                Visi2Helper.GetMainMenuIcon(TopLevelCategories.Dashboard.ToString("G"))));
         }
 
-        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Map))
+        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Building))
         {
             altaVio_Main_Menu_MenuElementsContainer.Controls.Add(CreateTab("Topo", Resources.Resource.TAB_MAP, false,
-                Visi2Helper.GetMainMenuIcon(TopLevelCategories.Map.ToString("G"))));
+                Visi2Helper.GetMainMenuIcon(TopLevelCategories.Building.ToString("G"))));
         }
 
-        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Assistants))
+        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Assistent))
         {
             altaVio_Main_Menu_MenuElementsContainer.Controls.Add(CreateTab("Assist", Resources.Resource.TAB_ASSISTANT, false,
-                Visi2Helper.GetMainMenuIcon(TopLevelCategories.Assistants.ToString("G"))));
+                Visi2Helper.GetMainMenuIcon(TopLevelCategories.Assistent.ToString("G"))));
         }
 
         if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Energy))
@@ -319,7 +319,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
             altaVio_Main_Menu_MenuElementsContainer.Controls.Add(CreateTab("Panel", Resources.Resource.PANELS, false,
                 Visi2Helper.GetMainMenuIcon(TopLevelCategories.Panel.ToString("G"))));
         }
-        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Audio, HBMediaTube.FindAll(true, GlobalParameters.HousBaseRoot, "cloud.mediatube").Count))
+        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Audio, HBMediaTube.FindAll(true, InterfacesAndClasses.GlobalParameters.HousBaseRoot, "cloud.mediatube").Count))
         {
             altaVio_Main_Menu_MenuElementsContainer.Controls.Add(CreateTab("Media", Resources.Resource.AUDIO, false,
                 Visi2Helper.GetMainMenuIcon(TopLevelCategories.Audio.ToString("G"))));
@@ -330,10 +330,10 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                 Visi2Helper.GetMainMenuIcon(TopLevelCategories.Video.ToString("G"))));
         }
 
-        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Documents))
+        if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Information))
         {
             altaVio_Main_Menu_MenuElementsContainer.Controls.Add(CreateTab("Info", Resources.Resource.INFORMATION, false,
-                Visi2Helper.GetMainMenuIcon(TopLevelCategories.Documents.ToString("G"))));
+                Visi2Helper.GetMainMenuIcon(TopLevelCategories.Information.ToString("G"))));
         }
 
         if (SecurityHelper.HasRightTopLevel(TopLevelCategories.Configuration))
@@ -363,12 +363,12 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                 tab2Menu = null;
                 switch (fav.Type)
                 {
-                    case TopLevelCategories.Map:
-                    case TopLevelCategories.Assistants:
+                    case TopLevelCategories.Building:
+                    case TopLevelCategories.Assistent:
                     case TopLevelCategories.Panel:
                     case TopLevelCategories.Audio:
                     case TopLevelCategories.Video:
-                    case TopLevelCategories.Documents:
+                    case TopLevelCategories.Information:
                         tab2Menu = PrepareStarPage(favorite: fav);
                         break;
                 }
@@ -389,12 +389,12 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                 tab2Menu = null;
                 switch (fav.Type)
                 {
-                    case TopLevelCategories.Map:
-                    case TopLevelCategories.Assistants:
+                    case TopLevelCategories.Building:
+                    case TopLevelCategories.Assistent:
                     case TopLevelCategories.Panel:
                     case TopLevelCategories.Audio:
                     case TopLevelCategories.Video:
-                    case TopLevelCategories.Documents:
+                    case TopLevelCategories.Information:
                     case TopLevelCategories.Configuration:
                         tab2Menu = PrepareStarPage(mostUsed: fav);
                         break;
@@ -422,7 +422,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
 
         switch (type)
         {
-            case TopLevelCategories.Map:
+            case TopLevelCategories.Building:
                 if (name.StartsWith("room="))
                 {
                     return null;
@@ -431,7 +431,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                 {
                     name = name.Substring("map=".Length);
                 }
-                if (SecurityHelper.HasRight(TopLevelCategories.Map, name) && Maps.Any((o) => o.EntryName.Equals(name)))
+                if (SecurityHelper.HasRight(TopLevelCategories.Building, name) && Maps.Any((o) => o.EntryName.Equals(name)))
                 {
                     url = this.Page.ResolveUrl("~") + "/Panels/Computer/Map/ShowMap.aspx?map=" + Visi2Helper.UrlEncode(name) + "&Standalone=false";
                     id = "StarTopo" + Visi2Helper.GetStringWithoutSpecialChars(name);
@@ -470,8 +470,8 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                                                                                                                       "tmi-movie");
                 }
                 break;
-            case TopLevelCategories.Documents:
-                if (SecurityHelper.HasRight(TopLevelCategories.Documents, name) && Infos.Any((o) => o.EntryName.Equals(name)))
+            case TopLevelCategories.Information:
+                if (SecurityHelper.HasRight(TopLevelCategories.Information, name) && Infos.Any((o) => o.EntryName.Equals(name)))
                 {
                     url = this.Page.ResolveUrl("~") + "Panels/Computer/InfoPanel/ShowInfoPanel.aspx?Panel=" + Visi2Helper.UrlEncode(name);
                     id = "StarInfo" + Visi2Helper.GetStringWithoutSpecialChars(name);
@@ -480,7 +480,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                                                                                                                         "tmi-globe");
                 }
                 break;
-            case TopLevelCategories.Assistants:
+            case TopLevelCategories.Assistent:
                 url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/{URL}?Standalone=false";
                 if (Enum.TryParse(name, true, out Assistants assistant) && SecurityHelper.HasRight(assistant))
                 {
@@ -488,19 +488,19 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                     {
                         url = url.Replace("{URL}", "Status/Status.aspx");
                     }
-                    else if (name.Equals(Assistants.Groups.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Group.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Groups/Groups.aspx");
                     }
-                    else if (name.Equals(Assistants.Times.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Timeswitch.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "TimeSwitch/TimeSwitch.aspx");
                     }
-                    else if (name.Equals(Assistants.SunTimes.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Sunswitch.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "SunSwitch/Sunswitch.aspx");
                     }
-                    else if (name.Equals(Assistants.WakeUp.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Alarmclock.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "WakeUp/WakeUp.aspx");
                     }
@@ -508,27 +508,27 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                     {
                         url = url.Replace("{URL}", "Calendar/ConfigCalendars.aspx");
                     }
-                    else if (name.Equals(Assistants.Scenes.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Scene.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Scenes/Scenes.aspx");
                     }
-                    else if (name.Equals(Assistants.AttendSimulation.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.AttendSim.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "AttendSim/AttendSim.aspx");
                     }
-                    else if (name.Equals(Assistants.LogAndRecord.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Recording.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "LogAndRecord/Records.aspx");
                     }
-                    else if (name.Equals(Assistants.IdentityManagement.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Persons.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "IdentityManagement/Identities.aspx");
                     }
-                    else if (name.Equals(Assistants.Alarm.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Alarmzone.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Alarm/ConfigAlarms.aspx");
                     }
-                    else if (name.Equals(Assistants.Messaging.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Address.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Messageing/Messageing.aspx");
                     }
@@ -536,7 +536,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                     {
                         url = url.Replace("{URL}", "Statistics/Statistics.aspx");
                     }
-                    else if (name.Equals(Assistants.Telephone.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Assistants.Message.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "../Messageing/Messaging.aspx");
                     }
@@ -560,11 +560,11 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/System/System.aspx";
                     }
-                    else if (name.Equals(Configuration.Assistants.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Script.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/FunctionWizards/NewAssistant.aspx";
                     }
-                    else if (name.Equals(Configuration.HBControl.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Interfaces.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Interface/Interfaces.aspx";
                     }
@@ -576,27 +576,27 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Documentation/Documentation.aspx";
                     }
-                    else if (name.Equals(Configuration.Memos.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Memo.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Memo/Memo.aspx";
                     }
-                    else if (name.Equals(Configuration.Rooms.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Room.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Rooms/Rooms.aspx";
                     }
-                    else if (name.Equals(Configuration.SetProcess.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Process.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/SetProcess/Processes.aspx";
                     }
-                    else if (name.Equals(Configuration.CtProcessors.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Processor.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/computer/Assistants/Processors/Processors.aspx";
                     }
-                    else if (name.Equals(Configuration.MessageInstance.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Messaging.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Messageing/MessagePrg.aspx";
                     }
-                    else if (name.Equals(Configuration.PanelData.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Terminal.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/PanelData/PanelConfig.aspx";
                     }
@@ -604,19 +604,19 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Functions/Functions.aspx";
                     }
-                    else if (name.Equals(Configuration.DeviceControls.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.DeviceControl.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/DeviceControl/DeviceControls.aspx";
                     }
-                    else if (name.Equals(Configuration.MediaPlayer.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.MediaMixers.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Media/Config/MediaMixers.aspx";
                     }
-                    else if (name.Equals(Configuration.BusAdresses.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.BusAddresses.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Diagnosis/BusAddresses.aspx";
                     }
-                    else if (name.Equals(Configuration.ListEditor.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Lists.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Lists/ListMain.aspx";
                     }
@@ -624,7 +624,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/ImportExport/ImportExport.aspx";
                     }
-                    else if (name.Equals(Configuration.PBXConfig.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Telephone.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Telephony/ShowPBXManager.aspx";
                     }
@@ -632,15 +632,15 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/ProcessControl/ProcessControl.aspx";
                     }
-                    else if (name.Equals(Configuration.SecurityGroups.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.UserRights.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Security/ConfigUserLevels.aspx";
                     }
-                    else if (name.Equals(Configuration.Integration.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Cloud.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/Cloud/ConfigCloud.aspx";
                     }
-                    else if (name.Equals(Configuration.HouseBaseBrowser.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (name.Equals(Configuration.Browser.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = this.Page.ResolveUrl("~") + "Panels/Computer/Assistants/HouseBaseBrowser/HBBrowser_MainFrame.aspx";
                     }
@@ -661,13 +661,13 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
 
     protected void InitTopo()
     {
-        if (!SecurityHelper.HasRight(TopLevelCategories.Map))
+        if (!SecurityHelper.HasRight(TopLevelCategories.Building))
         {
             return;
         }
         foreach (HouseBaseData.Maps.HBMap map in Maps)
         {
-            if (SecurityHelper.HasRight(TopLevelCategories.Map, map.EntryName))
+            if (SecurityHelper.HasRight(TopLevelCategories.Building, map.EntryName))
             {
                 string url = this.Page.ResolveUrl("~") + "Panels/Computer/Map/ShowMap.aspx?map=" + Visi2Helper.UrlEncode(map.EntryName) + "&Standalone=false";
                 string id = "Topo" + Visi2Helper.GetStringWithoutSpecialChars(map.EntryName);
@@ -685,7 +685,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
                 }
             }
         }
-        if (!SecurityHelper.HasRight(TopLevelCategories.Map, UserRightCategory.Add))
+        if (!SecurityHelper.HasRight(TopLevelCategories.Building, UserRightCategory.Add))
         {
             DivTopoPrg.Parent.Controls.Remove(DivTopoPrg);
         }
@@ -697,7 +697,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
 
     protected void InitAssist()
     {
-        if (!SecurityHelper.HasRight(TopLevelCategories.Assistants))
+        if (!SecurityHelper.HasRight(TopLevelCategories.Assistent))
         {
             return;
         }
@@ -729,7 +729,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
             AddTab2Menu(EnergyTabs, tab2Menu);
         }
 
-        if (SecurityHelper.HasRight(Configuration.CtProcessors))
+        if (SecurityHelper.HasRight(Configuration.Processor))
         {
             string url = this.Page.ResolveUrl("~") + "Panels/computer/Assistants/Processors/Processors.aspx";
             HtmlControl tab2Menu = CreateTab2("Energy", Resources.Resource.TAB_ASSISTANT_SUB_CONTROL_LOOPS, url);
@@ -794,7 +794,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
             return;
         }
 
-        if (!Directory.Exists(GlobalParameters.HousBaseRoot + "\\Actors\\MediaTubes"))
+        if (!Directory.Exists(InterfacesAndClasses.GlobalParameters.HousBaseRoot + "\\Actors\\MediaTubes"))
         {
             return;
         }
@@ -841,7 +841,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
         {
             return;
         }
-        if (!Directory.Exists(GlobalParameters.HousBaseRoot + "\\Actors\\MediaConsumer"))
+        if (!Directory.Exists(InterfacesAndClasses.GlobalParameters.HousBaseRoot + "\\Actors\\MediaConsumer"))
         {
             return;
         }
@@ -880,13 +880,13 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
 
     protected void InitInfo()
     {
-        if (!SecurityHelper.HasRight(TopLevelCategories.Documents))
+        if (!SecurityHelper.HasRight(TopLevelCategories.Information))
         {
             return;
         }
         foreach (HouseBaseAccess info in Visi2Helper.GetSortedInfos())
         {
-            if (SecurityHelper.HasRight(TopLevelCategories.Documents, info.EntryName))
+            if (SecurityHelper.HasRight(TopLevelCategories.Information, info.EntryName))
             {
                 string description = info.ReadText("Description", string.Empty);
                 if (!string.IsNullOrEmpty(description) && !description.Trim().Equals(string.Empty))
@@ -900,7 +900,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
             }
         }
 
-        if (!SecurityHelper.HasRight(TopLevelCategories.Documents, UserRightCategory.Add))
+        if (!SecurityHelper.HasRight(TopLevelCategories.Information, UserRightCategory.Add))
         {
             DivInfoPrg.Parent.Controls.Remove(DivInfoPrg);
         }
@@ -1242,7 +1242,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
 
     protected void ButtonContinue_OnClick(object sender, EventArgs e)
     {
-        HBRoot root = new HBRoot(GlobalParameters.HousBaseRoot);
+        HBRoot root = new HBRoot(InterfacesAndClasses.GlobalParameters.HousBaseRoot);
         root.HideWelcomeV9 = true;
 
         this.Response.Redirect(this.Request.RawUrl);

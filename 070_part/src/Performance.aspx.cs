@@ -4,7 +4,7 @@ using System.Web.UI.HtmlControls;
 /// <summary>
 /// Page that responds slowly and prevents the form from being submitted twice
 /// </summary>
-public class Panels_Computer_Main_Performance : Lanrovia2PageBase
+public class Panels_Computer_Main_Performance : Visi2PageBase
 {
     protected HtmlForm form1;
 

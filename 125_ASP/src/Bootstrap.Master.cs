@@ -3,23 +3,16 @@ using System.Web;
 using System.Web.UI;
 using System.Web.UI.WebControls;
 using HouseBaseData;
-using HouseBaseData.Devices;
-using HouseBaseData.StaticObjects;
-using HouseBaseData.Utils;
 using InterfacesAndClasses;
 using HouseBaseData.Enum;
-using HouseBaseData.LogLib;
-using HouseBaseData.LogLib.Enums;
-using HouseTasks;
 using HouseBaseData.Actors;
-using HouseBaseData.Transactions;
 
 public partial class MasterPages_Bootstrap : MasterPage
 {
     protected void Page_Load(object sender, EventArgs e)
     {
         // Records the last access on every load of a page using this master.
-        Visi2Core.Visi2Helper.SetLastAccessed(this.Page, this.Session);
+        Visi2Helper.SetLastAccessed(this.Page, this.Session);
     }
     public ContentPlaceHolder GetContentPlaceHolder()
     {

@@ -6,8 +6,6 @@ using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using InterfacesAndClasses;
-using HouseBaseData.DataDefinitionObjects;
-using HouseBaseData.InstanceObjectClassDefinitionObjects;
 
 public partial class MasterPages_Empty : System.Web.UI.MasterPage
 {

@@ -5,10 +5,7 @@ using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.Security;
-using Microsoft.AspNet.FriendlyUrls;
 using InterfacesAndClasses;
-using HouseTasks;
-using Visi2Helper = Visi2Core.Visi2Helper;
 
 public partial class MasterPages_Mobile : MasterPage
 {
@@ -117,12 +114,12 @@ public partial class MasterPages_Mobile : MasterPage
     /// </summary>
     protected void InitMainTabs()
     {
-        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.Favorites, 0))
+        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.Dashboard, 0))
         {
             DivMainMenus.Controls.Add(new LiteralControl("<div class=\"MenuPointContainer IconStar\"></div>"));
         }
 
-        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.House, 0))
+        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.Building, 0))
         {
             DivMainMenus.Controls.Add(new LiteralControl("<div class=\"MenuPointContainer IconHouse\"></div>"));
         }
@@ -135,7 +132,7 @@ public partial class MasterPages_Mobile : MasterPage
             DivMainMenus.Controls.Add(new LiteralControl("<div class=\"MenuPointContainer IconEnergy\"></div>"));
         }
 
-        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.AllActors, 0))
+        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.Panel, 0))
         {
             DivMainMenus.Controls.Add(new LiteralControl("<div class=\"MenuPointContainer IconLayers\"></div>"));
         }
@@ -143,12 +140,12 @@ public partial class MasterPages_Mobile : MasterPage
         // Media rights are checked against the number of media tubes found, unlike the other
         // categories, which pass zero.
         var hbMediaCount = HouseBaseData.Actors.HBMediaTube.FindAll(false, GlobalParameters.HousBaseRoot, "").Count;
-        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.Media, hbMediaCount))
+        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.Audio, hbMediaCount))
         {
             DivMainMenus.Controls.Add(new LiteralControl("<div class=\"MenuPointContainer IconMusic\"></div>"));
         }
 
-        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.Spatial, 0))
+        if (SecurityHelper.HasRightTopLevel(HouseBaseData.Enum.TopLevelCategories.Video, 0))
         {
             DivMainMenus.Controls.Add(new LiteralControl("<div class=\"MenuPointContainer IconMovie\"></div>"));
         }

@@ -4,9 +4,7 @@ using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.Security;
-using Microsoft.AspNet.FriendlyUrls;
 using System.Web.UI.WebControls.WebParts;
-using Visi2Core;
 using InterfacesAndClasses;
 using HouseBaseData;
 

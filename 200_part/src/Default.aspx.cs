@@ -37,7 +37,7 @@ public class _Default : System.Web.UI.Page, System.Web.SessionState.IRequiresSes
             this.Response.Redirect(this.ResolveClientUrl("~/Panels/Computer/Map/ShowMap.aspx?map=" + FixedMap + "&HideButtons=true&Standalone=true"));
             return;
         }
-        // The original query string is passed on so the overview page gets the same parameters.
-        Response.Redirect(this.ResolveClientUrl("~/Default2.aspx" + Request.Url.Query));
+        // The original query string is passed on so the desktop start page gets the same parameters.
+        Response.Redirect(this.ResolveClientUrl("~/PC/Default.aspx" + Request.Url.Query));
     }
 }

@@ -30,6 +30,11 @@ namespace Interface_EnOcean
         /// Loaded modules by their directory.
         /// </summary>
         private Hashtable _Modules;
+
+        /// <summary>
+        /// Whether the interface starts with its log box ticked; set by setLogChkBox.
+        /// </summary>
+        private bool _LogTelegrams;
         #endregion Variables
 
         #region Constructor
@@ -65,6 +70,23 @@ namespace Interface_EnOcean
             // appears above the interface.
             panelControlSuiteFramework.Controls.Add(_EnOceanInterface);
             panelControlSuiteFramework.Controls.Add(moduleFilter);
+        }
+
+        ///<summary>
+        ///Ticks the interface's log box, so received telegrams are listed. The manager calls this
+        ///before Start.
+        ///</summary>
+        public void setLogChkBox()
+        {
+            _LogTelegrams = true;
+        }
+
+        internal bool LogTelegrams
+        {
+            get
+            {
+                return _LogTelegrams;
+            }
         }
 
         public void ResetNewModuleList()

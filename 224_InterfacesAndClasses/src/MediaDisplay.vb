@@ -2,7 +2,7 @@ Imports System.Drawing.Drawing2D
 Imports HouseBaseData
 
 Public Class MediaDisplay
-    Public DefaultColor As Color = GlobalParameters.DefaultBlueColor
+    Public DefaultColor As Color = HouseBaseData.GlobalParameters.DefaultBlueColor
     Public ColorBG As Color = Color.FromArgb(255, 64, 64, 64)
     Public ColorSeperator As Color = Color.FromArgb(255, 102, 102, 102)
     ''' <summary>

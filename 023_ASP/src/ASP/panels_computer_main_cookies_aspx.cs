@@ -324,9 +324,9 @@ namespace ASP {
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-        private global::usercontrols_button_ascx @__BuildControl__control22() {
-            global::usercontrols_button_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_button_ascx();
+        private global::ASP.usercontrols_button_ascx @__BuildControl__control22() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_button_ascx();
             this.ButtonBuyLicense = @__ctrl;
             // The button is initialised against this page before its ID and properties are set, so
             // its own control tree exists when they are applied.
@@ -343,9 +343,9 @@ namespace ASP {
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-        private global::usercontrols_button_ascx @__BuildControl__control23() {
-            global::usercontrols_button_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_button_ascx();
+        private global::ASP.usercontrols_button_ascx @__BuildControl__control23() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_button_ascx();
             this.ButtonBuyServer = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "ButtonBuyServer";
@@ -358,9 +358,9 @@ namespace ASP {
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-        private global::usercontrols_button_ascx @__BuildControl__control24() {
-            global::usercontrols_button_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_button_ascx();
+        private global::ASP.usercontrols_button_ascx @__BuildControl__control24() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_button_ascx();
             this.ButtonSearchIntegrator = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "ButtonSearchIntegrator";
@@ -373,9 +373,9 @@ namespace ASP {
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-        private global::usercontrols_button_ascx @__BuildControl__control20() {
-            global::usercontrols_button_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_button_ascx();
+        private global::ASP.usercontrols_button_ascx @__BuildControl__control20() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_button_ascx();
             this.ButtonClose = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "ButtonClose";
@@ -408,7 +408,7 @@ namespace ASP {
             ((System.Web.UI.IAttributeAccessor)(@__ctrl)).SetAttribute("class", "dxrControl-sys");
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n"));
-            global::usercontrols_button_ascx @__ctrl1;
+            global::ASP.usercontrols_button_ascx @__ctrl1;
             @__ctrl1 = this.@__BuildControl__control20();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n"));
@@ -423,15 +423,15 @@ namespace ASP {
             // 1884+659=2543, 2543+576=3119 and 3119+446=3565. Only the last one is flagged
             // ASCII-only.
             @__parser.AddParsedSubObject(this.CreateResourceBasedLiteralControl(547, 1337, false));
-            global::usercontrols_button_ascx @__ctrl1;
+            global::ASP.usercontrols_button_ascx @__ctrl1;
             @__ctrl1 = this.@__BuildControl__control22();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(this.CreateResourceBasedLiteralControl(1884, 659, false));
-            global::usercontrols_button_ascx @__ctrl2;
+            global::ASP.usercontrols_button_ascx @__ctrl2;
             @__ctrl2 = this.@__BuildControl__control23();
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(this.CreateResourceBasedLiteralControl(2543, 576, false));
-            global::usercontrols_button_ascx @__ctrl3;
+            global::ASP.usercontrols_button_ascx @__ctrl3;
             @__ctrl3 = this.@__BuildControl__control24();
             @__parser.AddParsedSubObject(@__ctrl3);
             @__parser.AddParsedSubObject(this.CreateResourceBasedLiteralControl(3119, 446, true));

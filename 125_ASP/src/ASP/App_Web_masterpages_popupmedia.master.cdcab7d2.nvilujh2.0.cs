@@ -95,9 +95,9 @@ namespace ASP {
             // When an activator is registered, controls are resolved through it. Otherwise they
             // are constructed directly. The same rule applies to every builder that checks
             // WebObjectActivator.
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlTitle)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTitle))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlTitle)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTitle))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlTitle();
@@ -113,9 +113,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControlAltaVioStyleSheet() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -136,9 +136,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control4() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -152,9 +152,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.ContentPlaceHolder @__BuildControlhead() {
             System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.ContentPlaceHolder)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ContentPlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.ContentPlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ContentPlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ContentPlaceHolder();
@@ -224,9 +224,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.ScriptManager @__BuildControlMainScriptManager() {
             System.Web.UI.ScriptManager @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.ScriptManager)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.ScriptManager))));
+                @__ctrl = ((System.Web.UI.ScriptManager)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.ScriptManager))));
             }
             else {
                 @__ctrl = new System.Web.UI.ScriptManager();
@@ -244,9 +244,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.ContentPlaceHolder @__BuildControlcontent() {
             System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.ContentPlaceHolder)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ContentPlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.ContentPlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ContentPlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ContentPlaceHolder();
@@ -278,9 +278,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControlButtonClose() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -398,9 +398,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlForm @__BuildControlMainForm() {
             System.Web.UI.HtmlControls.HtmlForm @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlForm)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlForm))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlForm)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlForm))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlForm();

@@ -118,10 +118,10 @@ namespace ASP
         private global::System.Web.UI.HtmlControls.HtmlTitle __BuildControl__control3()
         {
             global::System.Web.UI.HtmlControls.HtmlTitle @__ctrl;
-            global::System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
             {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTitle)(@global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTitle))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTitle)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTitle))));
             }
             else
             {
@@ -134,10 +134,10 @@ namespace ASP
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControlAltaVioStyleSheet()
         {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
             {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else
             {
@@ -155,10 +155,10 @@ namespace ASP
         private global::System.Web.UI.WebControls.ContentPlaceHolder __BuildControlhead()
         {
             global::System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
-            global::System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(@global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
+                @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
             }
             else
             {
@@ -276,10 +276,10 @@ namespace ASP
         private global::System.Web.UI.ScriptManager __BuildControlMainScriptManager()
         {
             global::System.Web.UI.ScriptManager @__ctrl;
-            global::System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
             {
-                @__ctrl = ((global::System.Web.UI.ScriptManager)(@global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.ScriptManager))));
+                @__ctrl = ((global::System.Web.UI.ScriptManager)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.ScriptManager))));
             }
             else
             {
@@ -295,10 +295,10 @@ namespace ASP
         private global::System.Web.UI.WebControls.ContentPlaceHolder __BuildControltitle()
         {
             global::System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
-            global::System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(@global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
+                @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
             }
             else
             {
@@ -334,10 +334,10 @@ namespace ASP
         private global::System.Web.UI.WebControls.ContentPlaceHolder __BuildControlcontent()
         {
             global::System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
-            global::System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(@global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
+                @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
             }
             else
             {
@@ -389,10 +389,10 @@ namespace ASP
         private global::System.Web.UI.HtmlControls.HtmlForm __BuildControlMainForm()
         {
             global::System.Web.UI.HtmlControls.HtmlForm @__ctrl;
-            global::System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
             {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(@global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
             }
             else
             {

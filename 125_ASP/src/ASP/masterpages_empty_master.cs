@@ -82,7 +82,7 @@ namespace ASP {
             // When HttpRuntime.WebObjectActivator is set, controls come from that service provider
             // so it can inject dependencies; otherwise they are created directly. Every builder
             // below follows the same rule.
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTitle)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTitle))));
             }
@@ -99,7 +99,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control4() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -117,7 +117,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control5() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -136,7 +136,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control6() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -152,7 +152,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control7() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -168,7 +168,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.ContentPlaceHolder @__BuildControlhead() {
             global::System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(@__serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
             }
@@ -290,7 +290,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.ScriptManager @__BuildControlMainScriptManager() {
             global::System.Web.UI.ScriptManager @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.ScriptManager)(@__serviceProvider.GetService(typeof(global::System.Web.UI.ScriptManager))));
             }
@@ -311,7 +311,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.ContentPlaceHolder @__BuildControlContentPlaceHolder() {
             global::System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(@__serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
             }
@@ -376,7 +376,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanelMain() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.UpdatePanel)(@__serviceProvider.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
@@ -397,7 +397,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.HtmlControls.HtmlForm @__BuildControlMainForm() {
             global::System.Web.UI.HtmlControls.HtmlForm @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
             }

@@ -73,7 +73,7 @@ namespace ASP {
             // When the runtime has an activator, it decides which instance is used. If it returns
             // null for this type, the property assignments below throw a NullReferenceException.
             // Only when no activator is set is the control created directly.
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlMeta)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlMeta))));
             }
@@ -106,7 +106,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlMeta __BuildControl__control4() {
             global::System.Web.UI.HtmlControls.HtmlMeta @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlMeta)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlMeta))));
             }
@@ -136,7 +136,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlMeta __BuildControl__control5() {
             global::System.Web.UI.HtmlControls.HtmlMeta @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlMeta)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlMeta))));
             }
@@ -166,7 +166,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlMeta __BuildControl__control6() {
             global::System.Web.UI.HtmlControls.HtmlMeta @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlMeta)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlMeta))));
             }
@@ -197,7 +197,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control7() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -229,7 +229,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control8() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -267,7 +267,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control9() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -299,7 +299,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control10() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -335,7 +335,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control11() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -371,7 +371,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control12() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -407,7 +407,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control13() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -443,7 +443,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control14() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -481,7 +481,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control15() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -519,7 +519,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control16() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -557,7 +557,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control17() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -593,7 +593,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control18() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -632,7 +632,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control19() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -669,7 +669,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlTitle __BuildControl__control20() {
             global::System.Web.UI.HtmlControls.HtmlTitle @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTitle)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTitle))));
             }
@@ -700,7 +700,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control21() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -739,7 +739,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control22() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -775,7 +775,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control23() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -811,7 +811,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control24() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -847,7 +847,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control25() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -883,7 +883,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control26() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -919,7 +919,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control27() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -955,7 +955,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control28() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -991,7 +991,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control29() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -1027,7 +1027,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control30() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -1068,7 +1068,7 @@ namespace ASP {
         private global::System.Web.UI.WebControls.ContentPlaceHolder __BuildControlhead() {
             global::System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(@__serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
             }
@@ -1939,7 +1939,7 @@ namespace ASP {
         private global::System.Web.UI.ScriptManager __BuildControlMainScriptManager() {
             global::System.Web.UI.ScriptManager @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.ScriptManager)(@__serviceProvider.GetService(typeof(global::System.Web.UI.ScriptManager))));
             }
@@ -2039,7 +2039,7 @@ namespace ASP {
         private global::System.Web.UI.WebControls.Button __BuildControlButtonLogout() {
             global::System.Web.UI.WebControls.Button @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Button)(@__serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
@@ -2216,7 +2216,7 @@ namespace ASP {
         private global::System.Web.UI.WebControls.HiddenField __BuildControlCurrentHousebaseGuid() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(@__serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
@@ -2269,7 +2269,7 @@ namespace ASP {
         private global::System.Web.UI.WebControls.HiddenField __BuildControlCurrentRedirect() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(@__serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
@@ -2322,7 +2322,7 @@ namespace ASP {
         private global::System.Web.UI.WebControls.ContentPlaceHolder __BuildControlContentPlaceHolder() {
             global::System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ContentPlaceHolder)(@__serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ContentPlaceHolder))));
             }
@@ -2397,15 +2397,15 @@ namespace ASP {
         
         #line 1 "/MasterPages/Mobile.master"
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonContinue() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonContinue() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(@__serviceProvider.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__serviceProvider.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
 
             #line default
@@ -2521,7 +2521,7 @@ namespace ASP {
             #line hidden
             
             #line 150 "/MasterPages/Mobile.master"
-            global::usercontrols_button_ascx __ctrl48 = this.__BuildControlButtonContinue();
+            global::ASP.usercontrols_button_ascx __ctrl48 = this.__BuildControlButtonContinue();
 
             #line default
             #line hidden
@@ -2602,7 +2602,7 @@ namespace ASP {
         private global::System.Web.UI.HtmlControls.HtmlForm __BuildControlMainForm() {
             global::System.Web.UI.HtmlControls.HtmlForm @__ctrl;
             global::System.IServiceProvider @__serviceProvider;
-            @__serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            @__serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(@__serviceProvider.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
             }

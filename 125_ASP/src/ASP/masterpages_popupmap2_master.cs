@@ -66,9 +66,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlTitle __BuildControl__control3() {
             System.Web.UI.HtmlControls.HtmlTitle @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlTitle)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTitle))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlTitle)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTitle))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlTitle();
@@ -80,9 +80,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControlAltaVioStyleSheet() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -99,9 +99,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control4() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -116,9 +116,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control5() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -133,9 +133,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control6() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -150,9 +150,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control7() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -167,9 +167,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control8() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -184,9 +184,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control9() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -201,9 +201,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control10() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -218,9 +218,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control11() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -235,9 +235,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control12() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -252,9 +252,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control13() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -269,9 +269,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink __BuildControl__control14() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlLink();
@@ -286,9 +286,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.ContentPlaceHolder __BuildControlhead() {
             System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.WebControls.ContentPlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ContentPlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.ContentPlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ContentPlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ContentPlaceHolder();
@@ -618,9 +618,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.ScriptManager __BuildControlMainScriptManager() {
             System.Web.UI.ScriptManager @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.ScriptManager)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.ScriptManager))));
+                @__ctrl = ((System.Web.UI.ScriptManager)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.ScriptManager))));
             }
             else {
                 @__ctrl = new System.Web.UI.ScriptManager();
@@ -644,9 +644,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.ContentPlaceHolder __BuildControlContentPlaceHolder() {
             System.Web.UI.WebControls.ContentPlaceHolder @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.WebControls.ContentPlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ContentPlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.ContentPlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ContentPlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ContentPlaceHolder();
@@ -672,9 +672,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlButtonClose() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -741,9 +741,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlForm __BuildControlMainForm() {
             System.Web.UI.HtmlControls.HtmlForm @__ctrl;
-            System.IServiceProvider s = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider s = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (s != null) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlForm)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlForm))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlForm)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlForm))));
             }
             else {
                 @__ctrl = new System.Web.UI.HtmlControls.HtmlForm();

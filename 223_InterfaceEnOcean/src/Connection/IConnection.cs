@@ -1,4 +1,5 @@
 using System;
+using Interface_ConradRelay.Connection;
 
 namespace Interface_EnOcean.Connection
 {

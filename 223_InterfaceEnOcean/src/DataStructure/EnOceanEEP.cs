@@ -2,7 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.Globalization;
 using Interface_EnOcean.DataStructure.STM4Byte;
-using Interface_EnOcean.DataStructure.RPS;
 using Interface_EnOcean.DataStructure.VLD;
 using Interface_EnOcean.DataStructure.Ptm;
 using Interface_EnOcean.DataStructure.UTE;

@@ -1,5 +1,5 @@
 using Interface_EnOcean.DataStructure.Ptm;
-using Interface_EnOcean.DataStructure.Ptm.EnOceanSwitchModule;
+using static Interface_EnOcean.DataStructure.Ptm.EnOceanSwitchModule;
 using System;
 
 namespace Interface_EnOcean.DataStructure.PTM

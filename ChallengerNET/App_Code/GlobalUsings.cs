@@ -1,0 +1,4 @@
+// The code-behind of ~/UserControls/Button.ascx (029) calls CPPS, the licence check of
+// InterfacesAndClasses, without importing that namespace (which would make its GlobalParameters
+// ambiguous there).
+global using CPPS = InterfacesAndClasses.CPPS;

@@ -1,0 +1,102 @@
+using System.Globalization;
+using System.Resources;
+
+namespace Resources
+{
+    /// <summary>
+    /// The header of the site's global resources (App_GlobalResources/Resource.resx, which is not
+    /// in the tree): the lookup its 3,000 properties in 001_Resources call. The strings are hidden,
+    /// so every lookup gives an empty string.
+    /// </summary>
+    public partial class Resource
+    {
+        private static ResourceManager resourceMan;
+
+        private static CultureInfo resourceCulture;
+
+        public static ResourceManager ResourceManager
+        {
+            get
+            {
+                if (object.ReferenceEquals(resourceMan, null))
+                {
+                    resourceMan = new HiddenStrings();
+                }
+                return resourceMan;
+            }
+        }
+
+        public static CultureInfo Culture
+        {
+            get { return resourceCulture; }
+            set { resourceCulture = value; }
+        }
+
+        // Keys the pages use that the pieces in 001_Resources do not declare.
+        public static string AUDIO
+        {
+            get { return ResourceManager.GetString("AUDIO", resourceCulture); }
+        }
+
+        public static string BROWSER_VERSION
+        {
+            get { return ResourceManager.GetString("BROWSER_VERSION", resourceCulture); }
+        }
+
+        public static string BUTTON_LOGOUT
+        {
+            get { return ResourceManager.GetString("BUTTON_LOGOUT", resourceCulture); }
+        }
+
+        public static string MSG_ERROR_0
+        {
+            get { return ResourceManager.GetString("MSG_ERROR_0", resourceCulture); }
+        }
+
+        public static string MSG_SECURITYLEVEL_0_1
+        {
+            get { return ResourceManager.GetString("MSG_SECURITYLEVEL_0_1", resourceCulture); }
+        }
+
+        public static string NET_FRAMEWORK
+        {
+            get { return ResourceManager.GetString("NET_FRAMEWORK", resourceCulture); }
+        }
+
+        public static string OK
+        {
+            get { return ResourceManager.GetString("OK", resourceCulture); }
+        }
+
+        public static string OWNER
+        {
+            get { return ResourceManager.GetString("OWNER", resourceCulture); }
+        }
+
+        public static string PANELS
+        {
+            get { return ResourceManager.GetString("PANELS", resourceCulture); }
+        }
+
+        /// <summary>
+        /// Answers every key with an empty string.
+        /// </summary>
+        private sealed class HiddenStrings : ResourceManager
+        {
+            public override string GetString(string name, CultureInfo culture)
+            {
+                return string.Empty;
+            }
+
+            public override string GetString(string name)
+            {
+                return string.Empty;
+            }
+
+            public override object GetObject(string name, CultureInfo culture)
+            {
+                return string.Empty;
+            }
+        }
+    }
+}
