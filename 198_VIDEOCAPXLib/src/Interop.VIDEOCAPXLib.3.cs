@@ -15,7 +15,7 @@ namespace VIDEOCAPXLib
 	[ComSourceInterfaces("VIDEOCAPXLib._DVideoCapXEvents\0\0")]
 	[Guid("912FB007-DD9A-11D3-BD8D-DAAFCB8D9378")]
 	[ComImport]
-	public class VideoCapXClass : _DVideoCapX, VideoCapX, _DVideoCapXEvents_Event
+	public partial class VideoCapXClass : _DVideoCapX, VideoCapX, _DVideoCapXEvents_Event
 	{
 		/// <summary>
 		/// PreserveSig passes the native return value straight back to the caller and does not turn

@@ -12,7 +12,7 @@ namespace VIDEOCAPXLib{
 	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
 	[TypeLibType(TypeLibTypeFlags.FDispatchable |
 	             TypeLibTypeFlags.FHidden)]
-	public interface _DVideoCapX
+	public partial interface _DVideoCapX
 	{
 		/// <summary>
 		/// CopyFrame

@@ -1158,6 +1158,6 @@ namespace VIDEOCAPXLib
 		/// Runs the finalizer logic directly and then suppresses the GC finalizer, so that cleanup
 		/// does not run a second time for this object.
 		/// </summary>
-		public void Dispose() { Finalize(); System.GC.SuppressFinalize(this); }
+		public void Dispose() { typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null); System.GC.SuppressFinalize(this); }
 	}
 }

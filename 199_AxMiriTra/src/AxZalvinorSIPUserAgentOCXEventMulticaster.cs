@@ -8,7 +8,7 @@ namespace AxMiriTra
     /// Exposes no class interface, so COM sees only the event sink interface this class implements.
     /// </summary>
     [ClassInterface(ClassInterfaceType.None)]
-    public class AxZalvinorSIPUserAgentOCXEventMulticaster : _DZalvinorSIPUserAgentOCXEvents
+    public partial class AxZalvinorSIPUserAgentOCXEventMulticaster : _DZalvinorSIPUserAgentOCXEvents
     {
         /// <summary>
         /// Every callback raises through this reference, so it must be set before the control can

@@ -23,7 +23,7 @@ namespace SMS3ASuiteLib {
 	[System.Runtime.InteropServices.TypeLibType(((System.Int16)(2)))]
 	[System.Runtime.InteropServices.ClassInterface(((System.Int16)(0)))]
 	[System.Runtime.InteropServices.Guid("2E6EB774-804D-11D1-B1FC-006097838405")]
-	public class SMS_SuiteAdapterClass : ISMSSend, SMS_SuiteAdapter, ISMSReceiveNotify_Event, ISMSMemory, ISMSSettings, IGraphicalMS {
+	public partial class SMS_SuiteAdapterClass : ISMSSend, SMS_SuiteAdapter, ISMSReceiveNotify_Event, ISMSMemory, ISMSSettings, IGraphicalMS {
 		
 		/// <summary>
 		/// ShortMessage objects for sending come from the adapter itself rather than from "new", so

@@ -43,7 +43,8 @@ Public Class DirectGateway
     ''' Takes the oldest queued command off the queue; Nothing when the queue is empty.
     ''' </summary>
     Public Function GetOutCommand() As C_Command
-        Dim Folders As String() = Directory.GetDirectories(GetInQueuePath())
+        ' A folder named with a leading "~" is a command still being written.
+        Dim Folders As String() = Directory.GetDirectories(GetInQueuePath()).Where(Function(F) Not Path.GetFileName(F).StartsWith("~")).ToArray()
         If Folders.Length = 0 Then Return Nothing
         Array.Sort(Folders, StringComparer.Ordinal)
         Dim Entry As New HouseBaseAccess(Folders(0))

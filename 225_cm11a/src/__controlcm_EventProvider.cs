@@ -180,7 +180,7 @@ internal sealed partial class __controlcm_EventProvider : __controlcm_Event, IDi
 
         public void Dispose ()
         {
-            Finalize();
+            typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
             // Stops the garbage collector from running the same cleanup again.
             GC.SuppressFinalize(this);
         }

@@ -99,7 +99,7 @@ namespace LanriBex
     /// the registered COM object and the signatures must match the interface layout exactly.
     /// </summary>
     [ComImport, Guid("b422b592-af13-11d4-93f9-0004ac969b31"), ComSourceInterfaces(typeof(IShortMsgNotify)), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None)]
-    public class ShortMsgAdapterClass : IMessage, ShortMsgAdapter, IShortMsgNotify_Event, IMemory, IFolder
+    public partial class ShortMsgAdapterClass : IMessage, ShortMsgAdapter, IShortMsgNotify_Event, IMemory, IFolder
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void SendSMS([In] ShortMessageRouteType SMSRouteType, [In, MarshalAs(UnmanagedType.IUnknown)] object pIShortMessageItem);

@@ -9,7 +9,7 @@ namespace STTNGS3A_SLib
     /// Handlers must be attached before events are expected.
     /// </summary>
     [Guid("A610B401-E596-11D1-A292-0060977D8743"), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("STTNGS3A_SLib.IPhoneInfoNotify\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport]
-    public class PhoneInfo_Suite3Class : IPhoneInfo, PhoneInfo_Suite3, IPhoneInfoNotify_Event, IPhoneCapability, IPhoneStatus
+    public partial class PhoneInfo_Suite3Class : IPhoneInfo, PhoneInfo_Suite3, IPhoneInfoNotify_Event, IPhoneCapability, IPhoneStatus
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern EltenorAdapterError GetLastError();

@@ -17,7 +17,7 @@ namespace MiriTra
     [ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces("MiriTra._DZalvinorSIPUserAgentOCXEvents\0\0")]
     [Guid("2935849A-3F6A-4DF8-8395-CF9AB3BE1835")]
-    public class ZalvinorSIPUserAgentOCXClass : _DZalvinorSIPUserAgentOCX, ZalvinorSIPUserAgentOCX, _DZalvinorSIPUserAgentOCXEvents_Event
+    public partial class ZalvinorSIPUserAgentOCXClass : _DZalvinorSIPUserAgentOCX, ZalvinorSIPUserAgentOCX, _DZalvinorSIPUserAgentOCXEvents_Event
     {
 
         /// <summary>
