@@ -195,7 +195,7 @@ namespace EibDevice
                     }
                     else if (eibData.DataBytes.Length == 14)
                     {
-                        DirectGateway.InStringValue(knxAddress.ToStringAsCompatibleFilename(), 0, new DPT.Dpt16_14ByteString().FromRawData(eibData));
+                        DirectGateway.InStringValue(knxAddress.ToStringAsCompatibleFilename(), 0, (string)new DPT.Dpt16_14ByteString().FromRawData(eibData));
                     }
                     else
                     {
@@ -206,16 +206,16 @@ namespace EibDevice
                         switch (eibData.DataBytes.Length)
                         {
                             case 1:
-                                val = (int)new DPT.Dpt5_1ByteUnsigned().FromRawData(eibData);
+                                val = Convert.ToInt32(new DPT.Dpt5_1ByteUnsigned().FromRawData(eibData));
                                 break;
                             case 2:
-                                val = (int)new DPT.Dpt8_2ByteSigned().FromRawData(eibData);
+                                val = Convert.ToInt32(new DPT.Dpt8_2ByteSigned().FromRawData(eibData));
                                 break;
                             case 3:
-                                val = (int)new DPT.Dpt10_3ByteUnsigned().FromRawData(eibData);
+                                val = Convert.ToInt32(new DPT.Dpt10_3ByteUnsigned().FromRawData(eibData));
                                 break;
                             case 4:
-                                val = new DPT.Dpt13_4ByteSigned().FromRawData(eibData);
+                                val = (int)new DPT.Dpt13_4ByteSigned().FromRawData(eibData);
                                 break;
                         }
                         var dataLen = eibData.DataBytes.Length;

@@ -5,7 +5,6 @@ using EibDevice.Helper;
 using HouseBaseData;
 using HouseBaseData.Controls.CloudGateways;
 using HouseBaseData.Interface;
-using HouseBaseData.IO;
 using HouseBaseData.Log;
 using Newtonsoft.Json; //https://www.newtonsoft.com/json/help
 

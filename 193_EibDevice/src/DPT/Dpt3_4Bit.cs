@@ -71,7 +71,7 @@ namespace EibDevice.DPT
             byte value = (byte)data;
             // Extra high bits are masked off rather than rejected; for example 0x1A becomes 0x0A.
             // The unboxing cast works because MaxValue boxes an int.
-            d.DataBytes[0] = (byte)(value & (byte)this.MaxValue);
+            d.DataBytes[0] = (byte)(value & (int)this.MaxValue);
             return d;
         }
     }

@@ -29,7 +29,7 @@ public abstract class DptBase
     {
         // Both bounds are inclusive. The comparison is resolved at runtime, so value must be
         // comparable with the MinValue and MaxValue types or the call throws.
-        return (dynamic)MinValue <= value && value <= (dynamic)MaxValue;
+        return (dynamic)MinValue <= (dynamic)value && (dynamic)value <= (dynamic)MaxValue;
     }
 
     protected bool TestBytesArray(byte[] value)

@@ -3,15 +3,9 @@ using System.Collections.Generic;
 using EibDevice.Address;
 using EibDevice.DPT;
 using EibDevice.Helper;
-using EibDevice.Interface;
-using EibDevice.IOInterfaceAdapter.HBInterface;
-using EibDevice.IOInterfaceAdapter.IPInterface;
-using EibDevice.IOInterfaceAdapter.USBInterface;
 using HouseBaseData;
 using HouseBaseData.Actors;
-using HouseBaseData.Interfaces;
 using HouseBaseData.Sensors;
-using Script;
 
 
 namespace EibDevice.EibActorsAndSensorsElements

@@ -123,7 +123,7 @@ namespace EibDevice.EibActorsAndSensorsElements
             if(!Exists() || Disabled)
                 return;
 
-            if (eibData.EibAddressTo == this.AddressInput)
+            if (eibData.EibAddressTo as EibGroupAddress == this.AddressInput)
             {
                 // The float passed here is the value FromRawData uses when decoding fails; the
                 // result is dynamic, so anything other than a float ends the handling below.
@@ -144,7 +144,7 @@ namespace EibDevice.EibActorsAndSensorsElements
                     ExecutePrg();
                 }
             }
-            else if (eibData.EibAddressTo == this.AddressValveInPercent)
+            else if (eibData.EibAddressTo as EibGroupAddress == this.AddressValveInPercent)
             {
                 // Valve telegrams are always decoded as 5.001, whatever DataPointType says.
                 dynamic valveInPercent= DptFactory.GetDptClass("5.001").FromRawData(eibData, 0f);

@@ -196,16 +196,16 @@ namespace EibDevice.EibActorsAndSensorsElements
                 switch (eibData.DataBytes.Length)
                 {
                     case 1:
-                        newValue = (float)(new Dpt5_1ByteUnsigned()).FromRawData(eibData);
+                        newValue = Convert.ToSingle(new Dpt5_1ByteUnsigned().FromRawData(eibData));
                         break;
                     case 2:
-                        newValue = new Dpt9_2ByteFloat().FromRawData(eibData);
+                        newValue = (float)new Dpt9_2ByteFloat().FromRawData(eibData);
                         break;
                     case 3:
-                        newValue = (float)new Dpt10_3ByteUnsigned().FromRawData(eibData);
+                        newValue = Convert.ToSingle(new Dpt10_3ByteUnsigned().FromRawData(eibData));
                         break;
                     case 4:
-                        newValue = new Dpt14_4ByteFloat().FromRawData(eibData);
+                        newValue = (float)new Dpt14_4ByteFloat().FromRawData(eibData);
                         break;
                     default:
                         LogAction($"ERROR Sensor change received  [{Address}] desc[{Description}] unknown data -> {eibData.EibDptDataToString()}");

@@ -238,7 +238,7 @@ namespace EibDevice.EibActorsAndSensorsElements
             // value through the height argument.
             if (!string.IsNullOrWhiteSpace(ReadText("Prg_Height")))
             {
-                ScriptRunnerHelper.RunScript(this, "Prg_Height", this, height: height);
+                ScriptRunnerHelper.RunScript(this, "Prg_Height", this, value: height);
             }
         }
 
@@ -246,7 +246,7 @@ namespace EibDevice.EibActorsAndSensorsElements
         {
             if (!string.IsNullOrWhiteSpace(ReadText("Prg_LamPos")))
             {
-                ScriptRunnerHelper.RunScript(this, "Prg_LamPos", this, height: lamPos);
+                ScriptRunnerHelper.RunScript(this, "Prg_LamPos", this, value: lamPos);
             }
         }
         #region sending

@@ -157,7 +157,7 @@ namespace EibDevice.EibActorsAndSensorsElements
             if (!(myValue is bool)) return;
 
             //short
-            if (eibData.EibAddressTo == AddressShort)
+            if (eibData.EibAddressTo as EibGroupAddress == AddressShort)
             {
                 var resultText = string.Empty;
                 // With no short script set, the telegram returns here and is not logged at all,
@@ -199,7 +199,7 @@ namespace EibDevice.EibActorsAndSensorsElements
                     $"Switch short press change received [{AddressShort}] desc[{Description}] -> {myValue} {resultText}");
             }
             // long
-            else if (eibData.EibAddressTo == AddressLong)
+            else if (eibData.EibAddressTo as EibGroupAddress == AddressLong)
             {
                 var resultText = string.Empty;
                 // With no long script set, the telegram returns here and is not logged at all.

@@ -7,9 +7,7 @@ using Knx.Falcon.Sdk;
 using Knx.Bus.Common;
 using Knx.Bus.Common.Configuration;
 
-using HouseBaseData.Logger;
-using HouseBaseData.Attributes;
-using EIBObjects;
+using static Interface_EIB_Connection.EIBObjects;
 
 namespace Interface_EIB_Connection
 {

@@ -3,7 +3,7 @@ using System.Collections;
 using System.Diagnostics;
 using System.IO;
 using EIBA.Interop.Falcon;
-using EIBObjects;
+using static Interface_EIB_Connection.EIBObjects;
 using InterfacesAndClasses2.Connection;
 using Priority = EIBA.Interop.Falcon.Priority;
 
@@ -111,6 +111,24 @@ public class KnxInteropConnection : IKnxConnection
     private void ConfirmReadReceivedEvent(int o, int q, Priority r, bool s, object t)
     {
         InPuffer.Add(new cEIBGrpMsg(nMsgType.ConfirmReadMsg, o, q, GetPriorityEibOwn(r), t));
+    }
+
+    /// <summary>
+    /// Opens the Falcon connection given by the connection manager's guid and parameter string and
+    /// queues every telegram and confirmation it reports.
+    /// </summary>
+    public void Connect(string connectionGid, string connectionParameter)
+    {
+        var groupData = new GroupData();
+        groupData.Open(connectionGid, connectionParameter);
+        groupData.GroupDataIndicationWrite += OnGroupDataReceived;
+        groupData.GroupDataIndicationRead += OnGroupDataRead;
+        groupData.GroupDataIndicationResponse += OnGroupDataResponsReceived;
+        groupData.GroupDataConfirmationWrite += ReceivedTelegramEvent;
+        groupData.GroupDataConfirmationRead += ConfirmReadReceivedEvent;
+        groupData.GroupDataConfirmationResponse += ConfirmResponseReceivedEvent;
+        _connection = groupData;
+        StateChanged?.Invoke(this, new ConnectionStateEventArgs(true, DisplayText));
     }
 
     /// <summary>

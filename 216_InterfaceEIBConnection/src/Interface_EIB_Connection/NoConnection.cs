@@ -1,6 +1,6 @@
 using System;
 using System.Collections;
-using EIBObjects;
+using static Interface_EIB_Connection.EIBObjects;
 using InterfacesAndClasses2.Connection;
 
 namespace Interface_EIB_Connection;
