@@ -5,7 +5,6 @@ Imports System.Xml.XPath
 Imports System.IO
 Imports System.Threading
 Imports System.Xml
-Imports Alarm_Functions
 Imports System.Deployment.Application
 Imports Microsoft.Win32
 Imports System.Runtime.InteropServices
@@ -15,14 +14,14 @@ Imports System.Net.Sockets
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Dim _errorMonitor As InterfacesAndClasses.ErrorPointer
+    Dim _errorMonitor As New InterfacesAndClasses.ErrorPointer("HOMEbase-Manager", "MainForm")
 
     Dim _configAccess As HouseBaseAccess
 
-    Public Panels As Hashtable
+    Public Panels As New Hashtable
     Dim _rootAccess As HouseBaseAccess
 
-    Private Sub CloseAllPanels(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub CloseAllPanels(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Only iRTrans_Mainpanel entries are closed; other panel types are left open.
         For Each p As Object In Panels.Values
@@ -36,12 +35,12 @@ Partial Public Class MainForm
     ''' <summary>
     ''' End stops the whole process, including timers and other open forms.
     ''' </summary>
-    Private Sub HandleFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub HandleFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         End
     End Sub
 
 
-    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' UBound is the process count minus one, so two running copies give 1 and any value above
         ' 0 means another copy is already running.
         Dim Anzahl As Integer = UBound(System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName))
@@ -92,8 +91,8 @@ Partial Public Class MainForm
         _rootAccess = New HouseBaseAccess(GlobalParameters.HousBaseRoot & "/HouseBase.mdb")
 
         'Start Status/Error Timer
-        AA_Timer.Interval = 10000 '10sec
-        AA_Timer.Start()
+        CtrlTimer.Interval = 10000 '10sec
+        CtrlTimer.Start()
 
         'Load Error handler and statuspage
         Try

@@ -51,6 +51,7 @@ Partial Public Class MainForm
                     ' gets no tab and raises no error.
                     Select Case access.ReadText("DEV-NR", "").ToUpper.Trim
 
+#If Interface_FS20 Then
                         Case "FS20"
 
                             ' Each device type has its own handler, so one panel that fails to
@@ -81,6 +82,7 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
                         Case "FS10-W"
 
@@ -133,6 +135,7 @@ Partial Public Class MainForm
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
 
+#If Interface_HS485 Then
                         Case "HS485"
 
                             Try
@@ -149,6 +152,7 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
                         Case "ELSNER-RS"
 
@@ -168,6 +172,7 @@ Partial Public Class MainForm
                             End Try
 
                         ' EIB and KNX folders get the same panel and the same image.
+#If Interface_EIB Then
                         Case "EIB", "KNX"
 
                             Try
@@ -186,9 +191,11 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
                         ' Case labels written with .ToUpper are compared against the upper-cased
                         ' DEV-NR value.
+#If Interface_RenleVex Then
                         Case "RenleVex".ToUpper
 
                             Try
@@ -205,9 +212,11 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
                         ' Both device types share one panel class and use the same image index as
                         ' the case above.
+#If Interface_Renlevex_TS Then
                         Case "Renlevex-LAN".ToUpper, "RenleVex-Test-Station".ToUpper
 
                             Try
@@ -227,6 +236,7 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
                         Case "Fieldbus".ToUpper
 
@@ -333,6 +343,7 @@ Partial Public Class MainForm
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
 
+#If Interface_EA_Displays Then
                         Case "E!AC".ToUpper
 
                             Try
@@ -349,6 +360,7 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
                         Case "HTTP"
 
@@ -423,7 +435,7 @@ Partial Public Class MainForm
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
 
-                        Case "R-Net"
+                        Case "R-Net".ToUpper
 
                             Try
 
@@ -444,7 +456,8 @@ Partial Public Class MainForm
                         ' Three device type names map to the same panel class and image. The
                         ' folder's DEVICE value is passed to Start so the panel receives the
                         ' specific type.
-                        Case "EnOcean", "Optolina", "Solar-Log"
+#If Interface_EnOcean Then
+                        Case "EnOcean".ToUpper, "Optolina".ToUpper, "Solar-Log".ToUpper
 
                             Try
 
@@ -462,8 +475,10 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
-                        Case "Valvalix-RCC"
+#If Interface_Valvalix_RCC Then
+                        Case "Valvalix-RCC".ToUpper
 
                             Try
 
@@ -481,8 +496,9 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
-                        Case "Miele"
+                        Case "Miele".ToUpper
 
                             Try
 
@@ -500,7 +516,8 @@ Partial Public Class MainForm
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
 
-                        Case "ralneTo"
+#If Interface_RalneTo Then
+                        Case "ralneTo".ToUpper
 
                             Try
 
@@ -517,8 +534,9 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
-                        Case "Philips-hue"
+                        Case "Philips-hue".ToUpper
 
                             Try
 
@@ -536,6 +554,7 @@ Partial Public Class MainForm
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
 
+#If Interface_ConradRelay Then
                         Case "CONRAD-RELAY".ToUpper
 
                             Try
@@ -553,6 +572,7 @@ Partial Public Class MainForm
                             Catch ex As Exception
                                 _errorMonitor.RaiseError("MainForm", Err.Number, ex.ToString, ex.Source)
                             End Try
+#End If
 
                         Case "DEMO"
 
@@ -662,10 +682,12 @@ Partial Public Class MainForm
                 ' the area.
                 If CheckApp("$eHomeServer") = True Then
 
+#If eHomeServer Then
                     Dim eHome As New eHomeServer.eHomeServer_MainPanel
                     Ground_eHomeServer.Controls.Add(eHome)
                     eHome.Dock = DockStyle.Top
                     eHome.Start()
+#End If
 
                 Else
 

@@ -13,7 +13,7 @@ Partial Public Class MainForm
     End Function
 #Region "Fehlerbehandlung"
 
-    Private Sub tmrError_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub tmrError_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles CtrlTimer.Tick
         Try
             ' These Static locals keep their values across ticks. _reportedErrors records, per
             ' handler key, whether its message box has already been shown.
@@ -28,7 +28,7 @@ Partial Public Class MainForm
                 _hasNewError = False
                 For Each key As Object In ErrorHandler.AllErrorHandlers.Keys
                     If Not _reportedErrors.Contains(key) Then _reportedErrors.Add(key, False)
-                    If Not ErrorHandler.AllErrorHandlers(key).NewError Then
+                    If ErrorHandler.AllErrorHandlers(key).NewError Then
                         _hasNewError = True
                         If Not _reportedErrors(key) Then
                             _reportedErrors(key) = True
@@ -53,14 +53,14 @@ Partial Public Class MainForm
             _errorMonitor.RaiseError("tmrError_Tick", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
-    Private Sub UpdateCheckBoxColor(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateCheckBoxColor(ByVal sender As Object, ByVal e As EventArgs) Handles CBErrBeep.CheckedChanged
         Try
             CBErrBeep.BackColor = IIf(CBErrBeep.Checked, Color.Tomato, Color.DarkRed)
         Catch ex As Exception
             _errorMonitor.RaiseError("chkErrorMSGBox_CheckedChanged", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
-    Private Sub UpdateExclusiveCheckBoxes(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UpdateExclusiveCheckBoxes(ByVal sender As Object, ByVal e As EventArgs) Handles CBErrInfo.CheckedChanged
         Try
             CBErrInfo.BackColor = IIf(CBErrInfo.Checked, Color.Tomato, Color.DarkRed)
             ' Ticking the info box clears the beep box, so turning on message boxes switches the
@@ -73,35 +73,35 @@ Partial Public Class MainForm
 #End Region
 #Region "Global Settings"
 
-    Private Sub WriteFirstFieldToLog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub WriteFirstFieldToLog(ByVal sender As Object, ByVal e As EventArgs) Handles BackupHour.ValueChanged
         Try
             If _configAccess IsNot Nothing Then _configAccess.WriteText("GlobalParameters.Installation", CStr(BackupHour.Value))
         Catch ex As Exception
             MsgBox("Fehler beim WriteText von txtInstallation" & ex.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler")
         End Try
     End Sub
-    Private Sub WriteSecondFieldToLog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub WriteSecondFieldToLog(ByVal sender As Object, ByVal e As EventArgs) Handles BackupMin.ValueChanged
         Try
             If _configAccess IsNot Nothing Then _configAccess.WriteText("GlobalParameters.RadioCode", CStr(BackupMin.Value))
         Catch ex As Exception
             MsgBox("Fehler beim WriteText von txtInstallation" & ex.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler")
         End Try
     End Sub
-    Private Sub WriteThirdFieldToLog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub WriteThirdFieldToLog(ByVal sender As Object, ByVal e As EventArgs) Handles BackupInterval.ValueChanged
         Try
             If _configAccess IsNot Nothing Then _configAccess.WriteText("GlobalParameters.ComputerUartNumber", CStr(BackupInterval.Value))
         Catch ex As Exception
             MsgBox("Fehler beim WriteText von txtInstallation" & ex.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler")
         End Try
     End Sub
-    Private Sub BrowseFolder(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BrowseFolder(ByVal sender As Object, ByVal e As EventArgs) Handles BtBackupPath.Click
         Try
-            BackupBrowserDialog.SelectedPath = txtPyhsicalPath.Text
+            BackupBrowserDialog.SelectedPath = LbBackupPath.Text
             BackupBrowserDialog.ShowDialog()
             ' The path is taken and saved only when the dialog leaves a non-empty path.
             If BackupBrowserDialog.SelectedPath <> "" Then
-                txtPyhsicalPath.Text = BackupBrowserDialog.SelectedPath
-                If _configAccess IsNot Nothing Then _configAccess.WriteText("GlobalParameters.HousBaseRoot", txtPyhsicalPath.Text)
+                LbBackupPath.Text = BackupBrowserDialog.SelectedPath
+                If _configAccess IsNot Nothing Then _configAccess.WriteText("GlobalParameters.HousBaseRoot", LbBackupPath.Text)
             End If
         Catch ex As Exception
             MsgBox("Fehler beim WriteText von txtInstallation" & ex.ToString, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler")
@@ -109,10 +109,10 @@ Partial Public Class MainForm
     End Sub
 #End Region
 #Region "Update Files"
-    Private Sub StartStatusTimer(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StartStatusTimer(ByVal sender As Object, ByVal e As EventArgs) Handles BackupManuell.Click
         Try
             If _pendingStatus = "lokal" Then _pendingStatus = "online"
-            cmdCheckUpdates.Enabled = False
+            BackupManuell.Enabled = False
             ' A 10 ms interval makes the timer fire almost at once after the button is disabled.
             BackupTimer.Interval = 10
             BackupTimer.Start()
@@ -128,7 +128,9 @@ Partial Public Class MainForm
             myNewAccess.WriteText("bsChangeReport", "")
             AppendLog("Schreibe Filliste", myNewAccess)
             Dim aktfile, otherwisefile As String
-            For Each Datei As Object In System.IO.Directory.GetFiles(myNewAccess.HauseBasePath, "*.*")
+            ' Sorted by name as Windows lists them; Mono lists them in the file system's order, which
+            ' can put the empty "bsChangeReport" first and end the loop before any copy.
+            For Each Datei As Object In System.IO.Directory.GetFiles(myNewAccess.HauseBasePath, "*.*").OrderBy(Function(f) f, StringComparer.OrdinalIgnoreCase)
                 ' Each file's name without extension is the key whose value in the file list gives
                 ' a target folder.
                 aktfile = myNewAccess.ReadText(IO.Path.GetFileNameWithoutExtension(CStr(Datei)), "")

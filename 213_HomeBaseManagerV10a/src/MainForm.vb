@@ -17,7 +17,7 @@ Partial Public Class MainForm
         Me.TabBrowser = New System.Windows.Forms.TabPage
         Me.PanelBrowser1 = New Browser.PanelBrowser
         Me.TabInterfaces = New System.Windows.Forms.TabPage
-        Me.InterfaceTab = New System.Windows.Forms.TabControl
+        Me.TabControl1 = New System.Windows.Forms.TabControl
         Me.TabGround = New System.Windows.Forms.TabPage
         Me.GroundTab = New System.Windows.Forms.TabControl
         Me.Ground_Julian = New System.Windows.Forms.TabPage
@@ -107,6 +107,8 @@ Partial Public Class MainForm
         '
         Me.ILTabs.ImageStream = CType(resources.GetObject(NativeLoader.DecryptString(370)), System.Windows.Forms.ImageListStreamer)
         Me.ILTabs.TransparentColor = System.Drawing.Color.Transparent
+        ' The images are not in the tree and their keys are hidden: blank placeholders stand in.
+        If Me.ILTabs.Images.Count = 0 Then Me.ILTabs.Images.AddRange(Enumerable.Repeat(Of System.Drawing.Image)(New System.Drawing.Bitmap(16, 16), 25).ToArray())
         Me.ILTabs.Images.SetKeyName(0, "")
         Me.ILTabs.Images.SetKeyName(1, "")
         Me.ILTabs.Images.SetKeyName(2, "")
@@ -152,24 +154,24 @@ Partial Public Class MainForm
         '
         'TabInterfaces
         '
-        Me.TabInterfaces.Controls.Add(Me.InterfaceTab)
+        Me.TabInterfaces.Controls.Add(Me.TabControl1)
         Me.TabInterfaces.Location = New System.Drawing.Point(4, 24)
         Me.TabInterfaces.Name = NativeLoader.DecryptString(996)
         Me.TabInterfaces.Size = New System.Drawing.Size(1008, 650)
         Me.TabInterfaces.TabIndex = 2
         Me.TabInterfaces.Text = NativeLoader.DecryptString(1024)
         '
-        'InterfaceTab
+        'TabControl1
         '
-        Me.InterfaceTab.CausesValidation = False
-        Me.InterfaceTab.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.InterfaceTab.ImageList = Me.ILTabs
-        Me.InterfaceTab.ItemSize = New System.Drawing.Size(100, 30)
-        Me.InterfaceTab.Location = New System.Drawing.Point(0, 0)
-        Me.InterfaceTab.Name = NativeLoader.DecryptString(1048)
-        Me.InterfaceTab.SelectedIndex = 0
-        Me.InterfaceTab.Size = New System.Drawing.Size(1008, 650)
-        Me.InterfaceTab.TabIndex = 0
+        Me.TabControl1.CausesValidation = False
+        Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl1.ImageList = Me.ILTabs
+        Me.TabControl1.ItemSize = New System.Drawing.Size(100, 30)
+        Me.TabControl1.Location = New System.Drawing.Point(0, 0)
+        Me.TabControl1.Name = NativeLoader.DecryptString(1048)
+        Me.TabControl1.SelectedIndex = 0
+        Me.TabControl1.Size = New System.Drawing.Size(1008, 650)
+        Me.TabControl1.TabIndex = 0
         '
         'TabGround
         '
@@ -658,6 +660,8 @@ Partial Public Class MainForm
         '
         Me.ILApp.ImageStream = CType(resources.GetObject(NativeLoader.DecryptString(3496)), System.Windows.Forms.ImageListStreamer)
         Me.ILApp.TransparentColor = System.Drawing.Color.Transparent
+        ' The images are not in the tree and their keys are hidden: blank placeholders stand in.
+        If Me.ILApp.Images.Count = 0 Then Me.ILApp.Images.AddRange(Enumerable.Repeat(Of System.Drawing.Image)(New System.Drawing.Bitmap(16, 16), 2).ToArray())
         Me.ILApp.Images.SetKeyName(0, "")
         Me.ILApp.Images.SetKeyName(1, "")
         '
