@@ -684,7 +684,7 @@ namespace HouseBaseData
       }
 
       /// <summary> Gets the text from the specified attribute and tries to convert it into an integer </summary>
-      public int ReadIntegerText(string propName, int defaultValue)
+      public int ReadIntegerText(string propName, int defaultValue = 0)
       {
          string text = ReadText(propName, defaultValue.ToString());
          if (int.TryParse(text, out var retVal))
@@ -694,7 +694,7 @@ namespace HouseBaseData
       }
 
       /// <summary> Gets the text from the specified attribute and tries to convert it into an unsigned integer </summary>
-      public uint ReadUIntegerText(string propName, uint defaultValue)
+      public uint ReadUIntegerText(string propName, uint defaultValue = 0)
       {
          string text = ReadText(propName, defaultValue.ToString());
          if (uint.TryParse(text, out var retVal))
@@ -715,7 +715,7 @@ namespace HouseBaseData
       }
       /// <summary> Gets the text from the specified attribute and tries to convert it into an float
       /// Converts ',' to '.' in case of float type is xsd:float mit xsd:double </summary>
-      public float ReadFloatText(string propName, float defaultValue)
+      public float ReadFloatText(string propName, float defaultValue = 0)
       {
          string text = ReadText(propName, defaultValue.ToString(CultureInfo.InvariantCulture));
 
@@ -761,7 +761,7 @@ namespace HouseBaseData
       }
 
       /// <summary> Gets the text from the specified attribute and tries to convert it into a date </summary>
-      public DateTime ReadDateTimeText(string propName, DateTime defaultValue, string exactFormat = "dd.MM.yyyy HH:mm:ss")
+      public DateTime ReadDateTimeText(string propName, DateTime defaultValue = default, string exactFormat = "dd.MM.yyyy HH:mm:ss")
       {
          // The default format matches WriteDateTimeText without milliseconds. A stored value with
          // ".fff" fails this exact parse and gives defaultValue.
@@ -810,7 +810,7 @@ namespace HouseBaseData
             // path to the log-file has a structure by houserbasePath 
             // EventLog/ElectricalMeters_HM_Power_HM_Activepower.txt for a meter see 
 
-            string abhPath = HouseBasePathRelative.Replace("\\", "_").TrimEnd('_');
+            string abhPath = HouseBasePathRelative.Replace(Path.DirectorySeparatorChar, '_').TrimEnd('_');
 
             // there is no fileName in houserbasePath = rootNode ==> use root.txt
             if (string.IsNullOrEmpty(abhPath))
@@ -824,10 +824,10 @@ namespace HouseBaseData
          if (!Exists())
             return;
 
-         // The log name is the path relative to the root with "\" replaced by "_". For example,
+         // The log name is the path relative to the root with each separator replaced by "_". For example,
          // "Sensors\Meters\M1" gives "Sensors_Meters_M1". The root itself maps to "root". This
          // must match EventLogFileName.
-         string abhPath = HouseBasePathRelative.Replace("\\", "_").TrimEnd('_');
+         string abhPath = HouseBasePathRelative.Replace(Path.DirectorySeparatorChar, '_').TrimEnd('_');
          // there is no fileName in houserbasePath ==> use root.txt
          if (string.IsNullOrEmpty(abhPath))
             abhPath = "root";

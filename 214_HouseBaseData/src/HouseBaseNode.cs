@@ -36,6 +36,15 @@ namespace HouseBaseData
             // name rather than an empty one.
             _folderPath = fullPath.TrimEnd('\\');
         }
+
+        /// <summary>
+        /// The same folder seen through this API, for callers that cast an HBNode (an interface
+        /// node, say) to a HouseBaseNode.
+        /// </summary>
+        public static explicit operator HouseBaseNode(HBNode node)
+        {
+            return node == null ? null : new HouseBaseNode(node.HouseBasePath);
+        }
         #endregion
 
         #region Public Properties

@@ -294,7 +294,7 @@ namespace HouseBaseData
                 if (String.Equals(pathFull, rootPathFull, StringComparison.InvariantCultureIgnoreCase))
                     return string.Empty;
                 else
-                    return pathFull.Substring(rootPathFull.TrimEnd('\\').Length + 1);
+                    return pathFull.Substring(rootPathFull.TrimEnd(Path.DirectorySeparatorChar).Length + 1);
             }
             else
                 return path;
@@ -332,12 +332,12 @@ namespace HouseBaseData
                 // Actors\a\b\file.txt, writes a LastWrite.txt timestamp next to that file. This
                 // happens even when the change-queue logger is turned off.
                 if (reason == Reason.FileChange && !string.IsNullOrEmpty(path) && path.StartsWith("Actors", StringComparison.CurrentCultureIgnoreCase)
-                    && !string.IsNullOrEmpty(path) && path.Count(x => x == '\\') == 3)
+                    && !string.IsNullOrEmpty(path) && path.Count(x => x == Path.DirectorySeparatorChar) == 3)
                 {
                     System.IO.File.WriteAllText(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(System.IO.Path.Combine(houseBaseRoot, path)), "LastWrite.txt"), DateTime.Now.ToString("dd.MM.yyyy HH:mm:ss.fff"));
                 }
                 else if (reason == Reason.FileChange && !string.IsNullOrEmpty(path) && path.StartsWith("Sensors", StringComparison.CurrentCultureIgnoreCase)
-                    && !string.IsNullOrEmpty(path) && path.Count(x => x == '\\') == 3)
+                    && !string.IsNullOrEmpty(path) && path.Count(x => x == Path.DirectorySeparatorChar) == 3)
                 {
                     System.IO.File.WriteAllText(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(System.IO.Path.Combine(houseBaseRoot, path)), "LastWrite.txt"), DateTime.Now.ToString("dd.MM.yyyy HH:mm:ss.fff"));
                 }

@@ -509,14 +509,30 @@ namespace HouseBaseData.Actors
 		#endregion
 
 		/// <summary>
-		/// Color type of the dimmer
+		/// Color type of the dimmer. The members after CctDimmer are the names the gateways and
+		/// pages compare ColorChanger with: most are other names of the four kinds and share their
+		/// value (the scene page's CV, RGB and RGBCV keep the same values as HBScene keeps for
+		/// TunableWhite, ColorRGBV and CctDimmer; "rgb256" is the 8-bit RGB); RGBW and RGB10Bit
+		/// name kinds ColorChanger never reads. The type is never written as text, so the shared
+		/// values do not change what is stored.
 		/// </summary>
 		public enum ColorType
 		{
 			White,
 			ColorRGBV,
 			TunableWhite,
-			CctDimmer
+			CctDimmer,
+			RGBW,
+			RGB10Bit,
+			Dimmer = White,
+			ColorDimmer = ColorRGBV,
+			Color = ColorRGBV,
+			RGB = ColorRGBV,
+			RGB8Bit = ColorRGBV,
+			CV = TunableWhite,
+			Cct = CctDimmer,
+			XyY = CctDimmer,
+			RGBCV = CctDimmer
 		}
 	}
 }

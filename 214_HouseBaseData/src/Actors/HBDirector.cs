@@ -79,6 +79,26 @@ namespace HouseBaseData.Actors
             set { WriteText("MaxValue", value.ToString()); }
         }
 
+        /// <summary>
+        /// Value fed back to the device, e.g. a temperature measured elsewhere. Setting it marks
+        /// it as new, so the gateway sends it once and then clears FeedbackValueIsNew.
+        /// </summary>
+        public float FeedbackValue
+        {
+            get { return ReadFloatText("FeedbackValue", 0); }
+            set
+            {
+                WriteText("FeedbackValue", value.ToString());
+                FeedbackValueIsNew = true;
+            }
+        }
+
+        public bool FeedbackValueIsNew
+        {
+            get { return ReadBooleanText("FeedbackValueIsNew", false); }
+            set { WriteText("FeedbackValueIsNew", value.ToString()); }
+        }
+
         public float UserMinValue
         {
             get { return ReadFloatText("UserMinValue", MinValue); }

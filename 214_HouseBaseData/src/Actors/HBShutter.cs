@@ -428,7 +428,8 @@ namespace HouseBaseData.Actors
             Windows = 3,
             RollerBlind = 4,
             SkyLight = 5,
-            ProjectorScreen = 6
+            ProjectorScreen = 6,
+            NONE = 7
         }
 
         /// <summary>

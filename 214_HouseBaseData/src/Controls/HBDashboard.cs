@@ -55,7 +55,18 @@ namespace HouseBaseData.Controls
             Message = 15,
             Audio = 16,
             Main = 17,
-            Symbol = 18
+            Symbol = 18,
+            AlarmZone = 19,
+            Anwesend = 20,
+            AudioPlayer = 21,
+            DIMMER = 22,
+            RELAIS = 23,
+            Rolladen = 24,
+            Tube = 25,
+            Dashboard = 26,
+            Favorite = 27,
+            MostUsed = 28,
+            Memory = 29
         }
         #region "properties"
         /// <summary>

@@ -2,8 +2,11 @@ namespace HouseBaseData.Enum
 {
 
     /// <summary>
-    /// Members have implicit values from None = 0 to Unknown = 31. Inserting or reordering a member
-    /// shifts every later value and changes the meaning of any stored number.
+    /// Members have implicit values from None = 0 to Unknown = 31; the members after Unknown are
+    /// the names the gateways and pages use, appended so that no stored number changes. Inserting
+    /// or reordering a member shifts every later value and changes the meaning of any stored number.
+    /// Folder names are parsed ignoring case and the lowest value wins, so a name that differs
+    /// from an older member only in case (RELAIS, DIMMER, ...) never comes out of a folder name.
     /// </summary>
     public enum HouseBaseType
     {
@@ -38,6 +41,101 @@ namespace HouseBaseData.Enum
         Item,
         Vehicle,
         Scene,
-        Unknown
+        Unknown,
+
+        // KissNet (229)
+        Heating,
+        Sensor,
+        Binary,
+        LightControlCct,
+        LightControlRgb,
+        LogicLine,
+        Variable,
+        uOne,
+        Pumpe,
+        Ventil,
+        Motorventil,
+        WarmwasserSpeicher,
+        Neigung,
+        FacilityMangagementBeacon,
+        FacilityManagementCrew,
+        FacilityManagementSitePlanFloor,
+        FacilityMangamentBeaconGateway,
+        Relay,
+        CloudMediaTube,
+        CloudColorDimmer,
+        CloudDetector,
+        Act_Dimmer,
+
+        // GalraTor (234)
+        Actor,
+        LIGHTSWITCH,
+        COLORSWITCH,
+        TUNABLE_WHITE_LIGHTSWITCH,
+        CCT_LIGHTSWITCH,
+        SWITCH,
+        SENSOR,
+        ALARM,
+        RELAIS,
+        SHUTTER,
+        THERMOSTAT_VALVE,
+        GarmefenIndicatorElement,
+        GarmefenColorIndicatorElement,
+        Cello2IndicatorElement,
+        CloudIndicator,
+        CloudIconIndicator,
+        W2IDimmer,
+
+        // Web pages
+        Dim,
+        ColorDim,
+        Temperature,
+        Thermo,
+        Action,
+        AlarmArmHome,
+        AlarmArmAway,
+        RELAY_SENSOR,
+        DIM_SENSOR,
+        TEMPERATURE_SENSOR,
+        CLIMATE_SENSOR,
+        SHUTTER_SENSOR,
+        ALARM_INFORM,
+        UPSWITCH_ON,
+        UPSTATE_INDICATOR,
+        Relai,
+        Storen,
+        Lüftung,
+        Wetterstation,
+        Direktor,
+        Videokamera,
+        Türstation,
+        Display,
+        Taster,
+        Szene,
+        Meldungen,
+        Schalter,
+        Geräte_Control,
+        Audiozone,
+        Player,
+        Einstellungen_Parameter,
+        Wertebroadcast,
+        Zeitschalter,
+        Szenen_Programm,
+        Logik,
+        Ungültig,
+        HBMeteo,
+        DIMMER,
+        AUDIOZONE,
+        KeySceneType,
+        LOGIC,
+        FUNCTION,
+        METEO,
+        IRTrans,
+        MeteoSensor,
+        Undefined,
+        EventTimer,
+        Searching,
+        Plugins,
+        TCPCom
     }
 }

@@ -2,12 +2,12 @@ namespace HouseBaseData.Enum
 {
     /// <summary>
     /// Each image is identified by an explicit hex value. The values run without gaps from 0x0000
-    /// to 0x0047, so an image's position in the list can be worked out from its value.
+    /// to 0x0067, so an image's position in the list can be worked out from its value.
     /// </summary>
     public enum ImageType
     {
         /// <summary>
-        /// New members should take the next free value after 0x0047. Renumbering an existing member
+        /// New members should take the next free value after 0x0067. Renumbering an existing member
         /// would point any stored value at a different image.
         /// </summary>
         altaVio_Default = 0x0000,
@@ -97,6 +97,45 @@ namespace HouseBaseData.Enum
         Oblerio_MeteoWSWind = 0x0045,
         Oblerio_AlarmWSRain = 0x0046,
 
-        Oblerio_WSDefault = 0x0047
+        Oblerio_WSDefault = 0x0047,
+
+        // KissNet (229)
+        IMT_Kiss_Relay = 0x0048,
+        IMT_Kiss_Thermometer = 0x0049,
+        IMT_Kiss_Measurement = 0x004A,
+        IMT_Kiss_SetPoint = 0x004B,
+        IMT_Kiss_Helogen = 0x004C,
+
+        // GalraTor (234)
+        RELAY = 0x004D,
+        DIMMER = 0x004E,
+        SHUTTER = 0x004F,
+        DIRECTOR = 0x0050,
+        SWITCH = 0x0051,
+        SWITCH_GARMEFEN = 0x0052,
+        INDICATOR = 0x0053,
+        ALARM = 0x0054,
+        ALARM_RGB = 0x0055,
+        ALARM_RAIN = 0x0056,
+        METER = 0x0057,
+        VOLT = 0x0058,
+
+        METEO = 0x0059,
+        METEO_GARMEFEN = 0x005A,
+        METEO_TEMP_GARMEFEN = 0x005B,
+        METEO_HUM_GARMEFEN = 0x005C,
+        METEO_VOC_GARMEFEN = 0x005D,
+
+        METEO_MBUS = 0x005E,
+        METEO_MBUS_TEMP = 0x005F,
+        METEO_MBUS_CURRENT = 0x0060,
+        METEO_MBUS_VOLT = 0x0061,
+        METEO_MBUS_POWER = 0x0062,
+        METEO_WATER = 0x0063,
+
+        METEO_WS_OUTSIDETEMP = 0x0064,
+        METEO_WS_LUM = 0x0065,
+        METEO_WS_WIND = 0x0066,
+        METEO_WS_SETPOINT = 0x0067
     }
 }

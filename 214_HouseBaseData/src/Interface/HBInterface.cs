@@ -1,4 +1,7 @@
+using System;
+using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 
 namespace HouseBaseData.Interface
 {
@@ -24,6 +27,29 @@ namespace HouseBaseData.Interface
         {
             get { return ReadText("Description"); }
             set { WriteText("Description", value); }
+        }
+
+        /// <summary>
+        /// The actors whose Interface names this interface (compared ignoring case), in the order
+        /// of HBDevice.FindAllActors.
+        /// </summary>
+        public List<HBDevice> Actors
+        {
+            get { return HBDevice.FindAllActors(HouseBaseRootOrBestGuess).Where(IsOwnDevice).ToList(); }
+        }
+
+        /// <summary>
+        /// The sensors whose Interface names this interface, in the order of
+        /// HBDevice.FindAllSensors.
+        /// </summary>
+        public List<HBDevice> Sensors
+        {
+            get { return HBDevice.FindAllSensors(HouseBaseRootOrBestGuess).Where(IsOwnDevice).ToList(); }
+        }
+
+        private bool IsOwnDevice(HBDevice device)
+        {
+            return string.Equals(device.Interface, EntryName, StringComparison.CurrentCultureIgnoreCase);
         }
 
         /// <summary>

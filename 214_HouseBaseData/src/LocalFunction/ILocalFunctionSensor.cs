@@ -12,7 +12,7 @@ namespace HouseBaseData.LocalFunction {
     }
     /// <summary>
     /// Implicit values follow declaration order (None = 0, GI = 14). Inserting a code shifts every
-    /// later value.
+    /// later value. The German names after GI are the GalraTor gateway's codes.
     /// </summary>
     public enum ELocalFunctionCode {
         None,
@@ -29,7 +29,21 @@ namespace HouseBaseData.LocalFunction {
         STFDN,
         STFDO,
         SI,
-        GI
+        GI,
+        Einschalten,
+        Ausschalten,
+        Toggeln,
+        Heller,
+        Dunkler,
+        Hell_Dunkel,
+        Stopp,
+        Set_Wert_4bit,
+        Set_Wert_6bit,
+        Set_Wert_8bit,
+        Set_Wert_12bit,
+        Set_Wert_16bit,
+        Set_IstWert,
+        Get_IstWert
     }
 
     public enum ELocalFunctionAction {
@@ -41,7 +55,15 @@ namespace HouseBaseData.LocalFunction {
         Rel,
         Input,
         Alarm1,
-        Alarm1Reset
+        Alarm1Reset,
+        Single_Click,
+        Long_Click,
+        Xlong_Click,
+        Push,
+        Release,
+        Set_IstWert,
+        Analog_Push,
+        Analog_Release
     }
 
     /// <summary>

@@ -26,12 +26,15 @@ namespace HouseBaseData.Sensors
             Alarm2=1,
             TechAlarm=2,
             Sabotage=3,
-            Battery=4
+            Battery=4,
+            Alert=5,
+            Defekt=6
         }
         public enum EAlarmMode
         {
             NO,
-            NC
+            NC,
+            NormallyClosed
         }
 
         /// <summary>

@@ -84,6 +84,34 @@ namespace HouseBaseData.Sensors
             set { WriteText("DiagramInterval", value.ToString()); }
         }
 
+        /// <summary>
+        /// What the value is, shown beside it, e.g. "Temperature" or "CO2".
+        /// </summary>
+        public string ValueDescription
+        {
+            get { return ReadText("ValueDescription"); }
+            set { WriteText("ValueDescription", value); }
+        }
+
+        /// <summary>
+        /// Lower end of the display range while UseAutoMinMax is off; 0 when unset.
+        /// </summary>
+        public float MinValue
+        {
+            get { return ReadFloatText("MinValue", 0); }
+            set { WriteText("MinValue", value.ToString()); }
+        }
+
+        /// <summary>
+        /// Upper end of the display range while UseAutoMinMax is off; 100 when unset, as for a
+        /// director.
+        /// </summary>
+        public float MaxValue
+        {
+            get { return ReadFloatText("MaxValue", 100); }
+            set { WriteText("MaxValue", value.ToString()); }
+        }
+
         public bool UseAutoMinMax
         {
             get { return ReadBooleanText("UseAutoMinMax", false); }

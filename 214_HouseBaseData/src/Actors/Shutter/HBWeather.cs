@@ -15,7 +15,13 @@ namespace HouseBaseData.Actors.Shutter
         {
             Up,
             Down,
-            NonMoving
+            NonMoving,
+            None,
+            Open,
+            Break,
+            MOVE_UP,
+            MOVE_DOWN,
+            NO_MOVE
         }
 
         #region Constructor

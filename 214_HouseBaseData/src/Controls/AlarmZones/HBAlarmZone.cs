@@ -48,7 +48,14 @@ namespace HouseBaseData.Controls.AlarmZones
             AlarmPre,
             Alarm,
             AlarmLong,
-            Unknown
+            Unknown,
+            Disarmed,
+            ArmingImmediate,
+            PreAlarm,
+            Prealarm,
+            PostAlarm,
+            Active,
+            Confirmed
         }
 
         public string AccessKeyPath

@@ -34,6 +34,7 @@ namespace HouseBaseData.Controls.CloudSync
         Disabled = 0,
         Error = 4,
         NotConnected = 3,
-        Unknown = -1
+        Unknown = -1,
+        ConnectetAndProcessingData = 2
     }
 }

@@ -6,12 +6,17 @@ using Newtonsoft.Json.Converters;
 namespace HouseBaseData.Controls.ReadyToAssign
 {
 	/// <summary>
-	/// No explicit numbers are given, so reordering the members changes their values.
+	/// No explicit numbers are given, so reordering the members changes their values. Start and
+	/// SaveConfigAndPair are the commands the KissNet gateway sends on (see KissNetData's
+	/// ReadyToAssignConfig); I_P is what the insert page asks for.
 	/// </summary>
 	public enum ReadyToAssignConfig
 	{
 		PressButton,
-		Credential
+		Credential,
+		Start,
+		SaveConfigAndPair,
+		I_P
 	}
 
     /// <summary>
@@ -108,6 +113,8 @@ namespace HouseBaseData.Controls.ReadyToAssign
 	{
 		Unknown = 0,
 		DirectGateway = 1,
+		ComChannelIndex1 = 2,
+		TCP = 3,
 	}
 
 	/// <summary>
@@ -120,6 +127,7 @@ namespace HouseBaseData.Controls.ReadyToAssign
 		None = 0,
 		PressButton = 1,
 		GetCredentials = 2,
+		Unknown = 3,
 	}
 
 	/// <summary>
@@ -145,5 +153,11 @@ namespace HouseBaseData.Controls.ReadyToAssign
 	    Pairing = 2,
 	    Connected = 3,
 	    Error = 4,
+	    PairingReady = 5,
+	    PairingFail = 6,
+	    found = 7,
+	    existingDeleted = 8,
+	    new_entry = 9,
+	    existing_entry = 10,
     }
 }

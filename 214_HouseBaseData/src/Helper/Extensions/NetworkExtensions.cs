@@ -79,6 +79,18 @@ namespace HouseBaseData.Helper.Extensions
     }
 
 
+    public static class StringNetworkExtensions
+    {
+        /// <summary>
+        /// Checks whether the text is an IPv4 address, as IPAddressExtended.IpV4IsValid does.
+        /// </summary>
+        public static bool IpV4IsValid(this string ip)
+        {
+            return IPAddressExtended.IpV4IsValid(ip);
+        }
+    }
+
+
     public class PhysicalAddressExtended : System.Net.NetworkInformation.PhysicalAddress
     {
         public static string PhysicalAddressPattern = @"^([0-9A-Fa-f]{12})$";

@@ -22,7 +22,14 @@ namespace HouseBaseData.Sensors.Meteo
             OneWeek,
             OneMonth,
             OneYear,
-            All
+            All,
+            Day,
+            Week,
+            DsWeek,
+            Month,
+            Year,
+            SevenDays,
+            ThirtyDays
         }
 
         /// <summary>
