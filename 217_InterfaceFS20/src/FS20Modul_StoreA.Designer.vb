@@ -9,657 +9,657 @@ Partial Public Class FS20Modul_StoreA
   Private Sub InitializeComponent()
     Me._components = New System.ComponentModel.Container()
     Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(FS20Modul_StoreA))
-    Me.SetTitleLabel(New System.Windows.Forms.Label())
-    Me.SetImageList(New System.Windows.Forms.ImageList(Me._components))
-    Me.SetLabel22(New System.Windows.Forms.Label())
-    Me.SetLedOut(New InterfacesAndClasses.LED())
-    Me.SetLedDataRead(New InterfacesAndClasses.LED())
-    Me.SetHeightLed1(New InterfacesAndClasses.LED())
-    Me.SetHeightLed0(New InterfacesAndClasses.LED())
-    Me.SetHeightText(New System.Windows.Forms.Label())
-    Me.SetBrightnessText(New System.Windows.Forms.Label())
-    Me.SetDeviceCodeLabel(New System.Windows.Forms.Label())
-    Me.SetCommandAbortTimer(New System.Timers.Timer())
-    Me.SetStatusConnectedLabel(New System.Windows.Forms.Label())
-    Me.SetButtonPanel(New System.Windows.Forms.Panel())
-    Me.SetRadioButton1(New System.Windows.Forms.RadioButton())
-    Me.SetRadioButton2(New System.Windows.Forms.RadioButton())
-    Me.SetRadioButton4(New System.Windows.Forms.RadioButton())
-    Me.SetRadioButton3(New System.Windows.Forms.RadioButton())
-    Me.SetLearnModeLabel(New System.Windows.Forms.Label())
-    Me.SetHideDeviceCheckBox(New System.Windows.Forms.CheckBox())
-    Me.SetRoomLabel(New System.Windows.Forms.Label())
-    Me.SetLedCentral2(New InterfacesAndClasses.LED())
-    Me.SetLedCentral1(New InterfacesAndClasses.LED())
-    Me.SetLedRoom2(New InterfacesAndClasses.LED())
-    Me.SetLedRoom1(New InterfacesAndClasses.LED())
-    Me.SetLedNameSender(New InterfacesAndClasses.LED())
-    Me.SetLedCaptionLabel(New System.Windows.Forms.Label())
-    Me.ProgressHeight = New InterfacesAndClasses.Progress()
-    Me.SetProgressBrightness(New InterfacesAndClasses.Progress())
-    Me.SetUpPicture(New System.Windows.Forms.PictureBox())
-    Me.SetDownPicture(New System.Windows.Forms.PictureBox())
-    Me.SetDimPicture(New System.Windows.Forms.PictureBox())
-    Me.SetMainMenu(New System.Windows.Forms.ContextMenu())
-    Me.SetMenuListModules(New System.Windows.Forms.MenuItem())
-    Me.SetMenuSearchModules(New System.Windows.Forms.MenuItem())
-    Me.SetMenuInstallModules(New System.Windows.Forms.MenuItem())
-    Me.SetMenuDeviceModule(New System.Windows.Forms.MenuItem())
-    Me.SetMenuModuleSetup(New System.Windows.Forms.MenuItem())
-    Me.SetMenuDeviceSetup(New System.Windows.Forms.MenuItem())
-    Me.SetMenuTimerSetup(New System.Windows.Forms.MenuItem())
-    Me.SetMenuLogView(New System.Windows.Forms.MenuItem())
-    Me.SetMenuAbortSearch(New System.Windows.Forms.MenuItem())
-    Me.SetMenuHelp(New System.Windows.Forms.MenuItem())
-    Me.SetMenuConfiguration(New System.Windows.Forms.MenuItem())
-    Me.SetScanOptionsMenu(New System.Windows.Forms.ContextMenu())
-    Me.SetMenuFirstToLast(New System.Windows.Forms.MenuItem())
-    Me.SetMenuAsList(New System.Windows.Forms.MenuItem())
-    Me.SetMenuSameOrder(New System.Windows.Forms.MenuItem())
-    Me.SetMenuSelectFirstLast(New System.Windows.Forms.MenuItem())
-    Me.SetMenuByTime(New System.Windows.Forms.MenuItem())
-    Me.SetMenuByDate(New System.Windows.Forms.MenuItem())
-    Me.SetMenuByNameType(New System.Windows.Forms.MenuItem())
-    Me.SetMenuByName(New System.Windows.Forms.MenuItem())
-    Me.SetMenuByNameReverse(New System.Windows.Forms.MenuItem())
-    Me.SetMenuByError(New System.Windows.Forms.MenuItem())
-    Me.SetMenuByStatus(New System.Windows.Forms.MenuItem())
-    Me.SetCommandGapTimer(New System.Timers.Timer())
-    Me.SetSearchTimer(New System.Timers.Timer())
-    Me.SetFileWatcher(New System.IO.FileSystemWatcher())
-    Me.SetStatusIdLabel(New System.Windows.Forms.Label())
-    Me.SetTempIconLabel(New System.Windows.Forms.Label())
-    Me.SetTempValueLabel(New System.Windows.Forms.Label())
-    Me.SetStatusId12Label(New System.Windows.Forms.Label())
-    Me.SetModulBackground(New InterfacesAndClasses.ModulBackground())
-    CType(Me.GetCommandAbortTimer(),System.ComponentModel.ISupportInitialize).BeginInit
-    Me.GetButtonPanel().SuspendLayout
-    CType(Me.GetCommandGapTimer(),System.ComponentModel.ISupportInitialize).BeginInit
-    CType(Me.GetSearchTimer(),System.ComponentModel.ISupportInitialize).BeginInit
-    CType(Me.GetFileWatcher(),System.ComponentModel.ISupportInitialize).BeginInit
+    Me._titleLabel = New System.Windows.Forms.Label()
+    Me._imageList = New System.Windows.Forms.ImageList(Me._components)
+    Me._label22 = New System.Windows.Forms.Label()
+    Me._ledOut = New InterfacesAndClasses.LED()
+    Me._ledDataRead = New InterfacesAndClasses.LED()
+    Me._ledDataWrite = New InterfacesAndClasses.LED()
+    Me._ctrlLed = New InterfacesAndClasses.LED()
+    Me._dbNameLabel = New System.Windows.Forms.Label()
+    Me._dbPathLabel = New System.Windows.Forms.Label()
+    Me._dbAttributesLabel = New System.Windows.Forms.Label()
+    Me._counterTimer = New System.Timers.Timer()
+    Me._valueLabel = New System.Windows.Forms.Label()
+    Me._controlPanel = New System.Windows.Forms.Panel()
+    Me._autoRadio = New System.Windows.Forms.RadioButton()
+    Me._stopRadio = New System.Windows.Forms.RadioButton()
+    Me._upRadio = New System.Windows.Forms.RadioButton()
+    Me._downRadio = New System.Windows.Forms.RadioButton()
+    Me._stateLabel = New System.Windows.Forms.Label()
+    Me._emergencyOffCheck = New System.Windows.Forms.CheckBox()
+    Me._valueCaption = New System.Windows.Forms.Label()
+    Me._ledStatusLDown = New InterfacesAndClasses.LED()
+    Me._ledStatusLUp = New InterfacesAndClasses.LED()
+    Me._ledStatusDown = New InterfacesAndClasses.LED()
+    Me._ledStatusUp = New InterfacesAndClasses.LED()
+    Me._ledStatusHalt = New InterfacesAndClasses.LED()
+    Me._headerLabel = New System.Windows.Forms.Label()
+    Me._heightProgress = New InterfacesAndClasses.Progress()
+    Me._lampPosProgress = New InterfacesAndClasses.Progress()
+    Me._upSignal = New System.Windows.Forms.PictureBox()
+    Me._downSignal = New System.Windows.Forms.PictureBox()
+    Me._statusPicture = New System.Windows.Forms.PictureBox()
+    Me._heightMenu = New System.Windows.Forms.ContextMenu()
+    Me._heightCloseItem = New System.Windows.Forms.MenuItem()
+    Me._height10Item = New System.Windows.Forms.MenuItem()
+    Me._height20Item = New System.Windows.Forms.MenuItem()
+    Me._height30Item = New System.Windows.Forms.MenuItem()
+    Me._height40Item = New System.Windows.Forms.MenuItem()
+    Me._height50Item = New System.Windows.Forms.MenuItem()
+    Me._height60Item = New System.Windows.Forms.MenuItem()
+    Me._height70Item = New System.Windows.Forms.MenuItem()
+    Me._height80Item = New System.Windows.Forms.MenuItem()
+    Me._height90Item = New System.Windows.Forms.MenuItem()
+    Me._heightOpenItem = New System.Windows.Forms.MenuItem()
+    Me._lampPosMenu = New System.Windows.Forms.ContextMenu()
+    Me._lampPosCloseItem = New System.Windows.Forms.MenuItem()
+    Me._lampPos10Item = New System.Windows.Forms.MenuItem()
+    Me._lampPos20Item = New System.Windows.Forms.MenuItem()
+    Me._lampPos30Item = New System.Windows.Forms.MenuItem()
+    Me._lampPos40Item = New System.Windows.Forms.MenuItem()
+    Me._lampPos50Item = New System.Windows.Forms.MenuItem()
+    Me._lampPos60Item = New System.Windows.Forms.MenuItem()
+    Me._lampPos70Item = New System.Windows.Forms.MenuItem()
+    Me._lampPos80Item = New System.Windows.Forms.MenuItem()
+    Me._lampPos90Item = New System.Windows.Forms.MenuItem()
+    Me._lampPosOpenItem = New System.Windows.Forms.MenuItem()
+    Me._controlTimer = New System.Timers.Timer()
+    Me._displayTimer = New System.Timers.Timer()
+    Me._fileWatcher = New System.IO.FileSystemWatcher()
+    Me._ads2Caption = New System.Windows.Forms.Label()
+    Me._ads2Label = New System.Windows.Forms.Label()
+    Me._ads1Label = New System.Windows.Forms.Label()
+    Me._ads1Caption = New System.Windows.Forms.Label()
+    Me._backgroundModule = New InterfacesAndClasses.ModulBackground()
+    CType(Me._counterTimer,System.ComponentModel.ISupportInitialize).BeginInit
+    Me._controlPanel.SuspendLayout
+    CType(Me._controlTimer,System.ComponentModel.ISupportInitialize).BeginInit
+    CType(Me._displayTimer,System.ComponentModel.ISupportInitialize).BeginInit
+    CType(Me._fileWatcher,System.ComponentModel.ISupportInitialize).BeginInit
     Me.SuspendLayout
     '
     'lStatusError
     '
-    Me.GetTitleLabel().BackColor = System.Drawing.Color.Silver
-    Me.GetTitleLabel().Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetTitleLabel().Location = New System.Drawing.Point(100, 10)
-    Me.GetTitleLabel().Name = "lStatusError"
-    Me.GetTitleLabel().Size = New System.Drawing.Size(399, 15)
-    Me.GetTitleLabel().TabIndex = 16
-    Me.GetTitleLabel().Text = "FS20 Modul StoreA, Error"
+    Me._titleLabel.BackColor = System.Drawing.Color.Silver
+    Me._titleLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._titleLabel.Location = New System.Drawing.Point(100, 10)
+    Me._titleLabel.Name = "lStatusError"
+    Me._titleLabel.Size = New System.Drawing.Size(399, 15)
+    Me._titleLabel.TabIndex = 16
+    Me._titleLabel.Text = "FS20 Modul StoreA, Error"
     '
     'imageList1
     '
-    Me.GetImageList().ImageSize = New System.Drawing.Size(32, 32)
-    Me.GetImageList().ImageStream = CType(resources.GetObject("imageList1.ImageStream"),System.Windows.Forms.ImageListStreamer)
-    Me.GetImageList().TransparentColor = System.Drawing.Color.Transparent
+    Me._imageList.ImageSize = New System.Drawing.Size(32, 32)
+    Me._imageList.ImageStream = CType(resources.GetObject("imageList1.ImageStream"),System.Windows.Forms.ImageListStreamer)
+    Me._imageList.TransparentColor = System.Drawing.Color.Transparent
     '
     'lDeviceFunktion
     '
-    Me.GetLabel22().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetLabel22().BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.GetLabel22().FlatStyle = System.Windows.Forms.FlatStyle.Flat
-    Me.GetLabel22().Location = New System.Drawing.Point(422, 34)
-    Me.GetLabel22().Name = "lDeviceFunktion"
-    Me.GetLabel22().Size = New System.Drawing.Size(37, 17)
-    Me.GetLabel22().TabIndex = 24
-    Me.GetLabel22().Text = "Typ"
+    Me._label22.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._label22.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me._label22.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+    Me._label22.Location = New System.Drawing.Point(422, 34)
+    Me._label22.Name = "lDeviceFunktion"
+    Me._label22.Size = New System.Drawing.Size(37, 17)
+    Me._label22.TabIndex = 24
+    Me._label22.Text = "Typ"
     '
     'fLed1
     '
-    Me.GetLedOut().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedOut().LEDColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(128,Byte),Integer), CType(CType(0,Byte),Integer))
-    Me.GetLedOut().LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedOut().LEDText = "1"
-    Me.GetLedOut().LEDValue = false
-    Me.GetLedOut().Location = New System.Drawing.Point(109, 83)
-    Me.GetLedOut().Name = "fLed1"
-    Me.GetLedOut().Size = New System.Drawing.Size(16, 16)
-    Me.GetLedOut().TabIndex = 25
-    Me.GetLedOut().Tooltip = ""
+    Me._ledOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledOut.LEDColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(128,Byte),Integer), CType(CType(0,Byte),Integer))
+    Me._ledOut.LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledOut.LEDText = "1"
+    Me._ledOut.LEDValue = false
+    Me._ledOut.Location = New System.Drawing.Point(109, 83)
+    Me._ledOut.Name = "fLed1"
+    Me._ledOut.Size = New System.Drawing.Size(16, 16)
+    Me._ledOut.TabIndex = 25
+    Me._ledOut.Tooltip = ""
     '
     'fLed0
     '
-    Me.GetLedDataRead().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedDataRead().LEDColor = System.Drawing.Color.Yellow
-    Me.GetLedDataRead().LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedDataRead().LEDText = "0"
-    Me.GetLedDataRead().LEDValue = false
-    Me.GetLedDataRead().Location = New System.Drawing.Point(473, 79)
-    Me.GetLedDataRead().Name = "fLed0"
-    Me.GetLedDataRead().Size = New System.Drawing.Size(16, 16)
-    Me.GetLedDataRead().TabIndex = 26
-    Me.GetLedDataRead().Tooltip = ""
+    Me._ledDataRead.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledDataRead.LEDColor = System.Drawing.Color.Yellow
+    Me._ledDataRead.LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledDataRead.LEDText = "0"
+    Me._ledDataRead.LEDValue = false
+    Me._ledDataRead.Location = New System.Drawing.Point(473, 79)
+    Me._ledDataRead.Name = "fLed0"
+    Me._ledDataRead.Size = New System.Drawing.Size(16, 16)
+    Me._ledDataRead.TabIndex = 26
+    Me._ledDataRead.Tooltip = ""
     '
     'hLed1
     '
-    Me.GetHeightLed1().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetHeightLed1().LEDColor = System.Drawing.Color.Yellow
-    Me.GetHeightLed1().LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetHeightLed1().LEDText = "0"
-    Me.GetHeightLed1().LEDValue = false
-    Me.GetHeightLed1().Location = New System.Drawing.Point(473, 58)
-    Me.GetHeightLed1().Name = "hLed1"
-    Me.GetHeightLed1().Size = New System.Drawing.Size(16, 16)
-    Me.GetHeightLed1().TabIndex = 27
-    Me.GetHeightLed1().Tooltip = ""
+    Me._ledDataWrite.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledDataWrite.LEDColor = System.Drawing.Color.Yellow
+    Me._ledDataWrite.LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledDataWrite.LEDText = "0"
+    Me._ledDataWrite.LEDValue = false
+    Me._ledDataWrite.Location = New System.Drawing.Point(473, 58)
+    Me._ledDataWrite.Name = "hLed1"
+    Me._ledDataWrite.Size = New System.Drawing.Size(16, 16)
+    Me._ledDataWrite.TabIndex = 27
+    Me._ledDataWrite.Tooltip = ""
     '
     'hLed0
     '
-    Me.GetHeightLed0().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetHeightLed0().LEDColor = System.Drawing.Color.Lime
-    Me.GetHeightLed0().LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetHeightLed0().LEDText = "000"
-    Me.GetHeightLed0().LEDValue = false
-    Me.GetHeightLed0().Location = New System.Drawing.Point(462, 115)
-    Me.GetHeightLed0().Name = "hLed0"
-    Me.GetHeightLed0().Size = New System.Drawing.Size(27, 16)
-    Me.GetHeightLed0().TabIndex = 28
-    Me.GetHeightLed0().Tooltip = ""
+    Me._ctrlLed.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ctrlLed.LEDColor = System.Drawing.Color.Lime
+    Me._ctrlLed.LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ctrlLed.LEDText = "000"
+    Me._ctrlLed.LEDValue = false
+    Me._ctrlLed.Location = New System.Drawing.Point(462, 115)
+    Me._ctrlLed.Name = "hLed0"
+    Me._ctrlLed.Size = New System.Drawing.Size(27, 16)
+    Me._ctrlLed.TabIndex = 28
+    Me._ctrlLed.Tooltip = ""
     '
     'tbHeight
     '
-    Me.GetHeightText().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetHeightText().Location = New System.Drawing.Point(573, 18)
-    Me.GetHeightText().Name = "tbHeight"
-    Me.GetHeightText().Size = New System.Drawing.Size(215, 15)
-    Me.GetHeightText().TabIndex = 29
-    Me.GetHeightText().Text = "Name"
+    Me._dbNameLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._dbNameLabel.Location = New System.Drawing.Point(573, 18)
+    Me._dbNameLabel.Name = "tbHeight"
+    Me._dbNameLabel.Size = New System.Drawing.Size(215, 15)
+    Me._dbNameLabel.TabIndex = 29
+    Me._dbNameLabel.Text = "Name"
     '
     'tbBrightness
     '
-    Me.GetBrightnessText().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetBrightnessText().Location = New System.Drawing.Point(573, 38)
-    Me.GetBrightnessText().Name = "tbBrightness"
-    Me.GetBrightnessText().Size = New System.Drawing.Size(216, 27)
-    Me.GetBrightnessText().TabIndex = 30
-    Me.GetBrightnessText().Text = "Name"
+    Me._dbPathLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._dbPathLabel.Location = New System.Drawing.Point(573, 38)
+    Me._dbPathLabel.Name = "tbBrightness"
+    Me._dbPathLabel.Size = New System.Drawing.Size(216, 27)
+    Me._dbPathLabel.TabIndex = 30
+    Me._dbPathLabel.Text = "Name"
     '
     'lDeviceCode
     '
-    Me.GetDeviceCodeLabel().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetDeviceCodeLabel().Location = New System.Drawing.Point(573, 64)
-    Me.GetDeviceCodeLabel().Name = "lDeviceCode"
-    Me.GetDeviceCodeLabel().Size = New System.Drawing.Size(217, 73)
-    Me.GetDeviceCodeLabel().TabIndex = 31
-    Me.GetDeviceCodeLabel().Text = "Name"
+    Me._dbAttributesLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._dbAttributesLabel.Location = New System.Drawing.Point(573, 64)
+    Me._dbAttributesLabel.Name = "lDeviceCode"
+    Me._dbAttributesLabel.Size = New System.Drawing.Size(217, 73)
+    Me._dbAttributesLabel.TabIndex = 31
+    Me._dbAttributesLabel.Text = "Name"
     '
     'tCommandAbort
     '
-    Me.GetCommandAbortTimer().AutoReset = false
-    Me.GetCommandAbortTimer().Interval = 400
-    Me.GetCommandAbortTimer().SynchronizingObject = Me
+    Me._counterTimer.AutoReset = false
+    Me._counterTimer.Interval = 400
+    Me._counterTimer.SynchronizingObject = Me
     '
     'lStatusConnected
     '
-    Me.GetStatusConnectedLabel().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetStatusConnectedLabel().BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.GetStatusConnectedLabel().FlatStyle = System.Windows.Forms.FlatStyle.Flat
-    Me.GetStatusConnectedLabel().Location = New System.Drawing.Point(190, 85)
-    Me.GetStatusConnectedLabel().Name = "lStatusConnected"
-    Me.GetStatusConnectedLabel().Size = New System.Drawing.Size(110, 17)
-    Me.GetStatusConnectedLabel().TabIndex = 35
-    Me.GetStatusConnectedLabel().Text = "0% [OFF]"
+    Me._valueLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._valueLabel.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me._valueLabel.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+    Me._valueLabel.Location = New System.Drawing.Point(190, 85)
+    Me._valueLabel.Name = "lStatusConnected"
+    Me._valueLabel.Size = New System.Drawing.Size(110, 17)
+    Me._valueLabel.TabIndex = 35
+    Me._valueLabel.Text = "0% [OFF]"
     '
     'pnButtons
     '
-    Me.GetButtonPanel().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetButtonPanel().Controls.Add(Me.GetRadioButton1())
-    Me.GetButtonPanel().Controls.Add(Me.GetRadioButton2())
-    Me.GetButtonPanel().Controls.Add(Me.GetRadioButton4())
-    Me.GetButtonPanel().Controls.Add(Me.GetRadioButton3())
-    Me.GetButtonPanel().Location = New System.Drawing.Point(189, 104)
-    Me.GetButtonPanel().Name = "pnButtons"
-    Me.GetButtonPanel().Size = New System.Drawing.Size(111, 33)
-    Me.GetButtonPanel().TabIndex = 36
+    Me._controlPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._controlPanel.Controls.Add(Me._autoRadio)
+    Me._controlPanel.Controls.Add(Me._stopRadio)
+    Me._controlPanel.Controls.Add(Me._upRadio)
+    Me._controlPanel.Controls.Add(Me._downRadio)
+    Me._controlPanel.Location = New System.Drawing.Point(189, 104)
+    Me._controlPanel.Name = "pnButtons"
+    Me._controlPanel.Size = New System.Drawing.Size(111, 33)
+    Me._controlPanel.TabIndex = 36
     '
     'rb1
     '
-    Me.GetRadioButton1().Appearance = System.Windows.Forms.Appearance.Button
-    Me.GetRadioButton1().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetRadioButton1().Font = New System.Drawing.Font("Microsoft Sans Serif", 21.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetRadioButton1().ForeColor = System.Drawing.Color.Black
-    Me.GetRadioButton1().Location = New System.Drawing.Point(25, 0)
-    Me.GetRadioButton1().Name = "rb1"
-    Me.GetRadioButton1().Size = New System.Drawing.Size(24, 29)
-    Me.GetRadioButton1().TabIndex = 3
-    Me.GetRadioButton1().Text = "◦"
-    Me.GetRadioButton1().TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+    Me._autoRadio.Appearance = System.Windows.Forms.Appearance.Button
+    Me._autoRadio.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._autoRadio.Font = New System.Drawing.Font("Microsoft Sans Serif", 21.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._autoRadio.ForeColor = System.Drawing.Color.Black
+    Me._autoRadio.Location = New System.Drawing.Point(25, 0)
+    Me._autoRadio.Name = "rb1"
+    Me._autoRadio.Size = New System.Drawing.Size(24, 29)
+    Me._autoRadio.TabIndex = 3
+    Me._autoRadio.Text = "◦"
+    Me._autoRadio.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
     '
     'rb2
     '
-    Me.GetRadioButton2().Appearance = System.Windows.Forms.Appearance.Button
-    Me.GetRadioButton2().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetRadioButton2().ForeColor = System.Drawing.Color.FromArgb(CType(CType(0,Byte),Integer), CType(CType(0,Byte),Integer), CType(CType(192,Byte),Integer))
-    Me.GetRadioButton2().Location = New System.Drawing.Point(74, 0)
-    Me.GetRadioButton2().Name = "rb2"
-    Me.GetRadioButton2().Size = New System.Drawing.Size(36, 29)
-    Me.GetRadioButton2().TabIndex = 2
-    Me.GetRadioButton2().Text = "—"
-    Me.GetRadioButton2().TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+    Me._stopRadio.Appearance = System.Windows.Forms.Appearance.Button
+    Me._stopRadio.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._stopRadio.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0,Byte),Integer), CType(CType(0,Byte),Integer), CType(CType(192,Byte),Integer))
+    Me._stopRadio.Location = New System.Drawing.Point(74, 0)
+    Me._stopRadio.Name = "rb2"
+    Me._stopRadio.Size = New System.Drawing.Size(36, 29)
+    Me._stopRadio.TabIndex = 2
+    Me._stopRadio.Text = "—"
+    Me._stopRadio.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
     '
     'rb4
     '
-    Me.GetRadioButton4().Appearance = System.Windows.Forms.Appearance.Button
-    Me.GetRadioButton4().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetRadioButton4().ForeColor = System.Drawing.Color.Green
-    Me.GetRadioButton4().Image = CType(resources.GetObject("rb4.Image"),System.Drawing.Image)
-    Me.GetRadioButton4().Location = New System.Drawing.Point(50, 0)
-    Me.GetRadioButton4().Name = "rb4"
-    Me.GetRadioButton4().Size = New System.Drawing.Size(24, 29)
-    Me.GetRadioButton4().TabIndex = 1
-    Me.GetRadioButton4().TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+    Me._upRadio.Appearance = System.Windows.Forms.Appearance.Button
+    Me._upRadio.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._upRadio.ForeColor = System.Drawing.Color.Green
+    Me._upRadio.Image = CType(resources.GetObject("rb4.Image"),System.Drawing.Image)
+    Me._upRadio.Location = New System.Drawing.Point(50, 0)
+    Me._upRadio.Name = "rb4"
+    Me._upRadio.Size = New System.Drawing.Size(24, 29)
+    Me._upRadio.TabIndex = 1
+    Me._upRadio.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
     '
     'rb3
     '
-    Me.GetRadioButton3().Appearance = System.Windows.Forms.Appearance.Button
-    Me.GetRadioButton3().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetRadioButton3().ForeColor = System.Drawing.Color.Red
-    Me.GetRadioButton3().Image = CType(resources.GetObject("rb3.Image"),System.Drawing.Image)
-    Me.GetRadioButton3().Location = New System.Drawing.Point(0, 0)
-    Me.GetRadioButton3().Name = "rb3"
-    Me.GetRadioButton3().Size = New System.Drawing.Size(24, 29)
-    Me.GetRadioButton3().TabIndex = 0
-    Me.GetRadioButton3().TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+    Me._downRadio.Appearance = System.Windows.Forms.Appearance.Button
+    Me._downRadio.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._downRadio.ForeColor = System.Drawing.Color.Red
+    Me._downRadio.Image = CType(resources.GetObject("rb3.Image"),System.Drawing.Image)
+    Me._downRadio.Location = New System.Drawing.Point(0, 0)
+    Me._downRadio.Name = "rb3"
+    Me._downRadio.Size = New System.Drawing.Size(24, 29)
+    Me._downRadio.TabIndex = 0
+    Me._downRadio.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
     '
     'tbLearnMode
     '
-    Me.GetLearnModeLabel().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetLearnModeLabel().BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.GetLearnModeLabel().FlatStyle = System.Windows.Forms.FlatStyle.Flat
-    Me.GetLearnModeLabel().Location = New System.Drawing.Point(304, 85)
-    Me.GetLearnModeLabel().Name = "tbLearnMode"
-    Me.GetLearnModeLabel().Size = New System.Drawing.Size(44, 17)
-    Me.GetLearnModeLabel().TabIndex = 37
-    Me.GetLearnModeLabel().Text = "Learn"
+    Me._stateLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._stateLabel.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me._stateLabel.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+    Me._stateLabel.Location = New System.Drawing.Point(304, 85)
+    Me._stateLabel.Name = "tbLearnMode"
+    Me._stateLabel.Size = New System.Drawing.Size(44, 17)
+    Me._stateLabel.TabIndex = 37
+    Me._stateLabel.Text = "Learn"
     '
     'cbHideDevice
     '
-    Me.GetHideDeviceCheckBox().Appearance = System.Windows.Forms.Appearance.Button
-    Me.GetHideDeviceCheckBox().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetHideDeviceCheckBox().Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetHideDeviceCheckBox().ForeColor = System.Drawing.Color.Red
-    Me.GetHideDeviceCheckBox().Location = New System.Drawing.Point(303, 103)
-    Me.GetHideDeviceCheckBox().Name = "cbHideDevice"
-    Me.GetHideDeviceCheckBox().Size = New System.Drawing.Size(44, 29)
-    Me.GetHideDeviceCheckBox().TabIndex = 38
-    Me.GetHideDeviceCheckBox().Text = "Show"
-    Me.GetHideDeviceCheckBox().TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+    Me._emergencyOffCheck.Appearance = System.Windows.Forms.Appearance.Button
+    Me._emergencyOffCheck.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._emergencyOffCheck.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._emergencyOffCheck.ForeColor = System.Drawing.Color.Red
+    Me._emergencyOffCheck.Location = New System.Drawing.Point(303, 103)
+    Me._emergencyOffCheck.Name = "cbHideDevice"
+    Me._emergencyOffCheck.Size = New System.Drawing.Size(44, 29)
+    Me._emergencyOffCheck.TabIndex = 38
+    Me._emergencyOffCheck.Text = "Show"
+    Me._emergencyOffCheck.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
     '
     'tbRoom
     '
-    Me.GetRoomLabel().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetRoomLabel().BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.GetRoomLabel().FlatStyle = System.Windows.Forms.FlatStyle.Flat
-    Me.GetRoomLabel().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetRoomLabel().Location = New System.Drawing.Point(422, 98)
-    Me.GetRoomLabel().Name = "tbRoom"
-    Me.GetRoomLabel().Size = New System.Drawing.Size(37, 17)
-    Me.GetRoomLabel().TabIndex = 39
-    Me.GetRoomLabel().Text = "Raum"
+    Me._valueCaption.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._valueCaption.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me._valueCaption.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+    Me._valueCaption.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._valueCaption.Location = New System.Drawing.Point(422, 98)
+    Me._valueCaption.Name = "tbRoom"
+    Me._valueCaption.Size = New System.Drawing.Size(37, 17)
+    Me._valueCaption.TabIndex = 39
+    Me._valueCaption.Text = "Raum"
     '
     'ledZentrale2
     '
-    Me.GetLedCentral2().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedCentral2().LEDColor = System.Drawing.Color.Lime
-    Me.GetLedCentral2().LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedCentral2().LEDText = "2"
-    Me.GetLedCentral2().LEDValue = false
-    Me.GetLedCentral2().Location = New System.Drawing.Point(386, 116)
-    Me.GetLedCentral2().Name = "ledZentrale2"
-    Me.GetLedCentral2().Size = New System.Drawing.Size(28, 16)
-    Me.GetLedCentral2().TabIndex = 40
-    Me.GetLedCentral2().Tooltip = ""
+    Me._ledStatusLDown.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusLDown.LEDColor = System.Drawing.Color.Lime
+    Me._ledStatusLDown.LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusLDown.LEDText = "2"
+    Me._ledStatusLDown.LEDValue = false
+    Me._ledStatusLDown.Location = New System.Drawing.Point(386, 116)
+    Me._ledStatusLDown.Name = "ledZentrale2"
+    Me._ledStatusLDown.Size = New System.Drawing.Size(28, 16)
+    Me._ledStatusLDown.TabIndex = 40
+    Me._ledStatusLDown.Tooltip = ""
     '
     'ledZentrale1
     '
-    Me.GetLedCentral1().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedCentral1().LEDColor = System.Drawing.Color.Lime
-    Me.GetLedCentral1().LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedCentral1().LEDText = "1"
-    Me.GetLedCentral1().LEDValue = false
-    Me.GetLedCentral1().Location = New System.Drawing.Point(386, 100)
-    Me.GetLedCentral1().Name = "ledZentrale1"
-    Me.GetLedCentral1().Size = New System.Drawing.Size(28, 16)
-    Me.GetLedCentral1().TabIndex = 41
-    Me.GetLedCentral1().Tooltip = ""
+    Me._ledStatusLUp.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusLUp.LEDColor = System.Drawing.Color.Lime
+    Me._ledStatusLUp.LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusLUp.LEDText = "1"
+    Me._ledStatusLUp.LEDValue = false
+    Me._ledStatusLUp.Location = New System.Drawing.Point(386, 100)
+    Me._ledStatusLUp.Name = "ledZentrale1"
+    Me._ledStatusLUp.Size = New System.Drawing.Size(28, 16)
+    Me._ledStatusLUp.TabIndex = 41
+    Me._ledStatusLUp.Tooltip = ""
     '
     'ledRaum2
     '
-    Me.GetLedRoom2().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedRoom2().LEDColor = System.Drawing.Color.Lime
-    Me.GetLedRoom2().LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedRoom2().LEDText = "2"
-    Me.GetLedRoom2().LEDValue = false
-    Me.GetLedRoom2().Location = New System.Drawing.Point(386, 84)
-    Me.GetLedRoom2().Name = "ledRaum2"
-    Me.GetLedRoom2().Size = New System.Drawing.Size(28, 16)
-    Me.GetLedRoom2().TabIndex = 42
-    Me.GetLedRoom2().Tooltip = ""
+    Me._ledStatusDown.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusDown.LEDColor = System.Drawing.Color.Lime
+    Me._ledStatusDown.LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusDown.LEDText = "2"
+    Me._ledStatusDown.LEDValue = false
+    Me._ledStatusDown.Location = New System.Drawing.Point(386, 84)
+    Me._ledStatusDown.Name = "ledRaum2"
+    Me._ledStatusDown.Size = New System.Drawing.Size(28, 16)
+    Me._ledStatusDown.TabIndex = 42
+    Me._ledStatusDown.Tooltip = ""
     '
     'ledRaum1
     '
-    Me.GetLedRoom1().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedRoom1().LEDColor = System.Drawing.Color.Lime
-    Me.GetLedRoom1().LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedRoom1().LEDText = "1"
-    Me.GetLedRoom1().LEDValue = false
-    Me.GetLedRoom1().Location = New System.Drawing.Point(386, 68)
-    Me.GetLedRoom1().Name = "ledRaum1"
-    Me.GetLedRoom1().Size = New System.Drawing.Size(28, 16)
-    Me.GetLedRoom1().TabIndex = 43
-    Me.GetLedRoom1().Tooltip = ""
+    Me._ledStatusUp.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusUp.LEDColor = System.Drawing.Color.Lime
+    Me._ledStatusUp.LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusUp.LEDText = "1"
+    Me._ledStatusUp.LEDValue = false
+    Me._ledStatusUp.Location = New System.Drawing.Point(386, 68)
+    Me._ledStatusUp.Name = "ledRaum1"
+    Me._ledStatusUp.Size = New System.Drawing.Size(28, 16)
+    Me._ledStatusUp.TabIndex = 43
+    Me._ledStatusUp.Tooltip = ""
     '
     'tbNameSender
     '
-    Me.GetLedNameSender().Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedNameSender().LEDColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(128,Byte),Integer), CType(CType(0,Byte),Integer))
-    Me.GetLedNameSender().LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-    Me.GetLedNameSender().LEDText = "NameSender"
-    Me.GetLedNameSender().LEDValue = true
-    Me.GetLedNameSender().Location = New System.Drawing.Point(386, 52)
-    Me.GetLedNameSender().Name = "tbNameSender"
-    Me.GetLedNameSender().Size = New System.Drawing.Size(28, 16)
-    Me.GetLedNameSender().TabIndex = 44
-    Me.GetLedNameSender().Tooltip = ""
+    Me._ledStatusHalt.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusHalt.LEDColor = System.Drawing.Color.FromArgb(CType(CType(255,Byte),Integer), CType(CType(128,Byte),Integer), CType(CType(0,Byte),Integer))
+    Me._ledStatusHalt.LEDFont = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+    Me._ledStatusHalt.LEDText = "NameSender"
+    Me._ledStatusHalt.LEDValue = true
+    Me._ledStatusHalt.Location = New System.Drawing.Point(386, 52)
+    Me._ledStatusHalt.Name = "tbNameSender"
+    Me._ledStatusHalt.Size = New System.Drawing.Size(28, 16)
+    Me._ledStatusHalt.TabIndex = 44
+    Me._ledStatusHalt.Tooltip = ""
     '
     'lLedCaption
     '
-    Me.GetLedCaptionLabel().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetLedCaptionLabel().BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.GetLedCaptionLabel().FlatStyle = System.Windows.Forms.FlatStyle.Flat
-    Me.GetLedCaptionLabel().Location = New System.Drawing.Point(387, 34)
-    Me.GetLedCaptionLabel().Name = "lLedCaption"
-    Me.GetLedCaptionLabel().Size = New System.Drawing.Size(28, 17)
-    Me.GetLedCaptionLabel().TabIndex = 45
-    Me.GetLedCaptionLabel().Text = ""
+    Me._headerLabel.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._headerLabel.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me._headerLabel.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+    Me._headerLabel.Location = New System.Drawing.Point(387, 34)
+    Me._headerLabel.Name = "lLedCaption"
+    Me._headerLabel.Size = New System.Drawing.Size(28, 17)
+    Me._headerLabel.TabIndex = 45
+    Me._headerLabel.Text = ""
     '
     'pbHeightIncrease
     '
-    Me.ProgressHeight.Location = New System.Drawing.Point(422, 54)
-    Me.ProgressHeight.Name = "pbHeightIncrease"
-    Me.ProgressHeight.ProgressBackColor = System.Drawing.Color.Gray
-    Me.ProgressHeight.ProgressForeColor = System.Drawing.Color.White
-    Me.ProgressHeight.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.Horizontal
-    Me.ProgressHeight.ProgressMaxValue = CType(255,Long)
-    Me.ProgressHeight.ProgressMinValue = CType(0,Long)
-    Me.ProgressHeight.ProgressValue = CType(10,Long)
-    Me.ProgressHeight.Size = New System.Drawing.Size(37, 40)
-    Me.ProgressHeight.TabIndex = 46
+    Me._heightProgress.Location = New System.Drawing.Point(422, 54)
+    Me._heightProgress.Name = "pbHeightIncrease"
+    Me._heightProgress.ProgressBackColor = System.Drawing.Color.Gray
+    Me._heightProgress.ProgressForeColor = System.Drawing.Color.White
+    Me._heightProgress.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.Horizontal
+    Me._heightProgress.ProgressMaxValue = CType(255,Long)
+    Me._heightProgress.ProgressMinValue = CType(0,Long)
+    Me._heightProgress.ProgressValue = CType(10,Long)
+    Me._heightProgress.Size = New System.Drawing.Size(37, 40)
+    Me._heightProgress.TabIndex = 46
     '
     'pbBrightnessIncrease
     '
-    Me.GetProgressBrightness().Location = New System.Drawing.Point(422, 118)
-    Me.GetProgressBrightness().Name = "pbBrightnessIncrease"
-    Me.GetProgressBrightness().ProgressBackColor = System.Drawing.Color.Gray
-    Me.GetProgressBrightness().ProgressForeColor = System.Drawing.Color.White
-    Me.GetProgressBrightness().ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.Vertical
-    Me.GetProgressBrightness().ProgressMaxValue = CType(255,Long)
-    Me.GetProgressBrightness().ProgressMinValue = CType(0,Long)
-    Me.GetProgressBrightness().ProgressValue = CType(10,Long)
-    Me.GetProgressBrightness().Size = New System.Drawing.Size(37, 15)
-    Me.GetProgressBrightness().TabIndex = 47
+    Me._lampPosProgress.Location = New System.Drawing.Point(422, 118)
+    Me._lampPosProgress.Name = "pbBrightnessIncrease"
+    Me._lampPosProgress.ProgressBackColor = System.Drawing.Color.Gray
+    Me._lampPosProgress.ProgressForeColor = System.Drawing.Color.White
+    Me._lampPosProgress.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.Vertical
+    Me._lampPosProgress.ProgressMaxValue = CType(255,Long)
+    Me._lampPosProgress.ProgressMinValue = CType(0,Long)
+    Me._lampPosProgress.ProgressValue = CType(10,Long)
+    Me._lampPosProgress.Size = New System.Drawing.Size(37, 15)
+    Me._lampPosProgress.TabIndex = 47
     '
     'pbUp
     '
-    Me.GetUpPicture().BackColor = System.Drawing.Color.Gray
-    Me.GetUpPicture().Image = CType(resources.GetObject("pbUp.Image"),System.Drawing.Image)
-    Me.GetUpPicture().Location = New System.Drawing.Point(439, 75)
-    Me.GetUpPicture().Name = "pbUp"
-    Me.GetUpPicture().Size = New System.Drawing.Size(15, 17)
-    Me.GetUpPicture().TabIndex = 52
-    Me.GetUpPicture().TabStop = false
-    Me.GetUpPicture().Visible = false
+    Me._upSignal.BackColor = System.Drawing.Color.Gray
+    Me._upSignal.Image = CType(resources.GetObject("pbUp.Image"),System.Drawing.Image)
+    Me._upSignal.Location = New System.Drawing.Point(439, 75)
+    Me._upSignal.Name = "pbUp"
+    Me._upSignal.Size = New System.Drawing.Size(15, 17)
+    Me._upSignal.TabIndex = 52
+    Me._upSignal.TabStop = false
+    Me._upSignal.Visible = false
     '
     'pbDown
     '
-    Me.GetDownPicture().BackColor = System.Drawing.Color.Gray
-    Me.GetDownPicture().Image = CType(resources.GetObject("pbDown.Image"),System.Drawing.Image)
-    Me.GetDownPicture().Location = New System.Drawing.Point(439, 56)
-    Me.GetDownPicture().Name = "pbDown"
-    Me.GetDownPicture().Size = New System.Drawing.Size(15, 16)
-    Me.GetDownPicture().TabIndex = 53
-    Me.GetDownPicture().TabStop = false
-    Me.GetDownPicture().Visible = false
+    Me._downSignal.BackColor = System.Drawing.Color.Gray
+    Me._downSignal.Image = CType(resources.GetObject("pbDown.Image"),System.Drawing.Image)
+    Me._downSignal.Location = New System.Drawing.Point(439, 56)
+    Me._downSignal.Name = "pbDown"
+    Me._downSignal.Size = New System.Drawing.Size(15, 16)
+    Me._downSignal.TabIndex = 53
+    Me._downSignal.TabStop = false
+    Me._downSignal.Visible = false
     '
     'pbDim
     '
-    Me.GetDimPicture().BackColor = System.Drawing.Color.Gray
-    Me.GetDimPicture().Location = New System.Drawing.Point(436, 56)
-    Me.GetDimPicture().Name = "pbDim"
-    Me.GetDimPicture().Size = New System.Drawing.Size(20, 35)
-    Me.GetDimPicture().TabIndex = 54
-    Me.GetDimPicture().TabStop = false
+    Me._statusPicture.BackColor = System.Drawing.Color.Gray
+    Me._statusPicture.Location = New System.Drawing.Point(436, 56)
+    Me._statusPicture.Name = "pbDim"
+    Me._statusPicture.Size = New System.Drawing.Size(20, 35)
+    Me._statusPicture.TabIndex = 54
+    Me._statusPicture.TabStop = false
     '
     'cmHauptMenu
     '
-    Me.GetMainMenu().MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.GetMenuListModules(), Me.GetMenuSearchModules(), Me.GetMenuInstallModules(), Me.GetMenuDeviceModule(), Me.GetMenuModuleSetup(), Me.GetMenuDeviceSetup(), Me.GetMenuTimerSetup(), Me.GetMenuLogView(), Me.GetMenuAbortSearch(), Me.GetMenuHelp(), Me.GetMenuConfiguration()})
+    Me._heightMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me._heightCloseItem, Me._height10Item, Me._height20Item, Me._height30Item, Me._height40Item, Me._height50Item, Me._height60Item, Me._height70Item, Me._height80Item, Me._height90Item, Me._heightOpenItem})
     '
     'MenuListModules
     '
-    Me.GetMenuListModules().Index = 0
-    Me.GetMenuListModules().Text = "List modules"
+    Me._heightCloseItem.Index = 0
+    Me._heightCloseItem.Text = "List modules"
     '
     'MenuSearchModules
     '
-    Me.GetMenuSearchModules().Index = 1
-    Me.GetMenuSearchModules().Text = "Search modules"
+    Me._height10Item.Index = 1
+    Me._height10Item.Text = "Search modules"
     '
     'MenuInstallModules
     '
-    Me.GetMenuInstallModules().Index = 2
-    Me.GetMenuInstallModules().Text = "Install modules"
+    Me._height20Item.Index = 2
+    Me._height20Item.Text = "Install modules"
     '
     'MenuDeviceModule
     '
-    Me.GetMenuDeviceModule().Index = 3
-    Me.GetMenuDeviceModule().Text = "Device module"
+    Me._height30Item.Index = 3
+    Me._height30Item.Text = "Device module"
     '
     'MenuModuleSetup
     '
-    Me.GetMenuModuleSetup().Index = 4
-    Me.GetMenuModuleSetup().Text = "Module setup"
+    Me._height40Item.Index = 4
+    Me._height40Item.Text = "Module setup"
     '
     'MenuDeviceSetup
     '
-    Me.GetMenuDeviceSetup().Index = 5
-    Me.GetMenuDeviceSetup().Text = "Device setup"
+    Me._height50Item.Index = 5
+    Me._height50Item.Text = "Device setup"
     '
     'MenuTimerSetup
     '
-    Me.GetMenuTimerSetup().Index = 6
-    Me.GetMenuTimerSetup().Text = "Timer setup"
+    Me._height60Item.Index = 6
+    Me._height60Item.Text = "Timer setup"
     '
     'MenuLogView
     '
-    Me.GetMenuLogView().Index = 7
-    Me.GetMenuLogView().Text = "Log view"
+    Me._height70Item.Index = 7
+    Me._height70Item.Text = "Log view"
     '
     'MenuAbortSearch
     '
-    Me.GetMenuAbortSearch().Index = 8
-    Me.GetMenuAbortSearch().Text = "Abort search"
+    Me._height80Item.Index = 8
+    Me._height80Item.Text = "Abort search"
     '
     'MenuHelp
     '
-    Me.GetMenuHelp().Index = 9
-    Me.GetMenuHelp().Text = "Help"
+    Me._height90Item.Index = 9
+    Me._height90Item.Text = "Help"
     '
     'MenuConfiguration
     '
-    Me.GetMenuConfiguration().Index = 10
-    Me.GetMenuConfiguration().Text = "Configuration"
+    Me._heightOpenItem.Index = 10
+    Me._heightOpenItem.Text = "Configuration"
     '
     'cmScanModusOptionsMenu
     '
-    Me.GetScanOptionsMenu().MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.GetMenuFirstToLast(), Me.GetMenuAsList(), Me.GetMenuSameOrder(), Me.GetMenuSelectFirstLast(), Me.GetMenuByTime(), Me.GetMenuByDate(), Me.GetMenuByNameType(), Me.GetMenuByName(), Me.GetMenuByNameReverse(), Me.GetMenuByError(), Me.GetMenuByStatus()})
+    Me._lampPosMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me._lampPosCloseItem, Me._lampPos10Item, Me._lampPos20Item, Me._lampPos30Item, Me._lampPos40Item, Me._lampPos50Item, Me._lampPos60Item, Me._lampPos70Item, Me._lampPos80Item, Me._lampPos90Item, Me._lampPosOpenItem})
     '
     'MenuFirstToLast
     '
-    Me.GetMenuFirstToLast().Index = 0
-    Me.GetMenuFirstToLast().Text = "first to last"
+    Me._lampPosCloseItem.Index = 0
+    Me._lampPosCloseItem.Text = "first to last"
     '
     'MenuAsList
     '
-    Me.GetMenuAsList().Index = 1
-    Me.GetMenuAsList().Text = "as list"
+    Me._lampPos10Item.Index = 1
+    Me._lampPos10Item.Text = "as list"
     '
     'MenuSameOrder
     '
-    Me.GetMenuSameOrder().Index = 2
-    Me.GetMenuSameOrder().Text = "same order"
+    Me._lampPos20Item.Index = 2
+    Me._lampPos20Item.Text = "same order"
     '
     'MenuSelectFirstLast
     '
-    Me.GetMenuSelectFirstLast().Index = 3
-    Me.GetMenuSelectFirstLast().Text = "select first last"
+    Me._lampPos30Item.Index = 3
+    Me._lampPos30Item.Text = "select first last"
     '
     'MenuByTime
     '
-    Me.GetMenuByTime().Index = 4
-    Me.GetMenuByTime().Text = "by time"
+    Me._lampPos40Item.Index = 4
+    Me._lampPos40Item.Text = "by time"
     '
     'MenuByDate
     '
-    Me.GetMenuByDate().Index = 5
-    Me.GetMenuByDate().Text = "by date"
+    Me._lampPos50Item.Index = 5
+    Me._lampPos50Item.Text = "by date"
     '
     'MenuByNameType
     '
-    Me.GetMenuByNameType().Index = 6
-    Me.GetMenuByNameType().Text = "by name type"
+    Me._lampPos60Item.Index = 6
+    Me._lampPos60Item.Text = "by name type"
     '
     'MenuByName
     '
-    Me.GetMenuByName().Index = 7
-    Me.GetMenuByName().Text = "by name"
+    Me._lampPos70Item.Index = 7
+    Me._lampPos70Item.Text = "by name"
     '
     'MenuByNameReverse
     '
-    Me.GetMenuByNameReverse().Index = 8
-    Me.GetMenuByNameReverse().Text = "by name reverse"
+    Me._lampPos80Item.Index = 8
+    Me._lampPos80Item.Text = "by name reverse"
     '
     'MenuByError
     '
-    Me.GetMenuByError().Index = 9
-    Me.GetMenuByError().Text = "by error"
+    Me._lampPos90Item.Index = 9
+    Me._lampPos90Item.Text = "by error"
     '
     'MenuByStatus
     '
-    Me.GetMenuByStatus().Index = 10
-    Me.GetMenuByStatus().Text = "by status"
+    Me._lampPosOpenItem.Index = 10
+    Me._lampPosOpenItem.Text = "by status"
     '
     'tCommandGap
     '
-    Me.GetCommandGapTimer().AutoReset = false
-    Me.GetCommandGapTimer().Interval = 200
-    Me.GetCommandGapTimer().SynchronizingObject = Me
+    Me._controlTimer.AutoReset = false
+    Me._controlTimer.Interval = 200
+    Me._controlTimer.SynchronizingObject = Me
     '
     'tSearch
     '
-    Me.GetSearchTimer().AutoReset = false
-    Me.GetSearchTimer().Interval = 1000
-    Me.GetSearchTimer().SynchronizingObject = Me
+    Me._displayTimer.AutoReset = false
+    Me._displayTimer.Interval = 1000
+    Me._displayTimer.SynchronizingObject = Me
     '
     'FileSystemWatcher1
     '
-    Me.GetFileWatcher().EnableRaisingEvents = true
-    Me.GetFileWatcher().SynchronizingObject = Me
+    Me._fileWatcher.EnableRaisingEvents = true
+    Me._fileWatcher.SynchronizingObject = Me
     '
     'lStatusId
     '
-    Me.GetStatusIdLabel().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetStatusIdLabel().BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.GetStatusIdLabel().FlatStyle = System.Windows.Forms.FlatStyle.Flat
-    Me.GetStatusIdLabel().Location = New System.Drawing.Point(194, 34)
-    Me.GetStatusIdLabel().Name = "lStatusId"
-    Me.GetStatusIdLabel().Size = New System.Drawing.Size(42, 17)
-    Me.GetStatusIdLabel().TabIndex = 58
-    Me.GetStatusIdLabel().Text = "Id:"
+    Me._ads2Caption.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._ads2Caption.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me._ads2Caption.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+    Me._ads2Caption.Location = New System.Drawing.Point(194, 34)
+    Me._ads2Caption.Name = "lStatusId"
+    Me._ads2Caption.Size = New System.Drawing.Size(42, 17)
+    Me._ads2Caption.TabIndex = 58
+    Me._ads2Caption.Text = "Id:"
     '
     'lTempIcon
     '
-    Me.GetTempIconLabel().BackColor = System.Drawing.Color.White
-    Me.GetTempIconLabel().BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.GetTempIconLabel().Location = New System.Drawing.Point(194, 51)
-    Me.GetTempIconLabel().Name = "lTempIcon"
-    Me.GetTempIconLabel().Size = New System.Drawing.Size(42, 17)
-    Me.GetTempIconLabel().TabIndex = 57
-    Me.GetTempIconLabel().Text = "20°C"
-    Me.GetTempIconLabel().TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+    Me._ads2Label.BackColor = System.Drawing.Color.White
+    Me._ads2Label.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me._ads2Label.Location = New System.Drawing.Point(194, 51)
+    Me._ads2Label.Name = "lTempIcon"
+    Me._ads2Label.Size = New System.Drawing.Size(42, 17)
+    Me._ads2Label.TabIndex = 57
+    Me._ads2Label.Text = "20°C"
+    Me._ads2Label.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
     '
     'lTempValue
     '
-    Me.GetTempValueLabel().BackColor = System.Drawing.Color.White
-    Me.GetTempValueLabel().BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.GetTempValueLabel().Location = New System.Drawing.Point(133, 51)
-    Me.GetTempValueLabel().Name = "lTempValue"
-    Me.GetTempValueLabel().Size = New System.Drawing.Size(60, 17)
-    Me.GetTempValueLabel().TabIndex = 56
-    Me.GetTempValueLabel().Text = "Temperatur"
-    Me.GetTempValueLabel().TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+    Me._ads1Label.BackColor = System.Drawing.Color.White
+    Me._ads1Label.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me._ads1Label.Location = New System.Drawing.Point(133, 51)
+    Me._ads1Label.Name = "lTempValue"
+    Me._ads1Label.Size = New System.Drawing.Size(60, 17)
+    Me._ads1Label.TabIndex = 56
+    Me._ads1Label.Text = "Temperatur"
+    Me._ads1Label.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
     '
     'lStatusId12
     '
-    Me.GetStatusId12Label().BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
-    Me.GetStatusId12Label().BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-    Me.GetStatusId12Label().FlatStyle = System.Windows.Forms.FlatStyle.Flat
-    Me.GetStatusId12Label().Location = New System.Drawing.Point(133, 34)
-    Me.GetStatusId12Label().Name = "lStatusId12"
-    Me.GetStatusId12Label().Size = New System.Drawing.Size(60, 17)
-    Me.GetStatusId12Label().TabIndex = 55
-    Me.GetStatusId12Label().Text = "LED"
+    Me._ads1Caption.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+    Me._ads1Caption.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+    Me._ads1Caption.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+    Me._ads1Caption.Location = New System.Drawing.Point(133, 34)
+    Me._ads1Caption.Name = "lStatusId12"
+    Me._ads1Caption.Size = New System.Drawing.Size(60, 17)
+    Me._ads1Caption.TabIndex = 55
+    Me._ads1Caption.Text = "LED"
     '
     'ModulBackground1
     '
-    Me.GetModulBackground().Dock = System.Windows.Forms.DockStyle.Fill
-    Me.GetModulBackground().Location = New System.Drawing.Point(0, 0)
-    Me.GetModulBackground().Name = "ModulBackground1"
-    Me.GetModulBackground().Paneltype = InterfacesAndClasses.ModulBackground.EPaneltype.Normal
-    Me.GetModulBackground().Size = New System.Drawing.Size(800, 150)
-    Me.GetModulBackground().TabIndex = 59
+    Me._backgroundModule.Dock = System.Windows.Forms.DockStyle.Fill
+    Me._backgroundModule.Location = New System.Drawing.Point(0, 0)
+    Me._backgroundModule.Name = "ModulBackground1"
+    Me._backgroundModule.Paneltype = InterfacesAndClasses.ModulBackground.EPaneltype.Normal
+    Me._backgroundModule.Size = New System.Drawing.Size(800, 150)
+    Me._backgroundModule.TabIndex = 59
     '
     'FS20Modul_StoreA
     '
     Me.BackColor = System.Drawing.Color.White
-    Me.Controls.Add(Me.GetStatusIdLabel())
-    Me.Controls.Add(Me.GetTempIconLabel())
-    Me.Controls.Add(Me.GetTempValueLabel())
-    Me.Controls.Add(Me.GetStatusId12Label())
-    Me.Controls.Add(Me.GetDownPicture())
-    Me.Controls.Add(Me.GetUpPicture())
-    Me.Controls.Add(Me.GetProgressBrightness())
-    Me.Controls.Add(Me.GetLedCaptionLabel())
-    Me.Controls.Add(Me.GetLedNameSender())
-    Me.Controls.Add(Me.GetLedRoom1())
-    Me.Controls.Add(Me.GetLedRoom2())
-    Me.Controls.Add(Me.GetLedCentral1())
-    Me.Controls.Add(Me.GetLedCentral2())
-    Me.Controls.Add(Me.GetRoomLabel())
-    Me.Controls.Add(Me.GetHideDeviceCheckBox())
-    Me.Controls.Add(Me.GetLearnModeLabel())
-    Me.Controls.Add(Me.GetButtonPanel())
-    Me.Controls.Add(Me.GetStatusConnectedLabel())
-    Me.Controls.Add(Me.GetDeviceCodeLabel())
-    Me.Controls.Add(Me.GetBrightnessText())
-    Me.Controls.Add(Me.GetHeightText())
-    Me.Controls.Add(Me.GetHeightLed0())
-    Me.Controls.Add(Me.GetHeightLed1())
-    Me.Controls.Add(Me.GetLedDataRead())
-    Me.Controls.Add(Me.GetLedOut())
-    Me.Controls.Add(Me.GetLabel22())
-    Me.Controls.Add(Me.GetTitleLabel())
-    Me.Controls.Add(Me.GetDimPicture())
-    Me.Controls.Add(Me.ProgressHeight)
-    Me.Controls.Add(Me.GetModulBackground())
+    Me.Controls.Add(Me._ads2Caption)
+    Me.Controls.Add(Me._ads2Label)
+    Me.Controls.Add(Me._ads1Label)
+    Me.Controls.Add(Me._ads1Caption)
+    Me.Controls.Add(Me._downSignal)
+    Me.Controls.Add(Me._upSignal)
+    Me.Controls.Add(Me._lampPosProgress)
+    Me.Controls.Add(Me._headerLabel)
+    Me.Controls.Add(Me._ledStatusHalt)
+    Me.Controls.Add(Me._ledStatusUp)
+    Me.Controls.Add(Me._ledStatusDown)
+    Me.Controls.Add(Me._ledStatusLUp)
+    Me.Controls.Add(Me._ledStatusLDown)
+    Me.Controls.Add(Me._valueCaption)
+    Me.Controls.Add(Me._emergencyOffCheck)
+    Me.Controls.Add(Me._stateLabel)
+    Me.Controls.Add(Me._controlPanel)
+    Me.Controls.Add(Me._valueLabel)
+    Me.Controls.Add(Me._dbAttributesLabel)
+    Me.Controls.Add(Me._dbPathLabel)
+    Me.Controls.Add(Me._dbNameLabel)
+    Me.Controls.Add(Me._ctrlLed)
+    Me.Controls.Add(Me._ledDataWrite)
+    Me.Controls.Add(Me._ledDataRead)
+    Me.Controls.Add(Me._ledOut)
+    Me.Controls.Add(Me._label22)
+    Me.Controls.Add(Me._titleLabel)
+    Me.Controls.Add(Me._statusPicture)
+    Me.Controls.Add(Me._heightProgress)
+    Me.Controls.Add(Me._backgroundModule)
     Me.Name = "FS20Modul_StoreA"
     Me.Size = New System.Drawing.Size(800, 150)
-    CType(Me.GetCommandAbortTimer(),System.ComponentModel.ISupportInitialize).EndInit
-    Me.GetButtonPanel().ResumeLayout(false)
-    CType(Me.GetCommandGapTimer(),System.ComponentModel.ISupportInitialize).EndInit
-    CType(Me.GetSearchTimer(),System.ComponentModel.ISupportInitialize).EndInit
-    CType(Me.GetFileWatcher(),System.ComponentModel.ISupportInitialize).EndInit
+    CType(Me._counterTimer,System.ComponentModel.ISupportInitialize).EndInit
+    Me._controlPanel.ResumeLayout(false)
+    CType(Me._controlTimer,System.ComponentModel.ISupportInitialize).EndInit
+    CType(Me._displayTimer,System.ComponentModel.ISupportInitialize).EndInit
+    CType(Me._fileWatcher,System.ComponentModel.ISupportInitialize).EndInit
     Me.ResumeLayout(false)
 
 End Sub
