@@ -16,7 +16,7 @@ Partial Public Class EADispModul_KIT129
         ' Val reads only the leading number and gives 0 for non-numeric text, and CInt rounds. For
         ' example, "12abc" gives 12 and "3.6" gives 4.
         _firstRowCode = CInt(Val(_houseAccess.ReadText(StringCatalog.LookupTable.ty2uuamQx7(8118), StringCatalog.LookupTable.ty2uuamQx7(8136))))
-        GetDescriptionLabel().Text = CStr(_firstRowCode)
+        DescriptionLabel.Text = CStr(_firstRowCode)
         _firstThreshold = CInt(Val(_houseAccess.ReadText(StringCatalog.LookupTable.ty2uuamQx7(8142), StringCatalog.LookupTable.ty2uuamQx7(8170))))
         _displayMode = CInt(Val(_houseAccess.ReadText(StringCatalog.LookupTable.ty2uuamQx7(8180), StringCatalog.LookupTable.ty2uuamQx7(8208))))
         _blinkCount = CInt(Val(_houseAccess.ReadText(StringCatalog.LookupTable.ty2uuamQx7(8216), StringCatalog.LookupTable.ty2uuamQx7(8242))))
@@ -26,12 +26,12 @@ Partial Public Class EADispModul_KIT129
         ' This is a late-bound call on an Object, so a wrong member name fails only at run time. A
         ' False result marks the device number red and switches on the power LED.
         If Not _comInterface.LesenRecieved(_firstRowCode, New RecDeleg(AddressOf RecieveProto)) Then
-            GetDescriptionLabel().BackColor = Color.Red
-            GetLedPower().LEDValue = True
+            DescriptionLabel.BackColor = Color.Red
+            LedPower.LEDValue = True
         End If
 
         _fallbackSeconds = -1
-        For Each dir In Directory.GetDirectories(_houseAccess.HauseBasePath & StringCatalog.LookupTable.ty2uuamQx7(8338))
+        For Each dir As String In Directory.GetDirectories(_houseAccess.HauseBasePath & StringCatalog.LookupTable.ty2uuamQx7(8338))
             ' ArrayList.Add returns the new item's position. Both loops add to the same list, so
             ' indices from the second loop continue after the folders of the first.
             Index = _houseList.Add(New InterfacesAndClasses.HouseBaseAccess(dir))
@@ -43,7 +43,7 @@ Partial Public Class EADispModul_KIT129
         Next
 
         _pageCount = 0
-        For Each dir In Directory.GetDirectories(_houseAccess.HauseBasePath & StringCatalog.LookupTable.ty2uuamQx7(8386))
+        For Each dir As String In Directory.GetDirectories(_houseAccess.HauseBasePath & StringCatalog.LookupTable.ty2uuamQx7(8386))
             Index = _houseList.Add(New InterfacesAndClasses.HouseBaseAccess(dir))
             ' If no folder matches here, _pageCount stays 0.
             If Path.GetFileName(dir).Trim().ToLower = _houseAccess.ReadText(StringCatalog.LookupTable.ty2uuamQx7(8404), "").Trim.ToLower Then

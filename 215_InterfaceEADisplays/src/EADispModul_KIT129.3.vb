@@ -16,8 +16,8 @@ Partial Public Class EADispModul_KIT129
 
       Dim EaCtrl As HouseBaseAccess = CType(_houseList(_currentIndex), HouseBaseAccess)
 
-      GetTxPanelName().Text = IO.Path.GetFileName(EaCtrl.HauseBasePath)
-      GetIndexLabel().Text = CStr(_currentIndex)
+      TxPanelName.Text = IO.Path.GetFileName(EaCtrl.HauseBasePath)
+      TxPanelNr.Text = CStr(_currentIndex)
       ' Val turns missing or non-numeric setting text into 0, so absent settings read as zero or
       ' False.
       _firstThreshold = CInt(Val(_houseAccess.ReadText(KeySecCAt, KeySecTx)))
@@ -142,14 +142,14 @@ Partial Public Class EADispModul_KIT129
 
         If Not _activePanel Is Nothing Then
 
-          Call _activePanel.createKeys(_displayLines)
+          Call _activePanel.DisplayRefresh(_displayLines)
         End If
 
       End If
       ' The ready LED is lit only while lines are being sent.
-      GetLedReady().LEDValue = True
+      LedReady.LEDValue = True
       _comInterface.ShowText(_firstRowCode, _displayLines)
-      GetLedReady().LEDValue = False
+      LedReady.LEDValue = False
 
       Call SendStatusText()
       _blinkCount = CInt(Val((_houseAccess.ReadText(ListcorsorPositionSecCat, ListcorsorPositionSecTxt))))
@@ -176,28 +176,28 @@ Partial Public Class EADispModul_KIT129
           ' leaves the timer unchanged.
           Select Case DispStyle
             Case CoursorStyles.Blinkend.ToUpper
-              GetRefreshTimer().Interval = 2000
-              GetRefreshTimer().Start()
+              RefreshTimer.Interval = 2000
+              RefreshTimer.Start()
 
             Case CoursorStyles.Fixed.ToUpper
 
-              GetRefreshTimer().Interval = 5000
-              GetRefreshTimer().Start()
+              RefreshTimer.Interval = 5000
+              RefreshTimer.Start()
           End Select
 
           If Not _activePanel Is Nothing Then
 
 
-            Call _activePanel.setDisplay(_displayLines)
+            Call _activePanel.DisplayInterval(_displayLines)
 
             ' Nothing is sent when the panel produced no lines.
             If _displayLines.Count > 0 Then
 
-              GetLedReady().LEDValue = True
+              LedReady.LEDValue = True
 
               Call _comInterface.ShowText(_firstRowCode, _displayLines)
 
-              GetLedReady().LEDValue = False
+              LedReady.LEDValue = False
             End If
           End If
 
@@ -227,11 +227,11 @@ Partial Public Class EADispModul_KIT129
         _displayLines.Add("S" & Chr(_firstRowCode + &H9) & "")
 
         _displayLines.Add("")
-        _displayLines.Add("" & _activePanel.GetInputText(_inputBuffer) & Chr(0))
+        _displayLines.Add("" & _activePanel.KBOutputRule(_inputBuffer) & Chr(0))
 
-        GetLedReady().LEDValue = True
+        LedReady.LEDValue = True
         Call _comInterface.ShowText(_firstRowCode, _displayLines)
-        GetLedReady().LEDValue = False
+        LedReady.LEDValue = False
 
       End If
     Else

@@ -6,7 +6,7 @@ Partial Public Class EADispModul_KIT129
     Dim _blinkCounter As Integer
     Dim _cycleCounter As Integer
 
-    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtRefresh.Click
         Me.RefreshDisplay()
     End Sub
 
@@ -26,7 +26,7 @@ Partial Public Class EADispModul_KIT129
             Me._displayLines.Add("4" & Chr(128) & "Schlüsselkastenöffnung")
             Me._displayLines.Add("1")
             Me._displayLines.Add("5" & keyText & "betätigen")
-            Me.GetErrorLabel().Text = keyText
+            Me.ErrorLabel.Text = keyText
 
         End If
 
@@ -46,7 +46,7 @@ Partial Public Class EADispModul_KIT129
         Dim isChecked As Boolean
         ' An indeterminate bell box follows _isInitialized, which any input sets and the light
         ' countdown clears.
-        Select Case Me.GetCbBell().CheckState
+        Select Case Me.CbBell.CheckState
             Case CheckState.Checked
                 isChecked = True
             Case CheckState.Unchecked
@@ -56,15 +56,15 @@ Partial Public Class EADispModul_KIT129
         End Select
 
         If Me._enabledFlag And Not isChecked Then
-            Me.GetLedOnOff().LEDValue = True
-            Me.GetLedTest().LEDValue = False
+            Me.LED23.LEDValue = True
+            Me.LedTest.LEDValue = False
 
             Me._displayLines.Add("1Reset " & Chr(128))
 
         Else
             Me._displayLines.Add("H" & Chr(128) & "e" & IIf(isChecked, Chr(1), Chr(0)))
-            Me.GetLedTest().LEDValue = isChecked
-            Me.GetLedOnOff().LEDValue = False
+            Me.LedTest.LEDValue = isChecked
+            Me.LED23.LEDValue = False
         End If
 
 
@@ -75,7 +75,7 @@ Partial Public Class EADispModul_KIT129
     ''' active panel. The busy LED stays on if an exception escapes.
     ''' </summary>
     Public Function RecieveProto(ByVal Protocol As String) As Boolean
-        Me.GetLedBusy().LEDValue = True
+        Me.LedBusy.LEDValue = True
 
 
         Me._isInitialized = True
@@ -102,21 +102,19 @@ Partial Public Class EADispModul_KIT129
 
                         End If
                     Case Else
-                        ' Entry is cleared first so a value from an earlier parse cannot select an
+                        ' GotoPanel is cleared first so a value from an earlier key cannot select an
                         ' entry. _activePanel is Object, so these calls bind late.
-                        Me._activePanel.Entry = ""
-                        Me._activePanel.Parse(Protocol)
-                        If Me._activePanel.Entry <> "" Then
+                        Me._activePanel.GotoPanel = ""
+                        Me._activePanel.KeyEvent(Protocol)
+                        If Me._activePanel.GotoPanel <> "" Then
                             Dim filename As String
-                            ' HauseBasePath is concatenated directly, so it must end with a
-                            ' separator.
-                            For Each filename In System.IO.Directory.GetDirectories(Me._houseAccess.HauseBasePath & "LAM")
+                            For Each filename In System.IO.Directory.GetDirectories(Me._houseAccess.HauseBasePath & "\LAM")
 
                                 ' Add returns the new index; the last directory whose name matches
                                 ' Entry, ignoring case and outer spaces, wins.
                                 Dim i As Integer = Me._houseList.Add(New InterfacesAndClasses.HouseBaseAccess(filename))
 
-                                If System.IO.Path.GetFileName(filename).Trim.ToLower = Me._activePanel.Entry.Trim.ToLower Then
+                                If System.IO.Path.GetFileName(filename).Trim.ToLower = Me._activePanel.GotoPanel.Trim.ToLower Then
                                     Me._currentIndex = i
 
                                 End If
@@ -156,7 +154,7 @@ Partial Public Class EADispModul_KIT129
 
                     Case "11"
                         Panel_BaseClass.KeyboardOn = False
-                        Me._activePanel.Parse(Me._inputBuffer)
+                        Me._activePanel.KeyboardOutput(Me._inputBuffer)
 
                 End Select
 
@@ -171,13 +169,13 @@ Partial Public Class EADispModul_KIT129
         Me._panelIndex = Me._displayMode
 
 
-        Me.GetLedBusy().LEDValue = False
+        Me.LedBusy.LEDValue = False
 
         Return True
 
     End Function
 
-    Private Sub OnTimerTick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondTimer.Tick
         If Me._secondsLeft > 0 Then
             Me._secondsLeft -= 1
             ' Fires once on reaching zero; _fallbackSeconds is used as an entry index, and -1
@@ -191,7 +189,7 @@ Partial Public Class EADispModul_KIT129
             End If
 
         End If
-        Me.GetTxFallbackTimer().Text = CStr(Me._secondsLeft)
+        Me.TxFallbackTimer.Text = CStr(Me._secondsLeft)
         If Me._panelIndex > 0 Then
             Me._panelIndex -= 1
 
@@ -205,7 +203,7 @@ Partial Public Class EADispModul_KIT129
                 Me.RefreshDisplay()
             End If
         End If
-        Me.GetTxLightTimer().Text = CStr(Me._panelIndex)
+        Me.TxLightTimer.Text = CStr(Me._panelIndex)
         If Not Me._isInitialized Then
             If Me._autoRefresh Then
                 _isBuzzerOn = True
@@ -243,25 +241,25 @@ Partial Public Class EADispModul_KIT129
 
     End Sub
 
-    Private Sub OnStopTimerElapsed(ByVal sender As Object, ByVal e As System.EventArgs)
-        Me.GetRefreshTimer().Stop()
+    Private Sub OnStopTimerElapsed(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
+        Me.RefreshTimer.Stop()
         Me.SendStatusText()
 
     End Sub
 
-    Private Sub OnPrevClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPrevClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpButton.Click
         Me.RecieveProto("12")
     End Sub
 
-    Private Sub OnSelectClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         Me.RecieveProto("13")
     End Sub
 
-    Private Sub OnNextClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNextClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
         Me.RecieveProto("14")
     End Sub
 
-    Private Sub OnRefreshRequest(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRefreshRequest(ByVal sender As Object, ByVal e As System.EventArgs) Handles LinkPrgAds.LinkClicked
         Me.RefreshDisplay()
     End Sub
 

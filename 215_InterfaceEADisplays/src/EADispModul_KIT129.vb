@@ -16,59 +16,59 @@ Partial Public Class EADispModul_KIT129
     ''' Handles clauses bind through these WithEvents fields. Assigning a new instance to a field
     ''' moves its handlers to the new object.
     ''' </summary>
-    Friend WithEvents ModulBackground1 As ModulBackground
-    Friend WithEvents DBAttributes As System.Windows.Forms.Label
-    Friend WithEvents DBPath As System.Windows.Forms.Label
-    Friend WithEvents DBName As System.Windows.Forms.Label
-    Friend WithEvents LedErr As InterfacesAndClasses.LED
-    Friend WithEvents Preview As System.Windows.Forms.PictureBox
-    Friend WithEvents Title As System.Windows.Forms.Label
-    Friend WithEvents Ads1 As System.Windows.Forms.Label
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents PreVBt2 As System.Windows.Forms.Button
-    Friend WithEvents PreVBt7 As System.Windows.Forms.Button
-    Friend WithEvents PreVBt12 As System.Windows.Forms.Button
-    Friend WithEvents PreVBt3 As System.Windows.Forms.Button
-    Friend WithEvents PreVBt8 As System.Windows.Forms.Button
-    Friend WithEvents PreVBt13 As System.Windows.Forms.Button
-    Friend WithEvents PreVBt4 As System.Windows.Forms.Button
-    Friend WithEvents PreVBt9 As System.Windows.Forms.Button
-    Friend WithEvents PreVBt14 As System.Windows.Forms.Button
-    Friend WithEvents PreVBtx14 As System.Windows.Forms.Button
-    Friend WithEvents PreVBtx13 As System.Windows.Forms.Button
-    Friend WithEvents PreVBtx12 As System.Windows.Forms.Button
-    Friend WithEvents PreVTxHeader As System.Windows.Forms.Label
-    Friend WithEvents Indicator6 As System.Windows.Forms.PictureBox
-    Friend WithEvents Indicator5 As System.Windows.Forms.PictureBox
-    Friend WithEvents Indicator4 As System.Windows.Forms.PictureBox
-    Friend WithEvents LedBusOut As InterfacesAndClasses.LED
-    Friend WithEvents LedBusIn As InterfacesAndClasses.LED
-    Friend WithEvents LedOK As InterfacesAndClasses.LED
-    Friend WithEvents LedIn4 As InterfacesAndClasses.LED
-    Friend WithEvents LedIn3 As InterfacesAndClasses.LED
-    Friend WithEvents LedIn2 As InterfacesAndClasses.LED
-    Friend WithEvents LedIn1 As InterfacesAndClasses.LED
-    Friend WithEvents LedIn4Prg As InterfacesAndClasses.LED
-    Friend WithEvents LedIn3Prg As InterfacesAndClasses.LED
-    Friend WithEvents LedIn2Prg As InterfacesAndClasses.LED
-    Friend WithEvents LedIn1Prg As InterfacesAndClasses.LED
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents LedBelEin As InterfacesAndClasses.LED
-    Friend WithEvents LedBelBlink As InterfacesAndClasses.LED
-    Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents LedOut1 As InterfacesAndClasses.LED
-    Friend WithEvents LedOut2 As InterfacesAndClasses.LED
+    Friend WithEvents Background As ModulBackground
+    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents StatusLabel As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel As System.Windows.Forms.Label
+    Friend WithEvents LedPower As InterfacesAndClasses.LED
+    Friend WithEvents LogoPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents UnitLabel As System.Windows.Forms.Label
+    Friend WithEvents DescriptionLabel As System.Windows.Forms.Label
+    Friend WithEvents NameLabel As System.Windows.Forms.Label
+    Friend WithEvents ConfirmButton As System.Windows.Forms.Button
+    Friend WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents ResetButton As System.Windows.Forms.Button
+    Friend WithEvents NextButton As System.Windows.Forms.Button
+    Friend WithEvents PrevButton As System.Windows.Forms.Button
+    Friend WithEvents StartButton As System.Windows.Forms.Button
+    Friend WithEvents StopButton As System.Windows.Forms.Button
+    Friend WithEvents TestButton As System.Windows.Forms.Button
+    Friend WithEvents SaveButton As System.Windows.Forms.Button
+    Friend WithEvents OkButton As System.Windows.Forms.Button
+    Friend WithEvents CloseButton As System.Windows.Forms.Button
+    Friend WithEvents HelpButton As System.Windows.Forms.Button
+    Friend WithEvents ErrorLabel As System.Windows.Forms.Label
+    Friend WithEvents IconPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents BadgePicture As System.Windows.Forms.PictureBox
+    Friend WithEvents AlertPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents LedReady As InterfacesAndClasses.LED
+    Friend WithEvents LedBusy As InterfacesAndClasses.LED
+    Friend WithEvents LedError As InterfacesAndClasses.LED
+    Friend WithEvents LedWarning As InterfacesAndClasses.LED
+    Friend WithEvents LedOnline As InterfacesAndClasses.LED
+    Friend WithEvents LedOffline As InterfacesAndClasses.LED
+    Friend WithEvents LedStandby As InterfacesAndClasses.LED
+    Friend WithEvents LedMaintenance As InterfacesAndClasses.LED
+    Friend WithEvents LedAlarm As InterfacesAndClasses.LED
+    Friend WithEvents LedLink As InterfacesAndClasses.LED
+    Friend WithEvents LedRun As InterfacesAndClasses.LED
+    Friend WithEvents SerialLabel As System.Windows.Forms.Label
+    Friend WithEvents VersionLabel As System.Windows.Forms.Label
+    Friend WithEvents LedTest As InterfacesAndClasses.LED
+    Friend WithEvents LED23 As InterfacesAndClasses.LED
+    Friend WithEvents ModeLabel As System.Windows.Forms.Label
+    Friend WithEvents LedPlayback As InterfacesAndClasses.LED
+    Friend WithEvents LedHold As InterfacesAndClasses.LED
     Friend WithEvents LedOut3 As InterfacesAndClasses.LED
     Friend WithEvents LedOut4 As InterfacesAndClasses.LED
     Friend WithEvents CBOut1 As System.Windows.Forms.CheckBox
-    Friend WithEvents CbOut2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox7 As System.Windows.Forms.CheckBox
     Friend WithEvents CBOut3 As System.Windows.Forms.CheckBox
     Friend WithEvents CBOut4 As System.Windows.Forms.CheckBox
     Friend WithEvents LedBuzz As InterfacesAndClasses.LED
-    Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents CDBuzz As System.Windows.Forms.CheckBox
-    Friend WithEvents CbBel As System.Windows.Forms.CheckBox
+    Friend WithEvents Label431 As System.Windows.Forms.Label
+    Friend WithEvents CbBuzz As System.Windows.Forms.CheckBox
+    Friend WithEvents CbBell As System.Windows.Forms.CheckBox
     Friend WithEvents CBDisplay As System.Windows.Forms.CheckBox
     Friend WithEvents LedDisplay As InterfacesAndClasses.LED
     Friend WithEvents Label7 As System.Windows.Forms.Label
@@ -76,7 +76,7 @@ Partial Public Class EADispModul_KIT129
     Friend WithEvents Indicator2 As System.Windows.Forms.PictureBox
     Friend WithEvents Indicator3 As System.Windows.Forms.PictureBox
     Friend WithEvents BtRefresh As System.Windows.Forms.Button
-    Friend WithEvents BtPrgAds As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkPrgAds As System.Windows.Forms.LinkLabel
     Friend WithEvents TxPanelNr As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents TxPanelName As System.Windows.Forms.Label
@@ -86,7 +86,7 @@ Partial Public Class EADispModul_KIT129
     ''' Windows Forms timers raise Tick on the UI thread, so their handlers may touch the LEDs and
     ''' labels directly without Invoke.
     ''' </summary>
-    Friend WithEvents SecoundTimer As System.Windows.Forms.Timer
+    Friend WithEvents SecondTimer As System.Windows.Forms.Timer
     Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
     Friend WithEvents TxLightTimer As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label

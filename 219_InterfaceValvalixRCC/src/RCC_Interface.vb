@@ -55,7 +55,7 @@ Public Class RCC_Interface
     ''' <summary>
     ''' Returns False for a duplicate address and keeps the first registration.
     ''' </summary>
-    Public Function RegisterSensor(ByVal DeviceAds As String, ByVal Caller As [Delegate]) As Boolean
+    Public Function RegisterSensor(ByVal DeviceAds As String, ByVal Caller As Object) As Boolean
         Try
             If Not lstVal.Contains(DeviceAds) Then
                 lstVal.Add(DeviceAds, Caller)
@@ -221,7 +221,7 @@ Public Class RCC_Interface
             BufOut(6) = (DestAdr And &HFFS) / 1
             BufOut(7) = (DestAdr And &HFF00) / (1 * &H100S)
             BufOut(8) = (DestAdr And &HFF0000) / (1 * &H10000)
-            BufOut(9) = (DestAdr And &HFF000000) / (1 * &H10000)
+            BufOut(9) = (DestAdr And &HFF000000) / (1 * &H1000000)
             ' The length counts bytes from position 14 up to the last data byte: 10 fixed bytes
             ' plus the data. Byte 11 carries no high part, so data must stay below 246 bytes.
             BufOut(10) = 10 + (Data.Length)
@@ -444,7 +444,7 @@ Public Class RCC_Interface
                                 ByteCrossing = 90
                             End If
                         Case 21
-                            msgObjID += arrivead * (1 * 65536)
+                            msgObjID += arrivead * 16777216UL
                             If TmpMsgLenght > 8 Then
                                 ByteCrossing = 22
                             Else

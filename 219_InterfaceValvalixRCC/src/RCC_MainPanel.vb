@@ -13,6 +13,13 @@ Public Class RCC_MainPanel
 
 #Region "Procédures diverses"
 
+    ''' <summary>
+    ''' The manager calls this on its serial panels before Start, to tick the interface's log box.
+    ''' RCC_Interface has no such box: it always shows its traffic in LastOut, so nothing is set.
+    ''' </summary>
+    Public Sub setLogChkBox()
+    End Sub
+
     Public Sub Start(ByVal HouseBasePath As String, ByVal Interfacename As String)
         Try
             ErrPointer.Start()
