@@ -8,7 +8,6 @@ using HouseBaseData;
 using HouseBaseData.Log;
 using KissNetData;
 using KissNetData.Event;
-using KissNetData.Telegram;
 using KissNetDevice.Helper;
 using KissNetDevice.KissNetActorsAndSensorsElements;
 

@@ -4,7 +4,6 @@ using System.IO;
 using HouseBaseData;
 using HouseBaseData.Controls.CloudGateways;
 using HouseBaseData.Controls.ReadyToAssign;
-using HouseBaseData.Custom.Template;
 using HouseBaseData.Enum;
 using HouseBaseData.Log;
 using KissNetData;

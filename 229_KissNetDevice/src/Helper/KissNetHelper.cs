@@ -277,7 +277,15 @@ namespace KissNetDevice.Helper
                     throw new ArgumentOutOfRangeException("KissNet device not found in CreateKissNetDevice");
             }
         }
-        public class PriorityFilesEmptyClass { };
+        public class PriorityFilesEmptyClass
+        {
+            /// <summary>
+            /// Prefix of the companion file that keeps the value last sent to the device
+            /// ("Last" + property name). A property, not a field, so GetAllFieldsFromClass
+            /// does not list it as a file to watch.
+            /// </summary>
+            public static string strLast => "Last";
+        };
 
         public static HashSet<string> GetAllFieldsFromClass(object o, HashSet<string> l = null)
         {

@@ -6,7 +6,6 @@ using InterfacesAndClasses2.Helper;
 using KissNetData;
 using KissNetData.Command;
 using KissNetData.Event;
-using KissNetData.Interface;
 using KissNetDevice.Helper;
 using System;
 using System.Collections;

@@ -7,8 +7,6 @@ using HouseBaseData;
 using HouseBaseData.Actors;
 using HouseBaseData.Controls.Devices;
 using HouseBaseData.Enum;
-using altaVio.Core.Deserialization;
-using altaVio.Core.Serialization;
 using altaVio.Graphics;
 using InterfacesAndClasses2.Helper;
 using KissNetData;

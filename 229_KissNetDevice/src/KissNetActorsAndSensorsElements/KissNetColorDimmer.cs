@@ -215,7 +215,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                 // below then use those stored values.
                 if (colorDimmerChange.Temp == -1)
                 {
-                    var color = new altaVio.Graphics.Color(colorDimmerChange.H, colorDimmerChange.S, colorDimmerChange.V,
+                    var color = new global::altaVio.Graphics.Color(colorDimmerChange.H, colorDimmerChange.S, colorDimmerChange.V,
                         true);
                     ProcColor = System.Drawing.Color.FromArgb((int)color.RedaltaVioLogik, (int)color.GreenaltaVioLogik, (int)color.BluealtaVioLogik);
                     ProcValue = (int) color.ValuealtaVioLogik;
@@ -316,7 +316,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                 ActColorB = procColorB;
 
                 double hue, saturation, value;
-                altaVio.Graphics.Color colorRgb;
+                global::altaVio.Graphics.Color colorRgb;
 
                 // Value > 0 -> On -> set color and save last color
                 if (procValue > 0)
@@ -325,7 +325,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                     LastOnValue = procValue;
 
                     // On -> take color from new colors
-                    colorRgb = new altaVio.Graphics.Color(procColorR, procColorG, procColorB, procValue);
+                    colorRgb = new global::altaVio.Graphics.Color(procColorR, procColorG, procColorB, procValue);
                     hue = colorRgb.Hue;
                     saturation = colorRgb.Saturation0to1;
                     value = colorRgb.Value0to1;

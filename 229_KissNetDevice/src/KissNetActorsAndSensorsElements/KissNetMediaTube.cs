@@ -3,7 +3,6 @@ using HouseBaseData.Actors;
 using KissNetData;
 using KissNetData.Command;
 using KissNetData.Event;
-using KissNetData.Helper;
 using KissNetDevice.Helper;
 using System;
 using System.Collections;

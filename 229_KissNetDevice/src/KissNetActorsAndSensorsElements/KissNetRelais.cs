@@ -10,10 +10,8 @@ using KissNetData.Command;
 using HouseBaseData.Actors;
 using System.Linq;
 using HouseBaseData.Enum;
-using KissNetDevice.AutomationModules;
 using static KissNetDevice.Helper.KissNetHelper;
 using KissNetDevice.Helper;
-using HouseBaseData.Classes.CloudObjects;
 using HouseBaseData.Controls.Devices;
 using InterfacesAndClasses2.Helper;
 using System.Windows.Forms;
@@ -364,12 +362,12 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             var prgName = "Prg";
             if (!string.IsNullOrWhiteSpace(ReadText(prgName)))
             {
-                ScriptRunnerHelper.RunScript(this, prgName, this, workParam1: value);
+                ScriptRunnerHelper.RunScript(this, prgName, this, value: value);
             }
             prgName = value == 1 ? "Prg_On" : "Prg_Off";
             if (!string.IsNullOrWhiteSpace(ReadText(prgName)))
             {
-                ScriptRunnerHelper.RunScript(this, prgName, this, workParam1: value);
+                ScriptRunnerHelper.RunScript(this, prgName, this, value: value);
             }
         }
 

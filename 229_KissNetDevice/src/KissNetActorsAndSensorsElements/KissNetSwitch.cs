@@ -4,7 +4,6 @@ using HouseBaseData.Sensors;
 using KissNetData;
 using KissNetData.Command;
 using KissNetData.Event;
-using KissNetData.Util;
 using KissNetDevice.Helper;
 using System;
 using System.Collections;

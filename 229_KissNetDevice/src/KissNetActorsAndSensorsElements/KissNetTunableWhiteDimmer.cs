@@ -1,5 +1,4 @@
 using KissNetData.Command;
-using KissNetData.Util;
 using KissNetData;
 using HouseBaseData;
 using KissNetData.Event;

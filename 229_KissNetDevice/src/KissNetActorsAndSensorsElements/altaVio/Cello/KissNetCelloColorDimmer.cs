@@ -1,4 +1,3 @@
-using HouseBaseData.DataBlocksInfo;
 using KissNetData.Command;
 using KissNetData.Event;
 using System;

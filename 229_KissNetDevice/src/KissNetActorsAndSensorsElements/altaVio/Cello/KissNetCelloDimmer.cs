@@ -1,9 +1,7 @@
 using System;
 using KissNetData;
 using KissNetData.Command;
-using KissNetData.DataBase;
 using KissNetData.Event;
-using KissNetData.Spontaneous;
 
 namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
 {

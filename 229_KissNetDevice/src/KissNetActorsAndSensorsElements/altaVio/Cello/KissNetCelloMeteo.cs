@@ -1,8 +1,6 @@
 using KissNetData;
 using KissNetData.Command;
-using KissNetData.DataBase;
 using KissNetData.Event;
-using KissNetData.Spontaneous;
 
 namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
 {

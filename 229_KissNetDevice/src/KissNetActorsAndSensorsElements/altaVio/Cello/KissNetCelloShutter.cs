@@ -4,7 +4,6 @@ using KissNetData;
 using KissNetData.Command;
 using KissNetData.Event;
 
-using BaseData;
 
 namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
 {

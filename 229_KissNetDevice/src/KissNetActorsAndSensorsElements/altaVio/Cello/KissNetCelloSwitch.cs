@@ -1,6 +1,5 @@
 using HouseBaseData;
 using HouseBaseData.Controls;
-using HouseBaseData.Enums;
 using KissNetData;
 using KissNetData.Command;
 using KissNetData.Enums;

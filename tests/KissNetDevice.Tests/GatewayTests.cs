@@ -1,0 +1,131 @@
+using System;
+using System.IO;
+using System.Net;
+using System.Net.Sockets;
+using System.Text;
+using System.Threading;
+using HouseBaseData;
+using Xunit;
+
+namespace KissNetDevice.Tests
+{
+    /// <summary>
+    /// The sample gateway (SampleData/HouseBase: Interface/KissNet and its relais), run on a copy,
+    /// with the KissNet device played by the test over TCP on 127.0.0.1.
+    /// </summary>
+    public class GatewayTests : IDisposable
+    {
+        private readonly string _root = Path.Combine(Path.GetTempPath(), "KissNetDeviceTests_" + Guid.NewGuid().ToString("N"));
+        private readonly TcpListener _listener = new TcpListener(IPAddress.Loopback, 0);
+        private readonly KissNetBusGateway _gateway;
+        private readonly TcpClient _device;
+        private readonly HBNode _light;
+
+        public GatewayTests()
+        {
+            // As the manager does: the process's data root.
+            HouseBaseData.GlobalParameters.HouseBaseRoot = _root;
+            CopySample("Interface/KissNet");
+            CopySample("Actors/Relais/KissNet Light");
+            _light = new HBNode(Path.Combine(_root, "Actors", "Relais", "KissNet Light"));
+            _listener.Start();
+            new HBNode(Path.Combine(_root, "Interface", "KissNet")).WriteText("Port", ((IPEndPoint)_listener.LocalEndpoint).Port.ToString());
+            _gateway = new KissNetBusGateway(_root, "KissNet");
+            _gateway.Start();
+            _device = _listener.AcceptTcpClient();
+            _device.ReceiveTimeout = 5000;
+            _gateway.Poll();
+        }
+
+        public void Dispose()
+        {
+            _gateway.Stop();
+            _device.Close();
+            _listener.Stop();
+            HouseBaseData.GlobalParameters.HouseBaseRoot = null;
+            Directory.Delete(_root, true);
+        }
+
+        [Fact]
+        public void A_node_change_goes_out_and_the_device_event_sets_the_node()
+        {
+            _light.WriteText("ProcValue", "1");
+            _gateway.Poll();
+            Assert.Equal("ALTAVIOCLOUD;light01;CommandRelaisSet;1;1", ReadLine());
+            Assert.Equal("1", _light.ReadText("ActValue"));
+
+            Send("light01;ALTAVIOCLOUD;EventRelaisChange;1;0");
+            PollUntil(() => _light.ReadText("ActValue") == "0");
+            Assert.Equal("0", _light.ReadText("ProcValue"));
+        }
+
+        [Fact]
+        public void A_relais_the_site_adds_is_found_and_gets_the_event_of_its_channel()
+        {
+            var second = new HBNode(Path.Combine(_root, "Actors", "Relais", "KissNet Light 2"));
+            second.WriteText("Interface", "KissNet");
+            second.WriteText("Address", "light01");
+            second.WriteText("Address_Channel", "2");
+            new HBNode(Path.Combine(_root, "Interface", "KissNet")).WriteText("ActorsAndSensorsHasChanged", "True");
+            _gateway.Poll();
+
+            Send("light01;ALTAVIOCLOUD;EventRelaisChange;2;1");
+            PollUntil(() => second.ReadText("ActValue") == "1");
+            Assert.Equal("0", _light.ReadText("ActValue"));
+        }
+
+        [Fact]
+        public void Not_found_for_a_set_command_disables_the_relais_and_switches_it_off()
+        {
+            _light.WriteText("ProcValue", "1");
+            _gateway.Poll();
+            ReadLine();
+
+            Send("light01;ALTAVIOCLOUD;AnswerError;404;Not found");
+            PollUntil(() => _light.ReadBooleanText("Disabled", false));
+            Assert.Equal("0", _light.ReadText("ActValue"));
+            Assert.Equal("0", _light.ReadText("ProcValue"));
+
+            // A disabled relais sends nothing.
+            _light.WriteText("ProcValue", "1");
+            _gateway.Poll();
+            Assert.Equal(0, _device.Available);
+        }
+
+        private void CopySample(string relativePath)
+        {
+            string dir = AppDomain.CurrentDomain.BaseDirectory;
+            while (!Directory.Exists(Path.Combine(dir, "SampleData")))
+                dir = Path.GetDirectoryName(dir);
+            string target = Path.Combine(_root, relativePath);
+            Directory.CreateDirectory(target);
+            foreach (string file in Directory.GetFiles(Path.Combine(dir, "SampleData", "HouseBase", relativePath)))
+                File.Copy(file, Path.Combine(target, Path.GetFileName(file)));
+        }
+
+        private void Send(string telegram)
+        {
+            byte[] bytes = Encoding.UTF8.GetBytes(telegram + "\r");
+            _device.GetStream().Write(bytes, 0, bytes.Length);
+        }
+
+        private string ReadLine()
+        {
+            var line = new StringBuilder();
+            int b;
+            while ((b = _device.GetStream().ReadByte()) != '\r')
+                line.Append((char)b);
+            return line.ToString();
+        }
+
+        private void PollUntil(Func<bool> done)
+        {
+            for (int i = 0; i < 100 && !done(); i++)
+            {
+                Thread.Sleep(20);
+                _gateway.Poll();
+            }
+            Assert.True(done());
+        }
+    }
+}
