@@ -2,7 +2,6 @@ Option Explicit On
 
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2
-Imports Rappo
 Imports System.Windows.Forms
 Imports System.ComponentModel
 
@@ -128,11 +127,11 @@ Partial Public Class RenleVexTS_DimmerA
 
             ' If registration with the delegate reports failure, only the error LED is set and
             ' start-up carries on.
-            If Not ParentUnit.Reg_Or(RenleVexTS_Interface.e_Regtype.Reg_OR, COMMAND_DIMM, New RecDeleg(AddressOf RecieveProto)) Then
+            If Not ParentUnit.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_OR, COMMAND_DIMM, New RecDeleg(AddressOf RecieveProto)) Then
 
                 LedRegErr.LEDValue = True
             End If
-            ParentUnit.Reg_Or(RenleVexTS_Interface.e_Regtype.Reg_OR, COMMAND_DIMM)
+            ParentUnit.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_OR, COMMAND_DIMM)
 
             UpdateNow = True
             UpdateControl()

@@ -1,7 +1,5 @@
 Imports InterfacesAndClasses2
 Imports InterfacesAndClasses
-Imports Rappo
-Imports InterfacesAndClasses.IMemory
 
 Partial Public Class RenleVexTS_Interface
     Inherits UserControl

@@ -2,7 +2,6 @@ Imports System.Math
 Imports System.Net.Sockets
 Imports System.Threading
 Imports System.IO
-Imports Rappo.WP34NP
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2.ModuleFilter
 Imports System.IO.Ports
@@ -71,12 +70,12 @@ Partial Public Class RenleVexTS_Interface
                     ' system pick any free port.
                     UdpClient = New UdpClient(CInt(Val(HouseBaseAccess.ReadText("Port Empfangen", ""))))
 
-                    ThreadTCPListen = New Thread(AddressOf TCPListen)
+                    ThreadTCPListen = New Thread(AddressOf GetDataFromSimulation)
                     ' Background threads do not keep the process alive after the control is gone.
                     ThreadTCPListen.IsBackground = True
                     ThreadTCPListen.Start()
 
-                    ThreadUDPClientListen = New Thread(AddressOf UDPClientListen)
+                    ThreadUDPClientListen = New Thread(AddressOf BCCommunication)
                     ThreadUDPClientListen.IsBackground = True
                     ThreadUDPClientListen.Start()
 

@@ -169,7 +169,7 @@ Partial Public Class RenleVexTS_Interface
 
             LedBusIn.LEDValue = False
         Catch ex As Exception
-            Module_ErrorHandlers.RaiseError("WriteRegister", Err.Number, ex.ToString, ex.Source)
+            ErrPointer.RaiseError("WriteRegister", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
@@ -217,7 +217,7 @@ Partial Public Class RenleVexTS_Interface
                     TempString = "Update register " & address & " | " & TempString
             End Select
         Catch ex As Exception
-            Module_ErrorHandlers.RaiseError("UpdateRegister", Err.Number, ex.ToString, ex.Source)
+            ErrPointer.RaiseError("UpdateRegister", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
@@ -271,7 +271,7 @@ Partial Public Class RenleVexTS_Interface
                 RegisterSensor = True
             End If
         Catch ex As Exception
-            Module_ErrorHandlers.RaiseError("RegisterSensor", Err.Number, ex.ToString, ex.Source)
+            ErrPointer.RaiseError("RegisterSensor", Err.Number, ex.ToString, ex.Source)
             ' False is returned only when an exception was raised. Every normal path returns True.
             RegisterSensor = False
         End Try
@@ -279,10 +279,6 @@ Partial Public Class RenleVexTS_Interface
 #End Region
 
 #Region " Error management"
-    ''' <summary>
-    ''' Shared, so every instance of this control reports through the same handler.
-    ''' </summary>
-    Private Shared Module_ErrorHandlers As InterfacesAndClasses.ErrorPointer
 
 #End Region
 

@@ -1,6 +1,5 @@
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2
-Imports Rappo.CRC
 Imports System.Net.Sockets
 Imports System.Threading
 Partial Public Class RenleVexTS_Interface
@@ -33,11 +32,11 @@ Partial Public Class RenleVexTS_Interface
                 Try
                     ' A failed Connect throws into the inner Catch. That skips the Sleep, so the
                     ' next attempt starts at once.
-                    If TcpSimClient.Connected = False Then
-                        TcpSimClient.Close()
-                        TcpSimClient = New TcpClient
-                        TcpSimClient.Connect(SimSettings.ReadText(TCPSimIPPN, ""), Val(SimSettings.ReadText(TCPSimPort, "")))
-                        TcpSimStream = TcpSimClient.GetStream
+                    If TcpClient.Connected = False Then
+                        TcpClient.Close()
+                        TcpClient = New TcpClient
+                        TcpClient.Connect(HouseBaseAccess.ReadText(TCPSimIPPN, ""), Val(HouseBaseAccess.ReadText(TCPSimPort, "")))
+                        NetworkStream = TcpClient.GetStream
                         LedErr.LEDValue = False
                     End If
                     ' The telegram is removed only after WriteProtocol returns. If sending throws,
@@ -55,10 +54,10 @@ Partial Public Class RenleVexTS_Interface
                     End If
                     ' Available is read once when the loop starts. Bytes that arrive during the
                     ' loop wait for the next pass.
-                    For i = 0 To TcpSimClient.Available - 1
+                    For i = 0 To TcpClient.Available - 1
                         LedRSIn.LEDValue = True
                         RxByteCounter = RxByteCounter + 1
-                        TcpSimStream.Read(RxData, 0, 1)
+                        NetworkStream.Read(RxData, 0, 1)
                         LastRxTime = Now
                         Select Case RxState
                             Case 0
@@ -327,7 +326,7 @@ Partial Public Class RenleVexTS_Interface
                     RxCycleCounter = RxCycleCounter + 1
                     ' Pause = setting "9929" + 15 ms. The default is 45 ms; non-numeric text gives
                     ' Val = 0, so 15 ms.
-                    System.Threading.Thread.Sleep(Val(SimSettings.ReadText("9929", "30")) + 15)
+                    System.Threading.Thread.Sleep(Val(HouseBaseAccess.ReadText("9929", "30")) + 15)
                 Catch ex As Exception
                     LedErr.LEDValue = True
                     ErrorHandler.RaiseError("GetDataFromSimulation", Err.Number, ex.ToString, ex.Source)

@@ -8,7 +8,6 @@ Partial Public Class RenleVexTS_Interface
 
 #Region "Declarations"
     Dim PrevAddress As String
-    Dim NSock As NetworkStream
     Dim IRAddressOffset As Object
     Dim ORAddressOffset As Object
     Dim TRAddressOffset As Object
@@ -315,7 +314,7 @@ Partial Public Class RenleVexTS_Interface
             BytesWritten = BytesWritten + NewSendbytes.Length
 
             Try
-                NSock.Write(NewSendbytes, 0, NewSendbytes.Length)
+                NetworkStream.Write(NewSendbytes, 0, NewSendbytes.Length)
 
 
             Catch ex As Exception

@@ -6,7 +6,6 @@ Partial Public Class RenleVexTS_Interface
     Inherits System.Windows.Forms.UserControl
     Implements InterfacesAndClasses2.ModuleFilter.IInterface
 
-    Private kslTjM3cVC As DirectGateway
 #Region "DirectInterface"
 
     Private Sub DirectOut(ByVal sender As Object, ByVal e As EventArgs) Handles DirectGatewayTimer.Tick
@@ -16,11 +15,11 @@ Partial Public Class RenleVexTS_Interface
 
         ' One queued command is handled per tick; Nothing means the queue is empty and the tick
         ' does nothing.
-        Temp = kslTjM3cVC.GetOutCommand
+        Temp = DirectGateway.GetOutCommand
         If Not Temp Is Nothing Then
             ' The value is echoed back before any register write. StrValue must be numeric text,
             ' and CInt rounds halves to even, e.g. "2.5" gives 2.
-            kslTjM3cVC.InNumValue(Temp.NodeName, CInt(Temp.StrValue))
+            DirectGateway.InNumValue(Temp.NodeName, CInt(Temp.StrValue))
 
             ' Only the first two characters are matched, case-insensitively, so "ip12" routes like
             ' "IP12".

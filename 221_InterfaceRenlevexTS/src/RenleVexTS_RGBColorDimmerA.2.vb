@@ -16,12 +16,10 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
     ' benötigte "Working-Variables"
     Private WVHeight, WVColocolor, WVCounter, WVBlue, WVGreen, WVRed As Integer
     Private WVBlueAB, WVGreenAB, WVRedAB As Integer
-    ' Fehlerabfangen und auswerten
-    Private Shared ErrFeedBack As InterfacesAndClasses.ErrorPointer
     ' Start Sub des Interface-Moduls, die Funktionalität ist drin
     Public Sub Start(ByVal HouseBasePath As String, ByRef ComInterface As Object) Implements InterfacesAndClasses2.ModuleFilter.IModule.Start
         ' Started before the Try so that errors raised in it are not caught here.
-        ErrFeedBack.Start()
+        errpointer.Start()
         Try
             ' ermittelt die eigene Datenbankadresse
             TimerHouseBase = New HouseBaseAccess(HouseBasePath)
@@ -64,7 +62,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             WVBlueAB = 6557 + WVCounter + 8 * WVColocolor + 64 * WVHeight
             ' Each channel registers its own index, and all three channels share the one
             ' RecieveProto handler.
-            Dim result = PV_ComInterface.Register(RenleVexTS_Interface.e_Regtype.Reg_OR, WVBlue, New RecDeleg(AddressOf RecieveProto))
+            Dim result = PV_ComInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_OR, WVBlue, New RecDeleg(AddressOf RecieveProto))
             ' The error LED is only ever switched on here, never reset.
             If Not result Then LedRegErr.LEDValue = True
             'Für Sende/Empfangsadresse (R:)
@@ -85,7 +83,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             'rechnen auf Index um
             WVGreen = &H101 + WVCounter + 8 * WVColocolor + 64 * WVHeight
             WVGreenAB = 6557 + WVCounter + 8 * WVColocolor + 64 * WVHeight
-            result = PV_ComInterface.Register(RenleVexTS_Interface.e_Regtype.Reg_OR, WVGreen, New RecDeleg(AddressOf RecieveProto))
+            result = PV_ComInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_OR, WVGreen, New RecDeleg(AddressOf RecieveProto))
             If Not result Then LedRegErr.LEDValue = True
             'Für Empfangsadresse (R:)
             If AdsRed = "" Then AdsRed = CStr(WVHeight + 1) & Mid(AdsBlue.ToUpper, 2, 1) & CStr(WVCounter + 2)
@@ -105,7 +103,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             'rechnen auf Index um
             WVRed = &H101 + WVCounter + 8 * WVColocolor + 64 * WVHeight
             WVRedAB = 6557 + WVCounter + 8 * WVColocolor + 64 * WVHeight
-            result = PV_ComInterface.Register(RenleVexTS_Interface.e_Regtype.Reg_OR, WVRed, New RecDeleg(AddressOf RecieveProto))
+            result = PV_ComInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_OR, WVRed, New RecDeleg(AddressOf RecieveProto))
             If Not result Then LedRegErr.LEDValue = True
 
             ' Duplizieren auf Tx-Feld
@@ -115,11 +113,11 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             TxRegister.Text = "Register B,G,R:" & WVBlue & "/" & WVBlueAB & " " & WVGreen & "/" & WVGreenAB & " " & WVRed & "/" & WVRedAB
 
             ' Anmeldung jetzt via CLI Version!!
-            PV_ComInterface.SetFB(RenleVexTS_Interface.e_Regtype.Reg_OR, WVBlue)
-            PV_ComInterface.SetFB(RenleVexTS_Interface.e_Regtype.Reg_OR, WVGreen)
-            PV_ComInterface.SetFB(RenleVexTS_Interface.e_Regtype.Reg_OR, WVRed)
+            PV_ComInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_OR, WVBlue)
+            PV_ComInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_OR, WVGreen)
+            PV_ComInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_OR, WVRed)
 
-            UpdateDisplay()
+            ReadModulValue()
 
             ' alle möglichen Ereignisse für die Datei Blue müssen konfiguriert werden
             FileSystemWatchTimer.Enabled = True
@@ -130,7 +128,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             AutoOffTimer.Enabled = True
 
         Catch ex As Exception
-            ErrFeedBack.RaiseError("RenleVexTS_RGBColorDimmerA.Start", Err.Number, ex.ToString, ex.Source & "Name: " & TimerHouseBase.EntryName & " Pfad: " & TimerHouseBase.HauseBasePath)
+            errpointer.RaiseError("RenleVexTS_RGBColorDimmerA.Start", Err.Number, ex.ToString, ex.Source & "Name: " & TimerHouseBase.EntryName & " Pfad: " & TimerHouseBase.HauseBasePath)
         End Try
 
     End Sub

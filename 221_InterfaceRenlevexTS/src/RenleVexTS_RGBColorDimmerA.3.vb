@@ -31,34 +31,34 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             Dim TempFSW As Boolean = Me.FileSystemWatchTimer.Enabled
             Me.FileSystemWatchTimer.Enabled = False
 
-            If SystemOutput Is Nothing Then
+            If TimerHouseBase Is Nothing Then
                 Exit Sub
             End If
 
 
-            Me.ModulValue_R = Val(SystemOutput.ReadText("Output_R", "0"))
-            Me.ModulValue_G = Val(SystemOutput.ReadText("Output_G", "0"))
-            Me.ModulValue_B = Val(SystemOutput.ReadText("Output_B", "0"))
-            Me.ModulValue_H = Val(SystemOutput.ReadText("Value_H", "0"))
+            Me.ModulValue_R = Val(TimerHouseBase.ReadText("Output_R", "0"))
+            Me.ModulValue_G = Val(TimerHouseBase.ReadText("Output_G", "0"))
+            Me.ModulValue_B = Val(TimerHouseBase.ReadText("Output_B", "0"))
+            Me.ModulValue_H = Val(TimerHouseBase.ReadText("Value_H", "0"))
 
             ' CByte rounds the stored number and accepts only 0 to 255. A larger or negative value
             ' raises an overflow, which is caught by the outer handler and skips the rest of the
             ' update.
-            Dim tmpSet_R As Integer = CByte(Val(SystemOutput.ReadText("SetValue_R", "0")))
-            Dim tmpSet_G As Integer = CByte(Val(SystemOutput.ReadText("SetValue_G", "0")))
-            Dim tmpSet_B As Integer = CByte(Val(SystemOutput.ReadText("SetValue_B", "0")))
-            Dim tmpSet_H As Integer = CByte(Val(SystemOutput.ReadText("SetValue_H", "0")))
-            Dim tmpSpeed As Integer = CByte(Val(SystemOutput.ReadText("Setup_Speed", "0")))
+            Dim tmpSet_R As Integer = CByte(Val(TimerHouseBase.ReadText("SetValue_R", "0")))
+            Dim tmpSet_G As Integer = CByte(Val(TimerHouseBase.ReadText("SetValue_G", "0")))
+            Dim tmpSet_B As Integer = CByte(Val(TimerHouseBase.ReadText("SetValue_B", "0")))
+            Dim tmpSet_H As Integer = CByte(Val(TimerHouseBase.ReadText("SetValue_H", "0")))
+            Dim tmpSpeed As Integer = CByte(Val(TimerHouseBase.ReadText("Setup_Speed", "0")))
 
             ' Any non-empty ValueMaxCountToZero forces brightness to 0 and speed to 255, whatever
             ' the stored set values are.
-            If SystemOutput.ReadText("ValueMaxCountToZero", "") <> "" Then
+            If TimerHouseBase.ReadText("ValueMaxCountToZero", "") <> "" Then
                 tmpSet_H = 0
                 tmpSpeed = 255
 
             End If
 
-            ActionLog.Log(ErrorPointer.DisplayName(), ActionLog.ActionType.eDebug, Title.Text & " read values :H- " & ModulValue_H & " S-  " & tmpSet_H & " P-  " & tmpSpeed & "", "")
+            ActionLog.Log(errpointer.DisplayName, ActionLog.ActionType.eDebug, Title.Text & " read values :H- " & ModulValue_H & " S-  " & tmpSet_H & " P-  " & tmpSpeed & "", "")
 
             Try
 
@@ -77,36 +77,36 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
                     TxSetVal_H.Value = tmpSet_H
 
                     WriteModulValue()
-                    SystemOutput.WriteText("SetValue_R", tmpSet_R)
-                    SystemOutput.WriteText("SetValue_G", tmpSet_G)
-                    SystemOutput.WriteText("SetValue_B", tmpSet_B)
-                    SystemOutput.WriteText("SetValue_H", tmpSet_H)
-                    SystemOutput.WriteText("ChangeTime", Now)
+                    TimerHouseBase.WriteText("SetValue_R", tmpSet_R)
+                    TimerHouseBase.WriteText("SetValue_G", tmpSet_G)
+                    TimerHouseBase.WriteText("SetValue_B", tmpSet_B)
+                    TimerHouseBase.WriteText("SetValue_H", tmpSet_H)
+                    TimerHouseBase.WriteText("ChangeTime", Now)
                 End If
 
                 Dim cScript As String = ""
 
-                cScript = SystemOutput.ReadText("CallScript", "")
+                cScript = TimerHouseBase.ReadText("CallScript", "")
                 If cScript <> "" Then
                     ' Static keeps one ScriptRunner across calls instead of creating a new one
                     ' each time.
                     Static sr As ScriptRunner = New ScriptRunner
                     ' Val of an empty or non-numeric parameter gives 0.
-                    sr.Value = Val(SystemOutput.ReadText("ScriptParameter", ""))
+                    sr.Value = Val(TimerHouseBase.ReadText("ScriptParameter", ""))
                     sr.RunScript(cScript)
                 End If
 
             Catch ex As Exception
-                ErrorPointer.RaiseError("ReadModulValue", Err.Number, ex.ToString, ex.Source & " in " & SystemOutput.EntryName & "  Script:" & SystemOutput.EntryName)
+                errpointer.RaiseError("ReadModulValue", Err.Number, ex.ToString, ex.Source & " in " & TimerHouseBase.EntryName & "  Script:" & TimerHouseBase.EntryName)
             End Try
 
 
             ' Read again after the write and the script, so the display shows the entries as
             ' stored now.
-            ModulValue_R = Val(SystemOutput.ReadText("Output_R", "0"))
-            ModulValue_G = Val(SystemOutput.ReadText("Output_G", "0"))
-            ModulValue_B = Val(SystemOutput.ReadText("Output_B", "0"))
-            ModulValue_H = Val(SystemOutput.ReadText("Value_H", "0"))
+            ModulValue_R = Val(TimerHouseBase.ReadText("Output_R", "0"))
+            ModulValue_G = Val(TimerHouseBase.ReadText("Output_G", "0"))
+            ModulValue_B = Val(TimerHouseBase.ReadText("Output_B", "0"))
+            ModulValue_H = Val(TimerHouseBase.ReadText("Value_H", "0"))
 
             If ModulValue_H > 0 Then
                 ValuePic.Image = ImageListValue.Images(1)
@@ -124,7 +124,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             LedDataRead.LEDValue = False
 
         Catch ex As Exception
-            ErrorPointer.RaiseError("ReadModulValue", Err.Number, ex.ToString, ex.Source & " in " & SystemOutput.EntryName & "  Script:" & SystemOutput.EntryName)
+            errpointer.RaiseError("ReadModulValue", Err.Number, ex.ToString, ex.Source & " in " & TimerHouseBase.EntryName & "  Script:" & TimerHouseBase.EntryName)
         End Try
 
     End Sub
@@ -146,7 +146,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
 
         LedErr.LEDValue = False
 
-        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = Setup_KANAL_R Then
+        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = WVBlue Then
 
             LedIn.LEDValue = True
 
@@ -161,7 +161,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             LedIn.LEDValue = False
         End If
 
-        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = Setup_KANAL_G Then
+        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = WVGreen Then
             LedIn.LEDValue = True
             CurrentValue_Kanal_G = (Value And 255)
             TxRecValue_G.Text = CurrentValue_Kanal_G.ToString("000")
@@ -173,7 +173,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             LedIn.LEDValue = False
         End If
 
-        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = Setup_KANAL_B Then
+        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = WVRed Then
             LedIn.LEDValue = True
             CurrentValue_Kanal_B = (Value And 255)
             TxRecValue_B.Text = CurrentValue_Kanal_B.ToString("000")
@@ -239,15 +239,15 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
 
         ' Each channel level from 0 to 255 is written with 256 added, which sets bit 8 above the
         ' level.
-        RenleVex.Write(RenleVexTS_Interface.e_Regtype.Reg_GR, INTVAL_KANAL_R, Output_R + 256, 65535)
-        RenleVex.Write(RenleVexTS_Interface.e_Regtype.Reg_GR, INTVAL_KANAL_G, Output_G + 256, 65535)
-        RenleVex.Write(RenleVexTS_Interface.e_Regtype.Reg_GR, INTVAL_KANAL_B, Output_B + 256, 65535)
+        PV_ComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, WVBlueAB, Output_R + 256, 65535)
+        PV_ComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, WVGreenAB, Output_G + 256, 65535)
+        PV_ComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, WVRedAB, Output_B + 256, 65535)
 
         ' After the offset values, all three registers are written with 0, in the same R, G, B
         ' order.
-        RenleVex.Write(RenleVexTS_Interface.e_Regtype.Reg_GR, INTVAL_KANAL_R, 0, 65535)
-        RenleVex.Write(RenleVexTS_Interface.e_Regtype.Reg_GR, INTVAL_KANAL_G, 0, 65535)
-        RenleVex.Write(RenleVexTS_Interface.e_Regtype.Reg_GR, INTVAL_KANAL_B, 0, 65535)
+        PV_ComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, WVBlueAB, 0, 65535)
+        PV_ComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, WVGreenAB, 0, 65535)
+        PV_ComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, WVRedAB, 0, 65535)
 
         LedOut.LEDValue = False
 

@@ -616,7 +616,7 @@ Partial Class RenleVexTS_RGBColorDimmerA
         Me.ProgressValue.Name = Global.n7M4BIhHrHKpRPASx2.z9MFcL0N00bYAZksMC.dHQHcXfeYm(29508)
         Me.ProgressValue.ProgressBackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
         Me.ProgressValue.ProgressForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.ProgressValue.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.Vertikal
+        Me.ProgressValue.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.Vertical
         Me.ProgressValue.ProgressMaxValue = 255
         Me.ProgressValue.ProgressMinValue = 0
         Me.ProgressValue.ProgressValue = 0

@@ -508,7 +508,7 @@ Partial Public Class RenleVexTS_Store_Smpl_A
         Me.ProgressHeight.Name = "ProgressHeight"
         Me.ProgressHeight.ProgressBackColor = System.Drawing.Color.Gray
         Me.ProgressHeight.ProgressForeColor = System.Drawing.Color.White
-        Me.ProgressHeight.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.HSelect
+        Me.ProgressHeight.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.Horizontal
         Me.ProgressHeight.ProgressMaxValue = 255
         Me.ProgressHeight.ProgressMinValue = 0
         Me.ProgressHeight.ProgressValue = 10

@@ -33,7 +33,7 @@ Partial Public Class RenleVexTS_Store_Smpl_A
     '*****************************************************************************************************************
     '*****  Definitionen, die generell einer Layer2 Schnittstelle angepaßt sind *************************************
     '*
-    Private Shared ixJFdCsRyJ As InterfacesAndClasses.ErrorPointer
+    Private Shared ixJFdCsRyJ As New InterfacesAndClasses.ErrorPointer("RenleVexTS_Store_Smpl_A")
 #Region "Windows Form Designer generated code "
     Friend WithEvents TxRegister As System.Windows.Forms.Label
     Friend WithEvents LedRegErr As InterfacesAndClasses.LED
@@ -41,7 +41,7 @@ Partial Public Class RenleVexTS_Store_Smpl_A
     Friend WithEvents FileSystemWatchTimer As System.Windows.Forms.Timer
 #End Region
     '** Start der Schnittstelle *****************************************************************************************************
-    Public Sub Start(ByVal HouseBasePath As String, ByRef ComInterface As Object)
+    Public Sub Start(ByVal HouseBasePath As String, ByRef ComInterface As Object) Implements InterfacesAndClasses2.ModuleFilter.IModule.Start
         ' The error pointer is Shared, so every instance of this panel uses the same one. It is
         ' started outside the Try, so a failure here is not reported through it.
         ixJFdCsRyJ.Start()
@@ -90,15 +90,15 @@ Partial Public Class RenleVexTS_Store_Smpl_A
                 "  Bit: &H" & Hex(oISFsWLmBT).PadLeft(4, "0"c)
             ' OR and TR share the same receive callback. A failed registration only lights
             ' LedRegErr, and Start continues.
-            If Not zXwFHMEbuO.AddRegister(RenleVexTS_Interface.e_Regtype.Reg_OR, msIFcQfeQZ, New RecDeleg(AddressOf RecieveProto)) Then
+            If Not zXwFHMEbuO.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_OR, msIFcQfeQZ, New RecDeleg(AddressOf RecieveProto)) Then
                 LedRegErr.LEDValue = True
             End If
-            If Not zXwFHMEbuO.AddRegister(RenleVexTS_Interface.e_Regtype.Reg_TR, enAFSg7P6k, New RecDeleg(AddressOf RecieveProto)) Then
+            If Not zXwFHMEbuO.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_TR, enAFSg7P6k, New RecDeleg(AddressOf RecieveProto)) Then
                 LedRegErr.LEDValue = True
             End If
             ' This asks for the current values of the registers that were just registered.
-            zXwFHMEbuO.RequestRegs(RenleVexTS_Interface.e_Regtype.Reg_OR, msIFcQfeQZ)
-            zXwFHMEbuO.RequestRegs(RenleVexTS_Interface.e_Regtype.Reg_TR, enAFSg7P6k)
+            zXwFHMEbuO.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_OR, msIFcQfeQZ)
+            zXwFHMEbuO.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_TR, enAFSg7P6k)
             tJAFXIGVV8 = HVUF3O2JM3.ReadBooleanText("Simulation", "0")
             ' The header says WatchDogTime is stored as seconds*100, so 150 means 1.5 s. A missing
             ' field gives 0.
@@ -131,9 +131,9 @@ Partial Public Class RenleVexTS_Store_Smpl_A
             ' resets it, the other pulse methods do nothing.
             kBwF0Tnvf1 = True
             '******* Send Record *********************************************************************************************
-            zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 1 << dY2FxZZDwv, oISFsWLmBT)
+            zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 1 << dY2FxZZDwv, oISFsWLmBT)
             '*****************************************************************************************************************
-            zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 0, oISFsWLmBT)
+            zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 0, oISFsWLmBT)
             LedOut.LEDValue = False
         End If
     End Sub
@@ -145,9 +145,9 @@ Partial Public Class RenleVexTS_Store_Smpl_A
             LedOut.LEDValue = True
             kBwF0Tnvf1 = True
             '******* Send Record *********************************************************************************************
-            zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 1 << dY2FxZZDwv, oISFsWLmBT)
+            zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 1 << dY2FxZZDwv, oISFsWLmBT)
             '*****************************************************************************************************************
-            zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 0, oISFsWLmBT)
+            zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 0, oISFsWLmBT)
             LedOut.LEDValue = False
         End If
     End Sub
@@ -163,14 +163,14 @@ Partial Public Class RenleVexTS_Store_Smpl_A
             '
             '******* Send Record *********************************************************************************************
             '   Raus
-            zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 1 << dY2FxZZDwv, oISFsWLmBT)
+            zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 1 << dY2FxZZDwv, oISFsWLmBT)
             '   Rein
-            zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 1 << dY2FxZZDwv, oISFsWLmBT)
+            zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 1 << dY2FxZZDwv, oISFsWLmBT)
             '*****************************************************************************************************************
             '   Raus
-            zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 0, oISFsWLmBT)
+            zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 0, oISFsWLmBT)
             '   Rein
-            zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 0, oISFsWLmBT)
+            zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 0, oISFsWLmBT)
             LedOut.LEDValue = False
         End If
     End Sub
@@ -187,10 +187,10 @@ Partial Public Class RenleVexTS_Store_Smpl_A
                 '
                 '******* Send Record *********************************************************************************************
                 '   Raus
-                zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 1 << dY2FxZZDwv, oISFsWLmBT)
+                zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 1 << dY2FxZZDwv, oISFsWLmBT)
                 '*****************************************************************************************************************
                 '   Raus
-                zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 0, oISFsWLmBT)
+                zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, T41FbDxrMY, 0, oISFsWLmBT)
                 LedOut.LEDValue = False
             End If
             '
@@ -199,10 +199,10 @@ Partial Public Class RenleVexTS_Store_Smpl_A
             If zcVFJvyjLN > 0 Then
                 '******* Send Record *********************************************************************************************
                 '   Rein
-                zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 1 << dY2FxZZDwv, oISFsWLmBT)
+                zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 1 << dY2FxZZDwv, oISFsWLmBT)
                 '*****************************************************************************************************************
                 '   Rein
-                zXwFHMEbuO.ReadWriteRegs(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 0, oISFsWLmBT)
+                zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 0, oISFsWLmBT)
                 LedOut.LEDValue = False
             End If
         End If

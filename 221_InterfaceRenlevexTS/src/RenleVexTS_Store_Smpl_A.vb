@@ -1,4 +1,3 @@
-Imports InterfacesAndClasses.Functions
 Imports InterfacesAndClasses
 
 Partial Public Class RenleVexTS_Store_Smpl_A
@@ -54,62 +53,62 @@ Partial Public Class RenleVexTS_Store_Smpl_A
         Try
             ' The whole update runs only while this stored text is empty. Otherwise the tick
             ' only writes the timestamp below.
-            If Store.ReadText("", "") = "" Then
+            If HVUF3O2JM3.ReadText("", "") = "" Then
                 ' A force flag is on when its stored text holds anything other than blanks.
-                CBForceDn.Checked = Not (Store.ReadText("", "").Trim() = "")
-                CBForceUp.Checked = Not (Store.ReadText("", "").Trim() = "")
-                CBForcedSaveRestore.Checked = Store.ReadBooleanText("", "")
+                CBForceDn.Checked = Not (HVUF3O2JM3.ReadText("", "").Trim() = "")
+                CBForceUp.Checked = Not (HVUF3O2JM3.ReadText("", "").Trim() = "")
+                CBForcedSaveRestore.Checked = HVUF3O2JM3.ReadBooleanText("", "")
                 If CBForceUp.Checked Or CBForceDn.Checked Then
                     ' This copy runs before the forced writes below, so it keeps the values
                     ' from before forcing. It is skipped once the flag read here is set.
-                    If Not Store.ReadBooleanText("", "") Then
-                        Store.WriteText("", Store.ReadText("", ""))
-                        Store.WriteText("", Store.ReadText("", ""))
-                        Store.WriteText("", "")
+                    If Not HVUF3O2JM3.ReadBooleanText("", "") Then
+                        HVUF3O2JM3.WriteText("", HVUF3O2JM3.ReadText("", ""))
+                        HVUF3O2JM3.WriteText("", HVUF3O2JM3.ReadText("", ""))
+                        HVUF3O2JM3.WriteText("", "")
                     End If
                     ' Forced down writes 0 and forced up writes 255, each only when the stored
                     ' value differs. If both are checked, up is written last and wins.
-                    If CBForceDn.Checked And Not (Val(Store.ReadText("", "")) = 0) Then
-                        Store.WriteText("", CStr(0))
+                    If CBForceDn.Checked And Not (Val(HVUF3O2JM3.ReadText("", "")) = 0) Then
+                        HVUF3O2JM3.WriteText("", CStr(0))
                     End If
-                    If CBForceUp.Checked And Not (Val(Store.ReadText("", "")) = 255) Then
-                        Store.WriteText("", CStr(255))
+                    If CBForceUp.Checked And Not (Val(HVUF3O2JM3.ReadText("", "")) = 255) Then
+                        HVUF3O2JM3.WriteText("", CStr(255))
                     End If
-                ElseIf Store.ReadBooleanText("", "") AndAlso CBForcedSaveRestore.Checked Then
-                    Store.WriteText("", Store.ReadText("", ""))
-                    Store.WriteText("", Store.ReadText("", ""))
-                    Store.WriteText("", "")
+                ElseIf HVUF3O2JM3.ReadBooleanText("", "") AndAlso CBForcedSaveRestore.Checked Then
+                    HVUF3O2JM3.WriteText("", HVUF3O2JM3.ReadText("", ""))
+                    HVUF3O2JM3.WriteText("", HVUF3O2JM3.ReadText("", ""))
+                    HVUF3O2JM3.WriteText("", "")
                 End If
                 ' The target is taken only when the stored value changes, so each change sends
                 ' one move command. Non-numeric text reads as 0.
-                If TargetValue <> Val(Store.ReadText("", "")) Then
+                If TargetValue <> Val(HVUF3O2JM3.ReadText("", "")) Then
                     LedDataRead.LEDValue = True
-                    TargetValue = CInt(Val(Store.ReadText("", "")))
+                    TargetValue = CInt(Val(HVUF3O2JM3.ReadText("", "")))
                     ' Values above 128 move up and values below 128 move down. Exactly 128
                     ' sends nothing. Values -9 to -1 run the special command, and -10 or less
                     ' are ignored.
                     If TargetValue >= 0 Then
                         If TargetValue > 128 Then
-                            MoveUp()
+                            VBm16dg74R()
                         End If
                         If TargetValue < 128 Then
-                            MoveDown()
+                            NdU15Z3wft()
                         End If
                     ElseIf TargetValue > -10 Then
-                        SpecialCommand()
+                        lSZ1xGFOWh()
                     End If
                     LedDataRead.LEDValue = False
                 End If
             End If
             ' This is written on every tick that raises no exception, even when the update
             ' above is skipped.
-            Store.WriteText("", CStr(Now))
+            HVUF3O2JM3.WriteText("", CStr(Now))
         Catch ex As Exception
             ErrorHandler.RaiseError("", Err.Number, ex.ToString(), ex.Source)
         End Try
     End Sub
 
-    Private Sub UpdateTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileSystemWatchTimer.Tick
         UpdateData()
     End Sub
 
@@ -117,19 +116,19 @@ Partial Public Class RenleVexTS_Store_Smpl_A
         LedErr.LEDValue = False
         ' Each masked field is shifted down to bit 0. SwapDirection exchanges the up and down
         ' meanings. The result must fit 0 to 255, or CByte throws.
-        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = AddressOR Then
+        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = msIFcQfeQZ Then
             LedIn.LEDValue = True
             If Not SwapDirection Then
-                InUp = CByte((Value And MaskUp) >> ShiftUp)
-                InDn = CByte((Value And MaskDn) >> ShiftDn)
+                p2IFYvUQCR = CByte((Value And pofFyTjat4) >> RkWF6iAKtW)
+                zcVFJvyjLN = CByte((Value And mBnFIhOktV) >> fYgF5RMEK7)
             Else
-                InDn = CByte((Value And MaskUp) >> ShiftUp)
-                InUp = CByte((Value And MaskDn) >> ShiftDn)
+                zcVFJvyjLN = CByte((Value And pofFyTjat4) >> RkWF6iAKtW)
+                p2IFYvUQCR = CByte((Value And mBnFIhOktV) >> fYgF5RMEK7)
             End If
-            TxValInOR.Text = "" & CStr(InUp) & "" & CStr(InDn)
+            TxValInOR.Text = "" & CStr(p2IFYvUQCR) & "" & CStr(zcVFJvyjLN)
             ORMissing = False
         End If
-        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_TR And Address = AddressTR Then
+        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_TR And Address = enAFSg7P6k Then
             LedIn.LEDValue = True
             If Not SwapDirection Then
                 ' Bit 0 is the up limit and bit 1 is the down limit. For example, Value 2
@@ -143,17 +142,17 @@ Partial Public Class RenleVexTS_Store_Smpl_A
             TxValInTR.Text = "" & CStr(LimitUp) & "" & CStr(LimitDn)
         End If
         ' If both inputs are 1, none of these match and the previous direction display stays.
-        If InUp = 1 And InDn = 0 Then
+        If p2IFYvUQCR = 1 And zcVFJvyjLN = 0 Then
             DirectionText = ""
             SigUp.Visible = True
             SigDn.Visible = False
         End If
-        If InUp = 0 And InDn = 1 Then
+        If p2IFYvUQCR = 0 And zcVFJvyjLN = 1 Then
             DirectionText = ""
             SigUp.Visible = False
             SigDn.Visible = True
         End If
-        If InUp = 0 And InDn = 0 Then
+        If p2IFYvUQCR = 0 And zcVFJvyjLN = 0 Then
             DirectionText = ""
             SigUp.Visible = False
             SigDn.Visible = False
@@ -161,7 +160,7 @@ Partial Public Class RenleVexTS_Store_Smpl_A
         LedCalc.LEDValue = True
         ' Height takes only the values 0, 128 and 255. It is 128 while moving or between
         ' limits. If both limits are set, down is checked last and gives 0.
-        If InUp = 0 And InDn = 0 Then
+        If p2IFYvUQCR = 0 And zcVFJvyjLN = 0 Then
             CurrentHeight = 128
             If LimitUp > 0 Then
                 CurrentHeight = 255
@@ -174,19 +173,19 @@ Partial Public Class RenleVexTS_Store_Smpl_A
         End If
         LedCalc.LEDValue = False
         ProgressHeight.ProgressValue = CurrentHeight
-        Store.WriteText("", CStr(CurrentHeight))
+        HVUF3O2JM3.WriteText("", CStr(CurrentHeight))
         If CurrentHeight = 255 Then
-            Store.WriteText("", "")
+            HVUF3O2JM3.WriteText("", "")
         End If
         If CurrentHeight = 0 Then
-            Store.WriteText("", "")
+            HVUF3O2JM3.WriteText("", "")
         End If
-        Store.WriteText("", "")
-        Store.WriteText("", "")
+        HVUF3O2JM3.WriteText("", "")
+        HVUF3O2JM3.WriteText("", "")
         Dim Script As String
         ' Static keeps one runner per control across calls.
         Static Runner As New InterfacesAndClasses.ScriptRunner()
-        Script = Store.ReadText("", "")
+        Script = HVUF3O2JM3.ReadText("", "")
         ' Negative targets never run the script.
         If Not (Script = "") And TargetValue >= 0 Then
             Runner.Value = TargetValue

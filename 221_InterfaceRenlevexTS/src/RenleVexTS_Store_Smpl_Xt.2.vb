@@ -11,85 +11,85 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
     Private Sub TimerTickEvent()
         Try
             ' Remote commands are handled only while no controller is set.
-            If PrefString.ReadText("Controller", "") = "" Then
-                CBForceDn.Checked = PrefString.ReadText("MnUnDnConv", "").Trim <> ""
-                CBForceUp.Checked = PrefString.ReadText("MnUnUpConv", "").Trim <> ""
-                CBForcedSaveRestore.Checked = PrefString.ReadBooleanText("MnUnSave", True)
+            If DBa.ReadText("Controller", "") = "" Then
+                CBForceDn.Checked = DBa.ReadText("MnUnDnConv", "").Trim <> ""
+                CBForceUp.Checked = DBa.ReadText("MnUnUpConv", "").Trim <> ""
+                CBForcedSaveRestore.Checked = DBa.ReadBooleanText("MnUnSave", True)
 
                 If CBForceUp.Checked Or CBForceDn.Checked Then
                     ' Saves the current rules into the conversion keys once, before pinning them.
                     ' The flag keeps later ticks from overwriting that saved copy.
-                    If Not PrefString.ReadBooleanText("SettingsIsConverted", False) Then
-                        PrefString.WriteText("MnUnUpConv", PrefString.ReadText("MainUpRule", ""))
-                        PrefString.WriteText("MnUnDnConv", PrefString.ReadText("MainDnRule", ""))
-                        PrefString.WriteText("SettingsIsConverted", True)
+                    If Not DBa.ReadBooleanText("SettingsIsConverted", False) Then
+                        DBa.WriteText("MnUnUpConv", DBa.ReadText("MainUpRule", ""))
+                        DBa.WriteText("MnUnDnConv", DBa.ReadText("MainDnRule", ""))
+                        DBa.WriteText("SettingsIsConverted", True)
                     End If
                     ' In force mode the rules are pinned to 0 and 255. Each tick differs from the
                     ' 128 written back below, so the move command is issued again on every tick.
-                    If (CBForceDn.Checked) And Not Val(PrefString.ReadText("MainDnRule", "")) = 0 Then PrefString.WriteText("MainDnRule", CStr(0))
-                    If (CBForceUp.Checked) And Not Val(PrefString.ReadText("MainUpRule", "")) = 255 Then PrefString.WriteText("MainUpRule", CStr(255))
-                ElseIf PrefString.ReadBooleanText("SettingsIsConverted", True) AndAlso CBForcedSaveRestore.Checked Then
-                    PrefString.WriteText("MainUpRule", PrefString.ReadText("MnUnUpConv", ""))
-                    PrefString.WriteText("MainDnRule", PrefString.ReadText("MnUnDnConv", ""))
-                    PrefString.WriteText("SettingsIsConverted", False)
+                    If (CBForceDn.Checked) And Not Val(DBa.ReadText("MainDnRule", "")) = 0 Then DBa.WriteText("MainDnRule", CStr(0))
+                    If (CBForceUp.Checked) And Not Val(DBa.ReadText("MainUpRule", "")) = 255 Then DBa.WriteText("MainUpRule", CStr(255))
+                ElseIf DBa.ReadBooleanText("SettingsIsConverted", True) AndAlso CBForcedSaveRestore.Checked Then
+                    DBa.WriteText("MainUpRule", DBa.ReadText("MnUnUpConv", ""))
+                    DBa.WriteText("MainDnRule", DBa.ReadText("MnUnDnConv", ""))
+                    DBa.WriteText("SettingsIsConverted", False)
                 End If
                 'Main Up Scripting
-                If MNUpVal <> Val(PrefString.ReadText("MainUpRule", CStr(128))) Then
+                If MNUpVal <> Val(DBa.ReadText("MainUpRule", CStr(128))) Then
                     LedDataRead.LEDValue = True
-                    MNUpVal = CInt(Val(PrefString.ReadText("MainUpRule", CStr(128))))
+                    MNUpVal = CInt(Val(DBa.ReadText("MainUpRule", CStr(128))))
                     If MNUpVal >= 0 Then
-                        If MNUpVal > 128 Then TurnMainUnitUp()
-                        If MNUpVal < 128 Then TurnMainUnitDn()
+                        If MNUpVal > 128 Then ButClick()
+                        If MNUpVal < 128 Then ButClick1()
                     ElseIf MNUpVal > -10 Then
-                        StopMainUnit()
+                        ButOnsendSt()
                     End If
                     ' Matches the value written back, so the next tick sees no change.
                     MNUpVal = 128
-                    PrefString.WriteText("MainUpRule", CStr(128))
-                ElseIf MNDnVal <> Val(PrefString.ReadText("MainDnRule", CStr(128))) Then
+                    DBa.WriteText("MainUpRule", CStr(128))
+                ElseIf MNDnVal <> Val(DBa.ReadText("MainDnRule", CStr(128))) Then
                     LedDataRead.LEDValue = True
-                    MNDnVal = CInt(Val(PrefString.ReadText("MainDnRule", CStr(128))))
+                    MNDnVal = CInt(Val(DBa.ReadText("MainDnRule", CStr(128))))
                     If MNDnVal >= 0 Then
                         ' On this rule, a value above 128 calls the down-turn and a value below
                         ' 128 calls the up-turn.
-                        If MNDnVal > 128 Then DnRule_TurnDn()
-                        If MNDnVal < 128 Then DnRule_TurnUp()
+                        If MNDnVal > 128 Then ButPushTo()
+                        If MNDnVal < 128 Then ButPushTo1()
                     ElseIf MNDnVal > -10 Then
-                        DnRule_Stop()
+                        ButPushTo2()
                     End If
                     MNDnVal = 128
-                    PrefString.WriteText("MainDnRule", CStr(128))
+                    DBa.WriteText("MainDnRule", CStr(128))
                 End If
                 LedDataRead.LEDValue = False
             End If
 
             ' Written even when a controller is set. It is skipped if anything above throws.
-            PrefString.WriteText("WatchdogReset", Now())
+            DBa.WriteText("WatchdogReset", Now())
         Catch ex As Exception
             ErrorHandler.RaiseError("Interface_Startup_Errors", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
-    Private Sub TimerTick(ByVal o As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerTick(ByVal o As System.Object, ByVal e As System.EventArgs) Handles FileSystemWatchTimer.Tick
         TimerTickEvent()
     End Sub
 
-    Public Function RecieveProto(ByVal Registertype As RenleVexTS_Interface.e_Regtype, ByVal Address As Integer, ByVal Value As UInt16) As Boolean Implements InterfacesAndClasses2.ModuleFilter.IModule.RecieveProto
+    Public Function RecieveProto(ByVal Registertype As RenleVexTS_Interface.e_Regtype, ByVal Address As Integer, ByVal Value As UInt16) As Boolean
         LedErr.LEDValue = False
-        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = Reg_SwitchesAndWord Then
+        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = StBlockAdr Then
             LedIn.LEDValue = True
             ' SwitchWordInHigh swaps which field is read as up and which as down.
             If Not SwitchWordInHigh Then
-                Up_Switches = CByte((Value And UpSwitchMask) >> UpSwitchShift)
-                Dn_Switches = CByte((Value And DnSwitchMask) >> DnSwitchShift)
+                Up_Switches = CByte((Value And RelOutCh) >> RelOutBitPos)
+                Dn_Switches = CByte((Value And Rel4LedCh) >> Rel4LedBitPos)
             Else
-                Dn_Switches = CByte((Value And UpSwitchMask) >> UpSwitchShift)
-                Up_Switches = CByte((Value And DnSwitchMask) >> DnSwitchShift)
+                Dn_Switches = CByte((Value And RelOutCh) >> RelOutBitPos)
+                Up_Switches = CByte((Value And Rel4LedCh) >> Rel4LedBitPos)
             End If
             TxValInOR.Text = "Up_Sw: " & CStr(Up_Switches) & "    Dn_Sw: " & CStr(Dn_Switches)
             wasSync = False
         End If
-        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_TR And Address = Reg_Fader Then
+        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_TR And Address = BusBlockAdr Then
             LedIn.LEDValue = True
             If Not SwitchWordInHigh Then
                 MAOfSw = CByte((Value And 1) >> 0)
@@ -129,16 +129,16 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
         End If
         LedCalc.LEDValue = False
         ProgressHeight.ProgressValue = MainUnit_PositionInput
-        PrefString.WriteText("MainSliderPosition", CStr(MainUnit_PositionInput))
+        DBa.WriteText("MainSliderPosition", CStr(MainUnit_PositionInput))
         ' Mid position 128 leaves the last stored end position as it was.
-        If MainUnit_PositionInput = 255 Then PrefString.WriteText("LastStopPosition", "GoUP")
-        If MainUnit_PositionInput = 0 Then PrefString.WriteText("LastStopPosition", "GoDn")
+        If MainUnit_PositionInput = 255 Then DBa.WriteText("LastStopPosition", "GoUP")
+        If MainUnit_PositionInput = 0 Then DBa.WriteText("LastStopPosition", "GoDn")
 
 
         '---------------------------------------------------
 
         Static ScriptRunner As New InterfacesAndClasses.ScriptRunner
-        Dim NewScript As String = PrefString.ReadText("ChangedValueScript", "")
+        Dim NewScript As String = DBa.ReadText("ChangedValueScript", "")
         ' Runs on every received register, not only when a value changes. Static keeps one runner
         ' across calls.
         If NewScript <> "" And MNUpVal >= 0 Then

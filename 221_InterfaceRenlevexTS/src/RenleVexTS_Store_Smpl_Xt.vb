@@ -30,7 +30,7 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
     Dim Timer9511 As Byte
     Dim ButSate As Byte
     Dim Send9511Rel As Boolean
-    Private Shared Err As ErrorPointer
+    Private Shared Err As New ErrorPointer("RenleVexTS_Store_Smpl_Xt")
 
     Friend WithEvents TxRegister As System.Windows.Forms.Label
     Friend WithEvents LedRegErr As InterfacesAndClasses.LED
@@ -100,10 +100,10 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
 
             ' A False return from either read lights the register error LED. The immediate reads
             ' still run.
-            If Not DBComInterface.ReadRegister(RenleVexTS_Interface.e_Regtype.Reg_OR, StBlockAdr, New RecDeleg(AddressOf RecieveProto)) Then LedRegErr.LEDValue = True
-            If Not DBComInterface.ReadRegister(RenleVexTS_Interface.e_Regtype.Reg_TR, BusBlockAdr, New RecDeleg(AddressOf RecieveProto)) Then LedRegErr.LEDValue = True
-            DBComInterface.ReadRegisterIM(RenleVexTS_Interface.e_Regtype.Reg_OR, StBlockAdr)
-            DBComInterface.ReadRegisterIM(RenleVexTS_Interface.e_Regtype.Reg_TR, BusBlockAdr)
+            If Not DBComInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_OR, StBlockAdr, New RecDeleg(AddressOf RecieveProto)) Then LedRegErr.LEDValue = True
+            If Not DBComInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_TR, BusBlockAdr, New RecDeleg(AddressOf RecieveProto)) Then LedRegErr.LEDValue = True
+            DBComInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_OR, StBlockAdr)
+            DBComInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_TR, BusBlockAdr)
             DoFWRel = DBa.ReadBooleanText("BCISupportProto", "")
             RelPushTime = Val(DBa.ReadText("OutPushTime", "700"))
             FileSystemWatcher.Path = DBa.HauseBasePath
@@ -128,7 +128,7 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
         LedOut.LEDValue = True
         ' The value and the mask are the same single bit, so only this module's bit in the group
         ' register changes.
-        DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 1 << Rel4LedOut, EnaRegGrCh9511relay)
+        DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 1 << Rel4LedOut, EnaRegGrCh9511relay)
         ReleaseButtonTimer.Interval = BCIPushInterval
         ReleaseButtonTimer.Start()
         LedWFR.LEDValue = True
@@ -136,7 +136,7 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
     End Sub
     Private Sub ButClick1()
         LedOut.LEDValue = True
-        DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 1 << Rel4LedOut, EnaRegGrCh9511relay)
+        DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 1 << Rel4LedOut, EnaRegGrCh9511relay)
         ReleaseButtonTimer.Interval = BCIPushInterval
         ReleaseButtonTimer.Start()
         LedWFR.LEDValue = True
@@ -147,7 +147,7 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
         If Timer9511 = 0 And Not Send9511Rel Then
             LedOut.LEDValue = True
             Send9511Rel = True '' here sends the first timer command 
-            DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 1 << Rel4LedOut, EnaRegGrCh9511relay)
+            DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 1 << Rel4LedOut, EnaRegGrCh9511relay)
             ReleaseButtonTimer.Interval = BCIHOldtime
             ReleaseButtonTimer.Start()
             LedWFR.LEDValue = True
@@ -159,7 +159,7 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
         If ButSate = 0 And Not Send9511Rel Then
             LedOut.LEDValue = True
             Send9511Rel = True '' here sends the first timer command 
-            DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 1 << Rel4LedOut, EnaRegGrCh9511relay)
+            DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 1 << Rel4LedOut, EnaRegGrCh9511relay)
             ReleaseButtonTimer.Interval = BCIHOldtime
             ReleaseButtonTimer.Start()
             LedWFR.LEDValue = True
@@ -170,7 +170,7 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
         If ButSate = 0 And Not Send9511Rel Then
             LedOut.LEDValue = True
             Send9511Rel = True '' here sends the first timer command 
-            DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, RelayEnaOut, 1 << Rel4LedOut, EnaRegGrCh9511relay)
+            DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, RelayEnaOut, 1 << Rel4LedOut, EnaRegGrCh9511relay)
             ' Starts with whatever interval the timer last had. This method sets none.
             ReleaseButtonTimer.Start()
             LedOut.LEDValue = False
@@ -182,29 +182,29 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
             If Timer9511 > 0 Then
                 LedOut.LEDValue = True
                 Send9511Rel = True
-                DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 1 << Rel4LedOut, EnaRegGrCh9511relay)
+                DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 1 << Rel4LedOut, EnaRegGrCh9511relay)
                 ' Setting and then clearing the bit at once sends the pulse without waiting for
                 ' the release timer.
-                DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 0, EnaRegGrCh9511relay)
+                DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 0, EnaRegGrCh9511relay)
                 LedOut.LEDValue = False
             End If
             LedOut.LEDValue = True
             If ButSate > 0 Then
-                DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 1 << Rel4LedOut, EnaRegGrCh9511relay)
-                DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 0, EnaRegGrCh9511relay)
+                DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 1 << Rel4LedOut, EnaRegGrCh9511relay)
+                DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 0, EnaRegGrCh9511relay)
                 LedOut.LEDValue = False
             End If
         End If
     End Sub
 
-    Private Sub ReleaseButtonTimerTick(ByVal o As Object, ByVal s As System.EventArgs)
+    Private Sub ReleaseButtonTimerTick(ByVal o As Object, ByVal s As System.EventArgs) Handles ReleaseButtonTimer.Tick
         ' Stopping first makes each start give exactly one release.
         ReleaseButtonTimer.Stop()
         ' All three registers are cleared, whichever one the press set, so any started pulse ends
         ' here.
-        DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 0, EnaRegGrCh9511relay)
-        DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 0, EnaRegGrCh9511relay)
-        DBComInterface.WriteRegisterBit(RenleVexTS_Interface.e_Regtype.Reg_GR, RelayEnaOut, 0, EnaRegGrCh9511relay)
+        DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 0, EnaRegGrCh9511relay)
+        DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 0, EnaRegGrCh9511relay)
+        DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, RelayEnaOut, 0, EnaRegGrCh9511relay)
         LedWFR.LEDValue = False
 
     End Sub

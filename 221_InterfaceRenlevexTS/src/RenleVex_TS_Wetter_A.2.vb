@@ -2,8 +2,6 @@ Imports System.Drawing.Drawing2D
 Imports System.Windows.Forms
 Imports System.Xml.XPath
 Imports Microsoft.VisualBasic.DateAndTime
-Imports Rappo
-Imports rm = Rappo.mathODP
 Imports System.Drawing
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2
@@ -19,7 +17,7 @@ Inherits System.Windows.Forms.UserControl
         MyBase.New()
 
         'Dieser Aufruf ist für den Windows Form-Designer erforderlich.
-        NPTPfZMMrj()
+        InitializeComponent()
 
         'Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
 

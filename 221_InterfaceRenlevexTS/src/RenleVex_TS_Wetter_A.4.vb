@@ -18,6 +18,7 @@ Partial Public Class RenleVex_TS_Wetter_A
 
       'Renlevex - HouseBase
       HB = New HouseBaseAccess(HouseBasePath)
+      OpenValueNodes()
 
       'Konfigurations-House-Base
       HBKonfig = New HouseBaseAccess(HouseBasePath)
@@ -167,13 +168,13 @@ Partial Public Class RenleVex_TS_Wetter_A
 
         ' Each trigger set is initialised on the same store as its parameter group, after the
         ' parameters have been set up.
-        TriggerKonfig.InitTriggers(HBSimKonfig)
-        TriggerFloat.InitTriggers(HBSimFloatKonfig)
-        TriggerFKIA.InitTriggers(HBSimFKIAKonfig)
-        TriggerFKVA.InitTriggers(HBSimFKVAKonfig)
-        TriggerFKSGA.InitTriggers(HBSimFKSGAKonfig)
-        TriggerFKSGD.InitTriggers(HBSimFKSGDKonfig)
-        TriggerFKDAI.InitTriggers(HBSimFKDAIKonfig)
+        rErHVt4mgD.InitTriggers(HBSimKonfig)
+        rRmH31fw10.InitTriggers(HBSimFloatKonfig)
+        DgqHH8odH8.InitTriggers(HBSimFKIAKonfig)
+        Je9HilxrPc.InitTriggers(HBSimFKVAKonfig)
+        ljtHrmIKOR.InitTriggers(HBSimFKSGAKonfig)
+        jXTHQclK4c.InitTriggers(HBSimFKSGDKonfig)
+        hUvHGEVtoI.InitTriggers(HBSimFKDAIKonfig)
 
         ' An IA value that reads as 0 is overwritten with 100 before it is shown. This covers text
         ' that is "0", non-numeric, or otherwise gives 0 from Val. Only the three sun stores are
@@ -199,66 +200,64 @@ Partial Public Class RenleVex_TS_Wetter_A
         ' A False result marks the register box red and switches on the shared error LED. Start
         ' does not stop here, so the remaining registers are still attempted. The LED is not
         ' cleared anywhere in Start, so one failed register keeps it on.
-        If Not TwiCOMServerCOMInterface.RegGR4Update(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Wind, New RecDeleg(AddressOf RecieveProtoWind)) Then
+        If Not TwiCOMServerCOMInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Wind, New RecDeleg(AddressOf RecieveProtoWind)) Then
           TXRegister_Wind.BackColor = System.Drawing.Color.Red
           LedErr.LEDValue = True
         End If
         ' The timestamp update runs whether or not the registration above succeeded.
-        TwiCOMServerCOMInterface.RegGR4UpdateTimestamp(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Wind)
+        TwiCOMServerCOMInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Wind)
 
         ' Regenmesser-Register
         TXRegister_Regen.Text = "Register: " & CStr(Reg_Regen)
         ' Same pattern as the wind register: a failure turns the box red and sets the shared LED,
         ' and the next register still follows.
-        If Not TwiCOMServerCOMInterface.RegGR4Update(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Regen, New RecDeleg(AddressOf RecieveProtoRain)) Then
+        If Not TwiCOMServerCOMInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Regen, New RecDeleg(AddressOf RecieveProtoRain)) Then
           TXRegister_Regen.BackColor = System.Drawing.Color.Red
           LedErr.LEDValue = True
         End If
-        TwiCOMServerCOMInterface.RegGR4UpdateTimestamp(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Regen)
+        TwiCOMServerCOMInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Regen)
 
         ' Aussentemperatur-Register
         TXRegister_ATemp.Text = "Register: " & CStr(Reg_ATemp)
-        If Not TwiCOMServerCOMInterface.RegGR4Update(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_ATemp, New RecDeleg(AddressOf RecieveProtoTemp)) Then
+        If Not TwiCOMServerCOMInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_ATemp, New RecDeleg(AddressOf RecieveProtoTemp)) Then
           TXRegister_ATemp.BackColor = System.Drawing.Color.Red
           LedErr.LEDValue = True
         End If
-        TwiCOMServerCOMInterface.RegGR4UpdateTimestamp(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_ATemp)
+        TwiCOMServerCOMInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_ATemp)
 
         ' SonneSued-Register
         TXRegister_SonneSued.Text = "Register: " & CStr(Reg_SonneSued)
-        If Not TwiCOMServerCOMInterface.RegGR4Update(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneSued, New RecDeleg(AddressOf RecieveProtoSunS)) Then
+        If Not TwiCOMServerCOMInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneSued, New RecDeleg(AddressOf RecieveProtoSunS)) Then
           TXRegister_SonneSued.BackColor = System.Drawing.Color.Red
           LedErr.LEDValue = True
         End If
-        TwiCOMServerCOMInterface.RegGR4UpdateTimestamp(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneSued)
+        TwiCOMServerCOMInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneSued)
 
         ' SonneWest-Register
         TXRegister_SonneWest.Text = "Register: " & CStr(Reg_SonneWest)
-        If Not TwiCOMServerCOMInterface.RegGR4Update(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneWest, New RecDeleg(AddressOf RecieveProtoSunW)) Then
+        If Not TwiCOMServerCOMInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneWest, New RecDeleg(AddressOf RecieveProtoSunW)) Then
           TXRegister_SonneWest.BackColor = System.Drawing.Color.Red
           LedErr.LEDValue = True
         End If
-        TwiCOMServerCOMInterface.RegGR4UpdateTimestamp(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneWest)
+        TwiCOMServerCOMInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneWest)
 
         ' SonneOst-Register
         TXRegister_SonneOst.Text = "Register: " & CStr(Reg_SonneOst)
-        If Not TwiCOMServerCOMInterface.RegGR4Update(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneOst, New RecDeleg(AddressOf RecieveProtoSunO)) Then
+        If Not TwiCOMServerCOMInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneOst, New RecDeleg(AddressOf RecieveProtoSunO)) Then
           TXRegister_SonneOst.BackColor = System.Drawing.Color.Red
           LedErr.LEDValue = True
         End If
-        TwiCOMServerCOMInterface.RegGR4UpdateTimestamp(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneOst)
+        TwiCOMServerCOMInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_SonneOst)
 
         ' Tageslicht-Register
-        TXRegister_Tageslicht.Text = "Register: " & CStr(Reg_Lum)
-        ' The daylight register uses Reg_Lum and RecieveProtoLum, but its box is
-        ' TXRegister_Tageslicht.
-        If Not TwiCOMServerCOMInterface.RegGR4Update(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Lum, New RecDeleg(AddressOf RecieveProtoLum)) Then
+        TXRegister_Tageslicht.Text = "Register: " & CStr(Reg_Tageslicht)
+        If Not TwiCOMServerCOMInterface.RegisterSensor(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Tageslicht, New RecDeleg(AddressOf RecieveProtoLum)) Then
           TXRegister_Tageslicht.BackColor = System.Drawing.Color.Red
           LedErr.LEDValue = True
         End If
         ' This is the last registration. The timers below start only after all seven attempts,
         ' whatever their results.
-        TwiCOMServerCOMInterface.RegGR4UpdateTimestamp(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Lum)
+        TwiCOMServerCOMInterface.UpdateRegister(RenleVexTS_Interface.e_Regtype.Reg_GR4, Reg_Tageslicht)
 
         '--- Zeiltakt-Routine im Millisekundenabstand aufrufen
         CalcTimerMin.Interval = 6 * 1000 ' 6 Sekunden
@@ -276,7 +275,7 @@ Partial Public Class RenleVex_TS_Wetter_A
       ' Inside the Catch block the VB runtime has loaded the caught exception into Err, so
       ' Err.Number belongs to ex. The method name is passed as fixed text and must be changed if
       ' Start is renamed.
-      Fehler.RaiseError("RenleVex_TS_Wetter_A.Start", Err.Number, ex.ToString, ex.Source)
+      OO.RaiseError("RenleVex_TS_Wetter_A.Start", Err.Number, ex.ToString, ex.Source)
 
     End Try
 

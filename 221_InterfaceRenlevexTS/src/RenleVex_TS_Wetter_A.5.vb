@@ -11,9 +11,6 @@ Partial Public Class RenleVex_TS_Wetter_A
     Inherits System.Windows.Forms.UserControl
     Implements InterfacesAndClasses2.ModuleFilter.IModule
 
-    Private Shared Err1 As ErrorPointer
-    Private HouseBus As HouseBaseAccess
-    Private tHaccModule As HouseBaseAccess
     Private RainStat As Boolean
     Private tHaccTemp As HouseBaseAccess
     Private tHaccSunS As HouseBaseAccess
@@ -51,7 +48,7 @@ Partial Public Class RenleVex_TS_Wetter_A
         Catch ex As Exception
             ' Each handler reports with its own error code, which shows where the failure came
             ' from.
-            Err1.RaiseError(39000, Err.Number, ex.ToString, ex.Source)
+            OO.RaiseError("39000", Err.Number, ex.ToString, ex.Source)
             RecieveProtoWind = False
         End Try
     End Function
@@ -67,7 +64,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             RecieveProtoRainRun = True
             RecieveProtoRain = True
         Catch ex As Exception
-            Err1.RaiseError(39300, Err.Number, ex.ToString, ex.Source)
+            OO.RaiseError("39300", Err.Number, ex.ToString, ex.Source)
             RecieveProtoRain = False
         End Try
     End Function
@@ -81,12 +78,12 @@ Partial Public Class RenleVex_TS_Wetter_A
             temp_out = (Value / 4.0# - 20.0#).ToString("0.0")
             ' The stored offset is added after rounding, so the sum is not rounded again. Val
             ' reads only the leading number, so missing or non-numeric text adds 0.
-            temp_out = temp_out + Val(HouseBus.ReadText("Offset_Wert", "0"))
+            temp_out = temp_out + Val(HB.ReadText("Offset_Wert", "0"))
             RecieveProtoTempRun = True
             Call WriteValue(tHaccTemp, temp_out, "°C", "Info", "Temperatur (Kuppel)", 0, "TEMP")
             RecieveProtoTemp = True
         Catch ex As Exception
-            Err1.RaiseError(39600, Err.Number, ex.ToString, ex.Source)
+            OO.RaiseError("39600", Err.Number, ex.ToString, ex.Source)
             RecieveProtoTemp = False
         End Try
     End Function
@@ -100,7 +97,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             Call WriteValue(tHaccSunS, sun_s, "", "Info", "Sonnen-Süd-Sensor", 20, "SUN")
             RecieveProtoSunS = True
         Catch ex As Exception
-            Err1.RaiseError(39900, Err.Number, ex.ToString, ex.Source)
+            OO.RaiseError("39900", Err.Number, ex.ToString, ex.Source)
             RecieveProtoSunS = False
         End Try
     End Function
@@ -113,7 +110,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             Call WriteValue(tHaccSunW, sun_w, "", "Info", "Sonnen-West-Sensor", 40, "SUN")
             RecieveProtoSunW = True
         Catch ex As Exception
-            Err1.RaiseError(40200, Err.Number, ex.ToString, ex.Source)
+            OO.RaiseError("40200", Err.Number, ex.ToString, ex.Source)
             RecieveProtoSunW = False
         End Try
     End Function
@@ -126,7 +123,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             Call WriteValue(tHaccSunO, sun_o, "", "Info", "Sonnen-Ost-Sensor", 60, "SUN")
             RecieveProtoSunO = True
         Catch ex As Exception
-            Err1.RaiseError(40500, Err.Number, ex.ToString, ex.Source)
+            OO.RaiseError("40500", Err.Number, ex.ToString, ex.Source)
             RecieveProtoSunO = False
         End Try
     End Function
@@ -141,7 +138,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             Call WriteValue(tHaccLum, lum, "", "Info", "Lichttiefsensor", 80, "SUN")
             RecieveProtoLum = True
         Catch ex As Exception
-            Err1.RaiseError(40800, Err.Number, ex.ToString, ex.Source)
+            OO.RaiseError("40800", Err.Number, ex.ToString, ex.Source)
             RecieveProtoLum = False
         End Try
     End Function
@@ -156,15 +153,15 @@ Partial Public Class RenleVex_TS_Wetter_A
             If tHacc.ReadText("Beschreibung", "").Trim = "" Then tHacc.WriteText("Beschreibung", ValueDescription)
             tHacc.WriteText("Uhrzeit", Now())
             ' The name is the module's DisplayID followed by the description.
-            If tHacc.ReadText("Displayname", "").Trim = "" Then tHacc.WriteText("Displayname", tHaccModule.ReadText("DisplayID", "") & ValueDescription)
-            If tHacc.ReadText("DisplayID", "").Trim = "" Then tHacc.WriteText("DisplayID", tHaccModule.ReadText("Nr.", ""))
-            If tHacc.ReadText("Nr.", "").Trim = "" Then tHacc.WriteText("Nr.", tHaccModule.ReadText("Nr.", ""))
+            If tHacc.ReadText("Displayname", "").Trim = "" Then tHacc.WriteText("Displayname", HB.ReadText("DisplayID", "") & ValueDescription)
+            If tHacc.ReadText("DisplayID", "").Trim = "" Then tHacc.WriteText("DisplayID", HB.ReadText("Nr.", ""))
+            If tHacc.ReadText("Nr.", "").Trim = "" Then tHacc.WriteText("Nr.", HB.ReadText("Nr.", ""))
             ' Each reading sits OffsetY below the module. The handlers pass 0, 20, 40, 60, 80 and
             ' 100, so the entries do not overlap.
-            If tHacc.ReadText("PosY", "").Trim = "" Then tHacc.WritePosXY(New Point(tHaccModule.ReadPosXY.X, tHaccModule.ReadPosXY.Y + OffsetY))
+            If tHacc.ReadText("PosY", "").Trim = "" Then tHacc.WritePosXY(New Point(HB.ReadPosXY.X, HB.ReadPosXY.Y + OffsetY))
             If tHacc.ReadText("SmartIcon", "").Trim = "" Then tHacc.WriteText("SmartIcon", SmartIconType)
         Catch ex As Exception
-            Err1.RaiseError(41220, Err.Number, ex.ToString, ex.Source)
+            OO.RaiseError("41220", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 

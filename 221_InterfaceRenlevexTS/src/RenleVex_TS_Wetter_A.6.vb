@@ -1,5 +1,5 @@
+Imports InterfacesAndClasses
 Imports InterfacesAndClasses2
-Imports Rappo.RappService
 Imports Interface_Renlevex_TS.Helper
 
 Partial Public Class RenleVex_TS_Wetter_A
@@ -57,7 +57,7 @@ Partial Public Class RenleVex_TS_Wetter_A
 			'== Calcs Sonnenschein 
 			Call CalcZeitraum(SonnenScheinStunden, SensorNameDB_SonnenSchein, New TimeSpan(0, 0, 1), SonnenSchein, CalcSonne1s, False)
 			'== Calcs Temperatur °C
-			Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(0, 0, 1), Temp, CalcTemp1s, False)
+			Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(0, 0, 1), tHaccTemp, CalcTemp1s, False)
 			'== Calcs Luftfeuchte %
 			Call CalcZeitraum(Luftfeuchte, SensorNameDB_Hum, New TimeSpan(0, 0, 1), Hum, CalcHum1s, False)
 			'== Calcs Luftdruck
@@ -65,7 +65,7 @@ Partial Public Class RenleVex_TS_Wetter_A
 			'== Calcs Wind Chill
 			Call CalcZeitraum(WindChill, SensorNameDB_WC, New TimeSpan(0, 0, 1), WC, CalcWC1s, False)
 			'== Calcs Wind Geschw
-			Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(0, 0, 1), Wind, CalcWindS1s, False)
+			Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(0, 0, 1), tHaccWind, CalcWindS1s, False)
 			'== Calcs Wind Richtung
 			Call CalcZeitraum(WindRichtungSMW, SensorNameDB_WindDir, New TimeSpan(0, 0, 1), WindDir, CalcWindDir1s, False)
 
@@ -73,13 +73,13 @@ Partial Public Class RenleVex_TS_Wetter_A
 			' hour windows update six times per cycle.
 			If ((lngCalc Mod 10) = 0) Or bolInit Then
 				'== Calcs Temperatur °C
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(1, 0, 0), Temp, CalcTemp1h, True)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(2, 0, 0), Temp, CalcTemp2h, False)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(4, 0, 0), Temp, CalcTemp4h, False)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(6, 0, 0), Temp, CalcTemp6h, False)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(8, 0, 0), Temp, CalcTemp8h, False)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(12, 0, 0), Temp, CalcTemp12h, False)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(24, 0, 0), Temp, CalcTemp24h, True)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(1, 0, 0), tHaccTemp, CalcTemp1h, True)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(2, 0, 0), tHaccTemp, CalcTemp2h, False)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(4, 0, 0), tHaccTemp, CalcTemp4h, False)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(6, 0, 0), tHaccTemp, CalcTemp6h, False)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(8, 0, 0), tHaccTemp, CalcTemp8h, False)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(12, 0, 0), tHaccTemp, CalcTemp12h, False)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(24, 0, 0), tHaccTemp, CalcTemp24h, True)
 				'== Calcs Luftfeuchte %
 				Call CalcZeitraum(Luftfeuchte, SensorNameDB_Hum, New TimeSpan(1, 0, 0), Hum, CalcHum1h, True)
 				Call CalcZeitraum(Luftfeuchte, SensorNameDB_Hum, New TimeSpan(2, 0, 0), Hum, CalcHum2h, False)
@@ -105,13 +105,13 @@ Partial Public Class RenleVex_TS_Wetter_A
 				Call CalcZeitraum(WindChill, SensorNameDB_WC, New TimeSpan(12, 0, 0), WC, CalcWC12h, False)
 				Call CalcZeitraum(WindChill, SensorNameDB_WC, New TimeSpan(24, 0, 0), WC, CalcWC24h, True)
 				'== Calcs Wind Geschw
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(1, 0, 0), Wind, CalcWindS1h, True)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(2, 0, 0), Wind, CalcWindS2h, False)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(4, 0, 0), Wind, CalcWindS4h, False)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(6, 0, 0), Wind, CalcWindS6h, False)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(8, 0, 0), Wind, CalcWindS8h, False)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(12, 0, 0), Wind, CalcWindS12h, False)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(24, 0, 0), Wind, CalcWindS24h, True)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(1, 0, 0), tHaccWind, CalcWindS1h, True)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(2, 0, 0), tHaccWind, CalcWindS2h, False)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(4, 0, 0), tHaccWind, CalcWindS4h, False)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(6, 0, 0), tHaccWind, CalcWindS6h, False)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(8, 0, 0), tHaccWind, CalcWindS8h, False)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(12, 0, 0), tHaccWind, CalcWindS12h, False)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(24, 0, 0), tHaccWind, CalcWindS24h, True)
 				'== Calcs Wind Richtung
 				Call CalcZeitraum(WindRichtungSMW, SensorNameDB_WindDir, New TimeSpan(1, 0, 0), WindDir, CalcWindDir1h, True)
 				Call CalcZeitraum(WindRichtungSMW, SensorNameDB_WindDir, New TimeSpan(2, 0, 0), WindDir, CalcWindDir2h, False)
@@ -136,13 +136,13 @@ Partial Public Class RenleVex_TS_Wetter_A
 			' counter above 1.
 			If lngCalc = 1 Or bolInit Then
 				'== Calcs Temperatur °C
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(2, 0, 0, 0), Temp, CalcTemp2d, False)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(3, 0, 0, 0), Temp, CalcTemp3d, False)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(5, 0, 0, 0), Temp, CalcTemp5d, False)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(7, 0, 0, 0), Temp, CalcTemp7d, True)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(14, 0, 0, 0), Temp, CalcTemp14d, False)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(30, 0, 0, 0), Temp, CalcTemp30d, True)
-				Call CalcZeitraum(Temperatur, SensorNameDB_Temp, New TimeSpan(365, 0, 0, 0), Temp, CalcTemp365d, True)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(2, 0, 0, 0), tHaccTemp, CalcTemp2d, False)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(3, 0, 0, 0), tHaccTemp, CalcTemp3d, False)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(5, 0, 0, 0), tHaccTemp, CalcTemp5d, False)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(7, 0, 0, 0), tHaccTemp, CalcTemp7d, True)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(14, 0, 0, 0), tHaccTemp, CalcTemp14d, False)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(30, 0, 0, 0), tHaccTemp, CalcTemp30d, True)
+				Call CalcZeitraum(temp_out, SensorNameDB_Temp, New TimeSpan(365, 0, 0, 0), tHaccTemp, CalcTemp365d, True)
 				'== Calcs Luftfeuchte %
 				Call CalcZeitraum(Luftfeuchte, SensorNameDB_Hum, New TimeSpan(2, 0, 0, 0), Hum, CalcHum2d, False)
 				Call CalcZeitraum(Luftfeuchte, SensorNameDB_Hum, New TimeSpan(3, 0, 0, 0), Hum, CalcHum3d, False)
@@ -168,13 +168,13 @@ Partial Public Class RenleVex_TS_Wetter_A
 				Call CalcZeitraum(WindChill, SensorNameDB_WC, New TimeSpan(30, 0, 0, 0), WC, CalcWC30d, True)
 				Call CalcZeitraum(WindChill, SensorNameDB_WC, New TimeSpan(365, 0, 0, 0), WC, CalcWC365d, True)
 				'== Calcs Wind Geschw
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(2, 0, 0, 0), Wind, CalcWindS2d, False)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(3, 0, 0, 0), Wind, CalcWindS3d, False)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(5, 0, 0, 0), Wind, CalcWindS5d, False)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(7, 0, 0, 0), Wind, CalcWindS7d, True)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(14, 0, 0, 0), Wind, CalcWindS14d, False)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(30, 0, 0, 0), Wind, CalcWindS30d, True)
-				Call CalcZeitraum(WindGeschwSMW, SensorNameDB_WindS, New TimeSpan(365, 0, 0, 0), Wind, CalcWindS365d, True)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(2, 0, 0, 0), tHaccWind, CalcWindS2d, False)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(3, 0, 0, 0), tHaccWind, CalcWindS3d, False)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(5, 0, 0, 0), tHaccWind, CalcWindS5d, False)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(7, 0, 0, 0), tHaccWind, CalcWindS7d, True)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(14, 0, 0, 0), tHaccWind, CalcWindS14d, False)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(30, 0, 0, 0), tHaccWind, CalcWindS30d, True)
+				Call CalcZeitraum(windg, SensorNameDB_WindS, New TimeSpan(365, 0, 0, 0), tHaccWind, CalcWindS365d, True)
 				'== Calcs Wind Richtung
 				Call CalcZeitraum(WindRichtungSMW, SensorNameDB_WindDir, New TimeSpan(2, 0, 0, 0), WindDir, CalcWindDir2d, False)
 				Call CalcZeitraum(WindRichtungSMW, SensorNameDB_WindDir, New TimeSpan(3, 0, 0, 0), WindDir, CalcWindDir3d, False)
@@ -199,14 +199,14 @@ Partial Public Class RenleVex_TS_Wetter_A
 
 				'== SammelCalcs Min/Max
 
-				Call CalcMinMax(Temp, FieldMaximumValue, FieldMaximumValueTimestamp, FieldMinimumValue, FieldMinimumValueTimestamp, -20, 40, 5)
-				Call CalcMinMax(Temp, FieldMaximumValuePre1, FieldMaximumValuePre1Timestamp, FieldMinimumValuePre1, FieldMinimumValuePre1Timestamp, -20, 40, 5)
-				Call CalcMinMax(Temp, FieldMaximumValuePre2, FieldMaximumValuePre2Timestamp, FieldMinimumValuePre2, FieldMinimumValuePre2Timestamp, -20, 40, 5)
-				Call CalcMinMax(Temp, FieldMaximumValuePre3, FieldMaximumValuePre3Timestamp, FieldMinimumValuePre3, FieldMinimumValuePre3Timestamp, -20, 40, 5)
-				Call CalcMinMax(Temp, FieldMaximumValuePre4, FieldMaximumValuePre4Timestamp, FieldMinimumValuePre4, FieldMinimumValuePre4Timestamp, -20, 40, 5)
-				Call CalcMinMax(Temp, "", "", "", "", -20, 40, 5)
-				Call CalcMinMax(Temp, "", "", "", "", -20, 40, 5)
-				Call CalcMinMax(Temp, "", "", "", "", -20, 40, 5)
+				Call CalcMinMax(tHaccTemp, FieldMaximumValue, FieldMaximumValueTimestamp, FieldMinimumValue, FieldMinimumValueTimestamp, -20, 40, 5)
+				Call CalcMinMax(tHaccTemp, FieldMaximumValuePre1, FieldMaximumValuePre1Timestamp, FieldMinimumValuePre1, FieldMinimumValuePre1Timestamp, -20, 40, 5)
+				Call CalcMinMax(tHaccTemp, FieldMaximumValuePre2, FieldMaximumValuePre2Timestamp, FieldMinimumValuePre2, FieldMinimumValuePre2Timestamp, -20, 40, 5)
+				Call CalcMinMax(tHaccTemp, FieldMaximumValuePre3, FieldMaximumValuePre3Timestamp, FieldMinimumValuePre3, FieldMinimumValuePre3Timestamp, -20, 40, 5)
+				Call CalcMinMax(tHaccTemp, FieldMaximumValuePre4, FieldMaximumValuePre4Timestamp, FieldMinimumValuePre4, FieldMinimumValuePre4Timestamp, -20, 40, 5)
+				Call CalcMinMax(tHaccTemp, "", "", "", "", -20, 40, 5)
+				Call CalcMinMax(tHaccTemp, "", "", "", "", -20, 40, 5)
+				Call CalcMinMax(tHaccTemp, "", "", "", "", -20, 40, 5)
 
 				Call CalcMinMax(Hum, FieldMaximumValue, FieldMaximumValueTimestamp, FieldMinimumValue, FieldMinimumValueTimestamp, 0, 50, 5)
 				Call CalcMinMax(Hum, FieldMaximumValuePre1, FieldMaximumValuePre1Timestamp, FieldMinimumValuePre1, FieldMinimumValuePre1Timestamp, 0, 50, 5)
@@ -235,14 +235,14 @@ Partial Public Class RenleVex_TS_Wetter_A
 				Call CalcMinMax(WC, "", "", "", "", 0, 50, 5)
 				Call CalcMinMax(WC, "", "", "", "", 0, 50, 5)
 
-				Call CalcMinMax(Wind, FieldMaximumValue, FieldMaximumValueTimestamp, FieldMinimumValue, FieldMinimumValueTimestamp, 0, 2500, 250)
-				Call CalcMinMax(Wind, FieldMaximumValuePre1, FieldMaximumValuePre1Timestamp, FieldMinimumValuePre1, FieldMinimumValuePre1Timestamp, 0, 2500, 250)
-				Call CalcMinMax(Wind, FieldMaximumValuePre2, FieldMaximumValuePre2Timestamp, FieldMinimumValuePre2, FieldMinimumValuePre2Timestamp, 0, 2500, 250)
-				Call CalcMinMax(Wind, FieldMaximumValuePre3, FieldMaximumValuePre3Timestamp, FieldMinimumValuePre3, FieldMinimumValuePre3Timestamp, 0, 2500, 250)
-				Call CalcMinMax(Wind, FieldMaximumValuePre4, FieldMaximumValuePre4Timestamp, FieldMinimumValuePre4, FieldMinimumValuePre4Timestamp, 0, 2500, 250)
-				Call CalcMinMax(Wind, "", "", "", "", 0, 2500, 250)
-				Call CalcMinMax(Wind, "", "", "", "", 0, 2500, 250)
-				Call CalcMinMax(Wind, "", "", "", "", 0, 2500, 250)
+				Call CalcMinMax(tHaccWind, FieldMaximumValue, FieldMaximumValueTimestamp, FieldMinimumValue, FieldMinimumValueTimestamp, 0, 2500, 250)
+				Call CalcMinMax(tHaccWind, FieldMaximumValuePre1, FieldMaximumValuePre1Timestamp, FieldMinimumValuePre1, FieldMinimumValuePre1Timestamp, 0, 2500, 250)
+				Call CalcMinMax(tHaccWind, FieldMaximumValuePre2, FieldMaximumValuePre2Timestamp, FieldMinimumValuePre2, FieldMinimumValuePre2Timestamp, 0, 2500, 250)
+				Call CalcMinMax(tHaccWind, FieldMaximumValuePre3, FieldMaximumValuePre3Timestamp, FieldMinimumValuePre3, FieldMinimumValuePre3Timestamp, 0, 2500, 250)
+				Call CalcMinMax(tHaccWind, FieldMaximumValuePre4, FieldMaximumValuePre4Timestamp, FieldMinimumValuePre4, FieldMinimumValuePre4Timestamp, 0, 2500, 250)
+				Call CalcMinMax(tHaccWind, "", "", "", "", 0, 2500, 250)
+				Call CalcMinMax(tHaccWind, "", "", "", "", 0, 2500, 250)
+				Call CalcMinMax(tHaccWind, "", "", "", "", 0, 2500, 250)
 
 				Call CalcMinMax(WindDir, FieldMaximumValue, FieldMaximumValueTimestamp, FieldMinimumValue, FieldMinimumValueTimestamp, 0, 100, 10)
 				Call CalcMinMax(WindDir, FieldMaximumValuePre1, FieldMaximumValuePre1Timestamp, FieldMinimumValuePre1, FieldMinimumValuePre1Timestamp, 0, 100, 10)

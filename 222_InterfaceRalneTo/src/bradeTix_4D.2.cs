@@ -8,7 +8,6 @@ using System.Media;
 using Google.GData.Photos;
 using Google.GData.Client;
 using Google.GData.Extensions;
-using DirectorColor32 = InterfacesAndClasses2.DrawingHelper.DirectorColor32;
 using System.Runtime.CompilerServices;
 
 
@@ -145,9 +144,9 @@ namespace Interface_RalneTo
                                             StopCurrentAudio();
                                             if (localAddress != null)
                                             {
-                                                switchConnector.Connector.PlayRemoteAudio(localAddress, ownAddress,
+                                                switchConnector.Connector.PlayRemoteAudio(localAddress, fp35LUawaf,
                                                     (byte)(panelBase.ReadIntegerText("Volume", 255) * 100 / 255));
-                                                switchConnector.Connector.RecordAndStreamAudio(ownAddress);
+                                                switchConnector.Connector.RecordAndStreamAudio(fp35LUawaf);
                                             }
                                         }
                                     }
@@ -166,7 +165,7 @@ namespace Interface_RalneTo
                                     StopCurrentAudio();
                                     if (localAddress != null)
                                     {
-                                        switchConnector.Connector.PlayRemoteAudio(ownAddress, localAddress,
+                                        switchConnector.Connector.PlayRemoteAudio(fp35LUawaf, localAddress,
                                             (byte)(panelBase.ReadIntegerText("Volume", 255) * 100 / 255));
                                         switchConnector.Connector.RecordAndStreamAudio(localAddress);
                                     }
@@ -809,7 +808,7 @@ namespace Interface_RalneTo
             {
                 // Any exception is reported instead of thrown, so one failing event does not break
                 // the handling of later presses. The timing log line is skipped in that case.
-                errorHandler.RaiseError("bradeTix_4D_HandleSwitchEvent", 0, ex.ToString(), ex.Source);
+                errorReporter.RaiseError("bradeTix_4D_HandleSwitchEvent", 0, ex.ToString(), ex.Source);
             }
         }
     }

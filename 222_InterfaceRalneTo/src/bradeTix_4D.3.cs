@@ -112,7 +112,7 @@ namespace Interface_RalneTo
             }
             catch (Exception ex)
             {
-                te55hEllsM.RaiseError("MakeButtonClick", 0, ex.ToString(), ex.Source);
+                errorReporter.RaiseError("MakeButtonClick", 0, ex.ToString(), ex.Source);
             }
         }
 
@@ -138,7 +138,7 @@ namespace Interface_RalneTo
             }
             catch (Exception ex)
             {
-                te55hEllsM.RaiseError("GetAllPanels", 0, ex.ToString(), ex.Source);
+                errorReporter.RaiseError("GetAllPanels", 0, ex.ToString(), ex.Source);
             }
         }
 
@@ -216,7 +216,7 @@ namespace Interface_RalneTo
             }
             catch (Exception ex)
             {
-                te55hEllsM.RaiseError("GetAllPanels", 0, ex.ToString(), ex.Source);
+                errorReporter.RaiseError("GetAllPanels", 0, ex.ToString(), ex.Source);
             }
         }
 
@@ -321,7 +321,7 @@ namespace Interface_RalneTo
             }
             catch (Exception ex)
             {
-                te55hEllsM.RaiseError("ShowButtonLables", 0, ex.ToString(), ex.Source);
+                errorReporter.RaiseError("ShowButtonLables", 0, ex.ToString(), ex.Source);
             }
         }
 
@@ -418,7 +418,7 @@ namespace Interface_RalneTo
             }
             catch (Exception ex)
             {
-                te55hEllsM.RaiseError("ShowLedBrightnessOnButtons", 0, ex.ToString(), ex.Source);
+                errorReporter.RaiseError("ShowLedBrightnessOnButtons", 0, ex.ToString(), ex.Source);
             }
         }
 
@@ -529,7 +529,7 @@ namespace Interface_RalneTo
             }
             catch (Exception ex)
             {
-                te55hEllsM.RaiseError("ShowLedBrightnessOnButtonsDimm", 0, ex.ToString(), ex.Source);
+                errorReporter.RaiseError("ShowLedBrightnessOnButtonsDimm", 0, ex.ToString(), ex.Source);
             }
         }
 
@@ -627,7 +627,7 @@ namespace Interface_RalneTo
             }
             catch (Exception ex)
             {
-                te55hEllsM.RaiseError("SetLedColorOnButtons", 0, ex.ToString(), ex.Source);
+                errorReporter.RaiseError("SetLedColorOnButtons", 0, ex.ToString(), ex.Source);
             }
         }
 
@@ -691,7 +691,7 @@ namespace Interface_RalneTo
             }
             catch (Exception ex)
             {
-                te55hEllsM.RaiseError("SetLedColorGeneric", 0, ex.ToString(), ex.Source);
+                errorReporter.RaiseError("SetLedColorGeneric", 0, ex.ToString(), ex.Source);
             }
         }
 

@@ -31,7 +31,7 @@ if((isConnected == false) && (isPlaying == false))
  isUploadEnabled = isLightActive;
 // A and C form a pair and B and D form a pair. A press while the partner key is already down steps
 // the entry list instead of starting a step command.
-if (e.KeyId == ePositionId.PositionA)
+if (e.KeyId == ePositionId.UpperLeft)
 {
 isKeyHeld = true;
 if(isLightActive == true)
@@ -50,7 +50,7 @@ HandleSwitchEvent(1, PressKind.BeginDown,0);
 keyTimer.Interval = pressDelayMs;
 keyTimer.Start();
 }
-if (e.KeyId == ePositionId.PositionB)
+if (e.KeyId == ePositionId.UpperRight)
 {
 isProximityActive = true;
 if(isMotionActive == true)
@@ -72,7 +72,7 @@ HandleSwitchEvent(2, PressKind.BeginDown,0);
 proximityTimer.Interval = pressDelayMs;
 proximityTimer.Start();
 }
-if (e.KeyId == ePositionId.PositionC)
+if (e.KeyId == ePositionId.LowerLeft)
 {
 isLightActive = true;
 if(isKeyHeld == true)
@@ -94,7 +94,7 @@ HandleSwitchEvent(3, PressKind.BeginDown,0);
 position3Timer.Interval = pressDelayMs;
 position3Timer.Start();
 }
-if (e.KeyId == ePositionId.PositionD)
+if (e.KeyId == ePositionId.LowerRight)
 {
 isMotionActive = true;
 if(isProximityActive == true)
@@ -137,7 +137,7 @@ powerLed.LEDValue = true;
 // On release, the held count in the key's button text picks the final command. Text below 1 (or
 // unparsable) gives CommandOff, 1 to 9 gives CommandToLow, and 10 or more gives CommandToHigh. For
 // example, nine repeat ticks leave "9" and send ToEnd, then CommandToLow with 9.
-if (e.KeyId == ePositionId.PositionA)
+if (e.KeyId == ePositionId.UpperLeft)
 {
 keyTimer.Stop();
 // A release that was part of a two-key chord sends no command. The chord already stepped the list
@@ -168,7 +168,7 @@ HandleSwitchEvent(1, PressKind.CommandToHigh, pTemp);
 isKeyHeld = false;
 isLightActive = false;
 }
-if (e.KeyId == ePositionId.PositionB)
+if (e.KeyId == ePositionId.UpperRight)
 {
 proximityTimer.Stop();
 if((isProximityActive == true) && (isMotionActive == false))
@@ -196,7 +196,7 @@ HandleSwitchEvent(2, PressKind.CommandToHigh, pTemp);
 isProximityActive = false;
 isMotionActive = false;
 }
-if (e.KeyId == ePositionId.PositionC)
+if (e.KeyId == ePositionId.LowerLeft)
 {
 position3Timer.Stop();
 if((isLightActive == true) && (isKeyHeld == false))
@@ -223,7 +223,7 @@ HandleSwitchEvent(3, PressKind.CommandToHigh, pTemp);
 isLightActive = false;
 isKeyHeld = false;
 }
-if (e.KeyId == ePositionId.PositionD)
+if (e.KeyId == ePositionId.LowerRight)
 {
 lightTimer.Stop();
 if((isMotionActive == true) && (isProximityActive == false))
@@ -268,12 +268,12 @@ try{
 // empty or whitespace-only line runs nothing.
 HouseBaseAccess pTemp = new HouseBaseAccess(houseAccess.HauseBasePath+"\\\\ExternalScripts\\"+"Proximity.hos");
 string pString = "";
-if(e.ProxStatus == eProximityStatus.IsClose)
+if(e.ProxStatus == eProximityStatus.InRange)
 {
 pString = pTemp.ReadText("IsCloseScriptLine",""); 
 i2cLed.LEDValue = true;
 }
-if(e.ProxStatus == eProximityStatus.IsDistant)
+if(e.ProxStatus == eProximityStatus.OutOfRange)
 {
 pString = pTemp.ReadText("IsDistantScriptLine",""); 
 i2cLed.LEDValue = false;
@@ -283,7 +283,7 @@ if(pString.Trim() != "")
 proximityScriptRunner.RunScript(pString);
 }
 // Close resumes playback. Distant arms slideTimer, but only if a wait script is configured.
-if(e.ProxStatus == eProximityStatus.IsClose){
+if(e.ProxStatus == eProximityStatus.InRange){
 ResumeAfterDelay();
 }else{
 StartProximityTimer(configBase);
@@ -301,12 +301,12 @@ public bool MotionSensorEvent(object sender, BradeTix.MotionChangedEventArgs e)
 try{
 HouseBaseAccess pTemp = new HouseBaseAccess(houseAccess.HauseBasePath+"\\\\ExternalScripts\\"+"Motion.hos");
 string pString = "";
-if(e.MotionStatus == BradeTix.eMotionStatus.IsMoving)
+if(e.MotionStatus == BradeTix.eMotionStatus.MotionDetected)
 {  
 pString = pTemp.ReadText("IsMovingScriptLine","");
 lightLed.LEDValue = true;
 }
-if(e.MotionStatus == BradeTix.eMotionStatus.IsStiff)
+if(e.MotionStatus == BradeTix.eMotionStatus.NoMotionDeteced)
 {
 pString = pTemp.ReadText("IsStiffScriptLine",""); 
 lightLed.LEDValue = false;
@@ -328,8 +328,8 @@ public bool I2CIN2SensorEvent(object sender, I2CIN2ChangedEventArgs e)
 try{
 HouseBaseAccess pTemp = new HouseBaseAccess(houseAccess.HauseBasePath+"\\\\ExternalScripts\\"+"InputStates.hos");
 string pString = "";
-bool pInput1Value = (e.InputState==eInputState.Switch1On)||(e.InputState==eInputState.SwitchBothOn);
-bool pInput2Value = (e.InputState==eInputState.Switch2On)||(e.InputState==eInputState.SwitchBothOn);
+bool pInput1Value = (e.InputState==eInputState.Input1Pressed)||(e.InputState==eInputState.Input1And2Pressed);
+bool pInput2Value = (e.InputState==eInputState.Input2Pressed)||(e.InputState==eInputState.Input1And2Pressed);
 proximityLed.LEDValue = pInput1Value;
 motionLed.LEDValue = pInput2Value;
 // isPhotoReady holds the previous state of input 1, and previousInput2State holds that of input 2.
@@ -427,11 +427,11 @@ public bool LightSensorEvent(object sender, BradeTix.LightSensorChangedEventArgs
 try{
 HouseBaseAccess pTemp = new HouseBaseAccess(houseAccess.HauseBasePath+"\\\\ExternalScripts\\"+"LightSensor.hos");
 string pString = "";
-if(e.Brightness == eBrightness.isDark)
+if(e.Brightness == eBrightness.Dunkel)
 {  
 pString = pTemp.ReadText("isDarkScriptLine",""); 
 }
-if(e.Brightness == eBrightness.isSunny)
+if(e.Brightness == eBrightness.Hell)
 {
 pString = pTemp.ReadText("isSunnyScriptLine","");
 } 
@@ -525,7 +525,7 @@ try
 if (localAddress != null)
 {
 switchConnector.Connector.StopAudio(localAddress);
-switchConnector.Connector.StopAudio(audioTarget);
+switchConnector.Connector.StopAudio(fp35LUawaf);
 }
 }
 catch (Exception ex)
@@ -571,15 +571,7 @@ if(switchConnector.AudioBusy == false)
  pVolume = pGHB.ReadIntegerText("SpeakerVolume",255);
  pTempFile = Path.GetTempPath()+"\\\\"+Guid.NewGuid().ToString()+".wav";
  String pFileText = File.ReadAllText(pFileName);
- SpeechSynthesizer pSpeaker = new SpeechSynthesizer();
- // Text files are spoken into a 24 kHz, 16-bit, mono wave file. Volume 100 is the synthesizer
- // maximum; speaker volume is applied separately below.
- SpeechAudioFormatInfo pAudioFormat = new SpeechAudioFormatInfo(24000, AudioBitsPerSample.Sixteen, AudioChannel.Mono);
- pSpeaker.Volume = 100;
- pSpeaker.SetOutputToWaveFile(pTempFile, pAudioFormat); 
- pSpeaker.Speak(pFileText);
- // Releases the temp wave file so the FileStream below can open it.
- pSpeaker.SetOutputToNull(); 
+ SpeakToWaveFile(pFileText, pTempFile);
 
  break;
  }
@@ -591,7 +583,7 @@ if(switchConnector.AudioBusy == false)
             {
              pVolume = 100;
             }
-            switchConnector.Connector.PlayRemoteAudio(audioTarget, IPAddress.Any, (byte)pVolume);
+            switchConnector.Connector.PlayRemoteAudio(fp35LUawaf, IPAddress.Any, (byte)pVolume);
            
             using (FileStream pFileStream = new FileStream(pTempFile, FileMode.Open))
             {
@@ -600,14 +592,14 @@ if(switchConnector.AudioBusy == false)
                 if (lastScriptTime <= DateTime.Now)
                 {
                     switchConnector.AudioBusy = true;
-                    switchConnector.Connector.SendAudioStream(audioTarget, pFileStream);
+                    switchConnector.Connector.SendAudioStream(fp35LUawaf, pFileStream);
                     // If SendAudioStream throws, the outer catch resets AudioBusy so later passes
                     // are not blocked forever.
                     switchConnector.AudioBusy = false;
                 }
             }
 
-            switchConnector.Connector.StopAudio(audioTarget);
+            switchConnector.Connector.StopAudio(fp35LUawaf);
             
             try
             { 
@@ -636,6 +628,23 @@ Thread.Sleep(1500);
 
 
 
+
+/// <summary>
+/// Kept apart from PlayAudioQueue, so that where System.Speech is missing (Mono) only this call
+/// fails, inside the queue's error handling, and not the queue's thread.
+/// </summary>
+private static void SpeakToWaveFile(string pFileText, string pTempFile)
+{
+ SpeechSynthesizer pSpeaker = new SpeechSynthesizer();
+ // Text files are spoken into a 24 kHz, 16-bit, mono wave file. Volume 100 is the synthesizer
+ // maximum; speaker volume is applied by PlayAudioQueue.
+ SpeechAudioFormatInfo pAudioFormat = new SpeechAudioFormatInfo(24000, AudioBitsPerSample.Sixteen, AudioChannel.Mono);
+ pSpeaker.Volume = 100;
+ pSpeaker.SetOutputToWaveFile(pTempFile, pAudioFormat); 
+ pSpeaker.Speak(pFileText);
+ // Releases the temp wave file so the FileStream below can open it.
+ pSpeaker.SetOutputToNull(); 
+}
 
 private void ShowInfoMessage(object sender, EventArgs e)
 {

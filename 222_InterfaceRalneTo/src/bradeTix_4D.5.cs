@@ -18,11 +18,11 @@ namespace Interface_RalneTo
 
         protected override void Dispose(bool disposing)
         {
-            // Only molpBRUsuA is disposed here, and only on an explicit dispose, before the base
-            // class releases the designer components.
-            if(disposing && molpBRUsuA != null)
+            // The designer container is disposed only on an explicit dispose, before the base
+            // class's own dispose.
+            if(disposing && components != null)
             {
-                molpBRUsuA.Dispose();
+                components.Dispose();
             }
             base.Dispose(disposing);
         }
@@ -58,7 +58,7 @@ namespace Interface_RalneTo
             // event.
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.Pressed, ePositionId.Position1);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyPressed, ePositionId.UpperLeft);
                 KeyPressedEvent(e, args);
             }
             catch (Exception Ex)
@@ -71,7 +71,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.Released, ePositionId.Position1);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyReleased, ePositionId.UpperLeft);
                 KeyReleasedEvent(e, args);
             }
             catch (Exception Ex)
@@ -84,7 +84,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.Pressed, ePositionId.Position2);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyPressed, ePositionId.UpperRight);
                 KeyPressedEvent(e, args);
             }
             catch (Exception Ex)
@@ -97,7 +97,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.Released, ePositionId.Position2);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyReleased, ePositionId.UpperRight);
                 KeyReleasedEvent(e, args);
             }
             catch (Exception Ex)
@@ -110,7 +110,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.Pressed, ePositionId.Position3);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyPressed, ePositionId.LowerLeft);
                 KeyPressedEvent(e, args);
             }
             catch (Exception Ex)
@@ -123,7 +123,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.Released, ePositionId.Position3);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyReleased, ePositionId.LowerLeft);
                 KeyReleasedEvent(e, args);
             }
             catch (Exception Ex)
@@ -136,7 +136,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.Pressed, ePositionId.Position4);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyPressed, ePositionId.LowerRight);
                 KeyPressedEvent(e, args);
             }
             catch (Exception Ex)
@@ -149,7 +149,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.Released, ePositionId.Position4);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyReleased, ePositionId.LowerRight);
                 KeyReleasedEvent(e, args);
             }
             catch (Exception Ex)
@@ -180,7 +180,7 @@ namespace Interface_RalneTo
             }
             catch (Exception Ex)
             {
-                te55hEllsM.RaiseError("Refresh_Tick_Delegate", 0, Ex.ToString(), Ex.Source);
+                errorReporter.RaiseError("Refresh_Tick_Delegate", 0, Ex.ToString(), Ex.Source);
             }
         }
 
@@ -194,7 +194,7 @@ namespace Interface_RalneTo
                 // The queue and counter are reset before any network call, so a failed login or
                 // query leaves an empty list rather than the previous album.
                 photoQueue.Clear();
-                BAnpsK80Qs = 0;
+                photoIndex = 0;
                 AlbumQuery query = new AlbumQuery();
                 PicasaFeed feed = null;
 
@@ -238,7 +238,7 @@ namespace Interface_RalneTo
             }
             catch (Exception Ex)
             {
-                te55hEllsM.RaiseError("loadPiccasa_byAlbumName", 0, Ex.ToString(), Ex.Source);
+                errorReporter.RaiseError("loadPiccasa_byAlbumName", 0, Ex.ToString(), Ex.Source);
             }
         }
 

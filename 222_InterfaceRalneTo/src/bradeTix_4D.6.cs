@@ -1,6 +1,7 @@
 using System;
 using System.ComponentModel;
 using System.Drawing;
+using System.Linq;
 using InterfacesAndClasses;
 using System.Windows.Forms;
 
@@ -27,11 +28,11 @@ namespace Interface_RalneTo
 			this.uploadButton = new System.Windows.Forms.Button();
 			this.refreshButton = new System.Windows.Forms.Button();
 			this.statusLabel = new System.Windows.Forms.Label();
-			this.powerLed = new InterfacesAndClasses.LedIndicator();
-			this.networkLed = new InterfacesAndClasses.LedIndicator();
+			this.powerLed = new InterfacesAndClasses.LED();
+			this.networkLed = new InterfacesAndClasses.LED();
 			this.keyTimer = new System.Windows.Forms.Timer(this.components);
 			this.proximityTimer = new System.Windows.Forms.Timer(this.components);
-			this.repeatTimer3 = new System.Windows.Forms.Timer(this.components);
+			this.position3Timer = new System.Windows.Forms.Timer(this.components);
 			this.lightTimer = new System.Windows.Forms.Timer(this.components);
 			this.hostTextBox = new System.Windows.Forms.TextBox();
 			this.autoPlayCheck = new System.Windows.Forms.CheckBox();
@@ -40,20 +41,20 @@ namespace Interface_RalneTo
 			this.iconImages = new System.Windows.Forms.ImageList(this.components);
 			this.syncTimer = new System.Windows.Forms.Timer(this.components);
 			this.uploadTimer = new System.Windows.Forms.Timer(this.components);
-			this.sceneLed = new InterfacesAndClasses.LedIndicator();
+			this.sceneLed = new InterfacesAndClasses.LED();
 			this.previewBox = new System.Windows.Forms.PictureBox();
 			this.slideTimer = new System.Windows.Forms.Timer(this.components);
-			this.alarmLed = new InterfacesAndClasses.LedIndicator();
+			this.alarmLed = new InterfacesAndClasses.LED();
 			this.pollTimer = new System.Windows.Forms.Timer(this.components);
 			this.retryTimer = new System.Windows.Forms.Timer(this.components);
 			this.clockTimer = new System.Windows.Forms.Timer(this.components);
 			this.idleTimer = new System.Windows.Forms.Timer(this.components);
 			this.helpLink = new System.Windows.Forms.LinkLabel();
-			this.keyLed = new InterfacesAndClasses.LedIndicator();
-			this.proximityLed = new InterfacesAndClasses.LedIndicator();
-			this.motionLed = new InterfacesAndClasses.LedIndicator();
-			this.lightLed = new InterfacesAndClasses.LedIndicator();
-			this.i2cLed = new InterfacesAndClasses.LedIndicator();
+			this.keyLed = new InterfacesAndClasses.LED();
+			this.proximityLed = new InterfacesAndClasses.LED();
+			this.motionLed = new InterfacesAndClasses.LED();
+			this.lightLed = new InterfacesAndClasses.LED();
+			this.i2cLed = new InterfacesAndClasses.LED();
 			((System.ComponentModel.ISupportInitialize)(this.previewBox)).BeginInit();
 			this.SuspendLayout();
 			// 
@@ -219,9 +220,9 @@ namespace Interface_RalneTo
 			// 
 			this.proximityTimer.Tick += new System.EventHandler(this.OnPosition2RepeatTick);
 			// 
-			// repeatTimer3
+			// position3Timer
 			// 
-			this.repeatTimer3.Tick += new System.EventHandler(this.OnPosition3RepeatTick);
+			this.position3Timer.Tick += new System.EventHandler(this.OnPosition3RepeatTick);
 			// 
 			// lightTimer
 			// 
@@ -256,6 +257,8 @@ namespace Interface_RalneTo
 			// 
 			this.panelImages.ImageStream = ((System.Windows.Forms.ImageListStreamer)(resources.GetObject("Img_On.ImageStream")));
 			this.panelImages.TransparentColor = System.Drawing.Color.Transparent;
+			// The images are not in the tree: blank placeholders stand in.
+			if (this.panelImages.Images.Count == 0) this.panelImages.Images.AddRange(Enumerable.Repeat<System.Drawing.Image>(new System.Drawing.Bitmap(16, 16), 32).ToArray());
 			this.panelImages.Images.SetKeyName(0, "");
 			this.panelImages.Images.SetKeyName(1, "");
 			this.panelImages.Images.SetKeyName(2, "");
@@ -293,6 +296,8 @@ namespace Interface_RalneTo
 			// 
 			this.iconImages.ImageStream = ((System.Windows.Forms.ImageListStreamer)(resources.GetObject("Img_Off.ImageStream")));
 			this.iconImages.TransparentColor = System.Drawing.Color.Transparent;
+			// The images are not in the tree: blank placeholders stand in.
+			if (this.iconImages.Images.Count == 0) this.iconImages.Images.AddRange(Enumerable.Repeat<System.Drawing.Image>(new System.Drawing.Bitmap(16, 16), 36).ToArray());
 			this.iconImages.Images.SetKeyName(0, "");
 			this.iconImages.Images.SetKeyName(1, "");
 			this.iconImages.Images.SetKeyName(2, "");
@@ -405,7 +410,7 @@ namespace Interface_RalneTo
 			this.helpLink.TabIndex = 76;
 			this.helpLink.TabStop = true;
 			this.helpLink.Text = "HW detection";
-			this.helpLink.LinkClicked += new System.Windows.Forms.LinkLabelLinkClickedEventHandler(this.OnHelpLinkClicked);
+			this.helpLink.LinkClicked += new System.Windows.Forms.LinkLabelLinkClickedEventHandler(this.switchPanel_Banner_LinkClicked);
 			// 
 			// keyLed
 			// 

@@ -13,7 +13,7 @@ namespace Interface_RalneTo
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		static bradeTix_4D()
 		{
-		bradeTix_4D.te55hEllsM = new ErrorPointer("bradeTix_4D", "bradeTix_4D");
+		bradeTix_4D.errorReporter = new ErrorPointer("bradeTix_4D", "bradeTix_4D");
 		bradeTix_4D.startTime = DateTime.Now;
 		bradeTix_4D.logBuilder = new StringBuilder();
 		}

@@ -15,8 +15,6 @@ using Google.GData.Photos;
 using Google.GData.Client;
 using Google.GData.Extensions;
 using Google.GData.Extensions.MediaRss;
-using Google.Picasa;
-using Google.GData.Extensions.Location;
 
 namespace Interface_RalneTo
 {
@@ -25,12 +23,12 @@ namespace Interface_RalneTo
 		/// <summary>
 		/// Fehlerzeiger in der Klasse
 		/// </summary>
-		static ErrorPointer ERROR = new ErrorPointer("Switch_4D");
+		static ErrorPointer errorReporter = new ErrorPointer("Switch_4D");
 
 		/* HBA base */
 		HouseBaseAccess houseAccess;
 		ralneTo_Interface switchConnector;
-		IPAddress	 IFaceIP;
+		IPAddress	 fp35LUawaf;
 
 		private string fileName;
 		int		   holdDelayMs;
@@ -50,7 +48,7 @@ namespace Interface_RalneTo
 		/// <summary>
 		/// Starts at 11 and is not changed anywhere in Start.
 		/// </summary>
-		int				   repetition = 11;
+		int				   colorMode = 11;
 		bool		isLocked;
 		DateTime	lastRefreshTime = DateTime.Now;
 		int		   lightLevel;
@@ -95,7 +93,7 @@ namespace Interface_RalneTo
 		bool isSyncing;
 		bool isUploadEnabled;
 		bool isPhotoReady;
-		bool isPaused;
+		bool previousInput2State;
 
 		/// <summary>
 		/// The length parameter is declared as long, which matches a 64-bit size_t only in a 64-bit
@@ -112,8 +110,8 @@ namespace Interface_RalneTo
 		private System.ComponentModel.IContainer components;
 		private InterfacesAndClasses.ModulBackground backgroundModule;
 		internal System.Windows.Forms.Label listLabel;
-		internal System.Windows.Forms.Label lblHousePath;
-		internal System.Windows.Forms.Label lblInterfaceID;
+		internal System.Windows.Forms.Label ipLabel;
+		internal System.Windows.Forms.Label hardwareLabel;
 		internal System.Windows.Forms.Label entryNameLabel;
 		private System.Windows.Forms.PictureBox previewBox;
 		private System.Windows.Forms.Button upButton;
@@ -123,11 +121,11 @@ namespace Interface_RalneTo
 		private System.Windows.Forms.Button uploadButton;
 		private System.Windows.Forms.Button refreshButton;
 		internal System.Windows.Forms.Label statusLabel;
-		internal InterfacesAndClasses.LedIndicator powerLed;
-		internal InterfacesAndClasses.LedIndicator networkLed;
+		internal InterfacesAndClasses.LED powerLed;
+		internal InterfacesAndClasses.LED networkLed;
 		private System.Windows.Forms.Timer keyTimer;
 		private System.Windows.Forms.Timer proximityTimer;
-		private System.Windows.Forms.Timer motionTimer;
+		private System.Windows.Forms.Timer position3Timer;
 		private System.Windows.Forms.Timer lightTimer;
 		private System.Windows.Forms.TextBox hostTextBox;
 		private System.Windows.Forms.CheckBox autoPlayCheck;
@@ -136,19 +134,19 @@ namespace Interface_RalneTo
 		private System.Windows.Forms.ImageList iconImages;
 		private System.Windows.Forms.Timer syncTimer;
 		private System.Windows.Forms.Timer uploadTimer;
-		private InterfacesAndClasses.LedIndicator sceneLed;
+		private InterfacesAndClasses.LED sceneLed;
 		private System.Windows.Forms.Timer slideTimer;
-		private InterfacesAndClasses.LedIndicator alarmLed;
+		private InterfacesAndClasses.LED alarmLed;
 		private System.Windows.Forms.Timer pollTimer;
 		private System.Windows.Forms.Timer retryTimer;
 		private System.Windows.Forms.Timer clockTimer;
 		private System.Windows.Forms.Timer idleTimer;
 		private System.Windows.Forms.LinkLabel helpLink;
-		private InterfacesAndClasses.LedIndicator keyLed;
-		private InterfacesAndClasses.LedIndicator proximityLed;
-		private InterfacesAndClasses.LedIndicator motionLed;
-		private InterfacesAndClasses.LedIndicator lightLed;
-		private InterfacesAndClasses.LedIndicator i2cLed;
+		private InterfacesAndClasses.LED keyLed;
+		private InterfacesAndClasses.LED proximityLed;
+		private InterfacesAndClasses.LED motionLed;
+		private InterfacesAndClasses.LED lightLed;
+		private InterfacesAndClasses.LED i2cLed;
 
 		#endregion
 
@@ -179,7 +177,7 @@ namespace Interface_RalneTo
 		/// </summary>
 		public void Start(string HBPath, ref ralneTo_Interface oInterface)
 		{
-			ERROR.Start();
+			errorReporter.Start();
 
 			try 
 			{
@@ -199,18 +197,18 @@ namespace Interface_RalneTo
 				// display device name
 				entryNameLabel.Text = this.houseAccess.ReadText("Name",this.houseAccess.EntryName); 
 				// device IP
-				this.IFaceIP = IPAddress.Parse(this.houseAccess.ReadText("IP", "") );
+				this.fp35LUawaf = IPAddress.Parse(this.houseAccess.ReadText("IP", "") );
 				// display interface ID number
-				lblInterfaceID.Text = houseAccess.EntryName;
+				hardwareLabel.Text = houseAccess.EntryName;
 				// display path of database
-				lblHousePath.Text = houseAccess.HauseBasePath;
+				ipLabel.Text = houseAccess.HauseBasePath;
 				// read datbase entry
 				listLabel.Text = houseAccess.ListAll();
 
 				// register event callbacks
 				switchConnector.RegisterEvent_Switch(
 					fileName,
-					this.IFaceIP, 
+					this.fp35LUawaf, 
 					new ralneTo_Interface.dKeyEventFunction(this.KeyPressedEvent),
 					new ralneTo_Interface.dKeyEventFunction(this.KeyReleasedEvent),
 					new ralneTo_Interface.dProximityEventFunction(this.ProximityEvent),
@@ -251,7 +249,7 @@ namespace Interface_RalneTo
 			{
 				// Any failure in the steps above stops the rest of the startup. A bad IP entry,
 				// for example, means no handlers are registered and no timers or threads start.
-				ERROR.RaiseError("Start", 0, ex.ToString(), ex.Source);
+				errorReporter.RaiseError("Start", 0, ex.ToString(), ex.Source);
 			}
 		}
 

@@ -117,6 +117,14 @@ namespace Interface_RalneTo
 		}
 
 		/// <summary>
+		/// The manager calls this before Start to tick the panel's log box. This panel keeps no
+		/// log list, so there is nothing to tick.
+		/// </summary>
+		public void setLogChkBox()
+		{
+		}
+
+		/// <summary>
 		/// Die verwendeten Ressourcen bereinigen.
 		/// </summary>
 		protected override void Dispose(bool disposing)

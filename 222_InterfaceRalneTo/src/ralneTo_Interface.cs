@@ -33,14 +33,14 @@ namespace Interface_RalneTo
        private System.ComponentModel.IContainer components = null;
        private InterfacesAndClasses.ModulBackground ModulBackground;
        internal System.Windows.Forms.Label statusLabel;
-       internal InterfacesAndClasses.LedIndicator keyLed;
+       internal InterfacesAndClasses.LED keyLed;
        private System.Windows.Forms.ListView UserList;
        private System.Windows.Forms.ColumnHeader Spalte;
        private System.Windows.Forms.ColumnHeader UserName;
-       internal InterfacesAndClasses.LedIndicator auxLed;
+       internal InterfacesAndClasses.LED auxLed;
        private System.Windows.Forms.ColumnHeader IPAddress;
        private System.Windows.Forms.ColumnHeader Time;
-       internal InterfacesAndClasses.LedIndicator sensorLed;
+       internal InterfacesAndClasses.LED sensorLed;
        private System.Windows.Forms.Label label2;
        private System.Windows.Forms.Label label1;
      
@@ -667,14 +667,14 @@ namespace Interface_RalneTo
         {
            ModulBackground = new InterfacesAndClasses.ModulBackground();
            statusLabel = new System.Windows.Forms.Label();
-           keyLed = new InterfacesAndClasses.LedIndicator();
+           keyLed = new InterfacesAndClasses.LED();
            UserList = new System.Windows.Forms.ListView();
            Spalte = new System.Windows.Forms.ColumnHeader();
            UserName = new System.Windows.Forms.ColumnHeader();
            IPAddress = new System.Windows.Forms.ColumnHeader();
            Time = new System.Windows.Forms.ColumnHeader();
-           auxLed = new InterfacesAndClasses.LedIndicator();
-           sensorLed = new InterfacesAndClasses.LedIndicator();
+           auxLed = new InterfacesAndClasses.LED();
+           sensorLed = new InterfacesAndClasses.LED();
            label1 = new System.Windows.Forms.Label();
            label2 = new System.Windows.Forms.Label();
            this.SuspendLayout();

@@ -148,6 +148,10 @@ Partial Public Class ScriptRunner
         RunScript("SetDirectorPreset " & Quote(Name))
     End Sub
 
+    Public Sub SetShutterGroupValue(ByVal Name As String, ByVal UpDownId As String, ByVal StopId As String)
+        RunScript("SetShutterGroupValue " & Quote(Name) & ", " & Quote(UpDownId) & ", " & Quote(StopId))
+    End Sub
+
 #End Region
 
 End Class

@@ -258,6 +258,17 @@ namespace BradeTix
 		Aysm_05_16 = 12<<3,
 		Asym_05_32 = 14<<3,
 		/// <summary>
+		/// The names the ralneTo panel (222, another version of this protocol) uses: the three
+		/// blink speeds, and three breathing modes this version lacks, written as the blink speeds
+		/// with the reserved bit 3 set.
+		/// </summary>
+		SlowBlink = Blink_slow_1Hz,
+		MediumBlink = Blink_medium_2Hz,
+		FastBlink = Blink_fast_4Hz,
+		BreathSlow = Reserved | Blink_slow_1Hz,
+		BreathMedium = Reserved | Blink_medium_2Hz,
+		BreathFast = Reserved | Blink_fast_4Hz,
+		/// <summary>
 		/// Bit 7 can be combined with any colour and blink mode in the same byte.
 		/// </summary>
 		Override = 1<<7, //reset colors and blinkmode in LaSA-variable list

@@ -1,0 +1,15 @@
+Namespace Global.n7M4BIhHrHKpRPASx2
+
+    ''' <summary>
+    ''' The designers read their texts (names, fonts, captions) from a hidden string table by
+    ''' number. The table is not in the sources and is not decoded: every number gives "".
+    ''' </summary>
+    Friend NotInheritable Class z9MFcL0N00bYAZksMC
+
+        Friend Shared Function dHQHcXfeYm(ByVal Number As Integer) As String
+            Return ""
+        End Function
+
+    End Class
+
+End Namespace
