@@ -69,6 +69,7 @@ Partial Public Class MainForm
                     Case "HomeBase_Root".ToLower
                         GlobalParameters.HousBaseRoot = parts(1)
                         HouseBaseData.GlobalParameters.HouseBaseRoot = parts(1)
+                        GlobalParameters.ScriptRunner = New Global.ScriptRunner.ScriptRunnerService()
 
                     Case "HomeBase_Templates".ToLower
                         GlobalParameters.TemplatePath = parts(1)
