@@ -43,9 +43,9 @@ Public Class MailGateway_Std_SMTP_POP
         DebugOutput.Start()
         Try
 
-            Hausbase_Settings = New InterfacesAndClasses.HouseBaseAccess(InterfacesAndClasses.GlobalParameters.HousBaseRoot & "eHomeServer_Control\GSM_Settings")
-            Hausbase_Out = New InterfacesAndClasses.HouseBaseAccess(InterfacesAndClasses.GlobalParameters.HousBaseRoot & "Mail_Out")
-            hausbase_In = New InterfacesAndClasses.HouseBaseAccess(InterfacesAndClasses.GlobalParameters.HousBaseRoot & "Mail_In")
+            Hausbase_Settings = New InterfacesAndClasses.HouseBaseAccess(InterfacesAndClasses.GlobalParameters.HousBaseRoot & "\eHomeServer_Control\GSM_Settings")
+            Hausbase_Out = New InterfacesAndClasses.HouseBaseAccess(InterfacesAndClasses.GlobalParameters.HousBaseRoot & "\Mail_Out")
+            hausbase_In = New InterfacesAndClasses.HouseBaseAccess(InterfacesAndClasses.GlobalParameters.HousBaseRoot & "\Mail_In")
 
             ' The setting is in minutes. "5" gives 300000 ms. A non-numeric value gives 0, and any
             ' result below 20000 ms is clamped.
@@ -211,7 +211,7 @@ Public Class MailGateway_Std_SMTP_POP
 
             ScanLed.LEDValue = True
 
-            For Each s In System.IO.Directory.GetFiles(Hausbase_Out.HauseBasePath, "*.Base")
+            For Each s In System.IO.Directory.GetFiles(Hausbase_Out.HauseBasePath, "*.txt")
                 ' Files ending in "_ATT" hold a record's attachment list. They are read through
                 ' their record's name, not as records of their own.
                 If Not System.IO.Path.GetFileNameWithoutExtension(s).EndsWith("_ATT") Then
@@ -249,7 +249,7 @@ Public Class MailGateway_Std_SMTP_POP
                     ' address or text are dropped, not retried.
                     System.IO.File.Delete(s)
 
-                    For Each s2 In System.IO.Directory.GetFiles(Hausbase_Out.HauseBasePath, System.IO.Path.GetFileNameWithoutExtension(s) & "_ATT*.Base")
+                    For Each s2 In System.IO.Directory.GetFiles(Hausbase_Out.HauseBasePath, System.IO.Path.GetFileNameWithoutExtension(s) & "_ATT*.txt")
                         System.IO.File.Delete(s2)
                     Next s2
                 End If

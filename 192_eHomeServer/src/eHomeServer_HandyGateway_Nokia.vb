@@ -35,6 +35,8 @@ Public Class eHomeServer_HandyGateway_Nokia
         MyBase.New()
 
         Me.pSMSAdapter = New LanriBex.ShortMsgAdapterClass()
+        ' Set here too (not only in SendSms), so a message received before the first send can be deleted.
+        Me.SmsMemory = Me.pSMSAdapter
         Me.SuiteAdapter = New SMS3ASuiteLib.SMS_SuiteAdapterClass()
 
         'This call is required by the Windows Form Designer.
@@ -54,18 +56,18 @@ Public Class eHomeServer_HandyGateway_Nokia
 			Dim Status As STTNGS3A_SLib.DevNotifyOpt
 			' The status is read once to decide whether to start listening, then read again to see
 			' the result.
-			PhoneInfoEventsSuite.DeviceStatus(Status)
-			If Status = STTNGS3A_SLib.DevNotifyOpt.open Then PhoneInfoEventsSuite.StartListeningPhoneInfoEvents()
+			PhoneInfoEventsSuite.get_DeviceStatus(Status)
+			If Status = STTNGS3A_SLib.DevNotifyOpt.ATTACHED Then PhoneInfoEventsSuite.StartListeningPhoneInfoEvents()
 
 			'' Port offen
-			PhoneInfoEventsSuite.DeviceStatus(Status)
-			If Status = STTNGS3A_SLib.DevNotifyOpt.open Then
+			PhoneInfoEventsSuite.get_DeviceStatus(Status)
+			If Status = STTNGS3A_SLib.DevNotifyOpt.ATTACHED Then
 				IsOnline = True
 				OnlineLed.LEDValue = True
 			End If
 
 			''Port Fehler
-			If Status = STTNGS3A_SLib.DevNotifyOpt.Err Then
+			If Status = STTNGS3A_SLib.DevNotifyOpt.UNKNOWN Then
 				IsOnline = False
 				OnlineLed.LEDValue = False
 			End If
@@ -90,10 +92,10 @@ Public Class eHomeServer_HandyGateway_Nokia
 			SmsMemory = pSMSAdapter
 
 			Dim GsmParameters As LanriBex.IGSMParameters
-			GsmParameters = SmsMemory.GetParameters(LanriBex.ParametersType.Param_MT_GSM, 1)
+			GsmParameters = SmsMemory.GetParameters(LanriBex.ParametersType.PARAMETERS_TYPE_GSM, 1)
 
 			Dim Item As New LanriBex.ShortMessageItem
-			Item.Type = LanriBex.ShortMessageType.MessageTypeSubmit
+			Item.Type = LanriBex.ShortMessageType.SHORTMESSAGE_TYPE_GSM_SUBMIT
 
 			SubmitMessage = Item.TypeProperties
 
@@ -112,7 +114,7 @@ Public Class eHomeServer_HandyGateway_Nokia
 			' &HFF is the largest value of the one-byte relative validity field.
 			SubmitMessage.ValidityPeriodRelative = &HFF
 
-			pSMSAdapter.SendSMS(LanriBex.ShortMessageRouteType.Short_Message_Route_Adapter, SubmitMessage)
+			pSMSAdapter.SendSMS(LanriBex.ShortMessageRouteType.SHORTMESSAGE_ROUTE_TYPE_ANY, SubmitMessage)
 
 			' Prepends, so the newest message appears at the top.
 			LastOutLabel.Text = PhoneNumber & Localization.StringTable.GetString(2806) & message & Localization.StringTable.GetString(2812) & _
@@ -133,7 +135,7 @@ Public Class eHomeServer_HandyGateway_Nokia
 
 	'' SMS ist eingetroffen
     Private Sub pSMSAdapter_NewSMSMessageReceivedEvent(ByVal messageMemory As LanriBex.ShortMessageMemory, ByVal messageIndex As Byte, ByVal messageReferenceNumber As Short, _
-                                                      ByVal message As LanriBex.ShortMessageItem) Handles pSMSAdapter.NewSMSMessageReceivedEvent
+                                                      ByVal message As LanriBex.ShortMessageItem) Handles pSMSAdapter.MessageReceived
 
 		Try
 			RxLed.LEDValue = True

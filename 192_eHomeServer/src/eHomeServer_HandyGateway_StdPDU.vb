@@ -396,7 +396,7 @@ Public Class eHomeServer_HandyGateway_StdPDU
                         Else
                             TxComLog.Text = TxComLog.Text & " str: " & ReceiveText & vbCrLf
                             If Mid(ReceiveText.Trim, 1, 6).ToUpper = "HANDY:" Then
-                                Dim User As String = Mid(ReceiveText.Trim, 7, InStr(ReceiveText.Trim, vbCrLf) - 7).Trim
+                                Dim User As String = Mid(ReceiveText.Trim, 7).Trim
                                 ' Nothing here starts SerOutTimer, so this entry waits until the
                                 ' next Send or ReceiveSMS call.
                                 SendBuffer.Add("CMGS:""" & User & """" & vbCrLf)
