@@ -149,10 +149,10 @@ namespace GarsaVex
       {
         try
         {
-          // This is a case-insensitive substring match, with '/' converted to '\'. The first
-          // device whose path contains the given text wins, so a short path can match a longer
-          // sibling.
-          if (hbDeviceGalraTor.HouseBasePath.ToLower().Contains(path.ToLower().Replace('/', '\\')))
+          // This is a case-insensitive substring match, with '/' converted to the path
+          // separator. The first device whose path contains the given text wins, so a short path
+          // can match a longer sibling.
+          if (hbDeviceGalraTor.HouseBasePath.ToLower().Contains(path.ToLower().Replace('/', Path.DirectorySeparatorChar)))
           { 
             return hbDeviceGalraTor;
           }

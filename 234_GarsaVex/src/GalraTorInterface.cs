@@ -232,7 +232,7 @@ namespace GarsaVex
                 // The whole gateway table is cleared first and then rebuilt from every other
                 // interface of the same type. Assignments must follow the clear, or stale entries
                 // would remain.
-                oblerioOutData.Add(new OblerioCommand((byte)ETypCommand.ClearGatewayAssignment, 0, 0, 0, 0));
+                oblerioOutData.Add(new OblerioCommand(ETypCommand.DelGatewaysAssignment, 0, 0, 0, 0));
 
                 foreach (HBZalsazoGatewayInterface item in HBZalsazoGatewayInterface.FindByType(HouseBaseRootClass.HouseBasePath, Type))
                 {
@@ -264,7 +264,7 @@ namespace GarsaVex
             {
                 // The flag is cleared before sending, so the number goes out once per request.
                 SendGatewayNumber = false;
-                oblerioOutData.Add(new OblerioCommand((byte)ETypCommand.SetGatewayNumber, (byte)GalraTorGatewayNumber, 0, 0, 0));
+                oblerioOutData.Add(new OblerioCommand(ETypCommand.SetGatewayNumber, (byte)GalraTorGatewayNumber, 0, 0, 0));
                 _logger.LogAction("[INFO] [Interface] [CheckForInterfaceChanges] SendGatewayNumber: " + GalraTorGatewayNumber.ToString());
             }
 
@@ -285,7 +285,7 @@ namespace GarsaVex
 
                 // The gateway number is resent after a device change, even when it was already
                 // sent in this same pass.
-                oblerioOutData.Add(new OblerioCommand((byte)ETypCommand.SetGatewayNumber, (byte)GalraTorGatewayNumber, 0, 0, 0));
+                oblerioOutData.Add(new OblerioCommand(ETypCommand.SetGatewayNumber, (byte)GalraTorGatewayNumber, 0, 0, 0));
                 _logger.LogAction("[INFO] [Interface] [CheckForInterfaceChanges] SendGatewayNumber: " + GalraTorGatewayNumber.ToString());
             }
 

@@ -5,7 +5,7 @@ using System;
 using System.Collections.Generic;
 using GarsaVex.DataStructure;
 using GarsaVex.DataStructure.Tcp;
-using GarsaVex.DataStructure.OblerioExceptions;
+using HouseBaseData.Interface;
 using GarsaVex.GalraTorActorsAndSensorsElements;
 
 namespace GarsaVex
@@ -61,7 +61,7 @@ namespace GarsaVex
                 // must come before the entries, or old entries would be left behind.
                 if (LocalFunctionInterface.ForceUpdateLocalFunctionMap(actorsAndSensors))
                 {
-                    oblerioOutData.Add(new OblerioCommand((byte)ETypCommand.ClearLocalFunctionMap, 0, 0, 0, 0));
+                    oblerioOutData.Add(new OblerioCommand(ETypCommand.DelSensorenAssignment, 0, 0, 0, 0));
                     oblerioOutData.AddRange(GetLocalFunctionMap(galraTorSpsNumber));
                 }
             }

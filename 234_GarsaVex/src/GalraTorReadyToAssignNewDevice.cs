@@ -538,7 +538,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -598,7 +598,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -644,7 +644,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -727,7 +727,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -809,7 +809,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -885,7 +885,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -979,7 +979,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -1037,7 +1037,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -1117,7 +1117,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -1190,7 +1190,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }
@@ -1434,7 +1434,7 @@ namespace GarsaVex
                 {
                     CanIdentify = true,
                     ComChannel = EnumComChannel.TCP,
-                    Command = new OblerioActorEvent(address, EFunktionEvent.Oblerio_Ausgang, 60).ToBytesString(),
+                    Command = new OblerioActorEvent(address, EFunktionEvent.OnForTimeInS, 60).ToBytesString(),
                     Address = address.GetAltaVioAddress()
                 };
             }

@@ -1,3 +1,6 @@
+using System.Collections.Generic;
+using System.Linq;
+
 namespace HouseBaseData.Actors
 {
     /// <summary>
@@ -81,6 +84,15 @@ namespace HouseBaseData.Actors
         {
             get { return ReadText("Rule6"); }
             set { WriteText("Rule6", value); }
+        }
+
+        /// <summary>
+        /// Every indicator below the given root, read as a colour indicator (same node as
+        /// HBIndicator.FindAll).
+        /// </summary>
+        public static List<HBColorIndicator> FindAll(string houseBaseRoot)
+        {
+            return GetNode(Enum.HouseBaseType.Indicator, houseBaseRoot).SubNodes.Select(subNode => new HBColorIndicator(subNode.HouseBasePath)).ToList();
         }
     }
 }

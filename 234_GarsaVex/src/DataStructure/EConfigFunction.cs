@@ -43,6 +43,11 @@ namespace GarsaVex.DataStructure
         DaliFadeRate = 0x1f9,
         DaliAvailable = 0x1fa,
         DaliOblerioCurveDeactivated = 0x1fb,
+        /// <summary>
+        /// The DALI device mode (1 dimmer, 3 CCT, 4 tunable white). Its code is not in the tree: a free
+        /// code of the DALI block.
+        /// </summary>
+        DaliCctWave = 0x1fc,
         DaliMinTemperature = 0x1fe,
         DaliMaxTemperature = 0x1ff,
 

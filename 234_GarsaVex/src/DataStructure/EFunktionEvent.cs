@@ -17,6 +17,13 @@ namespace GarsaVex.DataStructure
         Stopp = 0x0f,
         HellerDunkler = 0x10,
 
+        // Latching, ValveFinder, DirectControl, ColorIndicatorBlackAndWhite and Symbol: their codes
+        // are not in the tree, so they take free codes.
+        /// <summary>
+        /// With all parameters 0: the controller reports the actor's state changes from then on.
+        /// </summary>
+        Latching = 0x11,
+
         Set = 0x32,
         Get = 0x33,
 
@@ -31,11 +38,15 @@ namespace GarsaVex.DataStructure
         SetWindSpeed = 0x68,
         SetIlluminance = 0x69,
         SetTwilight = 0x6a,
+        ValveFinder = 0x6b,
 
         SetColorTemp = 0x78,
         GetColorTemp = 0x79,
         SetColorHSV = 0x7d,
         GetColorHSV = 0x7e,
+        DirectControl = 0x7f,
+        ColorIndicatorBlackAndWhite = 0x80,
+        Symbol = 0x81,
 
         WindAlarmUnlock = 0x96,
 

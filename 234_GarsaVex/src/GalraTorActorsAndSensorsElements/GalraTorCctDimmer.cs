@@ -313,15 +313,15 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 {
                     // The cast truncates the rate, e.g. 2.7 -> 2. A rate between 0 and 1 is sent
                     // as 0 with DimUp, not as StopDim.
-                    t.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.DimUp, (byte)dimPerSec, 0, 0, sync));
+                    t.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AufHeller, (byte)dimPerSec, 0, 0, sync));
                 }
                 else if (dimPerSec < 0)
                 {
-                    t.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.DimDown, (byte)(dimPerSec * -1), 0, 0, sync));
+                    t.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AbDunkler, (byte)(dimPerSec * -1), 0, 0, sync));
                 }
                 else
                 {
-                    t.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.StopDim, 0, 0, 0, 0));
+                    t.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Stopp, 0, 0, 0, 0));
                 }
                 // The raw text is copied so that the next read of both files compares as equal.
                 WriteText("Last" + HighPriorityFiles.DimPerSec, ReadText(HighPriorityFiles.DimPerSec));
@@ -438,10 +438,10 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             if (newMinValue != lastMinValue || newMaxValue != lastMaxValue || newDimOnValue != lastDimOnValue)
             {
                 //Werte wurden geändert
-                t.Add(new OblerioConfig(AddressSet, true, EConfigFunction.SetMinValueDimmer, Convert.ToByte(newMinValue), 0, 0, 0));
+                t.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMinLevel, Convert.ToByte(newMinValue), 0, 0, 0));
                 // All three limits are sent together whenever any one of them changes.
-                t.Add(new OblerioConfig(AddressSet, true, EConfigFunction.SetMaxValueDimmer, Convert.ToByte(newMaxValue), 0, 0, 0));
-                t.Add(new OblerioConfig(AddressSet, true, EConfigFunction.SetDimOnValueDimmer, Convert.ToByte(newDimOnValue), 0, 0, 0));
+                t.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMaxLevel, Convert.ToByte(newMaxValue), 0, 0, 0));
+                t.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerDimOnValue, Convert.ToByte(newDimOnValue), 0, 0, 0));
                 // The "Last" values are written after queuing, so a failed send is not retried
                 // from here.
                 WriteText("Last" + LowPriorityFiles.MinValue, newMinValue.ToString());
@@ -462,11 +462,11 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 //Werte wurden geändert
                 byte[] mintempBytes = BitConverter.GetBytes((short)newMinTemperature);
                 // Each limit is sent as a 16-bit number in two bytes.
-                OblerioConfig wea = new OblerioConfig(AddressSet, true, EConfigFunction.SetMinTemperatureDimmer, mintempBytes[0], mintempBytes[1], 0, 0);
+                OblerioConfig wea = new OblerioConfig(AddressSet, true, EConfigFunction.DaliMinTemperature, mintempBytes[0], mintempBytes[1], 0, 0);
                 t.Add(wea);
 
                 byte[] maxtempBytes = BitConverter.GetBytes((short)newMaxTemperature);
-                OblerioConfig wea2 = new OblerioConfig(AddressSet, true, EConfigFunction.SetMaxTemperatureDimmer, maxtempBytes[0], maxtempBytes[1], 0, 0);
+                OblerioConfig wea2 = new OblerioConfig(AddressSet, true, EConfigFunction.DaliMaxTemperature, maxtempBytes[0], maxtempBytes[1], 0, 0);
                 t.Add(wea2);
                 
                 WriteText("Last" + LowPriorityFiles.MinTemperature, newMinTemperature.ToString());

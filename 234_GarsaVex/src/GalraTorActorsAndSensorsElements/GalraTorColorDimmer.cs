@@ -125,7 +125,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 {
                     if (wae.Function == EFunktionEvent.GetColorHSV)
                     {
-                        Int16 hue = wae.EventDataAsInt16;
+                        Int16 hue = (Int16)wae.EventDataAsInt16;
                         Byte sat = wae.EventData3;
                         Byte val = wae.EventData4;
                         // Hue stays in degrees while saturation and value are scaled from 0..255
@@ -293,17 +293,17 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 if (dimPerSec > 0)
                 {
                     // dimup
-                    list.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Up, (byte)dimPerSec, 0x00, 0x00, dtr2));
+                    list.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AufHeller, (byte)dimPerSec, 0x00, 0x00, dtr2));
                 }
                 else if (dimPerSec < 0)
                 {
                     //dimdown
-                    list.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Down, (byte)(dimPerSec * -1), 0x00, 0x00, dtr2));
+                    list.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AbDunkler, (byte)(dimPerSec * -1), 0x00, 0x00, dtr2));
                 }
                 else
                 {
                     //stopdim
-                    list.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.StopUpDown, 0x00, 0x00, 0x00, 0x00));
+                    list.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Stopp, 0x00, 0x00, 0x00, 0x00));
                 }
                 // The raw stored text is copied as the last rate so the next comparison uses the
                 // same parsed value.
@@ -358,7 +358,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                     // 255 and 50 gives 127.5, which rounds to 128; values above 100 would overflow
                     // Convert.ToByte.
                     Byte val = Convert.ToByte(v * 2.55);
-                    wae = new OblerioActorEvent(AddressSet, EFunktionEvent.HSV, arHue[0], arHue[1], sat, val);
+                    wae = new OblerioActorEvent(AddressSet, EFunktionEvent.SetColorHSV, arHue[0], arHue[1], sat, val);
                     LogAction($"ColorDimmer changed on HouseBase send HSV Color [{AddressReturn}] desc[{Description}] -> h({h}), s({sat}), v({val})");
                 }
                 else
@@ -385,9 +385,9 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             {
                 // All three config telegrams are sent together whenever any one of them changes;
                 // values outside 0..255 make Convert.ToByte throw.
-                list.Add(new OblerioConfig(AddressSet, true, EConfigFunction.MinimalWert, Convert.ToByte(min), 0x00, 0x00, 0x00));
-                list.Add(new OblerioConfig(AddressSet, true, EConfigFunction.MaximalWert, Convert.ToByte(max), 0x00, 0x00, 0x00));
-                list.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimOnWert, Convert.ToByte(dimon), 0x00, 0x00, 0x00));
+                list.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMinLevel, Convert.ToByte(min), 0x00, 0x00, 0x00));
+                list.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMaxLevel, Convert.ToByte(max), 0x00, 0x00, 0x00));
+                list.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerDimOnValue, Convert.ToByte(dimon), 0x00, 0x00, 0x00));
                 WriteText("Last" + LowPriorityFiles.MinValue, min.ToString());
                 WriteText("Last" + LowPriorityFiles.MaxValue, max.ToString());
                 WriteText("Last" + LowPriorityFiles.DimOnValue, dimon.ToString());

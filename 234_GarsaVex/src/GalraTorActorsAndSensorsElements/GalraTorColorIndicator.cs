@@ -269,7 +269,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                     // stored value.
                     ActValue = 3;
                     byte colorByte = (byte) color.FindNearestColor (_colorMap);
-                    dataList.Add (new OblerioActorEvent(AddressSet, EFunktionEvent.ColorIndicatorBlink, 1, colorByte, 8, blinkTimeInSec));
+                    dataList.Add (new OblerioActorEvent(AddressSet, EFunktionEvent.TurnOnBlinking, 1, colorByte, 8, blinkTimeInSec));
                     _isBlinking = true;
                     IsBlinking = true;
                     LogAction(string.Format("ColorIndicator changed on HouseBase Addr[{0}] desc[{1}]  -> IsBlinking on", _memoryCloudColorIndicator.AddressSet, Description));
@@ -285,7 +285,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 {
                     // Stops blinking with all parameters zero, then returns. The regular colour is
                     // sent on the next cycle through _initIndicator.
-                    dataList.Add (new OblerioActorEvent(AddressSet, EFunktionEvent.ColorIndicatorBlink, 0, 0, 0, 0)); // Blink aus
+                    dataList.Add (new OblerioActorEvent(AddressSet, EFunktionEvent.TurnOnBlinking, 0, 0, 0, 0)); // Blink aus
                     _isBlinking = false;
                     IsBlinking = false;
                     LogAction(string.Format("ColorIndicator changed on HouseBase Addr[{0}] desc[{1}]  -> IsBlinking off", _memoryCloudColorIndicator.AddressSet, Description));

@@ -271,15 +271,15 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 byte age = 10;
                 if (dimPerSec > 0)
                 {
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.RaiseValue, (byte)dimPerSec, 0, 0, age));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AufHeller, (byte)dimPerSec, 0, 0, age));
                 }
                 else if (dimPerSec < 0)
                 { 
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.LowerValue, (byte)(dimPerSec * -1), 0, 0, age));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AbDunkler, (byte)(dimPerSec * -1), 0, 0, age));
                 }
                 else
                 {
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.StopDim, 0, 0, 0, 0));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Stopp, 0, 0, 0, 0));
                 }
                 // The raw text is copied rather than the parsed float, so the next comparison
                 // parses the same content.
@@ -287,7 +287,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             }
 
             // A ProcValue edited locally and differing from ActValue means the user changed the
-            // level, so the value is sent to the controller as SetDimmerValueIst.
+            // level, so the value is sent to the controller as SetIstWert.
             if (actValue != ActValue)
             {
                 if (actValue > 0)
@@ -298,7 +298,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 LogAction("Dimmer changed on HouseBase [" + AddressSet?.ToString() + "] desc[" + Description + "] -> " + actValue);
                 ExecutePrg(actValue);
                 // Create TCP Telegram to send to Oblerio
-                var actorEvent = new OblerioActorEvent(AddressSet, EFunktionEvent.SetDimmerValueIst, Convert.ToByte(actValue), Convert.ToByte(ProcSpeed), 0, 0);
+                var actorEvent = new OblerioActorEvent(AddressSet, EFunktionEvent.SetIstWert, Convert.ToByte(actValue), Convert.ToByte(ProcSpeed), 0, 0);
                 dataList.Add(actorEvent);
             }
             
@@ -314,9 +314,9 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             // All three config values are resent together when any one of them changes.
             if (minValue != lastMinValue || maxValue != lastMaxValue || dimOnValue != lastDimOnValue)
             {
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMinValue, Convert.ToByte(minValue)));
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMaxValue, Convert.ToByte(maxValue)));
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerOnValue, Convert.ToByte(dimOnValue)));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMinLevel, Convert.ToByte(minValue)));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMaxLevel, Convert.ToByte(maxValue)));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerDimOnValue, Convert.ToByte(dimOnValue)));
 
                 WriteText("Last" + LowPriorityFiles.MinValue, minValue.ToString());
                 WriteText("Last" + LowPriorityFiles.MaxValue, maxValue.ToString());
@@ -349,7 +349,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             {
                 // Dimmers in a colour changer mode are skipped here and are not returned by this
                 // method.
-                if (dev.ColorChanger != HouseBaseData.Enum.EColorChangerMode.None)
+                if (dev.ColorChanger != HouseBaseData.Actors.HBDimmer.ColorType.White)
                     continue;
                 if (!GalraTorHelper.CheckInterfaceAndDeviceAddress(interfaceName, deviceAddress, dev))
                     continue;

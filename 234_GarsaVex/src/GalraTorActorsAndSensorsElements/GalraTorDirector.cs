@@ -99,7 +99,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 string ruleInput = RuleInput;
                 if (!string.IsNullOrWhiteSpace(ruleInput))
                 {
-                    newValue = ScriptRunnerWrapper.EvalFloat(HouseBaseRootOrBestGuess, ruleInput, parsedValue: parsedValue);
+                    newValue = ScriptRunnerWrapper.EvalFloat(HouseBaseRootOrBestGuess, ruleInput, null, parsedValue);
                     LogAction($"Director apply Rule_Input on received value. [{_memoryCloudDirector.AddressReturn}] -> Before {parsedValue} after {newValue}");
                 }
                 else
@@ -253,7 +253,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 // LastIsCooling, not on every call.
                 if (evalBool != LastIsCooling)
                 {
-                    dataList.Add(new OblerioConfig(_memoryCloudDirector.AddressSet, true, EConfigFunction.DirectorString, (byte)(evalBool ? 1 : 0)));
+                    dataList.Add(new OblerioConfig(_memoryCloudDirector.AddressSet, true, EConfigFunction.DirectorsHeizenKuehlen, (byte)(evalBool ? 1 : 0)));
                     LogAction($"Director changed isCooling Addr[{_memoryCloudDirector.AddressSet?.ToString()}] desc[{Description}] -> {evalBool.ToString()}");
                     LastIsCooling = evalBool;
                 }
@@ -272,7 +272,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 // evaluates to true is sent once, while false is not sent until the value changes.
                 if (evalBool != _isDirectorsDisabledFlag)
                 {
-                    dataList.Add(new OblerioConfig(_memoryCloudDirector.AddressSet, true, EConfigFunction.DirectorsOutdoorTemp, (byte)(evalBool ? 1 : 0)));
+                    dataList.Add(new OblerioConfig(_memoryCloudDirector.AddressSet, true, EConfigFunction.DirectorsDisabled, (byte)(evalBool ? 1 : 0)));
                     LogAction($"Director changed isCooling Addr[{_memoryCloudDirector.AddressSet?.ToString()}] desc[{Description}] -> {evalBool.ToString()}");
                     _isDirectorsDisabledFlag = evalBool;
                 }
@@ -293,7 +293,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
         /// <summary>
         /// Prg_Input always receives ActValue as its parsed value.
         /// </summary>
-        private void ExecutePrg() => ScriptRunnerHelper.RunScript(this, "Prg_Input", this, parsedValue: ActValue);
+        private void ExecutePrg() => ScriptRunnerHelper.RunScript(this, "Prg_Input", this, value: ActValue);
 
         public static List<GalraTorDirector> FindDirectors(HBRoot hbRoot, string deviceAddress, string interfaceName)
         {
@@ -367,7 +367,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 {
                     // The address is read again only on first use or when the Address file reports
                     // a change. Otherwise the cached value is returned.
-                    if (_addressSet == null || CloudDirector.HasFileChanged("Address", ListOfFileChanges: ListOfFileChanges)) _addressSet = CloudDirector.AddressSet;
+                    if (_addressSet == null || CloudDirector.HasFileChanged("Address", listOfFileChanges: ListOfFileChanges)) _addressSet = CloudDirector.AddressSet;
                     return _addressSet;
                 }
 
@@ -378,7 +378,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                     // After writing, the change check is called so the file's own new timestamp is
                     // recorded. Without it, the next getter would see a change and parse the file
                     // again for nothing.
-                    CloudDirector.HasFileChanged("Address", ListOfFileChanges: ListOfFileChanges);
+                    CloudDirector.HasFileChanged("Address", listOfFileChanges: ListOfFileChanges);
                 }
             }
 
@@ -386,7 +386,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             {
                 get
                 {
-                    if (_addressReturn == null || CloudDirector.HasFileChanged("Address", ListOfFileChanges: ListOfFileChanges)) _addressReturn = CloudDirector.AddressReturn;
+                    if (_addressReturn == null || CloudDirector.HasFileChanged("Address", listOfFileChanges: ListOfFileChanges)) _addressReturn = CloudDirector.AddressReturn;
                     return _addressReturn;
                 }
 
@@ -394,7 +394,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 {
                     _addressReturn = value;
                     CloudDirector.AddressReturn = value;
-                    CloudDirector.HasFileChanged("Address", ListOfFileChanges: ListOfFileChanges);
+                    CloudDirector.HasFileChanged("Address", listOfFileChanges: ListOfFileChanges);
                 }
             }
 

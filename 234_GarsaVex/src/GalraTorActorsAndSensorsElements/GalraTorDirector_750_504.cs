@@ -163,13 +163,13 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 (Math.Abs(pwmCycleInMin - pwmCycleInMinOld) > 0.01) ||
                 (valveSafe != valveSafeOld))
             {
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.ParameterI, parameterI));
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.ParameterP, parameterP));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DirectorsIAnteil, parameterI));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DirectorsPAnteil, parameterP));
                 // The device expects milliseconds: 15 minutes becomes 15 * 60 * 1000 = 900000.
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.PWMCycleConfigInMs, (int)(pwmCycleInMin * 60 * 1000)));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DirectorsZeitPWM, (int)(pwmCycleInMin * 60 * 1000)));
                 // ValveSave is sent as one byte, 1 for on and 0 for off, followed by three zero
                 // bytes.
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.ValveSafeConfig, (byte)(valveSafe?1:0), 0, 0, 0));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DirectorsVentilschutz, (byte)(valveSafe?1:0), 0, 0, 0));
                 LogAction("Send director config to actor " + AddressSet + ": "+LowPriorityFiles_750_504.Parameter_I+" = " + parameterI + ", "+LowPriorityFiles_750_504.Parameter_P+ " = " + parameterP + ", "+LowPriorityFiles_750_504.PWMCycleInMin+ " = " + pwmCycleInMin + "min, "+LowPriorityFiles_750_504.ValveSave+ " = " + valveSafe);
                 // The Last* files are saved only after the telegrams are queued, so the next check
                 // compares against what was sent.
@@ -181,7 +181,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
 
             if (Math.Abs(feedbackValueNew - feedbackValueOld) > 0.01)
             {
-                dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.NewValveValue, feedbackValueNew));
+                dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.SetStellWert, feedbackValueNew));
                 // Only the feedback value is resent, and only when it changes by more than 0.01.
                 WriteText("LastFeedbackValue", ReadText("FeedbackValue"));
             }
@@ -197,7 +197,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             if (ReadBooleanText(LowPriorityFiles_750_504.ValveOnFor10Min))
             {
                 // 600 is ten minutes in seconds.
-                dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.SingelChannelFullOn, 600));
+                dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.OnForTimeInS, 600));
                 // This is a one-shot command: the flag is cleared so the valve-open command is not
                 // repeated on the next check.
                 WriteBooleanText(LowPriorityFiles_750_504.ValveOnFor10Min, false);

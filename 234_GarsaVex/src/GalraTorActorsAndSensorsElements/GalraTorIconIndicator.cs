@@ -17,7 +17,6 @@ using ScriptRunner;
 using GarsaVex.DataStructure;
 using GarsaVex.DataStructure.Tcp;
 using GarsaVex.Helper;
-using GarsaVex.GalraTorSensorsElements;
 
 using static GarsaVex.Helper.GalraTorHelper;
 

@@ -16,7 +16,6 @@ using GarsaVex.DataStructure;
 using GarsaVex.DataStructure.Tcp;
 using GarsaVex.Helper;
 using GarsaVex.GalraTorActorsAndSensorsElements.Garmefen;
-using GarsaVex.GalraTorSensorsElements;
 
 using static GarsaVex.Helper.GalraTorHelper;
 

@@ -300,8 +300,8 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             // defaults to offset 0 and factor 1, so default settings never trigger a send.
             if (Math.Abs(procOffset - lastOffset) > 0.000001 || Math.Abs(procFactor - lastFactor) > 0.000001)
             {
-                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.AnalogValueFactor, ValueFactor));
-                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.AnalogValueOffset, ValueOffset));
+                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.MeteoValueFactor, ValueFactor));
+                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.MeteoValueOffset, ValueOffset));
                 WriteText("Last" + LowPriorityFiles.ValueOffset, procOffset.ToString(CultureInfo.InvariantCulture));
                 WriteText("Last" + LowPriorityFiles.ValueFactor, procFactor.ToString(CultureInfo.InvariantCulture));
             }

@@ -4,12 +4,9 @@ using HouseBaseData.Sensors.Meters;
 using Newtonsoft.Json;
 using System;
 using System.Collections.Generic;
-using GarsaVex.Actors;
 using GarsaVex.DataStructure.Tcp;
 using GarsaVex.Helper;
-using static HouseBaseData.HBHandler;
 using static GarsaVex.Helper.GalraTorHelper;
-using GarsaVex.Ui;
 using GarsaVex.DataStructure;
 
 namespace GarsaVex.GalraTorActorsAndSensorsElements

@@ -278,17 +278,17 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 {
                     _isForcedFlag = 3;
                     // When up and down are forced together, the weather safety position decides
-                    // the target. Break sends nothing, but the flag is still set, so that state is
-                    // not re-evaluated until the force changes.
+                    // the target. NonMoving sends nothing, but the flag is still set, so that state
+                    // is not re-evaluated until the force changes.
                     switch (Weather.SafetyPosition)
                     {
-                        case HBWeather.SafetyPositionEnum.None:
+                        case HBWeather.SafetyPositionEnum.Up:
                             SendForceCommand(ref dataList, 255, 255, EShutterMoveCommand.MovingAndLockFromServer);
                             break;
-                        case HBWeather.SafetyPositionEnum.Open:
+                        case HBWeather.SafetyPositionEnum.Down:
                             SendForceCommand(ref dataList, 0, 0, EShutterMoveCommand.MovingAndLockFromServer);
                             break;
-                        case HBWeather.SafetyPositionEnum.Break:
+                        case HBWeather.SafetyPositionEnum.NonMoving:
                             //Do nothing = bahnbrechend
                             break;
                         default:
@@ -320,7 +320,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 _isForcedFlag = 0;
                 // Convert.ToByte throws above 255, so the processing values are expected to stay
                 // between 0 and 255 whenever they are not negative.
-                dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Position, (byte)(procHeight > -1 ? EShutterMoveCommand.MovingAndLockFromServer : EShutterMoveCommand.None), procHeight > -1 ? Convert.ToByte(procHeight) : (byte)0, (byte)(procLamPos > -1 ? EShutterMoveCommand.MovingAndLockFromServer : EShutterMoveCommand.None), procLamPos > -1 ? Convert.ToByte(procLamPos) : (byte)0));
+                dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Set, (byte)(procHeight > -1 ? EShutterMoveCommand.MovingAndLockFromServer : EShutterMoveCommand.NonMoving), procHeight > -1 ? Convert.ToByte(procHeight) : (byte)0, (byte)(procLamPos > -1 ? EShutterMoveCommand.MovingAndLockFromServer : EShutterMoveCommand.NonMoving), procLamPos > -1 ? Convert.ToByte(procLamPos) : (byte)0));
                 // The log shows 255 minus the sent value. Example: a height of 55 is logged as
                 // 200.
                 LogAction(string.Format("Shutter changed on HouseBase [{0}] IsForce is canceled  ->  to Oblerio(Height={1}, LamPos={2})", AddressSet, procHeight > -1 ? Convert.ToByte(byte.MaxValue - procHeight).ToString() : procHeight.ToString(), procLamPos > -1 ? Convert.ToByte(byte.MaxValue - procLamPos).ToString() : procLamPos.ToString()));
@@ -333,7 +333,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 Direction = "--";
 
                 LogAction("Shutter changed on HouseBase [" + AddressSet + "] -> STOP");
-                dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Stop, 0, 0, 0, 0));
+                dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Stopp, 0, 0, 0, 0));
             }
             else if (procHeight != -2 || procLamPos != -2)
             {
@@ -344,21 +344,21 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                     Direction = "UP";
                     VisiHeight = 255;
                     LogAction("Shutter changed on HouseBase [" + AddressSet + "] -> Up");
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Up, 0, 0, 0, 0));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AufHeller, 0, 0, 0, 0));
                 }
                 else if (procHeight == 0 && procLamPos == 0) //untere EL
                 {
                     Direction = "DN";
                     VisiHeight = 0;
                     LogAction("Shutter changed on HouseBase [" + AddressSet + "] -> Down");
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Down, 0, 0, 0, 0));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AbDunkler, 0, 0, 0, 0));
                 }
                 else
                 {
                     // A target equal to the current height counts as "DN".
                     if (procHeight > ActHeight) Direction = "UP";
                     else Direction = "DN";
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Position, (byte)(procHeight > -1 ? EShutterMoveCommand.UnlockAndMove : EShutterMoveCommand.None), procHeight > -1 ? Convert.ToByte(procHeight) : (byte)0, (byte)(procLamPos > -1 ? EShutterMoveCommand.UnlockAndMove : EShutterMoveCommand.None), procLamPos > -1 ? Convert.ToByte(procLamPos) : (byte)0));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Set, (byte)(procHeight > -1 ? EShutterMoveCommand.MovingUnLockFromServer : EShutterMoveCommand.NonMoving), procHeight > -1 ? Convert.ToByte(procHeight) : (byte)0, (byte)(procLamPos > -1 ? EShutterMoveCommand.MovingUnLockFromServer : EShutterMoveCommand.NonMoving), procLamPos > -1 ? Convert.ToByte(procLamPos) : (byte)0));
                     LogAction(string.Format("Shutter changed on HouseBase [{0}]  -> {1} to Oblerio(Height={2}, LamPos={3})", AddressSet, Direction, procHeight > -1 ? Convert.ToByte(byte.MaxValue - procHeight).ToString() : procHeight.ToString(), procLamPos > -1 ? Convert.ToByte(byte.MaxValue - procLamPos).ToString() : procLamPos.ToString()));
                 }
                 ActTime = DateTime.Now;
@@ -405,7 +405,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
         /// </summary>
         private void SendForceCommand(ref List<OblerioData> dataList, int procHeight, int procLamPos, EShutterMoveCommand moveCommand)
         {
-            dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Position, (byte)moveCommand, Convert.ToByte(procHeight), (byte)moveCommand, Convert.ToByte(procLamPos)));
+            dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Set, (byte)moveCommand, Convert.ToByte(procHeight), (byte)moveCommand, Convert.ToByte(procLamPos)));
             LogAction(string.Format("Shutter changed on HouseBase [{0}] IsForce!! {1}  ->  to Oblerio(Height={2}, LamPos={3})", AddressSet, moveCommand, procHeight > -1 ? Convert.ToByte(byte.MaxValue - procHeight).ToString() : procHeight.ToString(), procLamPos > -1 ? Convert.ToByte(byte.MaxValue - procLamPos).ToString() : procLamPos.ToString()));
         }
 
@@ -422,7 +422,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             if ((uint)safetyPosition != oldSafetyPosition)
             {
                 LogAction("Send shutter common config to actor " + AddressSet + ": safetyPosition = " + safetyPosition);
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.SafetyPosition, (uint)safetyPosition));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.ShutterSafetyPosition, (uint)safetyPosition));
                 Weather.WriteText("Last" + LowPriorityWeatherFiles.SafetyPosition, ((uint)safetyPosition).ToString(), false);
             }
             //WindSpeedActivated
@@ -431,7 +431,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             if (windSpeedActivated != oldWindSpeedActivated)
             {
                 LogAction("Send shutter Wind config to actor " + AddressSet + ": windSpeedActivated = " + windSpeedActivated);
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.WindSpeedActivated, (byte)(windSpeedActivated ? 1 : 0), (byte)0, (byte)0, (byte)0));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.ShutterWindSpeedActivated, (byte)(windSpeedActivated ? 1 : 0), (byte)0, (byte)0, (byte)0));
                 Weather.WriteText("Last" + LowPriorityWeatherFiles.WindSpeedActivated, windSpeedActivated.ToString(), false);
             }
             // if Wind active -> send windSpeedLimit, windSpeedDelayTime, windSpeedLockingTime, windSpeedGustLimit
@@ -454,10 +454,10 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 // values.
                 if (!(!(Math.Abs(windSpeedLimit - oldWindSpeedLimit) > 1.0F) && windSpeedDelayTime == oldwindSpeedDelayTime && windSpeedLockingTime == oldwindSpeedLockingTime) || Math.Abs(windSpeedGustLimit - oldWindSpeedGustLimit) > 1.0F)
                 {
-                    dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.WindSpeedLimit, windSpeedLimit));
-                    dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.WindSpeedDelayTime, windSpeedDelayTime));
-                    dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.WindSpeedLockingTime, windSpeedLockingTime));
-                    dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.WindSpeedGustLimit, windSpeedGustLimit));
+                    dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.ShutterWindSpeedLimit, windSpeedLimit));
+                    dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.ShutterWindSpeedDelayTime, windSpeedDelayTime));
+                    dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.ShutterWindSpeedLockingTime, windSpeedLockingTime));
+                    dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.ShutterWindSpeedGustLimit, windSpeedGustLimit));
                     LogAction("Send shutter Wind config to actor " + AddressSet + ": windSpeedLimit = " + windSpeedLimit + "km/h" + ", windSpeedDelayTime = " + windSpeedDelayTime + "s" + ", windSpeedLockingTime = " + windSpeedLockingTime + "s" + ", windSpeedGustLimit = " + windSpeedGustLimit + "km/h");
                     // The "Last" copies are written only after the configs are queued, so they
                     // record what was last sent, not what was last read.
@@ -471,7 +471,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 if (windSpeedUnlock)
                 {
                     LogAction("Send shutter WindSpeedUnlock to actor " + AddressSet);
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.WindSpeedUnlock, 0, 0, 0, 0));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.WindAlarmUnlock, 0, 0, 0, 0));
                     // The unlock request is a one-shot: it is cleared right after it is queued, so
                     // the next weather check will not send it again.
                     Weather.WriteText(LowPriorityWeatherFiles.WindSpeedUnlock, false.ToString(), false);

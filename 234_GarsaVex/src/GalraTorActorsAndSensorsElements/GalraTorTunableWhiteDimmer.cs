@@ -301,17 +301,17 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 {
                     // Casting to byte drops the fraction, so a DimPerSec of 12.7 is sent as 12;
                     // the dim time is fixed at 10.
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.OnDimmingProcent, (byte)dimPerSec, 0, 0, dimTime));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AufHeller, (byte)dimPerSec, 0, 0, dimTime));
                 }
                 else if (dimPerSec < 0)
                 {
                     // A negative rate is sent as its size, so -20 becomes an off-dimming step of
                     // 20.
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.OffDimmingProcent, (byte)(dimPerSec * -1f), 0, 0, dimTime));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.AbDunkler, (byte)(dimPerSec * -1f), 0, 0, dimTime));
                 }
                 else // = 0
                 {
-                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.StopDimming, 0, 0, 0, 0));
+                    dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Stopp, 0, 0, 0, 0));
                 }
 
                 // The raw text is copied rather than the parsed float, so the stored last value
@@ -366,9 +366,9 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             {
                 // Convert.ToByte throws OverflowException for limits outside 0..255, and the last
                 // values are then not written, so the same limits are retried on the next check.
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.MinimalValue, Convert.ToByte(minValue), 0, 0, 0));
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.MaximalLight, Convert.ToByte(maxValue), 0, 0, 0));
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimOnValue, Convert.ToByte(dimOnValue), 0, 0, 0));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMinLevel, Convert.ToByte(minValue), 0, 0, 0));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerMaxLevel, Convert.ToByte(maxValue), 0, 0, 0));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DimmerDimOnValue, Convert.ToByte(dimOnValue), 0, 0, 0));
 
                 WriteText("Last" + LowPriorityFiles.MinValue, minValue.ToString());
                 WriteText("Last" + LowPriorityFiles.MaxValue, maxValue.ToString());
@@ -387,12 +387,12 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 // bits.
                 var minTemperatureArray = BitConverter.GetBytes((Int16)minTemperature);
              
-                OblerioConfig minTemperatureChange = new OblerioConfig(AddressSet, true, EConfigFunction.MinimalTemperature, minTemperatureArray[0], minTemperatureArray[1],0,0);
+                OblerioConfig minTemperatureChange = new OblerioConfig(AddressSet, true, EConfigFunction.DaliMinTemperature, minTemperatureArray[0], minTemperatureArray[1],0,0);
                 dataList.Add(minTemperatureChange);
 
                 var maxTemperatureArray = BitConverter.GetBytes((Int16)maxTemperature);
 
-                OblerioConfig maxTemperatureChange = new OblerioConfig(AddressSet, true, EConfigFunction.MaximalTemperature, maxTemperatureArray[0], maxTemperatureArray[1], 0, 0);
+                OblerioConfig maxTemperatureChange = new OblerioConfig(AddressSet, true, EConfigFunction.DaliMaxTemperature, maxTemperatureArray[0], maxTemperatureArray[1], 0, 0);
                 dataList.Add(maxTemperatureChange);
 
                 WriteText("Last" + LowPriorityFiles.MinTemperature, minTemperature.ToString());

@@ -1,3 +1,6 @@
+using System.Collections.Generic;
+using System.Linq;
+
 namespace HouseBaseData.Sensors.Meters
 {
     /// <summary>
@@ -13,6 +16,14 @@ namespace HouseBaseData.Sensors.Meters
         public HBMeter(HBNode node)
             : base(node)
         {
+        }
+
+        /// <summary>
+        /// The meters below the given root (Sensors/Meters).
+        /// </summary>
+        public static List<HBMeter> FindAll(string houseBaseRoot)
+        {
+            return GetNode(Enum.HouseBaseType.Meter, houseBaseRoot).SubNodes.Select(subNode => new HBMeter(subNode.HouseBasePath)).ToList();
         }
     }
 }

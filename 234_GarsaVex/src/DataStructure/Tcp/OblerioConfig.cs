@@ -31,7 +31,7 @@ namespace GarsaVex.DataStructure.Tcp
         }
 
         public OblerioConfig(GalraTorAddress address, bool isSet, EConfigFunction configFunction, int configData)
-            : base(ETypTelegram.Bus_LogSet)
+            : base(ETypTelegram.ConfigToOblerio)
         {
             _parsed = true;
             Address = address;
@@ -42,7 +42,7 @@ namespace GarsaVex.DataStructure.Tcp
         }
 
         public OblerioConfig(GalraTorAddress address, bool isSet, EConfigFunction configFunction, uint configData)
-            : base(ETypTelegram.Bus_LogSet)
+            : base(ETypTelegram.ConfigToOblerio)
         {
             _parsed = true;
             Address = address;
@@ -50,7 +50,7 @@ namespace GarsaVex.DataStructure.Tcp
             ConfigFunction = configFunction; EventData = BitConverter.GetBytes(configData);
         }
         public OblerioConfig(GalraTorAddress address, bool isSet, EConfigFunction configFunction, float configData)
-            : base(ETypTelegram.Bus_LogSet)
+            : base(ETypTelegram.ConfigToOblerio)
         {
             _parsed = true;
             Address = address;
@@ -61,7 +61,7 @@ namespace GarsaVex.DataStructure.Tcp
 
         public OblerioConfig(GalraTorAddress address, bool isSet, EConfigFunction configFunction,
             byte eventData1 = 0, byte eventData2 = 0, byte eventData3 = 0, byte eventData4 = 0)
-            : base(ETypTelegram.Bus_LogSet)
+            : base(ETypTelegram.ConfigToOblerio)
         {
             _parsed = true;
             Address = address;

@@ -33,7 +33,7 @@ namespace GarsaVex.DataStructure.Tcp
 
         public OblerioConfig32Bytes(GalraTorAddress address, bool isSet, EConfigFunction configFunction,
             ulong configData1 = 0, ulong configData2 = 0, ulong configData3 = 0, ulong configData4 = 0) :
-            base(ETypTelegram.Bus_LogAbstimmdetails)
+            base(ETypTelegram.Config32ToOblerio)
         {
             _parsed = true;
             Address = address;

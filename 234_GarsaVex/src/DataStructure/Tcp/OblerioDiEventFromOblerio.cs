@@ -25,7 +25,7 @@ namespace GarsaVex.DataStructure.Tcp
         }
 
         public OblerioDiEventFromOblerio(GalraTorAddress address, EAktionDi aktion)
-            : base(ETypTelegram.Bus_LogFromOblerio)
+            : base(ETypTelegram.DiEventFromOblerio)
         {
             _parsed = true;
             Address = address;

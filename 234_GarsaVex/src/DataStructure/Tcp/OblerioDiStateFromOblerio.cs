@@ -24,7 +24,7 @@ namespace GarsaVex.DataStructure.Tcp
         }
 
         public OblerioDiStateFromOblerio(GalraTorAddress address, bool state)
-            : base(ETypTelegram.Bus_SingleLogFromOblerio)
+            : base(ETypTelegram.DiStateFromToOblerio)
         {
             _parsed = true;
             Address = address;

@@ -25,7 +25,7 @@ namespace GarsaVex.DataStructure.Tcp
         }
 
         public OblerioDoEventFromOblerio(GalraTorAddress address, bool state)
-            : base(ETypTelegram.Bus_SingleLogDoFromOblerio)
+            : base(ETypTelegram.DoEventFromOblerio)
         {
             _parsed = true;
             Address = address;

@@ -32,7 +32,7 @@ namespace GarsaVex.DataStructure.Tcp
         /// bytes.
         /// </summary>
         public OblerioGatewaysAssignment(byte number, byte ip1, byte ip2, byte ip3, byte ip4)
-            : base(ETypTelegram.OblerioGatewaysAssignment)
+            : base(ETypTelegram.GatewaysAssignmentToOblerio)
         {
             _parsed = true;
             Number = number;
@@ -42,7 +42,7 @@ namespace GarsaVex.DataStructure.Tcp
             Ip4 = ip4;
         }
         public OblerioGatewaysAssignment(byte number, string ip)
-    : base(ETypTelegram.OblerioGatewaysAssignment)
+    : base(ETypTelegram.GatewaysAssignmentToOblerio)
         {
             _parsed = true;
             Number = number;

@@ -37,7 +37,7 @@ namespace GarsaVex.DataStructure.Tcp
         public OblerioSensorAssignment(GalraTorAddress sensorAddress, EAktionDi action,
             GalraTorAddress actorAddress, EFunktionEvent function,
             byte param1 = 0, byte param2 = 0, byte param3 = 0, byte param4 = 0)
-            : base(ETypTelegram.Bus_Sensor)
+            : base(ETypTelegram.SensorAssignmentToOblerio)
         {
             _parsed = true;
             SensorAddress = sensorAddress;

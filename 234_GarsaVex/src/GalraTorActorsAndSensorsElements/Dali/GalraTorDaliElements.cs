@@ -100,7 +100,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements.Dali
             if (!UInt64.TryParse(txtWhite, out UInt64 intWhite)) throw new OblerioException("[ColorDaliDimmer] Beim " + base.EntryName + " konnte die Methode SendRgbAddress() die Adresse für die Weisse Farbe nicht korrekt lesen");
             // All four channel addresses go out together in one DaliCommand config, in the order
             // red, green, blue, white.
-            dataList.Add(new OblerioConfig32Bytes(AddressSet, true, EConfigFunction.DaliCommand, intRed, intGreen, intBlue, intWhite));
+            dataList.Add(new OblerioConfig32Bytes(AddressSet, true, EConfigFunction.DaliRgbAdress, intRed, intGreen, intBlue, intWhite));
         }
         public DateTime LastCheckedDateTime { get; set; } //Saves the last checked DateTime
         public TimeSpan TimeToCheck { get; set; } //Saves the Interval in seconds
@@ -120,7 +120,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements.Dali
                 _init = true;
                 // The DaliColor setup must come before the channel addresses and the status
                 // subscription, because they are added to one list in this order.
-                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DaliColor, 1, 0, 0, 0));
+                dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DaliRgbAvailable, 1, 0, 0, 0));
                 SendRgbAddress(dataList);
                 // A latching actor event with all zero parameters subscribes this element to
                 // status updates from the controller.
@@ -300,7 +300,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements.Dali
             {
                 _init = true;
                 // The sensors are configured through Address, whereas the dimmers use AddressSet.
-                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.DaliMSensorPalEnable, 1, 0, 0, 0));
+                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.Dali2SensorBrightnessAvailable, 1, 0, 0, 0));
                 dataList.Add(new OblerioActorEvent(Address, EFunktionEvent.Latching, 0, 0, 0, 0)); //Statusupdates
             }
             CheckForSpecificRules(dataList);
@@ -352,7 +352,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements.Dali
             if (!_init)
             {
                 _init = true;
-                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.DaliMSensorEnable, 1, 0, 0, 0));
+                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.DaliMSensorBrightnessAvailable, 1, 0, 0, 0));
                 dataList.Add(new OblerioActorEvent(Address, EFunktionEvent.Latching, 0, 0, 0, 0)); //Statusupdates
             }
             CheckForSpecificRules(dataList);

@@ -47,8 +47,8 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements.HardcodedWithHardwareDetecti
             if (AlarmEntries[HBAlarm.AlarmType.Alert].HasAlarmModeChanged())
             {
                 var alarmMode = AlarmEntries[HBAlarm.AlarmType.Alert].AlarmMode;
-                // NormallyClosed is sent as byte 1 and every other mode as 0.
-                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.ChangeMode, (byte) (alarmMode == HBAlarm.EAlarmMode.NormallyClosed ? 1 : 0), 0, 0, 0));
+                // NC (normally closed) is sent as byte 1 and every other mode as 0.
+                dataList.Add(new OblerioConfig(Address, true, EConfigFunction.DiInvertiert, (byte) (alarmMode == HBAlarm.EAlarmMode.NC ? 1 : 0), 0, 0, 0));
 
                 LogAction($"Send config to Alarm_750_430 Input: {AddressSet} Alarm Input Mode = {alarmMode}");
             }
