@@ -7,6 +7,7 @@ using System.Web;
 using altaVio.Graphics;
 using System.Drawing.Imaging;
 using System.Drawing;
+using Color = System.Drawing.Color;
 using System.Drawing.Drawing2D;
 using System.Drawing.Text;
 using HouseBaseData;

@@ -1,21 +1,16 @@
-using Facilities.FacilityManager;
-using HouseBaseData.Ioc;
 using System.Web;
 using System.Web.Security;
 using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
-using System.Web.Mvc;
 using HouseBaseData;
-using HouseBaseData.Utilities;
-using Ionic.Zip;
 
 /// <summary>
 /// Only declares the controls that the generated class creates: an iframe inside DivIFrame, next to
 /// the hidden DivInnerInfo.
 /// </summary>
-public class UserControls_Frame : System.Web.UI.UserControl
+public partial class UserControls_Frame : System.Web.UI.UserControl
 {
     protected System.Web.UI.HtmlControls.HtmlGenericControl DivInnerInfo;
     protected System.Web.UI.HtmlControls.HtmlIframe IFrame;

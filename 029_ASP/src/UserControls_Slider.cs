@@ -8,7 +8,6 @@ using System.Web.Profile;
 using System;
 using System.Globalization;
 using HouseBaseData;
-using Graphics;
 
 public partial class UserControls_Slider : System.Web.UI.UserControl
 {

@@ -88,7 +88,6 @@ public partial class UserControls_Config_BoolControl : System.Web.UI.UserControl
         { 
             BoolOnButton.Enabled = value;
             BoolOffButton.Enabled = value;
-            base.Enabled = value;
         }
         get { return BoolOnButton.Enabled; }
     }

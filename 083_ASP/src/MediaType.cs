@@ -5,7 +5,6 @@ using System.Web.UI;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using System.Xml.XPath;
-using AsyncOperation;
 using HouseBaseData;
 using InterfacesAndClasses;
 using ScriptRunner;

@@ -1,6 +1,5 @@
 using System;
 using System.Web.UI;
-using HB = HouseBuilder;
 
 public partial class UserControls_Config_IconChooserControl : System.Web.UI.UserControl
 {

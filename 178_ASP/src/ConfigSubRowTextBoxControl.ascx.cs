@@ -3,7 +3,6 @@ using System.Web;
 using System.Web.UI;
 using System.Web.UI.WebControls;
 using InterfacesAndClasses;
-using ServersAndDevices;
 
 // <summary>
 // Reihe mit einem TextBox

@@ -5,20 +5,14 @@ using System.Web.UI;
 using System.Web.UI.WebControls;
 using HouseBaseData;
 using System.IO;
-using HouseBaseData.Devices;
 using System.Diagnostics;
 using HouseBaseData.Controls.Devices;
-using ApplicationManager = HouseBaseData.ApplicationManager;
-using HomeAssistants.Common;
 using InterfacesAndClasses;
 using HouseBaseData.Maps;
 using HouseBaseData.Enum;
 using HouseBaseData.Sensors;
-using HouseBaseData.Logic;
-using HouseBaseData.Media;
 using Resources;
 using HouseBaseData.Interface;
-using HouseBaseData.VideoAudio;
 
 public partial class UserControls_Config_ConfigTabCommon : System.Web.UI.UserControl
 {

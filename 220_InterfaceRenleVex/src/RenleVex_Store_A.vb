@@ -118,6 +118,13 @@ Partial Public Class RenleVex_Store_A
     End Sub
 
     ''' <summary>
+    ''' The designer's controls; the designer part holds no constructor of its own.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
     ''' Loads the settings, derives the two bus addresses and sets the start mode. ComInterface is
     ''' only stored, never reassigned here.
     ''' </summary>

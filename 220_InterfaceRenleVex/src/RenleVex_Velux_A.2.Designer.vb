@@ -611,7 +611,7 @@ Partial Class RenleVex_Velux_A
         Me.ProgressLamPos.Name = ResourceLookup.LocalizedStrings.GetString(39608)
         Me.ProgressLamPos.ProgressBackColor = System.Drawing.Color.Gray
         Me.ProgressLamPos.ProgressForeColor = System.Drawing.Color.White
-        Me.ProgressLamPos.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.ePercentage
+        Me.ProgressLamPos.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.Horizontal
         Me.ProgressLamPos.ProgressMaxValue = 255
         Me.ProgressLamPos.ProgressMinValue = 0
         Me.ProgressLamPos.ProgressValue = 10
@@ -750,7 +750,7 @@ Partial Class RenleVex_Velux_A
         Me.ProgressHeight.Name = ResourceLookup.LocalizedStrings.GetString(40710)
         Me.ProgressHeight.ProgressBackColor = System.Drawing.Color.Gray
         Me.ProgressHeight.ProgressForeColor = System.Drawing.Color.White
-        Me.ProgressHeight.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.eHQM
+        Me.ProgressHeight.ProgressHVSelect = InterfacesAndClasses.Progress.tHVSelect.Vertical
         Me.ProgressHeight.ProgressMaxValue = 255
         Me.ProgressHeight.ProgressMinValue = 0
         Me.ProgressHeight.ProgressValue = 10

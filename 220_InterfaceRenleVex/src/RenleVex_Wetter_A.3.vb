@@ -10,7 +10,7 @@ Partial Public Class RenleVex_Wetter_A
 
 #Region "Sensor Input Processors"
 
-    Public Function RecieveProtoWind(ByVal Value As Integer) As Boolean Implements InterfacesAndClasses2.ModuleFilter.IModule.RecieveProtoWind
+    Public Function RecieveProtoWind(ByVal Value As Integer) As Boolean
         Try
             ' VB's / operator divides as Double, so odd raw values keep their half. For example,
             ' 25 gives 12.5. ToString and CSng both use the current culture, so the round trip
@@ -25,7 +25,7 @@ Partial Public Class RenleVex_Wetter_A
             Return False
         End Try
     End Function
-    Public Function RecieveProtoRain(ByVal Value As Integer) As Boolean Implements InterfacesAndClasses2.ModuleFilter.IModule.RecieveProtoRain
+    Public Function RecieveProtoRain(ByVal Value As Integer) As Boolean
         Try
             ' Any positive raw value counts as rain, and zero or negative as dry. The state is set
             ' before CalculateRain so it works on the new reading.
@@ -38,7 +38,7 @@ Partial Public Class RenleVex_Wetter_A
             Return False
         End Try
     End Function
-    Public Function RecieveProtoTemp(ByVal Value As Integer) As Boolean Implements InterfacesAndClasses2.ModuleFilter.IModule.RecieveProtoTemp
+    Public Function RecieveProtoTemp(ByVal Value As Integer) As Boolean
         Try
             ' Value / 4 is floating-point division, then 20 is subtracted and the result rounded
             ' to one decimal. For example, 100 gives 5.0 °C.
@@ -55,7 +55,7 @@ Partial Public Class RenleVex_Wetter_A
             Return False
         End Try
     End Function
-    Public Function RecieveProtoSunS(ByVal Value As Integer) As Boolean Implements InterfacesAndClasses2.ModuleFilter.IModule.RecieveProtoSunS
+    Public Function RecieveProtoSunS(ByVal Value As Integer) As Boolean
 
         Try
             ' For example, 123 gives 24.6 Klux. The west and east sensors use the same scale.
@@ -68,7 +68,7 @@ Partial Public Class RenleVex_Wetter_A
         End Try
 
     End Function
-    Public Function RecieveProtoSunW(ByVal Value As Integer) As Boolean Implements InterfacesAndClasses2.ModuleFilter.IModule.RecieveProtoSunW
+    Public Function RecieveProtoSunW(ByVal Value As Integer) As Boolean
         Try
             _measuredValue03 = CSng((Value / 5).ToString("0.0"))
             _stateFlag06 = True
@@ -78,7 +78,7 @@ Partial Public Class RenleVex_Wetter_A
             Return False
         End Try
     End Function
-    Public Function RecieveProtoSunO(ByVal Value As Integer) As Boolean Implements InterfacesAndClasses2.ModuleFilter.IModule.RecieveProtoSunO
+    Public Function RecieveProtoSunO(ByVal Value As Integer) As Boolean
         Try
             _measuredValue04 = CSng((Value / 5).ToString("0.0"))
             _stateFlag07 = True
@@ -88,7 +88,7 @@ Partial Public Class RenleVex_Wetter_A
             Return False
         End Try
     End Function
-    Public Function RecieveProtoLum(ByVal Value As Integer) As Boolean Implements InterfacesAndClasses2.ModuleFilter.IModule.RecieveProtoLum
+    Public Function RecieveProtoLum(ByVal Value As Integer) As Boolean
 
         Try
             ' Integer multiplication is overflow-checked, so raw values above 214748364 throw and

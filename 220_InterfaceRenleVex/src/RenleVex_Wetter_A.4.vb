@@ -1,6 +1,5 @@
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2
-Imports Rappo
 Imports System.Resources
 
 

@@ -4,11 +4,11 @@ Partial Class Device_DoorPhone
 #Region " Device Specific Code: Device_DoorPhone "
 
 
-    Private Sub OnStartup(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnStartup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ledDoorOpen.Click
         Try
-            LedPower.LEDValue = True
-            LedStatus.LEDValue = False
-            StartupTimer.Start()
+            ledDoorOpen.LEDValue = True
+            ledSipReg.LEDValue = False
+            tmrPoll.Start()
             log("Door opener released!")
             LogStatusCode("dtmf/dtmf16.wav")
 
@@ -17,38 +17,38 @@ Partial Class Device_DoorPhone
         End Try
     End Sub
 
-    Private Sub OnStandby(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnStandby(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCall.MouseDown
         Try
-            LedStatus.LEDValue = False
-            LedConnecting.LEDValue = True
+            ledSipReg.LEDValue = False
+            ledArmingSp.LEDValue = True
             log("House Ringing Start!")
         Catch ex As Exception
             _errorHandler.RaiseError("RdPavMtSGu", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
-    Private Sub OnIdle(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnIdle(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCall.MouseUp
         Try
 
-            LedStatus.LEDValue = False
+            ledSipReg.LEDValue = False
             log("House Ringing Stop")
         Catch ex As Exception
             _errorHandler.RaiseError("N7dadRNQjz", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
-    Private Sub OnIncomingRingingStarted(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnIncomingCallRingingStartEvent)
+    Private Sub OnIncomingRingingStarted(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnIncomingCallRingingStartEvent) Handles axSipAgent.OnIncomingCallRingingStart
         Try
-            LedRinging.LEDValue = True
+            ledIrRx.LEDValue = True
             log("Incoming Call Ringing Start!")
         Catch ex As Exception
             _errorHandler.RaiseError("vGdKwo8DHP", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
-    Private Sub OnIncomingRingingStopped(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnIncomingCallRingingStopEvent)
+    Private Sub OnIncomingRingingStopped(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnIncomingCallRingingStopEvent) Handles axSipAgent.OnIncomingCallRingingStop
         Try
-            LedRinging.LEDValue = False
+            ledIrRx.LEDValue = False
             log("Incoming Call Ringing Stop!")
             ' Ringing has stopped, so the line text is cleared.
             _lineText = ""
@@ -57,11 +57,11 @@ Partial Class Device_DoorPhone
         End Try
     End Sub
 
-    Private Sub OnCallConnected(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnSuccessToConnectEvent)
+    Private Sub OnCallConnected(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnSuccessToConnectEvent) Handles axSipAgent.OnSuccessToConnect
         Try
-            LedRinging.LEDValue = False
+            ledIrRx.LEDValue = False
             log("Success To Connect!")
-            ' Reset before CallTimer starts below, so each call counts from zero.
+            ' Reset before tmrStatus starts below, so each call counts from zero.
             _callDuration = 0
             ' Settings are re-read on each connect, so stored changes apply from the next call.
             LoadAudioSettings()
@@ -79,26 +79,26 @@ Partial Class Device_DoorPhone
             End If
 
 
-            CallTimer.Start()
+            tmrStatus.Start()
 
             ' Val returns 0 for a missing, zero or non-numeric Timeout, so all three fall back to
             ' 86400. Any other value is used as stored, e.g. "30" gives 30.
             If Val(MyHacc.ReadText("Timeout", "0")) = 0 Then _dtmfIndex = 86400 Else _dtmfIndex = Val(MyHacc.ReadText("Timeout", "0"))
 
-            LedConnected.LEDValue = True
-            LedConnecting.LEDValue = False
+            ledAlive.LEDValue = True
+            ledArmingSp.LEDValue = False
 
         Catch ex As Exception
             _errorHandler.RaiseError("QxaefdfrCr", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
-    Private Sub OnCallConnectFailed(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnFailToConnectEvent)
+    Private Sub OnCallConnectFailed(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnFailToConnectEvent) Handles axSipAgent.OnFailToConnect
         Try
             ' The timer only runs between a successful connect and a failure or disconnect.
-            CallTimer.Stop()
+            tmrStatus.Stop()
 
-            LedConnected.LEDValue = False
-            LedConnecting.LEDValue = False
+            ledAlive.LEDValue = False
+            ledArmingSp.LEDValue = False
 
             log("Forced call termination due to failure to Connect!")
         Catch ex As Exception
@@ -106,25 +106,25 @@ Partial Class Device_DoorPhone
         End Try
     End Sub
 
-    Private Sub OnCallConnecting(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnConnectingEvent)
+    Private Sub OnCallConnecting(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnConnectingEvent) Handles axSipAgent.OnConnecting
 
         Try
-            LedConnected.LEDValue = False
-            LedConnecting.LEDValue = True
+            ledAlive.LEDValue = False
+            ledArmingSp.LEDValue = True
             log("OnConnecting!")
         Catch ex As Exception
             _errorHandler.RaiseError("LLlFP5Tu6c", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
-    Private Sub OnCallDisconnected(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnDisconnectCallEvent)
+    Private Sub OnCallDisconnected(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnDisconnectCallEvent) Handles axSipAgent.OnDisconnectCall
         Try
 
 
-            CallTimer.Stop()
+            tmrStatus.Stop()
 
-            LedConnected.LEDValue = False
-            LedConnecting.LEDValue = False
+            ledAlive.LEDValue = False
+            ledArmingSp.LEDValue = False
 
             log("OnDisconnectCall --> Connection Terminated!")
 
@@ -134,7 +134,7 @@ Partial Class Device_DoorPhone
 
             ' Also cleared here so a call that ends while still ringing does not leave the ringing
             ' light on.
-            LedRinging.LEDValue = False
+            ledIrRx.LEDValue = False
 
 
             Dim myOnDisConnect As String = MyHacc.ReadText("OnDisConnect", "")
@@ -155,7 +155,7 @@ Partial Class Device_DoorPhone
 
 
 
-    Private Sub OnProvisionalResponse(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnProvisionalResponseEvent)
+    Private Sub OnProvisionalResponse(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnProvisionalResponseEvent) Handles axSipAgent.OnProvisionalResponse
         Try
             log("Provisional Response: " & e.reasonPhrase)
             log("Success To Connect!")
@@ -164,7 +164,7 @@ Partial Class Device_DoorPhone
         End Try
     End Sub
 
-    Private Sub OnRedirectionResponse(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnRedirectionResponseEvent)
+    Private Sub OnRedirectionResponse(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnRedirectionResponseEvent) Handles axSipAgent.OnRedirectionResponse
         Try
             ' lineNo is shown one-based. Str puts a leading space before positive numbers, so
             ' lineNo 0 logs " 1".
@@ -176,7 +176,7 @@ Partial Class Device_DoorPhone
     End Sub
 
 
-    Private Sub OnRequestFailureResponse(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnRequestFailureResponseEvent)
+    Private Sub OnRequestFailureResponse(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnRequestFailureResponseEvent) Handles axSipAgent.OnRequestFailureResponse
         Try
             log("Line number: " & Str(e.lineNo + 1) & "OnRequestFailureResponse: " & e.reasonPhrase)
             log("Success To Connect!")
@@ -188,7 +188,7 @@ Partial Class Device_DoorPhone
         End Try
     End Sub
 
-    Private Sub OnServerFailureResponse(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnServerFailureResponseEvent)
+    Private Sub OnServerFailureResponse(ByVal sender As System.Object, ByVal e As AxMiriTra._DZalvinorSIPUserAgentOCXEvents_OnServerFailureResponseEvent) Handles axSipAgent.OnServerFailureResponse
         Try
             log("Line number: " & Str(e.lineNo + 1) & "OnServerFailureResponse: " & e.reasonPhrase)
             log("Success To Connect!")
@@ -208,14 +208,14 @@ Partial Class Device_DoorPhone
 
             ' Unmute at every connect so a mute left from an earlier call does not carry into this
             ' one.
-            SipAgent.MuteSpk(False)
-            SipAgent.MuteMic(False)
+            axSipAgent.MuteSpk(False)
+            axSipAgent.MuteMic(False)
 
 
             '------------------------------------
             'SPEAKER VOLUME
             '-----------------------------------
-            SipAgent.SetSpkVolume(Val(MyHacc.ReadText("SpeakerVol", "50")))
+            axSipAgent.SetSpkVolume(Val(MyHacc.ReadText("SpeakerVol", "50")))
 
             '------------------------------------
             'MICROPHONE VOLUME
@@ -227,8 +227,8 @@ Partial Class Device_DoorPhone
 
             ' A stored value outside a bar's Minimum..Maximum throws. The Catch then skips
             ' everything after it: mic volume, echo cancellation, mic boost and AGC.
-            PreviewVolumeBar.Value = Val(MyHacc.ReadText("PreviewVol", "50"))
-            SipAgent.SetMicVolume(Val(MyHacc.ReadText("MicVol", "50")))
+            trkIr.Value = Val(MyHacc.ReadText("PreviewVol", "50"))
+            axSipAgent.SetMicVolume(Val(MyHacc.ReadText("MicVol", "50")))
 
             '------------------------------------
             'OPERATING MODE
@@ -238,48 +238,48 @@ Partial Class Device_DoorPhone
             '-----------------------------------
             'VAD_LEVEL
             '------------------------------------
-            LevelBar.Value = Val(MyHacc.ReadText("VAD_Level", "1"))
+            trkIrLed.Value = Val(MyHacc.ReadText("VAD_Level", "1"))
 
             _retryCount = Val(MyHacc.ReadText("Prev_PreviewVol", "50"))
-            ' VolumeBar takes the same VAD_Level key as LevelBar, not a volume key.
-            VolumeBar.Value = Val(MyHacc.ReadText("VAD_Level", "1"))
+            ' trkVolume takes the same VAD_Level key as trkIrLed, not a volume key.
+            trkVolume.Value = Val(MyHacc.ReadText("VAD_Level", "1"))
 
 
             '-----------------------------------
             'NOISE REDUCTION/ECHO CANCELLATION
             '-----------------------------------
 
-            If MyHacc.ReadBooleanText("EchoCancellation", "YES") = True Then
-                ' The default "YES" turns cancellation on when the key is missing.
-                SipAgent.EnableEchoNoiseCancellation()
+            If MyHacc.ReadBooleanText("EchoCancellation", "1") = True Then
+                ' The default "1" turns cancellation on when the key is missing.
+                axSipAgent.EnableEchoNoiseCancellation()
                 ' The field and the checkbox are set in both branches so they always match the
                 ' agent's state.
                 _echoCancellationEnabled = True
-                EchoCancellationCheckBox.Checked = True
+                chkAutoTelegroido.Checked = True
             Else
-                SipAgent.DisableEchoNoiseCancellation()
+                axSipAgent.DisableEchoNoiseCancellation()
                 _echoCancellationEnabled = False
-                EchoCancellationCheckBox.Checked = False
+                chkAutoTelegroido.Checked = False
             End If
 
 
             '-----------------------------------
             'MIC BOOST
             '-----------------------------------
-            SipAgent.EnableMicBoost()
+            axSipAgent.EnableMicBoost()
 
             ' Val reads a missing key's default "1" as AGC on, but reads non-numeric text as 0,
             ' which turns AGC off.
             If Val(MyHacc.ReadText("AGC_Status", "1")) > 0 Then
                 ' A non-numeric AGC_Volume gives 0, and 0 is still passed to EnableAGC.
                 _agcLevel = Val(MyHacc.ReadText("AGC_Volume", "9000"))
-                SipAgent.EnableAGC(_agcLevel)
+                axSipAgent.EnableAGC(_agcLevel)
                 ' The Integer is converted implicitly to text for the box.
-                AgcTextBox.Text = _agcLevel
+                txtClientType.Text = _agcLevel
             Else
                 _agcLevel = 0
-                SipAgent.DisableAGC()
-                AgcTextBox.Text = 0
+                axSipAgent.DisableAGC()
+                txtClientType.Text = 0
             End If
 
         Catch ex As Exception

@@ -9,7 +9,7 @@ Partial Public Class Device_DoorPhone
     Private Sub LogStatusCode(ByVal txt As String)
         Try
             ' Codes from 10 to 37 are reported; any other value is silently ignored.
-            Dim code As Object = Me.objWrapper.GetZalvinorObjectError
+            Dim code As Object = Me.axSipAgent.GetZalvinorObjectError
             If (code = 10) Then
                 log(txt & "Command error. The wrong command has been executed or the correct command has been executed but under wrong circumstances.")
             End If
@@ -100,40 +100,40 @@ Partial Public Class Device_DoorPhone
         End Try
     End Sub
 
-    Private Sub OnMicVolumeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMicVolumeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkIr.Scroll
         Try
-            Me.objWrapper.SetMicVolume(Me.UASliderMic.Value)
-            MyHacc.WriteText("microphone", CType(Me.UASliderMic.Value, String))
+            Me.axSipAgent.SetMicVolume(Me.trkIr.Value)
+            MyHacc.WriteText("microphone", CType(Me.trkIr.Value, String))
             ' The auto-gain tick scales the microphone from this stored value, so it must follow
             ' each slider change.
-            Me._baseMicVolume = Me.UASliderMic.Value
+            Me._baseMicVolume = Me.trkIr.Value
         Catch ex As Exception
             _errorHandler.RaiseError("DoorPhone.uASliderMic_Scroll", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
-    Private Sub OnSpeakerVolumeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSpeakerVolumeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkVolume.Scroll
         Try
-            Me.objWrapper.SetSpkVolume(Me.UASliderSpk.Value)
-            MyHacc.WriteText("speaker", CType(Me.UASliderSpk.Value, String))
-            Me._baseMicVolume = Me.UASliderSpk.Value
+            Me.axSipAgent.SetSpkVolume(Me.trkVolume.Value)
+            MyHacc.WriteText("speaker", CType(Me.trkVolume.Value, String))
+            Me._baseMicVolume = Me.trkVolume.Value
         Catch ex As Exception
             _errorHandler.RaiseError("DoorPhone.uASliderSpk_Scroll", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
-    Private Sub OnSensitivityChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSensitivityChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkIrLed.Scroll
         Try
             ' This uses the same setting key as OnAgcLevelChanged, so the value stored is
             ' whichever handler wrote last.
-            MyHacc.WriteText("autogaincontrol", CType(Me.AGCSlider.Value, String))
-            Me._retryCount = Me.AGCSlider.Value
+            MyHacc.WriteText("autogaincontrol", CType(Me.trkIrLed.Value, String))
+            Me._retryCount = Me.trkIrLed.Value
         Catch ex As Exception
             _errorHandler.RaiseError("DoorPhone.UASliderAGC_Scroll", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 
-    Private Sub OnNumberKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub OnNumberKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPhone.KeyPress
         Try
 
             Dim DTMF As Char
@@ -151,7 +151,7 @@ Partial Public Class Device_DoorPhone
 #Region "Registration"
 
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             log("Register Button Click")
             Me.Register()
@@ -162,20 +162,20 @@ Partial Public Class Device_DoorPhone
 
 #End Region
 
-    Private Sub OnAutoGainTick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnAutoGainTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrDelay.Tick
         Try
             ' Sensitivity sets the divisor: with _retryCount 56 it is (256 - 56) * 2 = 400, so a
             ' speaker level of 100 gives 0.25. A higher sensitivity means a smaller divisor and a
             ' stronger cut.
             Dim MicLevel As Single = CSng((256 - Me._retryCount) * 2)
-            Dim sl As Single = Me.objWrapper.GetSpkSoundLevel / MicLevel
+            Dim sl As Single = Me.axSipAgent.GetSpkSoundLevel / MicLevel
             ' The gain rises at once to a louder reading but falls only linearly. It loses
-            ' TimerSilence.Interval / 1000 per tick, so a 100 ms interval takes it from 1 to 0 in
+            ' tmrDelay.Interval / 1000 per tick, so a 100 ms interval takes it from 1 to 0 in
             ' ten ticks, about one second.
             If (sl > Me._gainLevel) Then
                 Me._gainLevel = sl
             Else
-                Me._gainLevel = Me._gainLevel - TimerSilence.Interval / 1000
+                Me._gainLevel = Me._gainLevel - tmrDelay.Interval / 1000
             End If
             If (Me._gainLevel < 0) Then
                 Me._gainLevel = 0.0F
@@ -192,8 +192,8 @@ Partial Public Class Device_DoorPhone
             ' The microphone is reduced in proportion to the gain, e.g. base 200 with gain 0.25
             ' gives 150. The meter shows the remaining share on a 0–255 scale, so gain 0.25 shows
             ' 191.25.
-            Me.objWrapper.SetMicVolume(Me._baseMicVolume * (1.0F - Me._gainLevel))
-            Me.MsgMetter.Value = 255.0F - (Me._gainLevel * 255.0F)
+            Me.axSipAgent.SetMicVolume(Me._baseMicVolume * (1.0F - Me._gainLevel))
+            Me.prgIrLed.Value = 255.0F - (Me._gainLevel * 255.0F)
         Catch ex As Exception
             _errorHandler.RaiseError("DoorPhone.btn_silence", Err.Number, ex.ToString, ex.Source)
         End Try
@@ -202,10 +202,10 @@ Partial Public Class Device_DoorPhone
 
 #Region "Exit"
 
-    Private Sub OnClosing(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnClosing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.HandleDestroyed
         Try
-            Me.objWrapper.CloseLine(0)
-            Me.objWrapper.UnInitialize()
+            Me.axSipAgent.CloseLine(0)
+            Me.axSipAgent.UnInitialize()
         Catch ex As Exception
             _errorHandler.RaiseError("DoorPhone.btnQuit_Click", Err.Number, ex.ToString, ex.Source)
         End Try
@@ -213,14 +213,14 @@ Partial Public Class Device_DoorPhone
 
 #End Region
 
-    Private Sub OnEchoCancelCheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnEchoCancelCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkAutoTelegroido.CheckedChanged
         Try
-            If (Me.EnableEchoNoiseCancellation.Checked) Then
-                objWrapper.EnableEchoNoiseCancellation()
+            If (Me.chkAutoTelegroido.Checked) Then
+                axSipAgent.EnableEchoNoiseCancellation()
                 MyHacc.WriteText("enableechonoisecancellation", "true")
                 Me._echoCancellationEnabled = True
             Else
-                objWrapper.DisableEchoNoiseCancellation()
+                axSipAgent.DisableEchoNoiseCancellation()
                 MyHacc.WriteText("enableechonoisecancellation", "false")
                 Me._echoCancellationEnabled = False
             End If
@@ -247,25 +247,25 @@ Partial Public Class Device_DoorPhone
         ' in it.
         fs.Close()
 
-        Me.objWrapper.PlayWaveOpen(0, sf)
-        Me.objWrapper.PlayWaveStart(0, False)
+        Me.axSipAgent.PlayWaveOpen(0, sf)
+        Me.axSipAgent.PlayWaveStart(0, False)
     End Sub
 
-    Private Sub OnAgcLevelChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAgcLevelChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClientType.Click
         ' Val reads only a leading number, so empty or non-numeric text counts as 0 and disables
         ' AGC. The result is a Double, so a fractional entry is rounded into the Integer field,
         ' e.g. 2.5 becomes 2.
-        If (Val(AGCLabel.Text) > 0) Then
-            Me._agcLevel = Val(AGCLabel.Text)
+        If (Val(txtClientType.Text) > 0) Then
+            Me._agcLevel = Val(txtClientType.Text)
             MyHacc.WriteText("autogaincontrol", CType(Me._agcLevel, String))
-            Me.objWrapper.EnableAGC(Me._agcLevel)
+            Me.axSipAgent.EnableAGC(Me._agcLevel)
             ' The label is rewritten with the parsed value, e.g. "12abc" becomes "12".
-            Me.AGCLabel.Text = CStr(Me._agcLevel)
+            Me.txtClientType.Text = CStr(Me._agcLevel)
         Else
             Me._agcLevel = 0
             MyHacc.WriteText("autogaincontrol", CStr(0))
-            Me.objWrapper.DisableAGC()
-            Me.AGCLabel.Text = CStr(0)
+            Me.axSipAgent.DisableAGC()
+            Me.txtClientType.Text = CStr(0)
         End If
     End Sub
 

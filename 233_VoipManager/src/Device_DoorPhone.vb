@@ -91,6 +91,7 @@ Partial Public Class Device_DoorPhone
 
     Public Sub New()
         InitializeComponent()
+        _errorHandler = New ErrorPointer("Device_DoorPhone", "VoipManager")
     End Sub
 
     'UserControl overrides dispose to clean up the component list.

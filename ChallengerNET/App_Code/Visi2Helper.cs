@@ -217,6 +217,14 @@ public class Visi2Helper
     }
 
     /// <summary>
+    /// The reverse of <see cref="UrlEncode"/>, for values the pages pass in their query strings.
+    /// </summary>
+    public static string UrlDecode(string s)
+    {
+        return HttpUtility.UrlDecode(s ?? string.Empty);
+    }
+
+    /// <summary>
     /// The text with only letters and digits left, fit for a control ID: "Living room 1" gives
     /// "Livingroom1".
     /// </summary>

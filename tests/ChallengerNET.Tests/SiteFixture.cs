@@ -21,12 +21,14 @@ namespace ChallengerNET.Tests
 
         public string Url { get; }
         public string DataRoot { get; }
+        public string SiteDir { get; }
 
         public SiteFixture()
         {
             _repo = FindRepo();
             string work = Path.Combine(Path.GetTempPath(), "challengernet-tests-" + Guid.NewGuid().ToString("N"));
             string site = Path.Combine(work, "site");
+            SiteDir = site;
             DataRoot = Path.Combine(work, "HouseBase");
             Copy(Path.Combine(_repo, "ChallengerNET", "bin", "Debug", "net48", "site"), site);
             Copy(Path.Combine(_repo, "SampleData", "HouseBase"), DataRoot);

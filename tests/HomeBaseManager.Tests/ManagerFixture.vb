@@ -6,7 +6,7 @@ Imports HomeBase_Manager_V1._0a
 ''' HomeBase Manager started as a user starts it, on a copy of the sample data root: the settings
 ''' file beside the program names the copy, and the main form runs on a thread of its own for all
 ''' tests (closing it would end the process). Without DISPLAY an Xvfb is started, which goes when
-''' the test process has ended.
+''' the tests are done.
 ''' </summary>
 Public Class ManagerFixture
     Implements IDisposable
@@ -17,8 +17,9 @@ Public Class ManagerFixture
     Public ReadOnly BackupTarget As String
     Public Form As MainForm
 
+    Private ReadOnly Display As New XDisplayFixture()
+
     Public Sub New()
-        StartDisplay()
         Temp = Path.Combine(Path.GetTempPath(), "HomeBaseManager.Tests-" & Guid.NewGuid().ToString("N"))
         Root = Path.Combine(Temp, "HouseBase")
         Templates = Path.Combine(Temp, "Templates")
@@ -54,6 +55,7 @@ Public Class ManagerFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.Delete(Temp, True)
+        Display.Dispose()
     End Sub
 
     Public Function OnUi(Of T)(ByVal Work As Func(Of T)) As T
@@ -84,17 +86,6 @@ Public Class ManagerFixture
             Directory.CreateDirectory(Path.GetDirectoryName(Target & File.Substring(Source.Length)))
             IO.File.Copy(File, Target & File.Substring(Source.Length))
         Next
-    End Sub
-
-    Private Shared Sub StartDisplay()
-        If Not String.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY")) Then Return
-        ' Xvfb picks a free display and writes its number once it is ready; the shell stops it
-        ' when this process has ended.
-        Dim Info As New ProcessStartInfo("sh", "-c ""Xvfb -displayfd 3 -nolisten tcp -screen 0 1280x1024x24 3>&1 >/dev/null 2>&1 & " &
-                                         "X=$!; while kill -0 " & Process.GetCurrentProcess().Id & " 2>/dev/null; do sleep 1; done; kill $X""")
-        Info.UseShellExecute = False
-        Info.RedirectStandardOutput = True
-        Environment.SetEnvironmentVariable("DISPLAY", ":" & Process.Start(Info).StandardOutput.ReadLine().Trim())
     End Sub
 
 End Class

@@ -14,10 +14,14 @@ public class DisplayFixture : IDisposable
 
     public DisplayFixture()
     {
-        if (!string.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY")))
+        if (string.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY")))
         {
-            return;
+            StartServer();
         }
+    }
+
+    private void StartServer()
+    {
         for (int attempt = 1; attempt <= 5; attempt++)
         {
             ProcessStartInfo info = new ProcessStartInfo("Xvfb", "-displayfd 1 -nolisten tcp -screen 0 1024x768x24");

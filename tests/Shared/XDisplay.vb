@@ -10,7 +10,10 @@ Public Class XDisplayFixture
     Private Server As Process
 
     Public Sub New()
-        If Not String.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY")) Then Return
+        If String.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY")) Then StartServer()
+    End Sub
+
+    Private Sub StartServer()
         For Attempt As Integer = 1 To 5
             Dim Info As New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1024x768x24 -nolisten tcp")
             Info.UseShellExecute = False
@@ -29,6 +32,7 @@ Public Class XDisplayFixture
         Next
         Throw New InvalidOperationException("Xvfb did not start.")
     End Sub
+
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Server Is Nothing OrElse Server.HasExited Then Return

@@ -34,7 +34,7 @@ namespace ASP {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
             // If an activator is registered through HttpRuntime.WebObjectActivator, it supplies
             // the PlaceHolder; if not, a plain instance is created.
-            global::System.IServiceProvider serviceProvider = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            global::System.IServiceProvider serviceProvider = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }

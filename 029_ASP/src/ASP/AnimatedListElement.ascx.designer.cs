@@ -35,7 +35,7 @@ namespace ASP {
         private System.Web.UI.WebControls.Image __BuildControlImage() {
             System.Web.UI.WebControls.Image @__ctrl;
             
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Image)(__serviceProvider.GetService(typeof(System.Web.UI.WebControls.Image))));
             }
@@ -56,7 +56,7 @@ namespace ASP {
         private System.Web.UI.WebControls.Label __BuildControlElementLabel() {
             System.Web.UI.WebControls.Label @__ctrl;
             
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(__serviceProvider.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -74,7 +74,7 @@ namespace ASP {
         private System.Web.UI.WebControls.Panel __BuildControlElementMainPanel() {
             System.Web.UI.WebControls.Panel @__ctrl;
             
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Panel)(__serviceProvider.GetService(typeof(System.Web.UI.WebControls.Panel))));
             }

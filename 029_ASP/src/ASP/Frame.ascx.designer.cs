@@ -43,7 +43,7 @@ namespace ASP {
         private System.Web.UI.HtmlControls.HtmlIframe __BuildControlIFrame() {
             System.Web.UI.HtmlControls.HtmlIframe @__ctrl;
             
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlIframe)(__serviceProvider.GetService(typeof(System.Web.UI.HtmlControls.HtmlIframe))));
             }

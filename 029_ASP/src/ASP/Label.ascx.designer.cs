@@ -32,7 +32,7 @@ namespace ASP {
         private System.Web.UI.WebControls.Image __BuildControlImage() {
             System.Web.UI.WebControls.Image @__ctrl;
             
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Image)(__serviceProvider.GetService(typeof(System.Web.UI.WebControls.Image))));
             }

@@ -68,7 +68,7 @@ namespace ASP {
         private System.Web.UI.Timer __BuildControlTimerUpdate() {
             System.Web.UI.Timer @__ctrl;
             
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.Timer)(__serviceProvider.GetService(typeof(System.Web.UI.Timer))));
             }
@@ -86,7 +86,7 @@ namespace ASP {
         private System.Web.UI.WebControls.Image __BuildControlRefreshPicture() {
             System.Web.UI.WebControls.Image @__ctrl;
             
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Image)(__serviceProvider.GetService(typeof(System.Web.UI.WebControls.Image))));
             }
@@ -145,7 +145,7 @@ namespace ASP {
         private System.Web.UI.UpdatePanel __BuildControlUpdatePanel() {
             System.Web.UI.UpdatePanel @__ctrl;
             
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.UpdatePanel)(__serviceProvider.GetService(typeof(System.Web.UI.UpdatePanel))));
             }

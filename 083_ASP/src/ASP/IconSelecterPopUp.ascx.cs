@@ -45,8 +45,8 @@ namespace ASP {
             // When a WebObjectActivator is registered, every control in this tree is created
             // through it so that dependency injection can supply the instance. Without one, the
             // plain constructor is used. The same pattern repeats in every builder below.
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -66,8 +66,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControlConfigTitle() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.Label))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -89,8 +89,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlGeneralBtn() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -115,8 +115,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlGeneralIconPlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -133,8 +133,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButto() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -156,8 +156,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlMeteoPlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -173,8 +173,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButtonMsg() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -195,8 +195,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlMessagePlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -212,8 +212,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButtonScene() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -234,8 +234,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlScenePlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -251,8 +251,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButtonmedia() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -273,8 +273,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlMediaPlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -291,8 +291,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButton3() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -313,8 +313,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlDimmerPlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -330,8 +330,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButton4() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -352,8 +352,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlAlarmPlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -369,8 +369,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButton1() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -391,8 +391,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlShutterPlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -408,8 +408,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButton2() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -430,8 +430,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlPowerPlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -447,8 +447,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButton5() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -469,8 +469,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlDirectionPlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -486,8 +486,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlResponsiveButton6() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -508,8 +508,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlDevicePlaceHolder() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator)).GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();

@@ -25,8 +25,8 @@ namespace ASP {
             global::System.Web.UI.HtmlControls.HtmlImage @__ctrl;
             // When a WebObjectActivator is registered, controls come from it so they can be built
             // by dependency injection. Otherwise they are created directly.
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlImage();
@@ -56,8 +56,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonDelete() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -82,8 +82,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonArchive() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();

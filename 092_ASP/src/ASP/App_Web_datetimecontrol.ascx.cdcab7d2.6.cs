@@ -42,10 +42,10 @@ namespace ASP {
 global::System.IServiceProvider isProvider;
 // When an object activator is registered, it supplies each child control. Otherwise the control is
 // constructed directly. The cast assumes the activator returns the requested control type.
-isProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+isProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 if (isProvider != null)
 {
- @__ctrl = (global::System.Web.UI.WebControls.Label)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+ @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
 }
 else
 {
@@ -65,10 +65,10 @@ else
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxDate() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
 global::System.IServiceProvider isProvider;
-isProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+isProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 if (isProvider != null)
 {
- @__ctrl = (global::System.Web.UI.WebControls.TextBox)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox));
+ @__ctrl = (global::System.Web.UI.WebControls.TextBox)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox));
 }
 else
 {
@@ -89,10 +89,10 @@ else
         private global::System.Web.UI.WebControls.Label @__BuildControl__control3() {
             global::System.Web.UI.WebControls.Label @__ctrl;
 global::System.IServiceProvider isProvider;
-isProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+isProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 if (isProvider != null)
 {
- @__ctrl = (global::System.Web.UI.WebControls.Label)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+ @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
 }
 else
 {
@@ -107,10 +107,10 @@ else
         private global::System.Web.UI.WebControls.ListBox @__BuildControlListBoxHour() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
 global::System.IServiceProvider isProvider;
-isProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+isProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 if (isProvider != null)
 {
- @__ctrl = (global::System.Web.UI.WebControls.ListBox)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox));
+ @__ctrl = (global::System.Web.UI.WebControls.ListBox)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox));
 }
 else
 {
@@ -131,10 +131,10 @@ else
         private global::System.Web.UI.WebControls.ListBox @__BuildControlListBoxMinute() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
 global::System.IServiceProvider isProvider;
-isProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+isProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 if (isProvider != null)
 {
- @__ctrl = (global::System.Web.UI.WebControls.ListBox)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox));
+ @__ctrl = (global::System.Web.UI.WebControls.ListBox)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox));
 }
 else
 {

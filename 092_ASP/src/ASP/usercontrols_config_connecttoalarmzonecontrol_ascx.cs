@@ -26,7 +26,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControlLabelPrefix() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -44,7 +44,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.ListBox @__BuildControlListBoxAlarmZones() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -64,7 +64,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonConnect() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -112,7 +112,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControlLabelAlreadyConnected() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -159,7 +159,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControl__control2() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.UpdatePanel)(@__activator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }

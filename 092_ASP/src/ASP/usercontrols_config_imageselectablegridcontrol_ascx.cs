@@ -30,7 +30,7 @@ namespace ASP {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
             // When the runtime has an activator it builds the control, so injected services can
             // replace the plain constructor.
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }

@@ -41,7 +41,7 @@ namespace ASP {
             usercontrols_button_ascx @__ctrl;
             // When an object activator is registered, it creates the control; otherwise a plain
             // instance is built. Every builder below follows the same pattern.
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(serviceProvider.GetService(typeof(usercontrols_button_ascx))));
             }
@@ -77,7 +77,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRow1() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
@@ -114,7 +114,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControlAlexaDesc() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -134,7 +134,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControlAlexaSupport() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -153,7 +153,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_boolcontrol_ascx @__BuildControlAlexaBool() {
             usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((usercontrols_config_boolcontrol_ascx)(serviceProvider.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
             }
@@ -175,7 +175,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_bootstrapbutton_ascx @__BuildControl__control5() {
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((usercontrols_bootstrapbutton_ascx)(serviceProvider.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
@@ -223,7 +223,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configrowcontrol_ascx @__BuildControlConfigShareAlexa() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
@@ -257,7 +257,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabShare() {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(serviceProvider.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }

@@ -37,7 +37,7 @@ namespace ASP {
             // Otherwise the control is created directly. If the activator returns an object of
             // another type, the cast throws. If it returns null, the first member access below
             // throws.
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.ListBox)(@__activator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
@@ -90,7 +90,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowSafetyPosition() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -148,7 +148,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowCommon() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -182,7 +182,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_boolcontrol_ascx @__BuildControlBoolWindSpeedActivated() {
             global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
@@ -223,7 +223,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowWindSpeedActivated() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -248,7 +248,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_floatcontrol_ascx @__BuildControlFloatWindSpeedLimit() {
             global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_floatcontrol_ascx))));
             }
@@ -304,7 +304,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowWindSpeedLimit() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -333,7 +333,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_floatcontrol_ascx @__BuildControlFloatWindSpeedGustLimit() {
             global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_floatcontrol_ascx))));
             }
@@ -388,7 +388,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowWindSpeedGustLimit() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -417,7 +417,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_integercontrol_ascx @__BuildControlIntWindSpeedDelayTime() {
             global::ASP.usercontrols_config_integercontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
             }
@@ -472,7 +472,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowWindSpeedDelayTime() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -501,7 +501,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_integercontrol_ascx @__BuildControlIntWindSpeedLockingTime() {
             global::ASP.usercontrols_config_integercontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
             }
@@ -554,7 +554,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowWindSpeedLockingTime() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -583,7 +583,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.ListBox @__BuildControlListBoxWindSpeedMeteoLink() {
             System.Web.UI.WebControls.ListBox @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.ListBox)(@__activator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
@@ -630,7 +630,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowWindSpeedMeteoLink() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -760,7 +760,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowWind() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -830,7 +830,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabWeather() {
             global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }

@@ -28,12 +28,12 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Literal __BuildControlLiteralNodeName() {
             global::System.Web.UI.WebControls.Literal @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             // When an object activator is registered, the control is resolved through it so that
             // dependency injection can supply the instance. Otherwise it is created directly. The
             // same pattern is used for every child control below.
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Literal)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Literal))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Literal)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Literal))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Literal();
@@ -47,9 +47,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonRenameNode() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -84,9 +84,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanelRename() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -135,9 +135,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowName() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -155,12 +155,12 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxDescription() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
                 // Controls resolved from the activator get their ID and TemplateControl set
                 // afterwards, exactly like directly created ones, so registered factories do not
                 // need to set them.
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -188,9 +188,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDescription() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -206,9 +206,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxMap() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.ListBox();
@@ -238,9 +238,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMap() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -259,9 +259,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_boolcontrol_ascx __BuildControlBoolMapMoveOthers() {
             global::usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_boolcontrol_ascx();
@@ -289,9 +289,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMoveOthers() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -323,9 +323,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMap() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -341,9 +341,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_roomassign_ascx __BuildControlRoomSetup() {
             global::usercontrols_roomassign_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_roomassign_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_roomassign_ascx))));
+                @__ctrl = ((global::usercontrols_roomassign_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_roomassign_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_roomassign_ascx();
@@ -367,9 +367,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowRoom() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -385,9 +385,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.Timer __BuildControlAutoPostBack() {
             global::System.Web.UI.Timer @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.Timer)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.Timer))));
+                @__ctrl = ((global::System.Web.UI.Timer)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.Timer))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.Timer();
@@ -405,9 +405,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlLabelStatusFirmware() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -422,9 +422,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlImage __BuildControlAniamtedLoading() {
             global::System.Web.UI.HtmlControls.HtmlImage @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlImage();
@@ -459,9 +459,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlLabelStatusFirmware2() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -476,9 +476,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonUpdateFirmware() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -499,9 +499,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonCancelFirmware() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -553,9 +553,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanelFirmware() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -585,9 +585,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowFirmware() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -605,9 +605,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlLabelDeviceReplacementDesc() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -623,9 +623,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlLabelDeviceReplacementCode() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -655,9 +655,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeviceReplacement() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -674,9 +674,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_boolcontrol_ascx __BuildControlBoolEnabled() {
             global::usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_boolcontrol_ascx();
@@ -704,9 +704,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowDisabled() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -733,9 +733,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDisabled() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -752,9 +752,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder __BuildControlPlaceHolderDocsAndTools() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -768,9 +768,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.FileUpload __BuildControlDocsAndToolsUpload() {
             global::System.Web.UI.WebControls.FileUpload @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.FileUpload)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.FileUpload))));
+                @__ctrl = ((global::System.Web.UI.WebControls.FileUpload)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.FileUpload))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.FileUpload();
@@ -791,9 +791,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button __BuildControlButtonUploadDocsAndTools() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -817,9 +817,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlLabelUploadDocsAndTools() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -873,9 +873,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanelUploadButton() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -922,9 +922,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDocsAndTools() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -940,9 +940,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonShowHouseBaseBrowser() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -970,9 +970,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanelHouseBaseBrowser() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -999,9 +999,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowHouseBaseBrowser() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1017,9 +1017,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_applicationstartstopcontrol_ascx __BuildControlHouseBaseManagerStartStop() {
             global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_applicationstartstopcontrol_ascx();
@@ -1049,9 +1049,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowHouseBaseManagerStartStop() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1068,9 +1068,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_applicationstartstopcontrol_ascx __BuildControlMediaServerStartStop() {
             global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_applicationstartstopcontrol_ascx();
@@ -1096,9 +1096,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMediaServerStartStop() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1115,9 +1115,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_applicationstartstopcontrol_ascx __BuildControlVideoServerStartStop() {
             global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_applicationstartstopcontrol_ascx();
@@ -1143,9 +1143,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowVideoServerStartStop() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1162,9 +1162,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_applicationstartstopcontrol_ascx __BuildControlAccAndSecStartStop() {
             global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_applicationstartstopcontrol_ascx();
@@ -1190,9 +1190,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowAccAndSecStartStop() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1209,9 +1209,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlLabelStatus() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1230,9 +1230,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonUpdate() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -1266,9 +1266,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanelStatus() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -1297,9 +1297,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowStatus() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1316,9 +1316,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlLabelType() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1344,9 +1344,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowType() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1363,9 +1363,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::panels_computer_popups_popupdisplayreferences_ascx __BuildControlReferancePopUp() {
             global::panels_computer_popups_popupdisplayreferences_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::panels_computer_popups_popupdisplayreferences_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::panels_computer_popups_popupdisplayreferences_ascx))));
+                @__ctrl = ((global::panels_computer_popups_popupdisplayreferences_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::panels_computer_popups_popupdisplayreferences_ascx))));
             }
             else {
                 @__ctrl = new global::panels_computer_popups_popupdisplayreferences_ascx();
@@ -1382,9 +1382,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonShowReferences() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -1415,9 +1415,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowReferences() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1434,9 +1434,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonDuplicateNode() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -1464,9 +1464,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanelDuplicate() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -1495,9 +1495,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDuplicateNode() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1513,9 +1513,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonDeleteNode() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -1544,9 +1544,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanelDelete() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -1573,9 +1573,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeleteNode() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1680,9 +1680,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabCommon() {
             global::usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configtabcontrol_ascx();

@@ -48,7 +48,7 @@ namespace ASP {
             // When HttpRuntime.WebObjectActivator is set, child controls come from that service
             // provider; otherwise they are created directly with new. Every builder below follows
             // this rule.
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(serviceProvider.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -75,7 +75,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControlLabelPositions() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -107,7 +107,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderBottom() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(serviceProvider.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -198,7 +198,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabPosition() {
             global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }

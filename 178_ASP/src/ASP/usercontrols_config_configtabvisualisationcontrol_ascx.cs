@@ -33,9 +33,9 @@ namespace ASP {
             // When a service provider is registered with the runtime, controls are resolved
             // through it so it can inject dependencies. Otherwise they are constructed directly.
             // Every builder below that uses this pattern behaves the same way.
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.ListBox();
@@ -66,9 +66,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_map_mapcontrol_ascx @__BuildControlMapControl() {
             global::ASP.usercontrols_map_mapcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_map_mapcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_map_mapcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_map_mapcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_map_mapcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_map_mapcontrol_ascx();
@@ -102,9 +102,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_iconselecter_ascx @__BuildControlNewIconChooserTmi() {
             global::ASP.usercontrols_iconselecter_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_iconselecter_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_iconselecter_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_iconselecter_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_iconselecter_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_iconselecter_ascx();
@@ -149,9 +149,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderIconChooser() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -193,9 +193,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControlUpdatePanelSmartIcon() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -226,9 +226,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowSmartIcon() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -250,9 +250,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxPosX() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -280,9 +280,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowPosX() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -298,9 +298,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxPosY() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -327,9 +327,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowPosY() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -345,9 +345,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_integercontrol_ascx @__BuildControlIntPosI() {
             global::ASP.usercontrols_config_integercontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_integercontrol_ascx();
@@ -387,9 +387,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowPosI() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -426,9 +426,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowPosition() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -445,9 +445,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxPosG() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -474,9 +474,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowPosG() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -495,9 +495,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_integercontrol_ascx @__BuildControlIntPosGx() {
             global::ASP.usercontrols_config_integercontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_integercontrol_ascx();
@@ -512,9 +512,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_integercontrol_ascx @__BuildControlIntPosGy() {
             global::ASP.usercontrols_config_integercontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_integercontrol_ascx();
@@ -543,9 +543,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowPosGxy() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -576,9 +576,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowGroup() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -597,9 +597,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_integercontrol_ascx @__BuildControlIntegerWidth() {
             global::ASP.usercontrols_config_integercontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_integercontrol_ascx();
@@ -627,9 +627,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowWidth() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -656,9 +656,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowSize() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -675,9 +675,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_boolcontrol_ascx @__BuildControlBoolShowInScenes() {
             global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
@@ -705,9 +705,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowShowInScenes() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -723,9 +723,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_boolcontrol_ascx @__BuildControlBoolShowInGroups() {
             global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
@@ -753,9 +753,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowShowInGroups() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -771,9 +771,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_boolcontrol_ascx @__BuildControlBoolShowInAttendSim() {
             global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
@@ -801,9 +801,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowShowInAttendSim() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -838,9 +838,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowHide() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -856,9 +856,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_boolcontrol_ascx @__BuildControlBoolShowOnPda() {
             global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
@@ -886,9 +886,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowShowOnPda() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -916,9 +916,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowPDA() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -934,9 +934,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_prgeditcontrol_ascx @__BuildControlPrgEditSingleClick() {
             global::ASP.usercontrols_config_prgeditcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_prgeditcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_prgeditcontrol_ascx();
@@ -960,9 +960,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowSingleClick() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -979,9 +979,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_boolcontrol_ascx @__BuildControlBoolSingleClickUseDefault() {
             global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
@@ -1007,9 +1007,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRowSingleClickDefault() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
@@ -1036,9 +1036,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowSingleClickStandard() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -1055,9 +1055,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_prgeditcontrol_ascx @__BuildControlPrgEditLockSmartIcon() {
             global::ASP.usercontrols_config_prgeditcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_prgeditcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_prgeditcontrol_ascx();
@@ -1081,9 +1081,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowLockSmartIcon() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -1100,9 +1100,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_iconselecterpopup_ascx @__BuildControliconPopUp() {
             global::ASP.usercontrols_iconselecterpopup_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_iconselecterpopup_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_iconselecterpopup_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_iconselecterpopup_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_iconselecterpopup_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_iconselecterpopup_ascx();
@@ -1162,9 +1162,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabVisualisation() {
             global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider ___svp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider ___svp = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((___svp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabcontrol_ascx();

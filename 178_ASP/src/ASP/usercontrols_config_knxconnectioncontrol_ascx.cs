@@ -97,8 +97,8 @@ namespace ASP {
             // When an object activator is registered, the control comes from it instead of new.
             // The activator must return a non-null instance of the requested type, or the cast or
             // the property assignments below fail.
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.ListBox();
@@ -123,8 +123,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxIpName() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -152,8 +152,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlSubRowIpName() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -172,8 +172,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxIpAddress() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -198,8 +198,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlSubRowIpAddress() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -215,8 +215,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxIpPort() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -244,8 +244,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlSubRowIpPort() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -261,8 +261,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_BoolControl __BuildControlBoolIpNat() {
             UserControls_Config_BoolControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_BoolControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_BoolControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_boolcontrol_ascx();
@@ -286,8 +286,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlSubRowIpNat() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -333,8 +333,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.ListBox __BuildControlListBoxUsbDevices() {
             System.Web.UI.WebControls.ListBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.ListBox();
@@ -362,8 +362,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowUsbDevices() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -493,8 +493,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.ListBox __BuildControlListBoxUsbDeviceNumber() {
             System.Web.UI.WebControls.ListBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.ListBox();
@@ -523,8 +523,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowUsbDeviceNumber() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -544,8 +544,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxUSBPhysAddr() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -571,8 +571,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowUSBPhysAddr() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -616,8 +616,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.ListBox __BuildControlListBoxIpRoutingNic() {
             System.Web.UI.WebControls.ListBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.ListBox();
@@ -645,8 +645,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowIpRoutingNic() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -662,8 +662,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxIpRoutingName() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -688,8 +688,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowIpRoutingName() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -706,8 +706,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxIpRoutingAddress() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -732,8 +732,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowIpRoutingAddress() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -751,8 +751,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxIpRoutingPort() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -778,8 +778,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowIpRoutingPort() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -797,8 +797,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxIpPhysAdd() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -824,8 +824,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowIpPhysAdd() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -879,8 +879,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxCustomConnectionGuid() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -906,8 +906,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowCustomConnectionGuid() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -923,8 +923,8 @@ namespace ASP {
         [Debug()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxCustomConnectionParameter() {
             System.Web.UI.WebControls.TextBox __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -950,8 +950,8 @@ namespace ASP {
         [Debug()]
         private UserControls_Config_ConfigSubRowControl __BuildControlConfigSubRowCustomConnectionParameter() {
             UserControls_Config_ConfigSubRowControl __ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((UserControls_Config_ConfigSubRowControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((UserControls_Config_ConfigSubRowControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configsubrowcontrol_ascx();

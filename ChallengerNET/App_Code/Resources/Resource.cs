@@ -48,6 +48,11 @@ namespace Resources
             get { return ResourceManager.GetString("BUTTON_LOGOUT", resourceCulture); }
         }
 
+        public static string DELETE
+        {
+            get { return ResourceManager.GetString("DELETE", resourceCulture); }
+        }
+
         public static string MSG_ERROR_0
         {
             get { return ResourceManager.GetString("MSG_ERROR_0", resourceCulture); }
