@@ -5,7 +5,7 @@ using System.Web.Configuration;
 /// The cloud mode of the site: it runs in the cloud when web.config names the cloud data store
 /// (appSettings CloudDataStore); here it runs on the house's own server.
 /// </summary>
-public static class CloudDataStoreHelper
+public static partial class CloudDataStoreHelper
 {
     public static bool IsCloud
     {

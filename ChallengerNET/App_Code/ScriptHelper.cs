@@ -1,7 +1,7 @@
 /// <summary>
 /// The client scripts the site's pages send to the browser.
 /// </summary>
-public static class ScriptHelper
+public static partial class ScriptHelper
 {
     /// <summary>
     /// Closes the pop-up a map or the main page opened (the page runs in its frame).

@@ -10,7 +10,7 @@ using InterfacesAndClasses;
 /// (System/Security/UserRights/&lt;right&gt;, 0 when unset, so a right nobody set is everyone's). The
 /// features the free version lacks stay closed while the site runs unlicensed.
 /// </summary>
-public static class SecurityHelper
+public static partial class SecurityHelper
 {
     /// <summary>
     /// The error number of the last licence check; CPPS gives none here.

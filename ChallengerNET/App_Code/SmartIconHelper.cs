@@ -3,7 +3,7 @@ using System.IO;
 /// <summary>
 /// The house's own icons, kept in the data root's Icons folder.
 /// </summary>
-public static class SmartIconHelper
+public static partial class SmartIconHelper
 {
     /// <summary>
     /// The full path of the icon (".png" when the name has no extension), or null when the house

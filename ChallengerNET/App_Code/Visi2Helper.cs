@@ -15,7 +15,7 @@ using InterfacesAndClasses;
 /// The site's helper for the request's terminal (the browser's panel, a node under
 /// Sensors/MMIs), its parameters, cookies and the main menus.
 /// </summary>
-public class Visi2Helper
+public partial class Visi2Helper
 {
     /// <summary>
     /// The status level of the professional licence, passed to the store.

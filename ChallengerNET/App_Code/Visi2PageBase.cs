@@ -3,7 +3,7 @@ using System.Web.UI;
 /// <summary>
 /// Base of the site's pages.
 /// </summary>
-public class Visi2PageBase : Page
+public partial class Visi2PageBase : Page
 {
     /// <summary>
     /// Whether the site runs as a beta version, which shows features still in trial; this build
