@@ -6,7 +6,6 @@ using System.Web.UI;
 using System.Web.UI.WebControls;
 using HouseBaseData;
 using HouseBaseData.Controls;
-using HouseBaseData.Controls.HAExtension;
 using HouseBaseData.Log;
 using InterfacesAndClasses;
 using InterfacesAndClasses2;

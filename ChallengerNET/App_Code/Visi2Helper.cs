@@ -268,7 +268,7 @@ public partial class Visi2Helper
     /// <summary>
     /// Empties the session; with keepHouseBase a cloud user's data root stays.
     /// </summary>
-    private static void ClearSession(bool keepHouseBase)
+    public static void ClearSession(bool keepHouseBase)
     {
         HttpSessionState session = HttpContext.Current.Session;
         if (session == null)
