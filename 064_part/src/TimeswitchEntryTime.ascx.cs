@@ -2,7 +2,6 @@ using System;
 using System.Web;
 using System.Web.UI;
 using System.Web.UI.WebControls;
-using HouseBaseData.Controls.HBTimeSwitch;
 
 public partial class mobile_Assistants_Timeswitch_TimeswitchEntryTime : System.Web.UI.UserControl
 {

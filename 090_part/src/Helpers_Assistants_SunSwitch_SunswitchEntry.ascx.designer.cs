@@ -11,7 +11,7 @@ public partial class mobile_Assistants_SunSwitch_SunswitchEntry {
 
     protected global::System.Web.UI.HtmlControls.HtmlGenericControl sunSwitchEntryDiv;
 
-    protected global::mobile_UserControls_TimeSwitchStatus SunStatus;
+    protected global::mobile_Assistants_Timeswitch_TimeswitchStatus SunStatus;
 
     protected global::System.Web.UI.WebControls.Panel Monday;
 

@@ -1,11 +1,9 @@
 using System;
 using System.Web.Profile;
 using HouseBaseData.Controls;
-using Misc;
 using System.Web;
 using System.Web.UI;
 using System.Web.UI.WebControls;
-using UserControls;
 using HouseBaseData;
 
 public partial class mobile_Assistants_Timeswitch_Timeswitch : Visi2PageBase, System.Web.SessionState.IRequiresSessionState

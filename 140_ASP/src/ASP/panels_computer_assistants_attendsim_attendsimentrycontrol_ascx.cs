@@ -34,10 +34,10 @@ namespace ASP {
             // When the runtime has a web object activator, the control comes from that service
             // provider. Otherwise it is constructed directly. The same pattern repeats in every
             // builder below.
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 
             if (serviceProvider != null)
-                @__ctrl = (global::System.Web.UI.WebControls.Label)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+                @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
             else
             @__ctrl = new global::System.Web.UI.WebControls.Label();                    this.DescriptionLabel = @__ctrl;
             // TemplateControl ties the label to this user control, so resource and relative-path
@@ -55,10 +55,10 @@ namespace ASP {
         private global::System.Web.UI.WebControls.Label @__BuildControlEntryNameLabel() {
             global::System.Web.UI.WebControls.Label @__ctrl;
 
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 
             if (serviceProvider != null)
-                @__ctrl = (global::System.Web.UI.WebControls.Label)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+                @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
             else
             @__ctrl = new global::System.Web.UI.WebControls.Label();                    this.EntryNameLabel = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(this.Page);
@@ -93,10 +93,10 @@ namespace ASP {
         private ASP.usercontrols_config_boolcontrol_ascx @__BuildControlEntryEnabledInAttendSim() {
             ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
 
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 
             if (serviceProvider != null)
-                @__ctrl = (ASP.usercontrols_config_boolcontrol_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_boolcontrol_ascx));
+                @__ctrl = (ASP.usercontrols_config_boolcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_boolcontrol_ascx));
             else
             @__ctrl = new ASP.usercontrols_config_boolcontrol_ascx();                    this.EntryEnabledInAttendSim = @__ctrl;
             ((System.Web.UI.UserControl)(@__ctrl)).InitializeAsUserControl(this.Page);
@@ -112,10 +112,10 @@ namespace ASP {
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldType() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
 
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 
             if (serviceProvider != null)
-                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
+                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
             else
             @__ctrl = new global::System.Web.UI.WebControls.HiddenField();                    this.HiddenFieldType = @__ctrl;
             @__ctrl.TemplateControl = this;
@@ -128,10 +128,10 @@ namespace ASP {
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldName() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
 
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 
             if (serviceProvider != null)
-                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
+                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
             else
             @__ctrl = new global::System.Web.UI.WebControls.HiddenField();                    this.HiddenFieldName = @__ctrl;
             @__ctrl.TemplateControl = this;
@@ -144,10 +144,10 @@ namespace ASP {
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldValue() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
 
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 
             if (serviceProvider != null)
-                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
+                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
             else
             @__ctrl = new global::System.Web.UI.WebControls.HiddenField();                    this.HiddenFieldValue = @__ctrl;
             @__ctrl.TemplateControl = this;
@@ -203,10 +203,10 @@ namespace ASP {
         private global::System.Web.UI.UpdatePanel @__BuildControl__control2() {
             global::System.Web.UI.UpdatePanel @__ctrl;
 
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 
             if (serviceProvider != null)
-                @__ctrl = (global::System.Web.UI.UpdatePanel)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel));
+                @__ctrl = (global::System.Web.UI.UpdatePanel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel));
             else
             @__ctrl = new global::System.Web.UI.UpdatePanel();                    @__ctrl.ContentTemplate = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control3));
             // With conditional mode, this row re-renders in a partial postback only when its own

@@ -105,7 +105,7 @@ namespace ASP {
             // When an application-wide WebObjectActivator is registered, it supplies the control
             // instance, which allows dependency injection. Otherwise the control is created
             // directly. The same pattern recurs in every builder below.
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 // The activator result is cast without a null check. An activator that returns
                 // null for this type causes a NullReferenceException on the next member access.
@@ -133,7 +133,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private mobile_usercontrols_timeswitchstatus_ascx @__BuildControlTimeStatus() {
             mobile_usercontrols_timeswitchstatus_ascx @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((mobile_usercontrols_timeswitchstatus_ascx)(webObjectActivator.GetService(typeof(mobile_usercontrols_timeswitchstatus_ascx))));
             }
@@ -149,7 +149,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control3() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -171,7 +171,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox @__BuildControlTextBoxDescription() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.TextBox)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
@@ -224,7 +224,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control4() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -244,7 +244,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private panels_computer_assistants_timeswitch_weekcontrol_ascx @__BuildControlWeek() {
             panels_computer_assistants_timeswitch_weekcontrol_ascx @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((panels_computer_assistants_timeswitch_weekcontrol_ascx)(webObjectActivator.GetService(typeof(panels_computer_assistants_timeswitch_weekcontrol_ascx))));
             }
@@ -295,7 +295,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control5() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -315,7 +315,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control8() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -538,7 +538,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlMonthFrom() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -911,7 +911,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlDayFrom() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -934,7 +934,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control54() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -1155,7 +1155,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlMonthTo() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -1526,7 +1526,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlDayTo() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -1624,7 +1624,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControl__control6() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.UpdatePanel)(webObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
@@ -1641,7 +1641,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControlButtonAlways() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(webObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
@@ -1747,7 +1747,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control100() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -1767,7 +1767,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control102() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -1811,7 +1811,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderEntries() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -1829,7 +1829,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControlButtonNewEntry() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(webObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
@@ -1873,7 +1873,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControlLabelErrorEntries() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -1942,7 +1942,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanelEntries() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.UpdatePanel)(webObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
@@ -1996,7 +1996,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlAssistantPlaceHolder() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -2012,7 +2012,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control103() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -2033,7 +2033,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControlButtonDelete() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(webObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
@@ -2066,7 +2066,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control104() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -2087,7 +2087,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControlButtonBackBot() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(webObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
@@ -2107,7 +2107,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control107() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -2128,7 +2128,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlListBoxHourFrom() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -2157,7 +2157,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControlDotTimeOn() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -2175,7 +2175,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlListBoxMinuteFrom() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -2241,7 +2241,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlDropDownList1() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -2267,7 +2267,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control111() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -2288,7 +2288,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlListBoxHourTo() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -2312,7 +2312,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControlDotTimeOff() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -2330,7 +2330,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlListBoxMinuteTo() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -2392,7 +2392,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlDropDownList2() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.DropDownList)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
@@ -2419,7 +2419,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControlButtoClosePopUp() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(webObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
@@ -2445,7 +2445,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControlButtonSavePopUpTime() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(webObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
@@ -2472,7 +2472,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControl__control115() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(webObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
@@ -2627,7 +2627,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControl__control105() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.UpdatePanel)(webObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
@@ -2643,7 +2643,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Panel @__BuildControlPopUpTime() {
             System.Web.UI.WebControls.Panel @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Panel)(webObjectActivator.GetService(typeof(System.Web.UI.WebControls.Panel))));
             }
@@ -2803,7 +2803,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanel() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider webObjectActivator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider webObjectActivator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((webObjectActivator != null)) {
                 @__ctrl = ((System.Web.UI.UpdatePanel)(webObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
