@@ -41,7 +41,7 @@ Partial Class FormWebPanel
         Me.LEDError = New System.Windows.Forms.Label()
         Me.BtTelephone = New System.Windows.Forms.Button()
         Me.Button1 = New System.Windows.Forms.Button()
-        Me.ZalvinorSIPUserAgentOCX = New AxMiriTra.AxZalvinorSIPUserAgentOCX()
+        Me.VAXSIPUserAgentOCX = New AxMiriTra.AxZalvinorSIPUserAgentOCX()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.BtClose = New System.Windows.Forms.Button()
         Me.BtExpand = New System.Windows.Forms.Button()
@@ -65,7 +65,7 @@ Partial Class FormWebPanel
         Me.InfoTimer = New System.Windows.Forms.Timer(Me.components)
         Me.Panel1.SuspendLayout()
         Me.DialPanel.SuspendLayout()
-        CType(Me.ZalvinorSIPUserAgentOCX, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.VAXSIPUserAgentOCX, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.CtrlPanel.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -77,7 +77,7 @@ Partial Class FormWebPanel
         Me.Panel1.Controls.Add(Me.LEDError)
         Me.Panel1.Controls.Add(Me.BtTelephone)
         Me.Panel1.Controls.Add(Me.Button1)
-        Me.Panel1.Controls.Add(Me.ZalvinorSIPUserAgentOCX)
+        Me.Panel1.Controls.Add(Me.VAXSIPUserAgentOCX)
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Controls.Add(Me.BtClose)
         Me.Panel1.Controls.Add(Me.BtExpand)
@@ -290,6 +290,12 @@ Partial Class FormWebPanel
         '
         Me.ImageListPhone.ImageStream = CType(resources.GetObject("ImageListPhone.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImageListPhone.TransparentColor = System.Drawing.Color.Transparent
+        ' The phone images aren't in the tree (the resx is empty): blank placeholders keep the four
+        ' indexes the telephone button's state uses.
+        Me.ImageListPhone.Images.Add(New System.Drawing.Bitmap(16, 16))
+        Me.ImageListPhone.Images.Add(New System.Drawing.Bitmap(16, 16))
+        Me.ImageListPhone.Images.Add(New System.Drawing.Bitmap(16, 16))
+        Me.ImageListPhone.Images.Add(New System.Drawing.Bitmap(16, 16))
         Me.ImageListPhone.Images.SetKeyName(0, "ringning_stop.gif")
         Me.ImageListPhone.Images.SetKeyName(1, "ringning.gif")
         Me.ImageListPhone.Images.SetKeyName(2, "Ringing_incoming.gif")
@@ -379,15 +385,15 @@ Partial Class FormWebPanel
         Me.Button1.UseVisualStyleBackColor = True
         Me.Button1.Visible = False
         '
-        'ZalvinorSIPUserAgentOCX
+        'VAXSIPUserAgentOCX
         '
-        Me.ZalvinorSIPUserAgentOCX.Enabled = True
-        Me.ZalvinorSIPUserAgentOCX.Location = New System.Drawing.Point(3, 31)
-        Me.ZalvinorSIPUserAgentOCX.Name = "ZalvinorSIPUserAgentOCX"
-        Me.ZalvinorSIPUserAgentOCX.OcxState = CType(resources.GetObject("ZalvinorSIPUserAgentOCX.OcxState"), System.Windows.Forms.AxHost.State)
-        Me.ZalvinorSIPUserAgentOCX.Size = New System.Drawing.Size(42, 22)
-        Me.ZalvinorSIPUserAgentOCX.TabIndex = 11
-        Me.ZalvinorSIPUserAgentOCX.Visible = False
+        Me.VAXSIPUserAgentOCX.Enabled = True
+        Me.VAXSIPUserAgentOCX.Location = New System.Drawing.Point(3, 31)
+        Me.VAXSIPUserAgentOCX.Name = "VAXSIPUserAgentOCX"
+        Me.VAXSIPUserAgentOCX.OcxState = CType(resources.GetObject("VAXSIPUserAgentOCX.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.VAXSIPUserAgentOCX.Size = New System.Drawing.Size(42, 22)
+        Me.VAXSIPUserAgentOCX.TabIndex = 11
+        Me.VAXSIPUserAgentOCX.Visible = False
         '
         'Label1
         '
@@ -633,7 +639,7 @@ Partial Class FormWebPanel
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
         Me.DialPanel.ResumeLayout(False)
-        CType(Me.ZalvinorSIPUserAgentOCX, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.VAXSIPUserAgentOCX, System.ComponentModel.ISupportInitialize).EndInit()
         Me.CtrlPanel.ResumeLayout(False)
         Me.ResumeLayout(False)
 
@@ -655,7 +661,7 @@ Partial Class FormWebPanel
     Friend WithEvents PeriodicTimer As System.Windows.Forms.Timer
     Friend WithEvents BtClose As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents ZalvinorSIPUserAgentOCX As AxMiriTra.AxZalvinorSIPUserAgentOCX
+    Friend WithEvents VAXSIPUserAgentOCX As AxMiriTra.AxZalvinorSIPUserAgentOCX
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents BtInfo As System.Windows.Forms.Button
     Friend WithEvents BtCall As System.Windows.Forms.Button

@@ -116,6 +116,8 @@ Public Class StartWindow
                         c.Value.Panel.Height = c.Value.GetProperty("Height".ToLower, "600")
                     End If
 
+                    ' The panel starts (pages, phone, command port) once it has its place.
+                    c.Value.Panel.Start()
                     c.Value.Panel.Focus()
                 End If
             Next

@@ -609,7 +609,7 @@ namespace AxMiriTra
         /// </summary>
         private static int PortOf(string uri)
         {
-            var match = Regex.Match(uri ?? "", @"^(?:sips?:)?(?:[^@]*@)?(?:\[[^\]]*\]|[^:;>]*):(\d+)");
+            var match = Regex.Match(uri ?? "", @"^(?:sips?:)?(?:[^@]*@)?(?:\[[^\]]*\]|[^:;>]*):(\d+)(?=[;>?]|$)");
             int port;
             if (match.Success && int.TryParse(match.Groups[1].Value, out port) && port > 0 && port < 65536)
             {

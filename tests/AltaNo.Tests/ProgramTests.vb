@@ -1,0 +1,74 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+
+''' <summary>
+''' AltaNo as README starts it (mono AltaNo.exe with MONO_IOMAP=all) from a folder of its own: the
+''' start window reads PanelViewer.conf beside the exe and the panel list it names, opens each
+''' enabled panel; its phone starts only for a panel with a licence key, which the sample has not.
+''' </summary>
+<Collection("X display")>
+Public Class ProgramTests
+    Implements IDisposable
+
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "AltaNo.Tests-" & Guid.NewGuid().ToString("N"))
+    Private Program As Process
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(Folder, "log"))
+        For Each Built In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
+            Dim Name = Path.GetFileName(Built)
+            If Name = "AltaNo.exe" OrElse Name = "ring.wav" OrElse Name.EndsWith(".dll") Then File.Copy(Built, Path.Combine(Folder, Name))
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Program IsNot Nothing Then
+            If Not Program.HasExited Then Program.Kill()
+            Program.WaitForExit()
+            Program.Dispose()
+        End If
+        Directory.Delete(Folder, True)
+    End Sub
+
+    Private Shared Function FreePort() As Integer
+        Dim Probe As New TcpListener(IPAddress.Loopback, 0)
+        Probe.Start()
+        FreePort = CType(Probe.LocalEndpoint, IPEndPoint).Port
+        Probe.Stop()
+    End Function
+
+    Private Shared Sub WaitFor(ByVal Done As Func(Of Boolean))
+        Dim Until = DateTime.Now.AddSeconds(30)
+        While Not Done() AndAlso DateTime.Now < Until
+            Thread.Sleep(100)
+        End While
+        Assert.True(Done())
+    End Sub
+
+    <Fact>
+    Public Sub ItOpensEachEnabledPanelOfItsListAndWithoutALicenceKeyThePhoneStaysOff()
+        Dim PhonePort = FreePort()
+        File.WriteAllText(Path.Combine(Folder, "PanelViewer.conf"), "remote_xml=" & Path.Combine(Folder, "panels.xml") & vbCrLf & "cti=" & vbCrLf)
+        File.WriteAllText(Path.Combine(Folder, "panels.xml"),
+            "<PanelViewer>" &
+            "<Panel name=""Hall""><property name=""Enabled"" value=""YES""/><property name=""url1"" value=""http://127.0.0.1:1/hall/""/></Panel>" &
+            "<Panel name=""Cellar""><property name=""enabled"" value=""no""/><property name=""url1"" value=""http://127.0.0.1:1/cellar/""/></Panel>" &
+            "</PanelViewer>")
+        Dim Info As New ProcessStartInfo("mono", "AltaNo.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
+        Info.EnvironmentVariables("MONO_IOMAP") = "all"
+        ' The phone listens here instead of the port the code names (5069).
+        Info.EnvironmentVariables("MiriTra_ListenPort") = CStr(PhonePort)
+        Program = Process.Start(Info)
+
+        Dim Log = Path.Combine(Folder, "log", "EventLog.txt")
+        WaitFor(Function() File.Exists(Log) AndAlso File.ReadAllText(Log).Contains("URL: http://127.0.0.1:1/hall/"))
+        Assert.DoesNotContain("cellar", File.ReadAllText(Log))
+
+        Using Door As New TcpClient()
+            Assert.Throws(Of SocketException)(Sub() Door.Connect(IPAddress.Loopback, PhonePort))
+        End Using
+        Assert.False(Program.HasExited)
+    End Sub
+
+End Class
