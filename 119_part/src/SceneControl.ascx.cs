@@ -79,7 +79,9 @@ public class Panels_Computer_Assistants_Scenes_SceneControl : UserControl
             DivTitleContainer.Visible = false;
             SceneButton.TextY = 90;
             SceneButton.Width = 140;
-            SceneButtonDiv.Attributes["style"] += "margin-left:40px;";
+            // Set as one style key: the panel keeps its attributes across postbacks, and appending
+            // the text again gives a style with the key twice, which Mono's parser refuses.
+            SceneButtonDiv.Style["margin-left"] = "40px";
             SceneButton.Click += AddSceneButtonOnClick;
             SceneButton.Tooltip = Resources.Resource.CONFIG_SCENE_ADD;
         }

@@ -44,8 +44,8 @@ namespace ASP {
             // When a WebObjectActivator is registered, it supplies the instance so dependency
             // injection can take part; otherwise the control is created directly. Every builder in
             // this class follows the same pattern.
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -74,8 +74,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlDescription() {
             usercontrols_config_configrowcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -98,8 +98,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_prgeditcontrol_ascx __BuildControlPrgEntry() {
             usercontrols_config_prgeditcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_prgeditcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_prgeditcontrol_ascx();
@@ -126,8 +126,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowPRGEntry() {
             usercontrols_config_configrowcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -145,8 +145,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_prgeditcontrol_ascx __BuildControlPrgExit() {
             usercontrols_config_prgeditcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_prgeditcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_prgeditcontrol_ascx();
@@ -173,8 +173,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowPRGExit() {
             usercontrols_config_configrowcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -192,8 +192,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList __BuildControlPrevDropDown() {
             System.Web.UI.WebControls.DropDownList __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -220,8 +220,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlPrevStep() {
             usercontrols_config_configrowcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -239,8 +239,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList __BuildControlNextDropDown() {
             System.Web.UI.WebControls.DropDownList __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -267,8 +267,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlNextStep() {
             usercontrols_config_configrowcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -290,8 +290,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.DropDownList __BuildControlTimeoutDropDown() {
             System.Web.UI.WebControls.DropDownList __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -318,8 +318,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlTimeOutStep() {
             usercontrols_config_configrowcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -337,8 +337,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTimeoutTextBox() {
             System.Web.UI.WebControls.TextBox __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 __ctrl = new System.Web.UI.WebControls.TextBox();
@@ -365,8 +365,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlTimeOutTime() {
             usercontrols_config_configrowcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -384,8 +384,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonDelete() {
             usercontrols_button_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 __ctrl = new usercontrols_button_ascx();
@@ -423,8 +423,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDelete() {
             usercontrols_config_configrowcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -477,8 +477,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabcontrol_ascx __BuildControlProcessStepMainTab() {
             usercontrols_config_configtabcontrol_ascx __ctrl = null;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                __ctrl = ((usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                __ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 __ctrl = new usercontrols_config_configtabcontrol_ascx();

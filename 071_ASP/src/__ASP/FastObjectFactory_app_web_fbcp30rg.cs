@@ -42,7 +42,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_setprocess_popuplinkprocessstep_ascx() {
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             // If an activator is registered, its GetService result is returned as is, and no
             // direct construction is attempted.
             if ((@__serviceProvider != null)) {
@@ -52,7 +52,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_setprocess_configprocessstep_ascx() {
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 return @__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_setprocess_configprocessstep_ascx));
             }
@@ -64,7 +64,7 @@ namespace __ASP {
         /// above, which loads the shared string resource on first use.
         /// </summary>
         private static object Create_ASP_panels_computer_assistants_setprocess_processcontrol_ascx() {
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
                 return @__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_setprocess_processcontrol_ascx));
             }

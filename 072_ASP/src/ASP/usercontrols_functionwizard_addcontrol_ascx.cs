@@ -29,9 +29,9 @@ namespace ASP {
             global::ASP.usercontrols_button_ascx @__ctrl;
             // When a WebObjectActivator is registered, controls come from it. Otherwise they are
             // constructed directly.
-            System.IServiceProvider service = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider service = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -56,9 +56,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlAddFunction() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider service = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider service = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -77,9 +77,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlAddComment() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider service = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider service = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -99,9 +99,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlAddCode() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider service = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider service = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -120,9 +120,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlAddIf() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider service = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider service = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -142,9 +142,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Button @__BuildControlLastAddImageButton() {
             System.Web.UI.WebControls.Button @__ctrl;
-            System.IServiceProvider service = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider service = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Button)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Button))));
+                @__ctrl = ((System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Button();
@@ -160,9 +160,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControl__control2() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider service = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider service = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -181,9 +181,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Panel @__BuildControlLastAddPanel() {
             System.Web.UI.WebControls.Panel @__ctrl;
-            System.IServiceProvider service = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider service = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Panel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Panel))));
+                @__ctrl = ((System.Web.UI.WebControls.Panel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Panel))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Panel();
@@ -214,9 +214,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Panel @__BuildControlAddPanel() {
             System.Web.UI.WebControls.Panel @__ctrl;
-            System.IServiceProvider service = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider service = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Panel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Panel))));
+                @__ctrl = ((System.Web.UI.WebControls.Panel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Panel))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Panel();

@@ -38,8 +38,8 @@ namespace ASP {
             global::ASP.usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
             // When a WebObjectActivator is registered, the instance comes from it so dependency
             // injection can supply it; otherwise the control is created directly.
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_applicationstartstopcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_applicationstartstopcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_applicationstartstopcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_applicationstartstopcontrol_ascx();
@@ -71,8 +71,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRow() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -120,8 +120,8 @@ namespace __ASP {
         /// construct directly.
         /// </summary>
         private static object @Create_ASP_panels_computer_assistants_processcontrol_singleprocesscontrol_ascx() {
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                return System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.panels_computer_assistants_processcontrol_singleprocesscontrol_ascx));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                return global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.panels_computer_assistants_processcontrol_singleprocesscontrol_ascx));
             }
             else {
                 return new ASP.panels_computer_assistants_processcontrol_singleprocesscontrol_ascx();

@@ -12,7 +12,7 @@ namespace __ASP {
         /// plain new instance is returned.
         /// </summary>
         private static object Create_ASP_panels_computer_assistants_processors_processors_aspx() {
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 return @__activator.GetService(typeof(global::ASP.panels_computer_assistants_processors_processors_aspx));
             }

@@ -109,9 +109,9 @@ namespace ASP {
             // constructed directly. The result is cast and used without a null check, so a
             // registered provider must return an instance for every control type this page asks
             // for. Every builder below follows this same rule.
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -152,9 +152,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowDescription() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -182,9 +182,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlScanRateTextBox() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -220,9 +220,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowScanRate() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -243,9 +243,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_prgeditcontrol_ascx @__BuildControlPrgEntry() {
             global::usercontrols_config_prgeditcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_prgeditcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_prgeditcontrol_ascx();
@@ -264,9 +264,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx @__BuildControlButtonExecute() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -311,9 +311,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowPRG() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -334,9 +334,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control9() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -354,9 +354,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter1Desc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -375,9 +375,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control10() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -395,9 +395,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter1Value() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -441,9 +441,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control7() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -459,9 +459,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control13() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -479,9 +479,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter2Desc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -496,9 +496,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control14() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -515,9 +515,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter2Value() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -558,9 +558,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control11() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -574,9 +574,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control17() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -593,9 +593,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter3Desc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -610,9 +610,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control18() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -629,9 +629,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter3Value() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -670,9 +670,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control15() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -686,9 +686,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control21() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -705,9 +705,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter4Desc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -722,9 +722,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control22() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -741,9 +741,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter4Value() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -782,9 +782,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control19() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -798,9 +798,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control25() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -817,9 +817,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter5Desc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -834,9 +834,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control26() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -853,9 +853,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter5Value() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -894,9 +894,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control23() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -910,9 +910,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control29() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -929,9 +929,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter6Desc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -946,9 +946,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control30() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -965,9 +965,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter6Value() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -1006,9 +1006,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control27() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -1022,9 +1022,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control33() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1041,9 +1041,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter7Desc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -1058,9 +1058,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control34() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1077,9 +1077,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter7Value() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -1118,9 +1118,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control31() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -1134,9 +1134,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control37() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1153,9 +1153,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter8Desc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -1170,9 +1170,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control38() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1189,9 +1189,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter8Value() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -1230,9 +1230,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control35() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -1246,9 +1246,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control41() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1266,9 +1266,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter9Desc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -1283,9 +1283,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control42() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1302,9 +1302,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxParamter9Value() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -1343,9 +1343,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control39() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
@@ -1402,9 +1402,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowParameter() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1424,9 +1424,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxLongDesc() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -1464,9 +1464,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowLongDesc() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1487,9 +1487,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_button_ascx @__BuildControlButtonDelete() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_button_ascx();
@@ -1525,9 +1525,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowDelete() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
@@ -1577,9 +1577,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::usercontrols_config_configtabcontrol_ascx @__BuildControlProcessorTab() {
             global::usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::usercontrols_config_configtabcontrol_ascx();

@@ -1,0 +1,11 @@
+namespace Resources
+{
+    public partial class Resource
+    {
+        // Keys the W6 pages use that the pieces in 001_Resources do not declare.
+        public static string MSG_ERROR_NOT_ENOUGH_RIGHTS
+        {
+            get { return ResourceManager.GetString("MSG_ERROR_NOT_ENOUGH_RIGHTS", resourceCulture); }
+        }
+    }
+}
