@@ -11,6 +11,7 @@ using InterfacesAndClasses;
 using InterfacesAndClasses2;
 using System.Collections.Generic;
 using HouseBaseData.Controls.CloudSync;
+using GlobalParameters = HouseBaseData.GlobalParameters;
 
 public partial class Panels_Computer_Assistants_Functions_EditFunction : Visi2PageBase
 {

@@ -13,9 +13,9 @@ public partial class Panels_Computer_Assistants_Functions_Functions : Visi2PageB
 
   protected void Page_Load(object sender, EventArgs e)
   {
-    SecurityHelper.CheckRight(Configuration.FUNCTIONS, false, UserRightCategory.VIEW);
+    SecurityHelper.CheckRight(Configuration.Functions, false, UserRightCategory.Show);
 
-    if (!SecurityHelper.HasRight(Configuration.FUNCTIONS, false, UserRightCategory.ADD))
+    if (!SecurityHelper.HasRight(Configuration.Functions, false, UserRightCategory.Add))
     {
       // This only hides the row; ButtonNewClicked checks the add right again on the server.
       tr_new.Attributes["style"] = "display:none";
@@ -68,12 +68,12 @@ public partial class Panels_Computer_Assistants_Functions_Functions : Visi2PageB
     HtmlTableCell cell = new HtmlTableCell();
     cell.Controls.Add(CreateRunButton(name));
     cell.Controls.Add(new Label() { Text = "&nbsp;" });
-    if (SecurityHelper.HasRight(Configuration.FUNCTIONS, false, UserRightCategory.MODIFY))
+    if (SecurityHelper.HasRight(Configuration.Functions, false, UserRightCategory.Edit))
     {
       cell.Controls.Add(CreateEditButton(name));
       cell.Controls.Add(new Label() { Text = "&nbsp;" });
     }
-    if (SecurityHelper.HasRight(Configuration.FUNCTIONS, false, UserRightCategory.DELETE))
+    if (SecurityHelper.HasRight(Configuration.Functions, false, UserRightCategory.Delete))
     {
       cell.Controls.Add(CreateDeleteButton(name));
     }

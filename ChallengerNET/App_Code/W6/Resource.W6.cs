@@ -7,5 +7,15 @@ namespace Resources
         {
             get { return ResourceManager.GetString("MSG_ERROR_NOT_ENOUGH_RIGHTS", resourceCulture); }
         }
+
+        public static string FUNCTION
+        {
+            get { return ResourceManager.GetString("FUNCTION", resourceCulture); }
+        }
+
+        public static string BUTTON_RUN
+        {
+            get { return ResourceManager.GetString("BUTTON_RUN", resourceCulture); }
+        }
     }
 }

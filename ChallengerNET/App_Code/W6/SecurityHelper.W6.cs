@@ -12,13 +12,44 @@ public static partial class SecurityHelper
     }
 
     /// <summary>
-    /// Refuses the request (403) when the terminal lacks the right.
+    /// Refuses the request (403, nothing more is sent) when the terminal lacks the right.
     /// </summary>
     public static void CheckRight(string right, string entryName = null)
     {
         if (!HasRight(right, entryName))
         {
-            throw new HttpException(403, right);
+            Refuse();
+        }
+    }
+
+    private static void Refuse()
+    {
+        HttpResponse response = HttpContext.Current.Response;
+        response.Clear();
+        response.StatusCode = 403;
+        response.End();
+    }
+}
+
+public static partial class SecurityHelper
+{
+    /// <summary>
+    /// Whether the terminal may open the configuration page and do this there (right
+    /// "System_&lt;page&gt;_&lt;category&gt;"). Every caller passes false as the second argument.
+    /// </summary>
+    public static bool HasRight(HouseBaseData.Enum.Configuration configuration, bool flag, HouseBaseData.Enum.UserRightCategory category)
+    {
+        return HasRight(configuration) && HasRight("System_" + configuration.ToString("G") + "_" + category.ToString("G"));
+    }
+
+    /// <summary>
+    /// Refuses the request (403) when the terminal lacks the right.
+    /// </summary>
+    public static void CheckRight(HouseBaseData.Enum.Configuration configuration, bool flag, HouseBaseData.Enum.UserRightCategory category)
+    {
+        if (!HasRight(configuration, flag, category))
+        {
+            Refuse();
         }
     }
 }

@@ -1,6 +1,6 @@
-<%@ Page Language="C#" AutoEventWireup="true" ValidateRequestMode="Disabled" CodeFile="EditFunction.aspx.cs" Inherits="Panels_Computer_Assistants_Functions_EditFunction" %>
+<%@ Page Language="C#" AutoEventWireup="true" ValidateRequest="false" CodeFile="EditFunction.aspx.cs" Inherits="Panels_Computer_Assistants_Functions_EditFunction" %>
 
-<%@ Register Src="../../../../UserControls/Button.ascx" TagName="button" TagPrefix="UC" %>
+<%@ Register Src="~/UserControls/Button.ascx" TagName="button" TagPrefix="UC" %>
 
 <!DOCTYPE html PUBLIC "-//W3C//DTD XHTML 1.0 Transitional//EN" "http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd">
 
