@@ -76,5 +76,20 @@ namespace ChallengerNET.Tests.W6
             Assert.Contains("altavioAlert(", page.Html);
             Assert.Equal(before, Directory.GetDirectories(Path.Combine(_site.DataRoot, "Controls", "Scenes")).Length);
         }
+
+        [Fact]
+        public async Task ScenesWithARoomComeFirstUnderTheirRoomsHeading()
+        {
+            _site.WriteProperty("Controls/Scenes/W6Roomless", "Description", "W6 roomless scene");
+            _site.WriteProperty("Controls/Scenes/W6Cellar", "Description", "W6 cellar scene");
+            _site.WriteProperty("Controls/Scenes/W6Cellar", "Room", "W6Cellar");
+
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), ScenesPage);
+
+            int heading = page.Html.IndexOf("<span class='font-20'>W6Cellar</span>");
+            Assert.True(heading > 0);
+            Assert.True(heading < page.Html.IndexOf(">W6 cellar scene<"));
+            Assert.True(page.Html.IndexOf(">W6 cellar scene<") < page.Html.IndexOf(">W6 roomless scene<"));
+        }
     }
 }
