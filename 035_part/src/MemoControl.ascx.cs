@@ -4,9 +4,6 @@ using System.Web.UI.HtmlControls;
 using HouseBaseData;
 using HouseBaseData.Controls;
 using Resources;
-using Visi2Base;
-using Visi2Base.Admin;
-using Visi2Freamwork.Utils;
 
 public partial class Panels_Computer_Assistants_Memo_MemoControl : UserControl
 {

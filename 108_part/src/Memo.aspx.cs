@@ -2,10 +2,8 @@ using System;
 using System.Web.UI;
 using System.Web.UI.WebControls;
 using HouseBaseData.Controls;
-using Visi2;
 using Resources;
 using Newtonsoft.Json.Linq;
-using WMI.Utils;
 using System.Web.Services;
 
 public partial class Panels_Computer_Assistants_Memo_Memo : Visi2PageBase

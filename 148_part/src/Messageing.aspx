@@ -1,10 +1,10 @@
 <%@ Page Title="" Language="C#" MasterPageFile="~/MasterPages/Config.master" AutoEventWireup="true" Inherits="Panels_Computer_Assistants_Messageing_Messageing" CodeFile="Messageing.aspx.cs" %>
 <%@ Register src="ConfigTabMessageGroup.ascx" tagname="ConfigTabMessageGroup" tagprefix="uc2" %>
-<%@ Register src="../../../../UserControls/Config/ConfigTabsControl.ascx" tagname="ConfigTabsControl" tagprefix="uc3" %>
-<%@ Register src="../../../../UserControls/Config/ConfigTabControl.ascx" tagname="ConfigTabControl" tagprefix="uc4" %>
-<%@ Register src="../../../../UserControls/Config/ConfigRowControl.ascx" tagname="ConfigRowControl" tagprefix="uc6" %>
-<%@ Register src="../../../../UserControls/Config/ConfigRowEmptyControl.ascx" tagname="ConfigRowEmptyControl" tagprefix="uc7" %>
-<%@ Register src="../../../../UserControls/Button.ascx" tagname="ButtonControl" tagprefix="uc5" %>
+<%@ Register src="~/UserControls/Config/ConfigTabsControl.ascx" tagname="ConfigTabsControl" tagprefix="uc3" %>
+<%@ Register src="~/UserControls/Config/ConfigTabControl.ascx" tagname="ConfigTabControl" tagprefix="uc4" %>
+<%@ Register src="~/UserControls/Config/ConfigRowControl.ascx" tagname="ConfigRowControl" tagprefix="uc6" %>
+<%@ Register src="~/UserControls/Config/ConfigRowEmptyControl.ascx" tagname="ConfigRowEmptyControl" tagprefix="uc7" %>
+<%@ Register src="~/UserControls/Button.ascx" tagname="ButtonControl" tagprefix="uc5" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="head" runat="Server">
     <link rel="stylesheet" type="text/css" href="<%=Page.ResolveUrl("~/css/altavio-messageing.css?rev16382") %>"/>

@@ -144,7 +144,7 @@ public partial class Panels_Computer_Assistants_Messageing_ConfigTabMessageGroup
         }
         else if (pressedButtonName.ToLower().Contains("phone")
             && HBMessageingGroup.DetermineMessageType(TextBoxNewMessageGroupEntry.Text) ==
-            HBMessageingGroup.MessageType.PhoneNumber)
+            HBMessageingGroup.MessageType.SMS)
         {
                 lSuccess = this.MessageingGroup.AddTypeMember(TextBoxNewMessageGroupEntry.Text, pressedButtonName);
         }
@@ -207,7 +207,7 @@ public partial class Panels_Computer_Assistants_Messageing_ConfigTabMessageGroup
             lClickedMenuButton.ID.Equals("mail", StringComparison.CurrentCultureIgnoreCase) ||
             lClickedMenuButton.ID.Equals("phone", StringComparison.CurrentCultureIgnoreCase);
 
-        this.PanelLocalButtons.Visible = HBMessageingGroup.DetermineMessageType(lClickedMenuButton.ID)==HBMessageingGroup.MessageType.Local ||
+        this.PanelLocalButtons.Visible = HBMessageingGroup.DetermineMessageType(lClickedMenuButton.ID)==HBMessageingGroup.MessageType.LOCAL ||
             lClickedMenuButton.ID.Equals("local", StringComparison.CurrentCultureIgnoreCase);
         if (TextBoxNewMessageGroupEntry.Visible)
         {

@@ -6,7 +6,6 @@ using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 
 using ASP;
-using Visi2.Classes; using Visi2.BaseClasses;
 
 /// <summary>
 /// This pop-up creates a new info panel folder under the PC_InfoWeb folder and then sends the

@@ -30,13 +30,13 @@ namespace ASP {
             // When the application has registered a WebObjectActivator, controls come from that
             // provider instead of being created with new. This lets dependency injection supply or
             // wrap them.
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             global::System.Web.UI.WebControls.Literal result;
             if ((gha != null)) {
                 // The cast is direct. If the provider returns null for this type, result is null
                 // and the next field assignment stores null, so the later property sets throw a
                 // NullReferenceException.
-                result = ((global::System.Web.UI.WebControls.Literal)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Literal))));
+                result = ((global::System.Web.UI.WebControls.Literal)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Literal))));
             }
             else {
                 result = new global::System.Web.UI.WebControls.Literal();
@@ -52,19 +52,19 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonRenameNode() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_button_ascx result;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonRenameNode() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_button_ascx result;
             if ((gha != null)) {
                 // Same activator-or-new rule as the other builders. A provider-supplied button
                 // must still be a usercontrols_button_ascx, or the cast fails.
-                result = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                result = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                result = new global::usercontrols_button_ascx();
+                result = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonRenameNode = result;
-            global::usercontrols_button_ascx __ctrl = result;
+            global::ASP.usercontrols_button_ascx __ctrl = result;
             // A user control has to be initialized against the page before its properties are set.
             // Properties assigned before this call could be overwritten when its own tree is
             // built.
@@ -98,7 +98,7 @@ namespace ASP {
             // These whitespace literals keep the markup's line breaks. Child order here is render
             // order, so the button sits between them.
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                            "));
-            global::usercontrols_button_ascx __ctrl1 = this.__BuildControlButtonRenameNode();
+            global::ASP.usercontrols_button_ascx __ctrl1 = this.__BuildControlButtonRenameNode();
             @__parser.AddParsedSubObject(__ctrl1);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                        "));
             return @__ctrl;
@@ -120,17 +120,17 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowName() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_configrowcontrol_ascx result;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowName() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_configrowcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_configrowcontrol_ascx();
+                result = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowName = result;
-            global::usercontrols_config_configrowcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl = result;
             // The template is only a delegate at this point. The controls inside it, and the
             // fields they set, appear only when ConfigRowName instantiates Content.
             __ctrl.Content = new global::System.Web.UI.CompiledTemplateBuilder(new global::System.Web.UI.BuildTemplateMethod(this.__BuildControl__control3));
@@ -146,10 +146,10 @@ namespace ASP {
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxDescription() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             global::System.Web.UI.WebControls.TextBox result;
             if ((gha != null)) {
-                result = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                result = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 result = new global::System.Web.UI.WebControls.TextBox();
@@ -179,17 +179,17 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDescription() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_configrowcontrol_ascx result;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDescription() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_configrowcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_configrowcontrol_ascx();
+                result = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDescription = result;
-            global::usercontrols_config_configrowcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl = result;
             // Same deferred template rule as ConfigRowName. TextBoxDescription is null until
             // ConfigRowDescription builds its content.
             __ctrl.Content = new global::System.Web.UI.CompiledTemplateBuilder(new global::System.Web.UI.BuildTemplateMethod(this.__BuildControl__control4));
@@ -201,10 +201,10 @@ namespace ASP {
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder __BuildControlPlaceHolderEntries() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             global::System.Web.UI.WebControls.PlaceHolder result;
             if ((gha != null)) {
-                result = ((global::System.Web.UI.WebControls.PlaceHolder)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
+                result = ((global::System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 // This starts empty. Choice entries are added into it by the code-behind at run
@@ -221,10 +221,10 @@ namespace ASP {
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxNewChoice() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             global::System.Web.UI.WebControls.TextBox result;
             if ((gha != null)) {
-                result = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                result = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else {
                 result = new global::System.Web.UI.WebControls.TextBox();
@@ -240,17 +240,17 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonNewChoice() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_button_ascx result;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonNewChoice() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_button_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                result = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                result = new global::usercontrols_button_ascx();
+                result = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonNewChoice = result;
-            global::usercontrols_button_ascx __ctrl = result;
+            global::ASP.usercontrols_button_ascx __ctrl = result;
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "ButtonNewChoice";
             __ctrl.Width = 150;
@@ -271,23 +271,23 @@ namespace ASP {
             @__parser.AddParsedSubObject(__ctrl1);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                        </div>\r\n                        <div style=\"float: right\"" +
                         ">\r\n                            "));
-            global::usercontrols_button_ascx __ctrl2 = this.__BuildControlButtonNewChoice();
+            global::ASP.usercontrols_button_ascx __ctrl2 = this.__BuildControlButtonNewChoice();
             @__parser.AddParsedSubObject(__ctrl2);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                        </div>\r\n                    </div>\r\n\r\n                "));
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowNewEntry() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_configrowcontrol_ascx result;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowNewEntry() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_configrowcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_configrowcontrol_ascx();
+                result = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowNewEntry = result;
-            global::usercontrols_config_configrowcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl = result;
             __ctrl.Content = new global::System.Web.UI.CompiledTemplateBuilder(new global::System.Web.UI.BuildTemplateMethod(this.__BuildControl__control5));
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "ConfigRowNewEntry";
@@ -299,17 +299,17 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_boolcontrol_ascx __BuildControlBoolShow() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_boolcontrol_ascx result;
+        private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolShow() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_boolcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_boolcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_boolcontrol_ascx();
+                result = new global::ASP.usercontrols_config_boolcontrol_ascx();
             }
             this.BoolShow = result;
-            global::usercontrols_config_boolcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_boolcontrol_ascx __ctrl = result;
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "BoolShow";
             __ctrl.OnWidth = 150;
@@ -328,23 +328,23 @@ namespace ASP {
         private void __BuildControl__control6(global::System.Web.UI.Control __ctrl) {
             global::System.Web.UI.IParserAccessor @__parser = ((global::System.Web.UI.IParserAccessor)(__ctrl));
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                    <div style=\"float: right\">\r\n                        "));
-            global::usercontrols_config_boolcontrol_ascx __ctrl1 = this.__BuildControlBoolShow();
+            global::ASP.usercontrols_config_boolcontrol_ascx __ctrl1 = this.__BuildControlBoolShow();
             @__parser.AddParsedSubObject(__ctrl1);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                    </div>\r\n                "));
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowShow() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_configrowcontrol_ascx result;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowShow() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_configrowcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_configrowcontrol_ascx();
+                result = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowShow = result;
-            global::usercontrols_config_configrowcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl = result;
             __ctrl.Content = new global::System.Web.UI.CompiledTemplateBuilder(new global::System.Web.UI.BuildTemplateMethod(this.__BuildControl__control6));
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "ConfigRowShow";
@@ -356,17 +356,17 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_boolcontrol_ascx __BuildControlBoolAutoMode() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_boolcontrol_ascx result;
+        private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolAutoMode() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_boolcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_boolcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_boolcontrol_ascx();
+                result = new global::ASP.usercontrols_config_boolcontrol_ascx();
             }
             this.BoolAutoMode = result;
-            global::usercontrols_config_boolcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_boolcontrol_ascx __ctrl = result;
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "BoolAutoMode";
             __ctrl.OnWidth = 150;
@@ -382,23 +382,23 @@ namespace ASP {
         private void __BuildControl__control7(global::System.Web.UI.Control __ctrl) {
             global::System.Web.UI.IParserAccessor @__parser = ((global::System.Web.UI.IParserAccessor)(__ctrl));
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                    <div style=\"float: right\">\r\n                        "));
-            global::usercontrols_config_boolcontrol_ascx __ctrl1 = this.__BuildControlBoolAutoMode();
+            global::ASP.usercontrols_config_boolcontrol_ascx __ctrl1 = this.__BuildControlBoolAutoMode();
             @__parser.AddParsedSubObject(__ctrl1);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                    </div>\r\n                "));
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowAutoMode() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_configrowcontrol_ascx result;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowAutoMode() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_configrowcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_configrowcontrol_ascx();
+                result = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowAutoMode = result;
-            global::usercontrols_config_configrowcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl = result;
             __ctrl.Content = new global::System.Web.UI.CompiledTemplateBuilder(new global::System.Web.UI.BuildTemplateMethod(this.__BuildControl__control7));
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "ConfigRowAutoMode";
@@ -411,17 +411,17 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlSetToProfiMode() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_button_ascx result;
+        private global::ASP.usercontrols_button_ascx __BuildControlSetToProfiMode() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_button_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                result = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                result = new global::usercontrols_button_ascx();
+                result = new global::ASP.usercontrols_button_ascx();
             }
             this.SetToProfiMode = result;
-            global::usercontrols_button_ascx __ctrl = result;
+            global::ASP.usercontrols_button_ascx __ctrl = result;
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "SetToProfiMode";
             __ctrl.Width = 250;
@@ -440,23 +440,23 @@ namespace ASP {
         private void __BuildControl__control8(global::System.Web.UI.Control __ctrl) {
             global::System.Web.UI.IParserAccessor @__parser = ((global::System.Web.UI.IParserAccessor)(__ctrl));
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                    <div style=\"float: right\">\r\n                       "));
-            global::usercontrols_button_ascx __ctrl1 = this.__BuildControlSetToProfiMode();
+            global::ASP.usercontrols_button_ascx __ctrl1 = this.__BuildControlSetToProfiMode();
             @__parser.AddParsedSubObject(__ctrl1);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                    </div>\r\n                "));
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowPro() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_configrowcontrol_ascx result;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowPro() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_configrowcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_configrowcontrol_ascx();
+                result = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowPro = result;
-            global::usercontrols_config_configrowcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl = result;
             __ctrl.Content = new global::System.Web.UI.CompiledTemplateBuilder(new global::System.Web.UI.BuildTemplateMethod(this.__BuildControl__control8));
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "ConfigRowPro";
@@ -469,17 +469,17 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonDeleteStatus() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_button_ascx result;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonDeleteStatus() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_button_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                result = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                result = new global::usercontrols_button_ascx();
+                result = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonDeleteStatus = result;
-            global::usercontrols_button_ascx __ctrl = result;
+            global::ASP.usercontrols_button_ascx __ctrl = result;
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "ButtonDeleteStatus";
             __ctrl.Width = 150;
@@ -496,23 +496,23 @@ namespace ASP {
         private void __BuildControl__control9(global::System.Web.UI.Control __ctrl) {
             global::System.Web.UI.IParserAccessor @__parser = ((global::System.Web.UI.IParserAccessor)(__ctrl));
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                    <div style=\"float: right\">\r\n                        "));
-            global::usercontrols_button_ascx __ctrl1 = this.__BuildControlButtonDeleteStatus();
+            global::ASP.usercontrols_button_ascx __ctrl1 = this.__BuildControlButtonDeleteStatus();
             @__parser.AddParsedSubObject(__ctrl1);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                    </div>\r\n                "));
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeleteStatus() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_configrowcontrol_ascx result;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeleteStatus() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_configrowcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_configrowcontrol_ascx();
+                result = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDeleteStatus = result;
-            global::usercontrols_config_configrowcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl = result;
             __ctrl.Content = new global::System.Web.UI.CompiledTemplateBuilder(new global::System.Web.UI.BuildTemplateMethod(this.__BuildControl__control9));
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "ConfigRowDeleteStatus";
@@ -521,17 +521,17 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::panels_computer_popups_popuponetextbox_ascx __BuildControlPopUpRenameEntry() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::panels_computer_popups_popuponetextbox_ascx result;
+        private global::ASP.panels_computer_popups_popuponetextbox_ascx __BuildControlPopUpRenameEntry() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.panels_computer_popups_popuponetextbox_ascx result;
             if ((gha != null)) {
-                result = ((global::panels_computer_popups_popuponetextbox_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::panels_computer_popups_popuponetextbox_ascx))));
+                result = ((global::ASP.panels_computer_popups_popuponetextbox_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_popups_popuponetextbox_ascx))));
             }
             else {
-                result = new global::panels_computer_popups_popuponetextbox_ascx();
+                result = new global::ASP.panels_computer_popups_popuponetextbox_ascx();
             }
             this.PopUpRenameEntry = result;
-            global::panels_computer_popups_popuponetextbox_ascx __ctrl = result;
+            global::ASP.panels_computer_popups_popuponetextbox_ascx __ctrl = result;
             __ctrl.InitializeAsUserControl(this.Page);
             __ctrl.ID = "PopUpRenameEntry";
             __ctrl.Title = global::System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_STATUS_RENAME"), global::System.Globalization.CultureInfo.CurrentCulture);
@@ -548,10 +548,10 @@ namespace ASP {
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.Timer __BuildControlTimerAutoPostBack() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             global::System.Web.UI.Timer result;
             if ((gha != null)) {
-                result = ((global::System.Web.UI.Timer)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.Timer))));
+                result = ((global::System.Web.UI.Timer)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.Timer))));
             }
             else {
                 result = new global::System.Web.UI.Timer();
@@ -584,10 +584,10 @@ namespace ASP {
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanelAutoPostBack() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             global::System.Web.UI.UpdatePanel result;
             if ((gha != null)) {
-                result = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                result = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 result = new global::System.Web.UI.UpdatePanel();
@@ -610,33 +610,33 @@ namespace ASP {
         private void __BuildControl__control2(global::System.Web.UI.Control __ctrl) {
             global::System.Web.UI.IParserAccessor @__parser = ((global::System.Web.UI.IParserAccessor)(__ctrl));
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n            \r\n            \r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl1 = this.__BuildControlConfigRowName();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl1 = this.__BuildControlConfigRowName();
             @__parser.AddParsedSubObject(__ctrl1);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl2 = this.__BuildControlConfigRowDescription();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl2 = this.__BuildControlConfigRowDescription();
             @__parser.AddParsedSubObject(__ctrl2);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n\r\n            \r\n            <Content>\r\n                "));
             global::System.Web.UI.WebControls.PlaceHolder __ctrl3 = this.__BuildControlPlaceHolderEntries();
             @__parser.AddParsedSubObject(__ctrl3);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n            </Content>\r\n\r\n            \r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl4 = this.__BuildControlConfigRowNewEntry();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl4 = this.__BuildControlConfigRowNewEntry();
             @__parser.AddParsedSubObject(__ctrl4);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n\r\n\r\n            \r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl5 = this.__BuildControlConfigRowShow();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl5 = this.__BuildControlConfigRowShow();
             @__parser.AddParsedSubObject(__ctrl5);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n            \r\n            \r\n             "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl6 = this.__BuildControlConfigRowAutoMode();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl6 = this.__BuildControlConfigRowAutoMode();
             @__parser.AddParsedSubObject(__ctrl6);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n            \r\n              \r\n             "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl7 = this.__BuildControlConfigRowPro();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl7 = this.__BuildControlConfigRowPro();
             @__parser.AddParsedSubObject(__ctrl7);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n\r\n\r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl8 = this.__BuildControlConfigRowDeleteStatus();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl8 = this.__BuildControlConfigRowDeleteStatus();
             @__parser.AddParsedSubObject(__ctrl8);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n\r\n            \r\n            "));
             // The popup is added inside the tab content, after the delete row, so it shares the
             // tab's naming container and client IDs.
-            global::panels_computer_popups_popuponetextbox_ascx __ctrl9 = this.__BuildControlPopUpRenameEntry();
+            global::ASP.panels_computer_popups_popuponetextbox_ascx __ctrl9 = this.__BuildControlPopUpRenameEntry();
             @__parser.AddParsedSubObject(__ctrl9);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n\r\n\r\n            "));
             // The timer panel is added last, so its script registers after the other rows. It
@@ -647,17 +647,17 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configtabcontrol_ascx __BuildControlConfigTab() {
-            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::System.Web.HttpRuntime.WebObjectActivator));
-            global::usercontrols_config_configtabcontrol_ascx result;
+        private global::ASP.usercontrols_config_configtabcontrol_ascx __BuildControlConfigTab() {
+            global::System.IServiceProvider gha = ((global::System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
+            global::ASP.usercontrols_config_configtabcontrol_ascx result;
             if ((gha != null)) {
-                result = ((global::usercontrols_config_configtabcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
+                result = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
-                result = new global::usercontrols_config_configtabcontrol_ascx();
+                result = new global::ASP.usercontrols_config_configtabcontrol_ascx();
             }
             this.ConfigTab = result;
-            global::usercontrols_config_configtabcontrol_ascx __ctrl = result;
+            global::ASP.usercontrols_config_configtabcontrol_ascx __ctrl = result;
             // Everything in this panel lives inside this one template. None of the fields it sets
             // exist until ConfigTab instantiates Content during its own tree build.
             __ctrl.Content = new global::System.Web.UI.CompiledTemplateBuilder(new global::System.Web.UI.BuildTemplateMethod(this.__BuildControl__control2));
@@ -673,7 +673,7 @@ namespace ASP {
         private void __BuildControlTree(panels_computer_assistants_status_configtabstatuscontrol_ascx __ctrl) {
             global::System.Web.UI.IParserAccessor @__parser = ((global::System.Web.UI.IParserAccessor)(__ctrl));
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n\r\n\r\n<div>\r\n\r\n    "));
-            global::usercontrols_config_configtabcontrol_ascx __ctrl1 = this.__BuildControlConfigTab();
+            global::ASP.usercontrols_config_configtabcontrol_ascx __ctrl1 = this.__BuildControlConfigTab();
             @__parser.AddParsedSubObject(__ctrl1);
             @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n\r\n\r\n</div>"));
         }

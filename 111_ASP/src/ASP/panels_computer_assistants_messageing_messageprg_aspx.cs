@@ -88,9 +88,9 @@ namespace ASP {
             // uses the default constructor only when no activator is registered. A registered
             // activator must return an object of the requested type, or the cast that follows
             // throws InvalidCastException.
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -125,9 +125,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.TextBox @__BuildControlDescTextBoxLocal() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -159,11 +159,11 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_ConfigRowControl @__BuildControlConfigRowDescription() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
                 // The activator is asked for the compiled ascx type, not the code-behind type,
                 // because only the compiled type carries the row's markup.
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_configrowcontrol_ascx()));
@@ -182,9 +182,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_PrgEditControl @__BuildControlPrgAlarm() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_prgeditcontrol_ascx()));
@@ -212,9 +212,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_ConfigRowControl @__BuildControlConfigRowPrgAlarm() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_configrowcontrol_ascx()));
@@ -231,9 +231,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_PrgEditControl @__BuildControlPrgWarning() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_prgeditcontrol_ascx()));
@@ -256,9 +256,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_ConfigRowControl @__BuildControlConfigRowPrgWarn() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_configrowcontrol_ascx()));
@@ -275,9 +275,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_PrgEditControl @__BuildControlPrgInfo() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_prgeditcontrol_ascx()));
@@ -300,9 +300,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_ConfigRowControl @__BuildControlConfigRowPrgInfo() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_configrowcontrol_ascx()));
@@ -319,9 +319,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_PrgEditControl @__BuildControlPrgNotification() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_prgeditcontrol_ascx()));
@@ -344,9 +344,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_ConfigRowControl @__BuildControlConfigRowPrgNotification() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_configrowcontrol_ascx()));
@@ -384,9 +384,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_ConfigTabControl @__BuildControlLocal() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_configtabcontrol_ascx()));
@@ -405,9 +405,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.TextBox @__BuildControlTextBoxDescriptionSMS() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -433,9 +433,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_ConfigRowControl @__BuildControlConfigRow2() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_configrowcontrol_ascx()));
@@ -452,9 +452,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_PrgEditControl @__BuildControlPrgSMS() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_prgeditcontrol_ascx()));
@@ -477,9 +477,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_ConfigRowControl @__BuildControlConfigRowSMS() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_configrowcontrol_ascx()));
@@ -508,9 +508,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private UserControls_Config_ConfigTabControl @__BuildControlConfigTab1() {
             System.Web.UI.UserControl @__ctrl;
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UserControl)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((System.Web.UI.UserControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = ((System.Web.UI.UserControl)(new global::ASP.usercontrols_config_configtabcontrol_ascx()));

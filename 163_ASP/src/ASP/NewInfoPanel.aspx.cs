@@ -41,7 +41,7 @@ namespace ASP {
             global::System.Web.UI.WebControls.Label @__ctrl;
             // When an activator is registered, it supplies the instance; otherwise the control is
             // created directly. Every builder below follows the same rule.
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 // A registered activator that returns null for this type leads to a
                 // NullReferenceException on the next line.
@@ -62,7 +62,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlTitle @__BuildControl__control3() {
             global::System.Web.UI.HtmlControls.HtmlTitle @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTitle)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTitle))));
             }
@@ -81,7 +81,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control5() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -99,7 +99,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControlboot() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -117,7 +117,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControlaltavioboot() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -135,7 +135,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControlaltaviobootAdd() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -153,7 +153,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control6() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -169,7 +169,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control7() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -185,7 +185,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control8() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -265,7 +265,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.ScriptManager @__BuildControlMainScriptManager() {
             global::System.Web.UI.ScriptManager @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.ScriptManager)(@__activator.GetService(typeof(global::System.Web.UI.ScriptManager))));
             }
@@ -285,7 +285,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControltitle() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -306,7 +306,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderInstalledInfoApps() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -323,7 +323,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control14() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -338,7 +338,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderAvailableInfoApps() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -353,7 +353,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control15() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -368,7 +368,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control16() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -383,7 +383,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonNew() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -409,7 +409,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonReload() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -493,7 +493,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControlUpdatePanel() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.UpdatePanel)(@__activator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
@@ -512,7 +512,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlForm @__BuildControlform() {
             global::System.Web.UI.HtmlControls.HtmlForm @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
             }
