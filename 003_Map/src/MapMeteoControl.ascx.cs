@@ -1,5 +1,4 @@
 using System;
-using Brirobex.Base;
 
 public class UserControls_Map_MapMeteoControl : System.Web.UI.UserControl
 {

@@ -1,7 +1,6 @@
 using System;
 using System.Web.UI;
 using System.Web.UI.WebControls;
-using Visi2Helper = InterfacesAndClasses.Visi2Helper;
 
 public partial class PDA_UserControls_PDADirector : System.Web.UI.UserControl
 {

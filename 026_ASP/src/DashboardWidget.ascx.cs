@@ -5,7 +5,7 @@ using System.Linq;
 using HouseBaseData;
 using HouseBaseData.Actors;
 using HouseBaseData.Controls.AlarmZones;
-using HouseBaseData.Controls.HBDashboard;
+using static HouseBaseData.Controls.HBDashboard;
 using HouseBaseData.Enum;
 using HouseBaseData.Sensors;
 

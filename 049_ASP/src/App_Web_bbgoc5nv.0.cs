@@ -147,7 +147,7 @@ namespace ASP {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
             // When an activator is registered, the controls come from it. If GetService returns
             // null, setting ID below throws.
-            System.IServiceProvider @serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(@serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -163,7 +163,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlButtonClose() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            System.IServiceProvider @serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Button)(@serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
@@ -206,7 +206,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControl__control2() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider @serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.UpdatePanel)(@serviceProvider.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }

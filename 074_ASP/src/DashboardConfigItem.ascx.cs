@@ -4,7 +4,7 @@ using System.Web.UI;
 using System.Web.UI.WebControls;
 using HouseBaseData;
 using HouseBaseData.Controls;
-using HouseBaseData.Controls.HBFavorites;
+using static HouseBaseData.Controls.HBFavorites;
 
 /// <summary>
 /// Code-behind for one dashboard config row. Favorite must be set before Page_Load, because every

@@ -1,8 +1,5 @@
 using System;
-using Enums;
 using HouseBaseData;
-using Helper;
-using Languages;
 using System.Web;
 using System.Web.Configuration;
 using System.Web.Script.Serialization;
@@ -16,7 +13,6 @@ using System.Xml.XPath;
 using System.Xml.Xsl;
 using System.Xml.Schema;
 using Microsoft.VisualBasic;
-using HBIP;
 using System.Security.Policy;
 using System.Collections.Concurrent;
 

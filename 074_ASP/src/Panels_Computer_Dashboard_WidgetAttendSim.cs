@@ -1,9 +1,6 @@
 using System;
 using HouseBaseData;
-using HouseBaseData.Collections;
 using HouseBaseData.Actors;
-using HouseBaseData.Drivers;
-using HouseBaseData.Events;
 using System.Web;
 using System.Web.Security;
 using System.Web.UI.WebControls;

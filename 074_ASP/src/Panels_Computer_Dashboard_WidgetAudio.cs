@@ -7,10 +7,7 @@ using System.Web.SessionState;
 
 using HouseBaseData;
 using HouseBaseData.Actors;
-using HouseBaseData.Collections;
 using HouseBaseData.Controls;
-using HouseBaseData.Drivers;
-using HouseBaseData.Events;
 using Newtonsoft.Json;
 
 

@@ -3,11 +3,10 @@ using System.Web;
 using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
-using Core;
 using HouseBaseData;
 using HouseBaseData.Actors;
 using HouseBaseData.Controls;
-using HouseBaseData.Controls.HBDashboard;
+using static HouseBaseData.Controls.HBDashboard;
 
 public partial class Panels_Computer_Dashboard_WidgetDirector : System.Web.UI.UserControl
 {

@@ -3,11 +3,10 @@ using System.Web;
 using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
-using Core;
 using HouseBaseData;
 using HouseBaseData.Controls;
-using HouseBaseData.Controls.HBDashboard;
-using HouseBaseData.Controls.HBMemo;
+using static HouseBaseData.Controls.HBDashboard;
+using static HouseBaseData.Controls.HBMemo;
 
 public partial class Panels_Computer_Dashboard_WidgetMemo : System.Web.UI.UserControl {
     protected void Page_Load(object sender, EventArgs e) {

@@ -3,10 +3,9 @@ using System.Web;
 using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
-using Core;
 using HouseBaseData;
 using HouseBaseData.Controls;
-using HouseBaseData.Controls.HBDashboard;
+using static HouseBaseData.Controls.HBDashboard;
 
 public partial class Panels_Computer_Dashboard_WidgetRelais : System.Web.UI.UserControl {
     /// <summary>

@@ -6,6 +6,7 @@ using System.Text;
 using System.Web;
 using System.Web.UI.WebControls;
 using altaVio.Graphics;
+using Color = System.Drawing.Color;
 
 public partial class _Library_MapElement : System.Web.UI.Page {
     protected void Page_Load(object sender, EventArgs e) {

@@ -1,5 +1,3 @@
-using Quavelor.ScreenDesigner.Web;
-using Quavelor.VisiExe.Web;
 using System;
 using System.IO;
 using System.Web;

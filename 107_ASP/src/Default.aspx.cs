@@ -7,7 +7,6 @@ using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using ASP;
-using Visi2;
 
 public partial class Panels_Mobile_Default : Visi2PageBase
 {

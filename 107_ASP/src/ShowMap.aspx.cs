@@ -9,16 +9,9 @@ using HouseBaseData;
 using HouseBaseData.Maps;
 using HouseBaseData.Sensors;
 using HouseBaseData.Actors;
-using HouseBaseData.Archive;
-using HouseBaseData.Helpers;
-using HouseBaseData_Settings;
-using InternationalStrings;
-using InterfaceAndClasses;
 using System.Security.Cryptography;
 using System.Data;
 using System.Web.UI.WebControls.WebParts;
-using HouseBaseData_Settings.AppStart;
-using HouseBaseData.Languages;
 using HouseBaseData.Enum;
 using HouseBaseData.Controls;
 

@@ -13,7 +13,8 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
 	protected HiddenField HiddenFieldSelectedMenuId;
 	protected PlaceHolder PlaceHolderMenus;
 	protected UpdatePanel UpdatePanelMain;
-	protected HtmlIframe IFrame;
+	// An HtmlGenericControl: Mono 6.8 has no HtmlIframe and makes the iframe so.
+	protected HtmlGenericControl IFrame;
 	protected UpdatePanel UpdatePanelContent;
 
 	#endregion

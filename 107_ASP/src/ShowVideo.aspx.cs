@@ -9,7 +9,6 @@ using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using ASP;
-using Visi2;
 using HouseBaseData;
 using HouseBaseData.Actors;
 

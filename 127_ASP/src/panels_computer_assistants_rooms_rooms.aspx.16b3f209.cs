@@ -76,7 +76,7 @@ namespace ASP
             // When an activator is registered, controls come from it, which allows dependency
             // injection. Otherwise they are created directly. Every builder below follows this
             // same pattern.
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -110,7 +110,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::UserControls_BootstrapButton @__BuildControlAutoAddAllRooms() {
             global::UserControls_BootstrapButton @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -169,7 +169,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlMainPlaceHolder() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(@__activator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -192,7 +192,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::UserControls_BootstrapButton @__BuildControlShowMIssingElements() {
             global::UserControls_BootstrapButton @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -254,7 +254,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Button @__BuildControlHiddenBtnToShowMissingElements() {
             System.Web.UI.WebControls.Button @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Button)(@__activator.GetService(typeof(System.Web.UI.WebControls.Button))));
             }
@@ -296,7 +296,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control3() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -324,7 +324,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::UserControls_BootstrapButton @__BuildControl__control4() {
             global::UserControls_BootstrapButton @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -393,7 +393,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlMissingPlaceHolder() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(@__activator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -415,7 +415,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Button @__BuildControlSaveRoomAssignments() {
             System.Web.UI.WebControls.Button @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Button)(@__activator.GetService(typeof(System.Web.UI.WebControls.Button))));
             }
@@ -454,7 +454,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::UserControls_BootstrapButton @__BuildControl__control5() {
             global::UserControls_BootstrapButton @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -503,7 +503,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::UserControls_BootstrapButton @__BuildControl__control6() {
             global::UserControls_BootstrapButton @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -626,7 +626,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenEntries() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.HiddenField)(@__activator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
@@ -649,7 +649,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control7() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -678,7 +678,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control8() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -703,7 +703,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::UserControls_BootstrapButton @__BuildControl__control9() {
             global::UserControls_BootstrapButton @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -752,7 +752,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control10() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -783,7 +783,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control11() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -814,7 +814,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control12() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -843,7 +843,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::UserControls_BootstrapButton @__BuildControl__control13() {
             global::UserControls_BootstrapButton @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -890,7 +890,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::UserControls_BootstrapButton @__BuildControl__control14() {
             global::UserControls_BootstrapButton @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -939,7 +939,7 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::UserControls_BootstrapButton @__BuildControl__control15() {
             global::UserControls_BootstrapButton @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }

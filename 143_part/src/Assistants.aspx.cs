@@ -4,8 +4,6 @@ using System.Web.Profile;
 using System.Web.SessionState;
 using System.Web.UI;
 using System.Web.UI.WebControls;
-using Remoting;
-using Member;
 
 public partial class Panels_PDA_Assistant_Assistants : Visi2PageBase
 { 

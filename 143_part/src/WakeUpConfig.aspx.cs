@@ -5,8 +5,6 @@ using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
-using Visi2;
-using Visi2Net;
 using InterfacesAndClasses;
 using System.Collections.Generic;
 using System.Collections;

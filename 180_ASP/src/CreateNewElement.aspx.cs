@@ -2,7 +2,6 @@ using System;
 using System.IO;
 using System.Web.UI;
 using System.Web.UI.WebControls;
-using altaVio.Core;
 using InterfacesAndClasses2;
 using InterfacesAndClasses;
 using System.Drawing;

@@ -28,9 +28,9 @@ public partial class Panels_Computer_Map_PopUpGroup : Visi2PageBase, System.Web.
         get { return (DefaultProfile)HttpContext.Current.Profile; }
     }
 
-    protected new global_asax ApplicationInstance
+    protected new ASP.global_asax ApplicationInstance
     {
-        get { return (global_asax)HttpContext.Current.ApplicationInstance; }
+        get { return (ASP.global_asax)HttpContext.Current.ApplicationInstance; }
     }
     #endregion
 

@@ -7,7 +7,6 @@ using ScriptRunner;
 using System.Web.Configuration;
 using System.Data.SqlTypes;
 using HB = HouseBaseData;
-using Visi2Classes;
 
 public partial class Panels_Computer_Map_PopUpPlanBuyIntegrate : Visi2PageBase
 {

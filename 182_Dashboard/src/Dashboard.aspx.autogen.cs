@@ -233,9 +233,9 @@ public partial class Panels_Computer_Dashboard_Dashboard {
     /// <remarks>
     /// Auto-generated property.
     /// </remarks>
-    public new global::ASP.masterpages_bootstrap_master Master {
+    public new global::MasterPages_Bootstrap Master {
         get {
-            return ((global::ASP.masterpages_bootstrap_master)(base.Master));
+            return ((global::MasterPages_Bootstrap)(base.Master));
         }
     }
 }

@@ -11,7 +11,6 @@ using System.Web.UI.HtmlControls;
 using System.Data.SqlClient;
 using HouseBaseData;
 using HouseBaseData.Sensors;
-using HouseBaseData.Tasks;
 using Console = System.Console;
 
 using System.Collections.Generic; //--- LIST ---

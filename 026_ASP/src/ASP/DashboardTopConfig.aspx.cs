@@ -106,9 +106,9 @@ namespace ASP
             // with HttpRuntime, the control is obtained from it so that dependencies can be
             // injected. Otherwise the control is created directly. If the activator returns null
             // for a type, the first member access on the result throws NullReferenceException.
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -134,9 +134,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControlLabelError() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -169,9 +169,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowName() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -198,9 +198,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_boolcontrol_ascx @__BuildControlshowSun() {
             usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_boolcontrol_ascx();
@@ -238,9 +238,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRow3() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -260,9 +260,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_boolcontrol_ascx @__BuildControlshowSunAngle() {
             usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_boolcontrol_ascx();
@@ -294,9 +294,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRow1() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -329,9 +329,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowSun() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -367,9 +367,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabMainSettings() {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabcontrol_ascx();
@@ -389,9 +389,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_boolcontrol_ascx @__BuildControlshowMeteo() {
             usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_boolcontrol_ascx();
@@ -423,9 +423,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubShowMeteo() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -454,9 +454,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configrowcontrol_ascx @__BuildControlMeteoRow() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -476,9 +476,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlMeteo1() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
+                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -506,9 +506,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRow6() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -529,9 +529,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlMeteo2() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
+                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -557,9 +557,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRow7() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -576,9 +576,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlMeteo3() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
+                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -604,9 +604,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRow8() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -623,9 +623,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlMeteo4() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
+                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -651,9 +651,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRow9() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -670,9 +670,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.DropDownList @__BuildControlMeteo5() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
+                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -698,9 +698,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRow10() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -720,9 +720,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_boolcontrol_ascx @__BuildControlMeteoShowName() {
             usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_boolcontrol_ascx();
@@ -754,9 +754,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configsubrowcontrol_ascx @__BuildControlConfigSubRow11() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -802,9 +802,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRow2() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -824,9 +824,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_prgeditcontrol_ascx @__BuildControlWeatherPrg() {
             usercontrols_config_prgeditcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_prgeditcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_prgeditcontrol_ascx();
@@ -850,9 +850,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRow3() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -892,9 +892,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configtabcontrol_ascx @__BuildControlMeteoTab() {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabcontrol_ascx();
@@ -917,9 +917,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlSymbolsPLaceHolder() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -937,9 +937,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_iconselecterpopup_ascx @__BuildControliconPopUp() {
             usercontrols_iconselecterpopup_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_iconselecterpopup_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_iconselecterpopup_ascx))));
+                @__ctrl = ((usercontrols_iconselecterpopup_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_iconselecterpopup_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_iconselecterpopup_ascx();
@@ -956,9 +956,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.TextBox @__BuildControlTextBox1() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -978,9 +978,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControlLabel1() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -1000,9 +1000,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_button_ascx @__BuildControlButtonCreatSymbol() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -1044,9 +1044,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRow4() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1078,9 +1078,9 @@ namespace ASP
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabNew() {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider @__serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabcontrol_ascx();

@@ -43,9 +43,9 @@ namespace ASP {
             // When an object activator is registered at runtime, the control is created through it
             // so dependency injection can supply it. Otherwise, and also whenever the activator is
             // null, a plain instance is made with new.
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -82,9 +82,9 @@ namespace ASP {
         private usercontrols_button_ascx __BuildControlConfigDashboardBtn() {
             System.IServiceProvider serviceProvider;
             usercontrols_button_ascx @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -152,9 +152,9 @@ namespace ASP {
         private System.Web.UI.WebControls.Label __BuildControl__control2() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.Label @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -168,9 +168,9 @@ namespace ASP {
         private System.Web.UI.WebControls.Label __BuildControlLabel1() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.Label @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -202,9 +202,9 @@ namespace ASP {
         private System.Web.UI.WebControls.Label __BuildControl__control3() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.Label @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -563,9 +563,9 @@ __ctrl.Add(@__ctrl13);
         private System.Web.UI.WebControls.DropDownList __BuildControlAmmountMostUsedToDisplay() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.DropDownList @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
+                @__ctrl = ((System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -597,9 +597,9 @@ __ctrl.Add(@__ctrl13);
         private usercontrols_bootstrapbutton_ascx __BuildControlMenu() {
             System.IServiceProvider serviceProvider;
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_bootstrapbutton_ascx();
@@ -653,9 +653,9 @@ __ctrl.Add(@__ctrl13);
         private System.Web.UI.WebControls.PlaceHolder __BuildControlBuildingSectionPlaceHolder() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -676,9 +676,9 @@ __ctrl.Add(@__ctrl13);
         private usercontrols_bootstrapbutton_ascx __BuildControlConfigMenuAssistents() {
             System.IServiceProvider serviceProvider;
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_bootstrapbutton_ascx();
@@ -727,9 +727,9 @@ __ctrl.Add(@__ctrl13);
         private System.Web.UI.WebControls.PlaceHolder __BuildControlAssistantsPlaceHolder() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -748,9 +748,9 @@ __ctrl.Add(@__ctrl13);
         private usercontrols_bootstrapbutton_ascx __BuildControlConfigMenuPanels() {
             System.IServiceProvider serviceProvider;
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_bootstrapbutton_ascx();
@@ -799,9 +799,9 @@ __ctrl.Add(@__ctrl13);
         private System.Web.UI.WebControls.PlaceHolder __BuildControlPanelsPlaceHolder() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -862,9 +862,9 @@ __ctrl.Add(@__ctrl13);
         private usercontrols_bootstrapbutton_ascx __BuildControlConfigMenuAudio() {
             System.IServiceProvider serviceProvider;
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_bootstrapbutton_ascx();
@@ -913,9 +913,9 @@ __ctrl.Add(@__ctrl13);
         private System.Web.UI.WebControls.PlaceHolder __BuildControlAudioPlaceHolder() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -965,9 +965,9 @@ __ctrl.Add(@__ctrl13);
         private usercontrols_bootstrapbutton_ascx __BuildControlConfigMenuVideo() {
             System.IServiceProvider serviceProvider;
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_bootstrapbutton_ascx();
@@ -1016,9 +1016,9 @@ __ctrl.Add(@__ctrl13);
         private System.Web.UI.WebControls.PlaceHolder __BuildControlVideoPlaceHolder() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -1068,9 +1068,9 @@ __ctrl.Add(@__ctrl13);
         private usercontrols_bootstrapbutton_ascx __BuildControlInformation() {
             System.IServiceProvider serviceProvider;
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_bootstrapbutton_ascx();
@@ -1119,9 +1119,9 @@ __ctrl.Add(@__ctrl13);
         private System.Web.UI.WebControls.PlaceHolder __BuildControlInfoPlaceHolder() {
             System.IServiceProvider serviceProvider;
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();

@@ -53,8 +53,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label __BuildControl__control2() {
             System.Web.UI.WebControls.Label @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -82,8 +82,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Literal __BuildControlTextBoxPanelName() {
             System.Web.UI.WebControls.Literal @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Literal)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Literal))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.Literal)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Literal))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Literal();
@@ -107,8 +107,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControl__control4() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -132,8 +132,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxDescription() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -159,8 +159,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControl__control6() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -184,8 +184,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxVisible() {
             System.Web.UI.WebControls.CheckBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.CheckBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.CheckBox();
@@ -210,8 +210,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControl__control10() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -235,8 +235,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxDisableForPDA() {
             System.Web.UI.WebControls.CheckBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.CheckBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.CheckBox();
@@ -261,8 +261,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControl__control12() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -286,8 +286,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxDisableForPC() {
             System.Web.UI.WebControls.CheckBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.CheckBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.CheckBox();
@@ -312,8 +312,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControl__control14() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -361,8 +361,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControl__control8() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -386,8 +386,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxRefreshInMs() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -416,8 +416,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControl__control18() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -441,8 +441,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxNumberOfClickRefreshs() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -472,8 +472,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControl__control20() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -497,8 +497,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxClickRefreshInMs() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -528,8 +528,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControl__control22() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -577,8 +577,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControl__control16() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -608,8 +608,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxGridSizeMove() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -638,8 +638,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControl__control26() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -663,8 +663,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxGridSizeResize() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -693,8 +693,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControl__control28() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -738,8 +738,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControl__control24() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -788,8 +788,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Button __BuildControlButtonUploadFile() {
             System.Web.UI.WebControls.Button @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Button)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Button))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Button();
@@ -820,8 +820,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.FileUpload __BuildControlFileUpload() {
             System.Web.UI.WebControls.FileUpload @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.FileUpload)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.FileUpload))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.FileUpload)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.FileUpload))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.FileUpload();
@@ -837,8 +837,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.RegularExpressionValidator __BuildControlRegularExpressionValidator1() {
             System.Web.UI.WebControls.RegularExpressionValidator @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.RegularExpressionValidator)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.RegularExpressionValidator))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.RegularExpressionValidator)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.RegularExpressionValidator))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.RegularExpressionValidator();
@@ -866,8 +866,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonDeleteExistingFiles() {
             usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -915,8 +915,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel __BuildControlUpdatePanelImage() {
             System.Web.UI.UpdatePanel @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -952,8 +952,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControl__control30() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -977,8 +977,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxLink() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -1005,8 +1005,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControl__control36() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1030,8 +1030,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonDeleteNode() {
             usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -1079,8 +1079,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel __BuildControlUpdatePanelDelete() {
             System.Web.UI.UpdatePanel @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -1119,8 +1119,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeleteNode() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1190,8 +1190,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabBuilding() {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabcontrol_ascx();

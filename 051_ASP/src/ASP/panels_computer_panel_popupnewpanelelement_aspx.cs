@@ -50,8 +50,8 @@ namespace ASP {
             // When an activator is registered, controls come from it, so dependency injection can
             // supply them; otherwise they are created directly. Every build method below repeats
             // this pattern.
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -65,13 +65,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton() {
-            global::usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
 
             // The field is assigned before initialization so the code-behind can reach this
@@ -98,13 +98,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlLabel() {
-            global::usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+        private global::ASP.usercontrols_button_ascx @__BuildControlLabel() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
 
             this.Label = @__ctrl;
@@ -121,13 +121,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlPicture() {
-            global::usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+        private global::ASP.usercontrols_button_ascx @__BuildControlPicture() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
 
             this.Picture = @__ctrl;
@@ -144,13 +144,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlFrame() {
-            global::usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+        private global::ASP.usercontrols_button_ascx @__BuildControlFrame() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
 
             this.Frame = @__ctrl;
@@ -167,13 +167,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlvideopic() {
-            global::usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+        private global::ASP.usercontrols_button_ascx @__BuildControlvideopic() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
 
             // The field and ID are lower-case videopic, unlike the other buttons; code-behind that
@@ -192,13 +192,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlKeypad() {
-            global::usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+        private global::ASP.usercontrols_button_ascx @__BuildControlKeypad() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
 
             this.Keypad = @__ctrl;
@@ -215,13 +215,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlSlider() {
-            global::usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+        private global::ASP.usercontrols_button_ascx @__BuildControlSlider() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
 
             this.Slider = @__ctrl;
@@ -238,13 +238,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonClose() {
-            global::usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonClose() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
 
             this.ButtonClose = @__ctrl;
@@ -275,7 +275,7 @@ namespace ASP {
             @__ctrl.Attributes["style"] = "position: absolute; bottom: 3px; right: 3px";
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
-            global::usercontrols_button_ascx @__ctrl1 = this.@__BuildControlButtonClose();
+            global::ASP.usercontrols_button_ascx @__ctrl1 = this.@__BuildControlButtonClose();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    "));
             return @__ctrl;
@@ -284,8 +284,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control6() {
             System.Web.UI.WebControls.Label @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -302,8 +302,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.CheckBox @__BuildControlCreateProfiElement() {
             System.Web.UI.WebControls.CheckBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.CheckBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.CheckBox();
@@ -350,27 +350,27 @@ namespace ASP {
             // flag set to true, as a literal; both numbers must match the resource read in the
             // constructor, or the literal shows the wrong markup.
             @__parser.AddParsedSubObject(this.CreateResourceBasedLiteralControl(1481, 271, true));
-            global::usercontrols_button_ascx @__ctrl1 = this.@__BuildControlButton();
+            global::ASP.usercontrols_button_ascx @__ctrl1 = this.@__BuildControlButton();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
-            global::usercontrols_button_ascx @__ctrl2 = this.@__BuildControlLabel();
+            global::ASP.usercontrols_button_ascx @__ctrl2 = this.@__BuildControlLabel();
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
-            global::usercontrols_button_ascx @__ctrl3 = this.@__BuildControlPicture();
+            global::ASP.usercontrols_button_ascx @__ctrl3 = this.@__BuildControlPicture();
             @__parser.AddParsedSubObject(@__ctrl3);
             // This literal closes the first row and opens the second; rows are three, three and
             // one button, so moving a button across rows requires editing these literal strings.
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    </div>\r\n                    <div style=\"left: auto; right: auto; text-align: center\">\r\n                        "));
-            global::usercontrols_button_ascx @__ctrl4 = this.@__BuildControlFrame();
+            global::ASP.usercontrols_button_ascx @__ctrl4 = this.@__BuildControlFrame();
             @__parser.AddParsedSubObject(@__ctrl4);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
-            global::usercontrols_button_ascx @__ctrl5 = this.@__BuildControlvideopic();
+            global::ASP.usercontrols_button_ascx @__ctrl5 = this.@__BuildControlvideopic();
             @__parser.AddParsedSubObject(@__ctrl5);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
-            global::usercontrols_button_ascx @__ctrl6 = this.@__BuildControlKeypad();
+            global::ASP.usercontrols_button_ascx @__ctrl6 = this.@__BuildControlKeypad();
             @__parser.AddParsedSubObject(@__ctrl6);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    </div>\r\n                    <div style=\"left: auto; right: auto; text-align: center\">\r\n                        "));
-            global::usercontrols_button_ascx @__ctrl7 = this.@__BuildControlSlider();
+            global::ASP.usercontrols_button_ascx @__ctrl7 = this.@__BuildControlSlider();
             @__parser.AddParsedSubObject(@__ctrl7);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    </div>\r\n                </div>\r\n\r\n                "));
             System.Web.UI.HtmlControls.HtmlGenericControl @__ctrl8 = this.@__BuildControl__control5();
@@ -396,8 +396,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanelMain() {
             System.Web.UI.UpdatePanel @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();

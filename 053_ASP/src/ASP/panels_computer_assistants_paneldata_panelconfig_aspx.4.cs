@@ -28,9 +28,9 @@ namespace ASP {
 			// the control is created directly. If the activator returns null, the first member
 			// access below throws NullReferenceException. If it returns another type, the cast
 			// throws InvalidCastException.
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
+				@__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.CheckBox();
@@ -84,9 +84,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.HtmlControls.HtmlTableRow __BuildControltr_background() {
 			global::System.Web.UI.HtmlControls.HtmlTableRow @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTableRow))));
+				@__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTableRow))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.HtmlControls.HtmlTableRow();
@@ -105,9 +105,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control82() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -139,9 +139,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control84() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -158,9 +158,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxTopoDisplayMode() {
 			global::System.Web.UI.WebControls.ListBox @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.ListBox();
@@ -186,9 +186,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control85() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -205,9 +205,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxFlipHorizontal() {
 			global::System.Web.UI.WebControls.CheckBox @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
+				@__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.CheckBox();
@@ -226,9 +226,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxFlipVertical() {
 			global::System.Web.UI.WebControls.CheckBox @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
+				@__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.CheckBox))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.CheckBox();
@@ -293,9 +293,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.HtmlControls.HtmlTableRow __BuildControltr_map() {
 			global::System.Web.UI.HtmlControls.HtmlTableRow @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTableRow))));
+				@__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTableRow))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.HtmlControls.HtmlTableRow();
@@ -313,9 +313,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control88() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -344,9 +344,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxZoomMode() {
 			global::System.Web.UI.WebControls.ListBox @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.ListBox();
@@ -370,9 +370,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control90() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -418,9 +418,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.HtmlControls.HtmlTableRow __BuildControltr_topo_zoom_mode() {
 			global::System.Web.UI.HtmlControls.HtmlTableRow @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTableRow))));
+				@__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlTableRow))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.HtmlControls.HtmlTableRow();
@@ -438,9 +438,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control93() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -469,9 +469,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control95() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -524,9 +524,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxFeatureMap() {
 			global::System.Web.UI.WebControls.ListBox @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.ListBox();
@@ -551,9 +551,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control99() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -606,9 +606,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxFeatureAssitants() {
 			global::System.Web.UI.WebControls.ListBox @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.ListBox();
@@ -634,9 +634,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control103() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -688,9 +688,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxFeatureEnergy() {
 			global::System.Web.UI.WebControls.ListBox @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.ListBox();
@@ -714,9 +714,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.Label __BuildControl__control107() {
 			global::System.Web.UI.WebControls.Label @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+				@__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -768,9 +768,9 @@ namespace ASP {
 		[global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
 		private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxFeaturePanels() {
 			global::System.Web.UI.WebControls.ListBox @__ctrl;
-			System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+			System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if ((serviceProvider != null)) {
-				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+				@__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
 			}
 			else {
 				@__ctrl = new global::System.Web.UI.WebControls.ListBox();

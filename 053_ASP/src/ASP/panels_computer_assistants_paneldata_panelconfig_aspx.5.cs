@@ -13,7 +13,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxAutoBootTuesday() {
             global::System.Web.UI.WebControls.CheckBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
             // The page field is assigned before ID and Text are set, so the field already points
             // at this instance while the factory is still configuring it.
             this.CheckBoxAutoBootTuesday = @__ctrl;
@@ -34,7 +34,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxAutoBootWednesday() {
             global::System.Web.UI.WebControls.CheckBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
             this.CheckBoxAutoBootWednesday = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.ID = "CheckBoxAutoBootWednesday";
@@ -47,7 +47,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxAutoBootThursday() {
             global::System.Web.UI.WebControls.CheckBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
             this.CheckBoxAutoBootThursday = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.ID = "CheckBoxAutoBootThursday";
@@ -58,7 +58,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxAutoBootFriday() {
             global::System.Web.UI.WebControls.CheckBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
             this.CheckBoxAutoBootFriday = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.ID = "CheckBoxAutoBootFriday";
@@ -69,7 +69,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.CheckBox __BuildControlCheckBoxAutoBootSaturday() {
             global::System.Web.UI.WebControls.CheckBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox)) : new global::System.Web.UI.WebControls.CheckBox()));
             this.CheckBoxAutoBootSaturday = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.ID = "CheckBoxAutoBootSaturday";
@@ -82,7 +82,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control174() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
+            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_PANEL_PANEL_X_AUTOMATIC_BOOT_HOUR"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
@@ -91,7 +91,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxAutoBootHour() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
             // This is the restart hour input. Nothing in this markup restricts its content, so
             // whatever text is posted reaches the page code unchanged.
             this.TextBoxAutoBootHour = @__ctrl;
@@ -104,7 +104,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control175() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
+            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
             @__ctrl.ApplyStyleSheetSkin(this);
             // This text is placed right after the hour box, separated by a single literal space,
             // and reads as the unit after the hour.
@@ -115,7 +115,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control176() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
+            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_PANEL_PANEL_X_AUTOMATIC_BOOT_MAX_MEMORY"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
@@ -124,7 +124,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxAutoBootMaxMemo() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
             // This is the memory limit input. The literal " MB" after it in the section layout is
             // fixed text and is not localized.
             this.TextBoxAutoBootMaxMemo = @__ctrl;
@@ -137,7 +137,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control177() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
+            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_PANEL_PANEL_X_AUTOMATIC_BOOT_MAX_CPU"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
@@ -146,7 +146,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxAutoBootMaxCpu() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
             // This is the processor limit input. It is followed by a fixed " %" literal that is
             // not taken from resources.
             this.TextBoxAutoBootMaxCpu = @__ctrl;
@@ -257,7 +257,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlTableRow __BuildControltr_advanced_autoboot() {
             global::System.Web.UI.HtmlControls.HtmlTableRow @__ctrl;
-            @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTableRow)) : new global::System.Web.UI.HtmlControls.HtmlTableRow()));
+            @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTableRow)) : new global::System.Web.UI.HtmlControls.HtmlTableRow()));
             this.tr_advanced_autoboot = @__ctrl;
             @__ctrl.ID = "tr_advanced_autoboot";
             ((global::System.Web.UI.IAttributeAccessor)(@__ctrl)).SetAttribute("style", "display:none");
@@ -270,7 +270,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control180() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
+            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
             @__ctrl.ApplyStyleSheetSkin(this);
             // The heading text for the telephony section is taken from resources, in the current
             // culture.
@@ -294,7 +294,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxPhoneDomain() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
             this.TextBoxPhoneDomain = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.ID = "TextBoxPhoneDomain";
@@ -305,7 +305,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control182() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
+            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_PANEL_VOIP_TEL_NUMBER"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
@@ -314,7 +314,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxPhoneNumber() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
             this.TextBoxPhoneNumber = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.ID = "TextBoxPhoneNumber";
@@ -325,7 +325,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control183() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
+            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "USERNAME"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
@@ -334,7 +334,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxPhoneUser() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
             this.TextBoxPhoneUser = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.ID = "TextBoxPhoneUser";
@@ -345,7 +345,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control184() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
+            @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label)) : new global::System.Web.UI.WebControls.Label()));
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "PASSWORD"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
@@ -354,7 +354,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxPhonePassword() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
+            @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox)) : new global::System.Web.UI.WebControls.TextBox()));
             this.TextBoxPhonePassword = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(this);
             @__ctrl.ID = "TextBoxPhonePassword";
@@ -414,7 +414,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlTableRow __BuildControltr_advanced_voip() {
             global::System.Web.UI.HtmlControls.HtmlTableRow @__ctrl;
-            @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTableRow)) : new global::System.Web.UI.HtmlControls.HtmlTableRow()));
+            @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTableRow)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTableRow)) : new global::System.Web.UI.HtmlControls.HtmlTableRow()));
             this.tr_advanced_voip = @__ctrl;
             @__ctrl.ID = "tr_advanced_voip";
             ((global::System.Web.UI.IAttributeAccessor)(@__ctrl)).SetAttribute("style", "display:none");
@@ -423,9 +423,9 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonReset() {
-            global::usercontrols_button_ascx @__ctrl;
-            @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx)) : new global::usercontrols_button_ascx()));
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonReset() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx)) : new global::ASP.usercontrols_button_ascx()));
             this.ButtonReset = @__ctrl;
             // The user control is tied to this page before its properties are set, so its own
             // initialization runs against the correct Page.
@@ -441,9 +441,9 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonSave() {
-            global::usercontrols_button_ascx @__ctrl;
-            @__ctrl = ((global::usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator != null ? global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx)) : new global::usercontrols_button_ascx()));
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonSave() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator != null ? global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx)) : new global::ASP.usercontrols_button_ascx()));
             this.ButtonSave = @__ctrl;
             // As with the reset button, the control is attached to the page before its ID and
             // properties are set.

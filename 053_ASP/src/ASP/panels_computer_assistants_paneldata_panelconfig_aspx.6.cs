@@ -89,8 +89,8 @@ namespace ASP {
             // When a web object activator is registered, the form comes from it so dependencies
             // can be injected; otherwise it is created directly. The same rule applies to the
             // update panel.
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlForm();
@@ -123,8 +123,8 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanel() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();

@@ -22,8 +22,8 @@ namespace __ASP {
             // Same rule as the page's control builders: the registered activator creates the page
             // when present, so constructor injection works; otherwise the page is created directly
             // with its parameterless constructor.
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                return global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_assistants_paneldata_panelconfig_aspx));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                return global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_assistants_paneldata_panelconfig_aspx));
             }
             else {
                 return new global::ASP.panels_computer_assistants_paneldata_panelconfig_aspx();

@@ -28,7 +28,7 @@ namespace ASP {
             global::ASP.usercontrols_roomassign_ascx @__ctrl;
             // When a web object activator is registered, controls come from it so they can receive
             // injected services; otherwise they are created directly.
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::ASP.usercontrols_roomassign_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_roomassign_ascx))));
             }
@@ -53,7 +53,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlIdentifierType() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -75,7 +75,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlIdentifierDisplayName() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -95,7 +95,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlIdentifierLong() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }

@@ -32,7 +32,7 @@ namespace ASP {
             global::System.Web.UI.WebControls.Label @__ctrl;
             // When a web object activator is registered, controls come from it so they can receive
             // injected services; otherwise they are created directly.
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -53,7 +53,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlpopRoom() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }

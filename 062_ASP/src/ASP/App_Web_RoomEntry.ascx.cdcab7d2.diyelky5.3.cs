@@ -33,7 +33,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField __BuildControlHiddenOrig() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
@@ -51,7 +51,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlRoomTextBox() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -72,7 +72,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlDeleteRoom() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -97,7 +97,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlChangeRoomName() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
@@ -122,7 +122,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlResetRoomName() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }

@@ -22,8 +22,8 @@ namespace ASP {
             // When an activator is registered, the control comes from that activator so a
             // container can supply it. Otherwise it is constructed directly. The other builders
             // below follow the same rule.
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -42,8 +42,8 @@ namespace ASP {
         ///</summary>
         private global::System.Web.UI.WebControls.HiddenField __BuildControlHiddenFieldDescription() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -62,8 +62,8 @@ namespace ASP {
         ///</summary>
         private global::System.Web.UI.HtmlControls.HtmlImage __BuildControlImg1() {
             System.Web.UI.HtmlControls.HtmlImage @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlImage();
@@ -84,13 +84,13 @@ namespace ASP {
         /// <summary>
         ///Messurements 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlMessurements() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlMessurements() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.Messurements = @__ctrl;
             // The button is bound to the hosting page before its properties are set, so it takes
@@ -120,13 +120,13 @@ namespace ASP {
         /// <summary>
         ///AttendSim 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlAttendSim() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlAttendSim() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.AttendSim = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -146,13 +146,13 @@ namespace ASP {
         /// <summary>
         ///Scenes 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlScenes() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlScenes() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.Scenes = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -173,13 +173,13 @@ namespace ASP {
         /// <summary>
         ///Relais 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlRelais() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlRelais() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.Relais = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -199,13 +199,13 @@ namespace ASP {
         /// <summary>
         ///Shutters 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlShutters() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlShutters() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.Shutters = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -225,13 +225,13 @@ namespace ASP {
         /// <summary>
         ///Directors 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlDirectors() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlDirectors() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.Directors = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -252,13 +252,13 @@ namespace ASP {
         /// <summary>
         ///Dimmers 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlDimmers() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlDimmers() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.Dimmers = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -278,13 +278,13 @@ namespace ASP {
         /// <summary>
         ///Memos 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlMemos() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlMemos() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.Memos = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -304,13 +304,13 @@ namespace ASP {
         /// <summary>
         ///Audio 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlAudio() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlAudio() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.Audio = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -330,13 +330,13 @@ namespace ASP {
         /// <summary>
         ///Alarm 的 控件。
         ///</summary>
-        private global::usercontrols_bootstrapbutton_ascx __BuildControlAlarm() {
-            global::usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_bootstrapbutton_ascx))));
+        private global::ASP.usercontrols_bootstrapbutton_ascx __BuildControlAlarm() {
+            global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_bootstrapbutton_ascx();
+                @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
             }
             this.Alarm = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);

@@ -32,9 +32,9 @@ namespace ASP {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
 			// When an activator is registered, it resolves the control so that injection can
 			// happen. Otherwise the control is constructed directly.
-			System.IServiceProvider __wasctx = HttpRuntime.WebObjectActivator;
+			System.IServiceProvider __wasctx = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if (__wasctx != null) {
-				@__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+				@__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
 			}
 			else {
 				@__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -108,9 +108,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlButtonPlay() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-			System.IServiceProvider __wasctx = HttpRuntime.WebObjectActivator;
+			System.IServiceProvider __wasctx = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if (__wasctx != null) {
-				@__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+				@__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
 			}
 			else {
 				@__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();

@@ -36,9 +36,9 @@ namespace ASP {
 			// When an object activator is registered, it creates the control so that dependency
 			// injection can supply it. Otherwise the control is constructed directly. Either way
 			// the result must be a usercontrols_bootstrapbutton_ascx, or the cast throws.
-			System.IServiceProvider __wasctx = HttpRuntime.WebObjectActivator;
+			System.IServiceProvider __wasctx = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if (__wasctx != null) {
-				@__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+				@__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
 			}
 			else {
 				@__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -121,9 +121,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlSceneButton() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-			System.IServiceProvider __wasctx = HttpRuntime.WebObjectActivator;
+			System.IServiceProvider __wasctx = global::WebObjectActivatorStandIn.WebObjectActivator;
 			if (__wasctx != null) {
-				@__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+				@__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
 			}
 			else {
 				@__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();

@@ -32,8 +32,8 @@ namespace ASP {
             // When an object activator is registered, it supplies the button so a container can
             // build it. Otherwise a plain instance is created. Either way the result is cast to
             // the button type and will throw if the activator returns another type.
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -58,8 +58,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlButtonStop() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -82,8 +82,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControlButtonOn() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();

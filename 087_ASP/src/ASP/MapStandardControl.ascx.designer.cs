@@ -22,9 +22,9 @@ namespace ASP
         {
             global::System.Web.UI.HtmlControls.HtmlImage @__ctrl;
 			global::System.Web.UI.IParserAccessor @__parser;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
             }
             else
             {

@@ -41,7 +41,7 @@ namespace __ASP {
         private static object Create_ASP_usercontrols_map_mapstandardcontrol_ascx() {
             // When a WebObjectActivator is registered, it supplies the control so dependency
             // injection can take part; otherwise the control is built with new.
-            System.IServiceProvider activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((activator != null)) {
                 // GetService may return null if the activator does not know the type, and that
                 // null is passed on to the caller unchecked.
@@ -53,7 +53,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_usercontrols_map_mapswitchcontrol_ascx() {
-            System.IServiceProvider activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((activator != null)) {
                 return activator.GetService(typeof(ASP.usercontrols_map_mapswitchcontrol_ascx));
             }
@@ -67,7 +67,7 @@ namespace __ASP {
         /// pattern as the standard and switch controls.
         /// </summary>
         private static object Create_ASP_usercontrols_map_mapsmallcontrol_ascx() {
-            System.IServiceProvider activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((activator != null)) {
                 return activator.GetService(typeof(ASP.usercontrols_map_mapsmallcontrol_ascx));
             }
@@ -77,7 +77,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_usercontrols_map_mapcellocontrol_ascx() {
-            System.IServiceProvider activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((activator != null)) {
                 return activator.GetService(typeof(ASP.usercontrols_map_mapcellocontrol_ascx));
             }
@@ -87,7 +87,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_usercontrols_map_mapdirectorcontrol_ascx() {
-            System.IServiceProvider activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((activator != null)) {
                 return activator.GetService(typeof(ASP.usercontrols_map_mapdirectorcontrol_ascx));
             }

@@ -36,9 +36,9 @@ namespace ASP {
 
          // When an activator is registered, controls come from it; otherwise they are created
          // directly.
-         if(System.Web.HttpRuntime.WebObjectActivator != null)
+         if(global::WebObjectActivatorStandIn.WebObjectActivator != null)
         {
-                @__ctrl = (global::System.Web.UI.WebControls.Label)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+                @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
             }
             else
             {
@@ -56,9 +56,9 @@ namespace ASP {
         private global::System.Web.UI.WebControls.Label __BuildControlLabelDescription() {
             global::System.Web.UI.WebControls.Label @__ctrl;
 
-         if(System.Web.HttpRuntime.WebObjectActivator != null)
+         if(global::WebObjectActivatorStandIn.WebObjectActivator != null)
         {
-                @__ctrl = (global::System.Web.UI.WebControls.Label)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+                @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
             }
             else
             {
@@ -75,9 +75,9 @@ namespace ASP {
         private global::System.Web.UI.WebControls.Button __BuildControlButtonShowPopup() {
             global::System.Web.UI.WebControls.Button @__ctrl;
 
-         if(System.Web.HttpRuntime.WebObjectActivator != null)
+         if(global::WebObjectActivatorStandIn.WebObjectActivator != null)
         {
-                @__ctrl = (global::System.Web.UI.WebControls.Button)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button));
+                @__ctrl = (global::System.Web.UI.WebControls.Button)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button));
             }
             else
             {
@@ -147,9 +147,9 @@ namespace ASP {
         private global::System.Web.UI.UpdatePanel __BuildControl__control2() {
             global::System.Web.UI.UpdatePanel __ctrl;
 
-         if(System.Web.HttpRuntime.WebObjectActivator != null)
+         if(global::WebObjectActivatorStandIn.WebObjectActivator != null)
         {
-                __ctrl = (global::System.Web.UI.UpdatePanel)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel));
+                __ctrl = (global::System.Web.UI.UpdatePanel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel));
             }
             else
             {

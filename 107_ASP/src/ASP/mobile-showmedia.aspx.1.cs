@@ -43,7 +43,7 @@ namespace ASP {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
             // When a WebObjectActivator is registered, it creates the control so dependency
             // injection can supply it. Otherwise the control is created directly.
-            global::System.IServiceProvider service = (global::System.IServiceProvider)global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider service = (global::System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service == null)) {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
             }
@@ -63,7 +63,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldSelectedMenuId() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider service = (global::System.IServiceProvider)global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider service = (global::System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service == null)) {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
             }
@@ -82,7 +82,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderMenus() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            global::System.IServiceProvider service = (global::System.IServiceProvider)global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider service = (global::System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service == null)) {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
             }
@@ -151,7 +151,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControlUpdatePanelMain() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            global::System.IServiceProvider service = (global::System.IServiceProvider)global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider service = (global::System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service == null)) {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
             }
@@ -174,7 +174,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlIframe @__BuildControlIFrame() {
             global::System.Web.UI.HtmlControls.HtmlIframe @__ctrl;
-            global::System.IServiceProvider service = (global::System.IServiceProvider)global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider service = (global::System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service == null)) {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlIframe();
             }
@@ -219,7 +219,7 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControlUpdatePanelContent() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            global::System.IServiceProvider service = (global::System.IServiceProvider)global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider service = (global::System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((service == null)) {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
             }

@@ -12,11 +12,11 @@ namespace ASP {
         /// </summary>
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx @__BuildControlButton45() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton45() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             // The field is assigned before InitializeAsUserControl, so page code that reads
             // Button45 sees the same instance that ends up in the control tree.
-            @__ctrl = new global::usercontrols_button_ascx();
+            @__ctrl = new global::ASP.usercontrols_button_ascx();
             this.Button45 = @__ctrl;
             // The control is initialised against the page before any property is set, so the
             // values below land on a control that is already attached.
@@ -35,9 +35,9 @@ namespace ASP {
         
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx @__BuildControlButton46() {
-            global::usercontrols_button_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_button_ascx();
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton46() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_button_ascx();
             this.Button46 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "Button46";
@@ -52,9 +52,9 @@ namespace ASP {
         
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx @__BuildControlButton47() {
-            global::usercontrols_button_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_button_ascx();
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton47() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_button_ascx();
             this.Button47 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "Button47";
@@ -67,9 +67,9 @@ namespace ASP {
         
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx @__BuildControlButton48() {
-            global::usercontrols_button_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_button_ascx();
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton48() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_button_ascx();
             this.Button48 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "Button48";
@@ -82,9 +82,9 @@ namespace ASP {
         
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_slider_ascx @__BuildControlSliderWallpaperDarken() {
-            global::usercontrols_slider_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_slider_ascx();
+        private global::ASP.usercontrols_slider_ascx @__BuildControlSliderWallpaperDarken() {
+            global::ASP.usercontrols_slider_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_slider_ascx();
             this.SliderWallpaperDarken = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "SliderWallpaperDarken";
@@ -100,9 +100,9 @@ namespace ASP {
         
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_slider_ascx @__BuildControlSliderColorDarken() {
-            global::usercontrols_slider_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_slider_ascx();
+        private global::ASP.usercontrols_slider_ascx @__BuildControlSliderColorDarken() {
+            global::ASP.usercontrols_slider_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_slider_ascx();
             this.SliderColorDarken = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "SliderColorDarken";
@@ -128,9 +128,9 @@ namespace ASP {
         
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_slider_ascx @__BuildControlSliderButtonTransparency() {
-            global::usercontrols_slider_ascx @__ctrl;
-            @__ctrl = new global::usercontrols_slider_ascx();
+        private global::ASP.usercontrols_slider_ascx @__BuildControlSliderButtonTransparency() {
+            global::ASP.usercontrols_slider_ascx @__ctrl;
+            @__ctrl = new global::ASP.usercontrols_slider_ascx();
             this.SliderButtonTransparency = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "SliderButtonTransparency";
@@ -186,7 +186,7 @@ namespace ASP {
             // This span is opened here and closed in the literal after the slider. Moving the
             // slider out of this pair breaks the markup.
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("<span style=\'font-size:6pt;color:gray\'>"));
-            global::usercontrols_slider_ascx @__ctrl1 = this.__BuildControlSliderButtonTransparency();
+            global::ASP.usercontrols_slider_ascx @__ctrl1 = this.__BuildControlSliderButtonTransparency();
             @__parser.AddParsedSubObject(@__ctrl1);
             // The hint shows the two accepted input forms, a hex code such as #d1dbf0 or
             // rgb(r,g,b). The example is the same colour this row uses as its bgcolor.

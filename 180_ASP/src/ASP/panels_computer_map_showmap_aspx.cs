@@ -63,9 +63,9 @@ namespace ASP {
             // Every builder follows this pattern. If a WebObjectActivator is registered it
             // supplies the control; otherwise one is created directly. An activator that returns
             // null for a type makes the next member access throw NullReferenceException.
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Literal)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Literal))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Literal)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Literal))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Literal();
@@ -83,9 +83,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlTitle @__BuildControl__control3() {
             global::System.Web.UI.HtmlControls.HtmlTitle @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTitle)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTitle))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTitle)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTitle))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlTitle();
@@ -106,9 +106,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control4() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -128,9 +128,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control5() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -147,9 +147,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control6() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -166,9 +166,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control7() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -185,9 +185,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control8() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -204,9 +204,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control9() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -223,9 +223,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control10() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -242,9 +242,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control11() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -264,9 +264,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control12() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -283,9 +283,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control13() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlLink();
@@ -523,9 +523,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.ScriptManager @__BuildControlMainScriptManager() {
             global::System.Web.UI.ScriptManager @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.ScriptManager)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.ScriptManager))));
+                @__ctrl = ((global::System.Web.UI.ScriptManager)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.ScriptManager))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.ScriptManager();
@@ -544,9 +544,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlPrgMode() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -568,9 +568,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlAddMode() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -588,9 +588,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlSelectedElement() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -608,9 +608,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlSelectedType() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -628,9 +628,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlIgnoreOneClick() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -650,9 +650,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlParam1() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -670,9 +670,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlParam2() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -690,9 +690,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlParam3() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -710,9 +710,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlMap() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -730,9 +730,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlImageRefreshTimerInitial() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -756,9 +756,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlImageRefreshTimer() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -777,9 +777,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlImageRefreshTimerId() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -799,9 +799,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlZoomMode() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -821,9 +821,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.HiddenField @__BuildControlZoomWidth() {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((global::System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -841,9 +841,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlSavePositionButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -867,9 +867,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlDoNothingBtn() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -889,9 +889,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlNewElementButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -911,9 +911,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlNewBuyElementButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -933,9 +933,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlSaveIndicesButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -955,9 +955,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlDeleteElementsButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -977,9 +977,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlPrgModeButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -999,9 +999,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlShowHideLayerButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -1021,9 +1021,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlConfigButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -1043,9 +1043,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlZoomModeButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -1065,9 +1065,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlGridModeButton() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -1175,9 +1175,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControlUpdatePanelMain() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -1211,9 +1211,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Literal @__BuildControlPanelName2() {
             global::System.Web.UI.WebControls.Literal @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Literal)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Literal))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Literal)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Literal))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Literal();
@@ -1271,9 +1271,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control30() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1306,9 +1306,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control31() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1338,9 +1338,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control32() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1370,9 +1370,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control33() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1402,9 +1402,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control34() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1434,9 +1434,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control35() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1598,9 +1598,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlImage @__BuildControlimageMap() {
             global::System.Web.UI.HtmlControls.HtmlImage @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlImage();
@@ -1667,9 +1667,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlImage @__BuildControlGebauedeMapImg2() {
             global::System.Web.UI.HtmlControls.HtmlImage @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlImage();
@@ -1719,9 +1719,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlImage @__BuildControlAniamtedLoading() {
             global::System.Web.UI.HtmlControls.HtmlImage @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlImage();
@@ -1740,9 +1740,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control36() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1759,9 +1759,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControl__control37() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -1783,9 +1783,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control38() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1829,9 +1829,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control39() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1848,9 +1848,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control40() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -1867,9 +1867,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControl__control41() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -1892,9 +1892,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_bootstrapbutton_ascx @__BuildControl__control42() {
             global::ASP.usercontrols_bootstrapbutton_ascx @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_bootstrapbutton_ascx();
@@ -1916,9 +1916,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlDisablePopUpIntegrate() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -1940,9 +1940,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlForm @__BuildControlMainForm() {
             global::System.Web.UI.HtmlControls.HtmlForm @__ctrl;
-            global::System.IServiceProvider ctx = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider ctx = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((ctx != null)) {
-                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
+                @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.HtmlControls.HtmlForm();
