@@ -152,7 +152,7 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
         // Only numbers pass into the script text; the check uses invariant culture, so "40.5" is
         // accepted and "40,5" is not.
         if (!IsNumeric(value)) return "[ERR]: invalid value";
-        ScriptRunner.ScriptRunnerWrapper.RunScript(dimmer, command : "SetDimmerValue \"" + dimmer.EntryName + "\", " + value + ", 250");
+        ScriptRunner.ScriptRunnerWrapper.RunScript(dimmer, script: "SetDimmerValue \"" + dimmer.EntryName + "\", " + value + ", 250");
         return "[OK]";
     }
 
@@ -176,7 +176,7 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
         var dimmer = HBDimmer.FindByName(who);
         if ((dimmer == null) || !dimmer.Exists()) return "[ERR]: not found";
         if (!IsNumeric(value)) return "[ERR]: invalid value";
-        ScriptRunner.ScriptRunnerWrapper.RunScript(dimmer, command : "SetDimmerColorTemperature \"" + dimmer.EntryName + "\", " + value + ", 250");
+        ScriptRunner.ScriptRunnerWrapper.RunScript(dimmer, script: "SetDimmerColorTemperature \"" + dimmer.EntryName + "\", " + value + ", 250");
         return "[OK]";
     }
        
@@ -210,11 +210,11 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
                 // ("Zuhause"); any other value changes nothing.
                 if (value.ToLower() == "play")
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(status, command: "SetStatus \"" + status.EntryName + "\",\"AusserHaus\"");                    
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(status, script: "SetStatus \"" + status.EntryName + "\",\"AusserHaus\"");                    
                 }
                 else if (value.ToLower() == "rec")
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(status, command: "SetStatus \"" + status.EntryName + "\",\"Zuhause\"");                    
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(status, script: "SetStatus \"" + status.EntryName + "\",\"Zuhause\"");                    
                 }
                 
                 break;
@@ -224,7 +224,7 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
                 var director = HBDirector.FindByName(name);
                 if ((director == null) || !director.Exists()) return "[ERR]: not found";
                 if (!IsNumeric(value)) return "[ERR]: invalid value";
-                ScriptRunner.ScriptRunnerWrapper.RunScript(director, command: "SetDirectorValue \"" + director.EntryName + "\", " + value);
+                ScriptRunner.ScriptRunnerWrapper.RunScript(director, script: "SetDirectorValue \"" + director.EntryName + "\", " + value);
                 break;
 
             case HBDashboard.WidgetType.Relais:
@@ -235,11 +235,11 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
                 // including an empty one, switches it off.
                 if (value == "true") 
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(relais, command: "RelaisOn \"" + relais.EntryName + "\"");                    
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(relais, script: "RelaisOn \"" + relais.EntryName + "\"");                    
                 }
                 else
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(relais, command: "RelaisOff \"" + relais.EntryName + "\"");                    
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(relais, script: "RelaisOff \"" + relais.EntryName + "\"");                    
                 }
                 break;
 
@@ -251,12 +251,12 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
                 // SetDimmerValue.
                 if (value == "125")
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(dimmer, command: "DimmerOnX \"" + dimmer.EntryName + "\"");
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(dimmer, script: "DimmerOnX \"" + dimmer.EntryName + "\"");
                 }
                 else
                 {
                     if (!IsNumeric(value)) return "[ERR]: invalid value";
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(dimmer, command: "SetDimmerValue \"" + dimmer.EntryName + "\", " + value + ", 250");
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(dimmer, script: "SetDimmerValue \"" + dimmer.EntryName + "\", " + value + ", 250");
                 }
                 break;
 
@@ -270,27 +270,27 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
                 {
                     if (rolladen.Direction.Equals("UP", StringComparison.CurrentCultureIgnoreCase))
                     {
-                        ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, command: "ShutterStop \"" + rolladen.EntryName + "\"");
+                        ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, script: "ShutterStop \"" + rolladen.EntryName + "\"");
                     }
                     else
                     {
-                        ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, command: "ShutterUp \"" + rolladen.EntryName + "\"");
+                        ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, script: "ShutterUp \"" + rolladen.EntryName + "\"");
                     }
                 }
                 else if (value.ToLower() == "down")
                 {
                     if (rolladen.Direction.Equals("DN", StringComparison.CurrentCultureIgnoreCase))
                     {
-                        ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, command: "ShutterStop \"" + rolladen.EntryName + "\"");
+                        ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, script: "ShutterStop \"" + rolladen.EntryName + "\"");
                     }
                     else
                     {
-                        ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, command: "ShutterDown \"" + rolladen.EntryName + "\"");
+                        ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, script: "ShutterDown \"" + rolladen.EntryName + "\"");
                     }
                 }
                 else if (value.ToLower() == "stop")
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, command: "ShutterStop \"" + rolladen.EntryName + "\"");
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(rolladen, script: "ShutterStop \"" + rolladen.EntryName + "\"");
                 }
                 break;
 
@@ -300,15 +300,15 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
                 if ((tube == null) || !tube.Exists()) return "[ERR]: not found";
                 if (value.ToLower() == "volup")
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(tube, command: "ShiftTubeParameter   \"" + tube.EntryName + "\", \"Volume\", 5,0,255");
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(tube, script: "ShiftTubeParameter   \"" + tube.EntryName + "\", \"Volume\", 5,0,255");
                 }
                 else if (value.ToLower() == "voldown")
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(tube, command: "ShiftTubeParameter   \"" + tube.EntryName + "\", \"Volume\", -5,0,255");
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(tube, script: "ShiftTubeParameter   \"" + tube.EntryName + "\", \"Volume\", -5,0,255");
                 }
                 else if (value.ToLower() == "pause")
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(tube, command: "AudioStop \"" + tube.EntryName + "\"");
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(tube, script: "AudioStop \"" + tube.EntryName + "\"");
                 }
                 else if (value.ToLower() == "play")
                 {
@@ -325,7 +325,7 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
                 if (!zones.Any(o => o.EntryName.Equals(name, StringComparison.CurrentCultureIgnoreCase))) return "[ERR]: not found";
                 var zone = zones.First(o => o.EntryName.Equals(name, StringComparison.CurrentCultureIgnoreCase));
                 // Only arming is supported from here; any other value is ignored.
-                if (value.ToLower() == "arm") ScriptRunner.ScriptRunnerWrapper.RunScript(zone, command: "AlarmZoneSet \"" + zone.EntryName + "\", \"S1\", \"\"");
+                if (value.ToLower() == "arm") ScriptRunner.ScriptRunnerWrapper.RunScript(zone, script: "AlarmZoneSet \"" + zone.EntryName + "\", \"S1\", \"\"");
                 break;
 
             case HBDashboard.WidgetType.Scene:
@@ -334,12 +334,12 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
                 if ((scene == null) || !scene.Exists()) return "[ERR]: not found";
                 if (value.ToLower() == "on")
                 {
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(scene, command: "RunScene \"" + scene.EntryName + "\", 250");
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(scene, script: "RunScene \"" + scene.EntryName + "\", 250");
                 }
                 else
                 {
                     // Any value other than "on" runs the scene with the "=0" option.
-                    ScriptRunner.ScriptRunnerWrapper.RunScript(scene, command: "RunSceneExt \"" + scene.EntryName + "\", 250, \"=0\"");
+                    ScriptRunner.ScriptRunnerWrapper.RunScript(scene, script: "RunSceneExt \"" + scene.EntryName + "\", 250, \"=0\"");
                 }
                 break;
         } 

@@ -31,6 +31,14 @@ namespace HouseBaseData.Actors
             return HBDevice.GetNode(Enum.HouseBaseType.Director, houseBaseRoot).SubNodes.Select(subNode => new HBDirector(subNode.HouseBasePath)).ToList();
         }
 
+        /// <summary>
+        /// The director of that name (case ignored), or null.
+        /// </summary>
+        public static HBDirector FindByName(string directorName)
+        {
+            return FindAll(HouseBaseRoot).FirstOrDefault(o => o.EntryName.Equals(directorName, StringComparison.CurrentCultureIgnoreCase));
+        }
+
         public string ActPreset
         {
             get { return ReadText("ActPreset"); }

@@ -48,6 +48,14 @@ namespace HouseBaseData.Sensors
             return HBDevice.GetNode(Enum.HouseBaseType.Meteo, houseBaseRoot).SubNodes.Select(subNode => new HBMeteo(subNode.HouseBasePath)).ToList();
         }
 
+        /// <summary>
+        /// The weather value of that name (case ignored), or null.
+        /// </summary>
+        public static HBMeteo FindByEntryName(string entryName)
+        {
+            return FindAll(HouseBaseRoot).FirstOrDefault(o => o.EntryName.Equals(entryName, StringComparison.CurrentCultureIgnoreCase));
+        }
+
         public virtual float ActValue
         {
             get { return ReadFloatText("ActValue", 0); }
