@@ -8,6 +8,7 @@ using VBScriptParser;
 using VBScriptParser.ParserLogic;
 using System.Collections.Generic;
 using ScriptRunner;
+using XmlToFunctionMaper = InterfacesAndClasses2.ScriptRunner.XmlToFunctionMaper;
 
 public partial class UserControls_Config_PrgEditControl : System.Web.UI.UserControl
 {

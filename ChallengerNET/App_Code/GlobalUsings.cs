@@ -2,3 +2,6 @@
 // InterfacesAndClasses, without importing that namespace (which would make its GlobalParameters
 // ambiguous there).
 global using CPPS = InterfacesAndClasses.CPPS;
+// The site's pages name the node types (HouseBaseData.Enum.HouseBaseType) without importing that
+// namespace.
+global using HouseBaseType = HouseBaseData.Enum.HouseBaseType;

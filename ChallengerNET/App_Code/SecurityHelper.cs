@@ -17,7 +17,7 @@ public static partial class SecurityHelper
     /// </summary>
     public static int CPPS_ErrorCode = 0;
 
-    private static string UserRightsPath
+    internal static string UserRightsPath
     {
         get { return Path.Combine(Visi2Helper.HouseBasePath, "System", "Security", "UserRights"); }
     }

@@ -476,4 +476,132 @@ public partial class Visi2Helper
     {
         return GetSorted("Panels", "PC_InfoWeb");
     }
+
+    public static List<HouseBaseAccess> GetSortedMaps()
+    {
+        return GetSorted("Maps");
+    }
+
+    /// <summary>
+    /// The templates new nodes are made from: the folder Templates beside the data root (the
+    /// product keeps Data\HouseBase and Data\Templates side by side).
+    /// </summary>
+    public static string TemplatePath
+    {
+        get { return Path.Combine(Path.GetDirectoryName(HouseBasePath), "Templates"); }
+    }
+
+    /// <summary>
+    /// A new node made from a template (<see cref="HouseBaseData.HBNode.InstantiateFromTemplate"/>).
+    /// </summary>
+    public static HouseBaseData.HBNode InstantiateFromTemplate(string templatePath, string destinationPath, string description = null)
+    {
+        return HouseBaseData.HBNode.InstantiateFromTemplate(templatePath, destinationPath, description);
+    }
+
+    /// <summary>
+    /// Copies a node with its properties and sub nodes (<see cref="HouseBaseData.HouseBaseNode.CopyFolder"/>).
+    /// </summary>
+    public static void CopyFolder(string sourcePath, string destinationPath, string prefixToIgnore = null)
+    {
+        HouseBaseData.HouseBaseNode.CopyFolder(sourcePath, destinationPath, prefixToIgnore);
+    }
+
+    /// <summary>
+    /// Selects the list's item with that value; a value the list lacks (a stored one no longer
+    /// offered) is added first, so it stays selected.
+    /// </summary>
+    public static void ListBoxSelectOrInsertValue(System.Web.UI.WebControls.ListControl listBox, string value)
+    {
+        value = value ?? string.Empty;
+        System.Web.UI.WebControls.ListItem item = listBox.Items.FindByValue(value);
+        if (item == null)
+        {
+            item = new System.Web.UI.WebControls.ListItem(value, value);
+            listBox.Items.Add(item);
+        }
+        listBox.ClearSelection();
+        item.Selected = true;
+    }
+
+    /// <summary>
+    /// Whether a name (a node's folder name, already made fit for a file name) holds a character
+    /// other than letters, digits, blanks and - _ . ( ), which the pages' links and scripts
+    /// would break on.
+    /// </summary>
+    public static bool HasStringSpecialChars(string s)
+    {
+        return (s ?? string.Empty).Any(c => !char.IsLetterOrDigit(c) && !char.IsWhiteSpace(c) && "-_.()".IndexOf(c) < 0);
+    }
+
+    /// <summary>
+    /// The control that caused the postback: the one named in __EVENTTARGET, else the button
+    /// (or image button) found among the posted fields; null on a first request.
+    /// </summary>
+    public static Control GetPostBackControl(Page page)
+    {
+        if (!page.IsPostBack)
+        {
+            return null;
+        }
+        string target = page.Request.Params["__EVENTTARGET"];
+        if (!string.IsNullOrEmpty(target))
+        {
+            return page.FindControl(target);
+        }
+        foreach (string key in page.Request.Form)
+        {
+            if (key == null)
+            {
+                continue;
+            }
+            string name = key.EndsWith(".x") || key.EndsWith(".y") ? key.Substring(0, key.Length - 2) : key;
+            Control control = page.FindControl(name);
+            if (control is System.Web.UI.WebControls.IButtonControl)
+            {
+                return control;
+            }
+        }
+        return null;
+    }
+
+    /// <summary>
+    /// A stored colour as the controls take it: six hex digits without "#"; a colour name
+    /// ("Red") is turned into them; an empty one stays empty.
+    /// </summary>
+    public static string GetColor(string color)
+    {
+        color = (color ?? string.Empty).Trim().TrimStart('#');
+        if (color.Length == 0 || Regex.IsMatch(color, "^[0-9A-Fa-f]{6}$"))
+        {
+            return color.ToUpperInvariant();
+        }
+        System.Drawing.Color named = System.Drawing.Color.FromName(color);
+        return named.IsKnownColor ? (named.R.ToString("X2") + named.G.ToString("X2") + named.B.ToString("X2")) : color;
+    }
+
+    /// <summary>
+    /// Whether the site runs in debug mode (web.config compilation debug).
+    /// </summary>
+    public static bool IsDebug
+    {
+        get { return HttpContext.Current != null && HttpContext.Current.IsDebuggingEnabled; }
+    }
+
+    /// <summary>
+    /// The address that shows a file of the data root (an element's document), the site's file
+    /// page that the common tab links other documents to.
+    /// </summary>
+    public static string GetImageUrl(string file)
+    {
+        return "/Visi2/_Library/File.aspx?File=" + UrlEncode(file);
+    }
+
+    /// <summary>
+    /// The client script that shows such an image on its own, in a new window.
+    /// </summary>
+    public static string GetScriptShowImageFullscreen(string file)
+    {
+        return "window.open('" + HttpUtility.JavaScriptStringEncode(GetImageUrl(file)) + "');";
+    }
 }

@@ -53,8 +53,15 @@ namespace ScriptRunner.Engine
             Register("Year", (c, a) => (double)ToDate(Arg(a, 0)).Year);
             // Sunday is 1, as in VBScript.
             Register("Weekday", (c, a) => (double)((int)ToDate(Arg(a, 0)).DayOfWeek + 1));
+            BuiltIn = new HashSet<string>(Table.Keys, StringComparer.OrdinalIgnoreCase);
             DeviceFunctions.RegisterAll();
         }
+
+        /// <summary>
+        /// The VBScript functions (texts, numbers, times), which all give a value; the rest are
+        /// device functions.
+        /// </summary>
+        public static readonly HashSet<string> BuiltIn;
 
         /// <summary>
         /// Adds or replaces a function.
@@ -62,6 +69,14 @@ namespace ScriptRunner.Engine
         public static void Register(string name, Func<ScriptContext, object[], object> function)
         {
             Table[name] = function;
+        }
+
+        /// <summary>
+        /// The names of all functions, as registered.
+        /// </summary>
+        public static IEnumerable<string> Names
+        {
+            get { return Table.Keys; }
         }
 
         /// <summary>

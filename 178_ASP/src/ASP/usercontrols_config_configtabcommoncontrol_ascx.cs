@@ -45,14 +45,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonRenameNode() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonRenameNode() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonRenameNode = @__ctrl;
             // InitializeAsUserControl binds the nested user control to the hosting page. Without
@@ -75,7 +75,7 @@ namespace ASP {
         private void __BuildControl__control4(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            "));
-            global::usercontrols_button_ascx @__ctrl1;
+            global::ASP.usercontrols_button_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlButtonRenameNode();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
@@ -133,14 +133,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowName() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowName() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowName = @__ctrl;
             // The row's Content template has to be assigned before InitializeAsUserControl so the
@@ -186,14 +186,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDescription() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDescription() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDescription = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control5));
@@ -236,14 +236,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMap() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMap() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             this.ConfigSubRowMap = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control7));
@@ -257,14 +257,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_boolcontrol_ascx __BuildControlBoolMapMoveOthers() {
-            global::usercontrols_config_boolcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolMapMoveOthers() {
+            global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_boolcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
             }
             this.BoolMapMoveOthers = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -280,21 +280,21 @@ namespace ASP {
         private void __BuildControl__control8(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
-            global::usercontrols_config_boolcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlBoolMapMoveOthers();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMoveOthers() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMoveOthers() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             this.ConfigSubRowMoveOthers = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control8));
@@ -310,25 +310,25 @@ namespace ASP {
         private void __BuildControl__control6(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlConfigSubRowMap();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl2;
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl2;
             @__ctrl2 = this.__BuildControlConfigSubRowMoveOthers();
             __parser.AddParsedSubObject(@__ctrl2);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                \r\n            \r\n            "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMap() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMap() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowMap = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control6));
@@ -339,14 +339,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_roomassign_ascx __BuildControlRoomSetup() {
-            global::usercontrols_roomassign_ascx @__ctrl;
+        private global::ASP.usercontrols_roomassign_ascx __BuildControlRoomSetup() {
+            global::ASP.usercontrols_roomassign_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_roomassign_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_roomassign_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_roomassign_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_roomassign_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_roomassign_ascx();
+                @__ctrl = new global::ASP.usercontrols_roomassign_ascx();
             }
             this.RoomSetup = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -358,21 +358,21 @@ namespace ASP {
         private void __BuildControl__control9(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            <div class=\"\" style=\"float: right; margin-right: 50px\">\r\n                "));
-            global::usercontrols_roomassign_ascx @__ctrl1;
+            global::ASP.usercontrols_roomassign_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlRoomSetup();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            </div>\r\n        "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowRoom() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowRoom() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowRoom = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control9));
@@ -474,14 +474,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonUpdateFirmware() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonUpdateFirmware() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonUpdateFirmware = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -497,14 +497,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonCancelFirmware() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonCancelFirmware() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonCancelFirmware = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -539,11 +539,11 @@ namespace ASP {
             __parser.AddParsedSubObject(@__ctrl4);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            <br/><br/>\r\n                        </div>\r\n   " +
                         "                     <div style=\"float:right\">\r\n                            "));
-            global::usercontrols_button_ascx @__ctrl5;
+            global::ASP.usercontrols_button_ascx @__ctrl5;
             @__ctrl5 = this.__BuildControlButtonUpdateFirmware();
             __parser.AddParsedSubObject(@__ctrl5);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            "));
-            global::usercontrols_button_ascx @__ctrl6;
+            global::ASP.usercontrols_button_ascx @__ctrl6;
             @__ctrl6 = this.__BuildControlButtonCancelFirmware();
             __parser.AddParsedSubObject(@__ctrl6);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        </div>\r\n                    </div>\r\n\r\n          " +
@@ -583,14 +583,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowFirmware() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowFirmware() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowFirmware = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control10));
@@ -653,14 +653,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeviceReplacement() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeviceReplacement() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDeviceReplacement = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control12));
@@ -672,14 +672,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_boolcontrol_ascx __BuildControlBoolEnabled() {
-            global::usercontrols_config_boolcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolEnabled() {
+            global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_boolcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
             }
             this.BoolEnabled = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -695,21 +695,21 @@ namespace ASP {
         private void __BuildControl__control14(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
-            global::usercontrols_config_boolcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlBoolEnabled();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowDisabled() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowDisabled() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             this.ConfigSubRowDisabled = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control14));
@@ -724,21 +724,21 @@ namespace ASP {
         private void __BuildControl__control13(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlConfigSubRowDisabled();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDisabled() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDisabled() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDisabled = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control13));
@@ -920,14 +920,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDocsAndTools() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDocsAndTools() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDocsAndTools = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control15));
@@ -938,14 +938,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonShowHouseBaseBrowser() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonShowHouseBaseBrowser() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonShowHouseBaseBrowser = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -961,7 +961,7 @@ namespace ASP {
         private void __BuildControl__control20(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            "));
-            global::usercontrols_button_ascx @__ctrl1;
+            global::ASP.usercontrols_button_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlButtonShowHouseBaseBrowser();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
@@ -997,14 +997,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowHouseBaseBrowser() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowHouseBaseBrowser() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowHouseBaseBrowser = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control19));
@@ -1015,14 +1015,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_applicationstartstopcontrol_ascx __BuildControlHouseBaseManagerStartStop() {
-            global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_applicationstartstopcontrol_ascx __BuildControlHouseBaseManagerStartStop() {
+            global::ASP.usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_applicationstartstopcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_applicationstartstopcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_applicationstartstopcontrol_ascx();
             }
             this.HouseBaseManagerStartStop = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1040,21 +1040,21 @@ namespace ASP {
         private void __BuildControl__control21(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_applicationstartstopcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlHouseBaseManagerStartStop();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowHouseBaseManagerStartStop() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowHouseBaseManagerStartStop() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowHouseBaseManagerStartStop = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control21));
@@ -1066,14 +1066,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_applicationstartstopcontrol_ascx __BuildControlMediaServerStartStop() {
-            global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_applicationstartstopcontrol_ascx __BuildControlMediaServerStartStop() {
+            global::ASP.usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_applicationstartstopcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_applicationstartstopcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_applicationstartstopcontrol_ascx();
             }
             this.MediaServerStartStop = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1087,21 +1087,21 @@ namespace ASP {
         private void __BuildControl__control22(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_applicationstartstopcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlMediaServerStartStop();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMediaServerStartStop() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMediaServerStartStop() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowMediaServerStartStop = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control22));
@@ -1113,14 +1113,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_applicationstartstopcontrol_ascx __BuildControlVideoServerStartStop() {
-            global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_applicationstartstopcontrol_ascx __BuildControlVideoServerStartStop() {
+            global::ASP.usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_applicationstartstopcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_applicationstartstopcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_applicationstartstopcontrol_ascx();
             }
             this.VideoServerStartStop = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1134,21 +1134,21 @@ namespace ASP {
         private void __BuildControl__control23(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_applicationstartstopcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlVideoServerStartStop();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowVideoServerStartStop() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowVideoServerStartStop() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowVideoServerStartStop = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control23));
@@ -1160,14 +1160,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_applicationstartstopcontrol_ascx __BuildControlAccAndSecStartStop() {
-            global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_applicationstartstopcontrol_ascx __BuildControlAccAndSecStartStop() {
+            global::ASP.usercontrols_config_applicationstartstopcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_applicationstartstopcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_applicationstartstopcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_applicationstartstopcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_applicationstartstopcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_applicationstartstopcontrol_ascx();
             }
             this.AccAndSecStartStop = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1181,21 +1181,21 @@ namespace ASP {
         private void __BuildControl__control24(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::usercontrols_config_applicationstartstopcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_applicationstartstopcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlAccAndSecStartStop();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowAccAndSecStartStop() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowAccAndSecStartStop() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowAccAndSecStartStop = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control24));
@@ -1228,14 +1228,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonUpdate() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonUpdate() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonUpdate = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1257,7 +1257,7 @@ namespace ASP {
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        </div>\r\n                        <div style=\"float:rig" +
                         "ht\">\r\n                            "));
-            global::usercontrols_button_ascx @__ctrl2;
+            global::ASP.usercontrols_button_ascx @__ctrl2;
             @__ctrl2 = this.__BuildControlButtonUpdate();
             __parser.AddParsedSubObject(@__ctrl2);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        </div>\r\n                    "));
@@ -1295,14 +1295,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowStatus() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowStatus() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowStatus = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control25));
@@ -1342,14 +1342,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowType() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowType() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowType = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control27));
@@ -1361,14 +1361,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::panels_computer_popups_popupdisplayreferences_ascx __BuildControlReferancePopUp() {
-            global::panels_computer_popups_popupdisplayreferences_ascx @__ctrl;
+        private global::ASP.panels_computer_popups_popupdisplayreferences_ascx __BuildControlReferancePopUp() {
+            global::ASP.panels_computer_popups_popupdisplayreferences_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::panels_computer_popups_popupdisplayreferences_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::panels_computer_popups_popupdisplayreferences_ascx))));
+                @__ctrl = ((global::ASP.panels_computer_popups_popupdisplayreferences_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_popups_popupdisplayreferences_ascx))));
             }
             else {
-                @__ctrl = new global::panels_computer_popups_popupdisplayreferences_ascx();
+                @__ctrl = new global::ASP.panels_computer_popups_popupdisplayreferences_ascx();
             }
             this.ReferancePopUp = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1380,14 +1380,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonShowReferences() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonShowReferences() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonShowReferences = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1406,21 +1406,21 @@ namespace ASP {
         private void __BuildControl__control28(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                 <div style=\"float:right\">\r\n               "));
-            global::usercontrols_button_ascx @__ctrl1;
+            global::ASP.usercontrols_button_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlButtonShowReferences();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl(" \r\n                     </div>\r\n            "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowReferences() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowReferences() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowReferences = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control28));
@@ -1432,14 +1432,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonDuplicateNode() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonDuplicateNode() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonDuplicateNode = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1455,7 +1455,7 @@ namespace ASP {
         private void __BuildControl__control30(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            "));
-            global::usercontrols_button_ascx @__ctrl1;
+            global::ASP.usercontrols_button_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlButtonDuplicateNode();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
@@ -1493,14 +1493,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDuplicateNode() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDuplicateNode() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDuplicateNode = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control29));
@@ -1511,14 +1511,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonDeleteNode() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonDeleteNode() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonDeleteNode = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1535,7 +1535,7 @@ namespace ASP {
         private void __BuildControl__control32(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            "));
-            global::usercontrols_button_ascx @__ctrl1;
+            global::ASP.usercontrols_button_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlButtonDeleteNode();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
@@ -1571,14 +1571,14 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeleteNode() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeleteNode() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDeleteNode = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control31));
@@ -1597,95 +1597,95 @@ namespace ASP {
         private void __BuildControl__control2(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlConfigRowName();
             __parser.AddParsedSubObject(@__ctrl1);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl2;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl2;
             @__ctrl2 = this.__BuildControlConfigRowDescription();
             __parser.AddParsedSubObject(@__ctrl2);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl3;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl3;
             @__ctrl3 = this.__BuildControlConfigRowMap();
             __parser.AddParsedSubObject(@__ctrl3);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n    "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl4;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl4;
             @__ctrl4 = this.__BuildControlConfigRowRoom();
             __parser.AddParsedSubObject(@__ctrl4);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        \r\n        \r\n\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl5;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl5;
             @__ctrl5 = this.__BuildControlConfigRowFirmware();
             __parser.AddParsedSubObject(@__ctrl5);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl6;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl6;
             @__ctrl6 = this.__BuildControlConfigRowDeviceReplacement();
             __parser.AddParsedSubObject(@__ctrl6);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("        \r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl7;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl7;
             @__ctrl7 = this.__BuildControlConfigRowDisabled();
             __parser.AddParsedSubObject(@__ctrl7);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl8;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl8;
             @__ctrl8 = this.__BuildControlConfigRowDocsAndTools();
             __parser.AddParsedSubObject(@__ctrl8);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl9;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl9;
             @__ctrl9 = this.__BuildControlConfigRowHouseBaseBrowser();
             __parser.AddParsedSubObject(@__ctrl9);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl10;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl10;
             @__ctrl10 = this.__BuildControlConfigRowHouseBaseManagerStartStop();
             __parser.AddParsedSubObject(@__ctrl10);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl11;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl11;
             @__ctrl11 = this.__BuildControlConfigRowMediaServerStartStop();
             __parser.AddParsedSubObject(@__ctrl11);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl12;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl12;
             @__ctrl12 = this.__BuildControlConfigRowVideoServerStartStop();
             __parser.AddParsedSubObject(@__ctrl12);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl13;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl13;
             @__ctrl13 = this.__BuildControlConfigRowAccAndSecStartStop();
             __parser.AddParsedSubObject(@__ctrl13);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl14;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl14;
             @__ctrl14 = this.__BuildControlConfigRowStatus();
             __parser.AddParsedSubObject(@__ctrl14);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl15;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl15;
             @__ctrl15 = this.__BuildControlConfigRowType();
             __parser.AddParsedSubObject(@__ctrl15);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        \r\n        "));
-            global::panels_computer_popups_popupdisplayreferences_ascx @__ctrl16;
+            global::ASP.panels_computer_popups_popupdisplayreferences_ascx @__ctrl16;
             // The references popup is placed before the references row, so it exists in the tree
             // before the button that opens it.
             @__ctrl16 = this.__BuildControlReferancePopUp();
             __parser.AddParsedSubObject(@__ctrl16);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl17;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl17;
             @__ctrl17 = this.__BuildControlConfigRowReferences();
             __parser.AddParsedSubObject(@__ctrl17);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl18;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl18;
             @__ctrl18 = this.__BuildControlConfigRowDuplicateNode();
             __parser.AddParsedSubObject(@__ctrl18);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl19;
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl19;
             @__ctrl19 = this.__BuildControlConfigRowDeleteNode();
             __parser.AddParsedSubObject(@__ctrl19);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    "));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabCommon() {
-            global::usercontrols_config_configtabcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabCommon() {
+            global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configtabcontrol_ascx();
             }
             this.ConfigTabCommon = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control2));
@@ -1700,7 +1700,7 @@ namespace ASP {
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private void __BuildControlTree(global::ASP.usercontrols_config_configtabcommoncontrol_ascx __ctrl) {
-            global::usercontrols_config_configtabcontrol_ascx @__ctrl1;
+            global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl1;
             @__ctrl1 = this.__BuildControlConfigTabCommon();
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(@__ctrl1);
