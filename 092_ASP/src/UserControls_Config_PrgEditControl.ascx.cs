@@ -45,7 +45,7 @@ public partial class UserControls_Config_PrgEditControl : System.Web.UI.UserCont
 
         try
         {
-            SecurityHelper.CheckRight(HouseBaseData.Enum.Configuration.Script, false, UserRightCategory.Config);
+            SecurityHelper.CheckRight(HouseBaseData.Enum.Configuration.Script, false, UserRightCategory.Prg);
         }
         catch (Exception exception)
         {

@@ -10,4 +10,13 @@ public static partial class ScriptHelper
     {
         return "<script type=\"text/javascript\">parent.hidePopup();</script>";
     }
+
+    /// <summary>
+    /// A catalogue function's caption as a button or tooltip shows it: the caption's line breaks
+    /// ("&lt;Br&gt;") as blanks.
+    /// </summary>
+    public static string CreateButtonCaption(string caption)
+    {
+        return System.Text.RegularExpressions.Regex.Replace(caption ?? string.Empty, "<br\\s*/?>", " ", System.Text.RegularExpressions.RegexOptions.IgnoreCase).Trim();
+    }
 }

@@ -141,4 +141,57 @@ public static partial class SecurityHelper
     {
         get { return CPPS.YesOrNoAdvanced(HttpContext.Current.Application); }
     }
+
+    /// <summary>
+    /// When the licence was last checked; the System page clears it to have it checked again.
+    /// </summary>
+    public static DateTime CPPS_DateTime = DateTime.MinValue;
+
+    /// <summary>
+    /// Stops the request when the terminal may not use the right, e.g. "System_Edit".
+    /// </summary>
+    public static void CheckRight(string right)
+    {
+        if (!HasRight(right))
+        {
+            throw new UnauthorizedAccessException(right);
+        }
+    }
+
+    /// <summary>
+    /// The same for a right about one element (the right's name followed by the element's);
+    /// none given checks the right alone.
+    /// </summary>
+    public static void CheckRight(string right, string element)
+    {
+        CheckRight(right + element);
+    }
+
+    /// <summary>
+    /// Stops the request when the configuration page is closed to the terminal or to the free
+    /// version, or, unless ignoreUser, the terminal may not do this on it (right
+    /// "System_&lt;page&gt;_&lt;category&gt;").
+    /// </summary>
+    public static void CheckRight(HouseBaseData.Enum.Configuration configuration, bool ignoreUser, UserRightCategory category)
+    {
+        string right = "System_" + configuration.ToString("G");
+        if (!HasRight(configuration) || (!ignoreUser && !HasRight(right + "_" + category.ToString("G"))))
+        {
+            throw new UnauthorizedAccessException(right);
+        }
+    }
+
+    /// <summary>
+    /// Whether the house has the subscription (a purchase bound to the licence); with no licence
+    /// to be had here, it has none.
+    /// </summary>
+    public static bool HasSubscription(string subscription)
+    {
+        return false;
+    }
+
+    public static bool HasSubscription(IXCodeExpireLevel level)
+    {
+        return HasSubscription(level.ToString("G"));
+    }
 }

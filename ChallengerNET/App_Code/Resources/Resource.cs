@@ -83,6 +83,21 @@ namespace Resources
             get { return ResourceManager.GetString("PANELS", resourceCulture); }
         }
 
+        public static string DELETE_PROGRAM
+        {
+            get { return ResourceManager.GetString("DELETE_PROGRAM", resourceCulture); }
+        }
+
+        public static string MSG_INFO_SCRIPT_OK
+        {
+            get { return ResourceManager.GetString("MSG_INFO_SCRIPT_OK", resourceCulture); }
+        }
+
+        public static string POPUP_MSG_CONTINUE_STILL
+        {
+            get { return ResourceManager.GetString("POPUP_MSG_CONTINUE_STILL", resourceCulture); }
+        }
+
         /// <summary>
         /// Answers every key with an empty string.
         /// </summary>
