@@ -215,7 +215,7 @@ public class UserControls_Config_ConfigTabInterface : System.Web.UI.UserControl
 
             if (!string.IsNullOrEmpty(ListBoxInterface.SelectedValue))
             {
-                HouseBaseAccess InterfaceHba = new HouseBaseAccess(Path.Combine(InterfacesAndClasses.Visi2Helper.HouseBasePath, "Interface", ListBoxInterface.SelectedValue));
+                HouseBaseAccess InterfaceHba = new HouseBaseAccess(Path.Combine(Visi2Helper.HouseBasePath, "Interface", ListBoxInterface.SelectedValue));
                 if (InterfaceHba.ExistsText("ActStatus"))
                 {
                     if (!string.IsNullOrEmpty(InterfaceHba.ReadText("ActStatus", string.Empty)))

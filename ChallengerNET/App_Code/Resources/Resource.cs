@@ -98,6 +98,66 @@ namespace Resources
             get { return ResourceManager.GetString("POPUP_MSG_CONTINUE_STILL", resourceCulture); }
         }
 
+        public static string CHANGE
+        {
+            get { return ResourceManager.GetString("CHANGE", resourceCulture); }
+        }
+
+        public static string CHOICE_NONE
+        {
+            get { return ResourceManager.GetString("CHOICE_NONE", resourceCulture); }
+        }
+
+        public static string CONFIG_ADDESS_CHANGE_ADDESS
+        {
+            get { return ResourceManager.GetString("CONFIG_ADDESS_CHANGE_ADDESS", resourceCulture); }
+        }
+
+        public static string CONFIG_ADDRESS
+        {
+            get { return ResourceManager.GetString("CONFIG_ADDRESS", resourceCulture); }
+        }
+
+        public static string DUPLICATE
+        {
+            get { return ResourceManager.GetString("DUPLICATE", resourceCulture); }
+        }
+
+        public static string MSG_ERROR_PLEASE_CHOOSE_FILE
+        {
+            get { return ResourceManager.GetString("MSG_ERROR_PLEASE_CHOOSE_FILE", resourceCulture); }
+        }
+
+        public static string MSG_PASSWORD_NOT_SET
+        {
+            get { return ResourceManager.GetString("MSG_PASSWORD_NOT_SET", resourceCulture); }
+        }
+
+        public static string MSG_PASSWORD_SET
+        {
+            get { return ResourceManager.GetString("MSG_PASSWORD_SET", resourceCulture); }
+        }
+
+        public static string MSG_SUCCESS_FILE_UPLOADED
+        {
+            get { return ResourceManager.GetString("MSG_SUCCESS_FILE_UPLOADED", resourceCulture); }
+        }
+
+        public static string POPUP_ICON_MSG_ERROR_ICON_EXISTS_ALREADY
+        {
+            get { return ResourceManager.GetString("POPUP_ICON_MSG_ERROR_ICON_EXISTS_ALREADY", resourceCulture); }
+        }
+
+        public static string POPUP_MSG_ERROR_QUERY_MISSING_CONTROL_ID
+        {
+            get { return ResourceManager.GetString("POPUP_MSG_ERROR_QUERY_MISSING_CONTROL_ID", resourceCulture); }
+        }
+
+        public static string POPUP_MSG_ERROR_QUERY_MISSING_FILENAME
+        {
+            get { return ResourceManager.GetString("POPUP_MSG_ERROR_QUERY_MISSING_FILENAME", resourceCulture); }
+        }
+
         /// <summary>
         /// Answers every key with an empty string.
         /// </summary>
