@@ -148,7 +148,8 @@ public static partial class SecurityHelper
     public static DateTime CPPS_DateTime = DateTime.MinValue;
 
     /// <summary>
-    /// Stops the request when the terminal may not use the right, e.g. "System_Edit".
+    /// Stops the request when the terminal may not use the right, e.g. "System_Edit"; callers
+    /// that only ask catch the exception and show its message.
     /// </summary>
     public static void CheckRight(string right)
     {
@@ -169,15 +170,13 @@ public static partial class SecurityHelper
 
     /// <summary>
     /// Stops the request when the configuration page is closed to the terminal or to the free
-    /// version, or, unless ignoreUser, the terminal may not do this on it (right
-    /// "System_&lt;page&gt;_&lt;category&gt;").
+    /// version, or, unless ignoreUser, the terminal may not do this on it.
     /// </summary>
     public static void CheckRight(HouseBaseData.Enum.Configuration configuration, bool ignoreUser, UserRightCategory category)
     {
-        string right = "System_" + configuration.ToString("G");
-        if (!HasRight(configuration) || (!ignoreUser && !HasRight(right + "_" + category.ToString("G"))))
+        if (!HasRight(configuration, ignoreUser, category))
         {
-            throw new UnauthorizedAccessException(right);
+            throw new UnauthorizedAccessException("System_" + configuration.ToString("G"));
         }
     }
 

@@ -31,6 +31,11 @@ public partial class UserRight
         return string.IsNullOrEmpty(name) ? null : new UserRight(name, element);
     }
 
+    public static UserRight Get(string name)
+    {
+        return Get(name, null);
+    }
+
     /// <summary>
     /// The name the level is stored under.
     /// </summary>

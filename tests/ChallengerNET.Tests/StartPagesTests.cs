@@ -103,6 +103,8 @@ namespace ChallengerNET.Tests
         public async Task GeneralErrorReloadsItselfThenShowsItsPage()
         {
             HttpClient client = _site.NewClient();
+            // An error another test's request left for the application is shown (and cleared) once.
+            await client.GetStringAsync("Errors/GeneralError.aspx?redirected=true");
             string first = await client.GetStringAsync("Errors/GeneralError.aspx");
             Assert.Contains("GeneralError.aspx?redirected=true", first);
             string second = await client.GetStringAsync("Errors/GeneralError.aspx?redirected=true");

@@ -17,5 +17,30 @@ namespace ASP
             InterfacesAndClasses.GlobalParameters.HousBaseRoot = global::Visi2Helper.HouseBasePath;
             InterfacesAndClasses.GlobalParameters.ScriptRunner = new global::ScriptRunner.ScriptRunnerService();
         }
+
+        /// <summary>
+        /// An error no page handled: its details go where ~/Errors/GeneralError.aspx reads them (the
+        /// session, else the application), and the browser goes there.
+        /// </summary>
+        protected void Application_Error(object sender, System.EventArgs e)
+        {
+            System.Exception error = Server.GetLastError();
+            if (error is System.Web.HttpUnhandledException && error.InnerException != null)
+            {
+                error = error.InnerException;
+            }
+            System.Web.SessionState.HttpSessionState session = Context.Session;
+            System.Action<string, string> keep = (key, value) =>
+            {
+                if (session != null) session[key] = value; else Application[key] = value;
+            };
+            keep("Visi2_LastError_Message", error.Message);
+            keep("Visi2_LastError_Type", error.GetType().FullName);
+            keep("Visi2_LastError_Url", Request.RawUrl);
+            keep("Visi2_LastError_Source", error.Source);
+            keep("Visi2_LastError_Stacktrace", error.StackTrace);
+            Server.ClearError();
+            Response.Redirect("~/Errors/GeneralError.aspx");
+        }
     }
 }

@@ -1,55 +1,20 @@
-using System.Web;
-
 public static partial class SecurityHelper
 {
     /// <summary>
-    /// Whether the terminal may use the right, and, where an element is named, the right on that
-    /// element ("&lt;right&gt;_&lt;entryName&gt;").
+    /// Whether the terminal may use a right about one element (the right's name followed by the
+    /// element's); none given asks for the right alone.
     /// </summary>
-    public static bool HasRight(string right, string entryName)
+    public static bool HasRight(string right, string element)
     {
-        return HasRight(right) && (string.IsNullOrEmpty(entryName) || HasRight(right + "_" + entryName));
+        return HasRight(right + element);
     }
 
     /// <summary>
-    /// Refuses the request (403, nothing more is sent) when the terminal lacks the right.
+    /// Whether the configuration page is open to the terminal and to the free version, and,
+    /// unless ignoreUser, the terminal may do this on it (right "System_&lt;page&gt;_&lt;category&gt;").
     /// </summary>
-    public static void CheckRight(string right, string entryName = null)
+    public static bool HasRight(HouseBaseData.Enum.Configuration configuration, bool ignoreUser, HouseBaseData.Enum.UserRightCategory category)
     {
-        if (!HasRight(right, entryName))
-        {
-            Refuse();
-        }
-    }
-
-    private static void Refuse()
-    {
-        HttpResponse response = HttpContext.Current.Response;
-        response.Clear();
-        response.StatusCode = 403;
-        response.End();
-    }
-}
-
-public static partial class SecurityHelper
-{
-    /// <summary>
-    /// Whether the terminal may open the configuration page and do this there (right
-    /// "System_&lt;page&gt;_&lt;category&gt;"). Every caller passes false as the second argument.
-    /// </summary>
-    public static bool HasRight(HouseBaseData.Enum.Configuration configuration, bool flag, HouseBaseData.Enum.UserRightCategory category)
-    {
-        return HasRight(configuration) && HasRight("System_" + configuration.ToString("G") + "_" + category.ToString("G"));
-    }
-
-    /// <summary>
-    /// Refuses the request (403) when the terminal lacks the right.
-    /// </summary>
-    public static void CheckRight(HouseBaseData.Enum.Configuration configuration, bool flag, HouseBaseData.Enum.UserRightCategory category)
-    {
-        if (!HasRight(configuration, flag, category))
-        {
-            Refuse();
-        }
+        return HasRight(configuration) && (ignoreUser || HasRight("System_" + configuration.ToString("G") + "_" + category.ToString("G")));
     }
 }

@@ -67,7 +67,8 @@ namespace ChallengerNET.Tests.W6
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync("Panels/Computer/Assistants/Functions/Functions.aspx");
 
-            Assert.Equal(HttpStatusCode.Forbidden, response.StatusCode);
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
         }
     }
 }
