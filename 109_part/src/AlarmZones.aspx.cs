@@ -16,7 +16,7 @@ public partial class mobile_Assistants_AlarmZones_AlarmZones : Visi2PageBase, Sy
     
     protected void Page_Load(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(Assistants.AlarmZones, true, UserRightCategory.ReadWrite);
+        SecurityHelper.CheckRight(Assistants.Alarmzone, true, UserRightCategory.Edit);
         InitAlarmZones();
     }
 

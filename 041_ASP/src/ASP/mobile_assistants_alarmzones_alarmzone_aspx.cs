@@ -37,27 +37,19 @@ namespace ASP {
     using System.Web.UI.WebControls;
     using System.Web.UI.WebControls.WebParts;
     using System.Web.UI.HtmlControls;
-    using UserControls;
-    using Common;
-    using TechnicalManual;
-    using Utils;
-    using Utils.Apartments;
     using mobile;
     
     #line 11 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmSectionControl.ascx.cs"
-    using Utils.Apartments.gallagher;
     
     #line default
     #line hidden
     
     #line 12 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmSectionControl.ascx.cs"
-    using Utils.Apartments.visonic_alarm_ext.adapter;
     
     #line default
     #line hidden
     
     #line 13 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmSectionControl.ascx.cs"
-    using Utils.Apartments.visonic_alarm_ext.panel;
     
     #line default
     #line hidden
@@ -137,9 +129,9 @@ namespace ASP {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             // Every builder follows the same rule. When an application-wide activator is
             // registered, it creates the control. Otherwise the control is created with new.
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -161,14 +153,14 @@ namespace ASP {
         /// Builds the back arrow button at the top. It posts back to ButtonBack_OnClick.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonBackTop() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonBackTop() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonBackTop = @__ctrl;
             // A user control has to be initialised against the page before its properties are set.
@@ -203,9 +195,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControlAlarmName() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -226,9 +218,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControlZoneStatusLabel() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -254,9 +246,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControlZoneStatusDescription() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -363,9 +355,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlDisplayUpdatePanel() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -385,14 +377,14 @@ namespace ASP {
         /// buttons: the caption comes from the global "Resource" file for the current culture.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonChangeCode() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonChangeCode() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonChangeCode = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -424,14 +416,14 @@ namespace ASP {
         /// Builds the temporary-disable button. It posts back to ButtonTempOff_OnClick.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonTempOff() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonTempOff() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonTempOff = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -460,14 +452,14 @@ namespace ASP {
         /// starts hidden.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonConfig() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonConfig() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonConfig = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -503,14 +495,14 @@ namespace ASP {
         /// Builds the test button. It posts back to ButtonTest_OnClick.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonTest() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonTest() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonTest = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -539,14 +531,14 @@ namespace ASP {
         /// ButtonAlarmOff_OnClick.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonAlarmOff() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonAlarmOff() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonAlarmOff = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -573,14 +565,14 @@ namespace ASP {
         /// handler Button&lt;n&gt;_OnClick.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton1() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton1() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button1 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -605,14 +597,14 @@ namespace ASP {
         }
 
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton2() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton2() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button2 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -635,14 +627,14 @@ namespace ASP {
         }
 
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton3() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton3() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button3 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -668,14 +660,14 @@ namespace ASP {
         /// Builds the large bell button that sits between the keypad rows.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonAlarm() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonAlarm() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonAlarm = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -711,14 +703,14 @@ namespace ASP {
         }
 
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton4() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton4() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button4 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -741,14 +733,14 @@ namespace ASP {
         }
 
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton5() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton5() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button5 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -771,14 +763,14 @@ namespace ASP {
         }
 
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton6() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton6() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button6 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -805,14 +797,14 @@ namespace ASP {
         /// caption offsets as the bell button.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonArmed() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonArmed() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonArmed = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -852,14 +844,14 @@ namespace ASP {
         }
 
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton7() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton7() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button7 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -882,14 +874,14 @@ namespace ASP {
         }
 
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton8() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton8() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button8 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -912,14 +904,14 @@ namespace ASP {
         }
 
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton9() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton9() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button9 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -945,14 +937,14 @@ namespace ASP {
         /// Builds the disarm button. It posts back to ButtonDisarm_OnClick.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonDisarm() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonDisarm() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonDisarm = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -993,14 +985,14 @@ namespace ASP {
         /// Builds the "X" keypad key. What it clears is decided in ButtonX_OnClick.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonX() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonX() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonX = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1023,14 +1015,14 @@ namespace ASP {
         }
 
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButton0() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButton0() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Button0 = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1056,14 +1048,14 @@ namespace ASP {
         /// Builds the "OK" keypad key, which submits the entered code through ButtonOK_OnClick.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCode()]
-        private global::usercontrols_button_ascx @__BuildControlButtonOK() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonOK() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonOK = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1092,9 +1084,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderSection1() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -1113,9 +1105,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderSection2() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -1134,9 +1126,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderSection3() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -1250,9 +1242,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanelRightSide() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -1295,7 +1287,7 @@ namespace ASP {
             #line hidden
             
             #line 73 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl1 = this.@__BuildControlButtonBackTop();
+            global::ASP.usercontrols_button_ascx @__ctrl1 = this.@__BuildControlButtonBackTop();
             
             #line default
             #line hidden
@@ -1344,7 +1336,7 @@ namespace ASP {
             #line hidden
             
             #line 314 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl4 = this.@__BuildControlButtonChangeCode();
+            global::ASP.usercontrols_button_ascx @__ctrl4 = this.@__BuildControlButtonChangeCode();
             
             #line default
             #line hidden
@@ -1360,7 +1352,7 @@ namespace ASP {
             #line hidden
             
             #line 337 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl5 = this.@__BuildControlButtonTempOff();
+            global::ASP.usercontrols_button_ascx @__ctrl5 = this.@__BuildControlButtonTempOff();
             
             #line default
             #line hidden
@@ -1377,7 +1369,7 @@ namespace ASP {
             #line hidden
             
             #line 347 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl6 = this.@__BuildControlButtonConfig();
+            global::ASP.usercontrols_button_ascx @__ctrl6 = this.@__BuildControlButtonConfig();
             
             #line default
             #line hidden
@@ -1393,7 +1385,7 @@ namespace ASP {
             #line hidden
             
             #line 356 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl7 = this.@__BuildControlButtonTest();
+            global::ASP.usercontrols_button_ascx @__ctrl7 = this.@__BuildControlButtonTest();
             
             #line default
             #line hidden
@@ -1409,7 +1401,7 @@ namespace ASP {
             #line hidden
             
             #line 364 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl8 = this.@__BuildControlButtonAlarmOff();
+            global::ASP.usercontrols_button_ascx @__ctrl8 = this.@__BuildControlButtonAlarmOff();
             
             #line default
             #line hidden
@@ -1426,7 +1418,7 @@ namespace ASP {
             #line hidden
             
             #line 378 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl9 = this.@__BuildControlButton1();
+            global::ASP.usercontrols_button_ascx @__ctrl9 = this.@__BuildControlButton1();
             
             #line default
             #line hidden
@@ -1442,7 +1434,7 @@ namespace ASP {
             #line hidden
             
             #line 385 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl10 = this.@__BuildControlButton2();
+            global::ASP.usercontrols_button_ascx @__ctrl10 = this.@__BuildControlButton2();
             
             #line default
             #line hidden
@@ -1458,7 +1450,7 @@ namespace ASP {
             #line hidden
             
             #line 392 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl11 = this.@__BuildControlButton3();
+            global::ASP.usercontrols_button_ascx @__ctrl11 = this.@__BuildControlButton3();
             
             #line default
             #line hidden
@@ -1474,7 +1466,7 @@ namespace ASP {
             #line hidden
             
             #line 402 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl12 = this.@__BuildControlButtonAlarm();
+            global::ASP.usercontrols_button_ascx @__ctrl12 = this.@__BuildControlButtonAlarm();
             
             #line default
             #line hidden
@@ -1491,7 +1483,7 @@ namespace ASP {
             #line hidden
             
             #line 437 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl13 = this.@__BuildControlButton4();
+            global::ASP.usercontrols_button_ascx @__ctrl13 = this.@__BuildControlButton4();
             
             #line default
             #line hidden
@@ -1507,7 +1499,7 @@ namespace ASP {
             #line hidden
             
             #line 444 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl14 = this.@__BuildControlButton5();
+            global::ASP.usercontrols_button_ascx @__ctrl14 = this.@__BuildControlButton5();
             
             #line default
             #line hidden
@@ -1523,7 +1515,7 @@ namespace ASP {
             #line hidden
             
             #line 451 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl15 = this.@__BuildControlButton6();
+            global::ASP.usercontrols_button_ascx @__ctrl15 = this.@__BuildControlButton6();
             
             #line default
             #line hidden
@@ -1539,7 +1531,7 @@ namespace ASP {
             #line hidden
             
             #line 461 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl16 = this.@__BuildControlButtonArmed();
+            global::ASP.usercontrols_button_ascx @__ctrl16 = this.@__BuildControlButtonArmed();
             
             #line default
             #line hidden
@@ -1556,7 +1548,7 @@ namespace ASP {
             #line hidden
             
             #line 487 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl17 = this.@__BuildControlButton7();
+            global::ASP.usercontrols_button_ascx @__ctrl17 = this.@__BuildControlButton7();
             
             #line default
             #line hidden
@@ -1572,7 +1564,7 @@ namespace ASP {
             #line hidden
             
             #line 494 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl18 = this.@__BuildControlButton8();
+            global::ASP.usercontrols_button_ascx @__ctrl18 = this.@__BuildControlButton8();
             
             #line default
             #line hidden
@@ -1588,7 +1580,7 @@ namespace ASP {
             #line hidden
             
             #line 501 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl19 = this.@__BuildControlButton9();
+            global::ASP.usercontrols_button_ascx @__ctrl19 = this.@__BuildControlButton9();
             
             #line default
             #line hidden
@@ -1604,7 +1596,7 @@ namespace ASP {
             #line hidden
             
             #line 511 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl20 = this.@__BuildControlButtonDisarm();
+            global::ASP.usercontrols_button_ascx @__ctrl20 = this.@__BuildControlButtonDisarm();
             
             #line default
             #line hidden
@@ -1621,7 +1613,7 @@ namespace ASP {
             #line hidden
             
             #line 527 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl21 = this.@__BuildControlButtonX();
+            global::ASP.usercontrols_button_ascx @__ctrl21 = this.@__BuildControlButtonX();
             
             #line default
             #line hidden
@@ -1637,7 +1629,7 @@ namespace ASP {
             #line hidden
             
             #line 534 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl22 = this.@__BuildControlButton0();
+            global::ASP.usercontrols_button_ascx @__ctrl22 = this.@__BuildControlButton0();
             
             #line default
             #line hidden
@@ -1653,7 +1645,7 @@ namespace ASP {
             #line hidden
             
             #line 541 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
-            global::usercontrols_button_ascx @__ctrl23 = this.@__BuildControlButtonOK();
+            global::ASP.usercontrols_button_ascx @__ctrl23 = this.@__BuildControlButtonOK();
             
             #line default
             #line hidden
@@ -1694,9 +1686,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.Timer @__BuildControlTimerPostBackDisplayAndRightHandSide() {
             System.Web.UI.Timer @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.Timer)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
+                @__ctrl = ((System.Web.UI.Timer)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
             }
             else {
                 @__ctrl = new System.Web.UI.Timer();
@@ -1767,9 +1759,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanelAutoPostBackDisplayAndRightSide() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -1799,9 +1791,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.Timer @__BuildControlTimerAutoPostBack() {
             System.Web.UI.Timer @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.Timer)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
+                @__ctrl = ((System.Web.UI.Timer)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
             }
             else {
                 @__ctrl = new System.Web.UI.Timer();
@@ -1864,9 +1856,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanelAutoPostBack() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -1896,9 +1888,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.Timer @__BuildControlTimerAutoDisplayPostBack() {
             System.Web.UI.Timer @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.Timer)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
+                @__ctrl = ((System.Web.UI.Timer)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
             }
             else {
                 @__ctrl = new System.Web.UI.Timer();
@@ -1965,9 +1957,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdateDisplayAutoPostBack() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();

@@ -32,9 +32,9 @@ namespace ASP {
             // When an object activator is registered, controls are resolved through it, for
             // example by a dependency injection container. Otherwise they are created directly
             // with new. Every builder below follows this rule.
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -49,9 +49,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label __BuildControlZoneStatusLabel() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -72,9 +72,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label __BuildControlZoneStatusDescription() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -123,9 +123,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel __BuildControlDisplayUpdatePanel() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -146,9 +146,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder __BuildControlPlaceHolderSection1() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -163,9 +163,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder __BuildControlPlaceHolderSection2() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -180,9 +180,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder __BuildControlPlaceHolderSection3() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -233,9 +233,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel __BuildControlUpdatePanelRightSide() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -255,9 +255,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonChangeCode() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -280,9 +280,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonTempOff() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -302,9 +302,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonConfig() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -324,9 +324,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonTest() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -346,9 +346,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonAlarmOff() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -367,9 +367,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton1() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -389,9 +389,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton2() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -409,9 +409,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton3() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -429,9 +429,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonAlarm() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -457,9 +457,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton4() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -477,9 +477,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton5() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -497,9 +497,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton6() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -517,9 +517,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonArmed() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -542,9 +542,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton7() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -562,9 +562,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton8() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -582,9 +582,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton9() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -602,9 +602,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonDisarm() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -627,9 +627,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonX() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -648,9 +648,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButton0() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -668,9 +668,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonOK() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -790,9 +790,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowemptycontrol_ascx __BuildControlMainTab() {
             usercontrols_config_configrowemptycontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowemptycontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowemptycontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowemptycontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowemptycontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowemptycontrol_ascx();
@@ -879,9 +879,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabAlarm() {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabcontrol_ascx();
@@ -904,9 +904,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.Timer __BuildControlTimerPostBackDisplayAndRightHandSide() {
             System.Web.UI.Timer @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.Timer)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
+                @__ctrl = ((System.Web.UI.Timer)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
             }
             else {
                 @__ctrl = new System.Web.UI.Timer();
@@ -937,9 +937,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel __BuildControlUpdatePanelAutoPostBackDisplayAndRightSide() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -957,9 +957,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.Timer __BuildControlTimerAutoPostBack() {
             System.Web.UI.Timer @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.Timer)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
+                @__ctrl = ((System.Web.UI.Timer)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
             }
             else {
                 @__ctrl = new System.Web.UI.Timer();
@@ -988,9 +988,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel __BuildControlUpdatePanelAutoPostBack() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -1006,9 +1006,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.Timer __BuildControlTimerAutoDisplayPostBack() {
             System.Web.UI.Timer @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.Timer)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
+                @__ctrl = ((System.Web.UI.Timer)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.Timer))));
             }
             else {
                 @__ctrl = new System.Web.UI.Timer();
@@ -1037,9 +1037,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel __BuildControlUpdateDisplayAutoPostBack() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();

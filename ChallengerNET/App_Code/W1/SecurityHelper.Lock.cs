@@ -1,18 +1,16 @@
-using System.Web;
+using System.IO;
+using InterfacesAndClasses;
 
 public static partial class SecurityHelper
 {
     /// <summary>
-    /// The screen lock of this browser session: set by the lock page, cleared by the password
-    /// pop-up, asked for by the pages' polling (AjaxUpdate.IsVisiLocked).
+    /// The screen lock: set by the security page, cleared by the lock page's keypad
+    /// (System/Security/VisiLock, "Locked"), asked for by the pages' polling
+    /// (AjaxUpdate.IsVisiLocked).
     /// </summary>
     public static bool IsVisiLocked
     {
-        get
-        {
-            HttpContext context = HttpContext.Current;
-            return context != null && context.Session != null && true.Equals(context.Session["IsVisiLocked"]);
-        }
-        set { HttpContext.Current.Session["IsVisiLocked"] = value; }
+        get { return new HouseBaseAccess(VisiLockPath).ReadBooleanText("Locked"); }
+        set { new HouseBaseAccess(VisiLockPath).WriteText("Locked", value.ToString().ToLower()); }
     }
 }

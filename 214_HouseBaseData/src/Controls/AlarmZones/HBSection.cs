@@ -73,6 +73,24 @@ namespace HouseBaseData.Controls.AlarmZones
         }
 
         /// <summary>
+        /// Set to "1" to raise the section's alarm (the alarm zone test), for the alarm server to take.
+        /// </summary>
+        public string AlarmSet
+        {
+            get { return ReadText("AlarmSet"); }
+            set { WriteText("AlarmSet", value); }
+        }
+
+        /// <summary>
+        /// Set to "1" to clear the section's alarm (the alarm zone test).
+        /// </summary>
+        public string AlarmReset
+        {
+            get { return ReadText("AlarmReset"); }
+            set { WriteText("AlarmReset", value); }
+        }
+
+        /// <summary>
         /// The section is switched off until this time; DateTime.MinValue when never set.
         /// </summary>
         public DateTime TempOffTill

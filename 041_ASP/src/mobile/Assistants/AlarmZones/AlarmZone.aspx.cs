@@ -88,7 +88,7 @@ namespace mobile.Assistants.AlarmZones
 
         protected void Page_Init(object sender, EventArgs e)
         {
-            SecurityHelper.CheckRight(HouseBaseData.Enum.Assistants.Alarmanlage, false, UserRightCategory.Anzeigen);
+            SecurityHelper.CheckRight(HouseBaseData.Enum.Assistants.Alarmzone, false, UserRightCategory.Show);
             string key = string.Empty;
 
             if (!string.IsNullOrEmpty(Request.QueryString["id"]))

@@ -1,0 +1,21 @@
+using System.Web;
+
+/// <summary>
+/// ReplaceQueryStringValue as W8 writes it (App_Code/W8/Visi2Helper.W8.cs, not on this branch);
+/// at the merge one copy is kept and this file goes.
+/// </summary>
+public partial class Visi2Helper
+{
+    /// <summary>
+    /// The URL with the query value set: replaced where the key is there, else added, e.g.
+    /// ("/a.aspx?x=1&amp;selectedTab=0", "selectedTab", "2") gives "/a.aspx?x=1&amp;selectedTab=2".
+    /// </summary>
+    public static string ReplaceQueryStringValue(string url, string key, string value)
+    {
+        int question = url.IndexOf('?');
+        string path = question < 0 ? url : url.Substring(0, question);
+        var query = HttpUtility.ParseQueryString(question < 0 ? string.Empty : url.Substring(question + 1));
+        query[key] = value;
+        return path + "?" + query;
+    }
+}

@@ -1,0 +1,6 @@
+<%@ Control Language="C#" AutoEventWireup="true" Inherits="mobile_Assistants_AlarmZones_AlarmSectionControl" %>
+<%@ Register Src="~/UserControls/Button.ascx" TagPrefix="uc" TagName="Button" %>
+<asp:Panel ID="ButtonPanel" runat="server">
+    <asp:HiddenField ID="Selected" runat="server" />
+    <uc:Button ID="ButtonSection" runat="server" OnClick="ButtonSection_OnClick" />
+</asp:Panel>
