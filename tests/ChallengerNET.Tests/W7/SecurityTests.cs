@@ -103,6 +103,15 @@ namespace ChallengerNET.Tests.W7
         }
 
         [Fact]
+        public async Task ThePasswordsPageOpensTheChangePopUpForTheLockPassword()
+        {
+            WebForm form = await WebForm.OpenAsync(_site.NewClient(), Security + "ConfigPasswords.aspx");
+            await form.ClickAsync("ConfigRowVisiLockPassword$ctl00$PasswordVisiLock$ButtonChange");
+
+            Assert.Matches("showPopUp\\('[^']*PopUpChangePassword\\.aspx\\?path=[^']*VisiLock[^']*allownumbersonly=true", form.Body);
+        }
+
+        [Fact]
         public async Task WithoutALockPasswordTheScreenDoesNotLock()
         {
             WebForm form = await WebForm.OpenAsync(_site.NewClient(), Security + "SetSecurity.aspx");
