@@ -47,15 +47,6 @@ public static partial class SecurityHelper
     }
 
     /// <summary>
-    /// Whether the terminal may use a right about one element ("&lt;right&gt;_&lt;element&gt;", as
-    /// "Panel_Show_&lt;panel&gt;"), within the right itself; none given asks for the right alone.
-    /// </summary>
-    public static bool HasRight(string right, string element)
-    {
-        return HasRight(right) && (string.IsNullOrEmpty(element) || HasRight(right + "_" + element));
-    }
-
-    /// <summary>
     /// The name an assistant's own rights start with.
     /// </summary>
     private static string Prefix(Assistants assistant)

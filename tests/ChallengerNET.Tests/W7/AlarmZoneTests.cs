@@ -90,8 +90,8 @@ namespace ChallengerNET.Tests.W7
                 HttpResponseMessage refused = await _site.NewClient().GetAsync(Page);
                 HttpResponseMessage allowed = await _site.NewClient().GetAsync(Page + "?MMIName=W7Alarm5");
 
-                Assert.Equal(HttpStatusCode.InternalServerError, refused.StatusCode);
-                Assert.Contains("UnauthorizedAccessException", await refused.Content.ReadAsStringAsync());
+                Assert.Equal(HttpStatusCode.Redirect, refused.StatusCode);
+                Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", refused.Headers.Location.ToString());
                 Assert.Equal(HttpStatusCode.OK, allowed.StatusCode);
             }
             finally
@@ -107,8 +107,8 @@ namespace ChallengerNET.Tests.W7
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync(page);
 
-            Assert.Equal(HttpStatusCode.InternalServerError, response.StatusCode);
-            Assert.Contains("UnauthorizedAccessException", await response.Content.ReadAsStringAsync());
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
         }
     }
 }
