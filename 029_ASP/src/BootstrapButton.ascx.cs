@@ -124,7 +124,7 @@ public class UserControls_BootstrapButton : System.Web.UI.UserControl
         {
             iconDiv.Attributes["style"] = iconDiv.Attributes["style"] + "top:" + IconY + "px;";
         }
-        else
+        else if (!String.IsNullOrWhiteSpace(IconX))
         {
             iconDiv.Attributes["style"] = iconDiv.Attributes["style"] + "line-height:" + Height + "px;";
         }
