@@ -1,0 +1,21 @@
+/// <summary>
+/// W4: the scripts the device pop-ups send.
+/// </summary>
+public static partial class ScriptHelper
+{
+    /// <summary>
+    /// Resizes the map pop-up of the given kind (with script tags).
+    /// </summary>
+    public static string GetScriptResizeMapPopUp(string type, int height, int width)
+    {
+        return "<script type=\"text/javascript\">parent.resizeMainPopUp(" + width + ", " + height + ", null, null, true, '" + type + "');</script>";
+    }
+
+    /// <summary>
+    /// Opens a page in the map pop-up (script without tags).
+    /// </summary>
+    public static string GetScriptOpenMapPopUp(string url)
+    {
+        return "parent.showPopup('" + url + "');";
+    }
+}
