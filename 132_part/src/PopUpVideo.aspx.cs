@@ -7,9 +7,7 @@ using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using System.Web.Configuration;
 using ScriptRunner;
-using ScriptRunner.Symbol;
 using HouseBaseData;
-using UserControls;
 using InterfacesAndClasses;
 
 public partial class Panels_Computer_Assistants_SetVideo_PopUpVideo : Visi2PageBase

@@ -9,9 +9,6 @@ using HouseBaseData.Enum;
 using HouseBaseData.Systems;
 using InterfacesAndClasses;
 using InterfacesAndClasses2;
-using Visi2;
-using Visi2.Util;
-using Visi2.Util.Collections;
 using HouseBaseData.Systems.ProcessControl;
 using System.IO;
 

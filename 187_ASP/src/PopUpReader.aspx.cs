@@ -1,7 +1,6 @@
 using System;
 using System.Web;
 using System.Web.UI;
-using LorlaVik.Master.Visi2;
 
 using InterfacesAndClasses;
 using InterfacesAndClasses2;

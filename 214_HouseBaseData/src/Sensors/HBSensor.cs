@@ -25,5 +25,13 @@ namespace HouseBaseData.Sensors
         {
             return FindAllSensors().Any(device => device.ZeroConfigIdentifier.Equals(zeroConfigIdentifier, StringComparison.CurrentCultureIgnoreCase));
         }
+
+        /// <summary>
+        /// Whether the sensor reports where it is (its ActPosition value is set).
+        /// </summary>
+        public bool HasActPosition
+        {
+            get { return !string.IsNullOrWhiteSpace(ReadText("ActPosition")); }
+        }
     }
 }
