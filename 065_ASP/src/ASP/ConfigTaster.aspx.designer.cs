@@ -101,7 +101,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configtabcommoncontrol_ascx __BuildControlConfigTabCommon() {
             global::ASP.usercontrols_config_configtabcommoncontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configtabcommoncontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabcommoncontrol_ascx))));
             }
@@ -119,7 +119,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_animatedlistelements_ascx __BuildControlSelectionSensibility() {
             global::ASP.usercontrols_animatedlistelements_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_animatedlistelements_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_animatedlistelements_ascx))));
             }
@@ -145,7 +145,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowSensibility() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -166,7 +166,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_animatedlistelements_ascx __BuildControlSelectionBrightness() {
             global::ASP.usercontrols_animatedlistelements_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_animatedlistelements_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_animatedlistelements_ascx))));
             }
@@ -192,7 +192,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowBrightness() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -213,7 +213,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_animatedlistelements_ascx __BuildControlSelectionBrightnessOrientation() {
             global::ASP.usercontrols_animatedlistelements_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_animatedlistelements_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_animatedlistelements_ascx))));
             }
@@ -239,7 +239,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowBrightnessOrientation() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -344,7 +344,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxColorOrientation() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -375,7 +375,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowColorOrientation() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -417,7 +417,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlTouchModeDropDown() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -448,7 +448,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowTouchMode() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -499,7 +499,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxSteckdosenModus() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -530,7 +530,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowSteckdeosenModus() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -571,7 +571,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxDisableGroupGestures() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -602,7 +602,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDisableGroupGestures() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -653,7 +653,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxPrgShortValueOption() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -684,7 +684,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowPrgShortValueOption() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -735,7 +735,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxPrgLongValueOption() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -766,7 +766,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowPrgLongValueOption() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -808,7 +808,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxOblerioSwitchMode() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -839,7 +839,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowOblerioSwitchMode() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -860,7 +860,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolNightLightEnabled() {
             global::ASP.usercontrols_config_boolcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
@@ -888,7 +888,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowNightLightEnabled() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -913,7 +913,7 @@ namespace ASP {
         
         private global::System.Web.UI.WebControls.Label __BuildControl__control47() {
             global::System.Web.UI.WebControls.Label __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -930,7 +930,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_animatedlistelements_ascx __BuildControlSelectionNightLightBrightness() {
             global::ASP.usercontrols_animatedlistelements_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_animatedlistelements_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_animatedlistelements_ascx))));
             }
@@ -974,7 +974,7 @@ namespace ASP {
         
         private global::System.Web.UI.WebControls.Label __BuildControl__control49() {
             global::System.Web.UI.WebControls.Label __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -991,7 +991,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_animatedlistelements_ascx __BuildControlSelectionNightLightDuration() {
             global::ASP.usercontrols_animatedlistelements_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_animatedlistelements_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_animatedlistelements_ascx))));
             }
@@ -1055,7 +1055,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowNightLight() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -1076,7 +1076,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxMainText() {
             global::System.Web.UI.WebControls.TextBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.TextBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -1101,7 +1101,7 @@ namespace ASP {
         
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControl__control52() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1120,7 +1120,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxAltText() {
             global::System.Web.UI.WebControls.TextBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.TextBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -1145,7 +1145,7 @@ namespace ASP {
         
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControl__control54() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1247,7 +1247,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxFunctionColor() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -1275,7 +1275,7 @@ namespace ASP {
         
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControl__control56() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1308,7 +1308,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowSwitchLabeling() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -1369,7 +1369,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabSwitch() {
             global::ASP.usercontrols_config_configtabcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
@@ -1389,7 +1389,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolIndicatorOrientation() {
             global::ASP.usercontrols_config_boolcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
@@ -1418,7 +1418,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorOrientation() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1438,7 +1438,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_colorcontrol_ascx __BuildControlColorIndicatorOrientation() {
             global::ASP.usercontrols_config_colorcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_colorcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_colorcontrol_ascx))));
             }
@@ -1464,7 +1464,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorOrientationColor() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1496,7 +1496,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowIndicatorOrientation() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -1516,7 +1516,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolIndicatorIcon() {
             global::ASP.usercontrols_config_boolcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
@@ -1545,7 +1545,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorIcon() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1565,7 +1565,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxIndicatorIcon() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -1597,7 +1597,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorIconList() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1629,7 +1629,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowIndicatorIcon() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -1649,7 +1649,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolIndicatorStatus() {
             global::ASP.usercontrols_config_boolcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
@@ -1678,7 +1678,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorStatus() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1698,7 +1698,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxIndicatorStatusRelaisDimmer() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -1730,7 +1730,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorStatusList() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1750,7 +1750,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxIndicatorStatusIcon() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -1782,7 +1782,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorStatusIconList() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1803,7 +1803,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_colorcontrol_ascx __BuildControlColorIndicatorStatus() {
             global::ASP.usercontrols_config_colorcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_colorcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_colorcontrol_ascx))));
             }
@@ -1829,7 +1829,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorStatusColor() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1867,7 +1867,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowIndicatorStatus() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -1887,7 +1887,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolIndicatorAlarm() {
             global::ASP.usercontrols_config_boolcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
@@ -1916,7 +1916,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorAlarm() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1936,7 +1936,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxIndicatorAlarm() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -1968,7 +1968,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorAlarmList() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1988,7 +1988,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxIndicatorAlarmIcon() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -2020,7 +2020,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorAlarmIconList() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -2041,7 +2041,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_colorcontrol_ascx __BuildControlColorIndicatorAlarm() {
             global::ASP.usercontrols_config_colorcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_colorcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_colorcontrol_ascx))));
             }
@@ -2067,7 +2067,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorAlarmColor() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -2087,7 +2087,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_integercontrol_ascx __BuildControlIntegerBlinkTimeInSec() {
             global::ASP.usercontrols_config_integercontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
             }
@@ -2115,7 +2115,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorAlarmBlinkSpeed() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -2157,7 +2157,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowIndicatorAlarm() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2177,7 +2177,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolIndicatorAdvancedSettings() {
             global::ASP.usercontrols_config_boolcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
@@ -2206,7 +2206,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorAdvSettings() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -2226,7 +2226,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_button_ascx __BuildControlButtonConfigIndicator() {
             global::ASP.usercontrols_button_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_button_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -2257,7 +2257,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIndicatorGotoAdvancedSettings() {
             global::ASP.usercontrols_config_configsubrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -2289,7 +2289,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowAdvancedSettings() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2329,7 +2329,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabIndicator() {
             global::ASP.usercontrols_config_configtabcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
@@ -2349,7 +2349,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxTopLeft() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -2379,7 +2379,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowSceneTopLeft() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2400,7 +2400,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxTopRight() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -2430,7 +2430,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowSceneTopRight() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2451,7 +2451,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxBottomLeft() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -2481,7 +2481,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowSceneBottomLeft() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2502,7 +2502,7 @@ namespace ASP {
         /// </summary>
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxBottomRight() {
             global::System.Web.UI.WebControls.ListBox __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::System.Web.UI.WebControls.ListBox)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -2532,7 +2532,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowSceneBottomRight() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2553,7 +2553,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_button_ascx __BuildControlButtonEditScenes() {
             global::ASP.usercontrols_button_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_button_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -2582,7 +2582,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowEditScenes() {
             global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2622,7 +2622,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabScenes() {
             global::ASP.usercontrols_config_configtabcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
@@ -2642,7 +2642,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx __BuildControlConfigTabVisu() {
             global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx))));
             }
@@ -2660,7 +2660,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configtabprgcontrol_ascx __BuildControlConfigTabPrg() {
             global::ASP.usercontrols_config_configtabprgcontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configtabprgcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabprgcontrol_ascx))));
             }
@@ -2678,7 +2678,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configtabinterfacecontrol_ascx __BuildControlConfigTabInterface() {
             global::ASP.usercontrols_config_configtabinterfacecontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configtabinterfacecontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabinterfacecontrol_ascx))));
             }
@@ -2696,7 +2696,7 @@ namespace ASP {
         /// </summary>
         private global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx __BuildControlConfigTabFunctionDesc() {
             global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx __ctrl;
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 __ctrl = ((global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx))));
             }

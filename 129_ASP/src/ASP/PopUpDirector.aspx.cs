@@ -33,10 +33,10 @@ namespace ASP {
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx @__BuildControldirectorMobileMobile() {
-            global::System.IServiceProvider serviceProvider_00 = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider_00 = global::WebObjectActivatorStandIn.WebObjectActivator;
             global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx @__ctrl_00;
             if ((serviceProvider_00 != null)) {
-                @__ctrl_00 = (global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx)));
+                @__ctrl_00 = (global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx)));
             }
             else {
                 @__ctrl_00 = new global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx();
@@ -73,10 +73,10 @@ namespace ASP {
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControlUpdatePanel1() {
-            global::System.IServiceProvider serviceProvider_00 = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider_00 = global::WebObjectActivatorStandIn.WebObjectActivator;
             global::System.Web.UI.UpdatePanel @__ctrl_00;
             if ((serviceProvider_00 != null)) {
-                @__ctrl_00 = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl_00 = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl_00 = new global::System.Web.UI.UpdatePanel();
@@ -91,10 +91,10 @@ namespace ASP {
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonCfg() {
-            global::System.IServiceProvider serviceProvider_00 = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider_00 = global::WebObjectActivatorStandIn.WebObjectActivator;
             global::ASP.usercontrols_button_ascx @__ctrl_00;
             if ((serviceProvider_00 != null)) {
-                @__ctrl_00 = ((global::ASP.usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+                @__ctrl_00 = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl_00 = new global::ASP.usercontrols_button_ascx();
@@ -112,10 +112,10 @@ namespace ASP {
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonPresets() {
-            global::System.IServiceProvider serviceProvider_00 = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider_00 = global::WebObjectActivatorStandIn.WebObjectActivator;
             global::ASP.usercontrols_button_ascx @__ctrl_00;
             if ((serviceProvider_00 != null)) {
-                @__ctrl_00 = ((global::ASP.usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+                @__ctrl_00 = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl_00 = new global::ASP.usercontrols_button_ascx();
@@ -133,10 +133,10 @@ namespace ASP {
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonMeteoData() {
-            global::System.IServiceProvider serviceProvider_00 = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider_00 = global::WebObjectActivatorStandIn.WebObjectActivator;
             global::ASP.usercontrols_button_ascx @__ctrl_00;
             if ((serviceProvider_00 != null)) {
-                @__ctrl_00 = ((global::ASP.usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+                @__ctrl_00 = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl_00 = new global::ASP.usercontrols_button_ascx();

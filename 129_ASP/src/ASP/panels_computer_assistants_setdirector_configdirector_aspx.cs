@@ -140,9 +140,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabcommoncontrol_ascx __BuildControlConfigTabCommon() {
             usercontrols_config_configtabcommoncontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabcommoncontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcommoncontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabcommoncontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcommoncontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabcommoncontrol_ascx();
@@ -160,9 +160,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxShortDesc() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -189,9 +189,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowShortDesc() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -212,9 +212,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_directorcontrol_ascx __BuildControlDirectorValue() {
             usercontrols_config_directorcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_directorcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_directorcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_directorcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_directorcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_directorcontrol_ascx();
@@ -228,9 +228,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonPresets() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -263,9 +263,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel __BuildControlUpdatePanelPresets() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -309,9 +309,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValue() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -327,9 +327,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxUnit() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -355,9 +355,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowUnit() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -374,9 +374,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxArea() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -392,9 +392,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label __BuildControl__control8() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -409,9 +409,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonJumpToEcology() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -447,9 +447,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowRoomSize() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -628,9 +628,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.ListBox __BuildControlListBoxEISDataType() {
             System.Web.UI.WebControls.ListBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.ListBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+                @__ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ListBox();
@@ -662,9 +662,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowEISDataType() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -875,9 +875,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.ListBox __BuildControlListBoxValueFormat() {
             System.Web.UI.WebControls.ListBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.ListBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+                @__ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ListBox();
@@ -906,9 +906,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueFormat() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -925,9 +925,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxMeteo() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -944,9 +944,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonConfigMeteo() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -976,9 +976,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel __BuildControlUpdatePanelConfigMeteo() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -1022,9 +1022,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMeteo() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1040,9 +1040,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_floatcontrol_ascx __BuildControlFloatMinValue() {
             usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_floatcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_floatcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_floatcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_floatcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_floatcontrol_ascx();
@@ -1067,9 +1067,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMinValue() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -1086,9 +1086,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_floatcontrol_ascx __BuildControlFloatMaxValue() {
             usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_floatcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_floatcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_floatcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_floatcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_floatcontrol_ascx();
@@ -1113,9 +1113,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMaxValue() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -1147,9 +1147,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMinMaxValue() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1166,9 +1166,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_floatcontrol_ascx __BuildControlFloatFastSteps() {
             usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_floatcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_floatcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_floatcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_floatcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_floatcontrol_ascx();
@@ -1193,9 +1193,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowFastSteps() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -1212,9 +1212,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_floatcontrol_ascx __BuildControlFloatSlowSteps() {
             usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_floatcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_floatcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_floatcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_floatcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_floatcontrol_ascx();
@@ -1239,9 +1239,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowSlowSteps() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -1273,9 +1273,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowSteps() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1292,9 +1292,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_prgeditcontrol_ascx __BuildControlPrgRuleInput() {
             usercontrols_config_prgeditcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_prgeditcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_prgeditcontrol_ascx();
@@ -1318,9 +1318,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowRuleInput() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1337,9 +1337,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_prgeditcontrol_ascx __BuildControlPrgRuleOutput() {
             usercontrols_config_prgeditcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_prgeditcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_prgeditcontrol_ascx();
@@ -1363,9 +1363,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowRuleOutput() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1382,9 +1382,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_boolcontrol_ascx __BuildControlBoolEcoMode() {
             usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_boolcontrol_ascx();
@@ -1412,9 +1412,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubNonEcoMode() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -1456,9 +1456,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowNonEcoMode() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1474,9 +1474,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_boolcontrol_ascx __BuildControlBoolIsCooling() {
             usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_boolcontrol_ascx();
@@ -1504,9 +1504,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIsCooling() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -1524,9 +1524,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label __BuildControlLabelIsAutoCooling() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -1551,9 +1551,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIsAutoCooling() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -1571,9 +1571,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_boolcontrol_ascx __BuildControlBoolLocal() {
             usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_boolcontrol_ascx();
@@ -1599,9 +1599,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowLocal() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -1619,9 +1619,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox __BuildControlTextBoxTemperatureSet() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -1647,9 +1647,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowTemperatureSet() {
             usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configsubrowcontrol_ascx();
@@ -1689,9 +1689,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowLocalFunction() {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
@@ -1765,9 +1765,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabDiretor() {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabcontrol_ascx();
@@ -1783,9 +1783,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configrowcustomparameterscontrol_ascx __BuildControlConfigRowCustomParameters() {
             usercontrols_config_configrowcustomparameterscontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configrowcustomparameterscontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcustomparameterscontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configrowcustomparameterscontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcustomparameterscontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configrowcustomparameterscontrol_ascx();
@@ -1810,9 +1810,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabCustomParameters() {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabcontrol_ascx();
@@ -1828,9 +1828,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabvisualisationcontrol_ascx __BuildControlConfigTabVisu() {
             usercontrols_config_configtabvisualisationcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabvisualisationcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabvisualisationcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabvisualisationcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabvisualisationcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabvisualisationcontrol_ascx();
@@ -1844,9 +1844,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabprgcontrol_ascx __BuildControlConfigTabPrg() {
             usercontrols_config_configtabprgcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabprgcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabprgcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabprgcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabprgcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabprgcontrol_ascx();
@@ -1860,9 +1860,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabinterfacecontrol_ascx __BuildControlConfigTabInterface() {
             usercontrols_config_configtabinterfacecontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabinterfacecontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabinterfacecontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabinterfacecontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabinterfacecontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabinterfacecontrol_ascx();
@@ -1876,9 +1876,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabshare_ascx __BuildControlConfigTabShare() {
             usercontrols_config_configtabshare_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabshare_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabshare_ascx))));
+                @__ctrl = ((usercontrols_config_configtabshare_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabshare_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabshare_ascx();
@@ -1892,9 +1892,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder __BuildControlPlaceHolderGraphics() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -1918,9 +1918,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabGraphics() {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabcontrol_ascx();
@@ -1936,9 +1936,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_config_configtabfunctiondescriptioncontrol_ascx __BuildControlConfigTabFunctionDesc() {
             usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_config_configtabfunctiondescriptioncontrol_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabfunctiondescriptioncontrol_ascx))));
+                @__ctrl = ((usercontrols_config_configtabfunctiondescriptioncontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabfunctiondescriptioncontrol_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_config_configtabfunctiondescriptioncontrol_ascx();
@@ -1952,9 +1952,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonIsCoolingSingle() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -1969,9 +1969,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx __BuildControlButtonIsCoolingAll() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();

@@ -112,9 +112,9 @@ namespace ASP {
             // If a WebObjectActivator is registered, the control comes from that service provider.
             // Otherwise it is created directly with new. The same pattern repeats in every control
             // builder below.
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configtabcommoncontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcommoncontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabcommoncontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcommoncontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabcommoncontrol_ascx();
@@ -130,9 +130,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_boolcontrol_ascx @__BuildControlBoolInvert() {
             global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
@@ -186,9 +186,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowInvert() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -209,9 +209,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_connecttoalarmzonecontrol_ascx @__BuildControlConnectToAlarmZone() {
             global::ASP.usercontrols_config_connecttoalarmzonecontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_connecttoalarmzonecontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_connecttoalarmzonecontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_connecttoalarmzonecontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_connecttoalarmzonecontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_connecttoalarmzonecontrol_ascx();
@@ -255,9 +255,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowAlarmZones() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -276,9 +276,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.ListBox @__BuildControlListBoxInputMode() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.ListBox();
@@ -330,9 +330,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowInputMode() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -410,9 +410,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabDetector() {
             global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabcontrol_ascx();
@@ -433,9 +433,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx @__BuildControlConfigTabVisu() {
             global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx();
@@ -449,9 +449,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabprgcontrol_ascx @__BuildControlConfigTabPrg() {
             global::ASP.usercontrols_config_configtabprgcontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configtabprgcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabprgcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabprgcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabprgcontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabprgcontrol_ascx();
@@ -465,9 +465,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabinterfacecontrol_ascx @__BuildControlConfigTabInterface() {
             global::ASP.usercontrols_config_configtabinterfacecontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configtabinterfacecontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabinterfacecontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabinterfacecontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabinterfacecontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabinterfacecontrol_ascx();
@@ -481,9 +481,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__BuildControlConfigTabFunctionDesc() {
             global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__ctrl;
-            System.IServiceProvider svcp = ((System.IServiceProvider)(System.Web.HttpRuntime.WebObjectActivator));
+            System.IServiceProvider svcp = ((System.IServiceProvider)(global::WebObjectActivatorStandIn.WebObjectActivator));
             if ((svcp != null)) {
-                @__ctrl = ((global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx();

@@ -68,7 +68,7 @@ namespace ASP {
         }
 
         private usercontrols_button_ascx BuildButtonCfg() {
-            IServiceProvider activator = HttpRuntime.WebObjectActivator;
+            IServiceProvider activator = WebObjectActivatorStandIn.WebObjectActivator;
             usercontrols_button_ascx button = activator != null
                 ? (usercontrols_button_ascx)activator.GetService(typeof(usercontrols_button_ascx))
                 : new usercontrols_button_ascx();

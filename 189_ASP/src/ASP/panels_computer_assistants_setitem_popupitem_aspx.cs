@@ -67,7 +67,7 @@ namespace ASP
             System.IServiceProvider serviceProvider;
             // When a WebObjectActivator is registered, controls come from it; otherwise they are
             // created directly.
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Image)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Image))));
             }
@@ -85,7 +85,7 @@ namespace ASP
         private global::System.Web.UI.WebControls.Label @__BuildControlLabelItem() {
             global::System.Web.UI.WebControls.Label @__ctrl;
             System.IServiceProvider serviceProvider;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(serviceProvider.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -103,7 +103,7 @@ namespace ASP
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonCfg() {
             global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::ASP.usercontrols_button_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -131,7 +131,7 @@ namespace ASP
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonGps() {
             global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider;
-            serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
                 @__ctrl = ((global::ASP.usercontrols_button_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }

@@ -33,5 +33,36 @@ namespace HouseBaseData.Sensors
         {
             get { return !string.IsNullOrWhiteSpace(ReadText("ActPosition")); }
         }
+
+        /// <summary>
+        /// Where the sensor is: its ActPosition value "latitude;longitude" (invariant numbers).
+        /// </summary>
+        public PositionData ActPosition
+        {
+            get
+            {
+                string[] parts = ReadText("ActPosition").Split(';');
+                var position = new PositionData();
+                double value;
+                if (parts.Length > 1 && double.TryParse(parts[0], System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, out value))
+                {
+                    position.Latitude = value;
+                }
+                if (parts.Length > 1 && double.TryParse(parts[1], System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, out value))
+                {
+                    position.Longitude = value;
+                }
+                return position;
+            }
+        }
+
+        /// <summary>
+        /// A position of a sensor.
+        /// </summary>
+        public class PositionData
+        {
+            public double Latitude { get; set; }
+            public double Longitude { get; set; }
+        }
     }
 }
