@@ -10,7 +10,6 @@ using System.Web.UI.WebControls.WebParts;
 using System.Xml.Linq;
 
 using InterfacesAndClasses;
-using UserControls;
 
 public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2PageBase
 {

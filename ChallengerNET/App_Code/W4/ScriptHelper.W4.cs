@@ -19,3 +19,16 @@ public static partial class ScriptHelper
         return "parent.showPopup('" + url + "');";
     }
 }
+
+public static partial class ScriptHelper
+{
+    /// <summary>
+    /// Shows a page in the parent frame (with script tags); the entry and the page to go back to
+    /// travel as its Entry and BackAds query values.
+    /// </summary>
+    public static string GetScriptNewParentPage(string url, string entryName, string backUrl)
+    {
+        string target = url + (url.Contains("?") ? "&" : "?") + "Entry=" + Visi2Helper.UrlEncode(entryName) + "&BackAds=" + Visi2Helper.UrlEncode(backUrl);
+        return "<script type=\"text/javascript\">parent.location.href='" + target + "';</script>";
+    }
+}

@@ -109,6 +109,18 @@ namespace ChallengerNET.Tests.W4
             Assert.Contains("top.setUrlOfCurrentIframe('/Visi2/Panels/Computer/Assistants/SetReader/ConfigReader.aspx?entryname=Front+door", answer);
         }
 
+        [Fact]
+        public async Task ThePushButtonPopUpOffersTheButtonsActions()
+        {
+            _site.WriteProperty("Sensors/Switch/Stairs button", "SHORT", "x");
+            _site.WriteProperty("Sensors/Switch/Stairs button", "LONGPRESS", "y");
+
+            string page = await Get(Assistants + "SetTaster/PopUpTaster.aspx?PC=" + Path("\\Sensors\\Switch\\Stairs button"));
+
+            Assert.Equal(2, Regex.Matches(page, "name=\"ctl00\\$ContentPlaceHolder\\$ctl\\d+\\$ImageButton\"").Count);
+            Assert.DoesNotContain("No actions available", page);
+        }
+
         [Theory]
         [InlineData("SetVehicle/PopUpVehicle.aspx", "Sensors/Vehicles/Van")]
         [InlineData("SetRCU/PopUpRCU.aspx", "Sensors/RCU/Remote")]
