@@ -49,14 +49,3 @@ namespace InterfacesAndClasses
         public const string KEY_SEND_BRIGHT_VALUE_WHEN_SWITCH_ON = "SendBrightValueWhenSwitchOn";
     }
 }
-
-public static partial class SecurityHelper
-{
-    /// <summary>
-    /// Whether the terminal may use the right; the device pages ask it with no entry (null).
-    /// </summary>
-    public static bool HasRight(string right, string entryName)
-    {
-        return HasRight(string.IsNullOrEmpty(entryName) ? right : right + "_" + entryName);
-    }
-}

@@ -62,10 +62,9 @@ namespace ChallengerNET.Tests.W4
         public async Task TheDimmerPopUpRefusesAPathOutOfTheDataRoot()
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync(Assistants + "SetDimmer/PopUpDimmer.aspx?entryname=" + Path("\\Actors\\..\\..\\Outside"));
-            string page = await response.Content.ReadAsStringAsync();
 
-            Assert.NotEqual(HttpStatusCode.OK, response.StatusCode);
-            Assert.Contains("Bad Request", page);
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
         }
 
         [Fact]
