@@ -14,8 +14,8 @@
   If Request.Form("Submit")<>"" Then
     If Request.Form("NodeName")<> "" Then
       strvalue=Server.HtmlEncode(Request.Form("InsertPath") & "\" & Request.Form("NodeName") )
-      Dim BaseFullPath As String = System.IO.Path.GetFullPath(MyHousePath).TrimEnd("\"c) & "\"
-      Dim TargetFullPath As String = System.IO.Path.GetFullPath(CStr(strvalue))
+      Dim BaseFullPath As String = System.IO.Path.GetFullPath(MyHousePath).TrimEnd("\"c, "/"c) & System.IO.Path.DirectorySeparatorChar
+      Dim TargetFullPath As String = System.IO.Path.GetFullPath(CStr(strvalue).Replace("\"c, System.IO.Path.DirectorySeparatorChar))
       If TargetFullPath.StartsWith(BaseFullPath, StringComparison.OrdinalIgnoreCase) AndAlso (Not System.IO.Directory.Exists(strvalue))
         MyHouseNode = Visi2Helper.InstantiateFromTemplate( Request.Form("TemplatePath"), strvalue, Nothing  )
         For Each myReplace in Request.Form
@@ -127,6 +127,7 @@
 		         <asp:Label runat="server" Text="<%$ Resources:Resource, NEXT %>" /> 
              <asp:Label runat="server" Text=": " />  
 		  </B>
+		  <input type="submit" name="Submit" value="&gt;" >
       </TD>
       </TR>
       

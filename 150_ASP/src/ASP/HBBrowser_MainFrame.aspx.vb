@@ -37,10 +37,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control2() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -51,10 +51,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control3() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -65,10 +65,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control4() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -79,10 +79,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control5() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -93,10 +93,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control6() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -107,10 +107,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control7() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -121,10 +121,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control8() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -135,10 +135,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control9() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -149,10 +149,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control10() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -163,10 +163,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control11() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -177,10 +177,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control12() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -191,10 +191,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control13() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -205,10 +205,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control14() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -219,10 +219,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control15() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -233,10 +233,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control16() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -247,10 +247,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control17() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -261,10 +261,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control18() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -275,10 +275,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control19() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -289,10 +289,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control20() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -303,10 +303,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control21() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -317,10 +317,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control22() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -331,10 +331,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control23() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -345,10 +345,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control24() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -359,10 +359,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control25() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -373,10 +373,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control26() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -387,10 +387,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control27() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -401,10 +401,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control28() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -415,10 +415,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control29() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -429,10 +429,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control30() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -443,10 +443,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control31() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -457,10 +457,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control32() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -471,10 +471,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control33() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -485,10 +485,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control34() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -499,10 +499,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control35() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -513,10 +513,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control36() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -527,10 +527,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control37() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -541,10 +541,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control38() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -555,10 +555,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control39() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -569,10 +569,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control40() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -583,10 +583,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control41() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -597,10 +597,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control42() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -611,10 +611,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control43() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -625,10 +625,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control44() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -639,10 +639,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control45() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -653,10 +653,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control46() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -667,10 +667,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control47() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -681,10 +681,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control48() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -695,10 +695,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control49() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -709,10 +709,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control50() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -723,10 +723,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control51() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -737,10 +737,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control52() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -751,10 +751,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control53() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -765,10 +765,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control54() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -779,10 +779,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control55() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -793,10 +793,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control56() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -807,10 +807,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control57() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -821,10 +821,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control58() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -835,10 +835,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control59() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -849,10 +849,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control60() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -863,10 +863,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control61() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -877,10 +877,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control62() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -891,10 +891,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control63() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -905,10 +905,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control64() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If
@@ -919,10 +919,10 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control65() As Label
-        Dim activator As IServiceProvider = HttpRuntime.WebObjectActivator
+        Dim activator As IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
         Dim ctrl As Label
         If activator IsNot Nothing Then
-            ctrl = CType(HttpRuntime.WebObjectActivator.GetService(GetType(Label)), Label)
+            ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(Label)), Label)
         Else
             ctrl = New Label()
         End If

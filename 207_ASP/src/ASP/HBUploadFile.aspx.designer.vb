@@ -28,10 +28,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlFileUpload1() As System.Web.UI.WebControls.FileUpload
-            Dim serviceProvider As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim serviceProvider As System.IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
             Dim ctrl As System.Web.UI.WebControls.FileUpload
             If serviceProvider IsNot Nothing Then
-                ctrl = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(System.Web.UI.WebControls.FileUpload)), System.Web.UI.WebControls.FileUpload)
+                ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(System.Web.UI.WebControls.FileUpload)), System.Web.UI.WebControls.FileUpload)
             Else
                 ctrl = New System.Web.UI.WebControls.FileUpload()
             End If
@@ -45,10 +45,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlButton1() As System.Web.UI.WebControls.Button
-            Dim serviceProvider As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim serviceProvider As System.IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
             Dim ctrl As System.Web.UI.WebControls.Button
             If serviceProvider IsNot Nothing Then
-                ctrl = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(System.Web.UI.WebControls.Button)), System.Web.UI.WebControls.Button)
+                ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(System.Web.UI.WebControls.Button)), System.Web.UI.WebControls.Button)
             Else
                 ctrl = New System.Web.UI.WebControls.Button()
             End If
@@ -62,10 +62,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlPath() As System.Web.UI.WebControls.TextBox
-            Dim serviceProvider As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim serviceProvider As System.IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
             Dim ctrl As System.Web.UI.WebControls.TextBox
             If serviceProvider IsNot Nothing Then
-                ctrl = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(System.Web.UI.WebControls.TextBox)), System.Web.UI.WebControls.TextBox)
+                ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(System.Web.UI.WebControls.TextBox)), System.Web.UI.WebControls.TextBox)
             Else
                 ctrl = New System.Web.UI.WebControls.TextBox()
             End If
@@ -79,10 +79,10 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlform1() As System.Web.UI.HtmlControls.HtmlForm
-            Dim serviceProvider As System.IServiceProvider = System.Web.HttpRuntime.WebObjectActivator
+            Dim serviceProvider As System.IServiceProvider = Global.WebObjectActivatorStandIn.WebObjectActivator
             Dim ctrl As System.Web.UI.HtmlControls.HtmlForm
             If serviceProvider IsNot Nothing Then
-                ctrl = CType(System.Web.HttpRuntime.WebObjectActivator.GetService(GetType(System.Web.UI.HtmlControls.HtmlForm)), System.Web.UI.HtmlControls.HtmlForm)
+                ctrl = CType(Global.WebObjectActivatorStandIn.WebObjectActivator.GetService(GetType(System.Web.UI.HtmlControls.HtmlForm)), System.Web.UI.HtmlControls.HtmlForm)
             Else
                 ctrl = New System.Web.UI.HtmlControls.HtmlForm()
             End If
