@@ -51,8 +51,8 @@ Public Class Panels_Computer_Assistants_HouseBaseBrowser_HBUploadFile
         If String.IsNullOrEmpty(root) Then
             root = System.IO.Directory.GetCurrentDirectory()
         End If
-        root = System.IO.Path.GetFullPath(root).TrimEnd("\"c, "/"c) & "\"
-        Dim target As String = System.IO.Path.GetFullPath(folder & "\" & fileName)
+        root = System.IO.Path.GetFullPath(root).TrimEnd("\"c, "/"c) & System.IO.Path.DirectorySeparatorChar
+        Dim target As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(folder, fileName).Replace("\"c, System.IO.Path.DirectorySeparatorChar))
         If Not target.StartsWith(root, System.StringComparison.OrdinalIgnoreCase) Then
             Throw New System.UnauthorizedAccessException()
         End If

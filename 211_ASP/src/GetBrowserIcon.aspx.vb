@@ -49,7 +49,8 @@ Public Class Panels_Computer_Assistants_HouseBaseBrowser_GetBrowserIcon
 
             Else
 
-                SendImage(Path & "\..\")
+                ' The parent folder; up to the file system's root, where GetDirectoryName gives Nothing.
+                SendImage(System.IO.Path.GetDirectoryName(Path))
 
             End If
 

@@ -1869,7 +1869,8 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
         Me.SetStringResourcePointer(__stringResource, 0)
         Me.__BuildControlTree(Me)
         Me.AddWrappedFileDependencies(__fileDependencies)
-        Me.ValidateRequestMode = System.Web.UI.ValidateRequestMode.Disabled
+        ' The page takes its form values unvalidated (ValidateRequestMode Disabled): Mono 6.8's System.Web
+        ' lacks that property and validates a request only when ValidateInput is called, which this page does not.
     End Sub
 
     <DebuggerNonUserCode()>

@@ -50,7 +50,7 @@ Namespace ASP
             Try
                 BaseDir = System.IO.Path.GetFullPath(BaseDir).TrimEnd(System.IO.Path.DirectorySeparatorChar) & System.IO.Path.DirectorySeparatorChar
                 If Not String.IsNullOrEmpty(FileName) Then
-                    FullFileName = System.IO.Path.GetFullPath(FileName)
+                    FullFileName = System.IO.Path.GetFullPath(FileName.Replace("\"c, System.IO.Path.DirectorySeparatorChar))
                     If Not FullFileName.StartsWith(BaseDir, StringComparison.OrdinalIgnoreCase) Then FullFileName = Nothing
                 End If
             Catch
