@@ -492,11 +492,20 @@ public partial class Visi2Helper
     }
 
     /// <summary>
-    /// A new node made from a template (<see cref="HouseBaseData.HBNode.InstantiateFromTemplate"/>).
+    /// A new node made from a template (<see cref="HouseBaseData.HBNode.InstantiateFromTemplate"/>);
+    /// with no template named, an empty node.
     /// </summary>
-    public static HouseBaseData.HBNode InstantiateFromTemplate(string templatePath, string destinationPath, string description = null)
+    public static HouseBaseAccess InstantiateFromTemplate(string templatePath, string destinationPath, string description = null)
     {
-        return HouseBaseData.HBNode.InstantiateFromTemplate(templatePath, destinationPath, description);
+        if (string.IsNullOrEmpty(templatePath))
+        {
+            Directory.CreateDirectory(destinationPath);
+        }
+        else
+        {
+            HouseBaseData.HBNode.InstantiateFromTemplate(templatePath, destinationPath, description);
+        }
+        return new HouseBaseAccess(destinationPath);
     }
 
     /// <summary>

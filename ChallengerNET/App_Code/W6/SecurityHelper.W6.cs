@@ -10,11 +10,16 @@ public static partial class SecurityHelper
     }
 
     /// <summary>
-    /// Whether the configuration page is open to the terminal and to the free version, and,
-    /// unless ignoreUser, the terminal may do this on it (right "System_&lt;page&gt;_&lt;category&gt;").
+    /// Whether the terminal may use the configuration page in this way (right
+    /// "System_&lt;page&gt;_&lt;category&gt;") within a page it may open; ignoreUser leaves the
+    /// terminal's level out, the free version's limits stay.
     /// </summary>
     public static bool HasRight(HouseBaseData.Enum.Configuration configuration, bool ignoreUser, HouseBaseData.Enum.UserRightCategory category)
     {
-        return HasRight(configuration) && (ignoreUser || HasRight("System_" + configuration.ToString("G") + "_" + category.ToString("G")));
+        if (ignoreUser)
+        {
+            return IsLicensed || !System.Enum.IsDefined(typeof(HouseBaseData.Enum.ExcludedConfigurationFromFreeVersion), configuration.ToString("G"));
+        }
+        return HasRight(configuration) && HasRight("System_" + configuration.ToString("G") + "_" + category.ToString("G"));
     }
 }
