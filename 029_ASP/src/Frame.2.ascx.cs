@@ -13,6 +13,7 @@ using HouseBaseData;
 public partial class UserControls_Frame : System.Web.UI.UserControl
 {
     protected System.Web.UI.HtmlControls.HtmlGenericControl DivInnerInfo;
-    protected System.Web.UI.HtmlControls.HtmlIframe IFrame;
+    // An HtmlGenericControl: Mono 6.8 has no HtmlIframe.
+    protected System.Web.UI.HtmlControls.HtmlGenericControl IFrame;
     protected System.Web.UI.HtmlControls.HtmlGenericControl DivIFrame;
 }

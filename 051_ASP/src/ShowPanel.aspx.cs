@@ -933,7 +933,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
         defaultValues.Add("SliderWidth", "300");
         defaultValues.Add("SliderHeight", "50");
         defaultValues.Add("SliderBGColor", "\"#4F5D65\"");
-        string hexBlue = GlobalParameters.DefaultBlueColorAsHex;
+        string hexBlue = HouseBaseData.GlobalParameters.DefaultBlueColorAsHex;
         defaultValues.Add("SliderProgressColor", "\"#" + hexBlue + "\"");
 
         if (!string.IsNullOrEmpty(Request.QueryString["Opal"]))

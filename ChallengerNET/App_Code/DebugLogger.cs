@@ -5,7 +5,7 @@ using System.Diagnostics;
 /// </summary>
 public static class DebugLogger
 {
-    public static void LogVisi(string text, object source)
+    public static void LogVisi(string text, object source = null)
     {
         Trace.WriteLine(source == null ? text : text + " (" + source + ")", "Visi");
     }

@@ -40,15 +40,16 @@ namespace ASP {
         }
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private System.Web.UI.HtmlControls.HtmlIframe __BuildControlIFrame() {
-            System.Web.UI.HtmlControls.HtmlIframe @__ctrl;
+        // The iframe is an HtmlGenericControl: Mono 6.8 has no HtmlIframe.
+        private System.Web.UI.HtmlControls.HtmlGenericControl __BuildControlIFrame() {
+            System.Web.UI.HtmlControls.HtmlGenericControl @__ctrl;
             
             System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlIframe)(__serviceProvider.GetService(typeof(System.Web.UI.HtmlControls.HtmlIframe))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlGenericControl)(__serviceProvider.GetService(typeof(System.Web.UI.HtmlControls.HtmlGenericControl))));
             }
             else {
-                @__ctrl = new System.Web.UI.HtmlControls.HtmlIframe();
+                @__ctrl = new System.Web.UI.HtmlControls.HtmlGenericControl("iframe");
             }
             this.IFrame = @__ctrl;
             @__ctrl.ID = "IFrame";
@@ -71,7 +72,7 @@ namespace ASP {
             System.Web.UI.HtmlControls.HtmlGenericControl @__ctrl1 = this.__BuildControlDivInnerInfo();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    "));
-            System.Web.UI.HtmlControls.HtmlIframe @__ctrl2 = this.__BuildControlIFrame();
+            System.Web.UI.HtmlControls.HtmlGenericControl @__ctrl2 = this.__BuildControlIFrame();
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n"));
             return @__ctrl;

@@ -1078,13 +1078,14 @@
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private System.Web.UI.HtmlControls.HtmlIframe @__BuildControlIFramePopUp1() {
-            System.Web.UI.HtmlControls.HtmlIframe @__ctrl;
+        // The iframes are HtmlGenericControls: Mono 6.8 has no HtmlIframe.
+        private System.Web.UI.HtmlControls.HtmlGenericControl @__BuildControlIFramePopUp1() {
+            System.Web.UI.HtmlControls.HtmlGenericControl @__ctrl;
             if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlIframe)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlIframe))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlGenericControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlGenericControl))));
             }
             else {
-                @__ctrl = new System.Web.UI.HtmlControls.HtmlIframe();
+                @__ctrl = new System.Web.UI.HtmlControls.HtmlGenericControl("iframe");
             }
             this.IFramePopUp1 = @__ctrl;
             ((System.Web.UI.IAttributeAccessor)(@__ctrl)).SetAttribute("name", "IFramePopUp");
@@ -1099,13 +1100,13 @@
         }
         
         [System.Diagnostics.DebuggerNonUserCode()]
-        private System.Web.UI.HtmlControls.HtmlIframe @__BuildControlIFramePopUp2() {
-            System.Web.UI.HtmlControls.HtmlIframe @__ctrl;
+        private System.Web.UI.HtmlControls.HtmlGenericControl @__BuildControlIFramePopUp2() {
+            System.Web.UI.HtmlControls.HtmlGenericControl @__ctrl;
             if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.HtmlControls.HtmlIframe)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlIframe))));
+                @__ctrl = ((System.Web.UI.HtmlControls.HtmlGenericControl)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.HtmlControls.HtmlGenericControl))));
             }
             else {
-                @__ctrl = new System.Web.UI.HtmlControls.HtmlIframe();
+                @__ctrl = new System.Web.UI.HtmlControls.HtmlGenericControl("iframe");
             }
             this.IFramePopUp2 = @__ctrl;
             ((System.Web.UI.IAttributeAccessor)(@__ctrl)).SetAttribute("name", "IFramePopUp");
@@ -1225,12 +1226,12 @@
             // z-index of 100 puts it above the manipulation buttons at 99.
             _parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    <div id=\"DivPopUp1\" onclick=\"\" style=\"display:none;position:absolute;top:0px;le" +
                     "ft:0px;width:250px;height:200px;overflow:hidden;z-index:100\">\r\n        "));
-            System.Web.UI.HtmlControls.HtmlIframe __ctrl27 = this.@__BuildControlIFramePopUp1();
+            System.Web.UI.HtmlControls.HtmlGenericControl __ctrl27 = this.@__BuildControlIFramePopUp1();
             _parser.AddParsedSubObject(__ctrl27);
             _parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    </div>\r\n    <div id=\"DivPopUp2\" onclick=\"\" style=\"display:none;position" +
                     ":absolute;top:0px;left:0px;width:250px;height:200px;overflow:hidden;z-index:100" +
                     "\">\r\n        "));
-            System.Web.UI.HtmlControls.HtmlIframe __ctrl28 = this.@__BuildControlIFramePopUp2();
+            System.Web.UI.HtmlControls.HtmlGenericControl __ctrl28 = this.@__BuildControlIFramePopUp2();
             _parser.AddParsedSubObject(__ctrl28);
             // As with the earlier closing tag, the outer </div> here closes a div opened in the
             // resource-based text at the second call above.
