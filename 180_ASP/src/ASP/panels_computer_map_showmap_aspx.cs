@@ -49,7 +49,7 @@ namespace ASP {
                 dependencies[17] = "~/UserControls/Map/MapCelloControl.ascx.cs";
                 // Changes to any listed file cause this page to be rebuilt. A user control or code
                 // file the page uses but not listed here would not trigger that.
-                global::ASP.panels_computer_map_showmap_aspx.@__fileDependencies = ((global::System.Web.UI.TemplateControl)(this)).GetWrappedFileDependencies(dependencies);
+                global::ASP.panels_computer_map_showmap_aspx.@__fileDependencies = this.GetWrappedFileDependencies(dependencies);
                 global::ASP.panels_computer_map_showmap_aspx.@__initialized = true;
             }
         }
