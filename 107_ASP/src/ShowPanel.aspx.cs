@@ -20,8 +20,8 @@ public partial class Panels_Mobile_ShowPanel : Visi2PageBase
             ScriptManager.GetCurrent(this.Page).Scripts.Add(scriptRef);
         }
 
-        if (!SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Panels,
-                                     HouseBaseData.Enum.UserRightCategory.View))
+        if (!SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Panel,
+                                     HouseBaseData.Enum.UserRightCategory.Show))
         {
             // This is here to prevent users who logout from seeing the page for a while before there
             // master page goes hay wire
@@ -33,7 +33,7 @@ public partial class Panels_Mobile_ShowPanel : Visi2PageBase
         foreach (HBPanel hbPanel in HBPanel.FindAll())
         {
             if (hbPanel.DisplayOnMobile && !hbPanel.IsHidden
-                && SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Panels, hbPanel.EntryName))
+                && SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Panel, hbPanel.EntryName))
             {
                 _hbPanels.Add(hbPanel);
             }
