@@ -2,7 +2,7 @@
 
 <%@ Register Src="~/mobile/UserControls/MobileMapPopupShutter.ascx" TagName="MobileMapPopupShutter" TagPrefix="uc1" %>
 
-<%@ Register src="../../../../UserControls/Button.ascx" tagname="Button" tagprefix="uc1" %>
+<%@ Register Src="~/UserControls/Button.ascx" TagName="Button" TagPrefix="uc1" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="ContentPlaceHolder" Runat="Server">
 <asp:UpdatePanel ID="UpdatePanelMain" runat="server">

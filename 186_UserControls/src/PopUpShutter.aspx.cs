@@ -6,10 +6,6 @@ using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using HouseBaseData;
 using HouseBaseData.Actors;
-using System.Web.Http;
-using HouseBaseData.Conditions;
-using HouseBaseData.Storage;
-using HouseBaseData.HouseLogger;
 using System.Globalization;
 
 public partial class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
