@@ -106,10 +106,10 @@
                         <div style="margin: 4px">
                             <asp:DropDownList ID="TreatAsColorType" runat="server" BackColor="Black" ForeColor="White" Width="294px" Height="40px" AutoPostBack="True" OnTextChanged="TreatAsColorType_OnTextChanged" />
                         </div>
-                        <uc:Slider ID="DimmerValueSlider" runat="server" ActualVal="20" DisableProgressEvents="true" OnClick="DimmerValueSlider_OnChange" />
-                        <uc:Slider ID="DimmerHueSlider" runat="server" Unit="" Type="Hue" ActualVal="20" DisableProgressEvents="true" MaxVal="360" OnClick="DimmerColorSlider_OnClick" />
-                        <uc:Slider ID="DimmerSatSlider" runat="server" Type="Saturation" ActualVal="20" DisableProgressEvents="true" OnClick="DimmerColorSlider_OnClick" />
-                        <uc:Slider ID="DimmerColorTemperatureSlider" runat="server" ProgressColor="FEE5B8" ActualVal="20" DisableProgressEvents="true" OnClick="DimmerColorTemperatureSlider_OnClick" />
+                        <uc:Slider ID="DimmerValueSlider" runat="server" DisableProgressEvents="true" OnClick="DimmerValueSlider_OnChange" />
+                        <uc:Slider ID="DimmerHueSlider" runat="server" Unit="" Type="Hue" DisableProgressEvents="true" MaxVal="360" OnClick="DimmerColorSlider_OnClick" />
+                        <uc:Slider ID="DimmerSatSlider" runat="server" Type="Saturation" DisableProgressEvents="true" OnClick="DimmerColorSlider_OnClick" />
+                        <uc:Slider ID="DimmerColorTemperatureSlider" runat="server" ProgressColor="FEE5B8" DisableProgressEvents="true" OnClick="DimmerColorTemperatureSlider_OnClick" />
                     </asp:Panel>
                 </ContentTemplate>
             </asp:UpdatePanel>
@@ -133,7 +133,7 @@
                 <ContentTemplate>
 
                     <div id="DivHeight" runat="server" class="sceneElement-ExtraControls-shutterSlider">
-                        <uc:Slider ID="ShutterHeightSlider" runat="server" Alignment="topdown" MinVal="255" MaxVal="0" StepVal="-32" ActualVal="0" Width="50" Height="270" DisableProgressEvents="true" Tooltip="" OnClick="ShutterHeightSlider_OnClick" />
+                        <uc:Slider ID="ShutterHeightSlider" runat="server" Alignment="topdown" MinVal="255" MaxVal="0" StepVal="-32" Width="50" Height="270" DisableProgressEvents="true" Tooltip="" OnClick="ShutterHeightSlider_OnClick" />
                     </div>
 
                     <div id="DivLamPos" runat="server" class="sceneElement-ExtraControls-shutterButtons">

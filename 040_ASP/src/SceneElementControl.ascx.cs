@@ -11,10 +11,8 @@ using System.Web.UI.WebControls.WebParts;
 using System.Xml.Linq;
 using altaVio;
 using altaVio.Graphics;
-using Visi2;
 using HouseBaseData;
 using HouseBaseData.Controls;
-using Visi2.UserControls;
 using global::ScriptRunner;
 using HouseBaseData.Actors;
 
@@ -388,7 +386,7 @@ public partial class Panels_Computer_Assistants_Scenes_SceneElementControl : Sys
             if (Dimmer.TreatAsColorType == HBScene.DimmerScene.TreatColorType.Brightness) {
                 // The icon level is the slider value divided by 3, e.g. a slider value of 255
                 // gives 85.
-                iconUrl = SmartIconHelper.CreateSmartIcon(PopUpType.DIMMER, dimmer.SmartIconType, DimmerValueSlider.ActualVal / 3);
+                iconUrl = SmartIconHelper.CreateSmartIcon(PopUpType.Dimmer, dimmer.SmartIconType, DimmerValueSlider.ActualVal / 3);
             } else {
                 var color = System.Drawing.Color.FromArgb(255, Dimmer.ColorRed, Dimmer.ColorGreen, Dimmer.ColorBlue);
                 // Pure black (all channels zero) is treated as "no colour stored yet", so the
@@ -396,21 +394,21 @@ public partial class Panels_Computer_Assistants_Scenes_SceneElementControl : Sys
                 if (color.Name.Equals("ff000000")) {
                     color = ColorCalculations.ColorFromHSV(DimmerHueSlider.ActualVal, DimmerSatSlider.ActualVal / 255.0, 1);
                 }
-                iconUrl = SmartIconHelper.CreateSmartIcon(PopUpType.DIMMER, dimmer.SmartIconType, DimmerValueSlider.ActualVal / 3, ColorCalculations.ConvertColorToRGBHexString(color));
+                iconUrl = SmartIconHelper.CreateSmartIcon(PopUpType.Dimmer, dimmer.SmartIconType, DimmerValueSlider.ActualVal / 3, ColorCalculations.ConvertColorToRGBHexString(color));
             }
         } else if (Relais != null) {
             node = new HBNode(HBRelais.FindByName(Relais.Name));
             HBRelais relay = new HBRelais(node);
 
             // The relay icon level is 255 when on and 0 when off.
-            iconUrl = SmartIconHelper.CreateSmartIcon(PopUpType.RELAIS, relay.SmartIconType, Relais.IsOn ? 1 * 255 : 0);
+            iconUrl = SmartIconHelper.CreateSmartIcon(PopUpType.Relais, relay.SmartIconType, Relais.IsOn ? 1 * 255 : 0);
         } else if (Shutter != null) {
             node = new HBNode(HBShutter.FindByName(Shutter.Name));
             SetShutterPressed();
 
             // Shutter preview is a map element URL rather than a generated smart icon; the height
             // is passed both as target and as actual height.
-            iconUrl = MapElementUrl + MapParamType + "=" + PopUpType.SHUTTER + "&" +
+            iconUrl = MapElementUrl + MapParamType + "=" + PopUpType.Shutter + "&" +
                 MapParamSmartIconType + "=shutter" + "&" +
                 MapParamShutterLamPos + "=" + Shutter.Blinds + "&" +
                 MapParamShutterHeight + "=" + Shutter.Height + "&" +

@@ -6,10 +6,7 @@ using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using Resources;
-using UserControls;
-using VisiBrick;
 using HouseBaseData;
-using Visi2;
 
 /// <summary>
 /// This class represents an altaVio button as a asp.net user control
