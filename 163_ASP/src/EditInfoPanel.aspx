@@ -1,4 +1,4 @@
-<%@ Page Language="C#" AutoEventWireup="true" CodeFile="EditInfoPanel.aspx.cs" Inherits="Panels_Computer_InfoPanel_EditInfoPanel" ValidateRequestMode="Disabled" %>
+<%@ Page Language="C#" AutoEventWireup="true" CodeFile="EditInfoPanel.aspx.cs" Inherits="Panels_Computer_InfoPanel_EditInfoPanel" ValidateRequest="false" %>
 <%@ Register Src="~/UserControls/Button.ascx" TagPrefix="uc" TagName="Button" %>
 
 <!DOCTYPE html PUBLIC "-//W3C//DTD XHTML 1.0 Transitional//EN" "http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd">

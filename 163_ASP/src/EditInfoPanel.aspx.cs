@@ -72,7 +72,7 @@ public class Panels_Computer_InfoPanel_EditInfoPanel : Visi2PageBase
     
     protected void Page_Load(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Tag_PC_InfoWeb, HouseBaseData.Enum.UserRightCategory.View);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Information, HouseBaseData.Enum.UserRightCategory.Show);
         Visi2Helper.SetLastAccessed(Page, Session);
 
         ButtonDeletePicture.OnClientClick += "altavioConfirm(this, '" + Visi2Helper.UrlEncode(Resource.MSG_CONFIRM_DELETE_IMAGE) + "'); return false;";

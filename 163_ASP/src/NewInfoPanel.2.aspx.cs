@@ -25,7 +25,7 @@ public class Panels_Computer_InfoPanel_PopUpNewInfoPanel : Visi2PageBase, System
     protected void Page_Load(object sender, EventArgs e)
     {
         // Rights are checked on every request, including postbacks, before any handler runs.
-        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.INFO_PANELS, HouseBaseData.Enum.UserRightCategory.GUI);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Information, HouseBaseData.Enum.UserRightCategory.Add);
     }
 
     protected void CustomValidation(object sender, ServerValidateEventArgs e)

@@ -23,7 +23,7 @@ public partial class Panels_Computer_InfoPanel_NewInfoPanel : Visi2PageBase, Sys
     protected void Page_Load(object sender, EventArgs e)
     {
         // security check
-        SecurityHelper.CheckRight(TopLevelCategories.Misc, UserRightCategory.ConfigurationPages);
+        SecurityHelper.CheckRight(TopLevelCategories.Information, UserRightCategory.Add);
 
         // update last accessed date
         Visi2Helper.SetLastAccessed(this.Page, this.Session);

@@ -57,6 +57,17 @@ namespace InterfacesAndClasses
         }
 
         /// <summary>
+        /// Writes the property, or deletes it when the value is empty.
+        /// </summary>
+        public void WriteOrDeleteText(string propName, string value)
+        {
+            if (string.IsNullOrEmpty(value))
+                DeleteText(propName);
+            else
+                WriteText(propName, value);
+        }
+
+        /// <summary>
         /// The map position stored in "PosX" and "PosY"; a missing or unreadable value is 0.
         /// </summary>
         public Point ReadPosXY()
