@@ -1,6 +1,6 @@
 <%@ Page Language="C#" AutoEventWireup="true" MasterPageFile="~/MasterPages/Bootstrap.master" CodeFile="Timeswitch.aspx.cs" Inherits="mobile_Assistants_Timeswitch_Timeswitch" %>
 <%@ Register Src="~/UserControls/Button.ascx" TagPrefix="uc" TagName="Button" %>
-<%@ Reference Control="~/Mobile/Assistants/TimeSwitch/TimeswitchEntry.ascx" %>
+<%@ Reference Control="~/mobile/Assistants/Timeswitch/TimeswitchEntry.ascx" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="head" runat="server">
     <link rel="stylesheet" type="text/css" href="<%= Page.ResolveUrl("~/css/timeswitch/altavio-timeswitch.css?rev16382") %>"/>

@@ -32,7 +32,7 @@ public partial class mobile_Assistants_Timeswitch_Timeswitch : Visi2PageBase, Sy
         {
             // The cast relies on the Reference directive in the .aspx, which makes the entry
             // control's type visible here.
-            var alarmEntry = (mobile_Assistants_Timeswitch_TimeswitchEntry)LoadControl("~/Mobile/Assistants/TimeSwitch/TimeswitchEntry.ascx");
+            var alarmEntry = (mobile_Assistants_Timeswitch_TimeswitchEntry)LoadControl("~/mobile/Assistants/Timeswitch/TimeswitchEntry.ascx");
             alarmEntry.Timeswitch = alarm;
             timeswitchPlaceholder.Controls.Add(alarmEntry);
         }

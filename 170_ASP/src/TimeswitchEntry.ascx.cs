@@ -31,7 +31,7 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchEntry : System.Web.U
             {
                 // Dynamically loaded controls are not recreated by Web Forms, so they must be
                 // added again on every load, postbacks included.
-                var tmp = (mobile_Assistants_Timeswitch_TimeswitchEntryTime)LoadControl("~/Mobile/Assistants/TimeSwitch/TimeswitchEntryTime.ascx");
+                var tmp = (mobile_Assistants_Timeswitch_TimeswitchEntryTime)LoadControl("~/mobile/Assistants/Timeswitch/TimeswitchEntryTime.ascx");
                 tmp.Time = hbTime;
                 TimePalceHolder.Controls.Add(tmp);
             }

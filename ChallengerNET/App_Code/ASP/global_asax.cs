@@ -15,6 +15,7 @@ namespace ASP
         {
             base.Init();
             InterfacesAndClasses.GlobalParameters.HousBaseRoot = global::Visi2Helper.HouseBasePath;
+            HouseBaseData.GlobalParameters.HouseBaseRoot = global::Visi2Helper.HouseBasePath;
             InterfacesAndClasses.GlobalParameters.ScriptRunner = new global::ScriptRunner.ScriptRunnerService();
         }
 
