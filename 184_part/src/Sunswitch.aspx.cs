@@ -19,7 +19,7 @@ public partial class mobile_Assistants_SunSwitch_Sunswitch : Visi2PageBase, Sess
 
     protected void Page_Load(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(HouseBaseData.Enum.Assistants.Timeswitch, true, HouseBaseData.Enum.UserRightCategory.SmartHomeUser);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.Assistants.Timeswitch, true, HouseBaseData.Enum.UserRightCategory.Show);
         
         var times = HBTimeSwitchSun.GetSunRiseSetTimes();
         SunRiseTime.Text = times.Key.ToString("HH:mm");
@@ -37,7 +37,7 @@ public partial class mobile_Assistants_SunSwitch_Sunswitch : Visi2PageBase, Sess
 
         // "##" rounds to whole degrees and prints nothing for an angle that rounds to 0, leaving
         // only "°".
-        CurrentSunAngle.Text = Helper.SunHelper.SunPosition.CalculateSunAngle(DateTime.Now, _latitude, _longitude).ToString("##") + "°";
+        CurrentSunAngle.Text = HouseBaseData.Helper.SunHelper.SunPosition.CalculateSunAngle(DateTime.Now, _latitude, _longitude).ToString("##") + "°";
 
         // Entries with a non-zero Index come first (descending puts true before false), then
         // ascend by Index and DisplayName; zero-index entries follow, sorted by name.
@@ -45,7 +45,7 @@ public partial class mobile_Assistants_SunSwitch_Sunswitch : Visi2PageBase, Sess
         {
             // Entry controls are rebuilt on every load, postbacks included, because dynamically
             // added controls are not kept between requests.
-            var ctl = (mobile_Assistants_SunSwitch_SunswitchEntry)LoadControl("~/Mobile/Assistants/SunSwitch/SunswitchEntry.ascx");
+            var ctl = (mobile_Assistants_SunSwitch_SunswitchEntry)LoadControl("~/mobile/Assistants/SunSwitch/SunswitchEntry.ascx");
             ctl.SunSwitch = o;
             SunwitchPlaceholder.Controls.Add(ctl);
         }
