@@ -4,7 +4,7 @@ using System;
 using System.Web.UI;
 using System.Web.UI.WebControls;
 
-public class Panels_Computer_Assistants_Metering_ConfigMeter : Visi2PageBase
+public class Panels_Computer_Assistants_Metering_ConfigMeter : Visi2PageBase, System.Web.SessionState.IRequiresSessionState
 {
     protected TextBox TextBoxDescription;
     protected TextBox TextBoxAddressConsumption;

@@ -4,19 +4,11 @@ using System.Web.UI;
 using System.Web.UI.WebControls;
 using System.Resources;
 
-using ControlArt.UI.WebControls;
 
-using Visi2.Profiles;
-using Visi2.Net;
-using Visi2.Net.VConnect.DataModel;
-using SharpApi.SharpConfig;
 
 using HouseBaseData;
 using HouseBaseData.Controls;
-using HBOptions = HouseBaseData.Options;
 
-using HBList = VisiWin.ApplicationFramework.HBList.HBList;
-using HBAttrib = HouseBaseData.Attribute.HBAttrib;
 
 
 public class Panels_Computer_Assistants_LogAndRecord_ConfigRecord : System.Web.UI.UserControl

@@ -6,9 +6,6 @@ using System.Web.UI.WebControls;
 using System.Resources;
 
 using HouseBaseData.Controls;
-using SharpApi.Symbols;
-using Visi2;
-using HouseBaseData.Helper.SymbolHelper;
 
 
 public class Panels_Computer_Assistants_LogAndRecord_PopUpRecord : System.Web.UI.UserControl 
@@ -23,7 +20,8 @@ public class Panels_Computer_Assistants_LogAndRecord_PopUpRecord : System.Web.UI
     protected Panel ImagePanel;
     protected TextBox TextBoxBox;
     protected Panel TextPanel;
-    protected System.Web.UI.HtmlControls.HtmlSource Mp4VideoSource;
+    // An HtmlGenericControl: Mono 6.8 has no HtmlSource.
+    protected System.Web.UI.HtmlControls.HtmlGenericControl Mp4VideoSource;
     protected Panel Mp4Panel;
     protected Panel VideoPanel;
     protected Label DescriptionLabel;

@@ -4,7 +4,6 @@ using System.Drawing.Imaging;
 using System.Web.UI.WebControls;
 using HouseBaseData;
 using HouseBaseData.Controls.Statistics;
-using LumenWorks.Framework.IO.Csv;
 using Resources;
 
 public partial class Panels_Computer_Assistants_Statistics_CSVControl : System.Web.UI.UserControl

@@ -12,7 +12,7 @@ using HouseBaseData;
 using HouseBaseData.Controls;
 using Image = System.Web.UI.WebControls.Image;
 
-public partial class Panels_Computer_Assistants_LogAndRecord_Records : Visi2PageBase
+public partial class Panels_Computer_Assistants_LogAndRecord_Records : Visi2PageBase, System.Web.SessionState.IRequiresSessionState
 {
     private HBLogAndRecord _selectedlogAndRecord;
 

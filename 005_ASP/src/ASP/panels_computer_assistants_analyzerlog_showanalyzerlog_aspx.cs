@@ -53,7 +53,7 @@ namespace ASP {
             // When the application registers a WebObjectActivator, controls are obtained from it
             // so it can supply or wrap them. Otherwise a plain instance is created. This same
             // pattern repeats for each control below.
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlTitle)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlTitle))));
             }
@@ -68,7 +68,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control3() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -87,7 +87,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control4() {
             global::System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlLink)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -186,7 +186,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.ScriptManager @__BuildControlMainScriptManager() {
             global::System.Web.UI.ScriptManager @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.ScriptManager)(@__activator.GetService(typeof(global::System.Web.UI.ScriptManager))));
             }
@@ -204,7 +204,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control12() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -236,7 +236,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control13() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -251,7 +251,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.ListBox @__BuildControlListBoxLogFiles() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -276,7 +276,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control14() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -291,7 +291,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxFromHour() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -312,7 +312,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxFromMinute() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -330,7 +330,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control15() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -345,7 +345,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxToHour() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -365,7 +365,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxToMinute() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -383,7 +383,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control16() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -460,7 +460,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.ListBox @__BuildControlListBoxNumberOfEntries() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -525,7 +525,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control23() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -557,7 +557,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonRefresh() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -583,7 +583,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonDelete() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -621,7 +621,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonDeleteAll() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -660,7 +660,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControl__control24() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -675,7 +675,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlImage @__BuildControlAniamtedLoading() {
             global::System.Web.UI.HtmlControls.HtmlImage @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlImage)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlImage))));
             }
@@ -713,7 +713,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderData() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -781,7 +781,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControlUpdatePanel() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.UpdatePanel)(@__activator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
@@ -801,7 +801,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.HtmlControls.HtmlForm @__BuildControlMainForm() {
             global::System.Web.UI.HtmlControls.HtmlForm @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.HtmlControls.HtmlForm)(@__activator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlForm))));
             }

@@ -119,8 +119,8 @@ namespace ASP {
             // When the application registers an object activator, controls are created through it
             // so they can be replaced or given dependencies. Otherwise they are created directly.
             // Every builder below follows this rule.
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -145,8 +145,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldCurrentTimeSpan() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 6 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -168,8 +168,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldBtnGroupAggregate0() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 7 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -187,8 +187,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldBtnGroupAggregate1() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 8 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -206,8 +206,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldBtnGroupAggregate2() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 9 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -225,8 +225,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldBtnGroupAggregate3() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 10 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -248,8 +248,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldOffset0() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 11 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -267,8 +267,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldOffset1() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 12 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -286,8 +286,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldOffset2() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 13 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -305,8 +305,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldOffset3() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 14 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -324,8 +324,8 @@ namespace ASP {
         private System.Web.UI.WebControls.Label @__BuildControl__control2() {
             System.Web.UI.WebControls.Label @__ctrl;
             #line 16 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -376,8 +376,8 @@ namespace ASP {
         private global::ASP.panels_computer_popups_popuponetextbox_ascx @__BuildControlPopUpNewDashboard() {
             global::ASP.panels_computer_popups_popuponetextbox_ascx @__ctrl;
             #line 21 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.panels_computer_popups_popuponetextbox_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_popups_popuponetextbox_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.panels_computer_popups_popuponetextbox_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_popups_popuponetextbox_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.panels_computer_popups_popuponetextbox_ascx();
@@ -400,8 +400,8 @@ namespace ASP {
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonCreateNew() {
             global::ASP.usercontrols_button_ascx @__ctrl;
             #line 22 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -425,8 +425,8 @@ namespace ASP {
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonSave() {
             global::ASP.usercontrols_button_ascx @__ctrl;
             #line 23 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -451,8 +451,8 @@ namespace ASP {
         private System.Web.UI.WebControls.ListBox @__BuildControlListBoxDashboard() {
             System.Web.UI.WebControls.ListBox @__ctrl;
             #line 24 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ListBox();
@@ -480,8 +480,8 @@ namespace ASP {
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonRefresh() {
             global::ASP.usercontrols_button_ascx @__ctrl;
             #line 25 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -505,8 +505,8 @@ namespace ASP {
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonDelete() {
             global::ASP.usercontrols_button_ascx @__ctrl;
             #line 26 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -530,8 +530,8 @@ namespace ASP {
         private System.Web.UI.WebControls.TextBox @__BuildControlTextBoxMeteoDate() {
             System.Web.UI.WebControls.TextBox @__ctrl;
             #line 28 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -554,8 +554,8 @@ namespace ASP {
         private System.Web.UI.WebControls.TextBox @__BuildControlTextBoxMeteoDateW3C() {
             System.Web.UI.WebControls.TextBox @__ctrl;
             #line 29 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -578,8 +578,8 @@ namespace ASP {
         private System.Web.UI.WebControls.ListBox @__BuildControlListBoxMeteo0() {
             System.Web.UI.WebControls.ListBox @__ctrl;
             #line 40 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ListBox();
@@ -600,8 +600,8 @@ namespace ASP {
         private System.Web.UI.WebControls.ListBox @__BuildControlListBoxMeteo1() {
             System.Web.UI.WebControls.ListBox @__ctrl;
             #line 41 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ListBox();
@@ -622,8 +622,8 @@ namespace ASP {
         private System.Web.UI.WebControls.ListBox @__BuildControlListBoxMeteo2() {
             System.Web.UI.WebControls.ListBox @__ctrl;
             #line 45 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ListBox();
@@ -644,8 +644,8 @@ namespace ASP {
         private System.Web.UI.WebControls.ListBox @__BuildControlListBoxMeteo3() {
             System.Web.UI.WebControls.ListBox @__ctrl;
             #line 46 "C:\inetpub\dev\MivoLio\MivoLio\Panels\Computer\Assistants\Energy\EnergyMonitor.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.ListBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.ListBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.ListBox();

@@ -15,9 +15,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.Panel @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
+                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Panel();
@@ -37,9 +37,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
+                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -56,9 +56,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
+                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -75,9 +75,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
 
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
+                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -94,9 +94,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.HiddenField @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
+                @__ctrl = (global::System.Web.UI.WebControls.HiddenField)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.HiddenField));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.HiddenField();
@@ -113,9 +113,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.Label @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Label)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+                @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -133,9 +133,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.Image @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Image)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Image));
+                @__ctrl = (global::System.Web.UI.WebControls.Image)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Image));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Image();
@@ -153,9 +153,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.Panel @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
+                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Panel();
@@ -187,9 +187,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.TextBox)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox));
+                @__ctrl = (global::System.Web.UI.WebControls.TextBox)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -211,9 +211,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.Panel @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
+                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Panel();
@@ -241,16 +241,16 @@ namespace ASP {
         }
 
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::System.Web.UI.HtmlControls.HtmlSource __BuildControlMp4VideoSource() {
-            global::System.Web.UI.HtmlControls.HtmlSource @__ctrl;
+        private global::System.Web.UI.HtmlControls.HtmlGenericControl __BuildControlMp4VideoSource() {
+            global::System.Web.UI.HtmlControls.HtmlGenericControl @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.HtmlControls.HtmlSource)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlSource));
+                @__ctrl = (global::System.Web.UI.HtmlControls.HtmlGenericControl)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.HtmlControls.HtmlGenericControl));
             }
             else {
-                @__ctrl = new global::System.Web.UI.HtmlControls.HtmlSource();
+                @__ctrl = new global::System.Web.UI.HtmlControls.HtmlGenericControl("source");
             }
 
             this.Mp4VideoSource = @__ctrl;
@@ -264,9 +264,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.Panel @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
+                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Panel();
@@ -281,7 +281,7 @@ namespace ASP {
             __parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                <video width=\"690\" height=\"460\" controls>\r\n                    "));
 
 
-            global::System.Web.UI.HtmlControls.HtmlSource __ctrl1 = this.__BuildControlMp4VideoSource();
+            global::System.Web.UI.HtmlControls.HtmlGenericControl __ctrl1 = this.__BuildControlMp4VideoSource();
             __parser.AddParsedSubObject(__ctrl1);
 
             __parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n                  Your browser does not support HTML5 video.\r\n                </video>\r\n            "));
@@ -295,9 +295,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.Panel @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
+                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Panel();
@@ -329,9 +329,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.Label @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Label)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+                @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -350,9 +350,9 @@ namespace ASP {
             global::ASP.usercontrols_button_ascx @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_button_ascx)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
+                @__ctrl = (global::ASP.usercontrols_button_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -375,9 +375,9 @@ namespace ASP {
             global::ASP.usercontrols_button_ascx @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_button_ascx)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
+                @__ctrl = (global::ASP.usercontrols_button_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -420,9 +420,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.Panel @__ctrl;
             
 
-            global::System.IServiceProvider serviceProvider = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
+                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Panel();

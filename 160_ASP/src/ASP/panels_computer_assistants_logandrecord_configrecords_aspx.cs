@@ -81,8 +81,8 @@ namespace ASP {
             // When a WebObjectActivator is registered, it creates the control so that a
             // dependency-injection container can supply the instance. Otherwise the control is
             // created directly. Every builder below follows the same rule.
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
@@ -98,8 +98,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox @__BuildControlTextBoxName() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -120,8 +120,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControlLabelError() {
             System.Web.UI.WebControls.Label @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -152,8 +152,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowName() {
             ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new ASP.usercontrols_config_configrowcontrol_ascx();
@@ -176,8 +176,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox @__BuildControlTextBoxDescription() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -203,8 +203,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowDescription() {
             ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new ASP.usercontrols_config_configrowcontrol_ascx();
@@ -220,8 +220,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.TextBox @__BuildControlTextBoxPath() {
             System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -247,8 +247,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowPath() {
             ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configrowcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
                 @__ctrl = new ASP.usercontrols_config_configrowcontrol_ascx();
@@ -264,8 +264,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private ASP.usercontrols_button_ascx @__BuildControlButtonCreatenewInstance() {
             ASP.usercontrols_button_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_button_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new ASP.usercontrols_button_ascx();
@@ -298,8 +298,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private ASP.usercontrols_config_configrowemptycontrol_ascx @__BuildControlConfigRowCreateInstance() {
             ASP.usercontrols_config_configrowemptycontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((ASP.usercontrols_config_configrowemptycontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configrowemptycontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((ASP.usercontrols_config_configrowemptycontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configrowemptycontrol_ascx))));
             }
             else {
                 @__ctrl = new ASP.usercontrols_config_configrowemptycontrol_ascx();
@@ -336,8 +336,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabNew() {
             ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((ASP.usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configtabcontrol_ascx))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((ASP.usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
                 @__ctrl = new ASP.usercontrols_config_configtabcontrol_ascx();
@@ -373,8 +373,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlMainUpdatePanel() {
             System.Web.UI.UpdatePanel @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();

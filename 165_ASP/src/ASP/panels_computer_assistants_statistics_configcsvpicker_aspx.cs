@@ -4,8 +4,6 @@ namespace ASP
 {
     using System.Web.UI.WebControls;
     using System.Drawing;
-    using altavio.Panels.Computer.Assistants.Statistics;
-    using altavio.Panels.Computer.PopUps;
 
     /// <summary>
     /// Page class for the CSV export settings. It builds its control tree in code and inherits its
@@ -86,9 +84,9 @@ namespace ASP
             // When a web object activator is registered, controls are created through it.
             // Otherwise a plain constructor is used. Either way the result is stored in the page
             // field before its properties are set.
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (System.Web.UI.WebControls.TextBox)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox));
+                @__ctrl = (System.Web.UI.WebControls.TextBox)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox));
             else
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
 
@@ -121,9 +119,9 @@ namespace ASP
         {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (usercontrols_config_configrowcontrol_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
             else
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
 
@@ -148,9 +146,9 @@ namespace ASP
         {
             System.Web.UI.WebControls.TextBox @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (System.Web.UI.WebControls.TextBox)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox));
+                @__ctrl = (System.Web.UI.WebControls.TextBox)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox));
             else
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
 
@@ -179,9 +177,9 @@ namespace ASP
         {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (usercontrols_config_configrowcontrol_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
             else
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
 
@@ -201,9 +199,9 @@ namespace ASP
         {
             System.Web.UI.WebControls.TextBox @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (System.Web.UI.WebControls.TextBox)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox));
+                @__ctrl = (System.Web.UI.WebControls.TextBox)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox));
             else
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
 
@@ -234,9 +232,9 @@ namespace ASP
         {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (usercontrols_config_configrowcontrol_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
             else
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
 
@@ -255,9 +253,9 @@ namespace ASP
         {
             System.Web.UI.WebControls.TextBox @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (System.Web.UI.WebControls.TextBox)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox));
+                @__ctrl = (System.Web.UI.WebControls.TextBox)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox));
             else
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
 
@@ -287,9 +285,9 @@ namespace ASP
         {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (usercontrols_config_configrowcontrol_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
             else
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
 
@@ -310,9 +308,9 @@ namespace ASP
         {
             System.Web.UI.WebControls.Label @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (System.Web.UI.WebControls.Label)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label));
+                @__ctrl = (System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label));
             else
                 @__ctrl = new System.Web.UI.WebControls.Label();
 
@@ -328,9 +326,9 @@ namespace ASP
         {
             System.Web.UI.WebControls.Label @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (System.Web.UI.WebControls.Label)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label));
+                @__ctrl = (System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label));
             else
                 @__ctrl = new System.Web.UI.WebControls.Label();
 
@@ -346,9 +344,9 @@ namespace ASP
         {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (System.Web.UI.WebControls.PlaceHolder)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder));
+                @__ctrl = (System.Web.UI.WebControls.PlaceHolder)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.PlaceHolder));
             else
                 @__ctrl = new System.Web.UI.WebControls.PlaceHolder();
 
@@ -366,9 +364,9 @@ namespace ASP
         {
             System.Web.UI.WebControls.Label @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (System.Web.UI.WebControls.Label)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label));
+                @__ctrl = (System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label));
             else
                 @__ctrl = new System.Web.UI.WebControls.Label();
 
@@ -384,9 +382,9 @@ namespace ASP
         {
             usercontrols_button_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (usercontrols_button_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx));
+                @__ctrl = (usercontrols_button_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx));
             else
                 @__ctrl = new usercontrols_button_ascx();
 
@@ -439,9 +437,9 @@ namespace ASP
         {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (usercontrols_config_configrowcontrol_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
             else
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
 
@@ -461,9 +459,9 @@ namespace ASP
         {
             usercontrols_button_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (usercontrols_button_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx));
+                @__ctrl = (usercontrols_button_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx));
             else
                 @__ctrl = new usercontrols_button_ascx();
 
@@ -499,9 +497,9 @@ namespace ASP
         {
             usercontrols_config_configrowcontrol_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (usercontrols_config_configrowcontrol_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configrowcontrol_ascx));
             else
                 @__ctrl = new usercontrols_config_configrowcontrol_ascx();
 
@@ -520,9 +518,9 @@ namespace ASP
         {
             panels_computer_popups_popuptwotextbox_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (panels_computer_popups_popuptwotextbox_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(panels_computer_popups_popuptwotextbox_ascx));
+                @__ctrl = (panels_computer_popups_popuptwotextbox_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(panels_computer_popups_popuptwotextbox_ascx));
             else
                 @__ctrl = new panels_computer_popups_popuptwotextbox_ascx();
 
@@ -583,9 +581,9 @@ namespace ASP
         {
             usercontrols_config_configtabcontrol_ascx @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (@__serviceProvider != null)
-                @__ctrl = (usercontrols_config_configtabcontrol_ascx)System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx));
+                @__ctrl = (usercontrols_config_configtabcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_config_configtabcontrol_ascx));
             else
                 @__ctrl = new usercontrols_config_configtabcontrol_ascx();
 

@@ -25,5 +25,43 @@ namespace HouseBaseData.Sensors.Meters
         {
             return GetNode(Enum.HouseBaseType.Meter, houseBaseRoot).SubNodes.Select(subNode => new HBMeter(subNode.HouseBasePath)).ToList();
         }
+
+        /// <summary>
+        /// The meter of that entry name below Sensors/Meters of the site's data root, or null.
+        /// </summary>
+        public static HBMeter GetMeterByName(string entryName)
+        {
+            return FindAll(HouseBaseRoot).FirstOrDefault(o => o.EntryName.Equals(entryName, System.StringComparison.CurrentCultureIgnoreCase));
+        }
+
+        public string AddressConsumption
+        {
+            get { return ReadText("AddressConsumption"); }
+            set { WriteText("AddressConsumption", value); }
+        }
+
+        public string AddressProduction
+        {
+            get { return ReadText("AddressProduction"); }
+            set { WriteText("AddressProduction", value); }
+        }
+
+        public string AdjustedRuleConsumption
+        {
+            get { return ReadText("AdjustedRuleConsumption"); }
+            set { WriteText("AdjustedRuleConsumption", value); }
+        }
+
+        public string AdjustedRuleProduction
+        {
+            get { return ReadText("AdjustedRuleProduction"); }
+            set { WriteText("AdjustedRuleProduction", value); }
+        }
+
+        public string ReadIntervalSec
+        {
+            get { return ReadText("ReadIntervalSec"); }
+            set { WriteText("ReadIntervalSec", value); }
+        }
     }
 }
