@@ -52,8 +52,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::ASP.mobile_usercontrols_mobilemappopupmeteo_ascx __BuildControlMeteoMobile() {
             global::ASP.mobile_usercontrols_mobilemappopupmeteo_ascx @__ctrl;
-            if (global::System.Web.HttpRuntime.WebObjectActivator != null) {
-                @__ctrl = ((global::ASP.mobile_usercontrols_mobilemappopupmeteo_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.mobile_usercontrols_mobilemappopupmeteo_ascx))));
+            if (global::WebObjectActivatorStandIn.WebObjectActivator != null) {
+                @__ctrl = ((global::ASP.mobile_usercontrols_mobilemappopupmeteo_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.mobile_usercontrols_mobilemappopupmeteo_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.mobile_usercontrols_mobilemappopupmeteo_ascx();
@@ -93,8 +93,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanel1() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            if (global::System.Web.HttpRuntime.WebObjectActivator != null) {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+            if (global::WebObjectActivatorStandIn.WebObjectActivator != null) {
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -110,8 +110,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::ASP.usercontrols_button_ascx __BuildControlButtonCfg() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            if (global::System.Web.HttpRuntime.WebObjectActivator != null) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+            if (global::WebObjectActivatorStandIn.WebObjectActivator != null) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -130,8 +130,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::ASP.usercontrols_button_ascx __BuildControlButtonData() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            if (global::System.Web.HttpRuntime.WebObjectActivator != null) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+            if (global::WebObjectActivatorStandIn.WebObjectActivator != null) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -149,8 +149,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private global::ASP.usercontrols_button_ascx __BuildControlButtonGps() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            if (global::System.Web.HttpRuntime.WebObjectActivator != null) {
-                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
+            if (global::WebObjectActivatorStandIn.WebObjectActivator != null) {
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();

@@ -14,8 +14,8 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_setmeteo_popup_popupmeteo_aspx() {
-            if (global::System.Web.HttpRuntime.WebObjectActivator != null) {
-                return global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_assistants_setmeteo_popup_popupmeteo_aspx));
+            if (global::WebObjectActivatorStandIn.WebObjectActivator != null) {
+                return global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_assistants_setmeteo_popup_popupmeteo_aspx));
             }
             else {
                 return new global::ASP.panels_computer_assistants_setmeteo_popup_popupmeteo_aspx();

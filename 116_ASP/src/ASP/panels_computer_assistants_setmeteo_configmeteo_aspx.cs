@@ -112,7 +112,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configtabcommoncontrol_ascx __BuildControlConfigTabCommon() {
             global::usercontrols_config_configtabcommoncontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configtabcommoncontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabcommoncontrol_ascx))));
             }
@@ -130,7 +130,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxValueDescription() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -178,7 +178,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueDescription() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -199,7 +199,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxUnit() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -251,7 +251,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowUnit() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -705,7 +705,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxValueFormat() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -775,7 +775,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueFormat() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -796,7 +796,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxValueType() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -1177,7 +1177,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxValueType() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -1226,7 +1226,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonEditValueType() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_button_ascx)(@__activator.GetService(typeof(global::usercontrols_button_ascx))));
             }
@@ -1327,7 +1327,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueType() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -1348,7 +1348,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatMinValue() {
             global::usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
             }
@@ -1399,7 +1399,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMinValue() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1420,7 +1420,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatMaxValue() {
             global::usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
             }
@@ -1471,7 +1471,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMaxValue() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1498,7 +1498,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_boolcontrol_ascx __BuildControlboolSetAutoMinMax() {
             global::usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
             }
@@ -1549,7 +1549,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowAutoMinMax() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -1631,7 +1631,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMinMaxValue() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -1657,7 +1657,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.Literal __BuildControl__control44() {
             global::System.Web.UI.WebControls.Literal @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Literal)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Literal))));
             }
@@ -1679,7 +1679,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonUpdateHistoryVersion() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_button_ascx)(@__activator.GetService(typeof(global::usercontrols_button_ascx))));
             }
@@ -1760,7 +1760,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowUpgradeToHistoryV10() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -1786,7 +1786,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_multibuttoncontrol_ascx __BuildControlMultiButtonDisplayValue() {
             global::usercontrols_multibuttoncontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_multibuttoncontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_multibuttoncontrol_ascx))));
             }
@@ -1804,7 +1804,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.Panel __BuildControl__control46() {
             global::System.Web.UI.WebControls.Panel @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Panel)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Panel))));
             }
@@ -1883,7 +1883,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDisplayData() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -1909,7 +1909,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control49() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -1931,7 +1931,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control50() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -1953,7 +1953,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control51() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -1975,7 +1975,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_multibuttoncontrol_ascx __BuildControlMultiButton() {
             global::usercontrols_multibuttoncontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_multibuttoncontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_multibuttoncontrol_ascx))));
             }
@@ -1993,7 +1993,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.Panel __BuildControl__control48() {
             global::System.Web.UI.WebControls.Panel @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Panel)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Panel))));
             }
@@ -2120,7 +2120,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDataFilter() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2141,7 +2141,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatDiagrInterval() {
             global::usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
             }
@@ -2192,7 +2192,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControl__control52() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2211,7 +2211,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_prgeditcontrol_ascx __BuildControlPrgAdjustRule() {
             global::usercontrols_config_prgeditcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_prgeditcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_prgeditcontrol_ascx))));
             }
@@ -2256,7 +2256,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControl__control54() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2275,7 +2275,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatCorrectionFactor() {
             global::usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
             }
@@ -2326,7 +2326,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowCorrectionFactor() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2347,7 +2347,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatCorrectionOffset() {
             global::usercontrols_config_floatcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
             }
@@ -2398,7 +2398,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowCorrectionOffset() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2818,7 +2818,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxEISDataType() {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
@@ -2888,7 +2888,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowEISDataType() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -2909,7 +2909,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_integercontrol_ascx __BuildControlIntegerReceptionTimeoutTimeInSec() {
             global::usercontrols_config_integercontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_integercontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_integercontrol_ascx))));
             }
@@ -2966,7 +2966,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowReceptionTimeoutInSec() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -2993,7 +2993,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_boolcontrol_ascx __BuildControlBoolReceptionTimeoutVisible() {
             global::usercontrols_config_boolcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
             }
@@ -3068,7 +3068,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIsReceptionTimoutVisible() {
             global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
             }
@@ -3135,7 +3135,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowReceptionTimeout() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -3155,7 +3155,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControlLabelRecordingsInfo() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.Label)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
@@ -3175,7 +3175,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_button_ascx __BuildControlButtonDeleteRecordings() {
             global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_button_ascx)(@__activator.GetService(typeof(global::usercontrols_button_ascx))));
             }
@@ -3275,7 +3275,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.UpdatePanel __BuildControlUpdatePanelRecordings() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.UpdatePanel)(@__activator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
@@ -3321,7 +3321,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeleteRecordings() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -3565,7 +3565,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabMeteo() {
             global::usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
             }
@@ -3585,7 +3585,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configtabvisualisationcontrol_ascx __BuildControlConfigTabVisu() {
             global::usercontrols_config_configtabvisualisationcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configtabvisualisationcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabvisualisationcontrol_ascx))));
             }
@@ -3603,7 +3603,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configtabprgcontrol_ascx __BuildControlConfigTabPrg() {
             global::usercontrols_config_configtabprgcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configtabprgcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabprgcontrol_ascx))));
             }
@@ -3621,7 +3621,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configtabshare_ascx __BuildControlConfigTabShare() {
             global::usercontrols_config_configtabshare_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configtabshare_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabshare_ascx))));
             }
@@ -3639,7 +3639,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder __BuildControlPlaceHolderShowMeteoData() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -3684,7 +3684,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowInfo() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -3705,7 +3705,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::panels_computer_assistants_setmeteo_meteotriggers_ascx __BuildControlmeteoTriggers() {
             global::panels_computer_assistants_setmeteo_meteotriggers_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::panels_computer_assistants_setmeteo_meteotriggers_ascx)(@__activator.GetService(typeof(global::panels_computer_assistants_setmeteo_meteotriggers_ascx))));
             }
@@ -3723,7 +3723,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder __BuildControlPlaceHolderMeteoTriggers() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.PlaceHolder)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -3782,7 +3782,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowTrigger() {
             global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
             }
@@ -3844,7 +3844,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabTriggers() {
             global::usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
             }
@@ -3864,7 +3864,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configtabinterfacecontrol_ascx __BuildControlConfigTabInterface() {
             global::usercontrols_config_configtabinterfacecontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configtabinterfacecontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabinterfacecontrol_ascx))));
             }
@@ -3882,7 +3882,7 @@ namespace ASP {
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
         private global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx __BuildControlConfigTabFunctionDesc() {
             global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__ctrl;
-            System.IServiceProvider @__activator = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx))));
             }

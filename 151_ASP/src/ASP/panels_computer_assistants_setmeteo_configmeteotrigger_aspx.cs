@@ -77,7 +77,7 @@ namespace ASP {
             // supply them; otherwise they are created directly. Every builder below follows the
             // same pattern, and each cast assumes the activator returns the requested type or
             // null.
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
@@ -112,7 +112,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControl__control3() {
 
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -141,7 +141,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_prgeditcontrol_ascx @__BuildControlPrgMain() {
 
             global::ASP.usercontrols_config_prgeditcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_prgeditcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
@@ -171,7 +171,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControl__control5() {
 
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -194,7 +194,7 @@ namespace ASP {
         private global::ASP.usercontrols_animatedlistelements_ascx @__BuildControlDelayTimeChooser() {
 
             global::ASP.usercontrols_animatedlistelements_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_animatedlistelements_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_animatedlistelements_ascx))));
             }
@@ -226,7 +226,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControl__control7() {
 
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -249,7 +249,7 @@ namespace ASP {
         private global::ASP.usercontrols_animatedlistelements_ascx @__BuildControlBlockTimeChooser() {
 
             global::ASP.usercontrols_animatedlistelements_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_animatedlistelements_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_animatedlistelements_ascx))));
             }
@@ -279,7 +279,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControl__control9() {
 
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -302,7 +302,7 @@ namespace ASP {
         private global::System.Web.UI.WebControls.DropDownList @__BuildControlDropDownValueType() {
 
             global::System.Web.UI.WebControls.DropDownList @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::System.Web.UI.WebControls.DropDownList)(@__activator.GetService(typeof(global::System.Web.UI.WebControls.DropDownList))));
             }
@@ -333,7 +333,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControl__control11() {
 
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -356,7 +356,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_prgeditcontrol_ascx @__BuildControlPrgRule() {
 
             global::ASP.usercontrols_config_prgeditcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_prgeditcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
@@ -390,7 +390,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControl__control13() {
 
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -413,7 +413,7 @@ namespace ASP {
         private global::ASP.usercontrols_button_ascx @__BuildControlDeleteTriggerButton() {
 
             global::ASP.usercontrols_button_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
@@ -454,7 +454,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControl__control15() {
 
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
@@ -517,7 +517,7 @@ namespace ASP {
         private global::ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabMeteoTrigger() {
 
             global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
-            global::System.IServiceProvider @__activator = global::System.Web.HttpRuntime.WebObjectActivator;
+            global::System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
                 @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
