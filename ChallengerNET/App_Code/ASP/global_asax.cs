@@ -15,17 +15,21 @@ namespace ASP
         {
             base.Init();
             InterfacesAndClasses.GlobalParameters.HousBaseRoot = global::Visi2Helper.HouseBasePath;
-            HouseBaseData.GlobalParameters.HouseBaseRoot = global::Visi2Helper.HouseBasePath;
             InterfacesAndClasses.GlobalParameters.ScriptRunner = new global::ScriptRunner.ScriptRunnerService();
         }
 
         /// <summary>
-        /// An error no page handled: its details go where ~/Errors/GeneralError.aspx reads them (the
+        /// An error no page handled (not a file not found or not served): its details go where ~/Errors/GeneralError.aspx reads them (the
         /// session, else the application), and the browser goes there.
         /// </summary>
         protected void Application_Error(object sender, System.EventArgs e)
         {
             System.Exception error = Server.GetLastError();
+            if (error is System.Web.HttpException && ((System.Web.HttpException)error).GetHttpCode() < 500)
+            {
+                // A file not found or not served (404, 403) is answered as such, not as an error.
+                return;
+            }
             if (error is System.Web.HttpUnhandledException && error.InnerException != null)
             {
                 error = error.InnerException;
