@@ -46,11 +46,11 @@ public partial class Panels_Computer_Video_ShowVideo : Visi2PageBase
   private static bool IsInsideHouseBase(string path)
   {
     var lBase = Path.GetFullPath(Visi2Helper.HouseBasePath + @"\");
-    if (!lBase.EndsWith(@"\"))
-      lBase += @"\";
+    if (!lBase.EndsWith(Path.DirectorySeparatorChar.ToString()))
+      lBase += Path.DirectorySeparatorChar;
     var lFull = Path.GetFullPath(path);
     return lFull.StartsWith(lBase, StringComparison.OrdinalIgnoreCase)
-      || string.Equals(lFull.TrimEnd('\\') + @"\", lBase, StringComparison.OrdinalIgnoreCase);
+      || string.Equals(lFull.TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar, lBase, StringComparison.OrdinalIgnoreCase);
   }
 
   private bool EvaluatePdaUsage()

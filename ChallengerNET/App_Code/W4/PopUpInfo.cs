@@ -25,6 +25,7 @@ public enum PopUpType
     Popup_Vehicle,
     IADisplay,
     MediaVideoDev,
+    ShowVideoConfiguration,
 }
 
 /// <summary>
