@@ -8,13 +8,14 @@ namespace ASP
     public class global_asax : global::Global
     {
         /// <summary>
-        /// Points the data layer at the site's data root (web.config HouseBasePath) and gives it
-        /// the script engine.
+        /// Points the data layer at the site's data root (web.config HouseBasePath) and the
+        /// templates beside it, and gives it the script engine.
         /// </summary>
         public override void Init()
         {
             base.Init();
             InterfacesAndClasses.GlobalParameters.HousBaseRoot = global::Visi2Helper.HouseBasePath;
+            InterfacesAndClasses.GlobalParameters.TemplatePath = global::Visi2Helper.TemplatePath;
             InterfacesAndClasses.GlobalParameters.ScriptRunner = new global::ScriptRunner.ScriptRunnerService();
         }
 

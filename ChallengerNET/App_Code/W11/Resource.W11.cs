@@ -18,5 +18,15 @@ namespace Resources
         {
             get { return ResourceManager.GetString("DEACTIVATED", resourceCulture); }
         }
+
+        public static string MSG_ERROR_INSERT_NAME_FOR_BUILDING_SECTION
+        {
+            get { return ResourceManager.GetString("MSG_ERROR_INSERT_NAME_FOR_BUILDING_SECTION", resourceCulture); }
+        }
+
+        public static string MSG_ERROR_BUILDING_SECTION_0_EXISTS
+        {
+            get { return ResourceManager.GetString("MSG_ERROR_BUILDING_SECTION_0_EXISTS", resourceCulture); }
+        }
     }
 }
