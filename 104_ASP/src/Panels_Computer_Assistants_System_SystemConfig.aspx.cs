@@ -556,7 +556,7 @@ public class Panels_Computer_Assistants_System_SystemConfig : Visi2PageBase, Sys
     [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     private UserControls_Button LoadInterfaceButton(string id)
     {
-        UserControls_Button button = (UserControls_Button)LoadControl("UserControls/Button.ascx");
+        UserControls_Button button = (UserControls_Button)LoadControl("~/UserControls/Button.ascx");
         button.ID = id;
         button.Width = 70;
         button.Height = 25;
