@@ -49,6 +49,19 @@ namespace ChallengerNET.Tests.W11
             {
                 form[hidden.Groups[1].Value] = WebUtility.HtmlDecode(hidden.Groups[2].Value);
             }
+            // As a browser does: the text boxes' values and the lists' selected entries.
+            foreach (Match text in Regex.Matches(page, "<input name=\"([^\"]*)\" type=\"text\" value=\"([^\"]*)\""))
+            {
+                form[text.Groups[1].Value] = WebUtility.HtmlDecode(text.Groups[2].Value);
+            }
+            foreach (Match select in Regex.Matches(page, "<select name=\"([^\"]*)\"[^>]*>(.*?)</select>", RegexOptions.Singleline))
+            {
+                Match selected = Regex.Match(select.Groups[2].Value, "<option selected=\"selected\" value=\"([^\"]*)\"");
+                if (selected.Success)
+                {
+                    form[select.Groups[1].Value] = WebUtility.HtmlDecode(selected.Groups[1].Value);
+                }
+            }
             if (button.StartsWith("__"))
             {
                 form["__EVENTTARGET"] = Regex.Match(page, "name=\"([^\"]*" + Regex.Escape(button.Substring(2)) + ")\"").Groups[1].Value.Replace(':', '$');
