@@ -100,7 +100,7 @@ public partial class Panels_Computer_Dashboard_DashboardConfig : System.Web.UI.U
             // not shown.
             switch (boardMap.Type)
             {
-                case TopLevelCategories.Map:
+                case TopLevelCategories.Building:
                     addedMaps.Add(nodeName);
                     //Do Descriptions
                     if (string.IsNullOrWhiteSpace(mapController.Favorite.Description))
@@ -114,14 +114,14 @@ public partial class Panels_Computer_Dashboard_DashboardConfig : System.Web.UI.U
                     BuildingSectionPlaceHolder.Controls.Add(mapController);
                     break;
 
-                case TopLevelCategories.Assistant:
+                case TopLevelCategories.Assistent:
                     addedAssistants.Add(nodeName);
                     if (string.IsNullOrWhiteSpace(mapController.Favorite.Description))
                     {
                         // The '|' characters are removed from the localized assistant name before
                         // it is shown. The same cleanup is applied below to assistants that are
                         // not favourites.
-                        mapController.Favorite.Description = nodeName.GetAssistNameLocalized().Replace("|", "");
+                        mapController.Favorite.Description = Visi2Helper.GetAssistNameLocalized(nodeName).Replace("|", "");
                     }
 
                     AssistantsPlaceHolder.Controls.Add(mapController);
@@ -154,7 +154,7 @@ public partial class Panels_Computer_Dashboard_DashboardConfig : System.Web.UI.U
                     }
                     VideoPlaceHolder.Controls.Add(mapController);
                     break;
-                case TopLevelCategories.Info:
+                case TopLevelCategories.Information:
                     addedInfo.Add(nodeName);
                     if (string.IsNullOrWhiteSpace(mapController.Favorite.Description))
                     {
@@ -177,19 +177,19 @@ public partial class Panels_Computer_Dashboard_DashboardConfig : System.Web.UI.U
             mapController.Favorite = new HBFavorites.Favorite
             {
                 NodeName = map.EntryName,
-                Type = TopLevelCategories.Map,
+                Type = TopLevelCategories.Building,
                 IsAdded = false,
                 Description = map.LocalizedDisplayName
             };
             // Most-used map entries store the page as "map=" plus the entry name, unlike the other
             // categories, which store the bare entry name. For a map named Ground, the match is
             // against "map=Ground", ignoring case.
-            if (mostUsed.Any(o => o.Type == TopLevelCategories.Map && o.Page.Equals("map=" + map.EntryName, StringComparison.CurrentCultureIgnoreCase)))
+            if (mostUsed.Any(o => o.Type == TopLevelCategories.Building && o.Page.Equals("map=" + map.EntryName, StringComparison.CurrentCultureIgnoreCase)))
             {
                 // An item is recommended only when it was opened more than 10 times. Exactly 10
                 // visits does not count, and an item missing from the most-used list keeps the
                 // control's default.
-                mapController.Recommend = mostUsed.First(o => o.Type == TopLevelCategories.Map && o.Page.Equals("map=" + map.EntryName, StringComparison.CurrentCultureIgnoreCase)).DatesAccessed.Count > 10;
+                mapController.Recommend = mostUsed.First(o => o.Type == TopLevelCategories.Building && o.Page.Equals("map=" + map.EntryName, StringComparison.CurrentCultureIgnoreCase)).DatesAccessed.Count > 10;
             }
             BuildingSectionPlaceHolder.Controls.Add(mapController);
         }
@@ -203,16 +203,16 @@ public partial class Panels_Computer_Dashboard_DashboardConfig : System.Web.UI.U
             if (!addedAssistants.Any(o => o.Equals(assistent.ToString("G"), StringComparison.CurrentCultureIgnoreCase)))
             {
                 var mapController = (Panels_Computer_Dashboard_DashboardConfigItem)LoadControl("DashboardConfigItem.ascx");
-                if (mostUsed.Any(o => o.Type == TopLevelCategories.Assistant && o.Page.Equals(assistent.ToString("G"), StringComparison.CurrentCultureIgnoreCase)))
+                if (mostUsed.Any(o => o.Type == TopLevelCategories.Assistent && o.Page.Equals(assistent.ToString("G"), StringComparison.CurrentCultureIgnoreCase)))
                 {
-                    mapController.Recommend = mostUsed.First(o => o.Type == TopLevelCategories.Assistant && o.Page.Equals(assistent.ToString("G"), StringComparison.CurrentCultureIgnoreCase)).DatesAccessed.Count > 10;
+                    mapController.Recommend = mostUsed.First(o => o.Type == TopLevelCategories.Assistent && o.Page.Equals(assistent.ToString("G"), StringComparison.CurrentCultureIgnoreCase)).DatesAccessed.Count > 10;
                 }
                 mapController.Favorite = new HBFavorites.Favorite
                 {
                     NodeName = assistent.ToString("G"),
-                    Type = TopLevelCategories.Assistant,
+                    Type = TopLevelCategories.Assistent,
                     IsAdded = false,
-                    Description = assistent.ToString("G").GetAssistNameLocalized().Replace("|", "")
+                    Description = Visi2Helper.GetAssistNameLocalized(assistent.ToString("G")).Replace("|", "")
                 };
                 AssistantsPlaceHolder.Controls.Add(mapController);
             }
@@ -278,14 +278,14 @@ public partial class Panels_Computer_Dashboard_DashboardConfig : System.Web.UI.U
         foreach (var info in Infos.Where(o => !addedInfo.Contains(o.EntryName)))
         {
             var panelController = (Panels_Computer_Dashboard_DashboardConfigItem)LoadControl("DashboardConfigItem.ascx");
-            if (mostUsed.Any(o => o.Type == TopLevelCategories.Info && o.Page.Equals(info.EntryName, StringComparison.CurrentCultureIgnoreCase)))
+            if (mostUsed.Any(o => o.Type == TopLevelCategories.Information && o.Page.Equals(info.EntryName, StringComparison.CurrentCultureIgnoreCase)))
             {
-                panelController.Recommend = mostUsed.First(o => o.Type == TopLevelCategories.Info && o.Page.Equals(info.EntryName, StringComparison.CurrentCultureIgnoreCase)).DatesAccessed.Count > 10;
+                panelController.Recommend = mostUsed.First(o => o.Type == TopLevelCategories.Information && o.Page.Equals(info.EntryName, StringComparison.CurrentCultureIgnoreCase)).DatesAccessed.Count > 10;
             }
             panelController.Favorite = new HBFavorites.Favorite
             {
                 NodeName = info.EntryName,
-                Type = TopLevelCategories.Info,
+                Type = TopLevelCategories.Information,
                 IsAdded = false,
                 Description = info.LocalizedDisplayName
             };

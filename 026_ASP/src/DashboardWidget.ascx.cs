@@ -55,7 +55,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
 
         // Only users with configure rights on the dashboard get a working delete button. For
         // everyone else, the button is removed from the output entirely.
-        if (SecurityHelper.HasRight(TopLevelCategories.DASHBOARD, UserRightCategory.CONFIGURE))
+        if (SecurityHelper.HasRight(TopLevelCategories.Dashboard, UserRightCategory.Edit))
         {
             // The localized confirmation text is inserted into a single-quoted JavaScript string
             // literal, so this handler depends on that resource containing no single quote.
@@ -71,7 +71,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
         string smartIcon = "";
         switch (Type)
         {
-            case WidgetType.HOT:                
+            case WidgetType.Meteo:                
                 {
                     // Each known type hides the not-enough-rights overlay. For an unrecognized
                     // Type, the overlay stays visible over an empty tile.
@@ -101,7 +101,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
                     PlaceHolderWidget.Controls.Add(widgetMeteo);
                 }
                 break;
-            case WidgetType.SCENE:
+            case WidgetType.Scene:
                 {
                     HasRightPanel.Visible = false;
                     typeIcon.Attributes["class"] = "tmi-scene";
@@ -117,7 +117,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
                     PlaceHolderWidget.Controls.Add(widgetScene);
                 }
                 break;
-            case WidgetType.ATTENDEE_SIM:
+            case WidgetType.AttendSim:
                 {
                     HasRightPanel.Visible = false;
                     typeIcon.Attributes["class"] = "tmi-house";
@@ -129,7 +129,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
                     PlaceHolderWidget.Controls.Add(widgetAttend);
                 }
                 break;
-            case WidgetType.RELAIS:
+            case WidgetType.Relais:
                 {
                     HasRightPanel.Visible = false;
                     typeIcon.Attributes["class"] = "tmi-lightblup";
@@ -150,7 +150,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
                     PlaceHolderWidget.Controls.Add(widgetRelay);
                 }
                 break;
-            case WidgetType.SHUTTER:
+            case WidgetType.Shutter:
                 {
                     HasRightPanel.Visible = false;
                     typeIcon.Attributes["class"] = "tmi-shutter-2";
@@ -171,7 +171,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
                     PlaceHolderWidget.Controls.Add(widgetShutter);
                 }
                 break;
-            case WidgetType.HEATING:
+            case WidgetType.Director:
                 {
                     HasRightPanel.Visible = false;
                     typeIcon.Attributes["class"] = "tmi-heating";
@@ -192,7 +192,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
                     PlaceHolderWidget.Controls.Add(widgetHeating);
                 }
                 break;
-            case WidgetType.DIMMER:
+            case WidgetType.Dimmer:
                 {
                     HasRightPanel.Visible = false;
                     typeIcon.Attributes["class"] = "tmi-lightbulp-half";
@@ -213,7 +213,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
                     PlaceHolderWidget.Controls.Add(widgetDimmer);
                 }
                 break;
-            case WidgetType.MEMO:
+            case WidgetType.Memo:
                 {
                     HasRightPanel.Visible = false;
                     typeIcon.Attributes["class"] = "tmi-paperclip";
@@ -231,7 +231,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
                     PlaceHolderWidget.Controls.Add(widgetMemo);
                 }
                 break;
-            case WidgetType.AUDIO:
+            case WidgetType.Audio:
                 {
                     HasRightPanel.Visible = false;
                     typeIcon.Attributes["class"] = "tmi-music";                    
@@ -254,7 +254,7 @@ public partial class Panels_Computer_Dashboard_DashboardWidget : System.Web.UI.U
                     PlaceHolderWidget.Controls.Add(widgetAudio);
                 }
                 break;
-            case WidgetType.ALARM:
+            case WidgetType.Alarm:
                 {
                     HasRightPanel.Visible = false;
                     typeIcon.Attributes["class"] = "tmi-alert";

@@ -15,7 +15,7 @@ public class Panels_Computer_Dashboard_WidgetDimmer : System.Web.UI.UserControl
     protected ASP.usercontrols_bootstrapbutton_ascx offBtn;
     protected ASP.usercontrols_bootstrapbutton_ascx halfBtn;
     protected ASP.usercontrols_bootstrapbutton_ascx onBtn;
-    protected ASP.usercontrols_newslider_ascx dimmerSlider;
+    protected UserControls_NewSlider dimmerSlider;
     protected HtmlGenericControl DimmerPanel;
 
     protected DefaultProfile Profile { get { return (DefaultProfile) Context.Profile; } }

@@ -37,7 +37,7 @@ public partial class Panels_Computer_Dashboard_Dashboard : Visi2PageBase
         //Order matters!
 
         //Check if user has editing rights (more an UX thing than a backend security measure)
-        if (!SecurityHelper.HasRight(TopLevelCategories.Dashboard, UserRightCategory.Editing))
+        if (!SecurityHelper.HasRight(TopLevelCategories.Dashboard, UserRightCategory.Edit))
         {
             cfgBtn.Visible = false;
             addNewWidgetBtn.Visible = false;
@@ -139,7 +139,7 @@ public partial class Panels_Computer_Dashboard_Dashboard : Visi2PageBase
         if (longitude == float.MinValue) longitude = 7.447447f;
         if (latitude == float.MinValue) latitude = 46.947975f;
 
-        string sunAngle = Math.Round(SunHelper.SunPosition.CalculateSunAngle(DateTime.Now, latitude, longitude), MidpointRounding.AwayFromZero).ToString("##") + "°";
+        string sunAngle = Math.Round(HouseBaseData.Helper.SunHelper.SunPosition.CalculateSunAngle(DateTime.Now, latitude, longitude), MidpointRounding.AwayFromZero).ToString("##") + "°";
 
         CurrentSunAngle.Text = sunAngle;
     }
@@ -224,7 +224,7 @@ public partial class Panels_Computer_Dashboard_Dashboard : Visi2PageBase
         if (longitude == float.MinValue) longitude = 7.447447f;
         if (latitude == float.MinValue) latitude = 46.947975f;
 
-        string sunAngle = Math.Round(SunHelper.SunPosition.CalculateSunAngle(DateTime.Now, latitude, longitude), MidpointRounding.AwayFromZero).ToString("##") + "°";
+        string sunAngle = Math.Round(HouseBaseData.Helper.SunHelper.SunPosition.CalculateSunAngle(DateTime.Now, latitude, longitude), MidpointRounding.AwayFromZero).ToString("##") + "°";
 
         //time
         string result = "";
@@ -807,7 +807,7 @@ public partial class Panels_Computer_Dashboard_Dashboard : Visi2PageBase
         Panel contentArea = new Panel();
         HBDashboard dashboard = new HBDashboard(false);
         List<HBDashboard.DashboardItem> alarmAdded = dashboard.GetDashboardItemsOfType(WidgetType.Alarm).ToList();
-        foreach (var alarm in HBAlarmZone.FindAll(overrideDisplaySystemArmed: false)
+        foreach (var alarm in HBAlarmZone.FindAll(false)
             .Where(o => !alarmAdded.Any(added => added.NodeName.Equals(o.EntryName, StringComparison.CurrentCultureIgnoreCase))))
         {
             page.Controls.Add(GenerateClientButton(page, alarm, icon: "tmi-alert"));
