@@ -12,7 +12,7 @@
         function newList(control) {
             top.jPrompt('<%= Resources.Resource.CONFIG_MSG_ERROR_INSERT_NAME %>', '', '<%= Resources.Resource.CONFIG_CREARE_NEW_LIST %>', function (newList) {
                 if (newList) {
-                    document.getElementById('<%= BradeTix.ClientID %>').value = newList;
+                    document.getElementById('<%= NewList.ClientID %>').value = newList;
                     __doPostBack(control.name, '');
                 }
             });

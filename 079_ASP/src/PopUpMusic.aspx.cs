@@ -80,7 +80,7 @@ public partial class Panels_Computer_Media_PopUpMusic : Visi2PageBase
 
         // The Remove button only makes sense for a single track opened from a playlist view; the
         // parent pattern's keyword is then the playlist name used by ButtonRemoveClicked.
-        if (_musicEntry == null || _searchPatternParent.SearchBy != SearchByEnum.SearchByMusicPlaylist)
+        if (_musicEntry == null || _searchPatternParent.SearchBy != SearchByEnum.MusicPlaylist)
         {
             divbuttons.Controls.Remove(ButtonRemove);
         }
@@ -240,13 +240,13 @@ public partial class Panels_Computer_Media_PopUpMusic : Visi2PageBase
 
     protected void ButtonCreateNewListClicked(object sender, EventArgs e)
     {
-        if (string.IsNullOrEmpty(BradeTix.Value))
+        if (string.IsNullOrEmpty(NewList.Value))
         {
             ScriptManager.RegisterStartupScript(this, GetType(), string.Empty, "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.MSG_ERR_NAME_CANNOT_BE_EMPTY) + "');", true);
             return;
         }
 
-        string playlistName = BradeTix.Value;
+        string playlistName = NewList.Value;
         // An existing name is reused rather than failing; for a new list, the name returned by
         // CreateNewPlaylist is the one used, as it may differ from what was typed.
         if (!_mediaAccess.IsPlaylistExisting(playlistName))
@@ -270,14 +270,14 @@ public partial class Panels_Computer_Media_PopUpMusic : Visi2PageBase
     {
         // The album keyword is taken from GetKeyword on the entry rather than from the Album field
         // directly.
-        SearchPattern searchPattern = new SearchPattern(SearchByEnum.SearchByMusicAlbum, string.Empty, string.Empty);
+        SearchPattern searchPattern = new SearchPattern(SearchByEnum.MusicAlbum, string.Empty, string.Empty);
         searchPattern.SearchKeyword = searchPattern.GetKeyword(_musicEntry);
         ScriptManager.RegisterStartupScript(this, GetType(), string.Empty, "parent.setNewSearchPattern('" + HttpUtility.JavaScriptStringEncode(searchPattern.ToString()) + "', this);", true);
     }
 
     protected void ButtonArtistClicked(object sender, EventArgs e)
     {
-        SearchPattern searchPattern = new SearchPattern(SearchByEnum.SearchByMusicArtist, string.Empty, _musicEntry.Artist);
+        SearchPattern searchPattern = new SearchPattern(SearchByEnum.MusicArtist, string.Empty, _musicEntry.Artist);
         ScriptManager.RegisterStartupScript(this, GetType(), string.Empty, "parent.setNewSearchPattern('" + HttpUtility.JavaScriptStringEncode(searchPattern.ToString()) + "', this);", true);
     }
 
@@ -285,15 +285,15 @@ public partial class Panels_Computer_Media_PopUpMusic : Visi2PageBase
     {
         // Year and genre searches list artists, with the year or genre as a filter on that
         // listing.
-        SearchPattern searchPattern = new SearchPattern(SearchByEnum.SearchByMusicArtist, string.Empty, string.Empty);
-        searchPattern.Filter = new SearchPattern(SearchByEnum.SearchByMusicYear, string.Empty, _musicEntry.Year);
+        SearchPattern searchPattern = new SearchPattern(SearchByEnum.MusicArtist, string.Empty, string.Empty);
+        searchPattern.Filter = new SearchPattern(SearchByEnum.Year, string.Empty, _musicEntry.Year);
         ScriptManager.RegisterStartupScript(this, GetType(), string.Empty, "parent.setNewSearchPattern('" + HttpUtility.JavaScriptStringEncode(searchPattern.ToString()) + "', this);", true);
     }
 
     protected void ButtonGenreClicked(object sender, EventArgs e)
     {
-        SearchPattern searchPattern = new SearchPattern(SearchByEnum.SearchByMusicArtist, string.Empty, string.Empty);
-        searchPattern.Filter = new SearchPattern(SearchByEnum.SearchByMusicGenre, string.Empty, _musicEntry.Genre);
+        SearchPattern searchPattern = new SearchPattern(SearchByEnum.MusicArtist, string.Empty, string.Empty);
+        searchPattern.Filter = new SearchPattern(SearchByEnum.Genre, string.Empty, _musicEntry.Genre);
         ScriptManager.RegisterStartupScript(this, GetType(), string.Empty, "parent.setNewSearchPattern('" + HttpUtility.JavaScriptStringEncode(searchPattern.ToString()) + "', this);", true);
     }
 

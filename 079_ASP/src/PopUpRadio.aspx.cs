@@ -6,7 +6,6 @@ using System.Web.UI;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using System.Web.UI.HtmlControls;
-using MetaDefTmi;
 
 public partial class Panels_Computer_Media_PopUpRadio : Visi2PageBase
 {
@@ -55,7 +54,7 @@ public partial class Panels_Computer_Media_PopUpRadio : Visi2PageBase
 
         // Remove is only meaningful when the popup was opened from a favourites list, whose name
         // is the search keyword.
-        if (_searchPattern.SearchBy != SearchByEnum.ByListFavorites)
+        if (_searchPattern.SearchBy != SearchByEnum.RadioFavorites)
         {
             divbuttons.Controls.Remove(ButtonRemove);
         }
@@ -216,13 +215,13 @@ public partial class Panels_Computer_Media_PopUpRadio : Visi2PageBase
 
     protected void ButtonCreateNewListClicked(object sender, EventArgs e)
     {
-        if (String.IsNullOrEmpty(BradeTix.Value))
+        if (String.IsNullOrEmpty(NewList.Value))
         {
             ScriptManager.RegisterStartupScript(this, GetType(), String.Empty, "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.MSG_ERR_NAME_CANNOT_BE_EMPTY) + "');", true);
             return;
         }
 
-        string listName = BradeTix.Value;
+        string listName = NewList.Value;
 
         // The creation call may return a different name, and that returned name is the one the
         // entry is added to.

@@ -9,7 +9,7 @@ namespace ASP
     {
         /// <summary>
         /// Points the data layer at the site's data root (web.config HouseBasePath) and the
-        /// templates beside it, and gives it the script engine.
+        /// templates beside it, and gives it the script engine and the media library.
         /// </summary>
         public override void Init()
         {
@@ -17,6 +17,9 @@ namespace ASP
             InterfacesAndClasses.GlobalParameters.HousBaseRoot = global::Visi2Helper.HouseBasePath;
             InterfacesAndClasses.GlobalParameters.TemplatePath = global::Visi2Helper.TemplatePath;
             InterfacesAndClasses.GlobalParameters.ScriptRunner = new global::ScriptRunner.ScriptRunnerService();
+            // The media library the music and radio pages share.
+            if (Application["MediaStoreList"] == null)
+                Application["MediaStoreList"] = new global::MediaAccess();
         }
 
         /// <summary>
