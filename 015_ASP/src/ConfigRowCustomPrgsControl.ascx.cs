@@ -86,7 +86,7 @@ public class UserControls_Config_ConfigRowCustomPrgsControl : System.Web.UI.User
         // The same event name can carry a different title for each device type: "on" is a switch
         // title here and a dimmer title in the final branch. A name with no case leaves Title
         // unset, but the row is still added.
-        if (HouseBaseHelper.GetHouseBaseType(HouseBaseAccess) == HouseBaseType.TYPE_SWITCH)
+        if (HouseBaseHelper.GetHouseBaseType(HouseBaseAccess) == HouseBaseType.Switch)
         {
             switch (name)
             {
@@ -132,7 +132,7 @@ public class UserControls_Config_ConfigRowCustomPrgsControl : System.Web.UI.User
                 case "clickbottomright": crccprg.Title = Resource.CONFIG_SWITCH_PROGRAM_ACTION_ON_CLICKBOTTOMRIGHT_TITLE; break;
             }
         }
-        else if (HouseBaseHelper.GetHouseBaseType(HouseBaseAccess) == HouseBaseType.TYPE_READER)
+        else if (HouseBaseHelper.GetHouseBaseType(HouseBaseAccess) == HouseBaseType.Reader)
         {
             // "sabotage" and "sabotagereset" also appear in the final branch, with a different
             // title for the reset. Which title is shown depends only on the device type.

@@ -8,7 +8,6 @@ using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using InterfacesAndClasses;
 using System.IO;
-using ArchiveData;
 using HouseBaseData;
 
 

@@ -67,7 +67,7 @@ public partial class UserControls_Config_ConfigRowCustomParameterControl : UserC
             }
             // Runs after all options are added so the stored value can be selected, or inserted if
             // no option matches it.
-            listBox.ListBoxSelectOrInsertValue(value);
+            Visi2Helper.ListBoxSelectOrInsertValue(listBox, value);
 
             PlaceHolder.Controls.Add(listBox);
 

@@ -462,7 +462,7 @@ public partial class UserControls_Config_ConfigTabCommon : System.Web.UI.UserCon
             // Move other elements is checked and this is a device?
             if (BoolMapMoveOthers.BoolValue && _hba.ExistsText(InterfacesAndClasses.ParameterNames.DeviceAddress))
             {
-                HBCloudDevice cld = new HBCloudDevice(GlobalParameters.HouseBaseRoot, _hba.ReadText(InterfacesAndClasses.ParameterNames.DeviceAddress, String.Empty));
+                HBCloudDevice cld = new HBCloudDevice(HouseBaseData.GlobalParameters.HouseBaseRoot, _hba.ReadText(InterfacesAndClasses.ParameterNames.DeviceAddress, String.Empty));
                 List<HBDevice> elements = cld.FindAllActorsAndSensors();
                 foreach (HBDevice element in elements)
                 {
@@ -534,7 +534,7 @@ public partial class UserControls_Config_ConfigTabCommon : System.Web.UI.UserCon
             HBZalsazoGatewayInterface gatewayInterface = null;
             if (!string.IsNullOrEmpty(device.Interface))
             {
-                gatewayInterface = HBZalsazoGatewayInterface.FindByName(new HBRoot(GlobalParameters.HouseBaseRoot).HouseBasePath, device.Interface);
+                gatewayInterface = HBZalsazoGatewayInterface.FindByName(new HBRoot(HouseBaseData.GlobalParameters.HouseBaseRoot).HouseBasePath, device.Interface);
             }
 
             // Switch -> Indicator?
@@ -543,7 +543,7 @@ public partial class UserControls_Config_ConfigTabCommon : System.Web.UI.UserCon
                 HBSwitch switchElement = new HBSwitch(element.HouseBasePath);
                 if (switchElement.Exists() && !string.IsNullOrEmpty(switchElement.LinkIndicator))
                 {
-                    HBNode indicatorElement = HBNode.GetNode(HouseBaseType.Indicator, GlobalParameters.HouseBaseRoot).GetSubNode(switchElement.LinkIndicator);
+                    HBNode indicatorElement = HBNode.GetNode(HouseBaseType.Indicator, HouseBaseData.GlobalParameters.HouseBaseRoot).GetSubNode(switchElement.LinkIndicator);
                     if (indicatorElement.Exists()) indicatorElement.Delete();
                 }
             }
@@ -671,7 +671,7 @@ public partial class UserControls_Config_ConfigTabCommon : System.Web.UI.UserCon
                 ButtonUpdateFirmware.Visible = false;
 
                 LabelStatusFirmware.Text = Resource.CONFIG_DEVICE_FIRMWARE_UP_TO_DATE;
-                LabelStatusFirmware.ForeColor = GlobalParameters.DefaultGreenColor;
+                LabelStatusFirmware.ForeColor = HouseBaseData.GlobalParameters.DefaultGreenColor;
                 LabelStatusFirmware2.Text = Resource.CONFIG_DEVICE_FIRMWARE_CURRENT_VERSION.Replace("{0}", _hbDevice.FirmwareVersion);
 
             }
@@ -687,7 +687,7 @@ public partial class UserControls_Config_ConfigTabCommon : System.Web.UI.UserCon
                 }
 
                 LabelStatusFirmware.Text = Resource.CONFIG_DEVICE_FIRMWARE_NOT_UP_TO_DATE;
-                LabelStatusFirmware.ForeColor = GlobalParameters.DefaultRedColor;
+                LabelStatusFirmware.ForeColor = HouseBaseData.GlobalParameters.DefaultRedColor;
                 LabelStatusFirmware2.Text = Resource.CONFIG_DEVICE_FIRMWARE_NEW_VERSION_AVAILABLE.Replace("{0}", _hbDevice.FirmwareVersion).Replace("{1}", _hbDevice.FirmwareVersionNewest);
             }
             
@@ -698,7 +698,7 @@ public partial class UserControls_Config_ConfigTabCommon : System.Web.UI.UserCon
                 DivUpdatingFirmware.Visible = true;
 
                 LabelStatusFirmware.Text = Resource.CONFIG_DEVICE_FIRMWARE_CURRENTLY_UPDATING;
-                LabelStatusFirmware.ForeColor = GlobalParameters.DefaultBlueColor;
+                LabelStatusFirmware.ForeColor = HouseBaseData.GlobalParameters.DefaultBlueColor;
                 LabelStatusFirmware2.Text = Resource.CONFIG_DEVICE_FIRMWARE_PROGRESS.Replace("{0}", _hbDevice.FirmwareVersion).Replace("{1}", _hbDevice.FirmwareVersionNewest).Replace("{2}", _hbDevice.FirmwareUpdateProgress >= 0 ? _hbDevice.FirmwareUpdateProgress.ToString("0.0") : "--");
 
                 ButtonCancelFirmware.Visible = true;

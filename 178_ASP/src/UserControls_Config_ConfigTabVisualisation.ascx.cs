@@ -74,7 +74,7 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
     InitSmartIcon();
 
     // ausblenden
-    if ((houseBaseType == HouseBaseType.OutputBinary) || (houseBaseType == HouseBaseType.OutputDimmer) || (houseBaseType == HouseBaseType.OutputShutter) || (houseBaseType == HouseBaseType.AudioControl))
+    if ((houseBaseType == HouseBaseType.Relais) || (houseBaseType == HouseBaseType.Dimmer) || (houseBaseType == HouseBaseType.Shutter) || (houseBaseType == HouseBaseType.MediaConsumer))
     {
       // The stored keys hold the negation ("DontShow..."), so the checkboxes show the inverse of
       // the stored value, and a missing key counts as shown.
@@ -88,7 +88,7 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
     }
 
     // PDA
-    if ((houseBaseType == HouseBaseType.OutputBinary) || (houseBaseType == HouseBaseType.OutputDimmer) || (houseBaseType == HouseBaseType.OutputShutter) || (houseBaseType == HouseBaseType.InputAnalog) || (houseBaseType == HouseBaseType.Netcam))
+    if ((houseBaseType == HouseBaseType.Relais) || (houseBaseType == HouseBaseType.Dimmer) || (houseBaseType == HouseBaseType.Shutter) || (houseBaseType == HouseBaseType.InputAnalog) || (houseBaseType == HouseBaseType.Camera))
     {
       BoolShowOnPda.BoolValue = !_hba.ReadBooleanText("DontShowOnPda", @"False");
     }
@@ -112,7 +112,7 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
     // offered and an unset SmartIconType selects nothing predefined.
     string defaultValue = string.Empty;
     HouseBaseType houseBaseType = HouseBaseHelper.GetHouseBaseType(Hba);
-    if ((houseBaseType == HouseBaseType.OutputBinary) || (houseBaseType == HouseBaseType.OutputDimmer))
+    if ((houseBaseType == HouseBaseType.Relais) || (houseBaseType == HouseBaseType.Dimmer))
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_SMART_ICON_LAMP, "light"));
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_SMART_ICON_RELAIS, "outlet"));
@@ -136,7 +136,7 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
       AddIconChooser(Resources.Resource.ICON_CHOICE_ON, "PictureOn");
       AddIconChooser(Resources.Resource.ICON_CHOICE_OFF, "PictureOff", true);
     }
-    else if (houseBaseType == HouseBaseType.OutputShutter)
+    else if (houseBaseType == HouseBaseType.Shutter)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_SHUTTER, "shutter"));
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_SUNBLIND, "shuttermarquee"));
@@ -178,14 +178,14 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
 
       AddIconChooser(Resources.Resource.ICON, "Picture", true);
     }
-    else if (houseBaseType == HouseBaseType.Netcam)
+    else if (houseBaseType == HouseBaseType.Camera)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.HOUSEBASE_TYPE_CAMERA_LONG, "camera"));
 
       defaultValue = "camera";
       AddIconChooser(Resources.Resource.ICON, "Picture", true);
     }
-    else if (houseBaseType == HouseBaseType.AudioControl)
+    else if (houseBaseType == HouseBaseType.MediaConsumer)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.AUDIO, "audio"));
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_SPEAKER, "speaker"));
@@ -193,7 +193,7 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
       defaultValue = "audio";
       AddIconChooser(Resources.Resource.ICON, "Picture", true);
     }
-    else if (houseBaseType == HouseBaseType.AlarmContact)
+    else if (houseBaseType == HouseBaseType.Alarm)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_ALARM, "alarm"));
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_MOTION_SENSOR, "pir"));
@@ -207,7 +207,7 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
       AddIconChooser(Resources.Resource.ICON_CHOICE_NORMAL, "Picture");
       AddIconChooser(Resources.Resource.ICON_CHOICE_ALARM, "PictureAlarm", true);
     }
-    else if (houseBaseType == HouseBaseType.AlarmDetector)
+    else if (houseBaseType == HouseBaseType.Detector)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_DETECTOR, "detector"));
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_MOTION_SENSOR, "pir"));
@@ -220,7 +220,7 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
       AddIconChooser(Resources.Resource.ICON_CHOICE_ON, "PictureOn");
       AddIconChooser(Resources.Resource.ICON_CHOICE_OFF, "PictureOff", true);
     }
-    else if (houseBaseType == HouseBaseType.LedAnalyze)
+    else if (houseBaseType == HouseBaseType.Indicator)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_LED_INDICATOR, "indicator"));
 
@@ -236,21 +236,21 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
         AddIconChooser(Resources.Resource.ICON_CHOICE_VALUE + filename, System.IO.Path.GetFileNameWithoutExtension(file), false);
       }
     }
-    else if (houseBaseType == HouseBaseType.RcuDeviceReceive)
+    else if (houseBaseType == HouseBaseType.Rcu)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_WINDOW_RECIEVER, "rcu"));
 
       defaultValue = "rcu";
       AddIconChooser(Resources.Resource.ICON, "Picture", true);
     }
-    else if (houseBaseType == HouseBaseType.RcuDeviceSend)
+    else if (houseBaseType == HouseBaseType.RcuSender)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.HOUSEBASE_TYPE_RCU_SENDER_LONG, "rcusender"));
 
       defaultValue = "rcusender";
       AddIconChooser(Resources.Resource.ICON, "Picture", true);
     }
-    else if (houseBaseType == HouseBaseType.DoorLock)
+    else if (houseBaseType == HouseBaseType.Reader)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_ACCESS_READER, "readeraccess"));
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_READER_RFID, "readerrfid"));
@@ -258,7 +258,7 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
       defaultValue = "readeraccess";
       AddIconChooser(Resources.Resource.ICON, "Picture", true);
     }
-    else if (houseBaseType == HouseBaseType.Text)
+    else if (houseBaseType == HouseBaseType.Switch)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_SWITCH, "switch"));
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_SWITCH_MORNING, "switchmorning"));
@@ -319,7 +319,7 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
       defaultValue = "location2";
       AddIconChooser(Resources.Resource.ICON, "Picture", true);
     }
-    else if (houseBaseType == HouseBaseType.GpsTracker)
+    else if (houseBaseType == HouseBaseType.Vehicle)
     {
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_CAR, "car"));
       ListBoxSmartIcon.Items.Add(new ListItem(Resources.Resource.CONFIG_VISU_CHOICE_BIKE, "bike"));
@@ -384,9 +384,9 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
     HouseBaseType houseBaseType = HouseBaseHelper.GetHouseBaseType(Hba);
     // A single-click action is configured only for binary, dimmer and shutter outputs. Hiding
     // ConfigRowSingleClick also makes Save skip the single-click keys.
-    if ((houseBaseType != HouseBaseType.OutputBinary)
-      && (houseBaseType != HouseBaseType.OutputDimmer)
-      && (houseBaseType != HouseBaseType.OutputShutter))
+    if ((houseBaseType != HouseBaseType.Relais)
+      && (houseBaseType != HouseBaseType.Dimmer)
+      && (houseBaseType != HouseBaseType.Shutter))
     {
       // sonst macht es an dieser Stelle auch keine sinn
       ConfigRowSingleClick.Visible = false;
@@ -399,17 +399,17 @@ public partial class UserControls_Config_ConfigTabVisualisation : System.Web.UI.
     string defaultValue = string.Empty;
     string methodName = string.Empty;
 
-    if (houseBaseType == HouseBaseType.OutputBinary)
+    if (houseBaseType == HouseBaseType.Relais)
     {
       defaultValue = "True";
       methodName = "ToggleRelais";
     }
-    else if (houseBaseType == HouseBaseType.OutputDimmer)
+    else if (houseBaseType == HouseBaseType.Dimmer)
     {
       defaultValue = "True";
       methodName = "ToggleDimmerX";
     }
-    else if (houseBaseType == HouseBaseType.OutputShutter)
+    else if (houseBaseType == HouseBaseType.Shutter)
     {
       // Shutters default to not using the standard single click, while binary and dimmer outputs
       // default to using it.

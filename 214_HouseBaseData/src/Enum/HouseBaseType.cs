@@ -136,6 +136,13 @@ namespace HouseBaseData.Enum
         EventTimer,
         Searching,
         Plugins,
-        TCPCom
+        TCPCom,
+
+        // Configuration tabs (178 visualisation, 018 programs)
+        InputText,
+        InputAnalog,
+        BtGpsTracker,
+        ERP_Ecu,
+        Cluster
     }
 }

@@ -112,7 +112,7 @@ namespace InterfacesAndClasses
 
         /// <summary>
         /// The description of one property as written by the HouseBase browser: "Key=Value" lines
-        /// (Desc, LongDesc, Prg, Color, ConfigPageEntry, ConfigPageExt, MakeDir, CopyDir) and any
+        /// (Desc, LongDesc, Prg, PrgReturnType, Color, ConfigPageEntry, ConfigPageExt, MakeDir, CopyDir) and any
         /// number of "Option=value=text" lines.
         /// </summary>
         public class HBPropDescription
@@ -124,6 +124,7 @@ namespace InterfacesAndClasses
             public string ColorKey { get; set; }
             public string ConfigPageEntry { get; private set; }
             public string ConfigPageExt { get; private set; }
+            public string PrgReturnType { get; private set; }
             public bool IsPrg { get; private set; }
             public bool MakeDir { get; private set; }
             public bool CopyDir { get; private set; }
@@ -173,6 +174,7 @@ namespace InterfacesAndClasses
                     case "color": ColorKey = value; break;
                     case "configpageentry": ConfigPageEntry = value; break;
                     case "configpageext": ConfigPageExt = value; break;
+                    case "prgreturntype": PrgReturnType = value; break;
                     case "prg": IsPrg = IsTrue(value); break;
                     case "makedir": MakeDir = IsTrue(value); break;
                     case "copydir": CopyDir = IsTrue(value); break;
