@@ -70,6 +70,9 @@ public class UserControls_BootstrapButton : System.Web.UI.UserControl
         Color = ConvertColor(Color);
 
         bootbtn.Attributes["onclick"] = ClientClick + ((ClientClick != null && !ClientClick.EndsWith(";")) ? ";" : String.Empty) + "return false;";
+        // The style is built from the properties on every request; on a postback the one kept in
+        // view state would be appended to again (Mono refuses a style naming a key twice).
+        bootbtn.Attributes.Remove("style");
 
         if (Color.Equals("transparent", StringComparison.CurrentCultureIgnoreCase))
         {

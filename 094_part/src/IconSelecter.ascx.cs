@@ -50,7 +50,8 @@ public partial class UserControls_IconSelecter : System.Web.UI.UserControl
             PopUp.Parent.Controls.Remove(PopUp);
         }
 
-        if(AlternateDisplay)
+        // On a postback the style comes back from view state already holding the addition.
+        if(AlternateDisplay && !IsPostBack)
         {
             //Add ;top:0px !important; to the style string
             System.Web.UI.AttributeCollection attributes = this.IconPreview.Attributes;

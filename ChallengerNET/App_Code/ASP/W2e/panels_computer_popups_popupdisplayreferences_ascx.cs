@@ -29,6 +29,7 @@ namespace ASP
             this.DescriptionLabel2 = new Label { ID = "DescriptionLabel2", Text = ":" };
             this.PlaceHolderLinks = new PlaceHolder { ID = "PlaceHolderLinks" };
             this.DiscardClicked = new global::ASP.usercontrols_button_ascx();
+            this.DiscardClicked.InitializeAsUserControl(this.Page);
             this.DiscardClicked.ID = "DiscardClicked";
             this.DiscardClicked.Color = "Red";
             this.DiscardClicked.Width = 105;

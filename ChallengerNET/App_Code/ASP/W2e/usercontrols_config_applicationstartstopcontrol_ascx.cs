@@ -19,6 +19,7 @@ namespace ASP
         {
             base.FrameworkInitialize();
             this.StartStop = new global::ASP.usercontrols_button_ascx();
+            this.StartStop.InitializeAsUserControl(this.Page);
             this.StartStop.ID = "StartStop";
             this.StartStop.Click += this.StartStop_Click;
             this.UpdatePanel = new UpdatePanel { ID = "UpdatePanel", UpdateMode = UpdatePanelUpdateMode.Conditional };

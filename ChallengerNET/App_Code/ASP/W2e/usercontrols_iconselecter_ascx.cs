@@ -22,11 +22,13 @@ namespace ASP
             this.IconPreview = new HtmlGenericControl("div") { ID = "IconPreview" };
             this.IconPreview.Attributes["class"] = "iconPreview mr-3";
             this.SelectIcon = new global::ASP.usercontrols_bootstrapbutton_ascx();
+            this.SelectIcon.InitializeAsUserControl(this.Page);
             this.SelectIcon.ID = "SelectIcon";
             this.SelectIcon.Icon = "tmi-threedots";
             this.SelectIcon.ClientClick = "$('.iconMainPanel').data('triggerSelector',$(this));$('.iconMainPanel').fadeIn()";
             this.SelectedIcon = new HiddenField { ID = "SelectedIcon" };
             this.PopUp = new global::ASP.usercontrols_iconselecterpopup_ascx();
+            this.PopUp.InitializeAsUserControl(this.Page);
             this.PopUp.ID = "PopUp";
 
             parser.AddParsedSubObject(new LiteralControl("<div>"));
