@@ -5,6 +5,7 @@ using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.IO;
 using InterfacesAndClasses;
+using ASP;
 
 public partial class Panels_Computer_Assistants_Calendar_CalendarEntryControl : System.Web.UI.UserControl
 {
@@ -69,15 +70,15 @@ public partial class Panels_Computer_Assistants_Calendar_CalendarEntryControl : 
 		// Parameters are kept URL-encoded in the hidden fields so that the popup can write them
 		// back through the FP1..FP5 client ids.
 		if (CsvFields.Length >= 4)
-			HiddenFieldP1.Value = InterfacesAndClasses.Visi2Helper.UrlEncode(CsvFields[3]);
+			HiddenFieldP1.Value = Visi2Helper.UrlEncode(CsvFields[3]);
 		if (CsvFields.Length >= 5)
-			HiddenFieldP2.Value = InterfacesAndClasses.Visi2Helper.UrlEncode(CsvFields[4]);
+			HiddenFieldP2.Value = Visi2Helper.UrlEncode(CsvFields[4]);
 		if (CsvFields.Length >= 6)
-			HiddenFieldP3.Value = InterfacesAndClasses.Visi2Helper.UrlEncode(CsvFields[5]);
+			HiddenFieldP3.Value = Visi2Helper.UrlEncode(CsvFields[5]);
 		if (CsvFields.Length >= 7)
-			HiddenFieldP4.Value = InterfacesAndClasses.Visi2Helper.UrlEncode(CsvFields[6]);
+			HiddenFieldP4.Value = Visi2Helper.UrlEncode(CsvFields[6]);
 		if (CsvFields.Length >= 8)
-			HiddenFieldP5.Value = InterfacesAndClasses.Visi2Helper.UrlEncode(CsvFields[7]);
+			HiddenFieldP5.Value = Visi2Helper.UrlEncode(CsvFields[7]);
 
 		// Index 0 is the empty entry or the unknown-assistants text, so parameters can only be
 		// edited once a real script is chosen.

@@ -276,7 +276,7 @@ public partial class Panels_Computer_Assistants_Calendar_ConfigTabCalendarContro
 
             // Copy Calendar File with right name
             Hba.DeleteText("CalendarData");
-            IOAccess.FileCopy(path, Path.Combine(Hba.HauseBasePath, "CalendarData.txt"), overWrite: true);
+            IOAccess.FileCopy(path, Path.Combine(Hba.HauseBasePath, "CalendarData.txt"), overwrite: true);
 
             ViewState["CsvImported"] = true;
             DivImportInfo.InnerText = "Import " + ListBoxImportFrom.SelectedItem.Text + ": '" + TextBoxImportPath.Text + "'";

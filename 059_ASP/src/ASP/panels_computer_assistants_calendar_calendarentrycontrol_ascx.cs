@@ -230,13 +230,13 @@ namespace ASP {
 
 #line default
 #line hidden
-            global::usercontrols_button_ascx @__ctrl10 = this.@__BuildControlButtonParameter();
+            global::ASP.usercontrols_button_ascx @__ctrl10 = this.@__BuildControlButtonParameter();
 
 #line 1 "..\Panels\Computer_Assistants\Calendar\CalendarEntryControl.ascx"
 
 #line default
 #line hidden
-            global::usercontrols_button_ascx @__ctrl11 = this.@__BuildControlButtonDelete();
+            global::ASP.usercontrols_button_ascx @__ctrl11 = this.@__BuildControlButtonDelete();
             
             #line 1 "..\Panels\Computer_Assistants\Calendar\CalendarEntryControl.ascx"
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n<!--Hidden fields-->\r\n"));

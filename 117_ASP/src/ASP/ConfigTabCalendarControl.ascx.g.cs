@@ -29,7 +29,7 @@ namespace ASP {
         }
         
         private static T CreateControl<T>() where T : class, new() {
-            IServiceProvider activator = HttpRuntime.WebObjectActivator;
+            IServiceProvider activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (activator != null) {
                 return (T)activator.GetService(typeof(T));
             }

@@ -5,7 +5,7 @@ namespace ASP
     /// application class <see cref="global::Global"/> (154). Served precompiled
     /// (bin/global.asax.compiled).
     /// </summary>
-    public class global_asax : global::Global
+    public partial class global_asax : global::Global
     {
         /// <summary>
         /// Points the data layer at the site's data root (web.config HouseBasePath) and the
