@@ -29,7 +29,7 @@ public partial class Panels_Computer_Assistants_AttendSim_AttendSim : Visi2PageB
         bool hasright = true;
 
         //Prüft die Berechtigungen für den BenutzerGast
-        if (!SecurityHelper.HasRight(Assistants.AttendSim, false, UserRightCategory.GUEST))
+        if (!SecurityHelper.HasRight(Assistants.AttendSim, false, UserRightCategory.Edit))
         { 
             ButtonRec.ClientClick = "altavioAlert('" + Visi2Helper.UrlEncode(Resource.MSG_ERR_NOT_ENOUGH_USER_RIGHTS) + "');";
             ButtonPlay.ClientClick = "altavioAlert('" + Visi2Helper.UrlEncode(Resource.MSG_ERR_NOT_ENOUGH_USER_RIGHTS) + "');";
