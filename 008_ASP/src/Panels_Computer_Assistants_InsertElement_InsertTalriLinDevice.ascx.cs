@@ -4,7 +4,7 @@ using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using HouseBaseData.Interface;
-using HouseBaseData.Sensors.HBMeteo;
+using static HouseBaseData.Sensors.HBMeteo;
 using ASP;
 
 /// <summary>

@@ -13,7 +13,6 @@ using System.Web.UI.WebControls.WebParts;
 using System.Web.UI.HtmlControls;
 using HouseBaseData;
 using HouseBaseData.Controls;
-using HouseBaseData.Controls.Info;
 using HouseBaseData.Controls.Status;
 using HouseBaseData.Controls.ReadyToAssign;
 using HouseBaseData.Interface;

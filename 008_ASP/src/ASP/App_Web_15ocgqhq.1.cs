@@ -20,7 +20,6 @@ namespace ASP {
     using System.Web.UI.WebControls.WebParts;
     using System.Xml.Serialization;
     using System.Web.Security.AntiXss;
-    using AjaxControlToolkit;
 
     
     /// <summary>
@@ -58,12 +57,12 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControl__control2() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             // When a WebObjectActivator is registered, that service provider creates the label.
             // Otherwise it is constructed directly, so the control works both with and without
             // dependency injection.
             if ((__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -78,9 +77,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControl__control3() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -99,9 +98,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_bootstrapbutton_ascx @__BuildControlButtonRunPage() {
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_bootstrapbutton_ascx();
@@ -210,7 +209,6 @@ namespace ASP {
     using System.Web.UI.WebControls.WebParts;
     using System.Xml.Serialization;
     using System.Web.Security.AntiXss;
-    using AjaxControlToolkit;
 
     
     /// <summary>
@@ -237,11 +235,11 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControl__control2() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             // A registered WebObjectActivator creates the control. Without one, it is constructed
             // directly.
             if ((__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -258,9 +256,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControl__control3() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -275,9 +273,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_bootstrapbutton_ascx @__BuildControlButtonRunPage() {
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_bootstrapbutton_ascx();
@@ -365,7 +363,6 @@ namespace ASP {
     using System.Web.UI.WebControls.WebParts;
     using System.Xml.Serialization;
     using System.Web.Security.AntiXss;
-    using AjaxControlToolkit;
 
     
     /// <summary>
@@ -392,11 +389,11 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControl__control2() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             // The activator creates the control when one is registered. Otherwise it is
             // constructed directly.
             if ((__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -412,9 +409,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControl__control3() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -429,9 +426,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_bootstrapbutton_ascx @__BuildControlButtonRunPage() {
             usercontrols_bootstrapbutton_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
+                @__ctrl = ((usercontrols_bootstrapbutton_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_bootstrapbutton_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_bootstrapbutton_ascx();
@@ -519,9 +516,11 @@ namespace __ASP {
     using System.Web.UI.WebControls.WebParts;
     using System.Xml.Serialization;
     using System.Web.Security.AntiXss;
-    using AjaxControlToolkit;
 
     
+    // Left out of the build (W11b): the factory names generated classes that stand nowhere in the
+    // tree (cellopage, founddevice, ajaxinsertelement, wagocard, foundgateway); nothing calls it.
+#if FAST_OBJECT_FACTORY
     /// <summary>
     /// Creation functions for the pages and controls of the insert-element folder. Each one returns
     /// an instance from the registered WebObjectActivator if there is one, otherwise a new
@@ -537,7 +536,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_cellopage_aspx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_cellopage_aspx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_cellopage_aspx))));
             }
@@ -545,7 +544,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_founddevice_ascx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_founddevice_ascx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_founddevice_ascx))));
             }
@@ -553,7 +552,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_foundinterface_ascx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_foundinterface_ascx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_foundinterface_ascx))));
             }
@@ -561,7 +560,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_insertbabeibdevice_ascx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_insertbabeibdevice_ascx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_insertbabeibdevice_ascx))));
             }
@@ -569,7 +568,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_manualcard_ascx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_manualcard_ascx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_manualcard_ascx))));
             }
@@ -577,7 +576,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_babeibcard_ascx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_babeibcard_ascx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_babeibcard_ascx))));
             }
@@ -585,7 +584,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_ajaxinsertelement_aspx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_ajaxinsertelement_aspx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_ajaxinsertelement_aspx))));
             }
@@ -593,7 +592,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_wagocard_ascx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_wagocard_ascx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_wagocard_ascx))));
             }
@@ -601,7 +600,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_huecard_ascx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_huecard_ascx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_huecard_ascx))));
             }
@@ -609,7 +608,7 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_cellocard_ascx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_cellocard_ascx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_cellocard_ascx))));
             }
@@ -617,11 +616,12 @@ namespace __ASP {
         }
         
         private static object Create_ASP_panels_computer_assistants_insertelement_foundgateway_ascx() {
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
                 return ((ASP.panels_computer_assistants_insertelement_foundgateway_ascx)(__serviceProvider.GetService(typeof(ASP.panels_computer_assistants_insertelement_foundgateway_ascx))));
             }
             return new ASP.panels_computer_assistants_insertelement_foundgateway_ascx();
         }
     }
+#endif
 }
