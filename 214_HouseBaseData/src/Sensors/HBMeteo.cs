@@ -238,6 +238,50 @@ namespace HouseBaseData.Sensors
             history.WriteRecord(new HBValueRecord { Timestamp = now, Value = ActValue }, now);
         }
 
+        /// <summary>
+        /// The Min/Avg/Max values of the periods (e.g. "TempDayMin.txt"), kept in the "Values" sub node.
+        /// </summary>
+        public HBMeteoValue ValueData()
+        {
+            return new HBMeteoValue(GetSubNode("Values"));
+        }
+
+        public bool ValueDataExists()
+        {
+            return GetSubNode("Values").Exists();
+        }
+
+        /// <summary>
+        /// The value history of sensors below HistoryVersion 10, kept in the "History" sub node.
+        /// </summary>
+        public HBMeteoHistory HistoryData()
+        {
+            return new HBMeteoHistory(GetSubNode("History"));
+        }
+
+        public bool HistoryDataExists()
+        {
+            return GetSubNode("History").Exists();
+        }
+
+        /// <summary>
+        /// Smoothing of the history graph: 0 none, higher values stronger.
+        /// </summary>
+        public int FilterData
+        {
+            get { return ReadIntegerText("FilterData", 0); }
+            set { WriteText("FilterData", value.ToString()); }
+        }
+
+        /// <summary>
+        /// Which stored history value the graph shows: 0 avg, 1 min, 2 max, 3 all three.
+        /// </summary>
+        public int DisplayData
+        {
+            get { return ReadIntegerText("DisplayData", 0); }
+            set { WriteText("DisplayData", value.ToString()); }
+        }
+
         public bool TriggersExists()
         {
             return GetSubNode("Triggers").Exists();
