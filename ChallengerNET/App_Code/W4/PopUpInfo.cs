@@ -26,6 +26,7 @@ public enum PopUpType
     IADisplay,
     MediaVideoDev,
     ShowVideoConfiguration,
+    Meteo,
 }
 
 /// <summary>
@@ -57,6 +58,7 @@ public partial class PopUpInfo
         { PopUpType.Popup_Vehicle, new PopUpInfo(PopUpType.Popup_Vehicle, "SetVehicle/PopUpVehicle.aspx", "SetVehicle/ConfigVehicle.aspx", "\\Sensors\\Vehicles") },
         { PopUpType.IADisplay, new PopUpInfo(PopUpType.IADisplay, "IADisplays/PopUpIADisplay.aspx", "IADisplays/ConfigIADisplay.aspx", "\\Sensors\\IADisplays") },
         { PopUpType.MediaVideoDev, new PopUpInfo(PopUpType.MediaVideoDev, "SetVideo/PopUpVideo.aspx", "SetVideo/ConfigVideo.aspx", "\\Sensors\\Cameras") },
+        { PopUpType.Meteo, new PopUpInfo(PopUpType.Meteo, "SetMeteo/PopUp/PopUpMeteo.aspx", "SetMeteo/ConfigMeteo.aspx", "\\Sensors\\Meteo") },
     };
 
     private PopUpInfo(PopUpType type, string popUpPage, string configPage, string houseBaseSubPath)

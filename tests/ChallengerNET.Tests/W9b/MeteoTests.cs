@@ -75,18 +75,41 @@ namespace ChallengerNET.Tests.W9b
             WriteMeteo("Pond", "Temp1hAvg", "8");
             string page = SetMeteo + "ShowMeteoData.aspx?EntryName=Pond&BackAds=";
 
-            HttpResponseMessage back = await ClickBack(page + Uri.EscapeDataString("/Visi2/Panels/Computer/Main/Default.aspx"));
-            HttpResponseMessage foreign = await ClickBack(page + Uri.EscapeDataString("//example.org/"));
+            HttpResponseMessage back = await Click("buttonBack", page + Uri.EscapeDataString("/Visi2/Panels/Computer/Main/Default.aspx"));
+            HttpResponseMessage foreign = await Click("buttonBack", page + Uri.EscapeDataString("//example.org/"));
 
             Assert.Equal(HttpStatusCode.Found, back.StatusCode);
             Assert.Equal("/Visi2/Panels/Computer/Main/Default.aspx", back.Headers.Location.OriginalString);
             Assert.Equal(HttpStatusCode.OK, foreign.StatusCode);
         }
 
+        [Fact]
+        public async Task TheMeteoPopUpShowsTheSensorsGraph()
+        {
+            WriteMeteo("Balcony", "Temp1hAvg", "18");
+            string popUp = SetMeteo + "PopUp/PopUpMeteo.aspx?path=" + Uri.EscapeDataString("\\Sensors\\Meteo\\Balcony");
+
+            string page = await Get(popUp);
+
+            Assert.Contains("data-entryname=\"Balcony\"", page);
+            Assert.Contains("drawLine('chartArea'", page);
+            Assert.Contains("ButtonData$ImageButton", page);
+        }
+
+        [Fact]
+        public async Task TheMeteoPopUpRefusesAPathLeavingTheDataRoot()
+        {
+            HttpResponseMessage response = await _site.NewClient().GetAsync(SetMeteo + "PopUp/PopUpMeteo.aspx?path=" + Uri.EscapeDataString("\\Sensors\\..\\..\\etc"));
+
+            // Refused with an HttpException, which the site answers with its error page.
+            Assert.Equal(HttpStatusCode.Found, response.StatusCode);
+            Assert.EndsWith("Errors/GeneralError.aspx", response.Headers.Location.OriginalString);
+        }
+
         /// <summary>
-        /// Opens the page and posts it back as the browser does on a click on its back button.
+        /// Opens the page and posts it back as the browser does on a click on the image button named.
         /// </summary>
-        private async Task<HttpResponseMessage> ClickBack(string url)
+        private async Task<HttpResponseMessage> Click(string name, string url)
         {
             HttpClient client = _site.NewClient();
             string page = await (await client.GetAsync(url)).Content.ReadAsStringAsync();
@@ -95,7 +118,7 @@ namespace ChallengerNET.Tests.W9b
             {
                 form[Regex.Match(input.Value, "name=\"([^\"]*)\"").Groups[1].Value] = WebUtility.HtmlDecode(Regex.Match(input.Value, "value=\"([^\"]*)\"").Groups[1].Value);
             }
-            string button = Regex.Match(page, "name=\"([^\"]*buttonBack\\$ImageButton)\"").Groups[1].Value;
+            string button = Regex.Match(page, "name=\"([^\"]*" + name + "\\$ImageButton)\"").Groups[1].Value;
             Assert.False(string.IsNullOrEmpty(button), page);
             form[button + ".x"] = "5";
             form[button + ".y"] = "5";
