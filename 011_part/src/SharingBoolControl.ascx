@@ -5,7 +5,7 @@
 <div class="align-right mt-2">
     <div class="align-right apiEntryContainer" style="width: 300px">
 
-        <div id="ApiInfo" runat="server" class="align-left mr-3 mt-2" style="width: 120px">
+        <div id="ApiInfo" runat="server" EnableViewState="false" class="align-left mr-3 mt-2" style="width: 120px">
             <div class="align-left mr-2">
                 <div id="ApiImage" runat="server" class="image" style="height: 20px; width: 20px; border-radius: 100%"></div>
             </div>

@@ -61,7 +61,7 @@ public partial class UserControls_Config_BoolControl : System.Web.UI.UserControl
     public String OnColor
     {
         set { ViewState["ON"] = value; }
-        get { return ViewState["ON"].ToString(); }
+        get { return Convert.ToString(ViewState["ON"]); }
     }
 
     public String OnText
@@ -73,7 +73,7 @@ public partial class UserControls_Config_BoolControl : System.Web.UI.UserControl
     public String OffColor
     {
         set { ViewState["OFF"] = value; }
-        get { return ViewState["OFF"].ToString(); }
+        get { return Convert.ToString(ViewState["OFF"]); }
     }
 
     public String OffText

@@ -329,7 +329,7 @@ public partial class Panels_Computer_Assistants_Scenes_ConfigScene : Visi2PageBa
         {
             var api = sh.Key;
             var value = sh.Value;
-            shareStatus.Add(new KeyValuePair<string, bool>(api, share.GetElement(api, HouseBaseType.KeySceneType, Scene.EntryName, value).Allowed));
+            shareStatus.Add(new KeyValuePair<string, bool>(api, share.GetElement(api, HouseBaseType.Scene, Scene.EntryName, value).Allowed));
         }
 
         foreach (var apiShareStatus in shareStatus)
