@@ -115,6 +115,7 @@ namespace ScriptRunner.Engine
 
             // Scenes, status, wake-up calls.
             Functions.Register("RunScene", RunScene);
+            Functions.Register("RunSceneExt", RunSceneExt);
             Functions.Register("IsSceneActive", IsSceneActive);
             Functions.Register("SetStatus", (c, a) =>
             {
@@ -336,6 +337,24 @@ namespace ScriptRunner.Engine
                 shutter.ProcHeight = entry.Height;
             }
             ScriptEngine.RunNodeProgram(c, scene, "PrgOn");
+            return null;
+        }
+
+        private static object RunSceneExt(ScriptContext c, object[] a)
+        {
+            // Extension "=0" turns the scene off (its off buttons): its dimmers and relais go off,
+            // then its PrgOff runs; any other extension runs the scene.
+            if (a.Length < 3 || Values.ToText(a[2]) != "=0") return RunScene(c, a);
+            HBScene scene = Scene(c, a);
+            foreach (HBScene.DimmerScene entry in scene.DimmerScenes)
+            {
+                var dimmer = new HBDimmer(entry.HouseBasePath);
+                dimmer.ProcSpeed = Values.ToInt(a[1]);
+                dimmer.ProcValue = 0;
+            }
+            foreach (HBScene.RelaisScene entry in scene.RelaisScenes)
+                new HBRelais(entry.HouseBasePath).ProcValue = false;
+            ScriptEngine.RunNodeProgram(c, scene, "PrgOff");
             return null;
         }
 

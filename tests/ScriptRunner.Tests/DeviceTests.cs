@@ -129,6 +129,31 @@ namespace ScriptRunner.Tests
         }
 
         [Fact]
+        public void RunSceneExt_with_0_turns_the_scene_off_and_runs_PrgOff()
+        {
+            using (var root = new TempRoot())
+            {
+                root.Node(@"Actors/Dimmer/Spot", "ProcValue", "100");
+                root.Node(@"Actors/Relais/Lamp", "ProcValue", "1");
+                root.Node(@"Controls/Scenes/Evening", "DimmerValues", "Spot=100", "RelaisValues", "Lamp=1",
+                    "PrgOff", "SetStatus \"Mode\", \"Off\"");
+                root.Node(@"Controls/Status/Mode");
+                HouseBaseData.GlobalParameters.HouseBaseRoot = root.Path;
+                try
+                {
+                    Assert.Equal(string.Empty, Run(root, "RunSceneExt \"Evening\", 250, \"=0\""));
+                    Assert.Equal("0", root.Read("Actors/Dimmer/Spot", "ProcValue"));
+                    Assert.Equal("0", root.Read("Actors/Relais/Lamp", "ProcValue"));
+                    Assert.Equal("Off", root.Read("Controls/Status/Mode", "ProcStatus"));
+                }
+                finally
+                {
+                    HouseBaseData.GlobalParameters.HouseBaseRoot = null;
+                }
+            }
+        }
+
+        [Fact]
         public void WakeUp_off_and_snooze_run_their_programs()
         {
             using (var root = new TempRoot())

@@ -56,6 +56,21 @@ namespace ChallengerNET.Tests.W6c
         }
 
         [Fact]
+        public async Task TheSceneListsOffButtonTurnsTheScenesDevicesOff()
+        {
+            _site.WriteProperty("Actors/Relais/SampleRelais", "ProcValue", "1");
+            _site.WriteProperty("Actors/Dimmer/SampleDimmer", "ProcValue", "90");
+            WebForm scenes = await WebForm.OpenAsync(_site.NewClient(), "Panels/Computer/Assistants/Scenes/Scenes.aspx");
+            string button = Regex.Match(scenes.Html.Substring(scenes.Html.IndexOf(">Evening<")), "name=\"([^\"]*DeaktivateButton\\$ImageButton)\"").Groups[1].Value;
+
+            HttpResponseMessage response = await scenes.ClickAsync(button);
+
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+            Assert.Equal("0", Read("Actors/Relais/SampleRelais", "ProcValue"));
+            Assert.Equal("0", Read("Actors/Dimmer/SampleDimmer", "ProcValue"));
+        }
+
+        [Fact]
         public async Task WithoutASceneThePageGoesBackToTheSceneList()
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync(ConfigScenePage);
