@@ -22,9 +22,6 @@ namespace ASP
             HtmlGenericControl button = new HtmlGenericControl("div");
             this.bootbtn = button;
             button.ID = "bootbtn";
-            // Page_Load appends its style to the one kept in view state; Mono refuses the doubled
-            // "background-color" on a postback, so the style is built afresh on every request.
-            button.EnableViewState = false;
             button.Attributes["class"] = "min-w-100 bootstrapBtn";
             button.Controls.Add(new LiteralControl("<div class=\"inline-center noselect\">"));
             HtmlGenericControl icon = new HtmlGenericControl("div");
