@@ -12,37 +12,11 @@ public class DisplayFixture : IDisposable
 {
     private Process _xvfb;
 
-    [System.Runtime.InteropServices.DllImport("libX11.so.6")]
-    private static extern IntPtr XOpenDisplay(IntPtr name);
-
-    [System.Runtime.InteropServices.DllImport("libX11.so.6")]
-    private static extern int XCloseDisplay(IntPtr display);
-
     public DisplayFixture()
     {
         if (string.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY")))
         {
             StartServer();
-        }
-        WaitForDisplay();
-    }
-
-    /// <summary>
-    /// Mono's Windows Forms opens the display once, on first use, and fails for good when that
-    /// attempt is refused, as a busy machine sometimes does; so the display is tried here first,
-    /// for up to ten seconds.
-    /// </summary>
-    private static void WaitForDisplay()
-    {
-        for (int attempt = 1; attempt <= 50; attempt++)
-        {
-            IntPtr display = XOpenDisplay(IntPtr.Zero);
-            if (display != IntPtr.Zero)
-            {
-                XCloseDisplay(display);
-                return;
-            }
-            Thread.Sleep(200);
         }
     }
 

@@ -9,28 +9,8 @@ Public Class XDisplayFixture
 
     Private Server As Process
 
-    Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal Name As IntPtr) As IntPtr
-    Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal Display As IntPtr) As Integer
-
     Public Sub New()
         If String.IsNullOrEmpty(Environment.GetEnvironmentVariable("DISPLAY")) Then StartServer()
-        WaitForDisplay()
-    End Sub
-
-    ''' <summary>
-    ''' Mono's Windows Forms opens the display once, on first use, and fails for good when that
-    ''' attempt is refused, as a busy machine sometimes does; so the display is tried here first,
-    ''' for up to ten seconds.
-    ''' </summary>
-    Private Shared Sub WaitForDisplay()
-        For Attempt As Integer = 1 To 50
-            Dim Display As IntPtr = XOpenDisplay(IntPtr.Zero)
-            If Display <> IntPtr.Zero Then
-                XCloseDisplay(Display)
-                Return
-            End If
-            Threading.Thread.Sleep(200)
-        Next
     End Sub
 
     Private Sub StartServer()
