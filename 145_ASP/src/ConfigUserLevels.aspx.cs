@@ -11,7 +11,6 @@ using System.Web.UI.WebControls.WebParts;
 
 using HouseBaseData;
 using HouseBaseData.Actors;
-using HouseBaseData.Conditions;
 using HouseBaseData.Maps;
 using HouseBaseData.Panel;
 

@@ -343,7 +343,7 @@ public partial class Visi2Helper
     /// <summary>
     /// One entry of a main tab's menu.
     /// </summary>
-    public class Tab2Menu
+    public partial class Tab2Menu
     {
         public string DisplayText { get; set; }
         public string Url { get; set; }

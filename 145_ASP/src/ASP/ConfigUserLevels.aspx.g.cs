@@ -20,9 +20,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label __BuildControl__control2() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -59,18 +59,18 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControl__control4() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControl__control4() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).IsBold = true;
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Title = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "CONFIG_USER_LEVEL_TOP_LEVEL"), global::System.Globalization.CultureInfo.CurrentCulture);
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).IsBold = true;
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Title = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "CONFIG_USER_LEVEL_TOP_LEVEL"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
         }
         
@@ -81,17 +81,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control5() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control5() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Dashboard";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Dashboard";
             return @__ctrl;
         }
         
@@ -102,17 +102,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control6() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control6() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Map";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Map";
             return @__ctrl;
         }
         
@@ -123,17 +123,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control7() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control7() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Assistants";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Assistants";
             return @__ctrl;
         }
         
@@ -144,17 +144,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control8() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control8() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Energy";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Energy";
             return @__ctrl;
         }
         
@@ -165,17 +165,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control9() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control9() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Panels";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Panels";
             return @__ctrl;
         }
         
@@ -186,17 +186,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control10() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control10() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Media";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Media";
             return @__ctrl;
         }
         
@@ -207,17 +207,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control11() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control11() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Video";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Video";
             return @__ctrl;
         }
         
@@ -228,17 +228,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control12() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control12() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Information";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Information";
             return @__ctrl;
         }
         
@@ -249,17 +249,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control13() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control13() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Service";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "TopLevel_Service";
             return @__ctrl;
         }
         
@@ -270,18 +270,18 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControl__control14() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControl__control14() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).IsBold = true;
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Title = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "CONFIG_USER_LEVEL_TERMINALS"), global::System.Globalization.CultureInfo.CurrentCulture);
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).IsBold = true;
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Title = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "CONFIG_USER_LEVEL_TERMINALS"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
         }
         
@@ -292,17 +292,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control15() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control15() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Edit";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Edit";
             return @__ctrl;
         }
         
@@ -313,17 +313,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control16() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control16() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Select_Foreign";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Select_Foreign";
             return @__ctrl;
         }
         
@@ -334,17 +334,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control17() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control17() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Edit_Foreign";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Edit_Foreign";
             return @__ctrl;
         }
         
@@ -355,17 +355,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control18() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control18() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Edit_UserLevel";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Edit_UserLevel";
             return @__ctrl;
         }
         
@@ -376,17 +376,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control19() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control19() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Delete";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "MMI_Delete";
             return @__ctrl;
         }
         
@@ -397,18 +397,18 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControl__control20() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControl__control20() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).IsBold = true;
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Title = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "SECURITY"), global::System.Globalization.CultureInfo.CurrentCulture);
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).IsBold = true;
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Title = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "SECURITY"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
         }
         
@@ -419,17 +419,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control21() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control21() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "Security_Edit_Identities";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "Security_Edit_Identities";
             return @__ctrl;
         }
         
@@ -440,17 +440,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control22() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control22() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "Security_Edit_UserRights";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "Security_Edit_UserRights";
             return @__ctrl;
         }
         
@@ -461,17 +461,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control23() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control23() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "Security_Edit_VisiLockPassword";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "Security_Edit_VisiLockPassword";
             return @__ctrl;
         }
         
@@ -482,17 +482,17 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control24() {
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __BuildControl__control24() {
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowsecuritylevelcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowsecuritylevelcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "Security_Edit_SecurityLevelPasswords";
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx)(@__ctrl)).UserRightName = "Security_Edit_SecurityLevelPasswords";
             return @__ctrl;
         }
         
@@ -503,22 +503,22 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonGeneralReset() {
-            global::usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonGeneralReset() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonGeneralReset = @__ctrl;
-            ((global::usercontrols_button_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_button_ascx)(@__ctrl)).ID = "ButtonGeneralReset";
-            ((global::usercontrols_button_ascx)(@__ctrl)).Width = 150;
-            ((global::usercontrols_button_ascx)(@__ctrl)).Height = 40;
-            ((global::usercontrols_button_ascx)(@__ctrl)).Text = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "BUTTON_RESET"), global::System.Globalization.CultureInfo.CurrentCulture);
-            ((global::usercontrols_button_ascx)(@__ctrl)).Click += new System.EventHandler(this.ButtonGeneralResetClicked);
+            ((global::ASP.usercontrols_button_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_button_ascx)(@__ctrl)).ID = "ButtonGeneralReset";
+            ((global::ASP.usercontrols_button_ascx)(@__ctrl)).Width = 150;
+            ((global::ASP.usercontrols_button_ascx)(@__ctrl)).Height = 40;
+            ((global::ASP.usercontrols_button_ascx)(@__ctrl)).Text = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "BUTTON_RESET"), global::System.Globalization.CultureInfo.CurrentCulture);
+            ((global::ASP.usercontrols_button_ascx)(@__ctrl)).Click += new System.EventHandler(this.ButtonGeneralResetClicked);
             return @__ctrl;
         }
         
@@ -532,7 +532,7 @@ namespace ASP {
         private void __BuildControl__control26(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::usercontrols_button_ascx __ctrl2 = this.__BuildControlButtonGeneralReset();
+            global::ASP.usercontrols_button_ascx __ctrl2 = this.__BuildControlButtonGeneralReset();
             __parser.AddParsedSubObject(__ctrl2);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            "));
         }
@@ -544,19 +544,19 @@ namespace ASP {
         /// Auto-generated method.
         /// </remarks>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControl__control25() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider __serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControl__control25() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
+            System.IServiceProvider __serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((__serviceProvider != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control26));
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Title = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "CONFIG_USER_LEVEL_DEFAULT_RIGHTS"), global::System.Globalization.CultureInfo.CurrentCulture);
-            ((global::usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Subtitle = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "CONFIG_USER_LEVEL_DEFAULT_RIGHTS_DESC"), global::System.Globalization.CultureInfo.CurrentCulture);
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control26));
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).InitializeAsUserControl(this.Page);
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Title = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "CONFIG_USER_LEVEL_DEFAULT_RIGHTS"), global::System.Globalization.CultureInfo.CurrentCulture);
+            ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__ctrl)).Subtitle = global::System.Convert.ToString(base.GetGlobalResourceObject("Resource", "CONFIG_USER_LEVEL_DEFAULT_RIGHTS_DESC"), global::System.Globalization.CultureInfo.CurrentCulture);
             return @__ctrl;
         }
         
@@ -570,70 +570,70 @@ namespace ASP {
         private void __BuildControl__control3(System.Web.UI.Control __ctrl) {
             System.Web.UI.IParserAccessor __parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl2 = this.__BuildControl__control4();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl2 = this.__BuildControl__control4();
             __parser.AddParsedSubObject(__ctrl2);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl3 = this.__BuildControl__control5();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl3 = this.__BuildControl__control5();
             __parser.AddParsedSubObject(__ctrl3);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl4 = this.__BuildControl__control6();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl4 = this.__BuildControl__control6();
             __parser.AddParsedSubObject(__ctrl4);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl5 = this.__BuildControl__control7();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl5 = this.__BuildControl__control7();
             __parser.AddParsedSubObject(__ctrl5);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl6 = this.__BuildControl__control8();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl6 = this.__BuildControl__control8();
             __parser.AddParsedSubObject(__ctrl6);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl7 = this.__BuildControl__control9();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl7 = this.__BuildControl__control9();
             __parser.AddParsedSubObject(__ctrl7);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl8 = this.__BuildControl__control10();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl8 = this.__BuildControl__control10();
             __parser.AddParsedSubObject(__ctrl8);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl9 = this.__BuildControl__control11();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl9 = this.__BuildControl__control11();
             __parser.AddParsedSubObject(__ctrl9);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl10 = this.__BuildControl__control12();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl10 = this.__BuildControl__control12();
             __parser.AddParsedSubObject(__ctrl10);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl11 = this.__BuildControl__control13();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl11 = this.__BuildControl__control13();
             __parser.AddParsedSubObject(__ctrl11);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl12 = this.__BuildControl__control14();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl12 = this.__BuildControl__control14();
             __parser.AddParsedSubObject(__ctrl12);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl13 = this.__BuildControl__control15();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl13 = this.__BuildControl__control15();
             __parser.AddParsedSubObject(__ctrl13);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl14 = this.__BuildControl__control16();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl14 = this.__BuildControl__control16();
             __parser.AddParsedSubObject(__ctrl14);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl15 = this.__BuildControl__control17();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl15 = this.__BuildControl__control17();
             __parser.AddParsedSubObject(__ctrl15);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl16 = this.__BuildControl__control18();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl16 = this.__BuildControl__control18();
             __parser.AddParsedSubObject(__ctrl16);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl17 = this.__BuildControl__control19();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl17 = this.__BuildControl__control19();
             __parser.AddParsedSubObject(__ctrl17);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl18 = this.__BuildControl__control20();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl18 = this.__BuildControl__control20();
             __parser.AddParsedSubObject(__ctrl18);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl19 = this.__BuildControl__control21();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl19 = this.__BuildControl__control21();
             __parser.AddParsedSubObject(__ctrl19);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl20 = this.__BuildControl__control22();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl20 = this.__BuildControl__control22();
             __parser.AddParsedSubObject(__ctrl20);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl21 = this.__BuildControl__control23();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl21 = this.__BuildControl__control23();
             __parser.AddParsedSubObject(__ctrl21);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl22 = this.__BuildControl__control24();
+            global::ASP.usercontrols_config_configrowsecuritylevelcontrol_ascx __ctrl22 = this.__BuildControl__control24();
             __parser.AddParsedSubObject(__ctrl22);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        "));
-            global::usercontrols_config_configrowcontrol_ascx __ctrl23 = this.__BuildControl__control25();
+            global::ASP.usercontrols_config_configrowcontrol_ascx __ctrl23 = this.__BuildControl__control25();
             __parser.AddParsedSubObject(__ctrl23);
             __parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    "));
         }
