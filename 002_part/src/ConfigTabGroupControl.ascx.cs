@@ -110,7 +110,7 @@ public partial class Panels_Computer_Assistants_Groups_ConfigTabGroupControl : U
 
         // Only users with the device settings right get the confirm prompt; returning false stops
         // the direct postback so the confirm script decides.
-        if (SecurityHelper.HasRight(Assistants.SCENARIOMANAGER, false, UserRightCategory.BASEDATA_DEVICE_SETTINGS))
+        if (SecurityHelper.HasRight(Assistants.Group, false, UserRightCategory.Delete))
         {
             Delete1.OnClientClick += "altavioConfirm(this, '" + Visi2Helper.UrlEncode(Resources.Resource.MSG_CONFIRM_DELETE_GROUP) + "'); return false;";
             Delete2.OnClientClick += "altavioConfirm(this, '" + Visi2Helper.UrlEncode(Resources.Resource.MSG_CONFIRM_DELETE_GROUP) + "'); return false;";

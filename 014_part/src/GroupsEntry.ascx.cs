@@ -137,7 +137,7 @@ public class Panels_Computer_Assistants_Groups_GroupsEntry : UserControl
 
         //Set up Onclick Method for changing groups
         icon.Attributes["onclick"] = "ToggleEntryInGroup($(this))";
-        if (SecurityHelper.HasRight(Assistants.Edit,false,UserRightCategory.Module))
+        if (SecurityHelper.HasRight(Assistants.Group,false,UserRightCategory.Edit))
         {
             icon.Attributes["onclick"] = "ToggleEntryInGroup($(this))";
         }

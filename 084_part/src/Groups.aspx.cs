@@ -13,8 +13,8 @@ public partial class Panels_Computer_Assistants_Groups_Groups : Visi2PageBase, I
 {
     protected void Page_Init(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(Assistants.GROUPS, false, UserRightCategory.READ);
-        if (SecurityHelper.HasRight(Assistants.GROUPS, false, UserRightCategory.WRITE))
+        SecurityHelper.CheckRight(Assistants.Group, false, UserRightCategory.Show);
+        if (SecurityHelper.HasRight(Assistants.Group, false, UserRightCategory.Edit))
             Master.SaveClicked += MasterOnSaveClicked;
         else
         {
@@ -41,23 +41,23 @@ public partial class Panels_Computer_Assistants_Groups_Groups : Visi2PageBase, I
     /// </summary>
     protected void InitTabs()
     {
-        DimmerTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.DIMMER);
-        DimmerTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.DIMMER).Where(device => !device.DontShowInGroups).ToList();
+        DimmerTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.Dimmer);
+        DimmerTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.Dimmer).Where(device => !device.DontShowInGroups).ToList();
         DimmerTab.ParentUpdatePanel = MainUpdatePanel;
 
-        RelaisTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.RELAIS);
-        RelaisTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.RELAIS).Where(device => !device.DontShowInGroups).ToList();
+        RelaisTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.Relais);
+        RelaisTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.Relais).Where(device => !device.DontShowInGroups).ToList();
         RelaisTab.ParentUpdatePanel = MainUpdatePanel;
 
-        ShutterTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.SHUTTER);
-        ShutterTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.SHUTTER).Where(device => !device.DontShowInGroups).ToList();
+        ShutterTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.Shutter);
+        ShutterTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.Shutter).Where(device => !device.DontShowInGroups).ToList();
         ShutterTab.ParentUpdatePanel = MainUpdatePanel;
 
-        MediaTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.AUDIOZONE);
-        MediaTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.AUDIOZONE).Where(device => !device.DontShowInGroups).ToList();
+        MediaTab.Groups = HBGroup.FindByHouseBaseType(HouseBaseType.MediaTube);
+        MediaTab.HouseBaseDevices = HBDevice.FindByHouseBaseType(HouseBaseType.MediaTube).Where(device => !device.DontShowInGroups).ToList();
         MediaTab.ParentUpdatePanel = MainUpdatePanel;
 
-        if (IsPostBack || !SecurityHelper.HasRight(Assistants.GROUPS, false, UserRightCategory.READ) || Request.RawUrl.Contains("selectedTab")) return;
+        if (IsPostBack || !SecurityHelper.HasRight(Assistants.Group, false, UserRightCategory.Show) || Request.RawUrl.Contains("selectedTab")) return;
         if (!DimmerTab.HouseBaseDevices.Any() && RelaisTab.HouseBaseDevices.Any()) Response.Redirect(Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", "1"));
         else if (!DimmerTab.HouseBaseDevices.Any() && ShutterTab.HouseBaseDevices.Any()) Response.Redirect(Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", "2"));
         else if (!DimmerTab.HouseBaseDevices.Any() && MediaTab.HouseBaseDevices.Any()) Response.Redirect(Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", "3"));

@@ -23,6 +23,8 @@ namespace HouseBaseData.Controls.Groups
 
         public HouseBaseType HouseBaseType { get; set; }
 
+        public string Description => Name;
+
         public bool Equals(GroupEntry other)
         {
             return other != null && string.Equals(Name, other.Name) && HouseBaseType == other.HouseBaseType;
