@@ -56,7 +56,7 @@ public class UserControls_RefreshPicture : System.Web.UI.UserControl
 
     /// <summary>
     /// The size is applied at Init and again on the first Load, so Width and Height set between
-    /// those two steps still take effect. Every call adds more to the div's style.
+    /// those two steps still take effect.
     /// </summary>
     protected void Page_Init(object sender, EventArgs e)
     {
@@ -80,7 +80,9 @@ public class UserControls_RefreshPicture : System.Web.UI.UserControl
     {
         RefreshPicture.Width = _width;
         RefreshPicture.Height = _height;
-        DivRefreshPicture.Attributes["style"] += ";width:" + _width + "px;height:" + _height +"px" ;
+        // Set by name: Mono's style parser refuses a style naming width or height twice.
+        DivRefreshPicture.Style["width"] = _width + "px";
+        DivRefreshPicture.Style["height"] = _height + "px";
     }
 
     public int Width

@@ -50,7 +50,7 @@
         <uc:Button ID="ButtonOff" runat="server" Symbol="tmi-on-off" Color="Red" Tooltip="<%$ Resources:Resource, TURN_OFF %>" OnClick="ButtonOffClicked" />
     </div>
     <div style="padding:0 5px 0 5px;float:left">
-        <uc:Slider ID="SliderVolume" runat="server" Width="266" StepVal="10" ActualVal="0" OnClick="SliderVolumeClicked" />
+        <uc:Slider ID="SliderVolume" runat="server" Width="266" StepVal="10" OnClick="SliderVolumeClicked" />
     </div>
     <uc:Button Type="Press" ID="ButtonMute" runat="server" Symbol="tmi-sound-mute" Tooltip="<%$ Resources:Resource, BUTTON_MUTE_TOOLTIP %>" OnClick="ButtonMuteClicked" />
     <uc:Button ID="ButtonPlaylistPrev" runat="server" Symbol="tmi-trackback" Color="4F5D65" OnClick="ButtonPlaylistPrevClicked" />

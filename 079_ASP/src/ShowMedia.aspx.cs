@@ -7,6 +7,7 @@ using HouseBaseData;
 using HouseBaseData.Log;
 using HouseBaseData.Actors;
 using InterfacesAndClasses;
+using GlobalParameters = InterfacesAndClasses.GlobalParameters;
 
 /// <summary>
 /// ShowMedia
@@ -101,7 +102,7 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
         {
             if (Command.Value == "MainClick")
             {
-                if ((mediaEntryByMetaData.MediaType != MediaType.Radio) && (mediaEntryByMetaData.MediaType != MediaType.Music_Title) && (mediaEntryByMetaData.MediaType != MediaType.Music_Artist) && (mediaEntryByMetaData.MediaType != MediaType.Music_Album) && (mediaEntryByMetaData.MediaType != MediaType.Music_Playlist))
+                if ((mediaEntryByMetaData.MediaType != MediaType.Radiostation) && (mediaEntryByMetaData.MediaType != MediaType.MusicSong) && (mediaEntryByMetaData.MediaType != MediaType.MusicArtist) && (mediaEntryByMetaData.MediaType != MediaType.MusicAlbum) && (mediaEntryByMetaData.MediaType != MediaType.MusicPlaylist))
                 {
                     if (mediaEntryByMetaData.MediaType == MediaType.Matrix)
                     {
@@ -129,16 +130,16 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
                 int y = Math.Abs((int)(num3 - 11));
                 int num5 = mediaEntryByMetaData.Width + 20;
                 string script = string.Empty;
-                if (mediaEntryByMetaData.MediaType == MediaType.Radio)
+                if (mediaEntryByMetaData.MediaType == MediaType.Radiostation)
                 {
                     script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpRadio.aspx?id=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&pattern=", HttpUtility.JavaScriptStringEncode(SearchPattern.Value), "&width=", mediaEntryWidth, "', ", num5, ", 265, ", x, ", ", y, ");" });
                 }
-                else if ((mediaEntryByMetaData.MediaType == MediaType.Music_Title) || (mediaEntryByMetaData.MediaType == MediaType.Music_Artist) || (mediaEntryByMetaData.MediaType == MediaType.Music_Album))
+                else if ((mediaEntryByMetaData.MediaType == MediaType.MusicSong) || (mediaEntryByMetaData.MediaType == MediaType.MusicArtist) || (mediaEntryByMetaData.MediaType == MediaType.MusicAlbum))
                 {
-                    string str = (mediaEntryByMetaData.MediaType != MediaType.Music_Artist) && (mediaEntryByMetaData.MediaType != MediaType.Music_Album) ? "320" : "265";
+                    string str = (mediaEntryByMetaData.MediaType != MediaType.MusicArtist) && (mediaEntryByMetaData.MediaType != MediaType.MusicAlbum) ? "320" : "265";
                     script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpMusic.aspx?metadata=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&pattern=", HttpUtility.JavaScriptStringEncode(SearchPattern.Value), "&width=", mediaEntryWidth, "', ", num5, ", ", str, ", ", x, ", ", y, ");" });
                 }
-                else if ((mediaEntryByMetaData.MediaType == MediaType.Music_Playlist) || (mediaEntryByMetaData.MediaType == MediaType.Music_AdHocPlaylist))
+                else if ((mediaEntryByMetaData.MediaType == MediaType.MusicPlaylist) || (mediaEntryByMetaData.MediaType == MediaType.MusicPlaylist))
                 {
                     script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpPlaylist.aspx?mediatube=", HttpUtility.JavaScriptStringEncode(Request.QueryString["mediatube"]), "&metadata=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&pattern=", HttpUtility.JavaScriptStringEncode(SearchPattern.Value), "&width=", mediaEntryWidth, "', ", num5, ", 300, ", x, ", ", y, ");" });
                 }
@@ -150,7 +151,7 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
             }
             else if (Command.Value == "PlayPlus")
             {
-                if (((mediaEntryByMetaData.MediaType == MediaType.Music_Title) || (mediaEntryByMetaData.MediaType == MediaType.Music_Artist) || (mediaEntryByMetaData.MediaType == MediaType.Music_Album)) || (mediaEntryByMetaData.MediaType == MediaType.Music_Playlist))
+                if (((mediaEntryByMetaData.MediaType == MediaType.MusicSong) || (mediaEntryByMetaData.MediaType == MediaType.MusicArtist) || (mediaEntryByMetaData.MediaType == MediaType.MusicAlbum)) || (mediaEntryByMetaData.MediaType == MediaType.MusicPlaylist))
                 {
                     MediaEntryPlayPlusClicked(mediaEntryByMetaData);
                 }
@@ -208,20 +209,20 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
         {
             switch (mediaEntry.MediaType)
             {
-                case MediaType.Radio:
+                case MediaType.Radiostation:
                     RadioPlayClicked(mediaEntry);
                     return;
 
-                case MediaType.Music_Title:
+                case MediaType.MusicSong:
                     MusicTitlePlayClicked(mediaEntry);
                     return;
 
-                case MediaType.Music_Artist:
-                case MediaType.Music_Album:
+                case MediaType.MusicArtist:
+                case MediaType.MusicAlbum:
                     MusicArtistOrAlbumPlayClicked(mediaEntry);
                     return;
 
-                case MediaType.Music_Playlist:
+                case MediaType.MusicPlaylist:
                     MusicPlaylistPlayClicked(mediaEntry);
                     return;
             }
@@ -234,16 +235,16 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
         {
             switch (mediaEntry.MediaType)
             {
-                case MediaType.Music_Title:
+                case MediaType.MusicSong:
                     MusicTitlePlayPlusClicked(mediaEntry);
                     return;
 
-                case MediaType.Music_Artist:
-                case MediaType.Music_Album:
+                case MediaType.MusicArtist:
+                case MediaType.MusicAlbum:
                     MusicArtistOrAlbumPlayPlusClicked(mediaEntry);
                     return;
 
-                case MediaType.Music_Playlist:
+                case MediaType.MusicPlaylist:
                     MusicPlaylistPlayPlusClicked(mediaEntry);
                     return;
             }
@@ -275,7 +276,7 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
 		if (!string.IsNullOrEmpty(SearchPattern.Value))
 		{
 			SearchPattern pattern = new SearchPattern(SearchPattern.Value);
-			if (pattern.SearchBy == SearchByEnum.RadioFavorite)
+			if (pattern.SearchBy == SearchByEnum.RadioFavorites)
 			{
 				if (!string.IsNullOrEmpty(pattern.SearchKeyword))
 				{
@@ -633,7 +634,7 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
         {
             MediaAccess.CreateNewPlaylist(name);
         }
-        else if (pattern.SearchBy == SearchByEnum.RadioFavorite)
+        else if (pattern.SearchBy == SearchByEnum.RadioFavorites)
         {
             MediaAccess.CreateNewRadioFavorite(name);
         }
@@ -883,7 +884,7 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
         {
             cache = (System.Collections.Hashtable)Application["MediaStoreList_SearchResultCache"];
         }
-        if (pattern.SearchBy != SearchByEnum.MusicPlaylist && pattern.SearchBy != SearchByEnum.RadioFavorite && pattern.SearchBy != SearchByEnum.NextPrevious && cache != null && cache.ContainsKey(searchPattern))
+        if (pattern.SearchBy != SearchByEnum.MusicPlaylist && pattern.SearchBy != SearchByEnum.RadioFavorites && pattern.SearchBy != SearchByEnum.NextPrevious && cache != null && cache.ContainsKey(searchPattern))
         {
             searchResult = (SearchResult)cache[searchPattern];
         }

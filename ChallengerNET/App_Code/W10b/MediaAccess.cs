@@ -25,14 +25,15 @@ public enum SearchByEnum
     Subgenre,
     Country,
     RadioName,
-    RadioFavorites
+    RadioFavorites,
+    NextPrevious
 }
 
 /// <summary>
 /// A search in the media library, carried between the pages as text:
 /// "searchby|letter|keyword", followed by "|" and the filter's own three parts when there is one.
 /// </summary>
-public class SearchPattern
+public partial class SearchPattern
 {
     private readonly string _letter;
 
@@ -40,7 +41,7 @@ public class SearchPattern
     {
         string[] parts = (pattern ?? string.Empty).Split('|');
         SearchByEnum searchBy;
-        if (Enum.TryParse(parts[0], true, out searchBy))
+        if (Enum.TryParse(parts[0], true, out searchBy) || Aliases.TryGetValue(parts[0], out searchBy))
             SearchBy = searchBy;
         _letter = parts.Length > 1 ? parts[1] : string.Empty;
         SearchKeyword = parts.Length > 2 ? parts[2] : string.Empty;
@@ -201,7 +202,7 @@ public class RadioEntry
 /// <summary>
 /// One tile of a search result.
 /// </summary>
-public class SearchEntry
+public partial class SearchEntry
 {
     public string Title { get; set; }
 
@@ -302,7 +303,7 @@ public class ArtistEntry
 /// radio stations Controls\MediaServices\RadioChannels\&lt;id&gt; and their favourites lists
 /// RadioChannels\_Favorites\&lt;name&gt;.txt, one station id a line.
 /// </summary>
-public class MediaAccess
+public partial class MediaAccess
 {
     private static string MediaServicesPath
     {
