@@ -133,7 +133,7 @@ public partial class Panels_Computer_Assistants_Status_Status :  Visi2PageBase
             if (currentChoice != null)
             {
                 ScriptRunner.ScriptRunnerWrapper.RunScript(status,
-                    setScript: "SetStatus \"" + status.EntryName + "\",\"" + currentChoice.EntryName + "\"");
+                    script: "SetStatus \"" + status.EntryName + "\",\"" + currentChoice.EntryName + "\"");
             }
         }
     }
