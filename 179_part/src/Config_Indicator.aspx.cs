@@ -46,8 +46,8 @@ public class Panels_Computer_Assistants_SetIndicator_ConfigIndicator: Visi2PageB
     protected ASP.usercontrols_config_configrowcontrol_ascx ConfigRowBlinkRule;
     protected ASP.usercontrols_config_configtabcontrol_ascx ConfigTabIndicator;
     protected ASP.usercontrols_config_configtabvisualisationcontrol_ascx ConfigTabVisu;
-    protected ASP.usercontrols_config_configtabprgcontrol_ascx ConfigTabPrg;
-    protected ASP.usercontrols_config_configtabinterfacecontrol_ascx ConfigTabInterface;
+    protected global::UserControls_Config_ConfigTabPrg ConfigTabPrg;
+    protected global::UserControls_Config_ConfigTabInterface ConfigTabInterface;
     protected ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx ConfigTabFunctionDesc;
 
     #endregion
