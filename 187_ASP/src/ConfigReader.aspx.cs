@@ -7,7 +7,6 @@ using System.Web.Profile;
 using System.IO;
 using System.Web.UI.HtmlControls;
 using InterfacesAndClasses;
-using VisiHelperLib;
 using HouseBaseData;
 using InterfacesAndClasses2;
 using HouseBaseData.Enum;
