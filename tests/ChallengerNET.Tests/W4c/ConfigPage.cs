@@ -9,11 +9,11 @@ using Xunit;
 namespace ChallengerNET.Tests.W4c
 {
     /// <summary>
-    /// Opens a device configuration page, changes the name in the common tab and saves it, as a user does.
+    /// Opens a device configuration page, changes the name in the common tab (or the tab named) and saves it, as a user does.
     /// </summary>
     internal static class ConfigPage
     {
-        public static async Task SaveName(SiteFixture site, string url, string name)
+        public static async Task SaveName(SiteFixture site, string url, string name, string tab = "ConfigTabCommon")
         {
             HttpClient client = site.NewClient();
             HttpResponseMessage opened = await client.GetAsync(url);
@@ -25,7 +25,7 @@ namespace ChallengerNET.Tests.W4c
                 string field = Regex.Match(input.Value, "name=\"([^\"]*)\"").Groups[1].Value;
                 form[field] = WebUtility.HtmlDecode(Regex.Match(input.Value, "value=\"([^\"]*)\"").Groups[1].Value);
             }
-            string button = Regex.Match(page, "name=\"([^\"]*ConfigTabCommon\\$ButtonSave1\\$ImageButton)\"").Groups[1].Value;
+            string button = Regex.Match(page, "name=\"([^\"]*" + tab + "\\$ButtonSave1\\$ImageButton)\"").Groups[1].Value;
             Assert.False(string.IsNullOrEmpty(button), page);
             form[button + ".x"] = "5";
             form[button + ".y"] = "5";
