@@ -6,12 +6,7 @@ using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using HouseBaseData;
 using HouseBaseData.Controls.Sharing;
-using HouseBaseData.Controls.Special.Intercom;
-using HouseBaseData.Controls.Special.Light;
 using Resources;
-using TaskbarNotification_2016;
-using UI;
-using Visi2;
 
 public class UserControls_Config_ConfigTabShare : System.Web.UI.UserControl {
     protected ASP.usercontrols_button_ascx RedirectToSharingTab;

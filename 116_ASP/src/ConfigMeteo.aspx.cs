@@ -8,6 +8,7 @@ using HouseBaseData;
 using HouseBaseData.Sensors;
 using InterfacesAndClasses;
 using InterfacesAndClasses2;
+using GlobalParameters = HouseBaseData.GlobalParameters;
 
 public partial class Panels_Computer_Assistants_SetMeteo_ConfigMeteo : Visi2PageBase
 {

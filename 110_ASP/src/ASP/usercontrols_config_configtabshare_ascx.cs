@@ -8,12 +8,7 @@ namespace ASP {
     using System.Web.UI.WebControls;
     using HouseBaseData;
     using HouseBaseData.Controls.Sharing;
-    using HouseBaseData.Controls.Special.Intercom;
-    using HouseBaseData.Controls.Special.Light;
     using Resources;
-    using TaskbarNotification_2016;
-    using UI;
-    using Visi2;
     
     
     /// <summary>

@@ -110,14 +110,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configtabcommoncontrol_ascx __BuildControlConfigTabCommon() {
-            global::usercontrols_config_configtabcommoncontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configtabcommoncontrol_ascx __BuildControlConfigTabCommon() {
+            global::ASP.usercontrols_config_configtabcommoncontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabcommoncontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabcommoncontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabcommoncontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configtabcommoncontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabcommoncontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configtabcommoncontrol_ascx();
             }
             base.ConfigTabCommon = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -176,14 +176,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueDescription() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueDescription() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowValueDescription = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control3));
@@ -249,14 +249,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowUnit() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowUnit() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowUnit = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control4));
@@ -773,14 +773,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueFormat() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueFormat() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowValueFormat = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control5));
@@ -1224,14 +1224,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonEditValueType() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonEditValueType() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(@__activator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             base.ButtonEditValueType = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1325,14 +1325,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueType() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowValueType() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowValueType = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control25));
@@ -1346,14 +1346,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatMinValue() {
-            global::usercontrols_config_floatcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_floatcontrol_ascx __BuildControlFloatMinValue() {
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_floatcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_floatcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_floatcontrol_ascx();
             }
             base.FloatMinValue = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1381,7 +1381,7 @@ namespace ASP {
             
             #line 193 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatMinValue();
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatMinValue();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -1397,14 +1397,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMinValue() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMinValue() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             base.ConfigSubRowMinValue = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control40));
@@ -1418,14 +1418,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatMaxValue() {
-            global::usercontrols_config_floatcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_floatcontrol_ascx __BuildControlFloatMaxValue() {
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_floatcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_floatcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_floatcontrol_ascx();
             }
             base.FloatMaxValue = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1453,7 +1453,7 @@ namespace ASP {
             
             #line 201 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatMaxValue();
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatMaxValue();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -1469,14 +1469,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMaxValue() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowMaxValue() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             base.ConfigSubRowMaxValue = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control41));
@@ -1496,14 +1496,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_boolcontrol_ascx __BuildControlboolSetAutoMinMax() {
-            global::usercontrols_config_boolcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlboolSetAutoMinMax() {
+            global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_boolcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
             }
             base.boolSetAutoMinMax = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1531,7 +1531,7 @@ namespace ASP {
             
             #line 209 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_boolcontrol_ascx @__ctrl1 = this.__BuildControlboolSetAutoMinMax();
+            global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl1 = this.__BuildControlboolSetAutoMinMax();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -1547,14 +1547,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowAutoMinMax() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowAutoMinMax() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             base.ConfigSubRowAutoMinMax = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control42));
@@ -1585,7 +1585,7 @@ namespace ASP {
             
             #line 191 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl1 = this.__BuildControlConfigSubRowMinValue();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl1 = this.__BuildControlConfigSubRowMinValue();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -1599,7 +1599,7 @@ namespace ASP {
             
             #line 199 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl3 = this.__BuildControlConfigSubRowMaxValue();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl3 = this.__BuildControlConfigSubRowMaxValue();
             @__parser.AddParsedSubObject(@__ctrl3);
             
             #line default
@@ -1613,7 +1613,7 @@ namespace ASP {
             
             #line 207 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl5 = this.__BuildControlConfigSubRowAutoMinMax();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl5 = this.__BuildControlConfigSubRowAutoMinMax();
             @__parser.AddParsedSubObject(@__ctrl5);
             
             #line default
@@ -1629,14 +1629,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMinMaxValue() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowMinMaxValue() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowMinMaxValue = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control39));
@@ -1677,14 +1677,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonUpdateHistoryVersion() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonUpdateHistoryVersion() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(@__activator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             base.ButtonUpdateHistoryVersion = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1758,14 +1758,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowUpgradeToHistoryV10() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowUpgradeToHistoryV10() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowUpgradeToHistoryV10 = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control43));
@@ -1784,14 +1784,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_multibuttoncontrol_ascx __BuildControlMultiButtonDisplayValue() {
-            global::usercontrols_multibuttoncontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_multibuttoncontrol_ascx __BuildControlMultiButtonDisplayValue() {
+            global::ASP.usercontrols_multibuttoncontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_multibuttoncontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_multibuttoncontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_multibuttoncontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_multibuttoncontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_multibuttoncontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_multibuttoncontrol_ascx();
             }
             base.MultiButtonDisplayValue = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1837,7 +1837,7 @@ namespace ASP {
             
             #line 247 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_multibuttoncontrol_ascx @__ctrl1 = this.__BuildControlMultiButtonDisplayValue();
+            global::ASP.usercontrols_multibuttoncontrol_ascx @__ctrl1 = this.__BuildControlMultiButtonDisplayValue();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -1881,14 +1881,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDisplayData() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDisplayData() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowDisplayData = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control45));
@@ -1973,14 +1973,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_multibuttoncontrol_ascx __BuildControlMultiButton() {
-            global::usercontrols_multibuttoncontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_multibuttoncontrol_ascx __BuildControlMultiButton() {
+            global::ASP.usercontrols_multibuttoncontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_multibuttoncontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_multibuttoncontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_multibuttoncontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_multibuttoncontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_multibuttoncontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_multibuttoncontrol_ascx();
             }
             base.MultiButton = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -2072,7 +2072,7 @@ namespace ASP {
             
             #line 270 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_multibuttoncontrol_ascx @__ctrl7 = this.__BuildControlMultiButton();
+            global::ASP.usercontrols_multibuttoncontrol_ascx @__ctrl7 = this.__BuildControlMultiButton();
             @__parser.AddParsedSubObject(@__ctrl7);
             
             #line default
@@ -2118,14 +2118,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDataFilter() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDataFilter() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowDataFilter = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control47));
@@ -2139,14 +2139,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatDiagrInterval() {
-            global::usercontrols_config_floatcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_floatcontrol_ascx __BuildControlFloatDiagrInterval() {
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_floatcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_floatcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_floatcontrol_ascx();
             }
             base.FloatDiagrInterval = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -2174,7 +2174,7 @@ namespace ASP {
             
             #line 279 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatDiagrInterval();
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatDiagrInterval();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -2190,14 +2190,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControl__control52() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControl__control52() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control53));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -2209,14 +2209,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_prgeditcontrol_ascx __BuildControlPrgAdjustRule() {
-            global::usercontrols_config_prgeditcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_prgeditcontrol_ascx __BuildControlPrgAdjustRule() {
+            global::ASP.usercontrols_config_prgeditcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_prgeditcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_prgeditcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_prgeditcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_prgeditcontrol_ascx();
             }
             base.PrgAdjustRule = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -2238,7 +2238,7 @@ namespace ASP {
             
             #line 289 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_prgeditcontrol_ascx @__ctrl1 = this.__BuildControlPrgAdjustRule();
+            global::ASP.usercontrols_config_prgeditcontrol_ascx @__ctrl1 = this.__BuildControlPrgAdjustRule();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -2254,14 +2254,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControl__control54() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControl__control54() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control55));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -2273,14 +2273,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatCorrectionFactor() {
-            global::usercontrols_config_floatcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_floatcontrol_ascx __BuildControlFloatCorrectionFactor() {
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_floatcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_floatcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_floatcontrol_ascx();
             }
             base.FloatCorrectionFactor = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -2308,7 +2308,7 @@ namespace ASP {
             
             #line 300 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatCorrectionFactor();
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatCorrectionFactor();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -2324,14 +2324,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowCorrectionFactor() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowCorrectionFactor() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowCorrectionFactor = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control56));
@@ -2345,14 +2345,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_floatcontrol_ascx __BuildControlFloatCorrectionOffset() {
-            global::usercontrols_config_floatcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_floatcontrol_ascx __BuildControlFloatCorrectionOffset() {
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_floatcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_floatcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_floatcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_floatcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_floatcontrol_ascx();
             }
             base.FloatCorrectionOffset = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -2380,7 +2380,7 @@ namespace ASP {
             
             #line 309 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatCorrectionOffset();
+            global::ASP.usercontrols_config_floatcontrol_ascx @__ctrl1 = this.__BuildControlFloatCorrectionOffset();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -2396,14 +2396,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowCorrectionOffset() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowCorrectionOffset() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowCorrectionOffset = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control57));
@@ -2886,14 +2886,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowEISDataType() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowEISDataType() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowEISDataType = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control58));
@@ -2907,14 +2907,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_integercontrol_ascx __BuildControlIntegerReceptionTimeoutTimeInSec() {
-            global::usercontrols_config_integercontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_integercontrol_ascx __BuildControlIntegerReceptionTimeoutTimeInSec() {
+            global::ASP.usercontrols_config_integercontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_integercontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_integercontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_integercontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_integercontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_integercontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_integercontrol_ascx();
             }
             base.IntegerReceptionTimeoutTimeInSec = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -2948,7 +2948,7 @@ namespace ASP {
             
             #line 345 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_integercontrol_ascx @__ctrl1 = this.__BuildControlIntegerReceptionTimeoutTimeInSec();
+            global::ASP.usercontrols_config_integercontrol_ascx @__ctrl1 = this.__BuildControlIntegerReceptionTimeoutTimeInSec();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -2964,14 +2964,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowReceptionTimeoutInSec() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowReceptionTimeoutInSec() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             base.ConfigSubRowReceptionTimeoutInSec = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control75));
@@ -2991,14 +2991,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_boolcontrol_ascx __BuildControlBoolReceptionTimeoutVisible() {
-            global::usercontrols_config_boolcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_boolcontrol_ascx __BuildControlBoolReceptionTimeoutVisible() {
+            global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_boolcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_boolcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_boolcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_boolcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_boolcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_boolcontrol_ascx();
             }
             base.BoolReceptionTimeoutVisible = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -3050,7 +3050,7 @@ namespace ASP {
             
             #line 354 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_boolcontrol_ascx @__ctrl1 = this.__BuildControlBoolReceptionTimeoutVisible();
+            global::ASP.usercontrols_config_boolcontrol_ascx @__ctrl1 = this.__BuildControlBoolReceptionTimeoutVisible();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -3066,14 +3066,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIsReceptionTimoutVisible() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx __BuildControlConfigSubRowIsReceptionTimoutVisible() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             base.ConfigSubRowIsReceptionTimoutVisible = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control76));
@@ -3103,7 +3103,7 @@ namespace ASP {
             
             #line 343 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl1 = this.__BuildControlConfigSubRowReceptionTimeoutInSec();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl1 = this.__BuildControlConfigSubRowReceptionTimeoutInSec();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -3117,7 +3117,7 @@ namespace ASP {
             
             #line 352 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl3 = this.__BuildControlConfigSubRowIsReceptionTimoutVisible();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl3 = this.__BuildControlConfigSubRowIsReceptionTimoutVisible();
             @__parser.AddParsedSubObject(@__ctrl3);
             
             #line default
@@ -3133,14 +3133,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowReceptionTimeout() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowReceptionTimeout() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowReceptionTimeout = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control74));
@@ -3173,14 +3173,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_button_ascx __BuildControlButtonDeleteRecordings() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx __BuildControlButtonDeleteRecordings() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(@__activator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             base.ButtonDeleteRecordings = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -3319,14 +3319,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeleteRecordings() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowDeleteRecordings() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowDeleteRecordings = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control77));
@@ -3351,7 +3351,7 @@ namespace ASP {
             
             #line 38 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl1 = this.__BuildControlConfigRowValueDescription();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl1 = this.__BuildControlConfigRowValueDescription();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -3365,7 +3365,7 @@ namespace ASP {
             
             #line 42 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl3 = this.__BuildControlConfigRowUnit();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl3 = this.__BuildControlConfigRowUnit();
             @__parser.AddParsedSubObject(@__ctrl3);
             
             #line default
@@ -3379,7 +3379,7 @@ namespace ASP {
             
             #line 94 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl5 = this.__BuildControlConfigRowValueFormat();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl5 = this.__BuildControlConfigRowValueFormat();
             @__parser.AddParsedSubObject(@__ctrl5);
             
             #line default
@@ -3393,7 +3393,7 @@ namespace ASP {
             
             #line 131 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl7 = this.__BuildControlConfigRowValueType();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl7 = this.__BuildControlConfigRowValueType();
             @__parser.AddParsedSubObject(@__ctrl7);
             
             #line default
@@ -3407,7 +3407,7 @@ namespace ASP {
             
             #line 175 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl9 = this.__BuildControlConfigRowMinMaxValue();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl9 = this.__BuildControlConfigRowMinMaxValue();
             @__parser.AddParsedSubObject(@__ctrl9);
             
             #line default
@@ -3421,7 +3421,7 @@ namespace ASP {
             
             #line 218 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl11 = this.__BuildControlConfigRowUpgradeToHistoryV10();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl11 = this.__BuildControlConfigRowUpgradeToHistoryV10();
             @__parser.AddParsedSubObject(@__ctrl11);
             
             #line default
@@ -3435,7 +3435,7 @@ namespace ASP {
             
             #line 237 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl13 = this.__BuildControlConfigRowDisplayData();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl13 = this.__BuildControlConfigRowDisplayData();
             @__parser.AddParsedSubObject(@__ctrl13);
             
             #line default
@@ -3449,7 +3449,7 @@ namespace ASP {
             
             #line 278 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl15 = this.__BuildControlConfigRowDataFilter();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl15 = this.__BuildControlConfigRowDataFilter();
             @__parser.AddParsedSubObject(@__ctrl15);
             
             #line default
@@ -3463,7 +3463,7 @@ namespace ASP {
             
             #line 286 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl17 = this.__BuildControl__control52();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl17 = this.__BuildControl__control52();
             @__parser.AddParsedSubObject(@__ctrl17);
             
             #line default
@@ -3477,7 +3477,7 @@ namespace ASP {
             
             #line 297 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl19 = this.__BuildControl__control54();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl19 = this.__BuildControl__control54();
             @__parser.AddParsedSubObject(@__ctrl19);
             
             #line default
@@ -3491,7 +3491,7 @@ namespace ASP {
             
             #line 313 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl21 = this.__BuildControlConfigRowCorrectionFactor();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl21 = this.__BuildControlConfigRowCorrectionFactor();
             @__parser.AddParsedSubObject(@__ctrl21);
             
             #line default
@@ -3505,7 +3505,7 @@ namespace ASP {
             
             #line 316 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl23 = this.__BuildControlConfigRowCorrectionOffset();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl23 = this.__BuildControlConfigRowCorrectionOffset();
             @__parser.AddParsedSubObject(@__ctrl23);
             
             #line default
@@ -3519,7 +3519,7 @@ namespace ASP {
             
             #line 338 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl25 = this.__BuildControlConfigRowEISDataType();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl25 = this.__BuildControlConfigRowEISDataType();
             @__parser.AddParsedSubObject(@__ctrl25);
             
             #line default
@@ -3533,7 +3533,7 @@ namespace ASP {
             
             #line 364 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl27 = this.__BuildControlConfigRowReceptionTimeout();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl27 = this.__BuildControlConfigRowReceptionTimeout();
             @__parser.AddParsedSubObject(@__ctrl27);
             
             #line default
@@ -3547,7 +3547,7 @@ namespace ASP {
             
             #line 386 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl29 = this.__BuildControlConfigRowDeleteRecordings();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl29 = this.__BuildControlConfigRowDeleteRecordings();
             @__parser.AddParsedSubObject(@__ctrl29);
             
             #line default
@@ -3563,14 +3563,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabMeteo() {
-            global::usercontrols_config_configtabcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabMeteo() {
+            global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configtabcontrol_ascx();
             }
             base.ConfigTabMeteo = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control2));
@@ -3583,14 +3583,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configtabvisualisationcontrol_ascx __BuildControlConfigTabVisu() {
-            global::usercontrols_config_configtabvisualisationcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx __BuildControlConfigTabVisu() {
+            global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabvisualisationcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabvisualisationcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabvisualisationcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx();
             }
             base.ConfigTabVisu = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -3601,14 +3601,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configtabprgcontrol_ascx __BuildControlConfigTabPrg() {
-            global::usercontrols_config_configtabprgcontrol_ascx @__ctrl;
+        private global::UserControls_Config_ConfigTabPrg __BuildControlConfigTabPrg() {
+            global::UserControls_Config_ConfigTabPrg @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabprgcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabprgcontrol_ascx))));
+                @__ctrl = ((global::UserControls_Config_ConfigTabPrg)(@__activator.GetService(typeof(global::UserControls_Config_ConfigTabPrg))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabprgcontrol_ascx();
+                @__ctrl = (global::UserControls_Config_ConfigTabPrg)this.LoadControl("~/UserControls/Config/ConfigTabPrgControl.ascx");
             }
             base.ConfigTabPrg = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -3619,14 +3619,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configtabshare_ascx __BuildControlConfigTabShare() {
-            global::usercontrols_config_configtabshare_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configtabshare_ascx __BuildControlConfigTabShare() {
+            global::ASP.usercontrols_config_configtabshare_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabshare_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabshare_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabshare_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configtabshare_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabshare_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configtabshare_ascx();
             }
             base.ConfigTabShare = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -3682,14 +3682,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowInfo() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowInfo() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowInfo = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control80));
@@ -3703,14 +3703,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::panels_computer_assistants_setmeteo_meteotriggers_ascx __BuildControlmeteoTriggers() {
-            global::panels_computer_assistants_setmeteo_meteotriggers_ascx @__ctrl;
+        private global::Panels_Computer_Assistants_SetMeteo_MeteoTriggers __BuildControlmeteoTriggers() {
+            global::Panels_Computer_Assistants_SetMeteo_MeteoTriggers @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::panels_computer_assistants_setmeteo_meteotriggers_ascx)(@__activator.GetService(typeof(global::panels_computer_assistants_setmeteo_meteotriggers_ascx))));
+                @__ctrl = ((global::Panels_Computer_Assistants_SetMeteo_MeteoTriggers)(@__activator.GetService(typeof(global::Panels_Computer_Assistants_SetMeteo_MeteoTriggers))));
             }
             else {
-                @__ctrl = new global::panels_computer_assistants_setmeteo_meteotriggers_ascx();
+                @__ctrl = (global::Panels_Computer_Assistants_SetMeteo_MeteoTriggers)this.LoadControl("~/Panels/Computer/Assistants/SetMeteo/MeteoTriggers.ascx");
             }
             base.meteoTriggers = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -3750,7 +3750,7 @@ namespace ASP {
             
             #line 424 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::panels_computer_assistants_setmeteo_meteotriggers_ascx @__ctrl1 = this.__BuildControlmeteoTriggers();
+            global::Panels_Computer_Assistants_SetMeteo_MeteoTriggers @__ctrl1 = this.__BuildControlmeteoTriggers();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -3780,14 +3780,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowTrigger() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx __BuildControlConfigRowTrigger() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             base.ConfigRowTrigger = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control81));
@@ -3812,7 +3812,7 @@ namespace ASP {
             
             #line 404 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl1 = this.__BuildControlConfigRowInfo();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl1 = this.__BuildControlConfigRowInfo();
             @__parser.AddParsedSubObject(@__ctrl1);
             
             #line default
@@ -3826,7 +3826,7 @@ namespace ASP {
             
             #line 410 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
             
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl3 = this.__BuildControlConfigRowTrigger();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl3 = this.__BuildControlConfigRowTrigger();
             @__parser.AddParsedSubObject(@__ctrl3);
             
             #line default
@@ -3842,14 +3842,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabTriggers() {
-            global::usercontrols_config_configtabcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configtabcontrol_ascx __BuildControlConfigTabTriggers() {
+            global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configtabcontrol_ascx();
             }
             base.ConfigTabTriggers = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control79));
@@ -3862,14 +3862,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configtabinterfacecontrol_ascx __BuildControlConfigTabInterface() {
-            global::usercontrols_config_configtabinterfacecontrol_ascx @__ctrl;
+        private global::UserControls_Config_ConfigTabInterface __BuildControlConfigTabInterface() {
+            global::UserControls_Config_ConfigTabInterface @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabinterfacecontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabinterfacecontrol_ascx))));
+                @__ctrl = ((global::UserControls_Config_ConfigTabInterface)(@__activator.GetService(typeof(global::UserControls_Config_ConfigTabInterface))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabinterfacecontrol_ascx();
+                @__ctrl = (global::UserControls_Config_ConfigTabInterface)this.LoadControl("~/UserControls/Config/ConfigTabInterfaceControl.ascx");
             }
             base.ConfigTabInterface = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -3880,14 +3880,14 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Compilation.WizardFileCodeDomTreeGenerator", "1.0.0.0")]
         [System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-        private global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx __BuildControlConfigTabFunctionDesc() {
-            global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx __BuildControlConfigTabFunctionDesc() {
+            global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__ctrl;
             System.IServiceProvider @__activator = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((@__activator != null)) {
-                @__ctrl = ((global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx)(@__activator.GetService(typeof(global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx)(@__activator.GetService(typeof(global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx();
             }
             base.ConfigTabFunctionDesc = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -3903,7 +3903,7 @@ namespace ASP {
         private void __BuildControlMainContent2(System.Web.UI.Control __ctrl) {
             
             #line 13 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
-      global::usercontrols_config_configtabcommoncontrol_ascx @__ctrl1 = this.__BuildControlConfigTabCommon();
+      global::ASP.usercontrols_config_configtabcommoncontrol_ascx @__ctrl1 = this.__BuildControlConfigTabCommon();
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(__ctrl));
             @__parser.AddParsedSubObject(@__ctrl1);
             
@@ -3911,49 +3911,49 @@ namespace ASP {
             #line hidden
             
             #line 35 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
-      global::usercontrols_config_configtabcontrol_ascx @__ctrl2 = this.__BuildControlConfigTabMeteo();
+      global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl2 = this.__BuildControlConfigTabMeteo();
             @__parser.AddParsedSubObject(@__ctrl2);
             
             #line default
             #line hidden
             
             #line 379 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
-      global::usercontrols_config_configtabvisualisationcontrol_ascx @__ctrl3 = this.__BuildControlConfigTabVisu();
+      global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx @__ctrl3 = this.__BuildControlConfigTabVisu();
             @__parser.AddParsedSubObject(@__ctrl3);
             
             #line default
             #line hidden
             
             #line 388 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
-      global::usercontrols_config_configtabprgcontrol_ascx @__ctrl4 = this.__BuildControlConfigTabPrg();
+      global::UserControls_Config_ConfigTabPrg @__ctrl4 = this.__BuildControlConfigTabPrg();
             @__parser.AddParsedSubObject(@__ctrl4);
             
             #line default
             #line hidden
             
             #line 395 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
-      global::usercontrols_config_configtabshare_ascx @__ctrl5 = this.__BuildControlConfigTabShare();
+      global::ASP.usercontrols_config_configtabshare_ascx @__ctrl5 = this.__BuildControlConfigTabShare();
             @__parser.AddParsedSubObject(@__ctrl5);
             
             #line default
             #line hidden
             
             #line 440 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
-      global::usercontrols_config_configtabcontrol_ascx @__ctrl6 = this.__BuildControlConfigTabTriggers();
+      global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl6 = this.__BuildControlConfigTabTriggers();
             @__parser.AddParsedSubObject(@__ctrl6);
             
             #line default
             #line hidden
             
             #line 387 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
-      global::usercontrols_config_configtabinterfacecontrol_ascx @__ctrl7 = this.__BuildControlConfigTabInterface();
+      global::UserControls_Config_ConfigTabInterface @__ctrl7 = this.__BuildControlConfigTabInterface();
             @__parser.AddParsedSubObject(@__ctrl7);
             
             #line default
             #line hidden
             
             #line 441 "C:\Daten\Projekte\Projekte-Visual-Studio\2.11\Website\Panels\Computer\Assistants\SetMeteo\ConfigMeteo.aspx"
-      global::usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__ctrl8 = this.__BuildControlConfigTabFunctionDesc();
+      global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__ctrl8 = this.__BuildControlConfigTabFunctionDesc();
             @__parser.AddParsedSubObject(@__ctrl8);
             
             #line default

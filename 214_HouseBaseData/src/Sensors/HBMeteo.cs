@@ -282,6 +282,42 @@ namespace HouseBaseData.Sensors
             set { WriteText("DisplayData", value.ToString()); }
         }
 
+        /// <summary>
+        /// The bus data type of an EIB sensor (e.g. "EIS5"); only EIB sensors have it.
+        /// </summary>
+        public string EISDataType
+        {
+            get { return ReadText("EISDataType", ""); }
+            set { WriteText("EISDataType", value); }
+        }
+
+        /// <summary>
+        /// Whether the history lines hold more than one value (Min, Avg, Max), so which one the graph shows can be chosen.
+        /// </summary>
+        public bool HasMultipleData()
+        {
+            return HistoryDataExists() && HistoryData().GetMinMaxAvgHistoryValuesOfTime(TimeSpan.Zero).Any(entry => entry.Value.Count > 1);
+        }
+
+        /// <summary>
+        /// Creates the trigger's node below "Triggers" (made when missing; a free name based on the one given); null when it can't be created.
+        /// </summary>
+        public HBMeteoTriggers CreateNewTrigger(string name)
+        {
+            try
+            {
+                if (Exists() && !TriggersExists())
+                {
+                    IOAccess.DirectoryCreate(Path.Combine(HouseBasePath, "Triggers"));
+                }
+                return new HBMeteoTriggers(GetSubNode("Triggers").CreateSubNode(name, true));
+            }
+            catch (Exception)
+            {
+                return null;
+            }
+        }
+
         public bool TriggersExists()
         {
             return GetSubNode("Triggers").Exists();

@@ -1,0 +1,99 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Net;
+using System.Net.Http;
+using System.Text.RegularExpressions;
+using System.Threading.Tasks;
+using Xunit;
+
+namespace ChallengerNET.Tests.W9c
+{
+    /// <summary>
+    /// The weather station's configuration page (116) and its triggers (096, 151) in the served site,
+    /// opened as the weather pop-up opens it (?entryname=...).
+    /// </summary>
+    [Collection("Site")]
+    public class ConfigMeteoTests
+    {
+        private const string Page = "Panels/Computer/Assistants/SetMeteo/ConfigMeteo.aspx?entryname=";
+        private readonly SiteFixture _site;
+
+        public ConfigMeteoTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        [Fact]
+        public async Task SavingWritesTheNewNameIntoTheMeteoNode()
+        {
+            _site.WriteProperty("Sensors/Meteo/Roof", "Description", "Roof");
+            _site.WriteProperty("Sensors/Meteo/Roof", "ValueType", "Temp");
+
+            await Click(Page + "Roof", "ConfigTabCommon$ButtonSave1$ImageButton", true, new Dictionary<string, string> { ["TextBoxDescription"] = "Roof sensor" });
+
+            Assert.Equal("Roof sensor", Read("Sensors/Meteo/Roof", "Description"));
+        }
+
+        [Fact]
+        public async Task AddingATriggerMakesItsNodeAndShowsIt()
+        {
+            _site.WriteProperty("Sensors/Meteo/Pond", "Description", "Pond");
+            _site.WriteProperty("Sensors/Meteo/Pond", "ValueType", "Temp");
+
+            string answer = await Click(Page + "Pond", "meteoTriggers$addTriggerButton", false);
+
+            string[] triggers = Directory.GetDirectories(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "Pond", "Triggers"));
+            Assert.Single(triggers);
+            Assert.StartsWith("New", Path.GetFileName(triggers[0]));
+            string page = await (await _site.NewClient().GetAsync(Page + "Pond")).Content.ReadAsStringAsync();
+            Assert.Contains("class=\"meteoTrigger\"", page);
+        }
+
+        private string Read(string node, string name)
+        {
+            return File.ReadAllText(Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
+        }
+
+        /// <summary>
+        /// Opens the page and posts it back as a click on the button named (an image button or a
+        /// submit button), with the page's own text and hidden fields and the values given (by the end
+        /// of their names). Answers the page that follows (redirects followed).
+        /// </summary>
+        private async Task<string> Click(string url, string button, bool image, Dictionary<string, string> values = null)
+        {
+            HttpClient client = _site.NewClient();
+            string page = await (await client.GetAsync(url)).Content.ReadAsStringAsync();
+            var form = new Dictionary<string, string>();
+            foreach (Match input in Regex.Matches(page, "<input[^>]*type=\"(hidden|text)\"[^>]*>"))
+            {
+                string name = Regex.Match(input.Value, "name=\"([^\"]*)\"").Groups[1].Value;
+                form[name] = WebUtility.HtmlDecode(Regex.Match(input.Value, "value=\"([^\"]*)\"").Groups[1].Value);
+            }
+            string buttonName = Regex.Match(page, "name=\"([^\"]*" + Regex.Escape(button) + ")\"").Groups[1].Value;
+            Assert.False(string.IsNullOrEmpty(buttonName), page);
+            if (image)
+            {
+                form[buttonName + ".x"] = "5";
+                form[buttonName + ".y"] = "5";
+            }
+            else
+            {
+                form[buttonName] = "";
+            }
+            foreach (KeyValuePair<string, string> value in values ?? new Dictionary<string, string>())
+            {
+                form[Regex.Match(page, "name=\"([^\"]*" + Regex.Escape(value.Key) + ")\"").Groups[1].Value] = value.Value;
+            }
+            // The view state is longer than FormUrlEncodedContent takes under Mono.
+            var body = new System.Text.StringBuilder();
+            foreach (KeyValuePair<string, string> field in form)
+            {
+                body.Append(body.Length == 0 ? "" : "&").Append(WebUtility.UrlEncode(field.Key)).Append('=').Append(WebUtility.UrlEncode(field.Value));
+            }
+            HttpResponseMessage response = await client.PostAsync(url, new StringContent(body.ToString(), System.Text.Encoding.UTF8, "application/x-www-form-urlencoded"));
+            string answer = await response.Content.ReadAsStringAsync();
+            Assert.True(response.StatusCode == HttpStatusCode.OK || response.StatusCode == HttpStatusCode.Redirect, answer);
+            return answer;
+        }
+    }
+}
