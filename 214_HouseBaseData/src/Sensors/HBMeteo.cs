@@ -318,6 +318,28 @@ namespace HouseBaseData.Sensors
             }
         }
 
+        /// <summary>
+        /// The trigger of that name below "Triggers"; null when there is none.
+        /// </summary>
+        public HBMeteoTriggers FindTriggerByName(string name)
+        {
+            return FindAllTriggers().FirstOrDefault(trigger => trigger.EntryName == name);
+        }
+
+        /// <summary>
+        /// Deletes the trigger of that name; false when there is none or it is still there afterwards.
+        /// </summary>
+        public bool DeleteTrigger(string name)
+        {
+            var trigger = FindTriggerByName(name);
+            if (trigger == null)
+            {
+                return false;
+            }
+            trigger.Delete();
+            return !trigger.Exists();
+        }
+
         public bool TriggersExists()
         {
             return GetSubNode("Triggers").Exists();

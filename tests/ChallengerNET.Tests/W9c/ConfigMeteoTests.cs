@@ -10,12 +10,13 @@ namespace ChallengerNET.Tests.W9c
 {
     /// <summary>
     /// The weather station's configuration page (116) and its triggers (096, 151) in the served site,
-    /// opened as the weather pop-up opens it (?entryname=...).
+    /// opened as the weather pop-up and the trigger's edit button open them (?entryname=...[&trigger=...]).
     /// </summary>
     [Collection("Site")]
     public class ConfigMeteoTests
     {
         private const string Page = "Panels/Computer/Assistants/SetMeteo/ConfigMeteo.aspx?entryname=";
+        private const string Trigger = "Panels/Computer/Assistants/SetMeteo/ConfigMeteoTrigger.aspx?entryname=";
         private readonly SiteFixture _site;
 
         public ConfigMeteoTests(SiteFixture site)
@@ -47,6 +48,29 @@ namespace ChallengerNET.Tests.W9c
             Assert.StartsWith("New", Path.GetFileName(triggers[0]));
             string page = await (await _site.NewClient().GetAsync(Page + "Pond")).Content.ReadAsStringAsync();
             Assert.Contains("class=\"meteoTrigger\"", page);
+        }
+
+        [Fact]
+        public async Task SavingATriggerWritesItsDescriptionAndProgram()
+        {
+            _site.WriteProperty("Sensors/Meteo/Shed", "ValueType", "Temp");
+            _site.WriteProperty("Sensors/Meteo/Shed/Triggers/Frost", "Rule", "VALUE < 0");
+
+            await Click(Trigger + "Shed&trigger=Frost", "ConfigTabMeteoTrigger$ButtonSave1$ImageButton", true, new Dictionary<string, string> { ["DescTrigger"] = "Frost alarm" });
+
+            Assert.Equal("Frost alarm", Read("Sensors/Meteo/Shed/Triggers/Frost", "Description"));
+            Assert.Equal("VALUE < 0", Read("Sensors/Meteo/Shed/Triggers/Frost", "Rule"));
+        }
+
+        [Fact]
+        public async Task DeletingATriggerRemovesItsNode()
+        {
+            _site.WriteProperty("Sensors/Meteo/Barn", "ValueType", "Temp");
+            _site.WriteProperty("Sensors/Meteo/Barn/Triggers/Heat", "Rule", "VALUE > 30");
+
+            await Click(Trigger + "Barn&trigger=Heat", "DeleteTriggerButton$ImageButton", true);
+
+            Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "Barn", "Triggers", "Heat")));
         }
 
         private string Read(string node, string name)
