@@ -51,6 +51,19 @@ namespace ChallengerNET.Tests.W9c
         }
 
         [Fact]
+        public async Task OnlyARuleOfPlainValueComparisonsIsShownInSimpleMode()
+        {
+            _site.WriteProperty("Sensors/Meteo/Cellar", "ValueType", "Temp");
+            _site.WriteProperty("Sensors/Meteo/Cellar/Triggers/Range", "Rule", "VALUE > -5.5 OR VALUE < 30");
+            _site.WriteProperty("Sensors/Meteo/Cellar/Triggers/Script", "Rule", "VALUE > 3 AND Hour() > 6");
+
+            string page = await (await _site.NewClient().GetAsync(Page + "Cellar")).Content.ReadAsStringAsync();
+
+            Assert.Equal(2, Regex.Matches(page, "class=\"meteoTrigger\"").Count);
+            Assert.Single(Regex.Matches(page, "class=\"profiTrigger\""));
+        }
+
+        [Fact]
         public async Task SavingATriggerWritesItsDescriptionAndProgram()
         {
             _site.WriteProperty("Sensors/Meteo/Shed", "ValueType", "Temp");
