@@ -1,8 +1,9 @@
 /// <summary>
 /// The controls of ~/Panels/Computer/Assistants/Security/ConfigUserLevels.aspx that its code-behind
-/// (145_ASP/src/ConfigUserLevels.aspx.cs) uses and whose designer file is not in the tree.
+/// (145_ASP/src/ConfigUserLevels.aspx.cs) uses and whose designer file is not in the tree; the page
+/// and its master page use the session (its generated class does not say so).
 /// </summary>
-public partial class Panels_Computer_Assistants_Security_ConfigUserLevels
+public partial class Panels_Computer_Assistants_Security_ConfigUserLevels : System.Web.SessionState.IRequiresSessionState
 {
     protected global::System.Web.UI.WebControls.PlaceHolder PlaceHolderMapsShow;
     protected global::System.Web.UI.WebControls.PlaceHolder PlaceHolderAssistantsShow;
