@@ -150,14 +150,14 @@ namespace ASP {
         /// the parameter captions.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowDescription() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowDescription() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDescription = @__ctrl;
             // Content holds only a builder. The text box inside is created when the row calls
@@ -218,14 +218,14 @@ namespace ASP {
         /// when the page type is built.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowScanRate() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowScanRate() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowScanRate = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control4));
@@ -241,14 +241,14 @@ namespace ASP {
         /// only through properties set after InitializeAsUserControl.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_prgeditcontrol_ascx @__BuildControlPrgEntry() {
-            global::usercontrols_config_prgeditcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_prgeditcontrol_ascx @__BuildControlPrgEntry() {
+            global::ASP.usercontrols_config_prgeditcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_prgeditcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_prgeditcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_prgeditcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_prgeditcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_prgeditcontrol_ascx();
             }
             this.PrgEntry = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -262,14 +262,14 @@ namespace ASP {
         /// Builds the execute button below the program editor.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx @__BuildControlButtonExecute() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonExecute() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonExecute = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -296,10 +296,10 @@ namespace ASP {
         private void @__BuildControl__control5(System.Web.UI.Control @__ctrl) {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    "));
-            global::usercontrols_config_prgeditcontrol_ascx @__ctrl1 = this.@__BuildControlPrgEntry();
+            global::ASP.usercontrols_config_prgeditcontrol_ascx @__ctrl1 = this.@__BuildControlPrgEntry();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    "));
-            global::usercontrols_button_ascx @__ctrl2 = this.@__BuildControlButtonExecute();
+            global::ASP.usercontrols_button_ascx @__ctrl2 = this.@__BuildControlButtonExecute();
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl(" \r\n                "));
         }
@@ -309,14 +309,14 @@ namespace ASP {
         /// Content, so PrgEntry and ButtonExecute are null before that.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowPRG() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowPRG() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowPRG = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control5));
@@ -439,14 +439,14 @@ namespace ASP {
         /// through their text box fields.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control7() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control7() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             // The builder is set before InitializeAsUserControl, so the template is in place
             // before the sub-row is tied to the page.
@@ -556,14 +556,14 @@ namespace ASP {
         /// numbered key.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control11() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control11() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control12));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -668,14 +668,14 @@ namespace ASP {
         /// Sub-row holding parameter 3.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control15() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control15() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control16));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -780,14 +780,14 @@ namespace ASP {
         /// Sub-row holding parameter 4.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control19() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control19() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control20));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -892,14 +892,14 @@ namespace ASP {
         /// Sub-row holding parameter 5.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control23() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control23() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control24));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1004,14 +1004,14 @@ namespace ASP {
         /// Sub-row holding parameter 6.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control27() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control27() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control28));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1116,14 +1116,14 @@ namespace ASP {
         /// Sub-row holding parameter 7.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control31() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control31() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control32));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1228,14 +1228,14 @@ namespace ASP {
         /// Sub-row holding parameter 8.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control35() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control35() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control36));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1341,14 +1341,14 @@ namespace ASP {
         /// Sub-row holding parameter 9.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control39() {
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configsubrowcontrol_ascx @__BuildControl__control39() {
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configsubrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configsubrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configsubrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configsubrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configsubrowcontrol_ascx();
             }
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control40));
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1366,31 +1366,31 @@ namespace ASP {
         private void @__BuildControl__control6(System.Web.UI.Control @__ctrl) {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl1 = this.@__BuildControl__control7();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl1 = this.@__BuildControl__control7();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n                    "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl2 = this.@__BuildControl__control11();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl2 = this.@__BuildControl__control11();
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n                    "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl3 = this.@__BuildControl__control15();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl3 = this.@__BuildControl__control15();
             @__parser.AddParsedSubObject(@__ctrl3);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl4 = this.@__BuildControl__control19();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl4 = this.@__BuildControl__control19();
             @__parser.AddParsedSubObject(@__ctrl4);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl5 = this.@__BuildControl__control23();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl5 = this.@__BuildControl__control23();
             @__parser.AddParsedSubObject(@__ctrl5);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl6 = this.@__BuildControl__control27();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl6 = this.@__BuildControl__control27();
             @__parser.AddParsedSubObject(@__ctrl6);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl7 = this.@__BuildControl__control31();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl7 = this.@__BuildControl__control31();
             @__parser.AddParsedSubObject(@__ctrl7);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl8 = this.@__BuildControl__control35();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl8 = this.@__BuildControl__control35();
             @__parser.AddParsedSubObject(@__ctrl8);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    "));
-            global::usercontrols_config_configsubrowcontrol_ascx @__ctrl9 = this.@__BuildControl__control39();
+            global::ASP.usercontrols_config_configsubrowcontrol_ascx @__ctrl9 = this.@__BuildControl__control39();
             @__parser.AddParsedSubObject(@__ctrl9);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                "));
         }
@@ -1400,14 +1400,14 @@ namespace ASP {
         /// its Content, which in turn builds each sub-row's own template.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowParameter() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowParameter() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowParameter = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control6));
@@ -1462,14 +1462,14 @@ namespace ASP {
         /// Long-description row.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowLongDesc() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowLongDesc() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowLongDesc = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control43));
@@ -1485,14 +1485,14 @@ namespace ASP {
         /// control's own default applies.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx @__BuildControlButtonDelete() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx @__BuildControlButtonDelete() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ButtonDelete = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -1514,7 +1514,7 @@ namespace ASP {
         private void @__BuildControl__control44(System.Web.UI.Control @__ctrl) {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    <div class=\"button-right\">\r\n                        "));
-            global::usercontrols_button_ascx @__ctrl1 = this.@__BuildControlButtonDelete();
+            global::ASP.usercontrols_button_ascx @__ctrl1 = this.@__BuildControlButtonDelete();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    </div>\r\n                "));
         }
@@ -1523,14 +1523,14 @@ namespace ASP {
         /// Delete row, the last row in the tab.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowDelete() {
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowDelete() {
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configrowcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configrowcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
             }
             this.ConfigRowDelete = @__ctrl;
             @__ctrl.Content = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControl__control44));
@@ -1550,22 +1550,22 @@ namespace ASP {
         private void @__BuildControl__control2(System.Web.UI.Control @__ctrl) {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl1 = this.@__BuildControlConfigRowDescription();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl1 = this.@__BuildControlConfigRowDescription();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl2 = this.@__BuildControlConfigRowScanRate();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl2 = this.@__BuildControlConfigRowScanRate();
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl3 = this.@__BuildControlConfigRowPRG();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl3 = this.@__BuildControlConfigRowPRG();
             @__parser.AddParsedSubObject(@__ctrl3);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl4 = this.@__BuildControlConfigRowParameter();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl4 = this.@__BuildControlConfigRowParameter();
             @__parser.AddParsedSubObject(@__ctrl4);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            \r\n            \r\n            \r\n            \r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl5 = this.@__BuildControlConfigRowLongDesc();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl5 = this.@__BuildControlConfigRowLongDesc();
             @__parser.AddParsedSubObject(@__ctrl5);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n            "));
-            global::usercontrols_config_configrowcontrol_ascx @__ctrl6 = this.@__BuildControlConfigRowDelete();
+            global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl6 = this.@__BuildControlConfigRowDelete();
             @__parser.AddParsedSubObject(@__ctrl6);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n        "));
         }
@@ -1575,14 +1575,14 @@ namespace ASP {
         /// and Tab captions come from resources.
         /// </summary>
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_config_configtabcontrol_ascx @__BuildControlProcessorTab() {
-            global::usercontrols_config_configtabcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlProcessorTab() {
+            global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
             System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = ((global::usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_config_configtabcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_config_configtabcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_config_configtabcontrol_ascx();
             }
             this.ProcessorTab = @__ctrl;
             // Every row, and every field set by the rows, is created only when this tab
@@ -1603,7 +1603,7 @@ namespace ASP {
         private void @__BuildControlContent2(System.Web.UI.Control @__ctrl) {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n    "));
-            global::usercontrols_config_configtabcontrol_ascx @__ctrl1 = this.@__BuildControlProcessorTab();
+            global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl1 = this.@__BuildControlProcessorTab();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n"));
         }
