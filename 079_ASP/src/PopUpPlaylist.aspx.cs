@@ -8,7 +8,6 @@ using System.Web.UI.WebControls.WebParts;
 using System.Web.UI.HtmlControls;
 using InterfacesAndClasses;
 using InterfacesAndClasses2;
-using SageTv;
 
 public partial class Panels_Computer_Media_PopUpPlaylist : Visi2PageBase, IRequiresSessionState
 {
@@ -44,14 +43,14 @@ public partial class Panels_Computer_Media_PopUpPlaylist : Visi2PageBase, IRequi
 		this.mediaentry.Populate(this._mediaAccess, this._searchEntry, width);
 		this.mediaentry.DisableClicks = true;
 
-		if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorite)
+		if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorites)
 		{
 			this.divbuttons.Controls.Remove(this.ButtonPlay);
 			this.divbuttons.Controls.Remove(this.ButtonPlayPlus);
 			this.divbuttons.Controls.Remove(this.ButtonLoop);
 			this.divbuttons.Controls.Remove(this.ButtonRandom);
 		}
-		if ((this._searchPattern.SearchBy == SearchByEnum.RadioFavorite && !SecurityHelper.HasRight("MediaAudio_EditRadioFavorites", null)) ||
+		if ((this._searchPattern.SearchBy == SearchByEnum.RadioFavorites && !SecurityHelper.HasRight("MediaAudio_EditRadioFavorites", null)) ||
 			(this._searchPattern.SearchBy == SearchByEnum.MusicPlaylist && !SecurityHelper.HasRight("MediaAudio_EditPlaylists", null)))
 		{
 			this.divbuttons.Controls.Remove(this.ButtonRename);
@@ -115,7 +114,7 @@ public partial class Panels_Computer_Media_PopUpPlaylist : Visi2PageBase, IRequi
 			SearchPattern sp = new SearchPattern(SearchByEnum.MusicPlaylist, string.Empty, this.ListName.Value);
 			ScriptManager.RegisterStartupScript(this, this.GetType(), string.Empty, "parent.setNewSearchPattern('" + sp + "', this);", true);
 		}
-		if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorite)
+		if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorites)
 		{
 			if (File.Exists(this._mediaAccess.GetRadioFavoriteFilename(this.ListName.Value)))
 			{
@@ -125,7 +124,7 @@ public partial class Panels_Computer_Media_PopUpPlaylist : Visi2PageBase, IRequi
 
 			this._mediaAccess.RenameRadioFavorite(this._searchPattern.SearchKeyword, this.ListName.Value);
 
-			SearchPattern sp = new SearchPattern(SearchByEnum.RadioFavorite, string.Empty, this.ListName.Value);
+			SearchPattern sp = new SearchPattern(SearchByEnum.RadioFavorites, string.Empty, this.ListName.Value);
 			ScriptManager.RegisterStartupScript(this, this.GetType(), string.Empty, "parent.setNewSearchPattern('" + sp + "', this);", true);
 		}
 		this.DoPostBack();
@@ -147,7 +146,7 @@ public partial class Panels_Computer_Media_PopUpPlaylist : Visi2PageBase, IRequi
 
 			this._mediaAccess.CopyMusicPlaylist(this._searchPattern.SearchKeyword, this.ListName.Value);
 		}
-		if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorite)
+		if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorites)
 		{
 			if (File.Exists(this._mediaAccess.GetRadioFavoriteFilename(this.ListName.Value)))
 			{
@@ -166,7 +165,7 @@ public partial class Panels_Computer_Media_PopUpPlaylist : Visi2PageBase, IRequi
 		{
 			this._mediaAccess.EmptyMusicPlaylist(this._searchPattern.SearchKeyword);
 		}
-		else if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorite)
+		else if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorites)
 		{
 			this._mediaAccess.EmptyRadioFavorite(this._searchPattern.SearchKeyword);
 		}
@@ -179,7 +178,7 @@ public partial class Panels_Computer_Media_PopUpPlaylist : Visi2PageBase, IRequi
 		{
 			this._mediaAccess.DeleteMusicPlaylist(this._searchPattern.SearchKeyword);
 		}
-		else if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorite)
+		else if (this._searchPattern.SearchBy == SearchByEnum.RadioFavorites)
 		{
 			this._mediaAccess.DeleteRadioFavorite(this._searchPattern.SearchKeyword);
 		}

@@ -25,7 +25,7 @@ public partial class Panels_Computer_Media_PopUpPlaylist {
     /// 自动生成的字段。
     /// 若要进行修改，请将字段声明从设计器文件移到代码隐藏文件。
     /// </remarks>
-    protected global::ASP.usercontrols_mediaentry_ascx mediaentry;
+    protected global::UserControls_MediaEntry mediaentry;
     
     /// <summary>
     /// ButtonSelect 控件。
