@@ -24,6 +24,21 @@ namespace ChallengerNET.Tests.W10d
         }
 
         [Fact]
+        public async Task ShowMediaCreatesANewPlaylist()
+        {
+            string playlists = Playlists("Old", "e.mp3");
+            HttpClient client = _site.NewClient();
+            string url = "Panels/Computer/Media/ShowMedia.aspx?mediatube=Living";
+
+            await Post(client, url, await client.GetStringAsync(url), new Dictionary<string, string>
+            {
+                ["Mode"] = "JukeboxPlaylists", ["SearchPattern"] = "musicplaylists", ["Command"] = "NewList|Road Trip", ["__EVENTARGUMENT"] = "NewPlaylist"
+            });
+
+            Assert.True(File.Exists(Path.Combine(playlists, "Road Trip.m3u")));
+        }
+
+        [Fact]
         public async Task RenamingAPlaylistRenamesItsFile()
         {
             string playlists = Playlists("Evening", "a.mp3");
