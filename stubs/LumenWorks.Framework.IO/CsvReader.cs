@@ -1,6 +1,6 @@
 // Stands for LumenWorks.Framework.IO.Csv.CsvReader (the LumenWorks CSV reader, not served here):
-// a small reader of comma-separated records with double-quoted fields, with only the members the
-// site calls.
+// a small reader of delimited (comma by default) records with double-quoted fields, with only the
+// members the site calls.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -16,14 +16,21 @@ namespace LumenWorks.Framework.IO.Csv
     {
         private readonly TextReader _reader;
         private readonly bool _hasHeaders;
+        private readonly char _delimiter;
         private string[] _headers;
         private string[] _record;
         private bool _started;
 
         public CsvReader(TextReader reader, bool hasHeaders)
+            : this(reader, hasHeaders, ',')
+        {
+        }
+
+        public CsvReader(TextReader reader, bool hasHeaders, char delimiter)
         {
             _reader = reader;
             _hasHeaders = hasHeaders;
+            _delimiter = delimiter;
         }
 
         /// <summary>
@@ -41,6 +48,18 @@ namespace LumenWorks.Framework.IO.Csv
         public string this[int field]
         {
             get { return _record != null && field < _record.Length ? _record[field] : null; }
+        }
+
+        /// <summary>
+        /// Copies the fields of the current record into array.
+        /// </summary>
+        public void CopyCurrentRecordTo(string[] array)
+        {
+            if (_record == null)
+            {
+                throw new InvalidOperationException("No current record.");
+            }
+            Array.Copy(_record, array, Math.Min(_record.Length, array.Length));
         }
 
         public string[] GetFieldHeaders()
@@ -137,7 +156,7 @@ namespace LumenWorks.Framework.IO.Csv
                 {
                     quoted = true;
                 }
-                else if (c == ',')
+                else if (c == _delimiter)
                 {
                     fields.Add(field.ToString());
                     field.Clear();
