@@ -79,6 +79,12 @@ namespace LumenWorks.Framework.IO.Csv
                 }
             }
             _record = ReadRecord();
+            // A record with fewer fields than the first is refused, as the library does by default
+            // (its MissingFieldCsvException).
+            if (_record != null && _record.Length < FieldCount)
+            {
+                throw new InvalidDataException("The record has " + _record.Length + " of " + FieldCount + " fields.");
+            }
             return _record != null;
         }
 

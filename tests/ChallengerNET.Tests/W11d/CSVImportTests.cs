@@ -88,13 +88,15 @@ namespace ChallengerNET.Tests.W11d
             return await response.Content.ReadAsStringAsync();
         }
 
-        [Fact]
-        public async Task ACsvOfRelaysBecomesTheirNodes()
+        /// <summary>
+        /// Uploads the CSV (step 1), picks the relay template, the node-name column and the column
+        /// written to Description (step 2), and starts the import; answers step 3.
+        /// </summary>
+        private async Task<string> Import(string fileName, string csv, string nodeNameColumn)
         {
             HttpClient client = _site.NewClient();
             string step1 = await client.GetStringAsync(Page);
 
-            // step 1: upload the file
             var upload = new MultipartFormDataContent();
             Dictionary<string, string> form = Form(step1);
             Click(form, step1, "ButtonStep1Next");
@@ -102,14 +104,11 @@ namespace ChallengerNET.Tests.W11d
             {
                 upload.Add(new StringContent(field.Value), field.Key);
             }
-            string csv = "[Node-Name];Description\r\nCellar lamp;Lamp in the cellar\r\nHall lamp;Hall ceiling\r\n";
-            upload.Add(new ByteArrayContent(Encoding.UTF8.GetBytes(csv)), Name(step1, "FileUpload"), "relays.csv");
+            upload.Add(new ByteArrayContent(Encoding.UTF8.GetBytes(csv)), Name(step1, "FileUpload"), fileName);
             HttpResponseMessage uploaded = await client.PostAsync(Page, upload);
             Assert.Equal(HttpStatusCode.OK, uploaded.StatusCode);
             string step2 = await uploaded.Content.ReadAsStringAsync();
-            Assert.Contains("Cellar lamp;Lamp in the cellar", step2);
 
-            // step 2: the template (its attributes fill the assignment lists), then the columns
             form = Form(step2);
             form[Name(step2, "ListBoxStandardTemplate")] = "Actors.Relais.Relay";
             form["__EVENTTARGET"] = Name(step2, "ListBoxStandardTemplate");
@@ -117,11 +116,17 @@ namespace ChallengerNET.Tests.W11d
 
             form = Form(withTemplate);
             form["__EVENTTARGET"] = string.Empty;
-            form[Name(withTemplate, "ListBoxNodeName")] = "[Node-Name]";
+            form[Name(withTemplate, "ListBoxNodeName")] = nodeNameColumn;
             form[Name(withTemplate, "ListBoxAssignmentRow1")] = "Description";
             form[Name(withTemplate, "ListBoxAssignmentAttr1")] = "Description";
             Click(form, withTemplate, "Button2");
-            string step3 = await Post(client, form);
+            return await Post(client, form);
+        }
+
+        [Fact]
+        public async Task ACsvOfRelaysBecomesTheirNodes()
+        {
+            string step3 = await Import("relays.csv", "[Node-Name];Description\r\nCellar lamp;Lamp in the cellar\r\nHall lamp;Hall ceiling\r\n", "[Node-Name]");
 
             Assert.Contains("Hall lamp | Hall ceiling", step3);
             // the node names are made file-name compatible (HBNode.CreateSubNode)
@@ -129,6 +134,28 @@ namespace ChallengerNET.Tests.W11d
             Assert.Equal("Lamp in the cellar", File.ReadAllText(Path.Combine(node, "Description.txt")));
             Assert.True(File.Exists(Path.Combine(node, "ActValue.txt")));
             Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Actors", "Relais", "Hall_lamp")));
+        }
+
+        [Fact]
+        public async Task ALineLackingTheAssignedColumnIsReported()
+        {
+            string step3 = await Import("broken.csv", "[Node-Name];Description\r\nAttic lamp\r\n", "[Node-Name]");
+
+            // the error names the last line read (the header: the reader refuses the short record)
+            // in place of the success summary
+            Assert.Contains("<b>[Node-Name] | Description</b>", step3);
+            Assert.DoesNotContain("-csvimport'", step3);
+            Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Actors", "Relais", "Attic_lamp")));
+        }
+
+        [Fact]
+        public async Task WithoutANodeNameColumnNothingIsImported()
+        {
+            string step3 = await Import("unnamed.csv", "[Node-Name];Description\r\nStair lamp;Stairs\r\n", string.Empty);
+
+            Assert.Contains("<tr id=\"tr_validation\" style=\"\">", step3);
+            Assert.Contains("id=\"div_step3\" style=\"display:none;\"", step3);
+            Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Actors", "Relais", "Stair_lamp")));
         }
 
         private static string SampleData()
