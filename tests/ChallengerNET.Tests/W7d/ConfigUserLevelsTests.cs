@@ -30,11 +30,19 @@ namespace ChallengerNET.Tests.W7d
             string row = Regex.Match(form.Body, "id=\"([^\"]*)_ConfigRow_TdTitle\"><span[^>]*>TopLevel_Dashboard</span>").Groups[1].Value;
             Assert.NotEqual(string.Empty, row);
 
-            await form.ClickAsync(row.Replace('_', '$') + "$ConfigRow$ctl00$SecurityLevelControl$ButtonLevel3");
+            try
+            {
+                await form.ClickAsync(row.Replace('_', '$') + "$ConfigRow$ctl00$SecurityLevelControl$ButtonLevel3");
 
-            Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            string file = Path.Combine(_site.DataRoot, "System", "Security", "UserRights", "TopLevel_Dashboard.txt");
-            Assert.Equal("3", File.ReadAllText(file).TrimStart('\uFEFF'));
+                Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
+                string file = Path.Combine(_site.DataRoot, "System", "Security", "UserRights", "TopLevel_Dashboard.txt");
+                Assert.Equal("3", File.ReadAllText(file).TrimStart('\uFEFF'));
+            }
+            finally
+            {
+                // The site is shared by the tests: the level set here would close the dashboard to them.
+                _site.DeleteProperty("System/Security/UserRights", "TopLevel_Dashboard");
+            }
         }
     }
 }
