@@ -158,7 +158,7 @@ public partial class Panels_Computer_Assistants_SetDimmer_ConfigDimmer : Visi2Pa
             int speed = _hba.ReadIntegerText("DimSpeed", 0);
             // A stored speed that is not among the list entries is inserted, so that it stays
             // selectable and is saved unchanged.
-            Visi2Helper.ListBoxSelectOrInsertValue(ListBoxDimSpeed, speed);
+            Visi2Helper.ListBoxSelectOrInsertValue(ListBoxDimSpeed, speed + String.Empty);
         }
         else
         {
