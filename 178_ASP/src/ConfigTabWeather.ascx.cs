@@ -103,7 +103,7 @@ public class UserControls_Config_ConfigTabWeather : System.Web.UI.UserControl
                 ListBoxWindSpeedMeteoLink.Items.Add(new ListItem("--", string.Empty));
                 // Only METEO devices that exist and report wind speed are offered, after the
                 // leading "--" item.
-                foreach (var hbDevice in HouseBaseData.HBDevice.FindByHouseBaseType(HouseBaseData.Enum.HouseBaseType.METEO))
+                foreach (var hbDevice in HouseBaseData.HBDevice.FindByHouseBaseType(HouseBaseData.Enum.HouseBaseType.Meteo))
                 {
                     HBMeteo hbMeteo = new HBMeteo(hbDevice.HouseBasePath);
                     if (hbMeteo.Exists() && hbMeteo.GetMeteoTypeEnum(hbMeteo.ValueType) == HBMeteo.MeteoType.WIND_SPEED)
