@@ -10,7 +10,6 @@ using InterfacesAndClasses;
 using HouseBaseData;
 using HouseBaseData.Sensors;
 using HouseBaseData.Actors;
-using HouseBaseData.Interfaces;
 
 public partial class Panels_Computer_Assistants_SetDirector_ConfigDirector : Visi2PageBase, System.Web.SessionState.IRequiresSessionState
 {
@@ -23,11 +22,11 @@ public partial class Panels_Computer_Assistants_SetDirector_ConfigDirector : Vis
         get { return ((System.Web.Profile.DefaultProfile)(this.Context.Profile)); }
     }
 
-    new protected global_asax ApplicationInstance
+    new protected ASP.global_asax ApplicationInstance
     {
         get
         {
-            return ((global_asax)(this.Context.ApplicationInstance));
+            return ((ASP.global_asax)(this.Context.ApplicationInstance));
         }
     }
 
@@ -215,7 +214,7 @@ public partial class Panels_Computer_Assistants_SetDirector_ConfigDirector : Vis
             return;
         }
 
-        HBMeteo hbMeteo = HBMeteo.Create(linkMeteo);
+        HBMeteo hbMeteo = HBMeteo.FindByEntryName(linkMeteo);
         this.TextBoxMeteo.Text = hbMeteo.DisplayName;
     }
 
@@ -443,7 +442,7 @@ public partial class Panels_Computer_Assistants_SetDirector_ConfigDirector : Vis
 
     protected void ButtonConfigMeteoClicked(object sender, EventArgs e)
     {
-        string link = PopUpInfo.Get(PopUpType.ConfigOutdoorTemp).ConfigPage;
+        string link = PopUpInfo.Get(PopUpType.Meteo).ConfigPage;
         link += "?entryname=" + Visi2Helper.UrlEncode(this._hba.ReadText("LinkMeteo", string.Empty));
         link += "&BackAds=" + Visi2Helper.UrlEncode(this.Request.Url.AbsoluteUri);
 

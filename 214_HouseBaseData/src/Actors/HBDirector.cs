@@ -162,6 +162,15 @@ namespace HouseBaseData.Actors
         }
 
         /// <summary>
+        /// The floor area of the director's room, which its pop-up reads for the energy figures.
+        /// </summary>
+        public string Area
+        {
+            get { return ReadText("Area"); }
+            set { WriteText("Area", value); }
+        }
+
+        /// <summary>
         /// Program run when the value comes in, stored under "Prg_Input".
         /// </summary>
         public string PrgInput
