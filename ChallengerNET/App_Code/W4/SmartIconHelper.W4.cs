@@ -1,5 +1,6 @@
 using System.Web;
 using HouseBaseData;
+using InterfacesAndClasses;
 
 /// <summary>
 /// W4: what the device pop-ups use of the icon helper.
@@ -7,12 +8,10 @@ using HouseBaseData;
 public static partial class SmartIconHelper
 {
     /// <summary>
-    /// The address of the element's icon: the house's icon named by its SmartIconType, shown
-    /// through the site's file page; empty when the house has no such icon.
+    /// The address of the element's icon, as for its HouseBaseAccess (the icon handler draws it).
     /// </summary>
     public static string CreateUrl(HBNode node, HttpApplicationState application)
     {
-        string file = GetIconFullPath(node.ReadText("SmartIconType", string.Empty));
-        return file == null ? string.Empty : Visi2Helper.GetImageUrl(file);
+        return CreateUrl(new HouseBaseAccess(node.HouseBasePath), application);
     }
 }
