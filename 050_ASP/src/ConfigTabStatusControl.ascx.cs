@@ -84,7 +84,7 @@ public partial class Panels_Computer_Assistants_Status_ConfigTabStatusControl : 
         {
             foreach (HBChoice status in choices)
             {
-                var newEntry = (ConfigRowListEntryControl)LoadControl("~/UserControls/Config/ConfigRowListEntryControl.ascx");
+                var newEntry = (UserControls_Config_ConfigRowListEntryControl)LoadControl("~/UserControls/Config/ConfigRowListEntryControl.ascx");
                 // The entry ID is the choice's EntryName; the set, edit and move handlers read it
                 // back from sender.ID to pick the choice, so it must stay unique within the
                 // status.
@@ -112,7 +112,7 @@ public partial class Panels_Computer_Assistants_Status_ConfigTabStatusControl : 
         {
             foreach (HBChoice status in choices)
             {
-                var newEntry = (ConfigRowListEntryControl)LoadControl("~/UserControls/Config/ConfigRowListEntryControl.ascx");
+                var newEntry = (UserControls_Config_ConfigRowListEntryControl)LoadControl("~/UserControls/Config/ConfigRowListEntryControl.ascx");
                 newEntry.ID = status.EntryName;
                 newEntry.EditClicked += this.ChoiceEntryOnEditClicked;
                 newEntry.SetClicked += this.ChoiceEntryOnSetClicked;
@@ -163,16 +163,16 @@ public partial class Panels_Computer_Assistants_Status_ConfigTabStatusControl : 
     private void ChoiceEntryOnUpClicked(object sender, EventArgs eventArgs)
     {
         
-        int index = ((ConfigRowListEntryControl) sender).Index;
-        string entryName = ((ConfigRowListEntryControl) sender).ID;
+        int index = ((UserControls_Config_ConfigRowListEntryControl) sender).Index;
+        string entryName = ((UserControls_Config_ConfigRowListEntryControl) sender).ID;
         Status.SwapPreviousChoiceIndex(index, entryName);
         ConfigTab.UpdatePanel.Update();
     }
 
     private void ChoiceEntryOnDownClicked(object sender, EventArgs eventArgs)
     {
-        int index = ((ConfigRowListEntryControl)sender).Index;
-        string entryName = ((ConfigRowListEntryControl)sender).ID;
+        int index = ((UserControls_Config_ConfigRowListEntryControl)sender).Index;
+        string entryName = ((UserControls_Config_ConfigRowListEntryControl)sender).ID;
         Status.SwapNextChoiceIndex(index,entryName);
         ConfigTab.UpdatePanel.Update();
     }
@@ -181,7 +181,7 @@ public partial class Panels_Computer_Assistants_Status_ConfigTabStatusControl : 
     {
         // The timer is started so that a later async postback refreshes the panel after the active
         // choice has changed.
-        Status.ProcChoice = ((ConfigRowListEntryControl)sender).ID;
+        Status.ProcChoice = ((UserControls_Config_ConfigRowListEntryControl)sender).ID;
         this.TimerAutoPostBack.Enabled = true;
     }
 
@@ -192,7 +192,7 @@ public partial class Panels_Computer_Assistants_Status_ConfigTabStatusControl : 
         string script = "$(document).ready(function () {selectTab('" + ConfigTab.ClientID + "')});";
         ScriptManager.RegisterStartupScript(Page, GetType(), "selectTab", script, true);
         string backAds = Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", TabIndex.ToString());
-        Response.Redirect("ConfigStatusChoice.aspx?Status=" + Visi2Helper.UrlEncode(Status.HouseBasePath) + "&Choice=" + Visi2Helper.UrlEncode(((ConfigRowListEntryControl)sender).ID) + "&BackAds=" + Visi2Helper.UrlEncode(backAds));
+        Response.Redirect("ConfigStatusChoice.aspx?Status=" + Visi2Helper.UrlEncode(Status.HouseBasePath) + "&Choice=" + Visi2Helper.UrlEncode(((UserControls_Config_ConfigRowListEntryControl)sender).ID) + "&BackAds=" + Visi2Helper.UrlEncode(backAds));
         
     }
 
