@@ -2,9 +2,9 @@ using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Net.Http;
+using System.Text;
 using System.Text.RegularExpressions;
 using System.Threading.Tasks;
-using ChallengerNET.Tests.W7;
 using Xunit;
 
 namespace ChallengerNET.Tests.W8c
@@ -39,14 +39,14 @@ namespace ChallengerNET.Tests.W8c
         /// Writes a status with its choices and opens the page; returns the page and the name prefix
         /// of the status's tab (found by its description box).
         /// </summary>
-        private async Task<(WebForm Form, string Tab)> OpenAsync(string status, params string[] choices)
+        private async Task<(StatusPage Form, string Tab)> OpenAsync(string status, params string[] choices)
         {
             _site.WriteProperty("Controls/Status/" + status, "Description", status);
             foreach (string choice in choices)
             {
                 _site.WriteProperty("Controls/Status/" + status + "/" + choice, "Description", choice);
             }
-            WebForm form = await WebForm.OpenAsync(_site.NewClient(), ConfigStatus);
+            StatusPage form = await StatusPage.OpenAsync(_site.NewClient(), ConfigStatus);
             string tab = Regex.Match(form.Body, "value=\"" + status + "\" name=\"([^\"]*\\$ConfigTab\\$)").Groups[1].Value;
             Assert.False(string.IsNullOrEmpty(tab), form.Body);
             return (form, tab);
@@ -55,7 +55,7 @@ namespace ChallengerNET.Tests.W8c
         [Fact]
         public async Task EachStatusHasItsTabWithOneRowPerChoice()
         {
-            (WebForm form, string _) = await OpenAsync("W8cLight", "Bright", "Dim");
+            (StatusPage form, string _) = await OpenAsync("W8cLight", "Bright", "Dim");
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
             Assert.Contains(">W8cLight</a></li>", form.Body);
@@ -66,7 +66,7 @@ namespace ChallengerNET.Tests.W8c
         [Fact]
         public async Task SavingTheTabWritesTheStatusDescription()
         {
-            (WebForm form, string tab) = await OpenAsync("W8cHeating", "Eco");
+            (StatusPage form, string tab) = await OpenAsync("W8cHeating", "Eco");
 
             await form.ClickAsync(tab + "ButtonSave1", new Dictionary<string, string> { [tab + "ctl01$ConfigRowDescription$ctl00$TextBoxDescription"] = "Heating mode" });
 
@@ -77,7 +77,7 @@ namespace ChallengerNET.Tests.W8c
         [Fact]
         public async Task SetOnAChoiceRowMakesItTheStatusChoice()
         {
-            (WebForm form, string tab) = await OpenAsync("W8cAlarm", "Armed", "Off");
+            (StatusPage form, string tab) = await OpenAsync("W8cAlarm", "Armed", "Off");
 
             await form.ClickAsync(tab + "ctl01$Armed$ConfigRow$ctl00$ButtonSet");
 
@@ -87,7 +87,7 @@ namespace ChallengerNET.Tests.W8c
         [Fact]
         public async Task EditOnAChoiceRowOpensTheChoiceEditor()
         {
-            (WebForm form, string tab) = await OpenAsync("W8cMusic", "Jazz");
+            (StatusPage form, string tab) = await OpenAsync("W8cMusic", "Jazz");
 
             await form.ClickAsync(tab + "ctl01$Jazz$ConfigRow$ctl00$ButtonEdit");
 
@@ -103,7 +103,7 @@ namespace ChallengerNET.Tests.W8c
         [Fact]
         public async Task ANewChoiceIsAddedAndAnEmptyNameAddsNone()
         {
-            (WebForm form, string tab) = await OpenAsync("W8cBlinds", "Open");
+            (StatusPage form, string tab) = await OpenAsync("W8cBlinds", "Open");
             string box = tab + "ctl01$ConfigRowNewEntry$ctl00$TextBoxNewChoice";
 
             await form.ClickAsync(tab + "ctl01$ConfigRowNewEntry$ctl00$ButtonNewChoice", new Dictionary<string, string> { [box] = "" });
@@ -111,6 +111,60 @@ namespace ChallengerNET.Tests.W8c
 
             await form.ClickAsync(tab + "ctl01$ConfigRowNewEntry$ctl00$ButtonNewChoice", new Dictionary<string, string> { [box] = "Shaded" });
             Assert.Equal("Shaded", Read(Path.Combine(Status("W8cBlinds"), "Shaded"), "Description"));
+        }
+    }
+
+    /// <summary>
+    /// The served page posted back as a browser does on a click on one of its image buttons, with its hidden and text fields. The
+    /// form is sent encoded by WebUtility: with every status in the data root the page's view state
+    /// outgrows what FormUrlEncodedContent encodes under Mono.
+    /// </summary>
+    internal sealed class StatusPage
+    {
+        private readonly HttpClient _client;
+        private readonly string _url;
+
+        public HttpResponseMessage Response { get; private set; }
+        public string Body { get; private set; }
+
+        private StatusPage(HttpClient client, string url)
+        {
+            _client = client;
+            _url = url;
+        }
+
+        public static async Task<StatusPage> OpenAsync(HttpClient client, string url)
+        {
+            var page = new StatusPage(client, url);
+            page.Response = await client.GetAsync(url);
+            page.Body = await page.Response.Content.ReadAsStringAsync();
+            return page;
+        }
+
+        public async Task ClickAsync(string button, IDictionary<string, string> values = null)
+        {
+            var fields = new Dictionary<string, string>();
+            foreach (Match input in Regex.Matches(Body, "<input[^>]*type=\"(hidden|text)\"[^>]*>"))
+            {
+                fields[Regex.Match(input.Value, "name=\"([^\"]*)\"").Groups[1].Value] = WebUtility.HtmlDecode(Regex.Match(input.Value, "value=\"([^\"]*)\"").Groups[1].Value);
+            }
+            fields[button + "$ImageButton.x"] = "5";
+            fields[button + "$ImageButton.y"] = "5";
+            foreach (KeyValuePair<string, string> value in values ?? new Dictionary<string, string>())
+            {
+                fields[value.Key] = value.Value;
+            }
+            var body = new StringBuilder();
+            foreach (KeyValuePair<string, string> field in fields)
+            {
+                body.Append(body.Length == 0 ? "" : "&").Append(WebUtility.UrlEncode(field.Key)).Append('=').Append(WebUtility.UrlEncode(field.Value));
+            }
+            Response = await _client.PostAsync(_url, new StringContent(body.ToString(), Encoding.UTF8, "application/x-www-form-urlencoded"));
+            string answer = await Response.Content.ReadAsStringAsync();
+            if (answer.Contains("__VIEWSTATE"))
+            {
+                Body = answer;
+            }
         }
     }
 }
