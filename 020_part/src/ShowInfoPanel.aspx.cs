@@ -15,17 +15,17 @@ public partial class Panels_Computer_InfoPanel_ShowInfoPanel : Visi2PageBase
 
     protected void Page_Load(object sender, System.EventArgs e)
     {
-        SecurityHelper.CheckRight("pan_inf_sho", Request.QueryString["aaa"]);
+        SecurityHelper.CheckRight("pan_inf_sho", Request.QueryString["Panel"]);
         
         if (!SecurityHelper.HasRight("comp_pan_inf_con")) ButtonConfig.Parent.Controls.Remove(ButtonConfig);    // remove the button if no access
 
         Visi2Helper.SetLastAccessed(Page, Session);
 
-        housebaseaccess = new HouseBaseAccess(Visi2Helper.HouseBasePath + "Computer\\Web\\" + Request.QueryString["aaa"]);
+        housebaseaccess = new HouseBaseAccess(Path.Combine(Visi2Helper.HouseBasePath, "Panels", "PC_InfoWeb", Request.QueryString["Panel"]));
         if (!IsPostBack)
         {
             // Set static content
-            title.InnerText = housebaseaccess.ReadText("Title", Request.QueryString["bbb"]);
+            title.InnerText = housebaseaccess.ReadText("Description", Request.QueryString["Panel"]);
             
             if (File.Exists(housebaseaccess.HauseBasePath + "siteimg.jpg"))
             {
@@ -41,14 +41,14 @@ public partial class Panels_Computer_InfoPanel_ShowInfoPanel : Visi2PageBase
                 div_sitescript.Attributes["style"] = "width:" + HouseBaseAccess.DEFAULT_INFO_PANEL_IMG_WIDTH + "px; height:" + HouseBaseAccess.DEFAULT_INFO_PANEL_IMG_HEIGHT + "px;";
                 img_content.Src = Visi2Helper.HausebasePathForBrowserClient + housebaseaccess.HauseBasePath + "siteimg.gif";
             }
-            else if (!String.IsNullOrEmpty(housebaseaccess.ReadText("siteurl", string.Empty)))
+            else if (!String.IsNullOrEmpty(housebaseaccess.ReadText("SiteUrl", string.Empty)))
             {
                 // iframe
                 img_content.Attributes["style"] = "visibility:hidden; width:0px; height: 0px;";
                 div_sitescript.Attributes["style"] = "visibility:hidden; width:0px; height: 0px;";
 
                 // read site url
-                string url = housebaseaccess.ReadText("siteurl", string.Empty);
+                string url = housebaseaccess.ReadText("SiteUrl", string.Empty);
                 url = url.Replace("#SERVER#", housebaseaccess.ReadText("SERVER", string.Empty));
                 url = url.Replace("#HOUSEBASE#", housebaseaccess.ReadText("HOUSEBASE", string.Empty));
                 url = url.Replace("#USERID#", housebaseaccess.ReadText("USERID", string.Empty));
@@ -58,7 +58,7 @@ public partial class Panels_Computer_InfoPanel_ShowInfoPanel : Visi2PageBase
                 iframe_siteurl.Attributes["src"] = url;
                 // change width in html
                 int width;
-                int.TryParse(housebaseaccess.ReadText("siteurlwidth", HouseBaseAccess.DEFAULT_INFO_PANEL_FRAME_WIDTH), out width);
+                int.TryParse(housebaseaccess.ReadText(HouseBaseAccess.SITE_SCRIPT_NAME_WIDTH, HouseBaseAccess.DEFAULT_INFO_PANEL_FRAME_WIDTH), out width);
                 if (width > 0) div_siteurl.Attributes["style"] = "width:" + width + "px; height: " + HouseBaseAccess.DEFAULT_INFO_PANEL_FRAME_HEIGHT_WO_SIZE + "px;";
             }
             else
@@ -98,7 +98,7 @@ public partial class Panels_Computer_InfoPanel_ShowInfoPanel : Visi2PageBase
 
             // refresh?
             int refreshRate;
-            int.TryParse(housebaseaccess.ReadText("siteurlrefreshrate", "0"), out refreshRate);
+            int.TryParse(housebaseaccess.ReadText("RefreshInSec", "0"), out refreshRate);
             if (refreshRate > 0)
             {
                 // Refresh every x seconds    
@@ -119,6 +119,6 @@ public partial class Panels_Computer_InfoPanel_ShowInfoPanel : Visi2PageBase
     {
         SecurityHelper.CheckRight("comp_pan_inf_con");
 
-        Response.Redirect("../EditInfoPanel.aspx?bbb=" + housebaseaccess.EntryName + "&URL=" + Visi2Helper.UrlEncode(Request.Url.ToString()));
+        Response.Redirect("EditInfoPanel.aspx?panel=" + housebaseaccess.EntryName + "&back=" + Visi2Helper.UrlEncode(Request.Url.ToString()));
     }
 }

@@ -20,6 +20,39 @@ namespace InterfacesAndClasses
         /// </summary>
         public static readonly Hashtable AccessCounter = new Hashtable();
 
+        // An info panel's own script (ShowInfoPanel): the names the info-panel editor stores it under, the
+        // placeholders the script may hold with the formats they are replaced by, and the sizes used where
+        // the panel stores none.
+        public const string SITE_SCRIPT_NAME = "SiteScript";
+        public const string SITE_SCRIPT_NAME_WIDTH = "Width";
+        public const string DEFAULT_INFO_PANEL_SITE_SCRIPT = "";
+        public const string DEFAULT_INFO_PANEL_SITE_SCRIPT_WIDTH = "0";
+        public const string DEFAULT_INFO_PANEL_FRAME_WIDTH = "0";
+        public const int DEFAULT_INFO_PANEL_SITE_SCRIPT_HEIGHT = 600;
+        public const int DEFAULT_INFO_PANEL_FRAME_HEIGHT_WO_SIZE = 600;
+        public const int DEFAULT_INFO_PANEL_IMG_WIDTH = 800;
+        public const int DEFAULT_INFO_PANEL_IMG_HEIGHT = 600;
+        public const string PATH_HAUSEBASE_NAME = "#PATH#";
+        public const string SERVER_NAME = "SERVER";
+        public const string HOUSEBASE_NAME = "HOUSEBASE";
+        public const string USER_ID_NAME = "USERID";
+        public const string USER_NAME = "USER";
+        public const string USER_PASSWD = "PASSWD";
+        public const string SITE_DATE_SHORT_PLACEHOLDER = "#DATE_SHORT#";
+        public const string SITE_DATE_SHORT_FORMAT_US = "MM/dd/yyyy";
+        public const string SITE_DATE_FULL_PLACEHOLDER = "#DATE_FULL#";
+        public const string SITE_DATE_FULL_FORMAT_US = "dddd, MMMM d, yyyy";
+        public const string SITE_DATE_WEEK_PLACEHOLDER = "#DATE_WEEK#";
+        public const string SITE_DATE_WEEK_FORMAT_US = "dddd";
+        public const string SITE_DATE_CALENDAR_WEEK_PLACEHOLDER = "#DATE_CALENDAR_WEEK#";
+        public const string SITE_DATE_CALENDAR_WEEK_FORMAT_US = "ddd";
+        public const string SITE_TIME_FULL_PLACEHOLDER = "#TIME_FULL#";
+        public const string SITE_TIME_FULL_FORMAT_US = "h:mm:ss tt";
+        public const string SITE_TIME_SHORT_PLACEHOLDER = "#TIME_SHORT#";
+        public const string SITE_TIME_SHORT_FORMAT_US = "h:mm tt";
+        public const string SITE_TIME_HOUR_PLACEHOLDER = "#TIME_HOUR#";
+        public const string SITE_TIME_HOUR_FORMAT_US = "h tt";
+
         public HouseBaseAccess(string houseBasePath) : base(houseBasePath)
         {
         }
