@@ -63,5 +63,55 @@ namespace HouseBaseData.Sensors.Meters
             get { return ReadText("ReadIntervalSec"); }
             set { WriteText("ReadIntervalSec", value); }
         }
+
+        /// <summary>
+        /// The meters below Sensors/Meters of the site's data root.
+        /// </summary>
+        public static List<HBMeter> FindAll()
+        {
+            return FindAll(HouseBaseRoot);
+        }
+
+        /// <summary>
+        /// A new meter of that name and counter type below Sensors/Meters of the site's data root,
+        /// or null when a meter of that name stands there already.
+        /// </summary>
+        public static HBMeter CreateNewMeter(string name, CounterType counterType)
+        {
+            HBNode meters = GetNode(Enum.HouseBaseType.Meter, HouseBaseRoot);
+            if (string.IsNullOrWhiteSpace(name) || meters.GetSubNode(name).Exists()) return null;
+            return new HBMeter(meters.CreateSubNode(name, true)) { Description = name, Medium = counterType.ToString() };
+        }
+
+        /// <summary>
+        /// The counter type's name in the site's language (resource CONFIG_METERING_&lt;TYPE&gt;).
+        /// </summary>
+        public static string LocalizedMeterType(CounterType counterType)
+        {
+            return System.Convert.ToString(System.Web.HttpContext.GetGlobalResourceObject("Resource", "CONFIG_METERING_" + counterType.ToString().ToUpperInvariant()));
+        }
+
+        /// <summary>
+        /// The counter type as stored (Electricity, Water, Heating, Gas).
+        /// </summary>
+        public string Medium
+        {
+            get { return ReadText("Medium"); }
+            set { WriteText("Medium", value); }
+        }
+
+        public CounterType MeterCounterType
+        {
+            get { return System.Enum.TryParse(Medium, true, out CounterType counterType) ? counterType : CounterType.None; }
+        }
+
+        public HBMeterValue Consumption => new HBMeterValue(GetSubNode("Consumption"));
+
+        public HBMeterValue Production => new HBMeterValue(GetSubNode("Production"));
+
+        public string GetMeterUnit()
+        {
+            return Consumption.Unit;
+        }
     }
 }
