@@ -73,6 +73,23 @@ namespace ChallengerNET.Tests.W9d
             Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Sensors", "Meters", "Boiler_2")));
         }
 
+        [Fact]
+        public async Task TheStatisticsPageCreatesACsvPickerAndShowsItsTile()
+        {
+            const string Statistics = "Panels/Computer/Assistants/Statistics/Statistics.aspx";
+            HttpClient client = _site.NewClient();
+
+            string page = await Send(client, Statistics, null, @"\$CreateButton");
+            page = await Send(client, Statistics, page, @"\$ButtonCreateCSV");
+            await Send(client, Statistics, page, @"PopUpNewCSV\$SaveClicked\$ImageButton",
+                new Dictionary<string, string> { [@"PopUpNewCSV\$InputTextbox"] = "Daily" }, HttpStatusCode.Found);
+
+            string picker = Path.Combine(_site.DataRoot, "Controls", "Statistics", "CSVPickers", "Daily");
+            Assert.Equal("yyyy-MM-dd", File.ReadAllText(Path.Combine(picker, "FileNameFormat.txt")));
+            page = await client.GetStringAsync(Statistics);
+            Assert.Contains(">Daily</span>", page);
+        }
+
         /// <summary>
         /// Posts the page (fetched first when not given) back as the browser does on a click on the
         /// button whose name ends with the pattern given (the first match): its text and hidden fields
@@ -91,8 +108,15 @@ namespace ChallengerNET.Tests.W9d
             }
             string name = Regex.Match(page, "name=\"([^\"]*" + button + ")\"").Groups[1].Value;
             Assert.False(string.IsNullOrEmpty(name), page);
-            form[name + ".x"] = "5";
-            form[name + ".y"] = "5";
+            if (name.EndsWith("ImageButton"))
+            {
+                form[name + ".x"] = "5";
+                form[name + ".y"] = "5";
+            }
+            else
+            {
+                form[name] = "x";
+            }
             foreach (KeyValuePair<string, string> value in values ?? new Dictionary<string, string>())
             {
                 string field = Regex.Match(page, "name=\"([^\"]*" + value.Key + ")\"").Groups[1].Value;

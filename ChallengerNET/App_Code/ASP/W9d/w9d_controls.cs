@@ -97,3 +97,57 @@ namespace ASP
         }
     }
 }
+
+namespace ASP
+{
+    using System.Web.UI;
+    using System.Web.UI.HtmlControls;
+    using System.Web.UI.WebControls;
+
+    /// <summary>
+    /// The control class of ~/Panels/Computer/Assistants/Statistics/PopUpStatisticControl.ascx, which has
+    /// neither markup nor a generated class in the tree: the plainest markup for what its code-behind
+    /// (157_part/src/PopUpStatisticControl.ascx.cs) declares: the blocker, then the pop-up with its title,
+    /// description, hidden fields, configure button, picture panel, file panel and close button, and
+    /// the CSV pop-up. Served precompiled.
+    /// </summary>
+    public class panels_computer_assistants_statistics_popupstatisticcontrol_ascx : global::Panels_Computer_Assistants_Statistics_PopUpStatisticControl
+    {
+        public panels_computer_assistants_statistics_popupstatisticcontrol_ascx()
+        {
+            this.AppRelativeVirtualPath = "~/Panels/Computer/Assistants/Statistics/PopUpStatisticControl.ascx";
+        }
+
+        protected override void FrameworkInitialize()
+        {
+            base.FrameworkInitialize();
+            this.ContentBlocker = new Panel { ID = "ContentBlocker", CssClass = "contentBlockerStatistic", Visible = false };
+            this.PopUpStatistic = new Panel { ID = "PopUpStatistic", CssClass = "popupStatistic", Visible = false };
+            this.HiddenPath = new HiddenField { ID = "HiddenPath" };
+            this.HiddenCSV = new HiddenField { ID = "HiddenCSV" };
+            this.hidScroll = new HiddenField { ID = "hidScroll" };
+            this.PopUpTitle = new Label { ID = "PopUpTitle" };
+            this.DescriptionLabel = new Label { ID = "DescriptionLabel" };
+            this.newEditButtonClick = new Button { ID = "newEditButtonClick" };
+            this.newEditButtonClick.Style["display"] = "none";
+            this.newEditButtonClick.Click += this.ConfigButton_OnClick;
+            this.Image = new Image { ID = "Image" };
+            this.ImagePanel = new Panel { ID = "ImagePanel" };
+            this.ImagePanel.Controls.Add(this.Image);
+            this.FilePlaceHolder = new PlaceHolder { ID = "FilePlaceHolder" };
+            this.FilePanel = new Panel { ID = "FilePanel", Visible = false };
+            this.FilePanel.Controls.Add(this.FilePlaceHolder);
+            this.CloseButton = new usercontrols_button_ascx { ID = "CloseButton", Color = "Red", Width = 105 };
+            this.CloseButton.Click += this.CloseButton_OnClick;
+            foreach (Control control in new Control[] { this.HiddenPath, this.HiddenCSV, this.hidScroll, this.PopUpTitle, this.DescriptionLabel,
+                this.newEditButtonClick, this.ImagePanel, this.FilePanel, this.CloseButton })
+            {
+                this.PopUpStatistic.Controls.Add(control);
+            }
+            this.popupShowCSV = new panels_computer_assistants_statistics_popupshowcsv_ascx { ID = "popupShowCSV" };
+            ((IParserAccessor)this).AddParsedSubObject(this.ContentBlocker);
+            ((IParserAccessor)this).AddParsedSubObject(this.PopUpStatistic);
+            ((IParserAccessor)this).AddParsedSubObject(this.popupShowCSV);
+        }
+    }
+}
