@@ -1,6 +1,6 @@
 using System.Web.UI;
 using System.Web.UI.WebControls;
-using HausausbauData;
+using HouseBaseData.Controls.Processes;
 
 public partial class Panels_Computer_Assistants_SetProcess_ProcessStepVisuControl : System.Web.UI.UserControl
 {
@@ -8,7 +8,7 @@ public partial class Panels_Computer_Assistants_SetProcess_ProcessStepVisuContro
     /// Write-only inputs with no getters. The hosting page must set them before rendering, because
     /// nothing here can read them back or supply defaults.
     /// </summary>
-    private ProcessStep processStep;
+    private HBProcessStep processStep;
     private bool isVisuLong;
     private bool isActiveStep;
     private bool isFirstStep;
@@ -28,7 +28,7 @@ public partial class Panels_Computer_Assistants_SetProcess_ProcessStepVisuContro
         set { isVisuLong = value; }
     }
 
-    public ProcessStep ProcessStep
+    public HBProcessStep ProcessStep
     {
         set { processStep = value; }
     }

@@ -1,6 +1,6 @@
 #pragma warning disable 1591
 
-namespace ASP {
+// The code-behind's class stands in the global namespace, so its declarations do too.
     
     
     /// <summary>
@@ -183,4 +183,3 @@ namespace ASP {
         /// </remarks>
         protected global::ASP.usercontrols_config_configtabcontrol_ascx ConfigTabNewProcessStep;
     }
-}

@@ -23,7 +23,6 @@ namespace ASP {
     using System.Web.UI.HtmlControls;
     using System.Web.UI.WebControls.Expressions;
 
-    using Parameters = System.Web.UI.Parameter;
     using System.Globalization;
     using System.Web.Script.Serialization;
     using System.Web.Configuration;
