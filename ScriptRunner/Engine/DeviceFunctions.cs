@@ -147,6 +147,17 @@ namespace ScriptRunner.Engine
                     Values.ToText(Functions.Arg(a, 1)), Values.ToText(Functions.Arg(a, 2)), a.Length > 3 ? Values.ToText(a[3]) : "STD");
                 return null;
             });
+
+            // ProcessStep process, step: the step sequence leaves its step (Prg_Leave) and enters
+            // the given one (ActStep, Prg_Entry).
+            Functions.Register("ProcessStep", (c, a) =>
+            {
+                var process = new HouseBaseData.Controls.Processes.HBProcess(Find(c, Name(a), "Controls", "Processes"));
+                if (!string.IsNullOrEmpty(process.ActStep)) ScriptEngine.RunNodeProgram(c, process.GetProcessStepByName(process.ActStep), "Prg_Leave");
+                process.ActStep = Values.ToText(Functions.Arg(a, 1));
+                ScriptEngine.RunNodeProgram(c, process.GetProcessStepByName(process.ActStep), "Prg_Entry");
+                return null;
+            });
         }
 
         #region Lookup

@@ -2,6 +2,7 @@ using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Net.Http;
+using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using ChallengerNET.Tests.W6;
 using Xunit;
@@ -96,6 +97,25 @@ namespace ChallengerNET.Tests.W6f
             string steps = Path.Combine(ProcessesFolder, "W6fConfig", "Steps");
             Assert.Equal("Wait", File.ReadAllText(Path.Combine(steps, "Start", "NextStep.txt")));
             Assert.Equal("Start", File.ReadAllText(Path.Combine(steps, "Wait", "PrevStep.txt")));
+        }
+
+        [Fact]
+        public async Task SwitchingASequenceOnEntersItsFirstStep()
+        {
+            _site.WriteProperty("Controls/Processes/W6fRun", "FirstStep", "Begin");
+            _site.WriteProperty("Controls/Processes/W6fRun", "AbortStep", "End");
+            _site.WriteProperty("Controls/Processes/W6fRun/Steps/Begin", "Prg_Entry", "RelaisOn \"W6fLamp\"");
+            _site.WriteProperty("Controls/Processes/W6fRun/Steps/End", "PrevStep", "Begin");
+            _site.WriteProperty("Actors/Relais/W6fLamp", "Description", "W6f lamp");
+            _site.WriteProperty("Controls/Processes/W6fRun", "Description", "W6f run sequence");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "Processes.aspx");
+            // The switch in the row that follows the sequence's title.
+            string on = Regex.Match(page.Html.Substring(page.Html.IndexOf("W6f run sequence")), "name=\"([^\"]*EntryActive\\$BoolOnButton)\"").Groups[1].Value;
+
+            await page.PostAsync(new Dictionary<string, string> { [WebUtility.HtmlDecode(on)] = string.Empty });
+
+            Assert.Equal("Begin", File.ReadAllText(Path.Combine(ProcessesFolder, "W6fRun", "ActStep.txt")));
+            Assert.Equal("1", File.ReadAllText(Path.Combine(_site.DataRoot, "Actors", "Relais", "W6fLamp", "ProcValue.txt")));
         }
     }
 }
