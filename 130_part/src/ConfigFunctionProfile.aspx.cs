@@ -21,7 +21,7 @@ public partial class Panels_Computer_Assistants_FunctionProfile_ConfigFunctionPr
     protected void Page_Init(object sender, EventArgs e)
     {
         // The admin right is checked before any query string is read or any file is touched.
-        SecurityHelper.CheckRight(Configuration.AdminFunctions, false, UserRightCategory.Configuration);
+        SecurityHelper.CheckRight(Configuration.Devices, false, UserRightCategory.Edit);
 
         // The page only works on one entry, so a missing subpath is an error rather than an empty
         // form.
