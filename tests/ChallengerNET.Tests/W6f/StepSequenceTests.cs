@@ -117,5 +117,44 @@ namespace ChallengerNET.Tests.W6f
             Assert.Equal("Begin", File.ReadAllText(Path.Combine(ProcessesFolder, "W6fRun", "ActStep.txt")));
             Assert.Equal("1", File.ReadAllText(Path.Combine(_site.DataRoot, "Actors", "Relais", "W6fLamp", "ProcValue.txt")));
         }
+
+        [Fact]
+        public async Task SavingTheSettingsWritesTheSequenceAndItsSteps()
+        {
+            _site.WriteProperty("Controls/Processes/W6fSave/Steps/Heat", "Description", "Heat");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcess.aspx?Process=W6fSave");
+
+            await page.ClickAsync(page.Field("ProcessTab$ButtonSave1$ImageButton"), new Dictionary<string, string>
+            {
+                [page.Field("ScanRateTextBox")] = "5 sec",
+                [page.Field("TimeoutTextBox")] = "30s",
+                [page.Field("DropDownFirstEntry")] = "Heat"
+            });
+
+            string process = Path.Combine(ProcessesFolder, "W6fSave");
+            Assert.Equal("5", File.ReadAllText(Path.Combine(process, "ScanRateInSec.txt")));
+            Assert.Equal("Heat", File.ReadAllText(Path.Combine(process, "FirstStep.txt")));
+            Assert.Equal("30", File.ReadAllText(Path.Combine(process, "Steps", "Heat", "Timeout_TimeInSec.txt")));
+        }
+
+        [Fact]
+        public async Task DeletingAMiddleStepLinksItsNeighbours()
+        {
+            _site.WriteProperty("Controls/Processes/W6fDelete", "FirstStep", "A");
+            _site.WriteProperty("Controls/Processes/W6fDelete/Steps/A", "NextStep", "B");
+            _site.WriteProperty("Controls/Processes/W6fDelete/Steps/B", "PrevStep", "A");
+            _site.WriteProperty("Controls/Processes/W6fDelete/Steps/B", "NextStep", "C");
+            _site.WriteProperty("Controls/Processes/W6fDelete/Steps/C", "PrevStep", "B");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcess.aspx?Process=W6fDelete");
+            // The sequence's own delete button comes first, then one per step in order A, B, C.
+            string deleteB = Regex.Matches(page.Html, "name=\"([^\"]*ButtonDelete\\$ImageButton)\"")[2].Groups[1].Value;
+
+            await page.ClickAsync(WebUtility.HtmlDecode(deleteB));
+
+            string steps = Path.Combine(ProcessesFolder, "W6fDelete", "Steps");
+            Assert.False(Directory.Exists(Path.Combine(steps, "B")));
+            Assert.Equal("C", File.ReadAllText(Path.Combine(steps, "A", "NextStep.txt")));
+            Assert.Equal("A", File.ReadAllText(Path.Combine(steps, "C", "PrevStep.txt")));
+        }
     }
 }
