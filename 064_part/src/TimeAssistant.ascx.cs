@@ -572,7 +572,7 @@ public partial class mobile_Assistants_Timeswitch_TimeAssistant : UserControl
         if (val.Contains("shutter"))
         {
             Choice.Visible = true;
-            foreach (var shutter in HBShutter.FindAll(null))
+            foreach (var shutter in HBShutter.FindAll())
             {
                 ListItem chos = new ListItem(shutter.DisplayName, "SetShutterValue  \"" + shutter.EntryName + "\",  %HeightOn%, %BlindsOn%|SetShutterValue \"" + shutter.EntryName + "\",  %HeightOff%, %BlindsOff%");
 

@@ -120,7 +120,7 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Visi
 		
 		entryNameHidden.Value = _sunswitch.EntryName;
 
-		mobile_Assistants_Timeswitch_TimeAssistant assistant = (mobile_Assistants_Timeswitch_TimeAssistant)LoadControl("~/Mobile/Assistants/TimeSwitch/TimeAssistant.ascx");
+		mobile_Assistants_Timeswitch_TimeAssistant assistant = (mobile_Assistants_Timeswitch_TimeAssistant)LoadControl("~/mobile/Assistants/Timeswitch/TimeAssistant.ascx");
 
 	    assistant.HelperNode = _sunswitch.GetSubNode("VisiFiles");
 	    assistant.TimeSwitch = _sunswitch;
@@ -234,7 +234,7 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Visi
 		{
 			// Without the right, execution falls through to the rights alert below. After a
 			// successful delete the redirect ends the request.
-			if (SecurityHelper.HasRight(Assistants.TimeSwitch))
+			if (SecurityHelper.HasRight(Assistants.Timeswitch))
 			{
                 _sunswitch.Delete();
 
@@ -321,7 +321,7 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Visi
             _sunswitch.Index = newIndex;
 		}
 
-		int seldays = Week.Save();
+		string seldays = Week.Save();
 
         _sunswitch.Days = seldays;
 	}
