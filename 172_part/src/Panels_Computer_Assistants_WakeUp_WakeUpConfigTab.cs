@@ -252,7 +252,7 @@ public partial class Panels_Computer_Assistants_WakeUp_WakeUpConfigTab {
     ///自動產生的欄位。
     ///若要進行修改，請將欄位宣告從設計師檔案移到程式碼後置檔案。
     ///</remarks>
-    protected global::ASP.usercontrols_slider_ascx SliderVolume;
+    protected global::UserControls_Slider SliderVolume;
     
     /// <summary>
     ///ConfigRowVolume 控制項。

@@ -3,7 +3,7 @@ namespace Resources
     public partial class Resource
     {
         // Keys the time-switch assistant (064) and configuration (056) use that the pieces in
-        // 001_Resources do not declare (hidden, as the rest).
+        // 001_Resources do not declare (hidden, as the rest), and the wake-up tab (172).
         public static string ASSISTANT_CATEGORY_RELAIS
         {
             get { return ResourceManager.GetString("ASSISTANT_CATEGORY_RELAIS", resourceCulture); }
@@ -42,6 +42,16 @@ namespace Resources
         public static string PLAYLIST
         {
             get { return ResourceManager.GetString("PLAYLIST", resourceCulture); }
+        }
+
+        public static string CONFIG_ALARM_CLOCK_CONFIRM_DELETE
+        {
+            get { return ResourceManager.GetString("CONFIG_ALARM_CLOCK_CONFIRM_DELETE", resourceCulture); }
+        }
+
+        public static string FAVORITES
+        {
+            get { return ResourceManager.GetString("FAVORITES", resourceCulture); }
         }
     }
 }

@@ -36,6 +36,32 @@ public static partial class ScriptHelper
     }
 
     /// <summary>
+    /// The radio channels of the house (the nodes below Controls/MediaServices/RadioChannels), by
+    /// description; the value is the channel's name.
+    /// </summary>
+    public static ListItem[] GetRadioChannels(string houseBaseRoot, string device)
+    {
+        var channels = new HBNode(Path.Combine(houseBaseRoot, "Controls", "MediaServices", "RadioChannels"));
+        if (!channels.Exists()) return new ListItem[0];
+        return channels.SubNodes
+            .Where(channel => !channel.EntryName.StartsWith("_"))
+            .Select(channel => new ListItem(channel.ReadText("Description", channel.EntryName, true), channel.EntryName))
+            .ToArray();
+    }
+
+    /// <summary>
+    /// The favourites the player <paramref name="device"/> keeps (its Audio/Favorites list), by
+    /// title; the value is the favourite's id. None if the player keeps none.
+    /// </summary>
+    public static ListItem[] GetAudioFavorites(string houseBaseRoot, string device)
+    {
+        if (string.IsNullOrEmpty(device)) return new ListItem[0];
+        var favorites = HouseBaseData.Actors.HBMediaTube.FindByName(device, houseBaseRoot).Favorites;
+        if (favorites == null || favorites.Content == null) return new ListItem[0];
+        return favorites.Content.Select(content => new ListItem(content.Title, content.id)).ToArray();
+    }
+
+    /// <summary>
     /// The files in <paramref name="path"/> matching <paramref name="pattern"/> (the script
     /// assistant's list, InterfacesAndClasses2).
     /// </summary>
