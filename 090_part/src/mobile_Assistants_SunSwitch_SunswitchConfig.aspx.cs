@@ -26,10 +26,10 @@ public partial class mobile_Assistants_SunSwitch_SunswitchConfig : Visi2PageBase
     protected void Page_Init(object sender, EventArgs e)
     {
         // Check security right for current page
-        SecurityHelper.CheckRight(Assistants.SunswitchConfig, true, UserRightCategory.Access);
+        SecurityHelper.CheckRight(Assistants.Sunswitch, true, UserRightCategory.Show);
 
         // check other rights
-        if (!SecurityHelper.HasRight(Assistants.SunswitchConfig, true, UserRightCategory.Config))
+        if (!SecurityHelper.HasRight(Assistants.Sunswitch, true, UserRightCategory.Edit))
         {
             Response.Redirect("Sunswitch.aspx");
             return;
@@ -94,7 +94,7 @@ public partial class mobile_Assistants_SunSwitch_SunswitchConfig : Visi2PageBase
         // time switch
         TextBoxDescription.TextChanged += TextBoxDescription_TextChanged;
 
-        var addAssitant = (mobile_Assistants_Timeswitch_TimeAssistant)LoadControl(@"~/Mobile/Assistants/TimeSwitch/TimeAssistant.ascx");
+        var addAssitant = (mobile_Assistants_Timeswitch_TimeAssistant)LoadControl(@"~/mobile/Assistants/Timeswitch/TimeAssistant.ascx");
 
         addAssitant.HelperNode = SunSwitch.GetSubNode("VisiFiles");
         addAssitant.TimeSwitch = SunSwitch;
@@ -215,7 +215,7 @@ public partial class mobile_Assistants_SunSwitch_SunswitchConfig : Visi2PageBase
     {
         try
         {
-            if (SecurityHelper.HasRight(Assistants.SunswitchConfig, true, UserRightCategory.Del))
+            if (SecurityHelper.HasRight(Assistants.Sunswitch, true, UserRightCategory.Delete))
             {
                 SunSwitch.Delete();
                 Response.Redirect("Sunswitch.aspx");

@@ -34,7 +34,7 @@ public partial class mobile_Assistants_SunSwitch_SunswitchConfig : Visi2PageBase
     
     protected global::System.Web.Profile.DefaultProfile Profile {
         get {
-            return ((global::System.Web.Profile.DefaultProfile)(((global::System.Web.UI.Control)(this)).Context.Profile));
+            return ((global::System.Web.Profile.DefaultProfile)(this.Context.Profile));
         }
     }
     
