@@ -15,7 +15,7 @@ public class Panels_Mobile_Assistants_WakeUpConfig : Visi2PageBase, System.Web.S
     protected ASP.usercontrols_button_ascx ButtonSnooze;
     protected ASP.usercontrols_button_ascx ButtonOff;
     protected System.Web.UI.WebControls.Label LabelVolume;
-    protected ASP.usercontrols_slider_ascx SliderVolume;
+    protected global::UserControls_Slider SliderVolume;
     protected ASP.usercontrols_button_ascx ButtonShowHideProperties;
     protected System.Web.UI.WebControls.Label LabelDesc;
     protected System.Web.UI.WebControls.TextBox TextBoxDescription;
@@ -42,10 +42,10 @@ public class Panels_Mobile_Assistants_WakeUpConfig : Visi2PageBase, System.Web.S
     protected ASP.usercontrols_button_ascx ButtonBack;
     protected System.Web.UI.UpdatePanel UpdatePanel;
     protected void Page_Load(object sender, System.EventArgs e) {
-        if (!SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Wakeup, true, HouseBaseData.Enum.UserRightCategory.AccessEdit)) {
+        if (!SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Alarmclock, true, HouseBaseData.Enum.UserRightCategory.Edit)) {
             ButtonShowHideProperties.Parent.Controls.Remove(ButtonShowHideProperties);
         }
-        if (!SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Wakeup, true, HouseBaseData.Enum.UserRightCategory.AccessDelete)) {
+        if (!SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Alarmclock, true, HouseBaseData.Enum.UserRightCategory.Delete)) {
             ButtonDelete.Parent.Controls.Remove(ButtonDelete);
         }
         string string_ = string.Empty;
@@ -130,7 +130,7 @@ public class Panels_Mobile_Assistants_WakeUpConfig : Visi2PageBase, System.Web.S
             DivSettingsSound.Visible = false;
             // Cloud MediaTube --> favorite
             ListBoxFavorites.Items.Clear();
-            foreach (System.Web.UI.WebControls.ListItem item in InterfacesAndClasses2.ScriptRunner.ScriptHelper.GetAudioFavorites(Visi2Helper.HouseBasePath, _mediaTube.EntryName)) {
+            foreach (System.Web.UI.WebControls.ListItem item in ScriptHelper.GetAudioFavorites(Visi2Helper.HouseBasePath, _mediaTube.EntryName)) {
                 if (!string.IsNullOrEmpty(item.Value)) {
                     ListBoxFavorites.Items.Add(new System.Web.UI.WebControls.ListItem(item.Text, item.Value));
                 }
@@ -278,7 +278,7 @@ public class Panels_Mobile_Assistants_WakeUpConfig : Visi2PageBase, System.Web.S
     }
     protected void ButtonDeleteClicked(object sender, System.EventArgs e) {
         try {
-            if (SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Wakeup, true, HouseBaseData.Enum.UserRightCategory.AccessDelete)) {
+            if (SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Alarmclock, true, HouseBaseData.Enum.UserRightCategory.Delete)) {
                 _hbNode.Delete();
                 Response.Redirect("WakeUps.aspx");
                 return;
@@ -291,7 +291,7 @@ public class Panels_Mobile_Assistants_WakeUpConfig : Visi2PageBase, System.Web.S
         System.Web.UI.ScriptManager.RegisterStartupScript(this, GetType(), "error", "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.MSG_ERROR_NOT_ENOUGH_RIGHTS) + "');", true);
     }
     protected void ButtonSaveClicked(object sender, System.EventArgs e) {
-        if (SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Wakeup, true, HouseBaseData.Enum.UserRightCategory.AccessEdit)) {
+        if (SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Alarmclock, true, HouseBaseData.Enum.UserRightCategory.Edit)) {
             if (!string.IsNullOrEmpty(ListBoxTube.SelectedValue)) {
                 var _mediaTube = HouseBaseData.Actors.HBMediaTube.FindByName(ListBoxTube.SelectedValue, Visi2Helper.HouseBasePath);
                 if (_mediaTube != null) {
@@ -347,13 +347,13 @@ public class Panels_Mobile_Assistants_WakeUpConfig : Visi2PageBase, System.Web.S
     }
     protected new global::System.Web.Profile.DefaultProfile Profile {
         get {
-            return ((global::System.Web.Profile.DefaultProfile)(((System.Web.UI.Control)(this)).Context.Profile));
+            return ((global::System.Web.Profile.DefaultProfile)(this.Context.Profile));
         }
     }
 
     protected global::ASP.global_asax ApplicationInstance {
         get {
-            return ((global::ASP.global_asax)(((System.Web.UI.Control)(this)).Context.ApplicationInstance));
+            return ((global::ASP.global_asax)(this.Context.ApplicationInstance));
         }
     }
 }
