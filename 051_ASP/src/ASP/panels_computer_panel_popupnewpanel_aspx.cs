@@ -59,7 +59,7 @@ namespace ASP {
             #line hidden
             
             #line 29 "..\..\Panels\Computer\Panel\PopUpNewPanel.aspx"
-            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_CREATE_NEW_PANEL", null), null);
+            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_CREATE_NEW_PANEL"), null);
             
             #line default
             #line hidden
@@ -98,7 +98,7 @@ namespace ASP {
             #line hidden
             
             #line 45 "..\..\Panels\Computer\Panel\PopUpNewPanel.aspx"
-            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "PANEL_NAME", null), null);
+            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "PANEL_NAME"), null);
             
             #line default
             #line hidden
@@ -192,7 +192,7 @@ namespace ASP {
             #line hidden
             
             #line 47 "..\..\Panels\Computer\Panel\PopUpNewPanel.aspx"
-            @__ctrl1.ErrorMessage = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_MSG_ERROR_INSERT_NAME", null), null);
+            @__ctrl1.ErrorMessage = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_MSG_ERROR_INSERT_NAME"), null);
             
             #line default
             #line hidden
@@ -221,7 +221,7 @@ namespace ASP {
             #line hidden
             
             #line 51 "..\..\Panels\Computer\Panel\PopUpNewPanel.aspx"
-            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "DESCRIPTION", null), null);
+            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "DESCRIPTION"), null);
             
             #line default
             #line hidden
@@ -303,7 +303,7 @@ namespace ASP {
             #line hidden
             
             #line 56 "..\..\Panels\Computer\Panel\PopUpNewPanel.aspx"
-            @__ctrl1.ErrorMessage = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "MSG_ERROR_PANEL_EXSITS_ALREADY", null), null);
+            @__ctrl1.ErrorMessage = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "MSG_ERROR_PANEL_EXSITS_ALREADY"), null);
             
             #line default
             #line hidden
@@ -356,13 +356,13 @@ namespace ASP {
             #line hidden
             
             #line 63 "..\..\Panels\Computer\Panel\PopUpNewPanel.aspx"
-            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "BUTTON_SAVE", null), null);
+            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "BUTTON_SAVE"), null);
             
             #line default
             #line hidden
             
             #line 63 "..\..\Panels\Computer\Panel\PopUpNewPanel.aspx"
-            @__ctrl1.Tooltip = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "SAVE_AND_CLOSE", null), null);
+            @__ctrl1.Tooltip = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "SAVE_AND_CLOSE"), null);
             
             #line default
             #line hidden
@@ -456,13 +456,13 @@ namespace ASP {
             #line hidden
             
             #line 67 "..\..\Panels\Computer\Panel\PopUpNewPanel.aspx"
-            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "BUTTON_CLOSE", null), null);
+            @__ctrl1.Text = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "BUTTON_CLOSE"), null);
             
             #line default
             #line hidden
             
             #line 67 "..\..\Panels\Computer\Panel\PopUpNewPanel.aspx"
-            @__ctrl1.Tooltip = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "BUTTON_CLOSE", null), null);
+            @__ctrl1.Tooltip = System.Convert.ToString(this.GetGlobalResourceObject("Resource", "BUTTON_CLOSE"), null);
             
             #line default
             #line hidden
