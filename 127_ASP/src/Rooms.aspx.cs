@@ -23,15 +23,12 @@ public class Panels_Computer_Assistants_Rooms_Rooms : Visi2PageBase, IRequiresSe
 
     protected void Page_Load(object sender, EventArgs e)
     {
+        // One map entry per map: its rooms (RoomEntry rows) and the box for a new room.
         foreach (HBMap map in HBMap.FindAll())
         {
-            foreach (string room in map.Rooms)
-            {
-                var entry = (Panels_Computer_Assistants_Rooms_RoomEntry)LoadControl(typeof(ASP.panels_computer_assistants_rooms_roomentry_ascx), null);
-                entry.RoomName = room;
-                entry.Map = map.EntryName;
-                MainPlaceHolder.Controls.Add(entry);
-            }
+            var entry = (Panels_Computer_Assistants_Rooms_MapEntry)LoadControl("MapEntry.ascx");
+            entry.Map = map;
+            MainPlaceHolder.Controls.Add(entry);
         }
 
         LoadMissingElements();

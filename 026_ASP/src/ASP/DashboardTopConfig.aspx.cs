@@ -7,7 +7,7 @@ namespace ASP
     /// <summary>
     /// panels_computer_dashboard_dashboardtopconfig_aspx
     /// </summary>
-    public class panels_computer_dashboard_dashboardtopconfig_aspx : global::Panels_Computer_Dashboard_DashboardTopConfig, System.Web.IHttpHandler {
+    public class panels_computer_dashboard_dashboardtopconfig_aspx : global::Panels_Computer_Dashboard_DashboardTopConfig, System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler {
         
         /// <summary>
         /// Page type for the dashboard top-bar settings screen. It wires the general, weather and

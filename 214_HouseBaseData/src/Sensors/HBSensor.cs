@@ -6,7 +6,7 @@ namespace HouseBaseData.Sensors
     /// <summary>
     /// Base of the sensor nodes (switches, detectors, alarms, meteo, meters, ...).
     /// </summary>
-    public class HBSensor : HBDevice
+    public partial class HBSensor : HBDevice
     {
         public HBSensor(string houseBasePath)
             : base(houseBasePath)
@@ -59,7 +59,7 @@ namespace HouseBaseData.Sensors
         /// <summary>
         /// A position of a sensor.
         /// </summary>
-        public class PositionData
+        public partial class PositionData
         {
             public double Latitude { get; set; }
             public double Longitude { get; set; }
