@@ -260,8 +260,10 @@ public partial class UserControls_Config_PrgEditControl : System.Web.UI.UserCont
         {
             foreach (var image in Images)
             {
-                var attributes = image.Attributes;
-                attributes["style"] = attributes["style"] + "margin-top:20px; margin-left:20px;";
+                // Set through Style: the panel is updated more than once, and Mono's style parser refuses a
+                // property that stands twice in the text.
+                image.Style["margin-top"] = "20px";
+                image.Style["margin-left"] = "20px";
                 FunctionImages.Controls.Add(image);
             }
 

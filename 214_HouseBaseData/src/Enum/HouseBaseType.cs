@@ -143,6 +143,9 @@ namespace HouseBaseData.Enum
         InputAnalog,
         BtGpsTracker,
         ERP_Ecu,
-        Cluster
+        Cluster,
+
+        // Alarm zones (Controls/AlarmZones; 092's ConnectToAlarmZoneControl)
+        ALARMZONE
     }
 }

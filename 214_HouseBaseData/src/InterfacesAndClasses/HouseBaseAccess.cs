@@ -13,7 +13,7 @@ namespace InterfacesAndClasses
     /// file store) and adds what those callers use beyond it: the old path name, the map position,
     /// templates and the ".desc" descriptions of properties.
     /// </summary>
-    public class HouseBaseAccess : HouseBaseNode
+    public class HouseBaseAccess : HouseBaseNode, InterfacesAndClasses2.HBA
     {
         /// <summary>
         /// Access counts per property path (HBNode.AccessCounterEntry), shared by all nodes.

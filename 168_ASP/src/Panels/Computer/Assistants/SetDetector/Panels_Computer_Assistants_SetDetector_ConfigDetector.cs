@@ -42,9 +42,9 @@ namespace Panels.Computer.Assistants.SetDetector {
         
         protected ASP.usercontrols_config_configtabvisualisationcontrol_ascx ConfigTabVisu;
         
-        protected ASP.usercontrols_config_configtabprgcontrol_ascx ConfigTabPrg;
+        protected global::UserControls_Config_ConfigTabPrg ConfigTabPrg;
         
-        protected ASP.usercontrols_config_configtabinterfacecontrol_ascx ConfigTabInterface;
+        protected global::UserControls_Config_ConfigTabInterface ConfigTabInterface;
         
         protected ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx ConfigTabFunctionDesc;
         
