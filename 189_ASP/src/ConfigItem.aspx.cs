@@ -20,8 +20,8 @@ public class Panels_Computer_Assistants_SetItem_ConfigItem : Visi2PageBase
     protected ASP.usercontrols_config_configtabcontrol_ascx ConfigTabItem;
     protected ASP.usercontrols_config_configtabpositioncontrol_ascx ConfigTabPosition;
     protected ASP.usercontrols_config_configtabvisualisationcontrol_ascx ConfigTabVisu;
-    protected ASP.usercontrols_config_configtabprgcontrol_ascx ConfigTabPrg;
-    protected ASP.usercontrols_config_configtabinterfacecontrol_ascx ConfigTabInterface;
+    protected global::UserControls_Config_ConfigTabPrg ConfigTabPrg;
+    protected global::UserControls_Config_ConfigTabInterface ConfigTabInterface;
     protected ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx ConfigTabFunctionDesc;
 
     private string _entryname;
