@@ -718,7 +718,7 @@ public partial class Panels_Computer_Assistants_SetTaster_ConfigTaster : Visi2Pa
 
         // The button for editing scenes depends only on the user's scene right, not on which
         // corners exist.
-        ConfigRowEditScenes.Visible = SecurityHelper.HasRight(Assistants.Scenes, false, UserRightCategory.NO_RIGHT);
+        ConfigRowEditScenes.Visible = SecurityHelper.HasRight(Assistants.Scene, false, UserRightCategory.NO_RIGHT);
 
         if (!ConfigRowSceneTopLeft.Visible && !ConfigRowSceneTopRight.Visible && !ConfigRowSceneBottomLeft.Visible && !ConfigRowSceneBottomRight.Visible)
         {

@@ -2658,14 +2658,14 @@ namespace ASP {
         /// <summary>
         /// ConfigTabPrg control.
         /// </summary>
-        private global::ASP.usercontrols_config_configtabprgcontrol_ascx __BuildControlConfigTabPrg() {
-            global::ASP.usercontrols_config_configtabprgcontrol_ascx __ctrl;
+        private global::UserControls_Config_ConfigTabPrg __BuildControlConfigTabPrg() {
+            global::UserControls_Config_ConfigTabPrg __ctrl;
             global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                __ctrl = ((global::ASP.usercontrols_config_configtabprgcontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabprgcontrol_ascx))));
+                __ctrl = ((global::UserControls_Config_ConfigTabPrg)(serviceProvider.GetService(typeof(global::UserControls_Config_ConfigTabPrg))));
             }
             else {
-                __ctrl = new global::ASP.usercontrols_config_configtabprgcontrol_ascx();
+                __ctrl = (global::UserControls_Config_ConfigTabPrg)this.LoadControl("~/UserControls/Config/ConfigTabPrgControl.ascx");
             }
             this.ConfigTabPrg = __ctrl;
             __ctrl.InitializeAsUserControl(this.Page);
@@ -2676,14 +2676,14 @@ namespace ASP {
         /// <summary>
         /// ConfigTabInterface control.
         /// </summary>
-        private global::ASP.usercontrols_config_configtabinterfacecontrol_ascx __BuildControlConfigTabInterface() {
-            global::ASP.usercontrols_config_configtabinterfacecontrol_ascx __ctrl;
+        private global::UserControls_Config_ConfigTabInterface __BuildControlConfigTabInterface() {
+            global::UserControls_Config_ConfigTabInterface __ctrl;
             global::System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((serviceProvider != null)) {
-                __ctrl = ((global::ASP.usercontrols_config_configtabinterfacecontrol_ascx)(serviceProvider.GetService(typeof(global::ASP.usercontrols_config_configtabinterfacecontrol_ascx))));
+                __ctrl = ((global::UserControls_Config_ConfigTabInterface)(serviceProvider.GetService(typeof(global::UserControls_Config_ConfigTabInterface))));
             }
             else {
-                __ctrl = new global::ASP.usercontrols_config_configtabinterfacecontrol_ascx();
+                __ctrl = (global::UserControls_Config_ConfigTabInterface)this.LoadControl("~/UserControls/Config/ConfigTabInterfaceControl.ascx");
             }
             this.ConfigTabInterface = __ctrl;
             __ctrl.InitializeAsUserControl(this.Page);
@@ -2727,10 +2727,10 @@ namespace ASP {
             global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx configTabVisu = this.__BuildControlConfigTabVisu();
             __parser.AddParsedSubObject(configTabVisu);
             __parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n"));
-            global::ASP.usercontrols_config_configtabprgcontrol_ascx configTabPrg = this.__BuildControlConfigTabPrg();
+            global::UserControls_Config_ConfigTabPrg configTabPrg = this.__BuildControlConfigTabPrg();
             __parser.AddParsedSubObject(configTabPrg);
             __parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n"));
-            global::ASP.usercontrols_config_configtabinterfacecontrol_ascx configTabInterface = this.__BuildControlConfigTabInterface();
+            global::UserControls_Config_ConfigTabInterface configTabInterface = this.__BuildControlConfigTabInterface();
             __parser.AddParsedSubObject(configTabInterface);
             __parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n"));
             global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx configTabFunctionDesc = this.__BuildControlConfigTabFunctionDesc();

@@ -11,6 +11,8 @@ namespace HouseBaseData.Enum
         Prg = 3,
         Add = 4,
         Delete = 5,
+        // No right of the category: the assistant's own right decides (065's ConfigTaster).
+        NO_RIGHT = 0,
     }
 
     public enum UserRightsMisc

@@ -9,5 +9,20 @@ namespace Resources
         {
             get { return ResourceManager.GetString("DOWNLOAD_FILE", resourceCulture); }
         }
+
+        public static string HOUSEBASE_TYPE_RELAIS_SHORT
+        {
+            get { return ResourceManager.GetString("HOUSEBASE_TYPE_RELAIS_SHORT", resourceCulture); }
+        }
+
+        public static string HOUSEBASE_TYPE_SHUTTER_SHORT
+        {
+            get { return ResourceManager.GetString("HOUSEBASE_TYPE_SHUTTER_SHORT", resourceCulture); }
+        }
+
+        public static string HOUSEBASE_TYPE_ALARM_SHORT
+        {
+            get { return ResourceManager.GetString("HOUSEBASE_TYPE_ALARM_SHORT", resourceCulture); }
+        }
     }
 }
