@@ -3,7 +3,7 @@
 namespace ASP {
     
     
-    public class panels_computer_assistants_setdirector_popupdirector_aspx : global::Panels_Computer_Assistants_SetDirector_PopUpDirector, System.Web.IHttpHandler {
+    public class panels_computer_assistants_setdirector_popupdirector_aspx : global::Panels_Computer_Assistants_SetDirector_PopUpDirector, System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler {
         
         private static bool @__initialized;
         
@@ -32,14 +32,14 @@ namespace ASP {
         }
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx @__BuildControldirectorMobileMobile() {
+        private global::Mobile_UserControls_MobileMapPopupDirector @__BuildControldirectorMobileMobile() {
             global::System.IServiceProvider serviceProvider_00 = global::WebObjectActivatorStandIn.WebObjectActivator;
-            global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx @__ctrl_00;
+            global::Mobile_UserControls_MobileMapPopupDirector @__ctrl_00;
             if ((serviceProvider_00 != null)) {
-                @__ctrl_00 = (global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx)));
+                @__ctrl_00 = (global::Mobile_UserControls_MobileMapPopupDirector)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::Mobile_UserControls_MobileMapPopupDirector)));
             }
             else {
-                @__ctrl_00 = new global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx();
+                @__ctrl_00 = (global::Mobile_UserControls_MobileMapPopupDirector)this.LoadControl("~/mobile/UserControls/MobileMapPopupDirector.ascx");
             }
             this.directorMobileMobile = @__ctrl_00;
             @__ctrl_00.InitializeAsUserControl(this.Page);
@@ -56,7 +56,7 @@ namespace ASP {
             ((System.Web.UI.IAttributeAccessor)(@__ctrl)).SetAttribute("class", "ib_mobile_ButtonContainer w-100");
             global::System.Web.UI.IParserAccessor @__parser = ((global::System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::ASP.mobile_usercontrols_mobilemappopupdirector_ascx @__ctrl2 = this.@__BuildControldirectorMobileMobile();
+            global::Mobile_UserControls_MobileMapPopupDirector @__ctrl2 = this.@__BuildControldirectorMobileMobile();
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            "));
             return @__ctrl;
