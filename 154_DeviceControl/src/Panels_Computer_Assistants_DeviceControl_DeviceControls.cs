@@ -29,14 +29,14 @@ public class Panels_Computer_Assistants_DeviceControl_DeviceControls : Visi2Page
     protected void Page_Load(object sender, EventArgs e)
     {
         // The view right is checked before anything else on the page is built or redirected.
-        SecurityHelper.CheckRight(Configuration.HOUSEBASE_CONFIG_FUNCTION, false, UserRightCategory.View);
+        SecurityHelper.CheckRight(Configuration.DeviceControl, false, UserRightCategory.Show);
 
         // Without the edit right, the create button is taken out of the control tree rather than
         // just hidden.
-        if (!SecurityHelper.HasRight(Configuration.HOUSEBASE_CONFIG_FUNCTION, false, UserRightCategory.Edit))
+        if (!SecurityHelper.HasRight(Configuration.DeviceControl, false, UserRightCategory.Edit))
             ButtonNew.Parent.Controls.Remove(ButtonNew);
 
-        if (!SecurityHelper.HasRight(Configuration.HOUSEBASE_CONFIG_FUNCTION, false, UserRightCategory.Restart))
+        if (!SecurityHelper.HasRight(Configuration.DeviceControl, false, UserRightCategory.Restart))
             tr_restart.Visible = false;
 
         //Basic Redirection, if Query String is used, then go for it

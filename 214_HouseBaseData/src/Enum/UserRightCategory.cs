@@ -13,6 +13,8 @@ namespace HouseBaseData.Enum
         Delete = 5,
         // No right of the category: the assistant's own right decides (065's ConfigTaster).
         NO_RIGHT = 0,
+        // Restarting the programs (154's DeviceControls).
+        Restart = 6,
     }
 
     public enum UserRightsMisc

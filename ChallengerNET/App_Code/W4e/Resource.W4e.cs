@@ -24,5 +24,15 @@ namespace Resources
         {
             get { return ResourceManager.GetString("HOUSEBASE_TYPE_ALARM_SHORT", resourceCulture); }
         }
+
+        public static string MSG_HOUSEBASE_MANAGER_WILL_REBOOT_SHORTLY
+        {
+            get { return ResourceManager.GetString("MSG_HOUSEBASE_MANAGER_WILL_REBOOT_SHORTLY", resourceCulture); }
+        }
+
+        public static string MSG_MEDIA_SERVER_WILL_REBOOT_SHORTLY
+        {
+            get { return ResourceManager.GetString("MSG_MEDIA_SERVER_WILL_REBOOT_SHORTLY", resourceCulture); }
+        }
     }
 }
