@@ -7,7 +7,7 @@ public partial class Panels_Computer_Assistants_IADisplays_PopUpIADisplay {
     /// Auto-generated field.
     /// To modify move field declaration from designer file to code-behind file.
     /// </remarks>
-    protected global::ASP.usercontrols_refreshpicture_ascx ImagePreview;
+    protected global::UserControls_RefreshPicture ImagePreview;
     
     /// <summary>
     /// DivImagePreview control.

@@ -34,5 +34,15 @@ namespace Resources
         {
             get { return ResourceManager.GetString("MSG_MEDIA_SERVER_WILL_REBOOT_SHORTLY", resourceCulture); }
         }
+
+        public static string POPUP_NEW_MSG_ERROR_DISPLAY_ALREADY_EXISTS
+        {
+            get { return ResourceManager.GetString("POPUP_NEW_MSG_ERROR_DISPLAY_ALREADY_EXISTS", resourceCulture); }
+        }
+
+        public static string POPUP_NEW_CREATE
+        {
+            get { return ResourceManager.GetString("POPUP_NEW_CREATE", resourceCulture); }
+        }
     }
 }
