@@ -34,11 +34,6 @@ namespace Resources
             get { return ResourceManager.GetString("FILE", resourceCulture); }
         }
 
-        public static string HOUSEBASE_TYPE_SHUTTER_SHORT
-        {
-            get { return ResourceManager.GetString("HOUSEBASE_TYPE_SHUTTER_SHORT", resourceCulture); }
-        }
-
         public static string PLAYLIST
         {
             get { return ResourceManager.GetString("PLAYLIST", resourceCulture); }
