@@ -3,17 +3,14 @@
 <%@ Import Namespace="System.Threading" %>
 
 <%@ Register src="../../../../UserControls/CameraPicture.ascx" tagname="CameraPicture" tagprefix="uc4" %>
-<%@ Register src="../../../../UserControls/Pagination.ascx" tagname="Pagination" tagprefix="uc3" %>
 
 <%
     string urlCssFile1 = (string)GetGlobalResourceObject("GUIResource", "CSS_MAIN_DIR") + "/visi2.css";
     string urlCssFile2 = (string)GetGlobalResourceObject("GUIResource", "CSS_MAIN_DIR") + "/visi2PopUp.css";
 %>
 
-<asp:PlaceHolder runat="server">
     <link rel="stylesheet" type="text/css" href="<%=urlCssFile1 %>" >
     <link rel="stylesheet" type="text/css" href="<%=urlCssFile2 %>" >
-</asp:PlaceHolder>
 
 <!doctype html>
 <% 

@@ -71,7 +71,7 @@ public class Panels_Computer_Assistants_VideoCamera_ViewVideoCamera : Visi2PageB
 
     protected void ButtonCfg_OnClick(object sender, EventArgs e)
     {
-        string strUrl = PopUpInfo.Get(PopUpType.CameraConfig).ConfigPage;
+        string strUrl = PopUpInfo.Get(PopUpType.ConfigCamera).ConfigPage;
         strUrl = strUrl + "?entryname=" + Visi2Helper.UrlEncode(_hba.EntryName);
         strUrl = strUrl + "&BackAds=" + Visi2Helper.UrlEncode(Request.RawUrl);
         ScriptManager.RegisterStartupScript(this, GetType(), "showConfig", "top.setUrlOfCurrentIframe('" + HttpUtility.JavaScriptStringEncode(strUrl) + "');", true);

@@ -26,6 +26,7 @@ public enum PopUpType
     IADisplay,
     MediaVideoDev,
     ShowVideoConfiguration,
+    ConfigCamera,
     Meteo,
 }
 
