@@ -71,5 +71,25 @@ namespace ChallengerNET.Tests.W10e
                 Assert.True(pixel.B > 200 && pixel.R < 60 && pixel.G < 60, pixel.ToString());
             }
         }
+
+        [Fact]
+        public async Task PopUpCameraZoomsIntoTheCameraView()
+        {
+            _site.WriteProperty(Path.Combine("Sensors", "Cameras", "Porch"), "StandPic_PicPerMin", "30");
+            HttpClient client = _site.NewClient();
+            string url = "Panels/Computer/Assistants/VideoCamera/PopUpCamera.aspx?path=" + WebUtility.UrlEncode("/Sensors/Cameras/Porch");
+            string page = await client.GetStringAsync(url);
+            var form = new System.Collections.Generic.Dictionary<string, string>
+            {
+                ["__VIEWSTATE"] = WebUtility.HtmlDecode(Regex.Match(page, "id=\"__VIEWSTATE\" value=\"([^\"]*)\"").Groups[1].Value),
+                ["__EVENTVALIDATION"] = WebUtility.HtmlDecode(Regex.Match(page, "id=\"__EVENTVALIDATION\" value=\"([^\"]*)\"").Groups[1].Value),
+                ["__EVENTTARGET"] = Regex.Match(page, "name=\"([^\"]*ButtonViewCamPic\\$ImageButton)\"").Groups[1].Value,
+                ["__EVENTARGUMENT"] = string.Empty,
+            };
+
+            string answer = await (await client.PostAsync(url, new FormUrlEncodedContent(form))).Content.ReadAsStringAsync();
+
+            Assert.Contains("ViewVideoCamera.aspx?cam=Porch", answer);
+        }
     }
 }
