@@ -78,18 +78,33 @@ namespace ChallengerNET.Tests.W10e
             _site.WriteProperty(Path.Combine("Sensors", "Cameras", "Porch"), "StandPic_PicPerMin", "30");
             HttpClient client = _site.NewClient();
             string url = "Panels/Computer/Assistants/VideoCamera/PopUpCamera.aspx?path=" + WebUtility.UrlEncode("/Sensors/Cameras/Porch");
+            string answer = await Click(client, url, "ButtonViewCamPic");
+
+            Assert.Contains("ViewVideoCamera.aspx?cam=Porch", answer);
+        }
+
+        [Fact]
+        public async Task ViewVideoCameraOpensTheCameraConfiguration()
+        {
+            HttpClient client = _site.NewClient();
+
+            string answer = await Click(client, "Panels/Computer/Assistants/VideoCamera/ViewVideoCamera.aspx?cam=Garden", "ButtonCfg");
+
+            Assert.Contains("VideoCamera/ConfigVideoCamera.aspx?entryname=Garden", answer);
+        }
+
+        private static async Task<string> Click(HttpClient client, string url, string button)
+        {
             string page = await client.GetStringAsync(url);
             var form = new System.Collections.Generic.Dictionary<string, string>
             {
                 ["__VIEWSTATE"] = WebUtility.HtmlDecode(Regex.Match(page, "id=\"__VIEWSTATE\" value=\"([^\"]*)\"").Groups[1].Value),
                 ["__EVENTVALIDATION"] = WebUtility.HtmlDecode(Regex.Match(page, "id=\"__EVENTVALIDATION\" value=\"([^\"]*)\"").Groups[1].Value),
-                ["__EVENTTARGET"] = Regex.Match(page, "name=\"([^\"]*ButtonViewCamPic\\$ImageButton)\"").Groups[1].Value,
+                ["__EVENTTARGET"] = Regex.Match(page, "name=\"([^\"]*" + button + "\\$ImageButton)\"").Groups[1].Value,
                 ["__EVENTARGUMENT"] = string.Empty,
             };
 
-            string answer = await (await client.PostAsync(url, new FormUrlEncodedContent(form))).Content.ReadAsStringAsync();
-
-            Assert.Contains("ViewVideoCamera.aspx?cam=Porch", answer);
+            return await (await client.PostAsync(url, new FormUrlEncodedContent(form))).Content.ReadAsStringAsync();
         }
     }
 }
