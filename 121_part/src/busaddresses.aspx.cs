@@ -9,7 +9,6 @@ using System.Web.Security;
 using System.Web.UI.WebControls;
 using HouseBaseData;
 using HouseBaseData.Interface;
-using SharedHB.Net.Library;
 
 public partial class Panels_Computer_Assistants_Diagnosis_BusAddresses : Visi2PageBase
 {
@@ -21,7 +20,7 @@ public partial class Panels_Computer_Assistants_Diagnosis_BusAddresses : Visi2Pa
     {
         // Rights check runs before any control is built, so nothing is loaded for users without
         // super-user configuration rights.
-        SecurityHelper.CheckRight(HouseBaseData.Enum.Configuration.Configuration, ignoreUser: false, category:HouseBaseData.Enum.UserRightCategory.SuperUser);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.Configuration.BusAddresses, ignoreUser: false, category:HouseBaseData.Enum.UserRightCategory.SuperUser);
 
         foreach (HBInterface hbInterface in HBInterface.FindAll(false, null))
         {

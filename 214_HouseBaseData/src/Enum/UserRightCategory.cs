@@ -11,6 +11,7 @@ namespace HouseBaseData.Enum
         Prg = 3,
         Add = 4,
         Delete = 5,
+        SuperUser = 6,
     }
 
     public enum UserRightsMisc

@@ -61,6 +61,17 @@ namespace HouseBaseData.Interface
         }
 
         /// <summary>
+        /// Every interface below the house base root (the global one when none is given); disabled
+        /// ones only when ignoreDisableFlag is set.
+        /// </summary>
+        public static List<HBInterface> FindAll(bool ignoreDisableFlag = false, string houseBaseRoot = null)
+        {
+            return new HBNode(Path.Combine(houseBaseRoot ?? HouseBaseRoot, "Interface")).SubNodes
+                .Where(node => ignoreDisableFlag || !node.ReadBooleanText("Disabled", false))
+                .Select(node => new HBInterface(node.HouseBasePath)).ToList();
+        }
+
+        /// <summary>
         /// Same node as <see cref="FindByName"/>; callers check Exists() before they use it.
         /// </summary>
         public static HBInterface Create(string interfaceName)

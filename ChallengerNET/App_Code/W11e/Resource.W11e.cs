@@ -2,10 +2,16 @@ namespace Resources
 {
     public partial class Resource
     {
-        // Keys the W11e controls (KNX connection) use that the pieces in 001_Resources do not declare.
+        // Keys the W11e controls (KNX connection, bus address rows) use that the pieces in
+        // 001_Resources do not declare.
         public static string MSG_NOT_CONNECTED
         {
             get { return ResourceManager.GetString("MSG_NOT_CONNECTED", resourceCulture); }
+        }
+
+        public static string ACTOR
+        {
+            get { return ResourceManager.GetString("ACTOR", resourceCulture); }
         }
     }
 }
