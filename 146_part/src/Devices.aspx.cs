@@ -95,7 +95,7 @@ public partial class Panels_Computer_Assistants_Devices_Devices : Visi2PageBase
         }
 
         // Und wenn es ein Log gibt kann man es auch anzeigen.
-        bool showLog = Directory.Exists(Path.Combine(GlobalParameters.HousBaseRoot, "Log", "Analyzer_Log", "Controls_Devices_" + cloudDevice.EntryName));
+        bool showLog = Directory.Exists(Path.Combine(InterfacesAndClasses.GlobalParameters.HousBaseRoot, "Log", "Analyzer_Log", "Controls_Devices_" + cloudDevice.EntryName));
 
         if (showLog)
         {
