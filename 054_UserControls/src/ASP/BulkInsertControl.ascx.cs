@@ -47,9 +47,9 @@ namespace ASP
             // When an object activator is registered, creation goes through it, which allows
             // dependency injection. Otherwise a plain instance is constructed. Every builder here
             // follows the same pattern.
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.CheckBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.CheckBox))));
             }
             else
             {
@@ -82,9 +82,9 @@ namespace ASP
         private global::System.Web.UI.WebControls.Image __BuildControlImagePic()
         {
             global::System.Web.UI.WebControls.Image @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.Image)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Image))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Image)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Image))));
             }
             else
             {
@@ -126,9 +126,9 @@ namespace ASP
         private global::System.Web.UI.WebControls.Label __BuildControlLabelAddress()
         {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else
             {
@@ -153,9 +153,9 @@ namespace ASP
         private global::System.Web.UI.WebControls.TextBox __BuildControlTextBoxDesc()
         {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else
             {
@@ -178,9 +178,9 @@ namespace ASP
         private global::System.Web.UI.WebControls.ListBox __BuildControlListBoxMaps()
         {
             global::System.Web.UI.WebControls.ListBox @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.ListBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.ListBox))));
             }
             else
             {
@@ -206,9 +206,9 @@ namespace ASP
         private global::System.Web.UI.WebControls.Panel __BuildControlMapDropdown()
         {
             global::System.Web.UI.WebControls.Panel @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.Panel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Panel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel))));
             }
             else
             {
@@ -236,9 +236,9 @@ namespace ASP
         private global::System.Web.UI.WebControls.Panel __BuildControlInsertPanel()
         {
             global::System.Web.UI.WebControls.Panel @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.Panel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Panel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel))));
             }
             else
             {
@@ -295,9 +295,9 @@ namespace ASP
         private global::System.Web.UI.WebControls.Label __BuildControlNewMapMessage()
         {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label))));
             }
             else
             {
@@ -322,9 +322,9 @@ namespace ASP
         private global::System.Web.UI.WebControls.TextBox __BuildControlNewMapName()
         {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
+                @__ctrl = ((global::System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox))));
             }
             else
             {
@@ -345,9 +345,9 @@ namespace ASP
         private ASP.usercontrols_button_ascx __BuildControlNewMapAdd()
         {
             ASP.usercontrols_button_ascx @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((ASP.usercontrols_button_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_button_ascx))));
+                @__ctrl = ((ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_button_ascx))));
             }
             else
             {
@@ -375,9 +375,9 @@ namespace ASP
         private global::System.Web.UI.WebControls.Panel __BuildControlNewMap()
         {
             global::System.Web.UI.WebControls.Panel @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.WebControls.Panel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel))));
+                @__ctrl = ((global::System.Web.UI.WebControls.Panel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel))));
             }
             else
             {
@@ -575,9 +575,9 @@ namespace ASP
         private global::System.Web.UI.UpdatePanel __BuildControlBulkSingleUpdate()
         {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
+                @__ctrl = ((global::System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel))));
             }
             else
             {
@@ -653,9 +653,9 @@ namespace __ASP
         {
             // Each factory method builds its control without reflection. The activator, when
             // present, takes precedence in the same way as in the builders.
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                return global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_zeroconfig_newdevicecontrol_ascx));
+                return global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_zeroconfig_newdevicecontrol_ascx));
             }
             return new ASP.usercontrols_zeroconfig_newdevicecontrol_ascx();
         }
@@ -665,9 +665,9 @@ namespace __ASP
         /// </summary>
         private static object Create_ASP_usercontrols_zeroconfig_newnumbereddevicecontrol_ascx()
         {
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                return global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_zeroconfig_newnumbereddevicecontrol_ascx));
+                return global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_zeroconfig_newnumbereddevicecontrol_ascx));
             }
             return new ASP.usercontrols_zeroconfig_newnumbereddevicecontrol_ascx();
         }
@@ -677,9 +677,9 @@ namespace __ASP
         /// </summary>
         private static object Create_ASP_usercontrols_zeroconfig_bulkinsertcontrol_ascx()
         {
-            if ((global::System.Web.HttpRuntime.WebObjectActivator != null))
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null))
             {
-                return global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(ASP.usercontrols_zeroconfig_bulkinsertcontrol_ascx));
+                return global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(ASP.usercontrols_zeroconfig_bulkinsertcontrol_ascx));
             }
             return new ASP.usercontrols_zeroconfig_bulkinsertcontrol_ascx();
         }
