@@ -270,7 +270,7 @@ public partial class Panels_Computer_Assistants_InsertElement_AjaxInsertElement 
                     // Trigger the command NOW
                     var strCmd = string.Format("DirectGatewaySendValue \"{0}\", \"\", \"{1}\", \"STD\"", QuoteScriptString(insertDeviceDto.InterfaceName), identifyData.Command);
                     ScriptRunner.ScriptRunnerWrapper.RunScriptWithRefs(hbRoot.HouseBasePath, newDevice, null, strCmd,
-                      ref sScriptFullPath, ref dResult, ref sResult, ref sGif, ref s2, ref s3, ref s4, ref s5, ref s6, ref s7, ref s8, null, null);
+                      ref sScriptFullPath, ref dResult, ref sResult, ref sGif, ref s2, ref s3, ref s4, ref s5, ref s6, ref s7, ref s8);
                 }
             }
         }
