@@ -67,7 +67,7 @@
 
 
      <% System.Collections.SortedList strTest = new System.Collections.SortedList();
-        Scann(@"Actors\dimmer", Request.QueryString["PosP"]);
+        Scann(@"Actors\Dimmer", Request.QueryString["PosP"]);
         string strLevel1;
         string strLevel2;
         string strLevel3;
@@ -122,7 +122,7 @@
                }
            }%>
 
-        <% Scann(@"Actors\relais", Request.QueryString["PosP"]);
+        <% Scann(@"Actors\Relais", Request.QueryString["PosP"]);
 
             foreach (System.Collections.DictionaryEntry ItemLevel1 in NrTable)
             {
