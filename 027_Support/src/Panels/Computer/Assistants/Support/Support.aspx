@@ -1,6 +1,6 @@
 <%@ Page Title="" Language="C#" MasterPageFile="~/MasterPages/Bootstrap.master" AutoEventWireup="true"
     CodeFile="Support.aspx.cs" Inherits="Panels_Computer_Assistants_Support_Support"
-    Culture="auto" meta:resourcekey="PageResource1" UICulture="auto" %>
+    Culture="auto" UICulture="auto" %>
 <%@ Register TagPrefix="UserControls" TagName="Button" Src="~/UserControls/Button.ascx" %>
 
 <asp:Content runat="server" ID="head" ContentPlaceHolderID="head">
