@@ -9,9 +9,9 @@ public partial class PanelsComputerAssistantsSubscriptionSharing : Visi2PageBase
     /// Hides the base Master with the master page's generated type, so page code reaches its
     /// members without a cast.
     /// </summary>
-    public new ASP.masterpages_bootstrap_master Master
+    public new MasterPages_Bootstrap Master
     {
-        get { return ((ASP.masterpages_bootstrap_master)(base.Master)); }
+        get { return ((MasterPages_Bootstrap)(base.Master)); }
     }
 
     protected void Page_Init(object sender, EventArgs e)

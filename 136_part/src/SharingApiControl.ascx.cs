@@ -96,7 +96,7 @@ public class Panels_Computer_Assistants_Sharing_SharingApiControl : UserControl
         deviceRooms = new List<string>();
         previousWasRoom = false;
 
-        var relaisList = HBRelais.FindAll(null, "").OrderBy(o => o.PosRoom == "").ThenBy(o => o.PosRoom).ThenBy(o => o.DisplayName).ToList();
+        var relaisList = HBRelais.FindAll((HBRoot)null, "").OrderBy(o => o.PosRoom == "").ThenBy(o => o.PosRoom).ThenBy(o => o.DisplayName).ToList();
         foreach (var relais in relaisList)
         {
             previousWasRoom = SetupDevice(relais, HouseBaseType.Relais, relais.PosRoom, deviceRooms, previousWasRoom, hasEditRight);
@@ -109,7 +109,7 @@ public class Panels_Computer_Assistants_Sharing_SharingApiControl : UserControl
         deviceRooms = new List<string>();
         previousWasRoom = false;
 
-        var shutterList = HBShutter.FindAll(null).OrderBy(o => o.PosRoom == "").ThenBy(o => o.PosRoom).ThenBy(o => o.DisplayName).ToList();
+        var shutterList = HBShutter.FindAll((HBRoot)null).OrderBy(o => o.PosRoom == "").ThenBy(o => o.PosRoom).ThenBy(o => o.DisplayName).ToList();
         foreach (var shutter in shutterList)
         {
             previousWasRoom = SetupDevice(shutter, HouseBaseType.Shutter, shutter.PosRoom, deviceRooms, previousWasRoom, hasEditRight);
@@ -220,7 +220,7 @@ public class Panels_Computer_Assistants_Sharing_SharingApiControl : UserControl
             var api = kv.Key;
             var enabled = kv.Value;
             // The entry gets one allowed flag per API, in the same order as Apis.
-            var status = HbSharing.GetElement(api, hbType, device.EntryName, enabled).Allowed;
+            var status = HbSharing.GetElement(api, device, enabled).Allowed;
             apis.Add(new KeyValuePair<string, bool>(api, status));
         }
 
