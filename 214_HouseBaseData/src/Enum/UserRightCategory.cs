@@ -15,6 +15,8 @@ namespace HouseBaseData.Enum
         NO_RIGHT = 0,
         // Restarting the programs (154's DeviceControls).
         Restart = 6,
+        // The bus address diagnosis (121).
+        SuperUser = 7,
     }
 
     public enum UserRightsMisc
