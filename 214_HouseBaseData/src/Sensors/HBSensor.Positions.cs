@@ -13,7 +13,7 @@ namespace HouseBaseData.Sensors
     public partial class HBSensor
     {
         /// <summary>
-        /// The last <paramref name="maxEntries"/> lines of the position log, oldest first; with
+        /// The last <paramref name="maxEntries"/> lines of the position log, newest first; with
         /// <paramref name="positionsOnly"/>, without the lines that hold no position (the map needs
         /// positions; the position tab shows the others as they are). A position repeated on the following
         /// lines is one entry whose CounterHistorySamePosition counts the repeats (up to
@@ -48,6 +48,7 @@ namespace HouseBaseData.Sensors
                 }
                 history.Add(position);
             }
+            history.Reverse();
             return history;
         }
 

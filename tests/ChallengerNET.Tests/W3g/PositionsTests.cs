@@ -37,7 +37,7 @@ namespace ChallengerNET.Tests.W3g
 
             var body = new StringContent("{\"path\":\"Sensors%2FTracker%2FW3gBike\"}", Encoding.UTF8, "application/json");
             string history = await (await client.PostAsync(Page + "/LoadHistoryData", body)).Content.ReadAsStringAsync();
-            Assert.Equal("{\"d\":\"2024-01-01 10:00;47.5;8.25;400;-80;7;;51|2024-01-01 10:10;47.6;8.3;0;;;;50|\"}", history);
+            Assert.Equal("{\"d\":\"2024-01-01 10:10;47.6;8.3;0;;;;50|2024-01-01 10:00;47.5;8.25;400;-80;7;;51|\"}", history);
         }
 
         [Fact]

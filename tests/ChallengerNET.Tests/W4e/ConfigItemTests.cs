@@ -34,7 +34,7 @@ namespace ChallengerNET.Tests.W4e
         public async Task ThePositionTabListsTheLoggedPositionsNewestFirst()
         {
             _site.WriteProperty(Node, "Description", "Keys");
-            _site.WriteProperty(Node, "PositionLog", "01.05.2026 10:00;47.5;8.25;-90;7\nno fix\n02.05.2026 11:00;47.6;8.3");
+            _site.WriteProperty(Node, "PositionLog", "01.05.2026 10:00;47.5;8.25;0;-90;7\nno fix\n02.05.2026 11:00;47.6;8.3");
 
             string page = await Form.Open(_site.NewClient(), Url);
 
