@@ -137,6 +137,10 @@ namespace ScriptRunner.Engine
                 ScriptEngine.RunNodeProgram(c, wakeUp, "Prg_Snooze");
                 return null;
             });
+            // RaiseAlarmSensor/ResetAlarmSensor sensor, alarm (Alarm, Alarm1, Sabotage, ...): the alarm
+            // sensor's program for that alarm, Prg_<alarm> or Prg_<alarm>Reset (SetAlarm/PopUpAlarm.aspx).
+            Functions.Register("RaiseAlarmSensor", (c, a) => { ScriptEngine.RunNodeProgram(c, Find(c, Name(a), "Sensors", "Alarm"), "Prg_" + Values.ToText(Functions.Arg(a, 1))); return null; });
+            Functions.Register("ResetAlarmSensor", (c, a) => { ScriptEngine.RunNodeProgram(c, Find(c, Name(a), "Sensors", "Alarm"), "Prg_" + Values.ToText(Functions.Arg(a, 1)) + "Reset"); return null; });
 
             // DirectGatewaySendValue interface, nodeName, value[, type]: one command into the
             // interface's queue.

@@ -27,6 +27,7 @@ public enum PopUpType
     MediaVideoDev,
     ShowVideoConfiguration,
     Meteo,
+    Alarm,
 }
 
 /// <summary>
@@ -59,6 +60,7 @@ public partial class PopUpInfo
         { PopUpType.IADisplay, new PopUpInfo(PopUpType.IADisplay, "IADisplays/PopUpIADisplay.aspx", "IADisplays/ConfigIADisplay.aspx", "\\Sensors\\IADisplays") },
         { PopUpType.MediaVideoDev, new PopUpInfo(PopUpType.MediaVideoDev, "SetVideo/PopUpVideo.aspx", "SetVideo/ConfigVideo.aspx", "\\Sensors\\Cameras") },
         { PopUpType.Meteo, new PopUpInfo(PopUpType.Meteo, "SetMeteo/PopUp/PopUpMeteo.aspx", "SetMeteo/ConfigMeteo.aspx", "\\Sensors\\Meteo") },
+        { PopUpType.Alarm, new PopUpInfo(PopUpType.Alarm, "SetAlarm/PopUpAlarm.aspx", "SetAlarm/ConfigAlarm.aspx", "\\Sensors\\Alarm") },
     };
 
     private PopUpInfo(PopUpType type, string popUpPage, string configPage, string houseBaseSubPath)
