@@ -47,7 +47,7 @@ public class UserControls_Config_ConnectToAlarmZoneControl : System.Web.UI.UserC
         _hba = new HouseBaseAccess(Path.Combine(Visi2Helper.HouseBasePath, _subPath));
         // An alarm zone entry keeps separate programs per alarm mode, for example "Prg_alarm1" and
         // "Prg_alarm1Reset"; any other entry uses "Prg_On" and "Prg_Off".
-        if ((HouseBaseType)HouseBaseHelper.GetHouseBaseType(_hba) == HouseBaseType.ALARMZONE)
+        if ((HouseBaseType)HouseBaseHelper.GetHouseBaseType(_hba) == HouseBaseType.Alarm)
         {
             _prgOn = "Prg_" + _alarmMode;
             _prgOff = "Prg_" + _alarmMode + "Reset";

@@ -1,7 +1,8 @@
 namespace Resources
 {
     /// <summary>
-    /// Texts of the global resources that the alarm pop-up (SetAlarm/PopUpAlarm.aspx) reads and that
+    /// Texts of the global resources that the alarm pop-up (SetAlarm/PopUpAlarm.aspx) and the position tab
+    /// (ConfigTabPositionControl.ascx) read and that
     /// none of the resource files declares.
     /// </summary>
     public partial class Resource
@@ -24,6 +25,11 @@ namespace Resources
         public static string CONFIG_ALARM_BETTERY_ALARM
         {
             get { return ResourceManager.GetString("CONFIG_ALARM_BETTERY_ALARM", resourceCulture); }
+        }
+
+        public static string DOWNLOAD_FILE
+        {
+            get { return ResourceManager.GetString("DOWNLOAD_FILE", resourceCulture); }
         }
 
         public static string OPUP_ALARM_BUTTON_ALARM_TRIGGER_1_UNLOCK
