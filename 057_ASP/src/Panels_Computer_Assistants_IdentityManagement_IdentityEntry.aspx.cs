@@ -3,11 +3,7 @@ using System.Web.Profile;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using HouseBaseData;
-using UserControls.Config;
 using HouseBaseData.Controls.Identity;
-using PrivaVio.UserControls.Item;
-using Visi2;
-using PrivaVio.Classes;
 
 public partial class Panels_Computer_Assistants_IdentityManagement_IdentityEntry : System.Web.UI.UserControl
 {

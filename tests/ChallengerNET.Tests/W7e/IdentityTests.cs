@@ -1,0 +1,48 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Net;
+using System.Threading.Tasks;
+using ChallengerNET.Tests.W7b;
+using Xunit;
+
+namespace ChallengerNET.Tests.W7e
+{
+    /// <summary>
+    /// Identities and their tokens (~/Panels/Computer/Assistants/IdentityManagement/): identities
+    /// are kept under Controls/Identity/Identities of the data root.
+    /// </summary>
+    [Collection("Site")]
+    public class IdentityTests
+    {
+        private const string Identities = "Panels/Computer/Assistants/IdentityManagement/Identities.aspx";
+        private readonly SiteFixture _site;
+
+        public IdentityTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        private string IdentityNamed(string name)
+        {
+            string folder = Path.Combine(_site.DataRoot, "Controls", "Identity", "Identities");
+            return Directory.Exists(folder)
+                ? Directory.GetDirectories(folder).FirstOrDefault(d => File.Exists(Path.Combine(d, "Name.txt")) && File.ReadAllText(Path.Combine(d, "Name.txt")).TrimStart('\uFEFF') == name)
+                : null;
+        }
+
+        [Fact]
+        public async Task ANewIdentityLandsInTheDataRootAndIsListed()
+        {
+            var form = new BrowserForm(_site.NewClient());
+            await form.GetAsync(Identities);
+            await form.ClickAsync("ButtonNewIdentity");
+            await form.ClickAsync("PopUpNewIdentity$SaveClicked", new Dictionary<string, string> { ["PopUpNewIdentity$InputTextbox"] = "W7e Alice" });
+
+            Assert.NotNull(IdentityNamed("W7e Alice"));
+            await form.GetAsync(Identities);
+            Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
+            Assert.Contains(">W7e Alice<", form.Body);
+        }
+    }
+}
