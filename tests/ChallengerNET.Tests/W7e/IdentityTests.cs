@@ -16,6 +16,7 @@ namespace ChallengerNET.Tests.W7e
     public class IdentityTests
     {
         private const string Identities = "Panels/Computer/Assistants/IdentityManagement/Identities.aspx";
+        private const string Categories = "Panels/Computer/Assistants/IdentityManagement/ConfigCategories.aspx";
         private readonly SiteFixture _site;
 
         public IdentityTests(SiteFixture site)
@@ -43,6 +44,29 @@ namespace ChallengerNET.Tests.W7e
             await form.GetAsync(Identities);
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
             Assert.Contains(">W7e Alice<", form.Body);
+        }
+
+        private string Read(string node, string name)
+        {
+            string file = Path.Combine(_site.DataRoot, node, name + ".txt");
+            return File.Exists(file) ? File.ReadAllText(file).TrimStart('\uFEFF') : string.Empty;
+        }
+
+        [Fact]
+        public async Task ANewCategoryIsStoredAndListedAndTheSameKeyTwiceIsRefused()
+        {
+            var form = new BrowserForm(_site.NewClient());
+            await form.GetAsync(Categories);
+            await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "w7eguest", ["TextBoxNewValue"] = "Guest" });
+            Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
+            Assert.Contains("w7eguest=Guest", Read("Controls/Identity/Identities", "Categories"));
+
+            await form.GetAsync(Categories);
+            Assert.Contains(">w7eguest<", form.Body);
+            await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "w7eguest", ["TextBoxNewValue"] = "Other" });
+            Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
+            Assert.Contains("altavioAlert(", form.Body);
+            Assert.DoesNotContain("Other", Read("Controls/Identity/Identities", "Categories"));
         }
     }
 }
