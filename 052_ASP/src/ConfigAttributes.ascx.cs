@@ -5,16 +5,11 @@ using System.Web.UI.WebControls;
 using HouseBaseData;
 
 using Resources;
-using Visi2;
 
 public partial class Panels_Computer_Assistants_IdentityManagement_ConfigAttributes : System.Web.UI.UserControl
 {
-    protected PlaceHolder CategoryPlaceHolder;
-    protected TextBox TextBoxNewKey;
-    protected TextBox TextBoxNewValue;
-    protected ASP.usercontrols_button_ascx NewEntry;
-    protected ASP.usercontrols_config_configrowcontrol_ascx ConfigrowNewEntry;
-    protected ASP.usercontrols_config_configtabcontrol_ascx ConfigTokenTab;
+    // The controls are declared and built by the other half of this class,
+    // Panels_Computer_Assistants_IdentityManagement_ConfigAttributes.cs.
 
     private HouseBaseData.Controls.Identity.HBIdentity _identity;
 

@@ -17,6 +17,8 @@ namespace ChallengerNET.Tests.W7e
     {
         private const string Identities = "Panels/Computer/Assistants/IdentityManagement/Identities.aspx";
         private const string Categories = "Panels/Computer/Assistants/IdentityManagement/ConfigCategories.aspx";
+        private const string ConfigIdentity = "Panels/Computer/Assistants/IdentityManagement/ConfigIdentity.aspx?Identity=";
+        private const string Sample = "Controls/Identity/Identities/ID000000001";
         private readonly SiteFixture _site;
 
         public IdentityTests(SiteFixture site)
@@ -67,6 +69,31 @@ namespace ChallengerNET.Tests.W7e
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
             Assert.Contains("altavioAlert(", form.Body);
             Assert.DoesNotContain("Other", Read("Controls/Identity/Identities", "Categories"));
+        }
+
+        [Fact]
+        public async Task TheIdentityPageGivesTheIdentityACategoryAndAnAttribute()
+        {
+            _site.WriteProperty("Controls/Identity/Identities", "Categories", "w7estaff=Staff");
+            var form = new BrowserForm(_site.NewClient());
+            string page = ConfigIdentity + WebUtility.UrlEncode(Path.Combine(_site.DataRoot, Sample));
+            try
+            {
+                await form.GetAsync(page);
+                await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "W7eCompany", ["TextBoxNewValue"] = "ACME" });
+                Assert.Contains("W7eCompany=ACME", Read("Controls/Identity/Identities", "Attributes"));
+                Assert.Equal("ACME", Read(Sample + "/Attributes", "W7eCompany"));
+
+                await form.GetAsync(page);
+                Assert.Contains(">W7eCompany<", form.Body);
+                await form.ClickAsync("EditIdentityTab$ButtonSave1", new Dictionary<string, string> { ["CategoryDropdown"] = "w7estaff" });
+                Assert.Equal("w7estaff", Read(Sample, "Category"));
+            }
+            finally
+            {
+                _site.DeleteProperty("Controls/Identity/Identities", "Attributes");
+                _site.DeleteProperty(Sample + "/Attributes", "W7eCompany");
+            }
         }
     }
 }
