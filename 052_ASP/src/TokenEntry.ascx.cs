@@ -96,7 +96,12 @@ public class Panels_Computer_Assistants_IdentityManagement_TokenEntry : System.W
 				// A key with no entry for this token leaves assosiated false, so unlinked keys
 				// show as not associated.
 				key.Association.TryGetValue(Token.Name, out assosiated);
-				temp.Assosiated = assosiated;
+				// Only on the first request: on a postback the switch keeps what the user set, which
+				// Save stores.
+				if (!IsPostBack)
+				{
+					temp.Assosiated = assosiated;
+				}
 
 				// Pass the key, this is used when the value is returned, so we later can save the values.
 				temp.KeyForSaving = key;

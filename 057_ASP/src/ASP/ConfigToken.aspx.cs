@@ -19,7 +19,7 @@ namespace ASP {
     /// enrolment console with its timer-driven refresh, and the delete row, on top of the base
     /// class that holds the event handlers.
     /// </summary>
-    public class panels_computer_assistants_identitymanagement_configtoken_aspx : global::Panels_Computer_Assistants_IdentityManagement_ConfigToken, System.Web.IHttpHandler {
+    public class panels_computer_assistants_identitymanagement_configtoken_aspx : global::Panels_Computer_Assistants_IdentityManagement_ConfigToken, System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler {
         private static bool @__initialized;
         
         private static object @__fileDependencies;
@@ -79,8 +79,8 @@ namespace ASP {
             // When an object activator is registered, the control is taken from it so dependency
             // injection can supply the instance. Otherwise it is created directly. Every control
             // on this page follows the same pattern.
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField)));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -112,8 +112,8 @@ namespace ASP {
         private System.Web.UI.WebControls.HiddenField @__BuildControlHiddenFieldReader() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
             #line 2 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.WebControls.HiddenField)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.WebControls.HiddenField)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HiddenField)));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HiddenField();
@@ -145,8 +145,8 @@ namespace ASP {
         private System.Web.UI.WebControls.DropDownList @__BuildControlReaderDropdown() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
             #line 137 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList)));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -196,8 +196,8 @@ namespace ASP {
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonStart() {
             global::ASP.usercontrols_button_ascx @__ctrl;
             #line 139 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx)));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -255,8 +255,8 @@ namespace ASP {
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonStop() {
             global::ASP.usercontrols_button_ascx @__ctrl;
             #line 141 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx)));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -302,8 +302,8 @@ namespace ASP {
         private System.Web.UI.WebControls.DropDownList @__BuildControlOptionDropDown() {
             System.Web.UI.WebControls.DropDownList @__ctrl;
             #line 151 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.WebControls.DropDownList)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.WebControls.DropDownList)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.DropDownList)));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.DropDownList();
@@ -338,8 +338,8 @@ namespace ASP {
         private System.Web.UI.WebControls.Panel @__BuildControlOptionPanel() {
             System.Web.UI.WebControls.Panel @__ctrl;
             #line 156 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.WebControls.Panel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Panel)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.WebControls.Panel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Panel)));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Panel();
@@ -428,8 +428,8 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowReader() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             #line 81 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx)));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -477,8 +477,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControl__control5() {
             System.Web.UI.WebControls.Label @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label)));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -507,8 +507,8 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private System.Web.UI.WebControls.Label @__BuildControl__control6() {
             System.Web.UI.WebControls.Label @__ctrl;
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label)));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -532,8 +532,8 @@ namespace ASP {
         private System.Web.UI.WebControls.TextBox @__BuildControlConsole() {
             System.Web.UI.WebControls.TextBox @__ctrl;
             #line 182 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.WebControls.TextBox)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.WebControls.TextBox)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.TextBox)));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.TextBox();
@@ -600,8 +600,8 @@ namespace ASP {
         private System.Web.UI.UpdatePanel @__BuildControlConsoleUpdatePanel() {
             System.Web.UI.UpdatePanel @__ctrl;
             #line 184 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel)));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
@@ -673,8 +673,8 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowemptycontrol_ascx @__BuildControlConsoleRow() {
             global::ASP.usercontrols_config_configrowemptycontrol_ascx @__ctrl;
             #line 169 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (global::ASP.usercontrols_config_configrowemptycontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowemptycontrol_ascx)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (global::ASP.usercontrols_config_configrowemptycontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowemptycontrol_ascx)));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowemptycontrol_ascx();
@@ -711,8 +711,8 @@ namespace ASP {
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonDelteToken() {
             global::ASP.usercontrols_button_ascx @__ctrl;
             #line 204 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (global::ASP.usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx)));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -784,8 +784,8 @@ namespace ASP {
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowDeleteIdentity() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
             #line 198 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx)));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -873,8 +873,8 @@ namespace ASP {
         private global::ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTokenTab() {
             global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
             #line 71 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (global::ASP.usercontrols_config_configtabcontrol_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (global::ASP.usercontrols_config_configtabcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx)));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabcontrol_ascx();
@@ -923,8 +923,8 @@ namespace ASP {
         private System.Web.UI.Timer @__BuildControlTimerAutoPostBack() {
             System.Web.UI.Timer @__ctrl;
             #line 9 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.Timer)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.Timer)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.Timer)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.Timer)));
             }
             else {
                 @__ctrl = new System.Web.UI.Timer();
@@ -989,8 +989,8 @@ namespace ASP {
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanelAutoPostBack() {
             System.Web.UI.UpdatePanel @__ctrl;
             #line 8 "ConfigToken.aspx"
-            if ((System.Web.HttpRuntime.WebObjectActivator != null)) {
-                @__ctrl = (System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel)));
+            if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+                @__ctrl = (System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel)));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
