@@ -143,9 +143,6 @@ namespace HouseBaseData.Enum
         InputAnalog,
         BtGpsTracker,
         ERP_Ecu,
-        Cluster,
-
-        // Alarm zones (Controls/AlarmZones; 092's ConnectToAlarmZoneControl)
-        ALARMZONE
+        Cluster
     }
 }

@@ -27,11 +27,6 @@ namespace Resources
             get { return ResourceManager.GetString("CONFIG_ALARM_BETTERY_ALARM", resourceCulture); }
         }
 
-        public static string DOWNLOAD_FILE
-        {
-            get { return ResourceManager.GetString("DOWNLOAD_FILE", resourceCulture); }
-        }
-
         public static string OPUP_ALARM_BUTTON_ALARM_TRIGGER_1_UNLOCK
         {
             get { return ResourceManager.GetString("OPUP_ALARM_BUTTON_ALARM_TRIGGER_1_UNLOCK", resourceCulture); }
