@@ -55,6 +55,26 @@ namespace ChallengerNET.Tests.W9e
         }
 
         [Fact]
+        public async Task ASavedTriggerRunsItsProgramOnceTheMetersValueCrossesItsRule()
+        {
+            _site.WriteProperty("Actors/Relais/SampleRelais", "ProcValue", "0");
+            _site.WriteProperty("Sensors/Meters/Solar", "Medium", "Electricity");
+            _site.WriteProperty("Sensors/Meters/Solar/Consumption", "MaxValue", "100");
+            _site.WriteProperty("Sensors/Meters/Solar/Consumption/Triggers/High", "Prg", "RelaisOn \"SampleRelais\"");
+            await Click(Page + "Solar", "MeterTriggerTab$ButtonSave1$ImageButton", true,
+                new Dictionary<string, string> { ["ValueUpThreshold"] = "50", ["ValueDownThreshold"] = "999" });
+
+            // As the manager's Trigger_Control (224) checks a trigger: the rule with the measured value, then its Prg.
+            var runner = new global::ScriptRunner.ScriptRunnerService();
+            string trigger = Path.Combine(_site.DataRoot, "Sensors", "Meters", "Solar", "Consumption", "Triggers", "High");
+            string rule = Read("Sensors/Meters/Solar/Consumption/Triggers/High", "Rule");
+            Assert.False(runner.EvalInternal(_site.DataRoot, rule, null, 40, null, null, null, null, null, null, null, null, null));
+            Assert.True(runner.EvalInternal(_site.DataRoot, rule, null, 60, null, null, null, null, null, null, null, null, null));
+            runner.RunScriptInternal(_site.DataRoot, new HouseBaseData.HBNode(trigger), "Prg", null, null, 60, null, null, null, null, null, null, null, null, null);
+            Assert.Equal("1", Read("Actors/Relais/SampleRelais", "ProcValue"));
+        }
+
+        [Fact]
         public async Task TheEditorSavesTheTriggersProgramDelayAndBlockTime()
         {
             _site.WriteProperty("Sensors/Meters/Pool", "Medium", "Water");
@@ -68,6 +88,20 @@ namespace ChallengerNET.Tests.W9e
             Assert.Equal("RelaisOn \"SampleRelais\"", Read(trigger, "Prg"));
             Assert.Equal("Value > 5", Read(trigger, "Rule"));
             Assert.Equal("0", Read(trigger, "DelayTime"));
+            Assert.Equal("NowMin", Read(trigger, "Value"));
+        }
+
+        [Fact]
+        public async Task TheSeparatorLineIsNotSavedAsTheTriggersValue()
+        {
+            _site.WriteProperty("Sensors/Meters/Well", "Medium", "Water");
+            _site.WriteProperty("Sensors/Meters/Well/Consumption/Triggers/Dry", "Rule", "Value < 1");
+
+            await Click(Deep + "Well&trigger=Dry", "ConfigTabMeteoTrigger$ButtonSave1$ImageButton", true,
+                new Dictionary<string, string> { ["DescTrigger"] = "Dry well", ["DropDownValueType"] = "-" });
+
+            Assert.Equal("Dry well", Read("Sensors/Meters/Well/Consumption/Triggers/Dry", "Description"));
+            Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Sensors", "Meters", "Well", "Consumption", "Triggers", "Dry", "Value.txt")));
         }
 
         [Fact]
