@@ -29,8 +29,7 @@ namespace ChallengerNET.Tests.W9e
         public async Task AddingATriggerMakesItsNodeAndShowsIt()
         {
             _site.WriteProperty("Sensors/Meters/Heat", "Medium", "Heating");
-            // 214's CreateNewMeterTrigger names the Triggers node without making its folder: the meter holds one.
-            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Sensors", "Meters", "Heat", "Consumption", "Triggers"));
+            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Sensors", "Meters", "Heat", "Consumption"));
 
             await Click(Page + "Heat", "addTriggerButton", false);
 

@@ -401,7 +401,7 @@ namespace HouseBaseData.Sensors.Meters
 
         public HBMeterTrigger CreateNewMeterTrigger(string name)
         {
-            if (!TriggersExists()) CreateSubNode("Triggers");
+            if (!TriggersExists()) CreateSubNode("Triggers", true);
             // A name that already exists gives null, and nothing is changed.
             if (TriggerNode.SubNodes.Any(o => o.EntryName == name)) return null;
 
