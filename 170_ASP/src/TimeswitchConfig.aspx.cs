@@ -32,7 +32,7 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchConfig : Visi2PageBa
 
     protected void Page_Init(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(Assistants.Timeswitch, true, UserRightCategory.View);
+        SecurityHelper.CheckRight(Assistants.Timeswitch, true, UserRightCategory.Show);
         if (!SecurityHelper.HasRight(Assistants.Timeswitch, true, UserRightCategory.Edit))
         {
             Response.Redirect("Timeswitch.aspx");
@@ -59,7 +59,7 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchConfig : Visi2PageBa
         {
             return;
         }
-        var timeAssistant = (mobile_Assistants_Timeswitch_TimeAssistant)LoadControl("~/Mobile/Assistants/TimeSwitch/TimeAssistant.ascx");
+        var timeAssistant = (mobile_Assistants_Timeswitch_TimeAssistant)LoadControl("~/mobile/Assistants/Timeswitch/TimeAssistant.ascx");
         timeAssistant.HelperNode = _timeSwitch.GetSubNode("VisiFiles");
         timeAssistant.TimeSwitch = _timeSwitch;
         AssistantPlaceHolder.Controls.Add(timeAssistant);
@@ -171,7 +171,7 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchConfig : Visi2PageBa
         {
             if (time.TimeOnInMinutes != -1 || time.TimeOffInMinutes != -1)
             {
-                var control = (mobile_Assistants_Timeswitch_TimeSwitchTime)LoadControl("~/mobile/Assistants/TimeSwitch/TimeSwitchTime.ascx");
+                var control = (mobile_Assistants_Timeswitch_TimeSwitchTime)LoadControl("~/mobile/Assistants/Timeswitch/TimeSwitchTime.ascx");
                 control.Time = time;
                 control.HiddenName = _timeSwitch.EntryName;
                 control.HiddenIndex = NumberOfControls++;
@@ -188,7 +188,7 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchConfig : Visi2PageBa
             return;
         }
 
-        var control = (mobile_Assistants_Timeswitch_TimeSwitchTime)LoadControl("~/mobile/Assistants/TimeSwitch/TimeSwitchTime.ascx");
+        var control = (mobile_Assistants_Timeswitch_TimeSwitchTime)LoadControl("~/mobile/Assistants/Timeswitch/TimeSwitchTime.ascx");
         control.Time = new HBTimeSwitch.Time { TimeOff = "00:00", TimeOn = "00:00" };
         control.HiddenIndex = NumberOfControls++;
         control.HiddenName = _timeSwitch.EntryName;

@@ -1,6 +1,7 @@
 #pragma warning disable 1591
 
 namespace ASP {
+    using System;
     
     
     /// <summary>
@@ -19,7 +20,7 @@ namespace ASP {
 
         [System.Diagnostics.DebuggerNonUserCode()]
         public mobile_assistants_timeswitch_timeswitchconfig_aspx() {
-            this.AppRelativeVirtualPath = "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx";
+            this.AppRelativeVirtualPath = "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx";
             // The shared fields are filled once per application domain, by the first instance. No
             // lock guards this block. Two first requests running at once may both fill the fields,
             // each with the same content, and the last write wins.
@@ -47,7 +48,7 @@ namespace ASP {
                 fileDependencies[15] = "~/UserControls/Button.ascx.cs";
                 fileDependencies[16] = "~/UserControls/Config/PrgEditControl.ascx.cs";
                 fileDependencies[17] = "~/UserControls/BootstrapButton.ascx";
-                fileDependencies[18] = "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx";
+                fileDependencies[18] = "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx";
                 fileDependencies[19] = "~/UserControls/FunctionWizard/FunctionControl.ascx";
                 fileDependencies[20] = "~/UserControls/FunctionWizard/FunctionPicker.ascx";
                 fileDependencies[21] = "~/UserControls/FunctionWizard/DefaultControl.ascx";
@@ -88,7 +89,7 @@ namespace ASP {
         private void @__RenderContent1(System.Web.UI.HtmlTextWriter @__w, System.Web.UI.Control parameterContainer) {
             @__w.Write("\r\n    <link rel=\"stylesheet\" type=\"text/css\" href=\"");
             
-            #line 5 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 5 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             // ResolveUrl maps the leading "~" to the application root. The query string stays as
             // written, so the stylesheet is fetched with that exact suffix.
             @__w.Write(Page.ResolveUrl("~/css/timeswitch/altavio-timeswitch.css?rev16382"));
@@ -158,7 +159,7 @@ namespace ASP {
             }
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 133 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 133 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              // Global resources resolve from the "Resource" file for the current UI culture. A
              // missing key yields null, which Convert.ToString turns into an empty label.
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DESCRIPTION"), global::System.Globalization.CultureInfo.CurrentCulture);
@@ -199,7 +200,7 @@ namespace ASP {
             // must open and close around them in this order.
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n    <div class=\"col-xs-12 text-center mb-3\">\r\n        "));
             
-            #line 131 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 131 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
          
             
             #line default
@@ -209,7 +210,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    </div>\r\n    <div class=\"col-xs-12\">\r\n        "));
             
-            #line 136 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 136 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
          
             
             #line default
@@ -233,7 +234,7 @@ namespace ASP {
             }
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 149 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 149 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_ACTIVE_DAYS"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -270,7 +271,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    <div class=\"col-xs-12 text-center mb-3\">\r\n        "));
             
-            #line 139 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 139 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
          
             
             #line default
@@ -280,7 +281,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    </div>\r\n    <div class=\"col-xs-12 inline-center\">\r\n        <div>\r\n            "));
             
-            #line 152 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 152 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
          
             
             #line default
@@ -304,7 +305,7 @@ namespace ASP {
             }
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 173 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 173 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_ACTIVE_DATES"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -325,7 +326,7 @@ namespace ASP {
             @__ctrl.TemplateControl = this;
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 181 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 181 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_DATE_FROM"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -340,7 +341,7 @@ namespace ASP {
             // short month name. Code reading SelectedValue gets the number, not the name.
             @__ctrl.Value = "01";
             
-            #line 188 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 188 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_JANUAR"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -353,7 +354,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "02";
             
-            #line 189 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 189 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_FEBRUAR"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -366,7 +367,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "03";
             
-            #line 190 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 190 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_MARCH"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -379,7 +380,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "04";
             
-            #line 191 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 191 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_APRIL"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -392,7 +393,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "05";
             
-            #line 192 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 192 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_MAY"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -405,7 +406,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "06";
             
-            #line 193 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 193 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_JUNE"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -418,7 +419,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "07";
             
-            #line 194 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 194 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_JULY"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -431,7 +432,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "08";
             
-            #line 195 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 195 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_AUGUST"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -444,7 +445,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "09";
             
-            #line 196 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 196 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_SEPTEMBER"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -457,7 +458,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "10";
             
-            #line 197 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 197 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_OCTOBER"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -470,7 +471,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "11";
             
-            #line 198 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 198 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_NOVEMBER"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -483,7 +484,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "12";
             
-            #line 199 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 199 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_DECEMBER"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -944,7 +945,7 @@ namespace ASP {
             @__ctrl.TemplateControl = this;
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 214 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 214 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_DATE_TO"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -957,7 +958,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "01";
             
-            #line 221 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 221 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_JANUAR"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -970,7 +971,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "02";
             
-            #line 222 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 222 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_FEBRUAR"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -983,7 +984,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "03";
             
-            #line 223 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 223 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_MARCH"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -996,7 +997,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "04";
             
-            #line 224 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 224 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_APRIL"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1009,7 +1010,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "05";
             
-            #line 225 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 225 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_MAY"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1022,7 +1023,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "06";
             
-            #line 226 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 226 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_JUNE"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1035,7 +1036,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "07";
             
-            #line 227 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 227 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_JULY"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1048,7 +1049,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "08";
             
-            #line 228 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 228 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_AUGUST"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1061,7 +1062,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "09";
             
-            #line 229 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 229 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_SEPTEMBER"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1074,7 +1075,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "10";
             
-            #line 230 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 230 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_OCTOBER"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1087,7 +1088,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "11";
             
-            #line 231 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 231 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_NOVEMBER"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1100,7 +1101,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "12";
             
-            #line 232 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 232 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                    @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_DATE_SHORT_DECEMBER"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1556,7 +1557,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                <div class=\"text-center\">\r\n\r\n                    <div class=\"col-xs-5 col-sm-12 mt-3\">\r\n                        <div class=\"\">\r\n                            "));
             
-            #line 176 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 176 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                          
             
             #line default
@@ -1568,7 +1569,7 @@ namespace ASP {
             // starts at 262, so the two ranges are adjacent and must not overlap.
             @__parser.AddParsedSubObject(this.CreateResourceBasedLiteralControl(0, 262, true));
             
-            #line 177 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 177 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                            
             
             #line default
@@ -1578,7 +1579,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            </div>\r\n\r\n                            "));
             
-            #line 180 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 180 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                          
             
             #line default
@@ -1588,7 +1589,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl3);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                        </div>\r\n                    </div>\r\n\r\n                    <div class=\"clearNoSpace\"></div>\r\n\r\n                    <div class=\"col-xs-5 col-sm-12 mt-3\">\r\n                        <div class=\"\">\r\n                            "));
             
-            #line 194 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 194 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                          
             
             #line default
@@ -1600,7 +1601,7 @@ namespace ASP {
             // range used after the "from" label.
             @__parser.AddParsedSubObject(this.CreateResourceBasedLiteralControl(262, 264, true));
             
-            #line 195 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 195 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                            
             
             #line default
@@ -1610,7 +1611,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl5);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            </div>\r\n\r\n                            <div class=\"\">\r\n                                "));
             
-            #line 198 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 198 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                            
             
             #line default
@@ -1656,13 +1657,13 @@ namespace ASP {
             @__ctrl.Color = "444444";
             @__ctrl.PressColor = "64D22D";
             
-            #line 218 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 218 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","ALWAYS"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
 #line hidden
             
-            #line 219 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 219 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             // ButtonAlways_OnClick is the server handler for the "always" choice, as opposed to a
             // date range.
             @__ctrl.Click += new System.EventHandler(this.ButtonAlways_OnClick);
@@ -1680,7 +1681,7 @@ namespace ASP {
             @__ctrl.Attributes["class"] = "col-12 m-3 mb-0 p-0";
             @__ctrl.Attributes["style"] = "width: 80px";
             
-            #line 217 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 217 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             // The panel is visible from the start. Code-behind can hide it; when Visible is false
             // the button is not rendered at all.
             @__ctrl.Visible = true;
@@ -1690,7 +1691,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
             
-            #line 218 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 218 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                   
             
             #line default
@@ -1712,7 +1713,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n    <div class=\"col-xs-12 text-center mb-3\">\r\n        "));
             
-            #line 171 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 171 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
          
             
             #line default
@@ -1722,7 +1723,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    </div>\r\n\r\n    <div class=\"col-xs-12\">\r\n\r\n        "));
             
-            #line 175 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 175 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
          
             
             #line default
@@ -1732,7 +1733,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n        <div class=\"inline-center\">\r\n            "));
             
-            #line 216 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 216 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
          
             
             #line default
@@ -1756,7 +1757,7 @@ namespace ASP {
             }
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 240 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 240 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_TIMES"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1776,7 +1777,7 @@ namespace ASP {
             }
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 249 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 249 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text =  Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_CALENDAR_NO_ENTRIES"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -1796,7 +1797,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
             
-            #line 248 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 248 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                  
             
             #line default
@@ -1858,7 +1859,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
             
-            #line 255 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 255 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                   
             
             #line default
@@ -1898,7 +1899,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    "));
             
-            #line 246 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 246 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                
             
             #line default
@@ -1908,7 +1909,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    "));
             
-            #line 251 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 251 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                
             
             #line default
@@ -1918,7 +1919,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n                    "));
             
-            #line 253 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 253 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                
             
             #line default
@@ -1928,7 +1929,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl3);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                    <div style=\"padding: 5px\">\r\n                        "));
             
-            #line 260 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 260 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                      
             
             #line default
@@ -1971,7 +1972,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    <div class=\"col-xs-12 mb-4 text-center\">\r\n        "));
             
-            #line 238 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 238 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
          
             
             #line default
@@ -1981,7 +1982,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    </div>\r\n\r\n    <div class=\"col-xs-12\">\r\n        <div>\r\n            "));
             
-            #line 244 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 244 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
          
             
             #line default
@@ -2022,7 +2023,7 @@ namespace ASP {
             @__ctrl.TemplateControl = this;
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 279 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 279 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","DELETE"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -2048,13 +2049,13 @@ namespace ASP {
             @__ctrl.Height = 30;
             @__ctrl.TextSize = "13";
             
-            #line 284 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 284 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","DELETE"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
 #line hidden
             
-            #line 285 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 285 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             // ButtonDeleteClicked posts back with no client-side confirmation set here.
             @__ctrl.Click += new System.EventHandler(this.ButtonDeleteClicked);
 
@@ -2076,7 +2077,7 @@ namespace ASP {
             @__ctrl.TemplateControl = this;
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 289 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 289 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","BUTTON_BACK"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -2117,7 +2118,7 @@ namespace ASP {
             @__ctrl.TemplateControl = this;
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 305 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 305 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_TIME_ON"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -2203,7 +2204,7 @@ namespace ASP {
             // gets these numbers as strings.
             @__ctrl.Value = "1";
             
-            #line 307 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 307 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_TIME_MODE_ON_OFF"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -2216,7 +2217,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "-1";
             
-            #line 308 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 308 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_TIME_MODE_OFF"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -2277,7 +2278,7 @@ namespace ASP {
             @__ctrl.TemplateControl = this;
             @__ctrl.ApplyStyleSheetSkin(this.Page);
             
-            #line 322 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 322 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_TIMES_OFF"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -2356,7 +2357,7 @@ namespace ASP {
             System.Web.UI.WebControls.ListItem @__ctrl = new System.Web.UI.WebControls.ListItem();
             @__ctrl.Value = "1";
             
-            #line 324 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 324 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_TIME_MODE_ON_OFF"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -2371,7 +2372,7 @@ namespace ASP {
             // "-1" is labelled OFF. The two "-1" values carry different meanings in each list.
             @__ctrl.Value = "-1";
             
-            #line 325 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 325 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
             @__ctrl.Text = Convert.ToString(base.GetGlobalResourceObject("Resource","CONFIG_TIMESWITCH_TIME_MODE_ON"), global::System.Globalization.CultureInfo.CurrentCulture);
 
 #line default
@@ -2493,7 +2494,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n            <div class=\"inline-center p-3\">\r\n                <div class=\"text-center\">\r\n                    "));
             
-            #line 303 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 303 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                  
             
             #line default
@@ -2503,7 +2504,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                </div>\r\n                <div class=\"col-xs-12\">\r\n                    <div class=\"inline-center mt-2\" style=\"height: 26px; min-width: 125px;\">\r\n                        <div class=\"fromActive\">\r\n                            "));
             
-            #line 306 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 306 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                              
             
             #line default
@@ -2513,7 +2514,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            "));
             
-            #line 309 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 309 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                              
             
             #line default
@@ -2523,7 +2524,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl3);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                            "));
             
-            #line 312 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 312 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                              
             
             #line default
@@ -2533,7 +2534,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl4);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        </div>\r\n                        <div class=\"fromInactive initial-hidden\" style=\"display: none\">\r\n                            "));
             
-            #line 320 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 320 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                              
             
             #line default
@@ -2543,7 +2544,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl5);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        </div>\r\n                    </div>\r\n                </div>\r\n\r\n                <div class=\"clearsmallSpace\"></div>\r\n\r\n                <div>\r\n                    "));
             
-            #line 327 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 327 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                  
             
             #line default
@@ -2553,7 +2554,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl6);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                </div>\r\n\r\n                <div class=\"inline-center mt-2\" style=\"height: 26px; min-width: 125px\">\r\n\r\n                    <div class=\"toActive\">\r\n                        "));
             
-            #line 331 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 331 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                          
             
             #line default
@@ -2563,7 +2564,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl7);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
             
-            #line 334 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 334 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                          
             
             #line default
@@ -2573,7 +2574,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl8);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        "));
             
-            #line 337 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 337 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                          
             
             #line default
@@ -2583,7 +2584,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl9);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    </div>\r\n\r\n                    <div class=\"toInactive\" style=\"display: none\">\r\n                        "));
             
-            #line 345 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 345 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                          
             
             #line default
@@ -2593,7 +2594,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl10);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    </div>\r\n                </div>\r\n\r\n\r\n                <div class=\"clearsmallSpace\"></div>\r\n\r\n\r\n                <div class=\"p-3 pb-0\">\r\n                    "));
             
-            #line 354 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 354 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                  
             
             #line default
@@ -2603,7 +2604,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl11);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                    "));
             
-            #line 356 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 356 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                  
             
             #line default
@@ -2613,7 +2614,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl12);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                </div>\r\n\r\n            </div>\r\n\r\n            <div class=\"initial-hidden hiddenClick\">\r\n                "));
             
-            #line 364 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 364 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              
             
             #line default
@@ -2662,7 +2663,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n    "));
             
-            #line 301 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 301 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
      
             
             #line default
@@ -2683,7 +2684,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n<div class=\"clearNoSpace\"></div>\r\n\r\n"));
             
-            #line 129 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 129 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
  
             
             #line default
@@ -2693,7 +2694,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n<div class=\"clearsmallSpace\"></div>\r\n\r\n\r\n\r\n"));
             
-            #line 169 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 169 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
  
             
             #line default
@@ -2703,7 +2704,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n<div class=\"clearsmallSpace\"></div>\r\n\r\n\r\n"));
             
-            #line 147 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 147 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
  
             
             #line default
@@ -2713,7 +2714,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl3);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n<div class=\"clearsmallSpace\"></div>\r\n\r\n\r\n\r\n"));
             
-            #line 169 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 169 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
  
             
             #line default
@@ -2723,7 +2724,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl4);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n\r\n<div class=\"clearsmallSpace\"></div>\r\n\r\n\r\n\r\n"));
             
-            #line 235 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 235 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
  
             
             #line default
@@ -2733,7 +2734,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl5);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n<div class=\"clearsmallSpace\"></div>\r\n    \r\n    \r\n    \r\n    \r\n    "));
             
-            #line 373 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 373 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
      
             
             #line default
@@ -2745,7 +2746,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl6);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n  \r\n    \r\n    <div class=\"clearMediumSpace\"></div>\r\n\r\n\r\n\r\n<div class=\"inline-center\">\r\n    <div class=\"mt-5 mb-5\">\r\n    </div>\r\n    <div class=\"mb-5\">\r\n        <div class=\"col-xs-12 text-center pt-3 mb-3\">\r\n            "));
             
-            #line 382 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 382 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                  
             
             #line default
@@ -2755,7 +2756,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl7);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        </div>\r\n\r\n        <div class=\"inline-center\">\r\n            "));
             
-            #line 385 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 385 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              
             
             #line default
@@ -2765,7 +2766,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl8);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        </div>\r\n\r\n\r\n    </div>\r\n\r\n</div>\r\n    \r\n    \r\n\r\n<div class=\"inline-center pt-3 pb-3\">\r\n\r\n    <div class=\"mb-5\">\r\n        <div class=\"col-xs-12 text-center pt-3 mb-3\">\r\n            "));
             
-            #line 376 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 376 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
                  
             
             #line default
@@ -2775,7 +2776,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl9);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        </div>\r\n        <div class=\"inline-center\">\r\n            "));
             
-            #line 379 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 379 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              
             
             #line default
@@ -2788,7 +2789,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n        </div>\r\n    </div>\r\n</div>\r\n\r\n\r\n<div class=\"initial-hidden faded\" style=\"left: 0; right: 0; top: 0; bottom: 0; position: fixed; background-color: rgba(10, 10, 10, 0.3); z-index: 40000;\"></div>" +
                     "\r\n\r\n\r\n"));
             
-            #line 295 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 295 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
              
             
             #line default
@@ -2829,7 +2830,7 @@ namespace ASP {
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n<div class=\"container\">\r\n\r\n<div class=\"align-left pt-3 pb-3\">\r\n    "));
             
-            #line 123 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 123 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
  
             
             #line default
@@ -2839,7 +2840,7 @@ namespace ASP {
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n</div>\r\n\r\n"));
             
-            #line 124 "~/Mobile/Assistants/TimeSwitch/TimeswitchConfig.aspx"
+            #line 124 "~/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx"
  
             
             #line default
