@@ -1,6 +1,6 @@
 <%@ Page Language="C#" MasterPageFile="~/MasterPages/Bootstrap.master" AutoEventWireup="true" CodeFile="MenuChooser.aspx.cs" Inherits="mobile_Assistants_MenuChooser" %>
 
-<%@ Register src="../../usercontrols/button.ascx" tagname="button" tagprefix="uc1" %>
+<%@ Register src="~/UserControls/Button.ascx" tagname="button" tagprefix="uc1" %>
 <asp:Content ID="Content1" ContentPlaceHolderID="head" runat="Server">
     <link rel="stylesheet" type="text/css" href="<%=Page.ResolveUrl("../css/mobile-energyFlow.css?rev16382")%>"/>
 </asp:Content>

@@ -159,7 +159,7 @@ namespace ASP {
             @__ctrl.SymbolColor = "CCCCCC";
             // All level buttons are 53 by 53 pixels with a 35 pixel symbol. With the row's 280
             // pixel width this keeps several buttons on each line.
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             // All ten buttons share one handler. The level is told apart only by the ID, not by a
             // separate argument.
@@ -184,7 +184,7 @@ namespace ASP {
             @__ctrl.Height = 53;
             @__ctrl.Symbol = "tmi-lock-1";
             @__ctrl.SymbolColor = "8080FF";
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             @__ctrl.Click += new System.EventHandler(this.ButtonSecLevelClicked);
             return @__ctrl;
@@ -207,7 +207,7 @@ namespace ASP {
             @__ctrl.Height = 53;
             @__ctrl.Symbol = "tmi-lock-2";
             @__ctrl.SymbolColor = "0080FF";
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             @__ctrl.Click += new System.EventHandler(this.ButtonSecLevelClicked);
             return @__ctrl;
@@ -230,7 +230,7 @@ namespace ASP {
             @__ctrl.Height = 53;
             @__ctrl.Symbol = "tmi-lock-3";
             @__ctrl.SymbolColor = "00C8C8";
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             @__ctrl.Click += new System.EventHandler(this.ButtonSecLevelClicked);
             return @__ctrl;
@@ -253,7 +253,7 @@ namespace ASP {
             @__ctrl.Height = 53;
             @__ctrl.Symbol = "tmi-lock-4";
             @__ctrl.SymbolColor = "00FF80";
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             @__ctrl.Click += new System.EventHandler(this.ButtonSecLevelClicked);
             return @__ctrl;
@@ -276,7 +276,7 @@ namespace ASP {
             @__ctrl.Height = 53;
             @__ctrl.Symbol = "tmi-lock-5";
             @__ctrl.SymbolColor = "00FF00";
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             @__ctrl.Click += new System.EventHandler(this.ButtonSecLevelClicked);
             return @__ctrl;
@@ -299,7 +299,7 @@ namespace ASP {
             @__ctrl.Height = 53;
             @__ctrl.Symbol = "tmi-lock-6";
             @__ctrl.SymbolColor = "80FF00";
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             @__ctrl.Click += new System.EventHandler(this.ButtonSecLevelClicked);
             return @__ctrl;
@@ -322,7 +322,7 @@ namespace ASP {
             @__ctrl.Height = 53;
             @__ctrl.Symbol = "tmi-lock-7";
             @__ctrl.SymbolColor = "FFFF00";
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             @__ctrl.Click += new System.EventHandler(this.ButtonSecLevelClicked);
             return @__ctrl;
@@ -345,7 +345,7 @@ namespace ASP {
             @__ctrl.Height = 53;
             @__ctrl.Symbol = "tmi-lock-8";
             @__ctrl.SymbolColor = "FF8000";
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             @__ctrl.Click += new System.EventHandler(this.ButtonSecLevelClicked);
             return @__ctrl;
@@ -368,7 +368,7 @@ namespace ASP {
             @__ctrl.Height = 53;
             @__ctrl.Symbol = "tmi-lock-9";
             @__ctrl.SymbolColor = "FF0000";
-            @__ctrl.SymbolSize = 35D;
+            @__ctrl.SymbolSize = 35;
             @__ctrl.PressColor = "999999";
             @__ctrl.Click += new System.EventHandler(this.ButtonSecLevelClicked);
             return @__ctrl;
