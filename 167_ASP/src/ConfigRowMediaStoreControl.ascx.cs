@@ -7,11 +7,8 @@ using System.Web.UI;
 using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
-using BaseData;
 using HouseBaseData;
 using InterfacesAndClasses;
-using ClassesMediaServices;
-using HtmlData;
 
 public partial class Panels_Computer_Media_Config_ConfigRowMediaStoreControl : System.Web.UI.UserControl {
 

@@ -70,7 +70,7 @@ public partial class Panels_Computer_Media_Config_MediaMixers : Visi2PageBase
     protected void Page_Load(object sender, EventArgs e)
     {
         //check the minimum right to enter this page
-        SecurityHelper.CheckRight(HouseBaseData.Enum.Configuration.ATTRIBUTES, false, HouseBaseData.Enum.UserRightCategory.Module);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.Configuration.MediaMixers, false, HouseBaseData.Enum.UserRightCategory.Show);
 
         //security: check the right of the indiivual buttons and remove the control if not sufficient
         if (!SecurityHelper.HasRight("MediaMixer_Add", null))
@@ -172,7 +172,7 @@ public partial class Panels_Computer_Media_Config_MediaMixers : Visi2PageBase
     /// <param name="e">The <see cref="System.EventArgs" /> instance containing the event data.</param>
     protected void ButtonNewClicked(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(HouseBaseData.Enum.Configuration.ATTRIBUTES, false, HouseBaseData.Enum.UserRightCategory.Activity);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.Configuration.MediaMixers, false, HouseBaseData.Enum.UserRightCategory.Add);
         //code to open the popup window
         String scriptBlock = "top.showMainPopUp('../../Computer/Media/Config/PopUpNewMediaMixer.aspx', 500, 280);";   
         ScriptManager.RegisterStartupScript(Page, GetType(), string.Empty, scriptBlock, true);

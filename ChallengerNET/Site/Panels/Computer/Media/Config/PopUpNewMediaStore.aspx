@@ -1,0 +1,26 @@
+<%@ Page Language="C#" MasterPageFile="~/MasterPages/PopUpMain.master" AutoEventWireup="true" Inherits="Panels_Computer_Media_Config_PopUpNewMediaStore" %>
+<%@ Register Src="~/UserControls/Button.ascx" TagName="Button" TagPrefix="uc" %>
+<asp:Content ContentPlaceHolderID="title" runat="server">
+    <asp:Label runat="server" Text="<%$ Resources:Resource, NAME %>" />
+</asp:Content>
+<asp:Content ContentPlaceHolderID="content" runat="server">
+    <table class="popupcontent" border="0" cellspacing="2" cellpadding="10" width="100%">
+        <tr>
+            <td><b><asp:Label runat="server" Text="<%$ Resources:Resource, NAME %>" /></b></td>
+            <td><asp:TextBox ID="TextBoxName" runat="server" Width="200px" /></td>
+        </tr>
+        <tr>
+            <td><b><asp:Label runat="server" Text="<%$ Resources:Resource, CONFIG_MUSIC_FILE_PATH %>" /></b></td>
+            <td><asp:TextBox ID="TextBoxMusicFilePath" runat="server" Width="320px" /></td>
+        </tr>
+        <tr>
+            <td colspan="2"><asp:CustomValidator ID="CustomVal" runat="server" OnServerValidate="CustomValidation" /></td>
+        </tr>
+    </table>
+    <div style="position:absolute;bottom:10px;right:120px">
+        <uc:Button ID="ButtonSave" runat="server" Color="Green" Width="105" Text="<%$ Resources:Resource, BUTTON_SAVE %>" OnClick="ButtonSaveClicked" />
+    </div>
+    <div style="position:absolute;bottom:10px;right:10px">
+        <uc:Button ID="ButtonClose" runat="server" Color="Red" Width="105" OnClientClick="parent.hidePopUp();" CausesValidation="false" Text="<%$ Resources:Resource, BUTTON_CLOSE %>" />
+    </div>
+</asp:Content>
