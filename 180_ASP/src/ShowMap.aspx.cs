@@ -21,7 +21,7 @@ using InterfacesAndClasses2;
 using Helper = HouseBaseData.Helper;
 using HBA = InterfacesAndClasses2.HBA;
 
-public partial class Panels_Computer_Map_ShowMap : Visi2PageBase
+public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.SessionState.IRequiresSessionState
 {
     private bool _hasRightShowPopups;
     private Size _mapDimension;
@@ -240,7 +240,7 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase
 
     private void InitMap()
     {
-        SecurityHelper.CheckRight(TopLevelCategories.Maps, Request.QueryString["Map"]);
+        SecurityHelper.CheckRight(TopLevelCategories.Building, Request.QueryString["Map"]);
 
         PanelName1.Text = _hbMap.LocalizedLongDescription;
         UpdateTitle();
@@ -1275,7 +1275,7 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase
 
         if (!string.IsNullOrWhiteSpace(script))
         {
-            SecurityHelper.CheckRight(TopLevelCategories.Maps, UserRightCategory.PrgMode);
+            SecurityHelper.CheckRight(TopLevelCategories.Building, UserRightCategory.Prg);
 
             ScriptManager.RegisterStartupScript(this, GetType(), "handlePlanBuyIntegrate", script, true);
         }

@@ -6,7 +6,7 @@ namespace HouseBaseData
     /// The house's shopping cart for the vendor's shop (node Shop/Cart of the data root, one
     /// property per product). Missing from HouseBaseData; only what the main page uses.
     /// </summary>
-    public class HBShop
+    public partial class HBShop
     {
         private readonly HouseBaseNode _cart = new HouseBaseNode(Path.Combine(GlobalParameters.HouseBaseRoot, "Shop", "Cart"));
 

@@ -29,6 +29,14 @@ namespace HouseBaseData.Actors
         }
 
         /// <summary>
+        /// Whether a program is set for a single click on the actor (Prg_SingleClick).
+        /// </summary>
+        public bool HasPrgSingleClickAction
+        {
+            get { return !string.IsNullOrWhiteSpace(ReadText("Prg_SingleClick")); }
+        }
+
+        /// <summary>
         /// Whether an actor with this zero-config identifier exists under the data root.
         /// </summary>
         public static new bool HasDevice(string zeroConfigIdentifier)

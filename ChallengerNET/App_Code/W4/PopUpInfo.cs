@@ -27,6 +27,11 @@ public enum PopUpType
     MediaVideoDev,
     ShowVideoConfiguration,
     Meteo,
+    // W3f: the kinds of element a floor-plan map shows (ShowMap); see App_Code/W3f/PopUpInfo.W3f.cs.
+    Actor11Radio, Actor19UniversalDimmer, Actor20UniversalSwitch, Actor21UniversalShutter,
+    Sensor1Meteo, Sensor2Temperature, Sensor3Relative, Sensor4Absolute, Sensor5Motion, Sensor6UniversalContact,
+    Sensor7UniversalDoorWindow, Sensor8UniversalValue, Switch12Taster, Switch13Button2, Switch14Button4,
+    Switch15GenericButton, AudioVideo16UniversalRadio, AudioVideo17UniversalMiscControl, Indicator16GenericMessage,
 }
 
 /// <summary>
@@ -59,6 +64,28 @@ public partial class PopUpInfo
         { PopUpType.IADisplay, new PopUpInfo(PopUpType.IADisplay, "IADisplays/PopUpIADisplay.aspx", "IADisplays/ConfigIADisplay.aspx", "\\Sensors\\IADisplays") },
         { PopUpType.MediaVideoDev, new PopUpInfo(PopUpType.MediaVideoDev, "SetVideo/PopUpVideo.aspx", "SetVideo/ConfigVideo.aspx", "\\Sensors\\Cameras") },
         { PopUpType.Meteo, new PopUpInfo(PopUpType.Meteo, "SetMeteo/PopUp/PopUpMeteo.aspx", "SetMeteo/ConfigMeteo.aspx", "\\Sensors\\Meteo") },
+        // W3f: the kinds of element a floor-plan map shows, each on one device folder (a folder may stand for one
+        // kind only: ShowMap files the elements by folder). Nothing in the tree names their folders; they are taken
+        // from the kinds' names and the device kinds the map symbol handler (~/_Library/MapElement.aspx) draws.
+        { PopUpType.Actor11Radio, new PopUpInfo(PopUpType.Actor11Radio, "SetRCUSender/PopUpRCUSender.aspx", "SetRCUSender/ConfigRCUSender.aspx", "\\Actors\\RCUSender") },
+        { PopUpType.Actor19UniversalDimmer, new PopUpInfo(PopUpType.Actor19UniversalDimmer, "SetDimmer/PopUpDimmer.aspx", "SetDimmer/ConfigDimmer.aspx", "\\Actors\\Dimmer") },
+        { PopUpType.Actor20UniversalSwitch, new PopUpInfo(PopUpType.Actor20UniversalSwitch, "SetRelais/PopUpRelais.aspx", "SetRelais/ConfigRelais.aspx", "\\Actors\\Relais") },
+        { PopUpType.Actor21UniversalShutter, new PopUpInfo(PopUpType.Actor21UniversalShutter, "SetStoren/PopUpShutter.aspx", "SetStoren/ConfigShutter.aspx", "\\Actors\\Shutter") },
+        { PopUpType.Sensor1Meteo, new PopUpInfo(PopUpType.Sensor1Meteo, "SetMeteo/PopUp/PopUpMeteo.aspx", "SetMeteo/ConfigMeteo.aspx", "\\Sensors\\Meteo") },
+        { PopUpType.Sensor2Temperature, new PopUpInfo(PopUpType.Sensor2Temperature, "SetMeteo/PopUp/PopUpMeteo.aspx", "SetMeteo/ConfigMeteo.aspx", "\\Sensors\\Meters") },
+        { PopUpType.Sensor3Relative, new PopUpInfo(PopUpType.Sensor3Relative, "SetRCU/PopUpRCU.aspx", "SetRCU/ConfigRCU.aspx", "\\Sensors\\RCU") },
+        { PopUpType.Sensor4Absolute, new PopUpInfo(PopUpType.Sensor4Absolute, "SetReader/PopUpReader.aspx", "SetReader/ConfigReader.aspx", "\\Sensors\\Reader") },
+        { PopUpType.Sensor5Motion, new PopUpInfo(PopUpType.Sensor5Motion, "SetDetector/PopUpDetector.aspx", "SetDetector/ConfigDetector.aspx", "\\Sensors\\Detectors") },
+        { PopUpType.Sensor6UniversalContact, new PopUpInfo(PopUpType.Sensor6UniversalContact, "SetDetector/PopUpDetector.aspx", "SetDetector/ConfigDetector.aspx", "\\Sensors\\Alarm") },
+        { PopUpType.Sensor7UniversalDoorWindow, new PopUpInfo(PopUpType.Sensor7UniversalDoorWindow, "SetDetector/PopUpDetector.aspx", "SetDetector/ConfigDetector.aspx", "\\Sensors\\DoorWindow") },
+        { PopUpType.Sensor8UniversalValue, new PopUpInfo(PopUpType.Sensor8UniversalValue, "SetItem/PopUpItem.aspx", "SetItem/ConfigItem.aspx", "\\Sensors\\Items") },
+        { PopUpType.Switch12Taster, new PopUpInfo(PopUpType.Switch12Taster, "SetTaster/PopUpTaster.aspx", "SetTaster/ConfigTaster.aspx", "\\Sensors\\Switch") },
+        { PopUpType.Switch13Button2, new PopUpInfo(PopUpType.Switch13Button2, "SetTaster/PopUpTaster.aspx", "SetTaster/ConfigTaster.aspx", "\\Sensors\\Button2") },
+        { PopUpType.Switch14Button4, new PopUpInfo(PopUpType.Switch14Button4, "SetTaster/PopUpTaster.aspx", "SetTaster/ConfigTaster.aspx", "\\Sensors\\Button4") },
+        { PopUpType.Switch15GenericButton, new PopUpInfo(PopUpType.Switch15GenericButton, "IADisplays/PopUpIADisplay.aspx", "IADisplays/ConfigIADisplay.aspx", "\\Sensors\\IADisplays") },
+        { PopUpType.AudioVideo16UniversalRadio, new PopUpInfo(PopUpType.AudioVideo16UniversalRadio, "SetMedia/PopUpMedia.aspx", "SetMedia/ConfigMedia.aspx", "\\Actors\\MediaTubes") },
+        { PopUpType.AudioVideo17UniversalMiscControl, new PopUpInfo(PopUpType.AudioVideo17UniversalMiscControl, "SetDirector/PopUpDirector.aspx", "SetDirector/ConfigDirector.aspx", "\\Actors\\Directors") },
+        { PopUpType.Indicator16GenericMessage, new PopUpInfo(PopUpType.Indicator16GenericMessage, "SetIndicator/PopUpIndicator.aspx", "SetIndicator/ConfigIndicator.aspx", "\\Actors\\Indicators") },
     };
 
     private PopUpInfo(PopUpType type, string popUpPage, string configPage, string houseBaseSubPath)
