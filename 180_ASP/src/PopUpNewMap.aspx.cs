@@ -14,7 +14,7 @@ public partial class Panels_Computer_Map_PopUpNewMap : Visi2PageBase
 
     protected void Page_Load(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(HB.Enum.TopLevelCategories.Maps, HB.Enum.UserRightCategory.Write);      
+        SecurityHelper.CheckRight(HB.Enum.TopLevelCategories.Building, HB.Enum.UserRightCategory.Add);      
     }
     #endregion
 

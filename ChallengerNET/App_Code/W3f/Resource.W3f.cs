@@ -1,7 +1,7 @@
 namespace Resources
 {
     /// <summary>
-    /// Texts of the global resources that the map page (~/Panels/Computer/Map/ShowMap.aspx) reads
+    /// Texts of the global resources that the map pages (~/Panels/Computer/Map/*.aspx) read
     /// and that none of the resource files declares.
     /// </summary>
     public partial class Resource
@@ -19,6 +19,11 @@ namespace Resources
         public static string BUTTON_CHAIN_MODE_TOOLTIP
         {
             get { return ResourceManager.GetString("BUTTON_CHAIN_MODE_TOOLTIP", resourceCulture); }
+        }
+
+        public static string POPUP_MSG_ERROR_MAP_CREATE
+        {
+            get { return ResourceManager.GetString("POPUP_MSG_ERROR_MAP_CREATE", resourceCulture); }
         }
     }
 }
