@@ -24,7 +24,7 @@ public partial class Panels_Computer_Map_CreateNewElement : Visi2PageBase
 
     protected void Page_Load(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(TopLevelCategories.DeviceConfig, UserRightCategory.Write);
+        SecurityHelper.CheckRight(TopLevelCategories.Configuration, UserRightCategory.Edit);
 
         visi2Helper = new Visi2Helper(this.Request);
 

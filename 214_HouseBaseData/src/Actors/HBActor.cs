@@ -1,5 +1,6 @@
 using System;
 using System.Linq;
+using HouseBaseData.Enum;
 
 namespace HouseBaseData.Actors
 {
@@ -29,11 +30,32 @@ namespace HouseBaseData.Actors
         }
 
         /// <summary>
-        /// Whether a program is set for a single click on the actor (Prg_SingleClick).
+        /// Whether a single click on the actor does something (see PrgSingleClickOrDefault).
         /// </summary>
         public bool HasPrgSingleClickAction
         {
-            get { return !string.IsNullOrWhiteSpace(ReadText("Prg_SingleClick")); }
+            get { return !string.IsNullOrWhiteSpace(PrgSingleClickOrDefault); }
+        }
+
+        /// <summary>
+        /// The program a single click runs: the kind's default (relais and dimmers toggle, shutters
+        /// go up, stop or down) when UseSingleClickDefault is set (by default on for relais and
+        /// dimmers, off for shutters, as the visualisation tab of the configuration shows it), else
+        /// Prg_SingleClick.
+        /// </summary>
+        public string PrgSingleClickOrDefault
+        {
+            get
+            {
+                string method = HouseBaseType == HouseBaseType.Relais ? "ToggleRelais"
+                    : HouseBaseType == HouseBaseType.Dimmer ? "ToggleDimmerX"
+                    : HouseBaseType == HouseBaseType.Shutter ? "ShutterTriState" : null;
+                if (method != null && ReadBooleanText("UseSingleClickDefault", HouseBaseType != HouseBaseType.Shutter))
+                {
+                    return method + " \"" + EntryName + "\"";
+                }
+                return ReadText("Prg_SingleClick");
+            }
         }
 
         /// <summary>

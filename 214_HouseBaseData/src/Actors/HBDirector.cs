@@ -125,6 +125,26 @@ namespace HouseBaseData.Actors
             set { WriteText("FastSteps", value.ToString()); }
         }
 
+        /// <summary>
+        /// Sets the set point (ProcValue), kept within the user's limits.
+        /// </summary>
+        public void SetValue(float value)
+        {
+            ProcValue = Math.Max(UserMinValue, Math.Min(UserMaxValue, value));
+        }
+
+        /// <summary>Raises the set point by one fast step.</summary>
+        public void IncFastStep()
+        {
+            SetValue(ProcValue + FastSteps);
+        }
+
+        /// <summary>Lowers the set point by one fast step.</summary>
+        public void DecFastStep()
+        {
+            SetValue(ProcValue - FastSteps);
+        }
+
         public float SlowSteps
         {
             get { return ReadFloatText("SlowSteps", 0.1f); }
