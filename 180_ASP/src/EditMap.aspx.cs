@@ -37,7 +37,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
     protected void Page_Load(object sender, EventArgs e)
     {
         Visi2Helper.SetLastAccessed(this.Page, this.Session);
-        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Screen, HouseBaseData.Enum.UserRightCategory.Edit);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Building, HouseBaseData.Enum.UserRightCategory.Edit);
         if (!IsPostBack)
         {
             InitMap();
@@ -335,7 +335,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
 
     protected void ButtonSaveClicked(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Screen, HouseBaseData.Enum.UserRightCategory.Edit);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Building, HouseBaseData.Enum.UserRightCategory.Edit);
 
         bool reload = false;
         hba.WriteText("Description", TextBoxDescription.Text);
@@ -400,7 +400,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
 
     protected void ButtonDeleteClicked(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Screen, HouseBaseData.Enum.UserRightCategory.Delete);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Building, HouseBaseData.Enum.UserRightCategory.Delete);
         
         if (IOAccess.IsPathWithinDirectory(Path.Combine(Visi2Helper.HouseBasePath, "Maps"), hba.HauseBasePath))
             IOAccess.DirectoryDelete(hba.HauseBasePath, true);

@@ -121,16 +121,12 @@ public static class MapHelper
     }
 
     /// <summary>
-    /// A mark of the map's image that changes when the image does (so browsers reload it).
+    /// The mark of the map's image that EditMap renews (property MapGuid) whenever the image
+    /// changes, so browsers reload it.
     /// </summary>
     public static string GetMapGuid(HouseBaseAccess map)
     {
-        foreach (var name in new[] { "map.png", "map.jpg" })
-        {
-            var path = Path.Combine(map.HauseBasePath, name);
-            if (File.Exists(path)) return File.GetLastWriteTimeUtc(path).Ticks.ToString();
-        }
-        return string.Empty;
+        return map.ReadText("MapGuid", string.Empty);
     }
 
     private static Dictionary<string, Rectangle> ReadAreas()

@@ -21,6 +21,11 @@ namespace Resources
             get { return ResourceManager.GetString("BUTTON_CHAIN_MODE_TOOLTIP", resourceCulture); }
         }
 
+        public static string ORIGINAL_SIZE
+        {
+            get { return ResourceManager.GetString("ORIGINAL_SIZE", resourceCulture); }
+        }
+
         public static string POPUP_MSG_ERROR_MAP_CREATE
         {
             get { return ResourceManager.GetString("POPUP_MSG_ERROR_MAP_CREATE", resourceCulture); }
