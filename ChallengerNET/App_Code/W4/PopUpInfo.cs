@@ -32,6 +32,8 @@ public enum PopUpType
     Sensor1Meteo, Sensor2Temperature, Sensor3Relative, Sensor4Absolute, Sensor5Motion, Sensor6UniversalContact,
     Sensor7UniversalDoorWindow, Sensor8UniversalValue, Switch12Taster, Switch13Button2, Switch14Button4,
     Switch15GenericButton, AudioVideo16UniversalRadio, AudioVideo17UniversalMiscControl, Indicator16GenericMessage,
+    // W3f: no pop-up kind (PopUpInfo.GetPopUpType of a folder none has).
+    Undefined,
 }
 
 /// <summary>
