@@ -21,6 +21,16 @@ namespace Resources
             get { return ResourceManager.GetString("BUTTON_CHAIN_MODE_TOOLTIP", resourceCulture); }
         }
 
+        public static string MSG_ERROR_QUERY_MISSING_ELEM_1
+        {
+            get { return ResourceManager.GetString("MSG_ERROR_QUERY_MISSING_ELEM_1", resourceCulture); }
+        }
+
+        public static string MSG_ERROR_QUERY_MISSING_ELEM_2
+        {
+            get { return ResourceManager.GetString("MSG_ERROR_QUERY_MISSING_ELEM_2", resourceCulture); }
+        }
+
         public static string ORIGINAL_SIZE
         {
             get { return ResourceManager.GetString("ORIGINAL_SIZE", resourceCulture); }
