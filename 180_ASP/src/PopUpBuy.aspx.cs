@@ -26,7 +26,7 @@ public partial class Panels_Computer_Map_PopUpBuy : Visi2PageBase
     /// </summary>
     protected void hiddenPostBack_OnClick(object sender, EventArgs e)
     {
-        InterfacesAndClasses.Visi2Helper visi2Helper = new Visi2Helper(this.Request, this.Response);
+        Visi2Helper visi2Helper = new Visi2Helper(this.Request, this.Response);
         visi2Helper.SetShopParameter("SelectedProduct", this.HiddenSelectedProduct.Value);
         // Runs in the top window, so the map tab reloads from outside this pop-up.
         string stage = "top.setTab('Topo', false);";
@@ -39,7 +39,7 @@ public partial class Panels_Computer_Map_PopUpBuy : Visi2PageBase
     /// </summary>
     protected void ButtonCancel_OnClick(object sender, EventArgs e)
     {
-        InterfacesAndClasses.Visi2Helper visi2Helper = new Visi2Helper(this.Request, this.Response);
+        Visi2Helper visi2Helper = new Visi2Helper(this.Request, this.Response);
         visi2Helper.SetShopParameter("SelectedProduct", "");
         visi2Helper.SetShopParameter("NormalIntegrate", "");
         visi2Helper.SetShopParameter("ReturnToNormalMode", "normal");
