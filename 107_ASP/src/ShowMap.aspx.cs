@@ -42,7 +42,7 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
 
     protected void Page_Init(object sender, EventArgs e)
     {
-        if (!SecurityHelper.HasRight(TopLevelCategories.Startpage, UserRightCategory.ZugriffHauptRubriken))
+        if (!SecurityHelper.HasRight(TopLevelCategories.Building))
             Response.Redirect("Assistants.aspx");
 
         string dm = Request.QueryString["desktopmode"];
@@ -119,7 +119,7 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
                 // Without the right for the plan, the plan is cached as "{NO}" and the device is
                 // skipped. Because of the continue, this device is also never offered to the plan
                 // list below.
-                if (!SecurityHelper.HasRight(TopLevelCategories.Startpage, new HBMap(element.PosP).EntryName))
+                if (!SecurityHelper.HasRight(TopLevelCategories.Building, new HBMap(element.PosP).EntryName))
                 {
                     nameList.Add(new KeyValuePair<string, string>(element.PosP, "{NO}"));
                     continue;
@@ -145,7 +145,7 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
             if (!string.IsNullOrWhiteSpace(element.PosP)
                 && !_hbMaps.Any(o => o.EntryName.Equals(element.PosP, StringComparison.CurrentCultureIgnoreCase)))
             {
-                if (SecurityHelper.HasRight(TopLevelCategories.Startpage, new HBMap(element.PosP).EntryName))
+                if (SecurityHelper.HasRight(TopLevelCategories.Building, new HBMap(element.PosP).EntryName))
                 {
                     HBMap map = new HBMap(element.PosP);
                     if (map.Exists())
@@ -162,9 +162,9 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
     private List<HBDevice> FindAllElements()
     {
         var hbElements = new List<HBDevice>();
-        hbElements.AddRange(HBRelais.FindAll(null, ""));
+        hbElements.AddRange(HBRelais.FindAll((HBRoot)null, ""));
         hbElements.AddRange(HBDimmer.FindAll());
-        hbElements.AddRange(HBShutter.FindAll(null));
+        hbElements.AddRange(HBShutter.FindAll((HBRoot)null));
         hbElements.AddRange(HBMediaTube.FindAll(false, null, ""));
         hbElements.AddRange(HBCamera.FindAll());
         hbElements.AddRange(HBDirector.FindAll());
@@ -199,7 +199,7 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
         HBMap requestedMap = string.IsNullOrEmpty(mapRequest) ? null : new HBMap(mapRequest);
         // Desktop mode has no fallback. A missing, unknown or forbidden "map" parameter throws
         // instead of redirecting.
-        if (requestedMap == null || !requestedMap.Exists() || !SecurityHelper.HasRight(TopLevelCategories.Startpage, requestedMap.EntryName))
+        if (requestedMap == null || !requestedMap.Exists() || !SecurityHelper.HasRight(TopLevelCategories.Building, requestedMap.EntryName))
             throw new AccessViolationException("Not enough user rights to show map or map does not exist");
 
         WriteCookieAndMostUsed(requestedMap.EntryName, false);
@@ -297,12 +297,12 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
         {
             if (selectedItemId.Contains("|"))
             {
-                roomRequest = Visi2Helper.GetBetween(selectedItemId, "room=", "|", true, true, false);
+                roomRequest = EnumHelper.GetBetween(selectedItemId, "room=", "|", true, true, false);
                 // When GetBetween returns its input unchanged, the "room=" marker is taken to be
                 // absent, and the part before "|" is used instead.
                 if (roomRequest.Equals(selectedItemId))
                     roomRequest = selectedItemId.Substring(0, selectedItemId.IndexOf('|'));
-                mapRequest = Visi2Helper.GetBetween(selectedItemId, "map=", "", true, true, false);
+                mapRequest = EnumHelper.GetBetween(selectedItemId, "map=", "", true, true, false);
                 if (mapRequest.Equals(selectedItemId))
                     mapRequest = selectedItemId.Substring(selectedItemId.IndexOf('|') + 1);
                 typeUnknown = false;
@@ -341,7 +341,7 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
                 {
                     foreach (HBMap p in _allMaps)
                     {
-                        if (SecurityHelper.HasRight(TopLevelCategories.Startpage, p.EntryName))
+                        if (SecurityHelper.HasRight(TopLevelCategories.Building, p.EntryName))
                         {
                             Response.Redirect(Request.RawUrl.Split(new [] { '?' })[0] + "?map=" + p.EntryName);
                             return;
@@ -349,7 +349,7 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
                     }
                     // This is reached only when no plan at all is permitted. requestedMap is never
                     // null here, so the throw depends on the right check alone.
-                    if (requestedMap == null || !SecurityHelper.HasRight(TopLevelCategories.Startpage, requestedMap.EntryName))
+                    if (requestedMap == null || !SecurityHelper.HasRight(TopLevelCategories.Building, requestedMap.EntryName))
                         throw new AccessViolationException("Not enough user rights to show any map");
                 }
             }
@@ -407,7 +407,7 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
         Visi2Helper.WriteCookie(Response, "Visi2MobileTabTopo", name);
         // The "map=" and "room=" prefixes match the id forms parsed in InitMobileMode, so a stored
         // selection can be read back the same way.
-        HBFavorites.AddPageToMostUsed(TopLevelCategories.Startpage, (isRoom ? "room=" : "map=") + name, "");
+        HBFavorites.AddPageToMostUsed(TopLevelCategories.Building, (isRoom ? "room=" : "map=") + name, "");
     }
 
     private void InitMap(HBMap hbMap, HBMap currMap, bool showElements = false)
