@@ -9,7 +9,8 @@ namespace ChallengerNET.Tests.W3f
 {
     /// <summary>
     /// The map settings ~/Panels/Computer/Map/EditMap.aspx in the served site: saved settings land in the
-    /// map's node; a background opacity below 10 % is raised to 10 %.
+    /// map's node; a background opacity below 10 % is raised to 10 %; the map's area on the overview
+    /// map is kept at the overview image's size.
     /// </summary>
     [Collection("Site")]
     public class EditMapTests
@@ -34,6 +35,7 @@ namespace ChallengerNET.Tests.W3f
                 ["TextBoxDescription"] = "W3f ground floor",
                 ["TextBoxBackgroundOpacity"] = "5",
                 ["TextBoxRefreshInMs"] = "5000",
+                ["Area"] = "20,40,60,80",
                 ["ListBoxZoomMode"] = Selected(form, "ListBoxZoomMode"),
                 ["ListBoxGoogleZoom"] = Selected(form, "ListBoxGoogleZoom"),
                 ["ListBoxGoogleImageSize"] = Selected(form, "ListBoxGoogleImageSize"),
@@ -49,6 +51,8 @@ namespace ChallengerNET.Tests.W3f
             Assert.Equal("W3f ground floor", File.ReadAllText(Path.Combine(map, "Description.txt")).Trim('\uFEFF'));
             Assert.Equal("5000", File.ReadAllText(Path.Combine(map, "RefreshInMs.txt")).Trim('\uFEFF'));
             Assert.Equal("10", File.ReadAllText(Path.Combine(map, "BackgroundOpacity.txt")).Trim('\uFEFF'));
+            // The area on the overview map, drawn on its 200% view, is kept at the image's size.
+            Assert.Contains("W3fEdit;10;20;30;40", File.ReadAllText(Path.Combine(_site.DataRoot, "Maps", "_Overview", "Areas.txt")));
         }
 
         private static string Selected(string page, string name)
