@@ -9,7 +9,7 @@ public partial class Panels_Computer_Assistants_IADisplays_ConfigIADisplay {
     /// Auto-generated field.
     /// To modify move field declaration from designer file to code-behind file.
     /// </remarks>
-    protected global::UserControls_Config_ConfigTabCommonControl ConfigTabCommon;
+    protected global::UserControls_Config_ConfigTabCommon ConfigTabCommon;
     
     /// <summary>
     /// ConfigRowCustomParameters control.
@@ -189,7 +189,7 @@ public partial class Panels_Computer_Assistants_IADisplays_ConfigIADisplay {
     /// Auto-generated field.
     /// To modify move field declaration from designer file to code-behind file.
     /// </remarks>
-    protected global::UserControls_Config_ConfigTabVisualisationControl ConfigTabVisu;
+    protected global::UserControls_Config_ConfigTabVisualisation ConfigTabVisu;
     
     /// <summary>
     /// ConfigTabPrg control.
@@ -198,7 +198,7 @@ public partial class Panels_Computer_Assistants_IADisplays_ConfigIADisplay {
     /// Auto-generated field.
     /// To modify move field declaration from designer file to code-behind file.
     /// </remarks>
-    protected global::UserControls_Config_ConfigTabPrgControl ConfigTabPrg;
+    protected global::UserControls_Config_ConfigTabPrg ConfigTabPrg;
     
     /// <summary>
     /// ConfigTabInterface control.
@@ -207,7 +207,7 @@ public partial class Panels_Computer_Assistants_IADisplays_ConfigIADisplay {
     /// Auto-generated field.
     /// To modify move field declaration from designer file to code-behind file.
     /// </remarks>
-    protected global::UserControls_Config_ConfigTabInterfaceControl ConfigTabInterface;
+    protected global::UserControls_Config_ConfigTabInterface ConfigTabInterface;
     
     /// <summary>
     /// ConfigTabFunctionDesc control.
