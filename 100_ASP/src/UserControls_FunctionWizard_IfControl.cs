@@ -5,7 +5,6 @@ using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using FunctionWizard;
-using FunctionWizard.TransformationRules;
 using HouseBaseData;
 using VBScriptParser;
 using VBScriptParser.ParserLogic;

@@ -10,15 +10,6 @@ namespace ASP {
     using System.Web.UI.HtmlControls;
     using System.Web.UI.WebControls;
     using System.Web.UI.WebControls.WebParts;
-    using iEARS.Main.Common;
-    using iEARS.Main.DataHandler;
-    using iEARS.Main.DBAccessor;
-    using iEARS.Main.DBAccessor.DBContext;
-    using iEARS.Main.Logger;
-    using iEARS.Main.LoginManager;
-    using iEARS.Main.ParameterHandler;
-    using iEARS.Main.ServiceRequest;
-    using iEARS.Main.SystemConfig;
     
     
     public class usercontrols_functionwizard_returnmenupicker_ascx : global::UserControls_FunctionWizard_ReturnMenuPicker {
@@ -555,7 +546,7 @@ namespace ASP {
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private usercontrols_button_ascx @__BuildControlCancel() {
-            usercontrols_button_ascx @__ctrl = default(global::usercontrols_button_ascx);
+            usercontrols_button_ascx @__ctrl = default(global::ASP.usercontrols_button_ascx);
             if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }

@@ -10,9 +10,6 @@ namespace ASP {
     using System.Web.UI.WebControls;
     using System.Web.UI.WebControls.WebParts;
     using System.Web.UI.HtmlControls;
-    using HouseBase;
-    using HouseBase.Classes.BaseData;
-    using HouseConnect.GlobalFunctions;
     using System.Globalization;
     using InterfacesAndClasses;
     
@@ -34,17 +31,17 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_functionwizard_addcontrol_ascx @__BuildControlAdd() {
-            global::usercontrols_functionwizard_addcontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_functionwizard_addcontrol_ascx @__BuildControlAdd() {
+            global::ASP.usercontrols_functionwizard_addcontrol_ascx @__ctrl;
             // When a web object activator is registered, it supplies every child instance, and new
             // is used only when none is registered. The activator has to return this exact type: a
             // different type throws InvalidCastException on the cast, and a null return throws on
             // the next use of the control.
             if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_functionwizard_addcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_functionwizard_addcontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_functionwizard_addcontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_functionwizard_addcontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_functionwizard_addcontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_functionwizard_addcontrol_ascx();
             }
             // The field is set before the control is initialized or given an ID, so the base class
             // can reach the child through this field as soon as the tree is being built.
@@ -59,13 +56,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_functionwizard_removecontrol_ascx @__BuildControlRemove() {
-            global::usercontrols_functionwizard_removecontrol_ascx @__ctrl;
+        private global::ASP.usercontrols_functionwizard_removecontrol_ascx @__BuildControlRemove() {
+            global::ASP.usercontrols_functionwizard_removecontrol_ascx @__ctrl;
             if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_functionwizard_removecontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_functionwizard_removecontrol_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_functionwizard_removecontrol_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_functionwizard_removecontrol_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_functionwizard_removecontrol_ascx();
+                @__ctrl = new global::ASP.usercontrols_functionwizard_removecontrol_ascx();
             }
             this.Remove = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -90,12 +87,12 @@ namespace ASP {
             @__ctrl.CssClass = "buttons";
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                "));
-            global::usercontrols_functionwizard_addcontrol_ascx @__ctrl1 = this.@__BuildControlAdd();
+            global::ASP.usercontrols_functionwizard_addcontrol_ascx @__ctrl1 = this.@__BuildControlAdd();
             @__parser.AddParsedSubObject(@__ctrl1);
             // The clearing div ends the floats of the Add control and keeps a 10 px gap above
             // Remove.
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                <div style=\"clear: both; height: 10px;\"></div>\r\n                "));
-            global::usercontrols_functionwizard_removecontrol_ascx @__ctrl2 = this.@__BuildControlRemove();
+            global::ASP.usercontrols_functionwizard_removecontrol_ascx @__ctrl2 = this.@__BuildControlRemove();
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n            "));
             return @__ctrl;
@@ -138,13 +135,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx @__BuildControlToogleButton() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx @__BuildControlToogleButton() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.ToogleButton = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -247,7 +244,7 @@ namespace ASP {
             global::System.Web.UI.WebControls.Panel @__ctrl1 = this.@__BuildControlInfoImage();
             @__parser.AddParsedSubObject(@__ctrl1);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                            "));
-            global::usercontrols_button_ascx @__ctrl2 = this.@__BuildControlToogleButton();
+            global::ASP.usercontrols_button_ascx @__ctrl2 = this.@__BuildControlToogleButton();
             @__parser.AddParsedSubObject(@__ctrl2);
             // The caption controls share one div with a 10 px left and top margin. Adding or
             // removing controls here changes where they sit relative to the info image and the
@@ -364,13 +361,13 @@ namespace ASP {
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
-        private global::usercontrols_button_ascx @__BuildControlRun() {
-            global::usercontrols_button_ascx @__ctrl;
+        private global::ASP.usercontrols_button_ascx @__BuildControlRun() {
+            global::ASP.usercontrols_button_ascx @__ctrl;
             if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
-                @__ctrl = ((global::usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::usercontrols_button_ascx))));
+                @__ctrl = ((global::ASP.usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx))));
             }
             else {
-                @__ctrl = new global::usercontrols_button_ascx();
+                @__ctrl = new global::ASP.usercontrols_button_ascx();
             }
             this.Run = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
@@ -454,7 +451,7 @@ namespace ASP {
             global::System.Web.UI.WebControls.Panel @__ctrl2 = this.@__BuildControlwebPanel();
             @__parser.AddParsedSubObject(@__ctrl2);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n\r\n                        <div style=\"position: absolute; right: 13px; bottom: 13px;\">\r\n                            "));
-            global::usercontrols_button_ascx @__ctrl3 = this.@__BuildControlRun();
+            global::ASP.usercontrols_button_ascx @__ctrl3 = this.@__BuildControlRun();
             @__parser.AddParsedSubObject(@__ctrl3);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n                        </div>\r\n                        \r\n                        "));
             global::System.Web.UI.WebControls.Panel @__ctrl4 = this.@__BuildControl__control3();
