@@ -6,6 +6,7 @@ using FunctionWizard;
 using VBScriptParser;
 using VBScriptParser.ParserLogic;
 using InterfacesAndClasses2.ScriptRunner;
+using XmlToFunctionMaper = InterfacesAndClasses2.ScriptRunner.XmlToFunctionMaper;
 
 public partial class UserControls_FunctionWizard_ExpressionControl : UserControl, IFunctionWizardControl
 {

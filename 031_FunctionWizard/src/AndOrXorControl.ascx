@@ -1,6 +1,6 @@
 <%@ Control Language="C#" AutoEventWireup="true" CodeFile="AndOrXorControl.ascx.cs" Inherits="UserControls_FunctionWizard_AndOrXorControl" %>
-<%@ Register Src="AddControl.ascx" TagPrefix="uc" TagName="AddControl" %>
-<%@ Register Src="RemoveControl.ascx" TagPrefix="uc" TagName="RemoveControl" %>
+<%@ Register Src="~/UserControls/FunctionWizard/AddControl.ascx" TagPrefix="uc" TagName="AddControl" %>
+<%@ Register Src="~/UserControls/FunctionWizard/RemoveControl.ascx" TagPrefix="uc" TagName="RemoveControl" %>
 <asp:Panel ID="addRemovePanel" runat="server" CssClass="add-remove">
 
     <asp:Panel ID="addRemove" runat="server" CssClass="buttons">

@@ -9,7 +9,6 @@ using System.Web.UI.WebControls.WebParts;
 using InterfacesAndClasses2;
 using System.Collections.Generic;
 using InterfacesAndClasses;
-using ScriptRunner = InterfacesAndClasses2.ScriptRunner;
 
 // ReSharper disable ArrangeThisQualifier
 public partial class Panels_Computer_FunctionWizards_HelperPopUp : UserControl
@@ -36,7 +35,7 @@ public partial class Panels_Computer_FunctionWizards_HelperPopUp : UserControl
 		        // otherwise append the choices a second time.
 		        this.PopUpDropDown.Items.Clear();
 	        }
-			this.PopUpDropDown.Items.AddRange(ScriptRunner.ScriptHelper.GetHlpWindowChoice(SelectedPage.Value, SelectedVarName.Value, "", this.SelectedLinkedValue.Value, this.SelectedLinkedValue2.Value));
+			this.PopUpDropDown.Items.AddRange(ScriptHelper.GetHlpWindowChoice(SelectedPage.Value, SelectedVarName.Value, "", this.SelectedLinkedValue.Value, this.SelectedLinkedValue2.Value));
             // Shows only the text after the last '_', e.g. "Page_Speed" gives "Speed". With no
             // '_', LastIndexOf returns -1 and the whole name is shown.
             this.DescriptionLabel.Text = SelectedVarName.Value.Substring(this.SelectedVarName.Value.LastIndexOf('_') + 1);

@@ -17,7 +17,9 @@ public partial class UserControls_FunctionWizard_ReturnMenuPicker : System.Web.U
 {
     private List<FunctionElement> _listOfFuntions;
 
-    public enum MenuFilter { NoFilter, NoBoolean, NoLiteral, NoCalculate, NoCompare, NoFunctions, OnlyFunctions, OnlyLiteralFunctions, OnlyBoolFunctions, NoFunctionNoLiteral, NoFunctionNoBool, NoMath }
+    public enum MenuFilter { NoFilter, NoBoolean, NoLiteral, NoCalculate, NoCompare, NoFunctions, OnlyFunctions, OnlyLiteralFunctions, OnlyBoolFunctions, NoFunctionNoLiteral, NoFunctionNoBool, NoMath,
+        // The names the wizard page and its controls set the filter by.
+        All = NoFilter, MathCompairing = NoFunctions, CompareToChange = NoFunctionNoLiteral, CompareStatement = NoFunctionNoBool, FunctionCall = OnlyFunctions, ReturnCommands = OnlyFunctions, Functions = OnlyBoolFunctions, ConcatLiterals = OnlyLiteralFunctions, BooleanStatements = NoLiteral, ConcatStatement = NoMath }
 
     public int ReferenceTokenId
     {

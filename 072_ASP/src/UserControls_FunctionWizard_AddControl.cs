@@ -135,16 +135,16 @@ public class UserControls_FunctionWizard_AddControl : System.Web.UI.UserControl 
     protected void AddIf_OnClick(object sender, EventArgs e) {
         // Condition compares two string literals. The body and else branch start empty.
         AddToken = new VBScriptParser.ParserLogic.IfStmt(
-            condition:
+            expression:
             new VBScriptParser.ParserLogic.BinaryExpression(
                 new VBScriptParser.ParserLogic.StringLiteral("Left"),
                 new VBScriptParser.ParserLogic.BinaryOperator("="),
                 new VBScriptParser.ParserLogic.StringLiteral("right")),
-            nl: null,
-            comment: new VBScriptParser.ParserLogic.Optional<VBScriptParser.ParserLogic.Comment>(new VBScriptParser.ParserLogic.Comment("Comment")),
-            statements:
+            belongsToIf: null,
+            commentOptional: new VBScriptParser.ParserLogic.Optional<VBScriptParser.ParserLogic.Comment>(new VBScriptParser.ParserLogic.Comment("Comment")),
+            trues:
             new VBScriptParser.ParserLogic.Sequence<VBScriptParser.ParserLogic.Statement>(),
-            elseStmt:
+            falses:
             new VBScriptParser.ParserLogic.ElseStmt());
 
         ParentToken.AddElement(Token, AddToken);

@@ -17,6 +17,7 @@ using ScriptRunner;
 using VBScriptParser;
 using VBScriptParser.ParserLogic;
 using Color = System.Drawing.Color;
+using GlobalParameters = HouseBaseData.GlobalParameters;
 
 public partial class UserControls_FunctionWizard_FunctionControl : UserControl, IFunctionWizardControl
 {

@@ -129,7 +129,7 @@ public class Panels_Computer_FunctionWizards_NewAssistant : Visi2PageBase, IRequ
 
     protected void Page_Init(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(Configuration.DeviceInCode, false, UserRightCategory.Configuration);
+        SecurityHelper.CheckRight(Configuration.Script, false, UserRightCategory.Edit);
         _cancelLoadingPage = false;
         _returnType = Visi2Helper.UrlDecode(((Page)this).Request.QueryString["TargetType"]);
         ButtonScratch.OnClientClick = ButtonScratch.OnClientClick + "altavioConfirm(this, '" + Visi2Helper.UrlEncode(Resource.CONFIG_ASSISTANT_MSG_CONFIRM_DELETE_ALL_RESTART) + "'); return false;";

@@ -62,6 +62,12 @@ namespace InterfacesAndClasses2.ScriptRunner.XmlToFunctionMaper
         public string Parametername { get; set; }
 
         public string ParameterType { get; set; }
+
+        public string ParameterDisplayName { get; set; }
+
+        public string ParameterDescription { get; set; }
+
+        public List<string> ParameterHelpers { get; set; }
     }
 
     /// <summary>
