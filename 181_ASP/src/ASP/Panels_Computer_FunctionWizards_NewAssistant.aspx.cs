@@ -408,7 +408,8 @@ namespace ASP
             UpdatePanelHelperPopUp = new UpdatePanel();
             UpdatePanelHelperPopUp.ContentTemplate = new CompiledTemplateBuilder(BuildHelperPopUpContent);
             UpdatePanelHelperPopUp.ID = "UpdatePanelHelperPopUp";
-            ((IAttributeAccessor)UpdatePanelHelperPopUp).SetAttribute("CssClass", "HelperPopUpPanel");
+            // Mono's UpdatePanel has no IAttributeAccessor (the cast aborts Mono): there it goes without the attribute.
+            ((object)UpdatePanelHelperPopUp as IAttributeAccessor)?.SetAttribute("CssClass", "HelperPopUpPanel");
             // In Conditional mode this panel refreshes only when something explicitly updates it
             // or one of its own triggers fires, not on every asynchronous postback.
             UpdatePanelHelperPopUp.UpdateMode = UpdatePanelUpdateMode.Conditional;
