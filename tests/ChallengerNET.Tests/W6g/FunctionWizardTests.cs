@@ -1,5 +1,6 @@
 using System.Net;
 using System.Net.Http;
+using System.Text;
 using System.Threading.Tasks;
 using Xunit;
 
@@ -26,6 +27,18 @@ namespace ChallengerNET.Tests.W6g
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
+        }
+
+        [Fact]
+        public async Task TheHelpWindowListsTheNodesOfALocation()
+        {
+            // The professional mode's help pop-up asks the page method for a HlpWindowChoice's choices.
+            var request = new StringContent("{\"objectA\":\"{\\\"path\\\":\\\"Actors/Dimmer\\\",\\\"varName\\\":\\\"Dimmer\\\",\\\"link\\\":\\\"\\\"}\"}", Encoding.UTF8, "application/json");
+
+            HttpResponseMessage response = await _site.NewClient().PostAsync("Panels/Computer/FunctionWizards/NewAssistant.aspx/GetDropDownList", request);
+
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+            Assert.Equal("{\"d\":\"HS485 Hall light|HS485 Hall light,SampleDimmer|SampleDimmer\"}", await response.Content.ReadAsStringAsync());
         }
     }
 }
