@@ -270,7 +270,7 @@ public partial class UserControls_FunctionWizard_ExpressionControl : UserControl
                     ? id.ToString() + binaryExpression.Left
                     : "" + binaryExpression.Left;
                 Left.Visible = true;
-                border.Attributes["style"] += "margin-top:40px;";
+                border.Style["margin-top"] = "40px";
 
 
 
@@ -312,7 +312,7 @@ public partial class UserControls_FunctionWizard_ExpressionControl : UserControl
                 ? id.ToString() + binaryExpression.Left
                 : "" + binaryExpression.Left;
             Left.Visible = true;
-            border.Attributes["style"] += "margin-top:40px;";
+            border.Style["margin-top"] = "40px";
 
 
         }

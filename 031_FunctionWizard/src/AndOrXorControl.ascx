@@ -12,7 +12,7 @@
 
     <asp:Panel runat="server" CssClass="content function" style="border: none; position: relative" ID="OverPanel">
       
-            <asp:TextBox ID="AndOrXor" runat="server" CssClass="centerChildren" Width="35%" BorderWidth="1px" ReadOnly="true" Rows="2" AutoPostBack="true" BackColor="DarkGray" BorderColor="#2A2A2A" ForeColor="LightSeaGreen" style="font-weight: inherit; font-family: Arial, Verdana, Helvetica, sans-serif; z-index: 100; background-color: darkgray; background-color: rgba(100, 100, 100, 0.7); padding-top: 20px !important; text-align: center !important; padding: 10px; text-align: left; font-size: 20px" TextMode="MultiLine"></asp:TextBox>
+            <asp:TextBox ID="AndOrXor" runat="server" CssClass="centerChildren" Width="35%" BorderWidth="1px" ReadOnly="true" Rows="2" AutoPostBack="true" BackColor="DarkGray" BorderColor="#2A2A2A" ForeColor="LightSeaGreen" style="font-weight: inherit; font-family: Arial, Verdana, Helvetica, sans-serif; z-index: 100; background-color: rgba(100, 100, 100, 0.7); padding-top: 20px !important; padding: 10px; text-align: left; font-size: 20px" TextMode="MultiLine"></asp:TextBox>
       
        
     </asp:Panel>

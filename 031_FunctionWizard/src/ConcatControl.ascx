@@ -13,7 +13,7 @@
     <asp:Panel runat="server" CssClass="content function" style="border: none" ID="OverPanel">
         <div class="centerChildren" style="text-align: center">
 
-            <asp:TextBox ID="concat" runat="server" Width="33%" CssClass="centerChildren" BorderWidth="2px" ReadOnly="true" Rows="2" AutoPostBack="true" BackColor="Black" ForeColor="DarkGray" style="font-weight: bold; font-family: Arial, Verdana, Helvetica, sans-serif; z-index: 100; background-color: black; background-color: rgba(10, 10, 10, 0.8); padding-top: 10px !important; text-align: center !important; padding: 10px; text-align: left; font-size: 30px" TextMode="SingleLine"></asp:TextBox>
+            <asp:TextBox ID="concat" runat="server" Width="33%" CssClass="centerChildren" BorderWidth="2px" ReadOnly="true" Rows="2" AutoPostBack="true" BackColor="Black" ForeColor="DarkGray" style="font-weight: bold; font-family: Arial, Verdana, Helvetica, sans-serif; z-index: 100; background-color: rgba(10, 10, 10, 0.8); padding-top: 10px !important; padding: 10px; text-align: left; font-size: 30px" TextMode="SingleLine"></asp:TextBox>
 
         </div>
     </asp:Panel>

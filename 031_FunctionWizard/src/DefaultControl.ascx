@@ -15,7 +15,7 @@
 
           <asp:Label ID="TextBoxPrg" runat="server" Width="100%" style="z-index: -1;  padding: 10px; text-align: left; font-size: 14px; position: inherit" ForeColor="Gray" />
             
-              <asp:TextBox ID="Hint" runat="server" ReadOnly="True" CssClass="centerChildren" Height="50px" Width="96.5%" style="position: absolute; float: left; top: 0;  font-weight: bold; font-family:Arial, Verdana, Helvetica, sans-serif; z-index: 100; background-color: darkgray; background-color: rgba(100, 100, 100, 0.7);  padding-top: 20px !important;  text-align: center !important; padding: 10px; text-align: left; font-size: 18px" TextMode="MultiLine" ForeColor="White" Rows="5" BorderColor="#2A2A2A" BorderWidth="2px" Text="<%$ Resources:Resource, ASSISTANT_MSG_SECTION_CREATED_IN_PROFESSIONAL_MODE %>" />
+              <asp:TextBox ID="Hint" runat="server" ReadOnly="True" CssClass="centerChildren" Height="50px" Width="96.5%" style="position: absolute; float: left; top: 0;  font-weight: bold; font-family:Arial, Verdana, Helvetica, sans-serif; z-index: 100; background-color: rgba(100, 100, 100, 0.7);  padding-top: 20px !important; padding: 10px; text-align: left; font-size: 18px" TextMode="MultiLine" ForeColor="White" Rows="5" BorderColor="#2A2A2A" BorderWidth="2px" Text="<%$ Resources:Resource, ASSISTANT_MSG_SECTION_CREATED_IN_PROFESSIONAL_MODE %>" />
 
         </asp:Panel>
     </asp:Panel>

@@ -41,7 +41,7 @@ namespace ASP {
             this.button = @__ctrl;
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "button";
-            @__ctrl.Symbol = "/Assistant/Programm_AssistentPlus_Icon.png";
+            @__ctrl.Symbol = "Assistant/Programm_AssistentPlus_Icon.png";
             @__ctrl.Opaque = "5";
             @__ctrl.Height = 40;
             @__ctrl.TextSize = "20";

@@ -21,7 +21,7 @@ namespace ASP
             this.Remove = remove;
             remove.InitializeAsUserControl(this.Page);
             remove.ID = "Remove";
-            remove.Symbol = "/Assistant/Programm_Assistent_Delete_icon.png";
+            remove.Symbol = "Assistant/Programm_Assistent_Delete_icon.png";
             remove.Opaque = "5";
             remove.Height = 50;
             remove.Width = 50;
