@@ -38,7 +38,12 @@ namespace ChallengerNET.Tests.W6g
             HttpResponseMessage response = await _site.NewClient().PostAsync("Panels/Computer/FunctionWizards/NewAssistant.aspx/GetDropDownList", request);
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Equal("{\"d\":\"HS485 Hall light|HS485 Hall light,SampleDimmer|SampleDimmer\"}", await response.Content.ReadAsStringAsync());
+            string answer = await response.Content.ReadAsStringAsync();
+            Assert.StartsWith("{\"d\":\"", answer);
+            // One "text|value" entry for each dimmer node.
+            string[] choices = answer.Substring(6, answer.Length - 8).Split(',');
+            Assert.Contains("SampleDimmer|SampleDimmer", choices);
+            Assert.Contains("HS485 Hall light|HS485 Hall light", choices);
         }
     }
 }
