@@ -6,6 +6,7 @@ using FunctionWizard;
 using VBScriptParser;
 using VBScriptParser.ParserLogic;
 using InterfacesAndClasses2.ScriptRunner;
+using XmlToFunctionMaper = InterfacesAndClasses2.ScriptRunner.XmlToFunctionMaper;
 
 public partial class UserControls_FunctionWizard_ExpressionControl : UserControl, IFunctionWizardControl
 {
@@ -269,7 +270,7 @@ public partial class UserControls_FunctionWizard_ExpressionControl : UserControl
                     ? id.ToString() + binaryExpression.Left
                     : "" + binaryExpression.Left;
                 Left.Visible = true;
-                border.Attributes["style"] += "margin-top:40px;";
+                border.Style["margin-top"] = "40px";
 
 
 
@@ -311,7 +312,7 @@ public partial class UserControls_FunctionWizard_ExpressionControl : UserControl
                 ? id.ToString() + binaryExpression.Left
                 : "" + binaryExpression.Left;
             Left.Visible = true;
-            border.Attributes["style"] += "margin-top:40px;";
+            border.Style["margin-top"] = "40px";
 
 
         }
