@@ -60,13 +60,24 @@ namespace ChallengerNET.Tests.W3f
         {
             HttpClient client = _site.NewClient();
             string form = await client.GetStringAsync(Page);
+            // The relay is chosen in the device list first (its templates come with the postback), as a user does:
+            // other device kinds with templates may come before it.
+            string device = Prefix + "ctl01$ctl02$ctl00$ListBoxDevice";
+            form = await (await client.PostAsync(Page, new FormUrlEncodedContent(new Dictionary<string, string>
+            {
+                ["__EVENTTARGET"] = device,
+                [Prefix + "ctl01$ctl01$ctl00$ListBoxCategory"] = "Actors",
+                [device] = "Relais",
+                ["__VIEWSTATE"] = Regex.Match(form, "id=\"__VIEWSTATE\" value=\"([^\"]*)\"").Groups[1].Value,
+                ["__EVENTVALIDATION"] = Regex.Match(form, "id=\"__EVENTVALIDATION\" value=\"([^\"]*)\"").Groups[1].Value,
+            }))).Content.ReadAsStringAsync();
             var fields = new Dictionary<string, string>
             {
                 [Prefix + "ctl01$ctl00$ctl00$TextBoxPosP"] = "SampleMap",
                 [Prefix + "ctl01$ConfigRowPosition$ctl00$ConfigSubRowPosX$ctl00$TextBoxPosX"] = "40",
                 [Prefix + "ctl01$ConfigRowPosition$ctl00$ConfigSubRowPosY$ctl00$TextBoxPosY"] = "50",
                 [Prefix + "ctl01$ctl01$ctl00$ListBoxCategory"] = "Actors",
-                [Prefix + "ctl01$ctl02$ctl00$ListBoxDevice"] = "Relais",
+                [device] = "Relais",
                 [Prefix + "ctl01$ctl03$ctl00$ListBoxTemplate"] = "Actors.Relais.Relay",
                 [Prefix + "ctl01$ctl04$ctl00$TextBoxNodeName"] = name,
                 [Prefix + "ctl01$ctl05$ctl00$TextBoxDescription"] = "W3f lamp",

@@ -1,6 +1,8 @@
 using System.Collections.Generic;
+using System.Linq;
 using System.Net;
 using System.Net.Http;
+using System.Text;
 using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 
@@ -78,7 +80,10 @@ namespace ChallengerNET.Tests.W7
 
         private async Task PostFieldsAsync(Dictionary<string, string> fields)
         {
-            await SetAsync(await _client.PostAsync(_url, new FormUrlEncodedContent(fields)));
+            // Encoded by WebUtility: once other tests have filled the data root, the view state outgrows
+            // what FormUrlEncodedContent encodes under Mono.
+            string body = string.Join("&", fields.Select(field => WebUtility.UrlEncode(field.Key) + "=" + WebUtility.UrlEncode(field.Value)));
+            await SetAsync(await _client.PostAsync(_url, new StringContent(body, Encoding.UTF8, "application/x-www-form-urlencoded")));
         }
 
         private async Task SetAsync(HttpResponseMessage response)
