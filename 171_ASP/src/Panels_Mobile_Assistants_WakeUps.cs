@@ -8,9 +8,7 @@ using System.Web.UI.WebControls.WebParts;
 using System.Xml.Linq;
 using System.Collections.Generic;
 using HouseBaseData;
-using HouseBaseData.DBTools;
 using HouseBaseData.Controls;
-using HouseBaseData.Extensions;
 
 /// <summary>
 /// Code-behind for the mobile wake-up list page; the generated page class derives from it and
@@ -25,11 +23,11 @@ public class Panels_Mobile_Assistants_WakeUps : Visi2PageBase, System.Web.Sessio
     {
         // Checks the general wake-up right first; only after that does the finer New right decide
         // whether the create button is shown.
-        SecurityHelper.CheckRight(HouseBaseData.Enum.Assistants.WakeUp, true);
+        SecurityHelper.CheckRight(HouseBaseData.Enum.Assistants.Alarmclock, true);
 
         // Removing the button from its parent drops it from rendering and from postback event
         // handling, so users without the New right never see it.
-        if (!SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.WakeUp, true, HouseBaseData.Enum.UserRightCategory.New))
+        if (!SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Alarmclock, true, HouseBaseData.Enum.UserRightCategory.Add))
             ButtonNewWakeUp.Parent.Controls.Remove(ButtonNewWakeUp);
 
         InitWakeUps();
@@ -71,7 +69,7 @@ public class Panels_Mobile_Assistants_WakeUps : Visi2PageBase, System.Web.Sessio
 
     protected void ButtonNewWakeUpClicked(object sender, EventArgs e)
     {
-        if (SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.WakeUp, true, HouseBaseData.Enum.UserRightCategory.New))
+        if (SecurityHelper.HasRight(HouseBaseData.Enum.Assistants.Alarmclock, true, HouseBaseData.Enum.UserRightCategory.Add))
         {
             // An empty id asks the config page for a new wake-up call instead of an existing one.
             Response.Redirect("WakeUpConfig.aspx?id=");
@@ -81,7 +79,7 @@ public class Panels_Mobile_Assistants_WakeUps : Visi2PageBase, System.Web.Sessio
     }
 
     #region Mobil Panel Initialization
-    protected new DefaultProfile Profile { get { return (DefaultProfile)Context.Profile; } }
-    protected new global_asax ApplicationInstance { get { return (global_asax)Context.ApplicationInstance; } }
+    protected new System.Web.Profile.DefaultProfile Profile { get { return (System.Web.Profile.DefaultProfile)Context.Profile; } }
+    protected new ASP.global_asax ApplicationInstance { get { return (ASP.global_asax)Context.ApplicationInstance; } }
     #endregion Mobil Panel Initialization
 }
