@@ -2,8 +2,6 @@ using System;
 using System.IO;
 using System.Web.UI;
 using System.Web.UI.WebControls;
-using Visi2;
-using Visi2Base;
 
 
 public class Panels_Computer_Assistants_Interface_PopUpNewInterface: Visi2PageBase, System.Web.SessionState.IRequiresSessionState
@@ -36,7 +34,8 @@ public class Panels_Computer_Assistants_Interface_PopUpNewInterface: Visi2PageBa
 	{
 		// The right check runs on every request, postbacks included, so a direct post to the save
 		// handler is refused too.
-		SecurityHelper.CheckRight(Dictionary.RIGHT_ACCOUNTING);
+		// Adding an interface: the right the interface list checks before it opens this pop-up.
+		SecurityHelper.CheckRight("Interface_Add");
 
 		if (!IsPostBack)
 		{
@@ -71,7 +70,7 @@ public class Panels_Computer_Assistants_Interface_PopUpNewInterface: Visi2PageBa
 	{
         // The name is passed through the same MakeCompatibleFileName used when saving, so the
         // check matches the folder that would actually be created.
-        e.IsValid = !Directory.Exists(Path.Combine(Visi2Helper.HouseBasePath, ControlPointsPath,
+        e.IsValid = !Directory.Exists(Path.Combine(Visi2Helper.HouseBasePath, "Interface",
 											InterfacesAndClasses.HelperFunctions.MakeCompatibleFileName(TextBoxName.Text)));
 	}
 
@@ -79,7 +78,7 @@ public class Panels_Computer_Assistants_Interface_PopUpNewInterface: Visi2PageBa
 	{
 		string templatePath = Path.Combine(Visi2Helper.TemplatePath, ListBoxType.SelectedValue);
 
-		string destinationPath = Path.Combine(Visi2Helper.HouseBasePath, ControlPointsPath, InterfacesAndClasses.HelperFunctions.MakeCompatibleFileName(TextBoxName.Text));
+		string destinationPath = Path.Combine(Visi2Helper.HouseBasePath, "Interface", InterfacesAndClasses.HelperFunctions.MakeCompatibleFileName(TextBoxName.Text));
 		InterfacesAndClasses.HouseBaseAccess entry = new InterfacesAndClasses.HouseBaseAccess(destinationPath);
 
 		// The paths are computed before validation, but nothing is written unless both validators
@@ -89,7 +88,7 @@ public class Panels_Computer_Assistants_Interface_PopUpNewInterface: Visi2PageBa
 			try
 			{
 				Visi2Helper.InstantiateFromTemplate(templatePath, destinationPath, TextBoxDescription.Text);
-				ClientScript.RegisterStartupScript(GetType(), string.Empty, "location.href = 'PopupConfigInterface.aspx?Path=" + Visi2Helper.UrlEncode(entry.EntryName) + "';", true);
+				ClientScript.RegisterStartupScript(GetType(), string.Empty, "location.href = 'ConfigInterface.aspx?interface=" + Visi2Helper.UrlEncode(entry.EntryName) + "';", true);
 			}
 			catch (Exception ex)
 			{
