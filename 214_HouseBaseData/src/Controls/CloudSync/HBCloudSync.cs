@@ -76,5 +76,32 @@ namespace HouseBaseData.Controls.CloudSync
             Directory.CreateDirectory(HouseBasePath);
             File.AppendAllText(ChangeQueueFile, JsonConvert.SerializeObject(entry) + Environment.NewLine);
         }
+
+        /// <summary>
+        /// A command to the cloud sync program (e.g. "reset"), which it reads from here.
+        /// </summary>
+        public string Command
+        {
+            get { return ReadText("Command"); }
+            set { WriteText("Command", value); }
+        }
+
+        /// <summary>
+        /// The cloud server the house is paired with; empty when it is unpaired.
+        /// </summary>
+        public string CloudHost
+        {
+            get { return ReadText("CloudHost"); }
+            set { WriteText("CloudHost", value); }
+        }
+
+        /// <summary>
+        /// Whether the text can be a pairing key: the key's form is not known here, so any text
+        /// that is not blank passes; the cloud decides on pairing.
+        /// </summary>
+        public static bool IsValidPairingKey(string pairingKey)
+        {
+            return !string.IsNullOrWhiteSpace(pairingKey);
+        }
     }
 }
