@@ -34,7 +34,7 @@ public class Panels_Computer_Assistants_Documentation_Documentation : Visi2PageB
 
     protected void Page_Load(object sender, EventArgs e)
     {
-        SecurityHelper.CheckRight(Configuration.MAIN, false, UserRightCategory.MANAGE);
+        SecurityHelper.CheckRight(Configuration.Documentation, false, UserRightCategory.Edit);
         Visi2Helper.SetLastAccessed(Page, Session);
 
         Initialize();

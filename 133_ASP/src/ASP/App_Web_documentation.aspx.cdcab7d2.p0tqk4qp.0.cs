@@ -45,7 +45,7 @@ namespace ASP {
             // When a WebObjectActivator is registered, controls are created through it, so a
             // container can supply or wrap them; otherwise they are created directly. This pattern
             // repeats in every builder below.
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlTitle)(isp.GetService(typeof(System.Web.UI.HtmlControls.HtmlTitle))));
             }
@@ -59,7 +59,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlLink __BuildControlAltaVioStyleSheet() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(isp.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -79,7 +79,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControl__control4() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(isp.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -95,7 +95,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControlboot() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(isp.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -113,7 +113,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControlfonts() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(isp.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -131,7 +131,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControlicons() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(isp.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -149,7 +149,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControlaltavioboot() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(isp.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -167,7 +167,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlLink @__BuildControlaltaviobootAdd() {
             System.Web.UI.HtmlControls.HtmlLink @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlLink)(isp.GetService(typeof(System.Web.UI.HtmlControls.HtmlLink))));
             }
@@ -255,7 +255,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.ScriptManager @__BuildControlMainScriptManager() {
             System.Web.UI.ScriptManager @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.ScriptManager)(isp.GetService(typeof(System.Web.UI.ScriptManager))));
             }
@@ -270,7 +270,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.HiddenField @__BuildControlNewDir() {
             System.Web.UI.WebControls.HiddenField @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.HiddenField)(isp.GetService(typeof(System.Web.UI.WebControls.HiddenField))));
             }
@@ -288,7 +288,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control6() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.Label)(isp.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
@@ -307,7 +307,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderContent() {
             System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.WebControls.PlaceHolder)(isp.GetService(typeof(System.Web.UI.WebControls.PlaceHolder))));
             }
@@ -322,7 +322,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControlButtonNew() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((usercontrols_button_ascx)(isp.GetService(typeof(usercontrols_button_ascx))));
             }
@@ -378,7 +378,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanel() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.UpdatePanel)(isp.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
@@ -396,7 +396,7 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.HtmlControls.HtmlForm @__BuildControlform() {
             System.Web.UI.HtmlControls.HtmlForm @__ctrl;
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 @__ctrl = ((System.Web.UI.HtmlControls.HtmlForm)(isp.GetService(typeof(System.Web.UI.HtmlControls.HtmlForm))));
             }
@@ -470,7 +470,7 @@ namespace __ASP {
         /// is registered, in the same way as the control builders.
         /// </summary>
         private static object Create_ASP_panels_computer_assistants_documentation_documentation_aspx() {
-            System.IServiceProvider isp = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider isp = WebObjectActivatorStandIn.WebObjectActivator;
             if ((isp != null)) {
                 return isp.GetService(typeof(ASP.panels_computer_assistants_documentation_documentation_aspx));
             }
