@@ -1,4 +1,4 @@
-<!--#include file="../../../../include/controls/register_tags/radiobutton.aspx"-->
+<%@ Register TagPrefix="zalsazo" TagName="ButtonBack" Src="~/UserControls/BootstrapButton.ascx" %>
 
 <%@ Page Title="" Language="C#" MasterPageFile="~/MasterPages/Bootstrap.master" AutoEventWireup="true" CodeFile="TalriLinPage.aspx.cs" Inherits="Panels_Computer_Assistants_InsertElement_TalriLinPage" %>
 <%@ Import Namespace="HouseBaseData" %>

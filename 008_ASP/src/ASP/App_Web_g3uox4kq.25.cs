@@ -57,10 +57,10 @@ namespace ASP {
 
             // When a WebObjectActivator is registered, the control comes from it; otherwise it is
             // constructed directly. The same pattern applies to each server control below.
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = WebObjectActivatorStandIn.WebObjectActivator;
 
             if (@__serviceProvider != null) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -84,10 +84,10 @@ namespace ASP {
         private System.Web.UI.WebControls.Label __BuildControlLabelAddress() {
             System.Web.UI.WebControls.Label @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = WebObjectActivatorStandIn.WebObjectActivator;
 
             if (@__serviceProvider != null) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -109,10 +109,10 @@ namespace ASP {
         private System.Web.UI.WebControls.HyperLink __BuildControlHyperlinkDaliFile() {
             System.Web.UI.WebControls.HyperLink @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = WebObjectActivatorStandIn.WebObjectActivator;
 
             if (@__serviceProvider != null) {
-                @__ctrl = ((System.Web.UI.WebControls.HyperLink)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HyperLink))));
+                @__ctrl = ((System.Web.UI.WebControls.HyperLink)(WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.HyperLink))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.HyperLink();
@@ -130,10 +130,10 @@ namespace ASP {
         private System.Web.UI.WebControls.FileUpload __BuildControlDocsAndToolsUpload() {
             System.Web.UI.WebControls.FileUpload @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = WebObjectActivatorStandIn.WebObjectActivator;
 
             if (@__serviceProvider != null) {
-                @__ctrl = ((System.Web.UI.WebControls.FileUpload)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.FileUpload))));
+                @__ctrl = ((System.Web.UI.WebControls.FileUpload)(WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.FileUpload))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.FileUpload();
@@ -155,10 +155,10 @@ namespace ASP {
         private System.Web.UI.WebControls.Button __BuildControlButtonUploadDocsAndTools() {
             System.Web.UI.WebControls.Button @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = WebObjectActivatorStandIn.WebObjectActivator;
 
             if (@__serviceProvider != null) {
-                @__ctrl = ((System.Web.UI.WebControls.Button)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Button))));
+                @__ctrl = ((System.Web.UI.WebControls.Button)(WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Button))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Button();
@@ -239,10 +239,10 @@ namespace ASP {
         private System.Web.UI.UpdatePanel __BuildControlUpdatePanelUploadButton() {
             System.Web.UI.UpdatePanel @__ctrl;
 
-            System.IServiceProvider @__serviceProvider = System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider @__serviceProvider = WebObjectActivatorStandIn.WebObjectActivator;
 
             if (@__serviceProvider != null) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();
