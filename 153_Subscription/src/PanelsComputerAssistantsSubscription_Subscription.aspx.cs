@@ -6,7 +6,6 @@ using System.Web.SessionState;
 using System.Web.UI;
 using System.Web.UI.WebControls;
 using HouseBaseData;
-using HouseBaseData.Controls.Administration;
 using HouseBaseData.Controls.Messaging;
 using Microsoft.AspNet.Identity;
 using Enum = HouseBaseData.Enum;
@@ -45,7 +44,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
             // string is accepted even if it names no member, and it then falls through the switch
             // in LoadConfiguration.
             var config = (Enum.Configuration)System.Enum.Parse(typeof(Enum.Configuration), configuration, true);
-            if (config != Enum.Configuration.None)
+            if (config != Enum.Configuration.Unknown)
             {
                 LoadConfiguration(config);
                 // Stored as "Type|Name", for example "Configuration|Memo". RedirectBack splits on
@@ -58,7 +57,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
         {
             var assistant = Request.QueryString["Assistant"];
             var assistantItem = (Enum.Assistants)System.Enum.Parse(typeof(Enum.Assistants), assistant, true);
-            if (assistantItem != Enum.Assistants.None)
+            if (assistantItem != Enum.Assistants.Unknown)
             {
                 LoadAssistant(assistantItem);
                 // The prefix must match the "Assistants" comparison in RedirectBack.
@@ -188,7 +187,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoTitle.Text = Resources.Resource.TAB_ASSISTANT_SUB_SYSTEM;
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_SYSTEM;
                 break;
-            case Enum.Configuration.DirectScripts:
+            case Enum.Configuration.Script:
                 this.ImageDiv.Attributes["class"] += (" script");
                 this.ImageDivMobile.Attributes["class"] += (" script");
                 this.iconDiv.Attributes["class"] += "";
@@ -220,7 +219,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoTitle.Text = Resources.Resource.CONFIG_MEMO;
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_MEMO;
                 break;
-            case Enum.Configuration.Processes:
+            case Enum.Configuration.Process:
                 this.ImageDiv.Attributes["class"] += (" process");
                 this.ImageDivMobile.Attributes["class"] += (" process");
                 this.iconDiv.Attributes["class"] += "";
@@ -228,7 +227,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoTitle.Text = Resources.Resource.TAB_ASSISTANT_SUB_PROCESSES;
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_PROCESSES;
                 break;
-            case Enum.Configuration.ControlLoops:
+            case Enum.Configuration.ControlLoop:
                 this.ImageDiv.Attributes["class"] += (" controlLoop");
                 this.ImageDivMobile.Attributes["class"] += (" controlLoop");
                 this.iconDiv.Attributes["class"] += "";
@@ -262,7 +261,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoTitle.Text = Resources.Resource.FUNCTIONS;
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_FUNCTIONS;
                 break;
-            case Enum.Configuration.ListsAndDocs:
+            case Enum.Configuration.Lists:
                 this.ImageDiv.Attributes["class"] += (" lists");
                 this.ImageDivMobile.Attributes["class"] += (" lists");
                 this.iconDiv.Attributes["class"] += "";
@@ -281,7 +280,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
     {
         switch (assistant)
         {
-            case Enum.Assistants.TimeSwitch:
+            case Enum.Assistants.Timeswitch:
                 this.ImageDiv.Attributes["class"] += (" timeswitch");
                 this.ImageDivMobile.Attributes["class"] += (" timeswitchMobile");
                 this.iconDiv.Attributes["class"] += ("tmi-clock");
@@ -290,7 +289,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_TIMESWITCH;
                 break;
 
-            case Enum.Assistants.SunSwitch:
+            case Enum.Assistants.Sunswitch:
                 this.ImageDiv.Attributes["class"] += (" sunswitch");
                 this.ImageDivMobile.Attributes["class"] += (" sunswitchMobile");
                 this.iconDiv.Attributes["class"] += ("tmi-sun");
@@ -308,7 +307,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_STATUS;
                 break;
 
-            case Enum.Assistants.WakeUp:
+            case Enum.Assistants.Alarmclock:
                 this.ImageDiv.Attributes["class"] += (" imageLeftTop wakeup");
                 this.ImageDivMobile.Attributes["class"] += (" wakeupMobile");
                 this.iconDiv.Attributes["class"] += ("tmi-alarm-clock");
@@ -317,7 +316,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_ALARMCLOCK;
                 break;
 
-            case Enum.Assistants.Groups:
+            case Enum.Assistants.Group:
                 this.ImageDiv.Attributes["class"] += (" imageLeftTop groups");
                 this.ImageDivMobile.Attributes["class"] += (" groups");
                 this.iconDiv.Attributes["class"] += (" tmi-display-landscape");
@@ -326,7 +325,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_GROUP;
                 break;
 
-            case Enum.Assistants.Scenes:
+            case Enum.Assistants.Scene:
                 this.ImageDiv.Attributes["class"] += (" imageLeftTop scenes");
                 this.ImageDivMobile.Attributes["class"] += (" scenesMobile");
                 this.iconDiv.Attributes["class"] += (" tmi-scene");
@@ -335,7 +334,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_SCNES;
                 break;
 
-            case Enum.Assistants.AttendsSimulation:
+            case Enum.Assistants.AttendSim:
                 this.ImageDiv.Attributes["class"] += (" imageLeftTop attendsim");
                 this.ImageDivMobile.Attributes["class"] += (" attendsimMobile");
                 this.iconDiv.Attributes["class"] += ("tmi-house-out");
@@ -346,7 +345,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_ATTENDSIM;
                 break;
 
-            case Enum.Assistants.Calenders:
+            case Enum.Assistants.Calendar:
                 this.ImageDiv.Attributes["class"] += (" imageLeftTop calendar");
                 this.ImageDivMobile.Attributes["class"] += (" calendar");
                 this.iconDiv.Attributes["class"] += ("tmi-calendar");
@@ -355,7 +354,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_CALENDAR;
                 break;
 
-            case Enum.Assistants.Recordings:
+            case Enum.Assistants.Recording:
                 this.ImageDiv.Attributes["class"] += ("  recordings");
                 this.ImageDivMobile.Attributes["class"] += (" recordings");
                 this.iconDiv.Attributes["class"] += ("tmi-linewatch");
@@ -364,7 +363,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_RECORDINGS;
                 break;
 
-            case Enum.Assistants.PersonsAndIdentities:
+            case Enum.Assistants.Persons:
                 this.ImageDiv.Attributes["class"] += ("  persons");
                 this.ImageDivMobile.Attributes["class"] += (" persons");
                 this.iconDiv.Attributes["class"] += ("tmi-fingerprint");
@@ -373,7 +372,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_PERSONS;
                 break;
 
-            case Enum.Assistants.Alarmzones:
+            case Enum.Assistants.Alarmzone:
                 this.ImageDiv.Attributes["class"] += (" imageLeftTop alarm");
                 this.ImageDivMobile.Attributes["class"] += (" alarm");
                 this.iconDiv.Attributes["class"] += ("tmi-bell");
@@ -382,7 +381,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_ALARMZONE;
                 break;
 
-            case Enum.Assistants.AddressBook:
+            case Enum.Assistants.Address:
                 this.ImageDiv.Attributes["class"] += (" imageLeftTop address");
                 this.ImageDivMobile.Attributes["class"] += (" address");
                 this.iconDiv.Attributes["class"] += ("tmi-book");
@@ -392,7 +391,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_ADDRESS;
                 break;
 
-            case Enum.Assistants.AccessStatistics:
+            case Enum.Assistants.Statistics:
                 this.ImageDiv.Attributes["class"] += (" imageLeftTop statistics");
                 this.ImageDivMobile.Attributes["class"] += (" statistics");
                 this.iconDiv.Attributes["class"] += ("tmi-chart-1");
@@ -401,7 +400,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                 this.InfoText.Text = Resources.Resource.SUBSCRIPTION_DESC_STASTISTICS;
                 break;
 
-            case Enum.Assistants.Messageing:
+            case Enum.Assistants.Message:
                 this.ImageDiv.Attributes["class"] += (" imageLeftTop message");
                 this.ImageDivMobile.Attributes["class"] += (" message");
                 this.iconDiv.Attributes["class"] += ("tmi-envelope-open");
@@ -542,61 +541,61 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                     {
                         url = url.Replace("{URL}", "Status/Status.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.Groups.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Group.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Groups/Groups.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.TimeSwitch.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Timeswitch.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "TimeSwitch/TimeSwitch.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.SunSwitch.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Sunswitch.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "SunSwitch/Sunswitch.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.WakeUp.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Alarmclock.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "WakeUp/WakeUp.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.Calenders.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Calendar.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Calendar/ConfigCalendars.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.Scenes.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Scene.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Scenes/Scenes.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.AttendsSimulation.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.AttendSim.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "AttendSim/AttendSim.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.Recordings.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Recording.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "LogAndRecord/Records.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.PersonsAndIdentities.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Persons.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "IdentityManagement/Identities.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.Alarmzones.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Alarmzone.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Alarm/ConfigAlarms.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.AddressBook.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Address.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Messageing/Messageing.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.AccessStatistics.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Statistics.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Statistics/Statistics.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.Messageing.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Message.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         // The relative "../" climbs out of the Assistants folder to the sibling
                         // Messageing folder.
                         url = url.Replace("{URL}", "../Messageing/Messaging.aspx");
                     }
-                    else if (item.Equals(Enum.Assistants.ShowSecurity.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Assistants.Security.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = url.Replace("{URL}", "Security/SetSecurity.aspx");
                     }
@@ -607,7 +606,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/System/System.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.DirectScripts.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.Script.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/FunctionWizards/NewAssistant.aspx";
                     }
@@ -627,15 +626,15 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/Memo/Memo.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.Rooms.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.Room.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/Rooms/Rooms.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.Processes.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.Process.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/SetProcess/Processes.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.Processors.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.Processor.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/computer/Assistants/Processors/Processors.aspx";
                     }
@@ -643,7 +642,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/Messageing/MessagePrg.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.PanelData.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.Terminal.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/PanelData/PanelConfig.aspx";
                     }
@@ -655,15 +654,15 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/DeviceControl/DeviceControls.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.MediaMixer.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.MediaMixers.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Media/Config/MediaMixers.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.Diagnosis.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.BusAddresses.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/Diagnosis/BusAddresses.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.ListsAndDocs.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.Lists.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/Lists/ListMain.aspx";
                     }
@@ -671,7 +670,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/ImportExport/ImportExport.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.Telephony.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.Telephone.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/Telephony/ShowPBXManager.aspx";
                     }
@@ -687,7 +686,7 @@ public partial class Panels_Computer_Assistants_Subscription_Subscription : Visi
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/Cloud/ConfigCloud.aspx";
                     }
-                    else if (item.Equals(Enum.Configuration.HouseBaseBrowser.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
+                    else if (item.Equals(Enum.Configuration.Browser.ToString("G"), StringComparison.CurrentCultureIgnoreCase))
                     {
                         url = Page.ResolveUrl("~") + "Panels/Computer/Assistants/HouseBaseBrowser/HBBrowser_MainFrame.aspx";
                     }

@@ -17,5 +17,13 @@ namespace Microsoft.AspNet.Identity
             var claim = claims == null ? null : claims.FindFirst(ClaimTypes.NameIdentifier);
             return claim == null ? null : claim.Value;
         }
+
+        /// <summary>
+        /// The user name of the identity; null when no user is signed in.
+        /// </summary>
+        public static string GetUserName(this IIdentity identity)
+        {
+            return identity == null || !identity.IsAuthenticated ? null : identity.Name;
+        }
     }
 }

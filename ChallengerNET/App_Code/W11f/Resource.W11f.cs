@@ -30,5 +30,10 @@ namespace Resources
         {
             get { return ResourceManager.GetString("MSG_ERROR_DIRECTORY_ALREADY_EXISTS", resourceCulture); }
         }
+
+        public static string FUNCTIONS
+        {
+            get { return ResourceManager.GetString("FUNCTIONS", resourceCulture); }
+        }
     }
 }
