@@ -1,4 +1,4 @@
-<%@ Page Language="C#" MasterPageFile="~/MasterPages/Config.master" AutoEventWireup="true" CodeBehind="ConfigCSVValue.aspx.cs" Inherits="Panels_Computer_Assistants_Statistics_ConfigCSVValue" ValidateRequestMode="Disabled" %>
+<%@ Page Language="C#" MasterPageFile="~/MasterPages/Config.master" AutoEventWireup="true" CodeBehind="ConfigCSVValue.aspx.cs" Inherits="Panels_Computer_Assistants_Statistics_ConfigCSVValue" %>
 <%@ MasterType VirtualPath="~/MasterPages/Config.master" %>
 <%@ Register Src="~/UserControls/Config/ConfigTabControl.ascx" TagPrefix="uc" TagName="ConfigTabControl" %>
 <%@ Register Src="~/UserControls/Config/ConfigRowControl.ascx" TagPrefix="uc" TagName="ConfigRowControl" %>

@@ -396,8 +396,8 @@ namespace ASP
             @__ctrl.Color = "Green";
             // Size values are converted with the invariant culture, so the parse never depends on
             // the request culture. The result is 250 by 40.
-            @__ctrl.Width = System.Convert.ToUInt32(250, System.Globalization.CultureInfo.InvariantCulture);
-            @__ctrl.Height = System.Convert.ToUInt32(40, System.Globalization.CultureInfo.InvariantCulture);
+            @__ctrl.Width = System.Convert.ToInt32(250, System.Globalization.CultureInfo.InvariantCulture);
+            @__ctrl.Height = System.Convert.ToInt32(40, System.Globalization.CultureInfo.InvariantCulture);
             @__ctrl.Text = System.Convert.ToString(base.GetGlobalResourceObject("Resource", "BUTTON_CREATE"), System.Globalization.CultureInfo.CurrentCulture);
             // The handler is wired at build time, so a postback from this button is dispatched on
             // every request.
@@ -471,8 +471,8 @@ namespace ASP
             @__ctrl.InitializeAsUserControl(this.Page);
             @__ctrl.ID = "ButtonDelete";
             // Invariant conversion, as for the create button, gives a 100 by 30 red button.
-            @__ctrl.Width = System.Convert.ToUInt32(100, System.Globalization.CultureInfo.InvariantCulture);
-            @__ctrl.Height = System.Convert.ToUInt32(30, System.Globalization.CultureInfo.InvariantCulture);
+            @__ctrl.Width = System.Convert.ToInt32(100, System.Globalization.CultureInfo.InvariantCulture);
+            @__ctrl.Height = System.Convert.ToInt32(30, System.Globalization.CultureInfo.InvariantCulture);
             @__ctrl.Color = "Red";
             @__ctrl.Text = System.Convert.ToString(base.GetGlobalResourceObject("Resource", "BUTTON_DELETE"), System.Globalization.CultureInfo.CurrentCulture);
             // Wired here so the delete postback reaches the handler after the tree is rebuilt.
@@ -640,7 +640,7 @@ namespace ASP
             this.@__BuildControlTree(this);
             // Attaches the shared dependency list to this instance for cache invalidation.
             base.AddWrappedFileDependencies(ASP.panels_computer_assistants_statistics_configcsvpicker_aspx.@__fileDependencies);
-            this.ValidateRequestMode = System.Web.UI.ValidateRequestMode.Disabled;
+            // Mono 6.8's System.Web has no Control.ValidateRequestMode (calling it fails the page): not set here.
         }
 
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
