@@ -52,7 +52,7 @@ public partial class Panels_Computer_Assistants_Energy_ConfigEnergyFlow : Visi2P
         ListBoxBat.Items.Add(new ListItem("--", string.Empty));
         ListBoxBatLevel.Items.Add(new ListItem("--", string.Empty));
 
-        var devices = HBDevice.FindByHouseBaseType(HouseBaseType.HBMeteo);
+        var devices = HBDevice.FindByHouseBaseType(HouseBaseType.Meteo);
         foreach (HBDevice device in devices)
         {
             var meteo = new HBMeteo(device.HouseBasePath);

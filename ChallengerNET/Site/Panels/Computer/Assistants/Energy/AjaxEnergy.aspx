@@ -1,0 +1,1 @@
+<%@ Page Language="C#" AutoEventWireup="true" Inherits="Panels_Computer_Assistants_Energy_AjaxEnergy" %>
