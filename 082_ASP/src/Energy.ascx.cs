@@ -1,5 +1,6 @@
 using HouseBaseData;
 using HouseBaseData.Sensors;
+using Sensors = HouseBaseData.Sensors;
 using System;
 using System.Collections.Generic;
 using System.Linq;

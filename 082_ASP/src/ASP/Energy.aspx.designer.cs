@@ -5,9 +5,9 @@ namespace ASP {
     /// panels_computer_assistants_energy_energy_aspx class.
     /// </summary>
     /// <remarks>
-    /// Auto-generated class.
+    /// Auto-generated class. The page keeps the chosen day in the session, so it asks for it.
     /// </remarks>
-    public class panels_computer_assistants_energy_energy_aspx : global::Panels_Computer_Assistants_Energy_Energy, System.Web.IHttpHandler {
+    public class panels_computer_assistants_energy_energy_aspx : global::Panels_Computer_Assistants_Energy_Energy, System.Web.IHttpHandler, System.Web.SessionState.IRequiresSessionState {
         
         private static bool @__initialized;
         

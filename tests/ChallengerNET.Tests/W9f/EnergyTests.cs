@@ -77,6 +77,36 @@ namespace ChallengerNET.Tests.W9f
             Assert.Contains("Invalid EntryName for Meteo", answer);
         }
 
+        [Fact]
+        public async Task TheOverviewChartsTodaysValuesOfItsSensors()
+        {
+            Meteo("W9fMains", "W", "1500");
+            Meteo("W9fHome", "W", "900");
+            _site.WriteProperty("Controls/ProductionConsumption", "Meteos", "W9fMains;true\nW9fHome");
+            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "W9fMains")).UpdateHistoryValues();
+            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "W9fHome")).UpdateHistoryValues();
+
+            string page = await _site.NewClient().GetStringAsync(Energy + "Energy.aspx");
+
+            Assert.Contains("drawArea('energyOverview'", page);
+            // Both sensors' points: the home's value counts from its own record on (0 before).
+            Assert.Matches(@"&W9fMains\|-1500\*W9fHome\|(900|0;[^']*\|-1500\*\|900)'", page);
+        }
+
+        [Fact]
+        public async Task GoingBackADayKeepsItsSummaryAndOnlyThenOffersTheWayForward()
+        {
+            HttpClient client = _site.NewClient();
+            string page = await client.GetStringAsync(Energy + "Energy.aspx");
+            Assert.DoesNotContain("ButtonDayForwoard", page);
+
+            page = await Send(client, Energy + "Energy.aspx", page, @"\$DayBack");
+
+            Assert.Contains("ButtonDayForwoard", page);
+            string day = System.DateTime.Today.AddDays(-1).ToString("yyyy-MM-dd");
+            Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Controls", "ProductionConsumption", "Summary", day)));
+        }
+
         private async Task<string> GetMeteoData(string data)
         {
             HttpResponseMessage response = await _site.NewClient().PostAsync(Energy + "AjaxEnergy.aspx/GetMeteoData",
