@@ -25,7 +25,7 @@ public partial class Panels_Computer_Assistants_LogAndRecord_ConfigRecords : Vis
         foreach (var logAndRecord in HBLogAndRecord.FindAll().OrderBy(o => o.DisplayName))
         {
             // The path is relative to this page's folder.
-            var logAndRecControl = (Panels_Computer_Assistants_LogAndRecord_ConfigRecord) LoadControl("Configrecord.ascx");
+            var logAndRecControl = (Panels_Computer_Assistants_LogAndRecord_ConfigRecord) LoadControl("ConfigRecord.ascx");
             logAndRecControl.LogAndRec = logAndRecord;
             LogAndRecPlaceHolder.Controls.Add(logAndRecControl);
         }
