@@ -1,6 +1,8 @@
 using System.Collections.Generic;
+using System.Linq;
 using System.Net;
 using System.Net.Http;
+using System.Text;
 using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using Xunit;
@@ -50,7 +52,9 @@ namespace ChallengerNET.Tests.W9f
                 Assert.False(string.IsNullOrEmpty(field), value.Key + page);
                 form[field] = value.Value;
             }
-            HttpResponseMessage response = await client.PostAsync(url, new FormUrlEncodedContent(form));
+            // Encoded here: FormUrlEncodedContent refuses a field as long as a big view state.
+            string body = string.Join("&", form.Select(field => WebUtility.UrlEncode(field.Key) + "=" + WebUtility.UrlEncode(field.Value)));
+            HttpResponseMessage response = await client.PostAsync(url, new StringContent(body, Encoding.UTF8, "application/x-www-form-urlencoded"));
             string answer = await response.Content.ReadAsStringAsync();
             Assert.True(response.StatusCode == expected, response.StatusCode + " " + response.Headers.Location + answer);
             return expected == HttpStatusCode.Found ? response.Headers.Location.ToString() : answer;
