@@ -43,6 +43,11 @@ namespace ChallengerNET.Tests.W4f
             {
                 HttpClient client = _site.NewClient();
                 await Click(client);
+                // The script takes a moment to become the program.
+                for (int wait = 0; wait < 50 && Running().Count == 0; wait++)
+                {
+                    await Task.Delay(100);
+                }
                 Assert.Single(Running());
                 Assert.Equal("True", ConfigRead("Started"), true);
 
