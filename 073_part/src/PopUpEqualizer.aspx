@@ -15,35 +15,35 @@
             <asp:Label runat="server" Text="<%$ Resources:Resource, CONFIG_VOLUME %>" /> 
         </div>
         <div style="position:absolute;left:70px;top:0px">
-            <uc1:Slider ID="SliderVolume" runat="server" Width="216" Height="35" StepVal="5" MinVal="0" MaxVal="255" ActualVal="0" OnClick="SliderVolumeClicked" />
+            <uc1:Slider ID="SliderVolume" runat="server" Width="216" Height="35" StepVal="5" MinVal="0" MaxVal="255" OnClick="SliderVolumeClicked" />
         </div>
 
         <div class="popup_text" style="position:absolute;width:60px;top:46px">
             <asp:Label runat="server" Text="<%$ Resources:Resource, BASS %>" />
         </div>
         <div style="position:absolute;left:70px;top:40px">
-            <uc1:Slider ID="SliderBass" runat="server" Width="216" Height="35" StepVal="10" MinVal="-127" MaxVal="127" ActualVal="0" OnClick="SliderBassClicked" />
+            <uc1:Slider ID="SliderBass" runat="server" Width="216" Height="35" StepVal="10" MinVal="-127" MaxVal="127" OnClick="SliderBassClicked" />
         </div>
 
         <div class="popup_text" style="position:absolute;width:60px;top:86px">
              <asp:Label runat="server" Text="<%$ Resources:Resource, MIDDLE %>" />
         </div>
         <div style="position:absolute;left:70px;top:80px">
-            <uc1:Slider ID="SliderMiddle" runat="server" Width="216" Height="35" StepVal="10" MinVal="-127" MaxVal="127" ActualVal="0" OnClick="SliderMiddleClicked" />
+            <uc1:Slider ID="SliderMiddle" runat="server" Width="216" Height="35" StepVal="10" MinVal="-127" MaxVal="127" OnClick="SliderMiddleClicked" />
         </div>
 
         <div class="popup_text" style="position:absolute;width:60px;top:126px">
            <asp:Label runat="server" Text="<%$ Resources:Resource, TREBLE %>" />  
         </div>
         <div style="position:absolute;left:70px;top:120px">
-            <uc1:Slider ID="SliderTreble" runat="server" Width="216" Height="35" StepVal="10" MinVal="-127" MaxVal="127" ActualVal="0" OnClick="SliderTrebleClicked" />
+            <uc1:Slider ID="SliderTreble" runat="server" Width="216" Height="35" StepVal="10" MinVal="-127" MaxVal="127" OnClick="SliderTrebleClicked" />
         </div>
 
         <div class="popup_text" style="position:absolute;width:60px;top:166px">
            <asp:Label runat="server" Text="<%$ Resources:Resource, BALANCE %>" />    
         </div>
         <div style="position:absolute;left:70px;top:160px">
-            <uc1:Slider ID="SliderBalance" runat="server" Width="216" Height="35" StepVal="10" MinVal="-127" MaxVal="127" ActualVal="0" OnClick="SliderBalanceClicked" />
+            <uc1:Slider ID="SliderBalance" runat="server" Width="216" Height="35" StepVal="10" MinVal="-127" MaxVal="127" OnClick="SliderBalanceClicked" />
         </div>
     </div>
 

@@ -16,9 +16,9 @@ public class Panels_Computer_Media_PopUpMatrix : Visi2PageBase
     private Visi2Helper _visi2Helper = null;
     private InterfacesAndClasses.HouseBaseAccess _hbaTube;
     private InterfacesAndClasses.HouseBaseAccess _hbaSource = null;
-    protected ASP.usercontrols_mediaentry_ascx mediaentry;
-    protected ASP.usercontrols_slider_ascx SliderVolume;
-    protected ASP.usercontrols_button_ascx ButtonMute;
+    protected UserControls_MediaEntry mediaentry;
+    protected UserControls_Slider SliderVolume;
+    protected UserControls_Button ButtonMute;
     protected System.Web.UI.HtmlControls.HtmlGenericControl divbuttons;
     protected System.Web.UI.UpdatePanel UpdatePanelMain;
     
