@@ -1,4 +1,4 @@
-using HouseBaseData.Actors.HBMediaTube;
+using static HouseBaseData.Actors.HBMediaTube;
 using HouseBaseData.Helper;
 using System;
 using System.Net;

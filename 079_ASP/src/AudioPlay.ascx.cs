@@ -16,7 +16,7 @@ using System.Net.NetworkInformation;
 using System.Globalization;
 using Resources;
 
-public partial class Panels_Computer_Media_AudioPlay : Visi2PageBase
+public partial class Panels_Computer_Media_AudioPlay : System.Web.UI.UserControl
 {
     protected Button GoToBtn;
     protected HiddenField HEntry;

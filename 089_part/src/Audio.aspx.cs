@@ -7,7 +7,6 @@ using HouseBaseData.Actors;
 using HouseBaseData.Enum;
 using HouseBaseData.Helper;
 using Newtonsoft.Json.Linq;
-using PopUpInfo = HouseBaseData.Helper.PopUpInfo;
 
 // ReSharper disable once CheckNamespace
 public partial class Panels_Computer_Media_Audio : Visi2PageBase, System.Web.SessionState.IRequiresSessionState
@@ -50,13 +49,13 @@ public partial class Panels_Computer_Media_Audio : Visi2PageBase, System.Web.Ses
         {
             DivShowConfig.Visible = false;
         }
-        SecurityHelper.CheckRight(TopLevelCategories.Mediatubes, tube);
+        SecurityHelper.CheckRight(TopLevelCategories.Audio, tube);
         PlayArea.Tube = MediaTube;
         SetupPlayer();
     }
     protected void Page_Init(object sender, EventArgs e)
     {
-        DivShowConfig.Visible = SecurityHelper.HasRight(TopLevelCategories.Mediatubes, UserRightCategory.Edit);
+        DivShowConfig.Visible = SecurityHelper.HasRight(TopLevelCategories.Audio, UserRightCategory.Edit);
     }
 
     public void SetupPlayer()

@@ -1,7 +1,7 @@
-using HouseBaseData.Actors.HBMediaTube;
+using static HouseBaseData.Actors.HBMediaTube;
 using System.Web;
 using System.Web.UI;
-using HouseBaseData.Actors.HBMediaTube.AudioJson;
+using static HouseBaseData.Actors.HBMediaTube.AudioJson;
 using System.Web.UI.WebControls;
 
 public class Panels_Computer_Media_AudioEntries : System.Web.UI.UserControl

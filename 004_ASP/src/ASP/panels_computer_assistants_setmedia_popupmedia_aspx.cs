@@ -62,8 +62,8 @@ public class panels_computer_assistants_setmedia_popupmedia_aspx : global::Panel
     [System.Diagnostics.DebuggerNonUserCode()]
     private global::ASP.panels_computer_media_audioplay_ascx @__BuildControlPlayArea() {
         global::ASP.panels_computer_media_audioplay_ascx @__ctrl;
-        if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-            @__ctrl = ((global::ASP.panels_computer_media_audioplay_ascx)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_media_audioplay_ascx))));
+        if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+            @__ctrl = ((global::ASP.panels_computer_media_audioplay_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.panels_computer_media_audioplay_ascx))));
         }
         else {
             @__ctrl = new global::ASP.panels_computer_media_audioplay_ascx();
@@ -78,8 +78,8 @@ public class panels_computer_assistants_setmedia_popupmedia_aspx : global::Panel
     [System.Diagnostics.DebuggerNonUserCode()]
     private global::System.Web.UI.WebControls.Button @__BuildControlhiddenConfigButton() {
         global::System.Web.UI.WebControls.Button @__ctrl;
-        if ((global::System.Web.HttpRuntime.WebObjectActivator != null)) {
-            @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
+        if ((global::WebObjectActivatorStandIn.WebObjectActivator != null)) {
+            @__ctrl = ((global::System.Web.UI.WebControls.Button)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button))));
         }
         else {
             @__ctrl = new global::System.Web.UI.WebControls.Button();

@@ -1278,6 +1278,7 @@ namespace HouseBaseData.Actors
             Playlists,
             Radio,
             Sources,
+            Books,
         }
 
         #endregion

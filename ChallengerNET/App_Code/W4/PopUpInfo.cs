@@ -36,6 +36,8 @@ public enum PopUpType
     Switch15GenericButton, AudioVideo16UniversalRadio, AudioVideo17UniversalMiscControl, Indicator16GenericMessage,
     // W3f: no pop-up kind (PopUpInfo.GetPopUpType of a folder none has).
     Undefined,
+    // W10g: the media tube's configuration (Audio's configuration button); last, so no other member's value moves.
+    MediaTubeConf,
 }
 
 /// <summary>
@@ -91,6 +93,9 @@ public partial class PopUpInfo
         { PopUpType.AudioVideo16UniversalRadio, new PopUpInfo(PopUpType.AudioVideo16UniversalRadio, "SetMedia/PopUpMedia.aspx", "SetMedia/ConfigMedia.aspx", "\\Actors\\MediaTubes") },
         { PopUpType.AudioVideo17UniversalMiscControl, new PopUpInfo(PopUpType.AudioVideo17UniversalMiscControl, "SetDirector/PopUpDirector.aspx", "SetDirector/ConfigDirector.aspx", "\\Actors\\Directors") },
         { PopUpType.Indicator16GenericMessage, new PopUpInfo(PopUpType.Indicator16GenericMessage, "SetIndicator/PopUpIndicator.aspx", "SetIndicator/ConfigIndicator.aspx", "\\Actors\\Indicators") },
+        // W10g: the media tube's configuration page (the one 075's PopUpDisplayReferences names for a media tube; last, so that
+        // GetPopUpType still takes AudioVideo16UniversalRadio for the media tubes' folder).
+        { PopUpType.MediaTubeConf, new PopUpInfo(PopUpType.MediaTubeConf, "SetMedia/PopUpMedia.aspx", "../Media/Config/ConfigMediaTube.aspx", "\\Actors\\MediaTubes") },
     };
 
     private PopUpInfo(PopUpType type, string popUpPage, string configPage, string houseBaseSubPath)
