@@ -187,7 +187,7 @@ public class Panels_Computer_Media_PopUpFunctions : Visi2PageBase
         {
             // The false flag is passed through to FileCopy unchanged on every save.
             HouseBaseData.IOAccess.FileCopy(filenameCurrent, filenameSave, false);
-            SearchPattern searchPattern = new SearchPattern(SearchByEnum.PlaylistMusic, string.Empty, playlistName);
+            SearchPattern searchPattern = new SearchPattern(SearchByEnum.MusicPlaylist, string.Empty, playlistName);
             // Switches the parent page's search to the new playlist so the saved list can be seen
             // there.
             ScriptManager.RegisterStartupScript(this, this.GetType(), String.Empty, "parent.setNewSearchPattern('" + searchPattern + "', this);", true);

@@ -64,6 +64,16 @@ namespace ChallengerNET.Tests.W10g
             Assert.Equal("None", Read("Sensors/Reader/Matrix reader", "PlayCommand"));
         }
 
+        [Fact]
+        public async Task TheFunctionsPopUpSkipsToTheNextTitle()
+        {
+            _site.WriteProperty("Actors/MediaTubes/Living", "PlayCommand", "None");
+
+            await Click(Media + "PopUpFunctions.aspx?mediatube=Living", "ButtonNext$ImageButton", new Dictionary<string, string>());
+
+            Assert.Equal("PlaylistNext", Read("Actors/MediaTubes/Living", "PlayCommand"));
+        }
+
         private string Read(string node, string name)
         {
             return File.ReadAllText(Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
@@ -83,7 +93,15 @@ namespace ChallengerNET.Tests.W10g
             };
             string name = Regex.Match(page, "name=\"([^\"]*" + Regex.Escape(button) + ")\"").Groups[1].Value;
             Assert.False(string.IsNullOrEmpty(name), page);
-            form[name] = "x";
+            if (name.EndsWith("ImageButton"))
+            {
+                form[name + ".x"] = "5";
+                form[name + ".y"] = "5";
+            }
+            else
+            {
+                form[name] = "x";
+            }
             foreach (KeyValuePair<string, string> value in values)
             {
                 form[Regex.Match(page, "name=\"([^\"]*" + Regex.Escape(value.Key) + ")\"").Groups[1].Value] = value.Value;
