@@ -97,6 +97,26 @@ namespace ChallengerNET.Tests.W10g
             Assert.Contains("SetMedia/ConfigMedia.aspx?entryname=Terrace", answer);
         }
 
+        [Fact]
+        public async Task AnErrorNotDeliveredInTimeIsDropped()
+        {
+            _site.WriteProperty(Tube, "DisplayError", "Player not found");
+            _site.WriteProperty(Tube, "DisplayErrorDate", System.DateTime.Now.AddMinutes(-1).ToString("dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture));
+
+            string answer = await Call("CheckForError", "{\"tube\":\"Terrace\"}");
+
+            Assert.DoesNotContain("Player not found", answer);
+            Assert.False(File.Exists(Path.Combine(_site.DataRoot, Tube, "DisplayError.txt")));
+        }
+
+        [Fact]
+        public async Task MutingSetsTheFullMuteValue()
+        {
+            await Call("SetCommand", "{\"what\":\"mute\",\"value\":\"true\",\"tube\":\"Terrace\"}");
+
+            Assert.Equal("255", Read(Tube, "ParMute"));
+        }
+
         private async Task<string> Call(string method, string data)
         {
             string body = "{\"data\":\"" + data.Replace("\\", "\\\\").Replace("\"", "\\\"") + "\"}";

@@ -74,6 +74,30 @@ namespace ChallengerNET.Tests.W10g
             Assert.Equal("PlaylistNext", Read("Actors/MediaTubes/Living", "PlayCommand"));
         }
 
+        [Fact]
+        public async Task TheEqualizerResetKeepsTheVolume()
+        {
+            _site.WriteProperty("Actors/MediaTubes/Living", "ParVolume", "30");
+            _site.WriteProperty("Actors/MediaTubes/Living", "ParTrebles", "50");
+
+            await Click(Media + "PopUpEqualizer.aspx?mediatube=Living", "ButtonReset$ImageButton", new Dictionary<string, string>());
+
+            Assert.Equal("30", Read("Actors/MediaTubes/Living", "ParVolume"));
+            Assert.Equal("0", Read("Actors/MediaTubes/Living", "ParTrebles"));
+        }
+
+        [Fact]
+        public async Task TheMatrixDoesNotResendTheSourceThatPlays()
+        {
+            _site.WriteProperty("Actors/MediaTubes/Living/Sources/Tuner", "Description", "Tuner");
+            _site.WriteProperty("Actors/MediaTubes/Living", "ActSource", "Tuner");
+            _site.WriteProperty("Actors/MediaTubes/Living", "PlayCommand", "None");
+
+            await _site.NewClient().GetAsync(Media + "PopUpMatrix.aspx?metadata=" + WebUtility.UrlEncode("Living|Tuner"));
+
+            Assert.Equal("None", Read("Actors/MediaTubes/Living", "PlayCommand"));
+        }
+
         private string Read(string node, string name)
         {
             return File.ReadAllText(Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
