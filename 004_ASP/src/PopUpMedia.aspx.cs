@@ -43,7 +43,7 @@ public class Panels_Computer_Assistants_SetMedia_PopUpMedia : Visi2PageBase, Sys
 
     protected void ButtonCfgClicked(object sender, EventArgs e)
     {
-        String url = PopUpInfo.Get(PopUpType.AudioVideo16UniversalRadio).ConfigPage;
+        String url = PopUpInfo.Get(PopUpType.MediaTubeConf).ConfigPage;
         url += "?entryname=" + Visi2Helper.UrlEncode(Tube.EntryName);
         url += "&BackAds=" + Visi2Helper.UrlEncode(_referer);
         ScriptManager.RegisterStartupScript(this.Page, Page.GetType(), "cfg", "top.setUrlOfCurrentIframe('" + HttpUtility.JavaScriptStringEncode(url) + "');", true);

@@ -36,7 +36,7 @@ public enum PopUpType
     Switch15GenericButton, AudioVideo16UniversalRadio, AudioVideo17UniversalMiscControl, Indicator16GenericMessage,
     // W3f: no pop-up kind (PopUpInfo.GetPopUpType of a folder none has).
     Undefined,
-    // W10g: the media tube's configuration (Audio's configuration button); last, so no other member's value moves.
+    // W10g: the media tube's configuration (the configuration buttons of Audio and SetMedia/PopUpMedia); last, so no other member's value moves.
     MediaTubeConf,
 }
 

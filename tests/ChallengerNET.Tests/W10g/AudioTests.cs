@@ -94,7 +94,7 @@ namespace ChallengerNET.Tests.W10g
             });
             string answer = await (await client.PostAsync(url, form)).Content.ReadAsStringAsync();
 
-            Assert.Contains("SetMedia/ConfigMedia.aspx?entryname=Terrace", answer);
+            Assert.Contains("Media/Config/ConfigMediaTube.aspx?entryname=Terrace", answer);
         }
 
         [Fact]
