@@ -134,10 +134,10 @@ public partial class Panels_Computer_Map_PopUpCreateRelation : Visi2PageBase
             e.IsValid = false;
             return;
         }
-        if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.RelaisSwitch ||
+        if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.Switch ||
             HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.MeteoSensor ||
-            HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.FlankeDetektor ||
-            HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.AlarmSensor)
+            HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.Detector ||
+            HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.Alarm)
         {
             var anyProgramsContainCode = false;
             var listOfPrgsToCheckToOverwrite = GetListOfPrgsToCheckToOverwrite();
@@ -276,14 +276,14 @@ public partial class Panels_Computer_Map_PopUpCreateRelation : Visi2PageBase
     {
         if (Page.IsValid)
         {
-            if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.IADisplay)
+            if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.IaDisplay)
             {
                 SaveRelationIADisplay();
             }
-            else if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.RelaisSwitch ||
+            else if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.Switch ||
                      HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.MeteoSensor ||
-                HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.FlankeDetektor ||
-                HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.AlarmSensor)
+                HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.Detector ||
+                HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.Alarm)
             {
                 SaveRelationSensor();
             }
@@ -292,19 +292,19 @@ public partial class Panels_Computer_Map_PopUpCreateRelation : Visi2PageBase
     
     private void InitSensors()
     {
-        if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.IADisplay)
+        if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.IaDisplay)
         {
             InitIADisplay();
         }
-        else if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.RelaisSwitch)
+        else if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.Switch)
         {
             InitSwitch();
         }
-        else if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.AlarmSensor)
+        else if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.Alarm)
         {
             InitAlarm();
         }
-        else if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.FlankeDetektor)
+        else if (HouseBaseHelper.GetHouseBaseType(_hbaSensor) == HouseBaseType.Detector)
         {
             InitDetector();
         }
@@ -646,23 +646,23 @@ public partial class Panels_Computer_Map_PopUpCreateRelation : Visi2PageBase
             {
                 hbaNewIaDisplayPanel.WriteText("Tube", _hbaActor.EntryName);
             }
-            else if (hbt == HouseBaseType.DimmerUniversal)
+            else if (hbt == HouseBaseType.Dimmer)
             {
                 hbaNewIaDisplayPanel.WriteText("Dimmer", _hbaActor.EntryName);
             }
-            else if (hbt == HouseBaseType.RelaisSwitch)
+            else if (hbt == HouseBaseType.Relais)
             {
                 hbaNewIaDisplayPanel.WriteText("Relais", _hbaActor.EntryName);
             }
-            else if (hbt == HouseBaseType.ShutterSwitch)
+            else if (hbt == HouseBaseType.Shutter)
             {
                 hbaNewIaDisplayPanel.WriteText("Shutter1", _hbaActor.EntryName);
             }
-            else if (hbt == HouseBaseType.Directory)
+            else if (hbt == HouseBaseType.Director)
             {
                 hbaNewIaDisplayPanel.WriteText("Director", _hbaActor.EntryName);
             }
-            else if (hbt == HouseBaseType.CameraSwitch)
+            else if (hbt == HouseBaseType.Camera)
             {
                 hbaNewIaDisplayPanel.WriteText("Camera", _hbaActor.EntryName);
             }

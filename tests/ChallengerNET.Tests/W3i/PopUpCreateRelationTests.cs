@@ -1,0 +1,85 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Net.Http;
+using System.Text.RegularExpressions;
+using System.Threading.Tasks;
+using Xunit;
+
+namespace ChallengerNET.Tests.W3i
+{
+    /// <summary>
+    /// The relation pop-up ~/Panels/Computer/Map/PopUpCreateRelation.aspx in the served site: a switch dropped
+    /// on a relay on the map; the switch's chosen program gets the relay's command, marked with the relay's
+    /// path. While the program holds code the save is refused until the user says what to do with it.
+    /// </summary>
+    [Collection("Site")]
+    public class PopUpCreateRelationTests
+    {
+        private const string Switch = "Sensors/Switch/W3i switch";
+        private const string Page = "Panels/Computer/Map/PopUpCreateRelation.aspx?elem1=%5cSensors%5cSwitch%5cW3i+switch&elem2=%5cActors%5cRelais%5cKNX+Light";
+
+        private readonly SiteFixture _site;
+
+        public PopUpCreateRelationTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        [Fact]
+        public async Task TheSwitchsProgramGetsTheRelaysCommand()
+        {
+            _site.WriteProperty(Switch, "Prg_Short", "");
+            HttpClient client = _site.NewClient();
+            string form = await client.GetStringAsync(Page);
+
+            await Save(client, form, "");
+
+            Assert.Equal("RelaisOn \"KNX Light\" '#HBPath=Actors/Relais/KNX Light#", ReadProgram());
+        }
+
+        [Fact]
+        public async Task AProgramWithCodeIsNotOverwrittenUntilTheUserChoosesWhatToDoWithIt()
+        {
+            _site.WriteProperty(Switch, "Prg_Short", "RelaisOff \"Garden pump\"");
+            HttpClient client = _site.NewClient();
+            string form = await client.GetStringAsync(Page);
+
+            string answer = await Save(client, form, "");
+            Assert.Equal("RelaisOff \"Garden pump\"", ReadProgram());
+
+            await Save(client, answer, "add");
+            Assert.Equal("RelaisOff \"Garden pump\"\r\nRelaisOn \"KNX Light\" '#HBPath=Actors/Relais/KNX Light#", ReadProgram().Replace("\r\n", "\n").Replace("\n", "\r\n"));
+        }
+
+        private async Task<string> Save(HttpClient client, string form, string action)
+        {
+            var fields = new Dictionary<string, string>
+            {
+                ["ctl00$content$ListBoxWhat"] = Option(form, "ListBoxWhat"),
+                ["ctl00$content$ListBoxWhen"] = "Prg_Short",
+                ["ctl00$content$ListBoxAction"] = action,
+                ["ctl00$content$ButtonSave$ImageButton.x"] = "5",
+                ["ctl00$content$ButtonSave$ImageButton.y"] = "5",
+                ["__VIEWSTATE"] = Regex.Match(form, "id=\"__VIEWSTATE\" value=\"([^\"]*)\"").Groups[1].Value,
+                ["__EVENTVALIDATION"] = Regex.Match(form, "id=\"__EVENTVALIDATION\" value=\"([^\"]*)\"").Groups[1].Value,
+            };
+            HttpResponseMessage response = await client.PostAsync(Page, new FormUrlEncodedContent(fields));
+            response.EnsureSuccessStatusCode();
+            return await response.Content.ReadAsStringAsync();
+        }
+
+        /// <summary>
+        /// The first command the list offers (the relay's "on").
+        /// </summary>
+        private static string Option(string form, string list)
+        {
+            string select = Regex.Match(form, "<select[^>]*" + list + "[^>]*>(.*?)</select>", RegexOptions.Singleline).Groups[1].Value;
+            return System.Net.WebUtility.HtmlDecode(Regex.Match(select, "value=\"([^\"]*)\"").Groups[1].Value);
+        }
+
+        private string ReadProgram()
+        {
+            return File.ReadAllText(Path.Combine(_site.DataRoot, Switch, "Prg_Short.txt")).Trim('\uFEFF');
+        }
+    }
+}
