@@ -12,7 +12,7 @@ public class Mobile_UserControls_MobileMapPopupColorDimmer : System.Web.UI.UserC
 {
     #region Members
 
-    protected ASP.panels_computer_dashboard_widgetdimmer_ascx WidgetDimmer;
+    protected Panels_Computer_Dashboard_WidgetDimmer WidgetDimmer;
     protected HtmlGenericControl DivValue;
     protected HtmlGenericControl DivColor;
 

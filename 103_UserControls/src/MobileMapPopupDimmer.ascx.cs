@@ -12,7 +12,7 @@ public class Mobile_UserControls_MobileMapPopupDimmer : System.Web.UI.UserContro
 {
     #region Members
 
-    protected ASP.panels_computer_dashboard_widgetdimmer_ascx WidgetDimmer;
+    protected Panels_Computer_Dashboard_WidgetDimmer WidgetDimmer;
     protected HtmlGenericControl DivValue;
 
     private HBDimmer _hbNode;
