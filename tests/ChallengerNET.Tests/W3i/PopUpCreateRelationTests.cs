@@ -51,19 +51,40 @@ namespace ChallengerNET.Tests.W3i
             Assert.Equal("RelaisOff \"Garden pump\"\r\nRelaisOn \"KNX Light\" '#HBPath=Actors/Relais/KNX Light#", ReadProgram().Replace("\r\n", "\n").Replace("\n", "\r\n"));
         }
 
-        private async Task<string> Save(HttpClient client, string form, string action)
+        [Fact]
+        public async Task TheOnOffMacroFillsTheRockersOnAndOffPrograms()
+        {
+            const string rocker = "Sensors/Switch/W3i rocker";
+            _site.WriteProperty(rocker, "Prg_On", "");
+            _site.WriteProperty(rocker, "Prg_Off", "");
+            HttpClient client = _site.NewClient();
+            string page = Page.Replace("W3i+switch", "W3i+rocker");
+            string form = await client.GetStringAsync(page);
+            Assert.Equal("#MacroOnOff", Option(form, "ListBoxWhat"));
+
+            await Save(client, form, "overwrite", page, null);
+
+            string node = Path.Combine(_site.DataRoot, rocker);
+            Assert.Equal("RelaisOn \"KNX Light\" '#HBPath=Actors/Relais/KNX Light#", File.ReadAllText(Path.Combine(node, "Prg_On.txt")).Trim('\uFEFF'));
+            Assert.Equal("RelaisOff \"KNX Light\" '#HBPath=Actors/Relais/KNX Light#", File.ReadAllText(Path.Combine(node, "Prg_Off.txt")).Trim('\uFEFF'));
+        }
+
+        private async Task<string> Save(HttpClient client, string form, string action, string page = Page, string when = "Prg_Short")
         {
             var fields = new Dictionary<string, string>
             {
                 ["ctl00$content$ListBoxWhat"] = Option(form, "ListBoxWhat"),
-                ["ctl00$content$ListBoxWhen"] = "Prg_Short",
                 ["ctl00$content$ListBoxAction"] = action,
                 ["ctl00$content$ButtonSave$ImageButton.x"] = "5",
                 ["ctl00$content$ButtonSave$ImageButton.y"] = "5",
                 ["__VIEWSTATE"] = Regex.Match(form, "id=\"__VIEWSTATE\" value=\"([^\"]*)\"").Groups[1].Value,
                 ["__EVENTVALIDATION"] = Regex.Match(form, "id=\"__EVENTVALIDATION\" value=\"([^\"]*)\"").Groups[1].Value,
             };
-            HttpResponseMessage response = await client.PostAsync(Page, new FormUrlEncodedContent(fields));
+            if (when != null)
+            {
+                fields["ctl00$content$ListBoxWhen"] = when;
+            }
+            HttpResponseMessage response = await client.PostAsync(page, new FormUrlEncodedContent(fields));
             response.EnsureSuccessStatusCode();
             return await response.Content.ReadAsStringAsync();
         }
