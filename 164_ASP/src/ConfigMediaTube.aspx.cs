@@ -95,8 +95,8 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : Visi2PageBas
 
   protected void Page_Init(object sender, EventArgs e)
   {
-    SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Computer,
-                      HouseBaseData.Enum.UserRightCategory.Changing);
+    SecurityHelper.CheckRight(HouseBaseData.Enum.TopLevelCategories.Configuration,
+                      HouseBaseData.Enum.UserRightCategory.Edit);
 
     if (!IsPostBack)
     {

@@ -7,7 +7,7 @@ using InterfacesAndClasses;
 
 public partial class Panels_Computer_Media_Config_ConfigMediaMixer : Visi2PageBase
 {
-    protected UserControls_Config_ConfigTabCommonControl ConfigTabCommon;
+    protected UserControls_Config_ConfigTabCommon ConfigTabCommon;
     protected UserControls_Config_ConfigRowCustomParametersControl ConfigRowCustomParameters;
     protected UserControls_Config_ConfigTabControl ConfigTabMixer;
 
@@ -20,7 +20,7 @@ public partial class Panels_Computer_Media_Config_ConfigMediaMixer : Visi2PageBa
     protected UserControls_Config_ConfigTabControl ConfigTabInputOutput;
     protected PlaceHolder PlaceHolderOutputPrgs;
     protected UserControls_Config_ConfigTabControl ConfigTabPrgs;
-    protected UserControls_Config_ConfigTabInterfaceControl ConfigTabInterface;
+    protected UserControls_Config_ConfigTabInterface ConfigTabInterface;
 
     private readonly string PREFIX_TEXT_OUTPUTS = Resources.Resource.PREFIX_OUTPUT;
 

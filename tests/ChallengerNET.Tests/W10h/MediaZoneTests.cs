@@ -1,0 +1,95 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Net;
+using System.Net.Http;
+using System.Text;
+using System.Text.RegularExpressions;
+using System.Threading.Tasks;
+using Xunit;
+
+namespace ChallengerNET.Tests.W10h
+{
+    /// <summary>
+    /// The media zone's and the mixer's configuration pages (W10h).
+    /// </summary>
+    [Collection("Site")]
+    public class MediaZoneTests
+    {
+        private const string Config = "Panels/Computer/Media/Config/";
+
+        private readonly SiteFixture _site;
+
+        public MediaZoneTests(SiteFixture site)
+        {
+            _site = site;
+            // The mixer template as SampleData/Templates ships it, beside the data root.
+            string output = Path.Combine(Path.GetDirectoryName(site.DataRoot), "Templates", "Actors.MediaMixers.Mixer", "Outputs", "Out1");
+            Directory.CreateDirectory(output);
+            File.WriteAllText(Path.Combine(output, "Description.txt"), "Output 1");
+        }
+
+        [Fact]
+        public async Task ConfigMediaTubeShowsItsSourcesAndStoresAndSaves()
+        {
+            _site.WriteProperty("Actors/MediaTubes/Studio", "Description", "Studio");
+            _site.WriteProperty("Actors/MediaTubes/Studio/Sources/Tuner", "Description", "Old tuner");
+            _site.WriteProperty("Controls/MediaServices/MediaStores/_Main", "MusicFilePath", _site.DataRoot);
+            string url = Config + "ConfigMediaTube.aspx?entryname=Studio";
+
+            string page = await _site.NewClient().GetStringAsync(url);
+            Assert.Contains("SourceTuner", page);
+            Assert.Contains("MediaStore_Main", page);
+
+            await W4c.ConfigPage.SaveName(_site, url, "Studio speakers");
+
+            Assert.Equal("Studio speakers", W4c.ConfigPage.Read(_site, "Actors/MediaTubes/Studio", "Description"));
+            Assert.Equal("120", W4c.ConfigPage.Read(_site, "Actors/MediaTubes/Studio", "StopDelayInSec"));
+            Assert.Equal("False", W4c.ConfigPage.Read(_site, "Actors/MediaTubes/Studio/Announce", "Active"));
+        }
+
+        [Fact]
+        public async Task ConfigMediaTubeRefusesANameOutsideTheZones()
+        {
+            HttpResponseMessage response = await _site.NewClient().GetAsync(Config + "ConfigMediaTube.aspx?entryname=..%5CMediaMixers");
+
+            Assert.NotEqual(HttpStatusCode.OK, response.StatusCode);
+            Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Actors", "MediaMixers", "StopDelayInSec.txt")));
+        }
+
+        [Fact]
+        public async Task ConfigMediaMixerOpensTheNewMixerAndSaves()
+        {
+            await NewMixer("Cellar mixer");
+            string url = Config + "ConfigMediaMixer.aspx?entryname=" + WebUtility.UrlEncode("Cellar mixer");
+
+            await W4c.ConfigPage.SaveName(_site, url, "Mixer in the cellar");
+
+            Assert.Equal("Mixer in the cellar", W4c.ConfigPage.Read(_site, "Actors/MediaMixers/Cellar mixer", "Description"));
+            Assert.Equal("Output 1", W4c.ConfigPage.Read(_site, "Actors/MediaMixers/Cellar mixer/Outputs/Out1", "Description"));
+        }
+
+        private async Task NewMixer(string name)
+        {
+            HttpClient client = _site.NewClient();
+            string url = Config + "PopUpNewMediaMixer.aspx";
+            string page = await client.GetStringAsync(url);
+            var form = new Dictionary<string, string>();
+            foreach (Match input in Regex.Matches(page, "<input[^>]*type=\"hidden\"[^>]*>"))
+            {
+                form[Regex.Match(input.Value, "name=\"([^\"]*)\"").Groups[1].Value] = WebUtility.HtmlDecode(Regex.Match(input.Value, "value=\"([^\"]*)\"").Groups[1].Value);
+            }
+            form["__EVENTTARGET"] = Regex.Match(page, "name=\"([^\"]*ButtonSave\\$ImageButton)\"").Groups[1].Value;
+            form[Regex.Match(page, "name=\"([^\"]*TextBoxName)\"").Groups[1].Value] = name;
+            Match type = Regex.Match(page, "name=\"([^\"]*ListBoxType)\"[^>]*>\\s*<option[^>]*value=\"([^\"]*)\"");
+            form[type.Groups[1].Value] = WebUtility.HtmlDecode(type.Groups[2].Value);
+            var body = new StringBuilder();
+            foreach (KeyValuePair<string, string> field in form)
+            {
+                body.Append(body.Length == 0 ? "" : "&").Append(WebUtility.UrlEncode(field.Key)).Append('=').Append(WebUtility.UrlEncode(field.Value));
+            }
+            HttpResponseMessage response = await client.PostAsync(url, new StringContent(body.ToString(), Encoding.UTF8, "application/x-www-form-urlencoded"));
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+            Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Actors", "MediaMixers", name)));
+        }
+    }
+}
