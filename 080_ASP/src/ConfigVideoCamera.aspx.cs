@@ -1,5 +1,6 @@
 using System;
 using System.Web;
+using System.Web.Profile;
 using System.Web.Security;
 using System.Web.UI;
 using System.Web.UI.WebControls;
@@ -17,10 +18,9 @@ using System.Drawing.Imaging;
 using System.Security.Cryptography;
 using System.Net.Mail;
 using HouseBaseData.Systems;
-using UserControls.Config;
 using InterfacesAndClasses2;
+using ASP;
 using ScriptRunner;
-using HouseBaseData.SoundSystems;
 
 public partial class Panels_Computer_Assistants_VideoCamera_ConfigVideoCamera : Visi2PageBase
 {
@@ -650,7 +650,7 @@ public partial class Panels_Computer_Assistants_VideoCamera_ConfigVideoCamera : 
     {
         // Setting Command to "Restart" on a new HBVideoServer is what asks for the restart; no
         // further call follows.
-        ProcessControl.HBVideoServer videoServer = new ProcessControl.HBVideoServer();
+        HouseBaseData.Systems.ProcessControl.HBVideoServer videoServer = new HouseBaseData.Systems.ProcessControl.HBVideoServer();
         videoServer.Command = "Restart";
         Master.Back();
     }

@@ -1,0 +1,117 @@
+using System.Collections.Generic;
+using System.Drawing;
+using System.IO;
+using System.Net;
+using System.Net.Http;
+using System.Text;
+using System.Text.RegularExpressions;
+using System.Threading.Tasks;
+using IpCamera;
+using Xunit;
+
+namespace ChallengerNET.Tests.W10h
+{
+    /// <summary>
+    /// The camera's configuration (W10h): ConfigVideoCamera on a camera node under Sensors/Cameras.
+    /// </summary>
+    [Collection("Site")]
+    public class CameraConfigTests
+    {
+        private const string Config = "Panels/Computer/Assistants/VideoCamera/ConfigVideoCamera.aspx?entryname=";
+
+        private readonly SiteFixture _site;
+
+        public CameraConfigTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        [Fact]
+        public async Task ConfigVideoCameraSavesTheStreamingPortThatTheCameraViewUses()
+        {
+            using (var camera = new CameraStandIn(0, CameraStandIn.Picture(64, 48, Color.Lime)))
+            {
+                Camera("Shed", "1");
+                HttpClient client = _site.NewClient();
+                string page = await client.GetStringAsync(Config + "Shed");
+
+                page = await Post(client, Config + "Shed", page, "ButtonEditStreamingPort$ImageButton", new Dictionary<string, string>());
+                await Post(client, Config + "Shed", page, "ConfigTabCommon$ButtonSave1$ImageButton", new Dictionary<string, string> { ["TextBoxStreamingPort"] = camera.Port.ToString() });
+
+                Assert.Equal(camera.Port.ToString(), Read("Shed", "StreamingPort"));
+                string view = await client.GetStringAsync("Panels/Computer/Assistants/VideoCamera/ViewVideoCamera.aspx?cam=Shed");
+                string source = WebUtility.HtmlDecode(Regex.Match(view, "value=\"/Visi2/(_Library/Cam.ashx[^\"]*)\"").Groups[1].Value);
+                using (var bitmap = new Bitmap(await (await client.GetAsync(source)).Content.ReadAsStreamAsync()))
+                {
+                    Color pixel = bitmap.GetPixel(10, 10);
+                    Assert.True(pixel.G > 200 && pixel.R < 60 && pixel.B < 60, pixel.ToString());
+                }
+            }
+        }
+
+        [Fact]
+        public async Task ConfigVideoCameraKeepsThePortUnlessItsEditButtonWasClicked()
+        {
+            Camera("Barn", "8081");
+            HttpClient client = _site.NewClient();
+            string page = await client.GetStringAsync(Config + "Barn");
+
+            await Post(client, Config + "Barn", page, "ConfigTabCommon$ButtonSave1$ImageButton", new Dictionary<string, string> { ["TextBoxStreamingPort"] = "9999" });
+
+            Assert.Equal("8081", Read("Barn", "StreamingPort"));
+            Assert.Equal("WMV", Read("Barn", "VideoCodec"));
+        }
+
+        private void Camera(string name, string port)
+        {
+            string node = Path.Combine("Sensors", "Cameras", name);
+            _site.WriteProperty(node, "IsStreaming", "True");
+            _site.WriteProperty(node, "IsCamOn", "True");
+            _site.WriteProperty(node, "StreamingPort", port);
+        }
+
+        /// <summary>
+        /// Posts the page back as the browser does when the image button is clicked, with its text fields and the fields given.
+        /// </summary>
+        private static async Task<string> Post(HttpClient client, string url, string page, string button, Dictionary<string, string> fields)
+        {
+            var form = new Dictionary<string, string>();
+            foreach (Match input in Regex.Matches(page, "<input[^>]*type=\"(hidden|text)\"[^>]*>"))
+            {
+                form[Regex.Match(input.Value, "name=\"([^\"]*)\"").Groups[1].Value] = WebUtility.HtmlDecode(Regex.Match(input.Value, "value=\"([^\"]*)\"").Groups[1].Value);
+            }
+            foreach (Match select in Regex.Matches(page, "<select[^>]*name=\"([^\"]*)\"[^>]*>(.*?)</select>", RegexOptions.Singleline))
+            {
+                Match selected = Regex.Match(select.Groups[2].Value, "<option[^>]*selected=\"selected\"[^>]*value=\"([^\"]*)\"");
+                if (selected.Success)
+                {
+                    form[select.Groups[1].Value] = WebUtility.HtmlDecode(selected.Groups[1].Value);
+                }
+            }
+            string name = Regex.Match(page, "name=\"([^\"]*" + Regex.Escape(button) + ")\"").Groups[1].Value;
+            Assert.False(string.IsNullOrEmpty(name), button + " not in " + page);
+            form[name + ".x"] = "5";
+            form[name + ".y"] = "5";
+            foreach (KeyValuePair<string, string> field in fields)
+            {
+                form[Regex.Match(page, "name=\"([^\"]*" + field.Key + ")\"").Groups[1].Value] = field.Value;
+            }
+            var body = new StringBuilder();
+            foreach (KeyValuePair<string, string> field in form)
+            {
+                body.Append(body.Length == 0 ? "" : "&").Append(WebUtility.UrlEncode(field.Key)).Append('=').Append(WebUtility.UrlEncode(field.Value));
+            }
+            HttpResponseMessage response = await client.PostAsync(url, new StringContent(body.ToString(), Encoding.UTF8, "application/x-www-form-urlencoded"));
+            string answer = await response.Content.ReadAsStringAsync();
+            Assert.True(response.StatusCode == HttpStatusCode.OK, answer);
+            return answer;
+        }
+
+        private string Read(string camera, string name)
+        {
+            string file = Path.Combine(_site.DataRoot, "Sensors", "Cameras", camera, name + ".txt");
+            Assert.True(File.Exists(file), file);
+            return File.ReadAllText(file).Trim('\uFEFF', ' ', '\r', '\n');
+        }
+    }
+}
