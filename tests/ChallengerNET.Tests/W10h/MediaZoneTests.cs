@@ -52,8 +52,36 @@ namespace ChallengerNET.Tests.W10h
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync(Config + "ConfigMediaTube.aspx?entryname=..%5CMediaMixers");
 
-            Assert.NotEqual(HttpStatusCode.OK, response.StatusCode);
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            Assert.EndsWith("Errors/GeneralError.aspx", response.Headers.Location.ToString());
             Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Actors", "MediaMixers", "StopDelayInSec.txt")));
+        }
+
+        [Fact]
+        public async Task ConfigMediaTubeKeepsTheMixerOutputsOfTheZone()
+        {
+            _site.WriteProperty("Actors/MediaMixers/Deck/Outputs/Out2", "Description", "Zone 2");
+            _site.WriteProperty("Actors/MediaTubes/Loft", "MixerVolumeControl", "Deck/Out2");
+            File.WriteAllText(Path.Combine(_site.DataRoot, "Actors", "MediaTubes", "Loft", "MixerTubeSwitch.txt"), "Deck/Out2\r\n");
+            HttpClient client = _site.NewClient();
+            string url = Config + "ConfigMediaTube.aspx?entryname=Loft";
+            string page = await client.GetStringAsync(url);
+
+            await ConfigForm.Post(client, url, page, "ConfigTabCommon$ButtonSave1$ImageButton", new Dictionary<string, string>());
+
+            Assert.Equal("Deck/Out2", W4c.ConfigPage.Read(_site, "Actors/MediaTubes/Loft", "MixerTubeSwitch"));
+            Assert.Equal("Deck/Out2", W4c.ConfigPage.Read(_site, "Actors/MediaTubes/Loft", "MixerVolumeControl"));
+            Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Actors", "MediaTubes", "Loft", "MixerPowerControl.txt")));
+        }
+
+        [Fact]
+        public async Task ConfigMediaMixerRefusesANameOutsideTheMixers()
+        {
+            HttpResponseMessage response = await _site.NewClient().GetAsync(Config + "ConfigMediaMixer.aspx?entryname=..%5CMediaTubes");
+
+            // The page's 400 reaches Application_Error wrapped as an unhandled error: the browser goes to the error page.
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            Assert.EndsWith("Errors/GeneralError.aspx", response.Headers.Location.ToString());
         }
 
         [Fact]

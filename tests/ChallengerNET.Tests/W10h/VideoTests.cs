@@ -87,6 +87,16 @@ namespace ChallengerNET.Tests.W10h
             Assert.Equal("Tv", Read("Actors/MediaConsumer/Attic/Sources/Tuner", "SelectorPic"));
         }
 
+        [Fact]
+        public async Task EditSourceRefusesASourceOutsideTheDistribution()
+        {
+            HttpResponseMessage response = await _site.NewClient().GetAsync(Video + "EditSource.aspx?entryname=Den&source=..");
+
+            // The page's 400 reaches Application_Error wrapped as an unhandled error: the browser goes to the error page.
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            Assert.EndsWith("Errors/GeneralError.aspx", response.Headers.Location.ToString());
+        }
+
         /// <summary>
         /// Opens the page and clicks the button with the fields given (a null value takes the list's first option).
         /// </summary>
