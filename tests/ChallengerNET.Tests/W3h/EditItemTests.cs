@@ -2,6 +2,7 @@ using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Net.Http;
+using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using ChallengerNET.Tests.W3g;
 using Xunit;
@@ -33,20 +34,42 @@ namespace ChallengerNET.Tests.W3h
             return File.ReadAllText(Path.Combine(folder, name + ".txt")).Trim('\uFEFF', '\r', '\n');
         }
 
+        /// <summary>Puts a new element of the given kind on a panel through PopUpNewPanelElement and opens it in EditItem.</summary>
+        private async Task<WebForm> OpenNewElement(HttpClient client, string panel, string guid, string kind)
+        {
+            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Panels", "PC_Web", panel, "Objects"));
+            string query = "Panel=" + WebUtility.UrlEncode(panel) + "&guid=" + WebUtility.UrlEncode(guid);
+            WebForm popUp = await WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpNewPanelElement.aspx?" + query + "&x=30&y=40");
+            await popUp.PostAsync(new Dictionary<string, string>(), popUp.Field("$" + kind + "$ImageButton"));
+            Assert.Equal("\"" + kind + "\"", Read(Element(panel, guid), "Type"));
+            // The query ShowPanel's edit mode sends.
+            WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/EditItem.aspx?ObjectType=Objects&" + query);
+            Assert.True(form.Response.StatusCode == HttpStatusCode.OK, form.Body);
+            return form;
+        }
+
+        /// <summary>
+        /// The values a browser sends with the form that WebForm leaves out: its text areas (the program editors), without
+        /// the line break and the indent Mono's writer puts before a text area's text.
+        /// </summary>
+        private static Dictionary<string, string> TextAreas(WebForm form)
+        {
+            var values = new Dictionary<string, string>();
+            foreach (Match area in Regex.Matches(form.Body, "<textarea[^>]*name=\"([^\"]*)\"[^>]*>(.*?)</textarea>", RegexOptions.Singleline))
+            {
+                values[area.Groups[1].Value] = WebUtility.HtmlDecode(area.Groups[2].Value.TrimStart('\r', '\n', '\t'));
+            }
+            return values;
+        }
+
         [Fact]
         public async Task AButtonsChangedPositionSizeAndFontSizeAreSavedInItsNode()
         {
-            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Panels", "PC_Web", "W3h Hall", "Objects"));
-            HttpClient client = _site.NewClient();
-            WebForm popUp = await WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=W3h%20Hall&guid=Hall%20light&x=30&y=40");
-            await popUp.PostAsync(new Dictionary<string, string>(), popUp.Field("$Button$ImageButton"));
-            Assert.Equal("\"Button\"", Read(Element("W3h Hall", "Hall light"), "Type"));
-
-            WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/EditItem.aspx?ObjectType=Objects&Panel=W3h%20Hall&guid=Hall%20light");
-            Assert.True(form.Response.StatusCode == HttpStatusCode.OK, form.Body);
+            WebForm form = await OpenNewElement(_site.NewClient(), "W3h Hall", "Hall light", "Button");
             Assert.Contains("value=\"30\"", form.Body);
+            string text = Read(Element("W3h Hall", "Hall light"), "Text");
 
-            await form.PostAsync(new Dictionary<string, string>
+            await form.PostAsync(new Dictionary<string, string>(TextAreas(form))
             {
                 [form.Field("TextBoxPosX")] = "120",
                 [form.Field("TextBoxPosY")] = "64",
@@ -62,6 +85,27 @@ namespace ChallengerNET.Tests.W3h
             Assert.Equal("64px", Read(element, "PosY"));
             Assert.Equal("90", Read(Path.Combine(element, "Style"), "ButtonWidth"));
             Assert.Equal("14", Read(Path.Combine(element, "Style"), "ButtonFontSize"));
+            Assert.Equal(text, Read(element, "Text"));
+        }
+
+        [Fact]
+        public async Task ALabelShowsOnlyItsOwnTabsAndSavesItsTextAndAlignment()
+        {
+            WebForm form = await OpenNewElement(_site.NewClient(), "W3h Hall", "Hall label", "Label");
+            Assert.DoesNotContain("ButtonSizeTextbox", form.Body);
+            Assert.DoesNotContain("TextBoxSliderMinValue", form.Body);
+
+            Dictionary<string, string> values = TextAreas(form);
+            values[form.Field("PrgText$Prg")] = "\"Welcome\"";
+            values[form.Field("DropDownAllignment")] = "2";
+            values[form.Field("FontSizeTextBox")] = "18";
+            await form.PostAsync(values, form.Field("GeneralTab$ConfigTabCommon$ButtonSave1$ImageButton"));
+
+            Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
+            string element = Element("W3h Hall", "Hall label");
+            Assert.Equal("\"Welcome\"", Read(element, "Text"));
+            Assert.Equal("2", Read(Path.Combine(element, "Style"), "LabelAlignment"));
+            Assert.Equal("18", Read(Path.Combine(element, "Style"), "LabelFontSize"));
         }
 
         [Fact]
