@@ -109,6 +109,17 @@ namespace ChallengerNET.Tests.W3h
         }
 
         [Fact]
+        public async Task DeletingTheElementInItsCommonTabRemovesItsNode()
+        {
+            WebForm form = await OpenNewElement(_site.NewClient(), "W3h Hall", "Hall frame", "Frame");
+
+            await form.PostAsync(TextAreas(form), form.Field("ButtonDeleteNode$ImageButton"));
+
+            Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
+            Assert.False(Directory.Exists(Element("W3h Hall", "Hall frame")));
+        }
+
+        [Fact]
         public async Task AnElementOutsideThePanelsObjectsIsRefused()
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync("Panels/Computer/Panel/EditItem.aspx?ObjectType=Objects&Panel=W3h%20Hall&guid=..%2F..%2F..%2FActors");
