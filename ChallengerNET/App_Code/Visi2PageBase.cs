@@ -1,3 +1,4 @@
+using System.IO;
 using System.Web.UI;
 
 /// <summary>
@@ -12,5 +13,14 @@ public partial class Visi2PageBase : Page
     public static bool IsBeta
     {
         get { return false; }
+    }
+
+    /// <summary>
+    /// The page is written without indenting: Mono's writer puts its indent inside a multi-line text box, so a
+    /// browser would post an empty program or text back as a tab.
+    /// </summary>
+    protected override HtmlTextWriter CreateHtmlTextWriter(TextWriter tw)
+    {
+        return new HtmlTextWriter(tw, string.Empty);
     }
 }

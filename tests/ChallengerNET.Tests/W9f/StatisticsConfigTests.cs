@@ -65,7 +65,7 @@ namespace ChallengerNET.Tests.W9f
             string value = Folder + "ConfigCSVValue.aspx?CSV=W9fValues&CSVVALUE=Power";
             await Send(client, value, null, @"ButtonSave1\$ImageButton", new Dictionary<string, string>
             {
-                [@"TextBoxDesc"] = "House", [@"RulePrg\$Prg"] = "", [@"TextBoxPath"] = @"sensors\meters\House\Consumption\actvalue",
+                [@"TextBoxDesc"] = "House", [@"TextBoxPath"] = @"sensors\meters\House\Consumption\actvalue",
             }, HttpStatusCode.Found);
 
             string node = Path.Combine(picker, "Values", "Power");
