@@ -48,7 +48,7 @@ public partial class mobile_Assistants_EnergyFlow : Visi2PageBase
 
         // The meter list comes from this object. Both GenerateDataForToday and UpdateValues index
         // it from 0 to 3.
-        ProductionConsumption = new HBProductionConsumption(null);
+        ProductionConsumption = new HBProductionConsumption();
         ListOfMeteos = ProductionConsumption.ListOfMeteos;
 
 
@@ -335,7 +335,7 @@ public partial class mobile_Assistants_EnergyFlow : Visi2PageBase
             // here.
             if (ProductionConsumption == null)
             {
-                ProductionConsumption = new HBProductionConsumption(null);
+                ProductionConsumption = new HBProductionConsumption();
             }
 
             if ((ListOfMeteos == null) || (!ListOfMeteos.Any()))

@@ -50,5 +50,24 @@ namespace HouseBaseData.Tests
                 Assert.Equal(new[] { 3.0, 22.0 }, series.Select(point => point[1]));
             }
         }
+
+        [Fact]
+        public void The_average_week_gives_the_means_of_the_past_days_in_fourteen_hour_steps()
+        {
+            using (var root = new TempRoot())
+            {
+                var history = new HBMeteoHistoryAvro(root.Sub("History"));
+                history.MakePath();
+                var day = DateTime.UtcNow.Date.AddDays(-2);
+                foreach (var hours in new[] { 10.0, 11.0, 34.0 })
+                {
+                    history.WriteRecord(new HBValueRecord { Timestamp = day.AddHours(hours), Value = (float)hours }, day.AddHours(hours));
+                }
+
+                var series = history.GetTimeSeries(DateTime.Now, "avg", HBMeteoHistoryAvro.DataTimeSpan.DsWeek);
+
+                Assert.Equal(new[] { 10.5, 34.0 }, series.Select(point => point[1]));
+            }
+        }
     }
 }

@@ -44,6 +44,7 @@ namespace HouseBaseData.Sensors.Meteo
             { DataTimeSpan.OneDay,  TimeSpan.FromDays(1) },
             { DataTimeSpan.OneDayLowRes,  TimeSpan.FromDays(1) },
             { DataTimeSpan.OneWeek,  TimeSpan.FromDays(7) },
+            { DataTimeSpan.DsWeek,  TimeSpan.FromDays(7) },
             { DataTimeSpan.OneMonth,  TimeSpan.FromDays(30) },
             { DataTimeSpan.OneYear,  TimeSpan.FromDays(360) },
             { DataTimeSpan.All,  TimeSpan.MaxValue }
@@ -60,6 +61,7 @@ namespace HouseBaseData.Sensors.Meteo
             { DataTimeSpan.OneDay,  TimeSpan.FromMinutes(15) },
             { DataTimeSpan.OneDayLowRes,  TimeSpan.FromHours(2) },
             { DataTimeSpan.OneWeek,  TimeSpan.FromHours(1) },
+            { DataTimeSpan.DsWeek,  TimeSpan.FromHours(14) }, // the week's averages as the energy flow's 12 bars
             { DataTimeSpan.OneMonth,  TimeSpan.FromDays(1) },
             { DataTimeSpan.OneYear,  TimeSpan.FromDays(7) },
             { DataTimeSpan.All,  TimeSpan.FromDays(7) }
@@ -335,6 +337,7 @@ namespace HouseBaseData.Sensors.Meteo
                     records = ReadDayRecords(lastDateTime.Subtract(DataInterval[dataTimeSpan]), lastDateTime);
                     break;
                 case DataTimeSpan.OneWeek:
+                case DataTimeSpan.DsWeek:
                     lastDateTime = new DateTime(date.Year, date.Month, date.Day).AddDays(1).AddMinutes(-1);
                     lastDateTime = lastDateTime.AddDays(-DataInterval[dataTimeSpan].TotalDays * offset);
                     records = ReadAnnualRecords(lastDateTime.Subtract(DataInterval[dataTimeSpan]), lastDateTime);
@@ -382,11 +385,12 @@ namespace HouseBaseData.Sensors.Meteo
                       Last = data.Value.LastValue(),
                       Min = data.Value.Min(),
                       Mean = data.Value.Mean(),
+                      avg = data.Value.Mean(),
                       Count = data.Value.ValueCount,
                       Gain = data.Value.LastValue() - data.Value.FirstValue()
                   });
             // The aggregate argument must name one of the projected columns: First, Max, Last,
-            // Min, Mean, Count or Gain.
+            // Min, Mean (also as avg), Count or Gain.
             var table = Deedle.Frame.FromRecords(resampled);
             // Timestamps become milliseconds since 1970 in local time, the shape chart libraries
             // take as x values.
