@@ -370,7 +370,7 @@ public partial class Panels_Computer_Video_ShowVideo : Visi2PageBase
 
     protected void ButtonConfigClicked(object sender, EventArgs e)
     {
-        string configPage = PopUpInfo.Get(PopUpType.EditVideoConsumer).ConfigPage;
+        string configPage = PopUpInfo.Get(PopUpType.ShowVideoConfiguration).ConfigPage;
         // The config page receives this consumer's entry name and the current URL, so it can
         // return here.
         configPage = configPage + "?" + "entryname=" + Visi2Helper.UrlEncode(_houseBaseAccess.EntryName);
@@ -649,7 +649,7 @@ public partial class Panels_Computer_Video_ShowVideo : Visi2PageBase
                     // active sources on other consumers.
                     button.PressColor = this._houseBaseAccess.ReadText("ActSource", "off").ToLower()
                         == activeSource.ToLower()
-                        ? GlobalParameters.DefaultBlueColorAsHex
+                        ? HouseBaseData.GlobalParameters.DefaultBlueColorAsHex
                         : "000000";
                 }
             }

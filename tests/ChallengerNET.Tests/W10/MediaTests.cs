@@ -25,17 +25,18 @@ namespace ChallengerNET.Tests.W10
         public async Task TheVideoPanelSwitchesTheConsumerOnThroughItsScript()
         {
             _site.WriteProperty("Actors/Relais/Projector power", "ProcValue", "0");
-            _site.WriteProperty("Video/Cinema", "RunScriptConsumerOn", "RelaisOn \"Projector power\"");
+            _site.WriteProperty("Actors/MediaConsumer/Cinema/Sources/Off", "MixerMixers", "");
+            _site.WriteProperty("Actors/MediaConsumer/Cinema", "Prg_On", "RelaisOn \"Projector power\"");
 
-            await Click(_site.NewClient(), "Panels/Computer/Video/ShowVideo.aspx?house=" + WebUtility.UrlEncode("Video\\Cinema"), "ButtonConsumerOn$ImageButton");
+            await Click(_site.NewClient(), "Panels/Computer/Video/ShowVideo.aspx?consumer=Cinema", "ButtonConsumerOn$ImageButton");
 
             Assert.Equal("1", Read("Actors/Relais/Projector power", "ProcValue"));
         }
 
         [Fact]
-        public async Task TheVideoPanelRefusesAPanelOutOfTheDataRoot()
+        public async Task TheVideoPanelRefusesAConsumerOutOfTheDistributions()
         {
-            HttpResponseMessage response = await _site.NewClient().GetAsync("Panels/Computer/Video/ShowVideo.aspx?house=" + WebUtility.UrlEncode("..\\..\\Outside"));
+            HttpResponseMessage response = await _site.NewClient().GetAsync("Panels/Computer/Video/ShowVideo.aspx?consumer=" + WebUtility.UrlEncode("..\\..\\Outside"));
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
