@@ -59,9 +59,6 @@ public class Mobile_UserControls_MobileMapPopup : System.Web.UI.UserControl {
             controlsToPopulate.HbNode = new HouseBaseData.Actors.HBDimmer(this._hbNode.HouseBasePath);
             this.PlaceHolder.Controls.Add(controlsToPopulate);
         }
-        // Left out (W3i): the tunable-white and CCT dimmer pop-ups (103) hold the dashboard's colour-temperature
-        // widget (074 WidgetColorTemperature), which has neither markup nor generated class and is not built.
-#if MOBILE_MAP_POPUP_WAITING
         else if (this._hbNode.HouseBaseType == HouseBaseData.Enum.HouseBaseType.TunableWhiteDimmer)
         {
             Mobile_UserControls_MobileMapPopupTunableWhiteDimmer controlsToPopulate = (Mobile_UserControls_MobileMapPopupTunableWhiteDimmer)this.LoadControl("~/mobile/UserControls/MobileMapPopupTunableWhiteDimmer.ascx");
@@ -74,23 +71,18 @@ public class Mobile_UserControls_MobileMapPopup : System.Web.UI.UserControl {
             controlsToPopulate.HbNode = new HouseBaseData.Actors.HBDimmer(this._hbNode.HouseBasePath);
             this.PlaceHolder.Controls.Add(controlsToPopulate);
         }
-#endif
         else if (this._hbNode.HouseBaseType == HouseBaseData.Enum.HouseBaseType.Shutter)
         {
             Mobile_UserControls_MobileMapPopupShutter controlsToPopulate = (Mobile_UserControls_MobileMapPopupShutter)this.LoadControl("~/mobile/UserControls/MobileMapPopupShutter.ascx");
             controlsToPopulate.HbNode = new HouseBaseData.Actors.HBShutter(this._hbNode.HouseBasePath);
             this.PlaceHolder.Controls.Add(controlsToPopulate);
         }
-        // Left out (W3i): the media pop-up (103 MobileMapPopupMedia) holds the audio player
-        // (ASP.panels_computer_media_audioplay_ascx), which has no generated class yet.
-#if MOBILE_MAP_POPUP_WAITING
         else if (this._hbNode.HouseBaseType == HouseBaseData.Enum.HouseBaseType.MediaTube)
         {
             Mobile_UserControls_MobileMapPopupMedia controlsToPopulate = (Mobile_UserControls_MobileMapPopupMedia)this.LoadControl("~/mobile/UserControls/MobileMapPopupMedia.ascx");
             controlsToPopulate.HbNode = new HouseBaseData.Actors.HBMediaTube(this._hbNode.HouseBasePath);
             this.PlaceHolder.Controls.Add(controlsToPopulate);
         }
-#endif
         else if (this._hbNode.HouseBaseType == HouseBaseData.Enum.HouseBaseType.Camera)
         {
             Mobile_UserControls_MobileMapPopupCamera controlsToPopulate = (Mobile_UserControls_MobileMapPopupCamera)this.LoadControl("~/mobile/UserControls/MobileMapPopupCamera.ascx");
@@ -109,15 +101,12 @@ public class Mobile_UserControls_MobileMapPopup : System.Web.UI.UserControl {
             controlsToPopulate.HbNode = new HouseBaseData.Sensors.HBMeteo(this._hbNode.HouseBasePath);
             this.PlaceHolder.Controls.Add(controlsToPopulate);
         }
-        // Left out (W3i): the item pop-up (103 MobileMapPopupItem) has no control declarations (W3.props).
-#if MOBILE_MAP_POPUP_WAITING
         else if (this._hbNode.HouseBaseType == HouseBaseData.Enum.HouseBaseType.Item)
         {
             Mobile_UserControls_MobileMapPopupItem controlsToPopulate = (Mobile_UserControls_MobileMapPopupItem)this.LoadControl("~/mobile/UserControls/MobileMapPopupItem.ascx");
             controlsToPopulate.HbNode = new HouseBaseData.Sensors.HBItem(this._hbNode.HouseBasePath);
             this.PlaceHolder.Controls.Add(controlsToPopulate);
         }
-#endif
         else
         {
             // Any other type gets a plain div that shows the enum name, so that type still renders

@@ -15,7 +15,7 @@ public class Panels_Computer_Dashboard_WidgetColorTemperature : System.Web.UI.Us
     protected ASP.usercontrols_bootstrapbutton_ascx offBtn;
     protected ASP.usercontrols_bootstrapbutton_ascx halfBtn;
     protected ASP.usercontrols_bootstrapbutton_ascx onBtn;
-    protected ASP.usercontrols_newslider_ascx colorTemperatureSlider;
+    protected UserControls_NewSlider colorTemperatureSlider;
     protected HtmlGenericControl ColorTemperaturePanel;
 
     public HBDimmer Dimmer { get; set; }

@@ -15,9 +15,9 @@ public class Mobile_UserControls_MobileMapPopupTunableWhiteDimmer : System.Web.U
 
     private HBDimmer _hbNode;
 
-    protected ASP.panels_computer_dashboard_widgetdimmer_ascx WidgetDimmer;
+    protected Panels_Computer_Dashboard_WidgetDimmer WidgetDimmer;
     protected HtmlGenericControl DivValue;
-    protected ASP.panels_computer_dashboard_widgetcolortemperature_ascx WidgetColorTemperature;
+    protected Panels_Computer_Dashboard_WidgetColorTemperature WidgetColorTemperature;
     protected HtmlGenericControl DivTemperature;
 
     #endregion
