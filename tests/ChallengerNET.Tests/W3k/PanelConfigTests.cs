@@ -15,13 +15,14 @@ namespace ChallengerNET.Tests.W3k
     [Collection("Site")]
     public class PanelConfigTests
     {
-        private const string PanelConfig = "Panels/Computer/Assistants/PanelData/PanelConfig.aspx";
+        // The main menu's link; the terminal (MMIName) is the one the browser works at.
+        private const string PanelConfig = "Panels/Computer/Assistants/PanelData/PanelConfig.aspx?MMIName=w3klobby";
         private readonly SiteFixture _site;
 
         public PanelConfigTests(SiteFixture site)
         {
             _site = site;
-            _site.WriteProperty("Sensors/MMIs/_default", "Description", "Hall");
+            _site.WriteProperty("Sensors/MMIs/w3khall", "Description", "Hall");
             _site.WriteProperty("Sensors/MMIs/w3klobby", "Description", "Lobby");
         }
 
@@ -31,22 +32,22 @@ namespace ChallengerNET.Tests.W3k
             HttpResponseMessage response = await _site.NewClient().GetAsync(PanelConfig);
             string page = await response.Content.ReadAsStringAsync();
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Matches("<option selected=\"selected\" value=\"_default\">Hall \\(", page);
-            Assert.Contains("value=\"w3klobby\">Lobby</option>", page);
+            Assert.Matches("<option selected=\"selected\" value=\"w3klobby\">Lobby \\(", page);
+            Assert.Contains("value=\"w3khall\">Hall</option>", page);
         }
 
         [Fact]
         public async Task SavingWritesTheTerminalsSettingsAndNoWhiteScrollBars()
         {
-            string url = PanelConfig + "?advancedmode=true";
+            string url = PanelConfig + "&advancedmode=true";
             await Send(_site.NewClient(), url, "ButtonSave\\$ImageButton", new Dictionary<string, string>
             {
                 ["TextBoxDescription"] = "Entrance",
                 ["TextBoxScrollbarColor"] = "ffffff",
             });
-            Assert.Equal("Entrance", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "_default", "Description.txt")).Trim());
+            Assert.Equal("Entrance", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "w3klobby", "Description.txt")).Trim());
             // White bars on the white page are refused: black is stored instead.
-            Assert.Equal("000000", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "_default", "ViewParameter", "ScrollBarsColor.txt")).Trim());
+            Assert.Equal("000000", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "w3klobby", "ViewParameter", "ScrollBarsColor.txt")).Trim());
         }
 
         [Fact]
@@ -54,7 +55,7 @@ namespace ChallengerNET.Tests.W3k
         {
             string page = await Send(_site.NewClient(), PanelConfig, "ButtonDeletePanel\\$ImageButton");
             Assert.Contains("altavioAlert(", page);
-            Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "_default")));
+            Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "w3klobby")));
         }
 
         /// <summary>
