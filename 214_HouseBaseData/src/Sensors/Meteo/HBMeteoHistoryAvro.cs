@@ -47,6 +47,12 @@ namespace HouseBaseData.Sensors.Meteo
             { DataTimeSpan.DsWeek,  TimeSpan.FromDays(7) },
             { DataTimeSpan.OneMonth,  TimeSpan.FromDays(30) },
             { DataTimeSpan.OneYear,  TimeSpan.FromDays(360) },
+            { DataTimeSpan.Day,  TimeSpan.FromDays(1) },
+            { DataTimeSpan.Week,  TimeSpan.FromDays(7) },
+            { DataTimeSpan.Month,  TimeSpan.FromDays(30) },
+            { DataTimeSpan.Year,  TimeSpan.FromDays(360) },
+            { DataTimeSpan.SevenDays,  TimeSpan.FromDays(7) },
+            { DataTimeSpan.ThirtyDays,  TimeSpan.FromDays(30) },
             { DataTimeSpan.All,  TimeSpan.MaxValue }
         };
         /// <summary>
@@ -64,6 +70,12 @@ namespace HouseBaseData.Sensors.Meteo
             { DataTimeSpan.DsWeek,  TimeSpan.FromHours(14) }, // the week's averages as the energy flow's 12 bars
             { DataTimeSpan.OneMonth,  TimeSpan.FromDays(1) },
             { DataTimeSpan.OneYear,  TimeSpan.FromDays(7) },
+            { DataTimeSpan.Day,  TimeSpan.FromMinutes(15) },
+            { DataTimeSpan.Week,  TimeSpan.FromHours(1) },
+            { DataTimeSpan.Month,  TimeSpan.FromDays(1) },
+            { DataTimeSpan.Year,  TimeSpan.FromDays(7) },
+            { DataTimeSpan.SevenDays,  TimeSpan.FromHours(1) },
+            { DataTimeSpan.ThirtyDays,  TimeSpan.FromDays(1) },
             { DataTimeSpan.All,  TimeSpan.FromDays(7) }
         };
 
@@ -331,18 +343,26 @@ namespace HouseBaseData.Sensors.Meteo
                     records = ReadDayRecords(lastDateTime.Subtract(DataInterval[dataTimeSpan]), lastDateTime);
                     break;
                 case DataTimeSpan.OneDay:
+                case DataTimeSpan.Day:
                     // Day-based spans end at 23:59 of the given day so the whole day is included.
                     lastDateTime = new DateTime(date.Year, date.Month, date.Day).AddDays(1).AddMinutes(-1);
                     lastDateTime = lastDateTime.AddDays(-DataInterval[dataTimeSpan].TotalDays * offset);
                     records = ReadDayRecords(lastDateTime.Subtract(DataInterval[dataTimeSpan]), lastDateTime);
                     break;
+                case DataTimeSpan.Week:
+                    // Week is the calendar week (Monday to Sunday) holding date.
+                    date = date.AddDays(6 - ((int)date.DayOfWeek + 6) % 7);
+                    goto case DataTimeSpan.OneWeek;
                 case DataTimeSpan.OneWeek:
                 case DataTimeSpan.DsWeek:
+                case DataTimeSpan.SevenDays:
+                case DataTimeSpan.ThirtyDays:
                     lastDateTime = new DateTime(date.Year, date.Month, date.Day).AddDays(1).AddMinutes(-1);
                     lastDateTime = lastDateTime.AddDays(-DataInterval[dataTimeSpan].TotalDays * offset);
                     records = ReadAnnualRecords(lastDateTime.Subtract(DataInterval[dataTimeSpan]), lastDateTime);
                     break;
                 case DataTimeSpan.OneMonth:
+                case DataTimeSpan.Month:
                     // OneMonth ends at the last minute of the given month and then reads the 30
                     // days before it.
                     lastDateTime = new DateTime(date.Year, date.Month, 1).AddMonths(1).AddMinutes(-1);
@@ -350,6 +370,7 @@ namespace HouseBaseData.Sensors.Meteo
                     records = ReadAnnualRecords(lastDateTime.Subtract(DataInterval[dataTimeSpan]), lastDateTime);
                     break;
                 case DataTimeSpan.OneYear:
+                case DataTimeSpan.Year:
                     lastDateTime = new DateTime(date.Year + offset + 1, 1, 1).AddMinutes(-1);
                     lastDateTime = lastDateTime.AddDays(-DataInterval[dataTimeSpan].TotalDays * offset);
                     records = ReadAnnualRecords(lastDateTime.Subtract(DataInterval[dataTimeSpan]), lastDateTime);
