@@ -86,4 +86,44 @@ Public Class ControlTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AWeatherTriggerRunsItsProgramOnceItsValueCrossesTheRule()
+        Dim Root As String = Path.Combine(Path.GetTempPath(), "IAC-Storm-" & Guid.NewGuid().ToString("N"))
+        Try
+            Dim Station As String = Path.Combine(Root, "Sensors", "Meteo", "Station")
+            Dim Awning As New HouseBaseAccess(Path.Combine(Root, "Actors", "Relais", "Awning"))
+            Awning.WriteText("ProcValue", "0")
+            Dim Values As New HouseBaseAccess(Path.Combine(Station, "Values"))
+            Values.WriteText("Wind", "20")
+            Dim Storm As New HouseBaseAccess(Path.Combine(Station, "Triggers", "Storm"))
+            Storm.WriteText("Rule", "VALUE > 40")
+            Storm.WriteText("Value", "Wind")
+            Storm.WriteText("Prg", "RelaisOn ""Awning""")
+            GlobalParameters.HousBaseRoot = Root
+            GlobalParameters.ScriptRunner = New Global.ScriptRunner.ScriptRunnerService()
+
+            Using Form As New Trigger_Form()
+                Form.InitTriggers(New HouseBaseAccess(Station))
+                ' The first check (every 3 s) finds the wind below the rule.
+                PumpUntil(Function() False, 3500)
+                Assert.Equal("0", Awning.ReadText("ProcValue", ""))
+
+                Values.WriteText("Wind", "60")
+                PumpUntil(Function() Awning.ReadText("ProcValue", "") = "1", 8000)
+                Assert.Equal("1", Awning.ReadText("ProcValue", ""))
+                Assert.Equal("true", Storm.ReadText("Activated", ""))
+            End Using
+        Finally
+            Directory.Delete(Root, True)
+        End Try
+    End Sub
+
+    Private Shared Sub PumpUntil(ByVal Done As Func(Of Boolean), ByVal Milliseconds As Integer)
+        Dim Deadline As DateTime = DateTime.Now.AddMilliseconds(Milliseconds)
+        While Not Done() AndAlso DateTime.Now < Deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
 End Class
