@@ -1,5 +1,5 @@
 //------------------------------------------------------------------------------
-// The declarations of the controls in the markup 044_ASP/src/ShowVideo.aspx (the page's designer file is not in the tree).
+// The declarations of the controls in the markup 099_ASP/src/ShowVideo.aspx (the page's designer file is not in the tree).
 //------------------------------------------------------------------------------
 
 public partial class Panels_Computer_Video_ShowVideo
@@ -7,6 +7,7 @@ public partial class Panels_Computer_Video_ShowVideo
     protected global::System.Web.UI.HtmlControls.HtmlHead Head1;
     protected global::System.Web.UI.WebControls.Literal PanelName;
     protected global::System.Web.UI.HtmlControls.HtmlLink AltaVioStyleSheet;
+    protected global::System.Web.UI.HtmlControls.HtmlLink AltaVioStyleSheetIcons;
     protected global::System.Web.UI.HtmlControls.HtmlLink AltaVioStyleDisableSelection;
     protected global::System.Web.UI.HtmlControls.HtmlForm MainForm;
     protected global::System.Web.UI.ScriptManager MainScriptManager;
