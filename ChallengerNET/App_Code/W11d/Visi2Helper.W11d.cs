@@ -1,4 +1,3 @@
-using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Web.UI.WebControls;
@@ -11,23 +10,7 @@ public partial class Visi2Helper
     /// </summary>
     public static List<ListItem> GetTemplates(string category, string device)
     {
-        List<ListItem> templates = new List<ListItem>();
-        string prefix = category + "." + device + ".";
-        if (!Directory.Exists(TemplatePath))
-        {
-            return templates;
-        }
-        List<string> folders = new List<string>(Directory.GetDirectories(TemplatePath));
-        folders.Sort(StringComparer.OrdinalIgnoreCase);
-        foreach (string folder in folders)
-        {
-            string name = Path.GetFileName(folder);
-            if (name.Length > prefix.Length && name.StartsWith(prefix, StringComparison.OrdinalIgnoreCase))
-            {
-                templates.Add(new ListItem(name.Substring(prefix.Length), name));
-            }
-        }
-        return templates;
+        return GetTemplatesByTemplateType(category + "." + device + ".", null);
     }
 
     /// <summary>

@@ -8,7 +8,7 @@ public partial class Visi2Helper
     /// <summary>
     /// The templates whose folder names start with the prefix (e.g. "Sensors.IADisplays.%.Inputs.") for a device of
     /// the type: each as an item showing the rest of the name, valued by the folder name. A template whose
-    /// TemplateType text is set serves only devices of that type.
+    /// TemplateType text is set serves only devices of that type; with no type given, every template of the prefix serves.
     /// </summary>
     public static List<ListItem> GetTemplatesByTemplateType(string prefix, string templateType)
     {
@@ -22,7 +22,7 @@ public partial class Visi2Helper
         foreach (string folder in folders)
         {
             string name = Path.GetFileName(folder);
-            string type = new InterfacesAndClasses.HouseBaseAccess(folder).ReadText("TemplateType", string.Empty).Trim();
+            string type = templateType == null ? string.Empty : new InterfacesAndClasses.HouseBaseAccess(folder).ReadText("TemplateType", string.Empty).Trim();
             if (name.Length > prefix.Length && name.StartsWith(prefix, StringComparison.OrdinalIgnoreCase)
                 && (type.Length == 0 || string.Equals(type, templateType.Trim(), StringComparison.OrdinalIgnoreCase)))
             {
