@@ -92,6 +92,38 @@ namespace KissNetDevice.Tests
             Assert.Equal(0, _device.Available);
         }
 
+        [Fact]
+        public void A_plain_and_a_tunable_white_dimmer_beside_the_relais_are_each_served()
+        {
+            // As the site makes them: a plain dimmer has no ColorChanger, a tunable-white one has it.
+            var dimmer = new HBNode(Path.Combine(_root, "Actors", "Dimmer", "KissNet Dimmer"));
+            dimmer.WriteText("Interface", "KissNet");
+            dimmer.WriteText("Address", "dim01");
+            dimmer.WriteText("Address_Channel", "1");
+            var white = new HBNode(Path.Combine(_root, "Actors", "Dimmer", "KissNet White"));
+            white.WriteText("Interface", "KissNet");
+            white.WriteText("Address", "white01");
+            white.WriteText("Address_Channel", "1");
+            white.WriteText("ColorChanger", "tunablewhite");
+            new HBNode(Path.Combine(_root, "Interface", "KissNet")).WriteText("ActorsAndSensorsHasChanged", "True");
+            _gateway.Poll();
+
+            Send("dim01;ALTAVIOCLOUD;EventDimmerChange;1;0.5");
+            Send("white01;ALTAVIOCLOUD;EventTunableWhiteDimmerChange;1;3000;1");
+            Send("light01;ALTAVIOCLOUD;EventRelaisChange;1;1");
+            PollUntil(() => dimmer.ReadText("ActValue") == "128" && white.ReadText("ActTemperature") == "3000" && _light.ReadText("ActValue") == "1");
+            Assert.Equal("255", white.ReadText("ActValue"));
+
+            dimmer.WriteText("ProcValue", "255");
+            white.WriteText("ProcValue", "0");
+            white.WriteText("ProcTemperature", "4000");
+            _light.WriteText("ProcValue", "0");
+            _gateway.Poll();
+            Assert.Equal("ALTAVIOCLOUD;light01;CommandRelaisSet;1;0", ReadLine());
+            Assert.Equal("ALTAVIOCLOUD;dim01;CommandDimmerSet;1;1", ReadLine());
+            Assert.Equal("ALTAVIOCLOUD;white01;CommandTunableWhiteDimmerSet;1;4000;0", ReadLine());
+        }
+
         private void CopySample(string relativePath)
         {
             string dir = AppDomain.CurrentDomain.BaseDirectory;

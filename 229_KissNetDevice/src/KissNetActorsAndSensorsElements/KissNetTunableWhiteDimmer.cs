@@ -295,7 +295,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
 
 
         /// <summary>
-        /// Only dimmers whose ColorChanger is White are considered. The created device is cast, so
+        /// Only dimmers whose ColorChanger is TunableWhite are considered. The created device is cast, so
         /// it must be a KissNetTunableWhiteDimmer.
         /// </summary>
         public static List<KissNetTunableWhiteDimmer> FindDimmers(HBRoot hbRoot, string interfaceName, string deviceAddress = "", string address = "", int channel = -1)
@@ -306,7 +306,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             List<KissNetTunableWhiteDimmer> coll = new List<KissNetTunableWhiteDimmer>();
             List<HBDimmer> all = HBDimmer.FindAll(hbRoot.HouseBasePath);
             foreach (HBDimmer hbr in all)
-                if (hbr.ColorChanger == HBDimmer.ColorType.White)
+                if (hbr.ColorChanger == HBDimmer.ColorType.TunableWhite)
                     if (KissNetHelper.CheckInterfaceAndDeviceAddress(interfaceName, deviceAddress, hbr) == true)
                     {
                         KissNetTunableWhiteDimmer kissNetDimmer = (KissNetTunableWhiteDimmer)KissNetHelper.CreateKissNetDevice(hbr, hbr.DeviceAddress);
@@ -317,7 +317,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             return coll;
         }
         /// <summary>
-        /// Lists every known-interface node under Actors\Dimmer without the White filter. Each
+        /// Lists every known-interface node under Actors\Dimmer without the TunableWhite filter. Each
         /// result is paired with the last backslash part of the house path.
         /// </summary>
         public static List<KeyValuePair<KissNetTunableWhiteDimmer, string>> FindDimmers(List<string> houseBases)
