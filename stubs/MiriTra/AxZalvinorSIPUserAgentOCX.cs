@@ -9,7 +9,8 @@
 // port a URI names, else the setting MiriTra_PeerPort, else 5060; it never dials the host a URI or a
 // proxy names. Settings are appSettings keys, else environment variables of the same name. There is
 // no audio and no registrar (RegisterToProxy answers False), and no licence: SetLicenceKey answers
-// False with error 30 (licence error).
+// False with error 30 (licence error), and after a refused key Initialize fails with that error, so
+// the phone does not start. Without a key (VoipManager sets none) Initialize works.
 // Events are raised on the thread that created the control (the UI thread).
 using System;
 using System.Collections.Generic;
@@ -41,6 +42,7 @@ namespace AxMiriTra
         private string fromUri = "";
         private int totalLines;
         private int lastError;
+        private bool licenceRefused;
         private readonly HashSet<int> openLines = new HashSet<int>();
         private readonly Dictionary<int, Call> calls = new Dictionary<int, Call>();
         private readonly Dictionary<string, Call> ringing = new Dictionary<string, Call>();
@@ -93,6 +95,7 @@ namespace AxMiriTra
         /// </summary>
         public virtual bool SetLicenceKey(string LicenceKey)
         {
+            licenceRefused = true;
             lastError = LicenceError;
             return false;
         }
@@ -109,10 +112,16 @@ namespace AxMiriTra
 
         /// <summary>
         /// Starts listening for calls on 127.0.0.1 (never on ListenIP). The proxy, login and sound
-        /// arguments are kept by nobody: there is no registrar and no audio.
+        /// arguments are kept by nobody: there is no registrar and no audio. After SetLicenceKey has
+        /// refused a key it fails with the licence error.
         /// </summary>
         public virtual bool Initialize(bool BindToListenIP, string ListenIP, int ListenPort, string FromURI, string SIPOutBoundProxy, string SIPProxy, string LoginId, string LoginPwd, bool UseSoundDevice, int TotalLine)
         {
+            if (licenceRefused)
+            {
+                lastError = LicenceError;
+                return false;
+            }
             if (SynchronizationContext.Current != null)
             {
                 uiContext = SynchronizationContext.Current;

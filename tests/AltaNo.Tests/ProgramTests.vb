@@ -71,4 +71,33 @@ Public Class ProgramTests
         Assert.False(Program.HasExited)
     End Sub
 
+    <Fact>
+    Public Sub WithALicenceKeyThePhoneStaysOffForTheKeyIsRefused()
+        Dim PhonePort = FreePort()
+        File.WriteAllText(Path.Combine(Folder, "PanelViewer.conf"), "remote_xml=" & Path.Combine(Folder, "panels.xml") & vbCrLf & "cti=" & vbCrLf)
+        File.WriteAllText(Path.Combine(Folder, "panels.xml"),
+            "<PanelViewer><Panel name=""Hall""><property name=""enabled"" value=""yes""/><property name=""url1"" value=""http://127.0.0.1:1/hall/""/>" &
+            "<property name=""license_key"" value=""127.0.0.1""/></Panel></PanelViewer>")
+        Dim Info As New ProcessStartInfo("mono", "AltaNo.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
+        Info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Info.EnvironmentVariables("MiriTra_ListenPort") = CStr(PhonePort)
+        Program = Process.Start(Info)
+
+        ' The panel's control port (9920, which the code names) opens at the end of its start, after the phone's.
+        WaitFor(Function()
+                    Using Control As New TcpClient()
+                        Try
+                            Control.Connect(IPAddress.Loopback, 9920)
+                            Return True
+                        Catch ex As SocketException
+                            Return False
+                        End Try
+                    End Using
+                End Function)
+        Using Door As New TcpClient()
+            Assert.Throws(Of SocketException)(Sub() Door.Connect(IPAddress.Loopback, PhonePort))
+        End Using
+        Assert.False(Program.HasExited)
+    End Sub
+
 End Class
