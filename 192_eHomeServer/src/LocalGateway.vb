@@ -124,7 +124,8 @@ Public Class LocalGateway
             ' CR becomes LF, so "a" CR LF "b" is stored as "a", LF, LF, "b".
             Dim Nnum As Object = Replace(Message, Chr(13), Chr(10))
 
-            NewFileName = Now.ToString & Now.Millisecond.ToString
+            ' The German date format the product writes (the default culture's may hold "/").
+            NewFileName = Now.ToString("dd.MM.yyyy HH:mm:ss") & Now.Millisecond.ToString
             GatewayConfig.WriteText(NewFileName, Nnum)
             If Not String.IsNullOrEmpty(ReplyFile) Then GatewayConfig.WriteText(NewFileName & c_Reply, ReplyFile)
 

@@ -10,8 +10,9 @@ Partial Public Class SimForm
     End Sub
 
     Private Sub BtSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtSend.Click
-        ' Hide rather than close, so the caller can still read TxNummer and TxMag.
-        Me.Hide()
+        ' Ends the dialog as its result (Hide left Mono's other windows disabled); a dialog is
+        ' hidden, not disposed, so the caller can still read TxNummer and TxMag.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
 End Class
