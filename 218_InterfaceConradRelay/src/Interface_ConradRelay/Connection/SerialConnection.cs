@@ -1,5 +1,6 @@
 using System;
 using System.IO.Ports;
+using System.Threading;
 
 namespace Interface_ConradRelay.Connection
 {
@@ -13,7 +14,6 @@ namespace Interface_ConradRelay.Connection
         public SerialConnection(string portName, int baudRate)
         {
             _Port = new SerialPort(portName, baudRate, Parity.None, 8, StopBits.One);
-            _Port.DataReceived += Port_DataReceived;
         }
 
         public event EventHandler<DataReceivedEventArgs> DataReceived;
@@ -21,11 +21,15 @@ namespace Interface_ConradRelay.Connection
         public event EventHandler<ConnectionStateEventArgs> ConnectionStateChanged;
 
         /// <summary>
-        /// Opens the port; a port that is not there throws, and no state change is raised.
+        /// Opens the port and starts reading it; a port that is not there throws, and no state
+        /// change is raised.
         /// </summary>
         public void OpenConnection()
         {
             _Port.Open();
+            Thread reader = new Thread(ReadPort);
+            reader.IsBackground = true;
+            reader.Start();
             if (ConnectionStateChanged != null)
             {
                 ConnectionStateChanged(this, new ConnectionStateEventArgs(_Port.IsOpen, ShortDisplayText));
@@ -42,17 +46,30 @@ namespace Interface_ConradRelay.Connection
             _Port.Write(bytes, 0, bytes.Length);
         }
 
-        private void Port_DataReceived(object sender, SerialDataReceivedEventArgs e)
+        /// <summary>
+        /// Reads the port on its own thread and raises DataReceived with each block of bytes, as
+        /// SerialPort.DataReceived, which Mono never raises, would. It ends when the port closes.
+        /// </summary>
+        private void ReadPort()
         {
-            byte[] bytes = new byte[_Port.BytesToRead];
-            int count = _Port.Read(bytes, 0, bytes.Length);
-            if (count < bytes.Length)
+            byte[] buffer = new byte[256];
+            while (true)
             {
-                Array.Resize(ref bytes, count);
-            }
-            if (DataReceived != null)
-            {
-                DataReceived(this, new DataReceivedEventArgs(bytes));
+                int count;
+                try
+                {
+                    count = _Port.Read(buffer, 0, buffer.Length);
+                }
+                catch (Exception)
+                {
+                    return;
+                }
+                byte[] bytes = new byte[count];
+                Array.Copy(buffer, bytes, count);
+                if (DataReceived != null)
+                {
+                    DataReceived(this, new DataReceivedEventArgs(bytes));
+                }
             }
         }
     }
