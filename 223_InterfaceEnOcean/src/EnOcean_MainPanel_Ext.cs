@@ -65,11 +65,39 @@ namespace Interface_EnOcean
             moduleFilter.ModuleContainer = panelControlSuiteFramework;
             // Both the interface and the module filter must be created before this call, and Start
             // must run before AddModule, which uses the interface's address list.
-            _EnOceanInterface.Start(houseBasePath + @"\Interfaces\" + interfaceName, interfaceType, this, moduleFilter);
+            string interfacePath = Path.Combine(Path.Combine(houseBasePath, "Interface"), interfaceName);
+            _EnOceanInterface.Start(interfacePath, interfaceType, this, moduleFilter);
             // With DockStyle.Top, the control added last is docked first, so the module filter
             // appears above the interface.
             panelControlSuiteFramework.Controls.Add(_EnOceanInterface);
             panelControlSuiteFramework.Controls.Add(moduleFilter);
+            LoadModules(interfacePath);
+        }
+
+        /// <summary>
+        /// Puts a module on the panel for each sub-folder of the interface's folder that is not
+        /// there yet, then starts the new ones.
+        /// </summary>
+        private void LoadModules(string interfacePath)
+        {
+            try
+            {
+                if (Directory.Exists(interfacePath))
+                {
+                    foreach (string directory in Directory.GetDirectories(interfacePath))
+                    {
+                        if (!HasModule(directory))
+                            AddModule(directory, new EnOcean_Module(directory));
+                    }
+                }
+                foreach (IEnOceanUserControl module in NewModuleList)
+                    module.Start();
+                ResetNewModuleList();
+            }
+            catch (Exception ex)
+            {
+                _ErrorReporter.RaiseError("LoadModules", ErrorPointer.ErrorType.GeneralError, ex.ToString(), ex.Source);
+            }
         }
 
         ///<summary>

@@ -1,5 +1,6 @@
 using System;
 using System.IO.Ports;
+using System.Threading;
 using Interface_ConradRelay.Connection;
 
 namespace Interface_EnOcean.Connection
@@ -14,7 +15,6 @@ namespace Interface_EnOcean.Connection
         public SerialConnection(string portName, int baudRate)
         {
             _Port = new SerialPort(portName, baudRate, Parity.None, 8, StopBits.One);
-            _Port.DataReceived += Port_DataReceived;
         }
 
         public event EventHandler<DataReceivedEventArgs> DataReceived;
@@ -27,11 +27,15 @@ namespace Interface_EnOcean.Connection
         }
 
         /// <summary>
-        /// Opens the port; a port that is not there throws, and no state change is raised.
+        /// Opens the port and starts reading it; a port that is not there throws, and no state
+        /// change is raised.
         /// </summary>
         public void OpenConnection()
         {
             _Port.Open();
+            Thread reader = new Thread(ReadPort);
+            reader.IsBackground = true;
+            reader.Start();
             OnConnectionStateChanged();
         }
 
@@ -64,17 +68,30 @@ namespace Interface_EnOcean.Connection
             }
         }
 
-        private void Port_DataReceived(object sender, SerialDataReceivedEventArgs e)
+        /// <summary>
+        /// Reads the port on its own thread and raises DataReceived with each block of bytes, as
+        /// SerialPort.DataReceived, which Mono never raises, would. It ends when the port closes.
+        /// </summary>
+        private void ReadPort()
         {
-            byte[] bytes = new byte[_Port.BytesToRead];
-            int count = _Port.Read(bytes, 0, bytes.Length);
-            if (count < bytes.Length)
+            byte[] buffer = new byte[256];
+            while (true)
             {
-                Array.Resize(ref bytes, count);
-            }
-            if (DataReceived != null)
-            {
-                DataReceived(this, new DataReceivedEventArgs(bytes));
+                int count;
+                try
+                {
+                    count = _Port.Read(buffer, 0, buffer.Length);
+                }
+                catch (Exception)
+                {
+                    return;
+                }
+                byte[] bytes = new byte[count];
+                Array.Copy(buffer, bytes, count);
+                if (DataReceived != null)
+                {
+                    DataReceived(this, new DataReceivedEventArgs(bytes));
+                }
             }
         }
     }
