@@ -11,8 +11,8 @@ namespace ChallengerNET.Tests
 {
     /// <summary>
     /// The built site, served on a free loopback port by ChallengerNET/start-site.sh from a copy
-    /// of the site folder whose web.config points at a copy of the sample data root; stopped at
-    /// the end.
+    /// of the site folder whose web.config points at a copy of the sample data root (with a copy of
+    /// the sample templates beside it, where the site reads them); stopped at the end.
     /// </summary>
     public sealed class SiteFixture : IDisposable
     {
@@ -32,6 +32,7 @@ namespace ChallengerNET.Tests
             DataRoot = Path.Combine(work, "HouseBase");
             Copy(Path.Combine(_repo, "ChallengerNET", "bin", "Debug", "net48", "site"), site);
             Copy(Path.Combine(_repo, "SampleData", "HouseBase"), DataRoot);
+            Copy(Path.Combine(_repo, "SampleData", "Templates"), Path.Combine(work, "Templates"));
             string config = Path.Combine(site, "web.config");
             File.WriteAllText(config, Regex.Replace(File.ReadAllText(config), "key=\"HouseBasePath\" value=\"[^\"]*\"", "key=\"HouseBasePath\" value=\"" + DataRoot + "\""));
 
