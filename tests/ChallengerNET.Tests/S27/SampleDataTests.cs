@@ -127,18 +127,18 @@ namespace ChallengerNET.Tests.S27
             string page = await Form.Open(_site.NewClient(), Assistants + "Lists/Doc_Funktionsbeschrieb_V1.aspx?Object=Anlage&PosP=&Version=1");
 
             Assert.Contains("Garden pump", page);
-            Assert.Contains("Hall heating", page);
+            Assert.Contains("Bathroom heating", page);
             Assert.Contains("Front window", page);
         }
 
         [Theory]
-        [InlineData("SetDirector/ConfigDirector.aspx?entryname=Hall+heating", "Actors/Directors/Hall heating")]
-        [InlineData("SetDetector/ConfigDetector.aspx?entryname=Hall+motion", "Sensors/Detectors/Hall motion")]
-        [InlineData("SetReader/ConfigReader.aspx?entryname=Front+door", "Sensors/Reader/Front door")]
-        [InlineData("SetItem/ConfigItem.aspx?entryname=Car+keys", "Sensors/Items/Car keys")]
-        [InlineData("SetRCU/ConfigRCU.aspx?entryname=Living+room+IR", "Sensors/RCU/Living room IR")]
-        [InlineData("SetRCUSender/ConfigRCUSender.aspx?entryname=TV+sender", "Actors/RCUSender/TV sender")]
-        [InlineData("SetVehicle/ConfigVehicle.aspx?entryname=Car", "Sensors/Vehicles/Car")]
+        [InlineData("SetDirector/ConfigDirector.aspx?entryname=Bathroom+heating", "Actors/Directors/Bathroom heating")]
+        [InlineData("SetDetector/ConfigDetector.aspx?entryname=Stairs+motion", "Sensors/Detectors/Stairs motion")]
+        [InlineData("SetReader/ConfigReader.aspx?entryname=Garage+door", "Sensors/Reader/Garage door")]
+        [InlineData("SetItem/ConfigItem.aspx?entryname=House+keys", "Sensors/Items/House keys")]
+        [InlineData("SetRCU/ConfigRCU.aspx?entryname=Bedroom+IR", "Sensors/RCU/Bedroom IR")]
+        [InlineData("SetRCUSender/ConfigRCUSender.aspx?entryname=Radio+sender", "Actors/RCUSender/Radio sender")]
+        [InlineData("SetVehicle/ConfigVehicle.aspx?entryname=Family+car", "Sensors/Vehicles/Family car")]
         [InlineData("SetMeteo/ConfigMeteo.aspx?entryname=Roof+temperature", "Sensors/Meteo/Roof temperature")]
         [InlineData("SetAlarm/ConfigAlarm.aspx?entryname=Front+window", "Sensors/Alarm/Front window")]
         public async Task TheSampleNodesConfigurationSavesItsName(string page, string node)
@@ -153,7 +153,7 @@ namespace ChallengerNET.Tests.S27
         [Fact]
         public async Task TheDisplaysInputSavesItsName()
         {
-            const string node = "Sensors/IADisplays/Hall panel/Inputs/Key 1";
+            const string node = "Sensors/IADisplays/Entrance panel/Inputs/Key1";
 
             await ConfigPage.SaveName(_site, Assistants + "IADisplays/ConfigPanelInputOutput.aspx?Path=" + WebUtility.UrlEncode(Path.Combine(_site.DataRoot, node)), "Door key", "ConfigTabGeneral");
 
@@ -236,11 +236,11 @@ namespace ChallengerNET.Tests.S27
         [Fact]
         public async Task ANewDisplayInputIsMadeFromTheSampleTemplate()
         {
-            HttpResponseMessage response = await Click(_site.NewClient(), Assistants + "IADisplays/PopUpNew.aspx?iadisplay=Hall+panel&postbackid=x&displayname=Input&subtype=Inputs", "ButtonSave",
+            HttpResponseMessage response = await Click(_site.NewClient(), Assistants + "IADisplays/PopUpNew.aspx?iadisplay=Entrance+panel&postbackid=x&displayname=Input&subtype=Inputs", "ButtonSave",
                 new Dictionary<string, string> { ["TextBoxName"] = "Key2", ["TextBoxDescription"] = "Light key", ["ListBoxTemplates"] = "Sensors.IADisplays.%.Inputs.Key" });
 
             Assert.Contains("parent.hidePopUp(); var btn", await response.Content.ReadAsStringAsync());
-            Assert.Equal("Light key", Read("Sensors/IADisplays/Hall panel/Inputs/Key2", "Description"));
+            Assert.Equal("Light key", Read("Sensors/IADisplays/Entrance panel/Inputs/Key2", "Description"));
         }
     }
 }

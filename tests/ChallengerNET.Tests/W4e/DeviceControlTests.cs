@@ -2,6 +2,7 @@ using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Net.Http;
+using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using Xunit;
 
@@ -60,6 +61,8 @@ namespace ChallengerNET.Tests.W4e
             Dictionary<string, string> form = Form.Fields(page);
             form[Form.Name(page, "TextBoxName")] = name;
             form[Form.Name(page, "TextBoxDescription")] = description;
+            // The sample's templates are offered too: this test's is chosen.
+            form[Form.Name(page, "ListBoxType")] = Regex.Match(page, "<option value=\"([^\"]*Actors.DeviceControls.Media server)\"").Groups[1].Value;
             Form.Click(form, Form.Name(page, "ButtonSave$ImageButton"));
             HttpResponseMessage response = await Form.Post(client, NewUrl, form);
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
