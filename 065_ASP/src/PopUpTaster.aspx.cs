@@ -14,6 +14,7 @@ using UserControls;
 using HouseBaseData.Sensors;
 using HouseBaseData.Controls.Devices;
 using ScriptRunner;
+using ASP;
 
 /// <summary>
 /// Knopf-Auswahl
@@ -493,8 +494,8 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
         string name = prg.Substring(index, index2 - index);
         string url = "/Visi2/Panels/Computer/Assistants/Scenes/ConfigScene.aspx";
 
-        url = url + "?Scene=" + name.UrlEncode();
-        url = url + "&BackAds=" + referer.UrlEncode();
+        url = url + "?Scene=" + Visi2Helper.UrlEncode(name);
+        url = url + "&BackAds=" + Visi2Helper.UrlEncode(referer);
 
         this.ClientScript.RegisterStartupScript(this.GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + url + "');", true);
     }
@@ -540,8 +541,8 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
     {
         string url = PopUpInfo.Get(PopUpType.SetTaster).ConfigPage;
 
-        url = url + "?entryname=" + this.houseBaseAccess.EntryName.UrlEncode();
-        url = url + "&BackAds=" + referer.UrlEncode();
+        url = url + "?entryname=" + Visi2Helper.UrlEncode(this.houseBaseAccess.EntryName);
+        url = url + "&BackAds=" + Visi2Helper.UrlEncode(referer);
 
         // The configuration page is opened in the current iframe of the top window, with BackAds
         // as the address to return to.

@@ -13,7 +13,7 @@ public partial class Panels_Computer_Assistants_SetDimmer_PopUpDimmer : Visi2Pag
     private static string BackURL = String.Empty;
     protected void Page_Load(object sender, EventArgs e)
     {
-        string entryName = HttpUtility.UrlDecode(Request.QueryString[Keys.ENTRYNAME]);
+        string entryName = HttpUtility.UrlDecode(Request.QueryString["path"]);
         // Path check runs before the entry name is appended to the house base path. "a/../b" and
         // "a\...\b" are rejected, while a single "." segment is allowed.
         if (LeavesBaseFolder(entryName))

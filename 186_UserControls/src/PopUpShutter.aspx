@@ -24,6 +24,11 @@
 
     <%--Buttons--%>
     <div>
+        <uc1:Button ID="ButtonAuf" OnClick="ButtonAufClicked" runat="server" Symbol="tmi-arrow-up" Color="4F5D65" />
+        <uc1:Button ID="ButtonStop" OnClick="ButtonStopClicked" runat="server" Symbol="tmi-stop" Color="4F5D65" />
+        <uc1:Button ID="ButtonAb" OnClick="ButtonAbClicked" runat="server" Symbol="tmi-arrow-down" Color="4F5D65" />
+    </div>
+    <div>
         
         <div style="position: absolute; left: 0px; bottom: 0px;">
             <uc1:Button ID="ButtonCfg" OnClick="ButtonCfgClicked" runat="server" Symbol="tmi-settings" SymbolColor="Blue"

@@ -40,7 +40,7 @@ namespace ChallengerNET.Tests.W4
             _site.WriteProperty("Actors/Dimmer/Desk lamp", "ActValue", "100");
             _site.WriteProperty("Actors/Dimmer/Desk lamp", "ProcValue", "100");
 
-            string answer = await Click(Assistants + "SetDimmer/PopUpDimmer.aspx?entryname=" + Path("\\Actors\\Dimmer\\Desk lamp"), "ButtonAus$ImageButton");
+            string answer = await Click(Assistants + "SetDimmer/PopUpDimmer.aspx?path=" + Path("\\Actors\\Dimmer\\Desk lamp"), "ButtonAus$ImageButton");
 
             Assert.Equal("0", Read("Actors/Dimmer/Desk lamp", "ProcValue"));
             Assert.Equal("250", Read("Actors/Dimmer/Desk lamp", "ProcSpeed"));
@@ -52,7 +52,7 @@ namespace ChallengerNET.Tests.W4
         {
             _site.WriteProperty("Actors/Dimmer/Sofa lamp", "ActValue", "0");
 
-            await Click(Assistants + "SetDimmer/PopUpDimmer.aspx?entryname=" + Path("\\Actors\\Dimmer\\Sofa lamp"), "Slider$ButtonClick",
+            await Click(Assistants + "SetDimmer/PopUpDimmer.aspx?path=" + Path("\\Actors\\Dimmer\\Sofa lamp"), "Slider$ButtonClick",
                 new Dictionary<string, string> { ["Slider$ActValue"] = "128" });
 
             Assert.Equal("128", Read("Actors/Dimmer/Sofa lamp", "ProcValue"));
@@ -61,7 +61,7 @@ namespace ChallengerNET.Tests.W4
         [Fact]
         public async Task TheDimmerPopUpRefusesAPathOutOfTheDataRoot()
         {
-            HttpResponseMessage response = await _site.NewClient().GetAsync(Assistants + "SetDimmer/PopUpDimmer.aspx?entryname=" + Path("\\Actors\\..\\..\\Outside"));
+            HttpResponseMessage response = await _site.NewClient().GetAsync(Assistants + "SetDimmer/PopUpDimmer.aspx?path=" + Path("\\Actors\\..\\..\\Outside"));
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
@@ -111,10 +111,10 @@ namespace ChallengerNET.Tests.W4
         [Fact]
         public async Task ThePushButtonPopUpOffersTheButtonsActions()
         {
-            _site.WriteProperty("Sensors/Switch/Stairs button", "SHORT", "x");
-            _site.WriteProperty("Sensors/Switch/Stairs button", "LONGPRESS", "y");
+            _site.WriteProperty("Sensors/Switch/Stairs button", "Prg_Short", "x = 1");
+            _site.WriteProperty("Sensors/Switch/Stairs button", "Prg_Long", "y = 1");
 
-            string page = await Get(Assistants + "SetTaster/PopUpTaster.aspx?PC=" + Path("\\Sensors\\Switch\\Stairs button"));
+            string page = await Get(Assistants + "SetTaster/PopUpTaster.aspx?path=" + Path("\\Sensors\\Switch\\Stairs button"));
 
             Assert.Equal(2, Regex.Matches(page, "name=\"ctl00\\$ContentPlaceHolder\\$ctl\\d+\\$ImageButton\"").Count);
             Assert.DoesNotContain("No actions available", page);
