@@ -162,7 +162,37 @@ namespace ScriptRunner.Engine
                 ScriptEngine.RunNodeProgram(c, process.GetProcessStepByName(process.ActStep), "Prg_Entry");
                 return null;
             });
+
+            // ProceedProcessor processor: runs the processor's program (Prg) with its parameters
+            // Par1..Par9 as P1..P9; the run's time and error (none: empty) go to LastRun and
+            // LastRun_Result, which the processor pages show.
+            Functions.Register("ProceedProcessor", ProceedProcessor);
         }
+
+        #region Processor
+
+        private static object ProceedProcessor(ScriptContext c, object[] a)
+        {
+            var processor = new HBProcessor(Find(c, Name(a), "Controls", "Processors"));
+            var run = new ScriptContext(c.HouseBaseRoot, processor);
+            string[] par = { null, processor.Par1, processor.Par2, processor.Par3, processor.Par4, processor.Par5, processor.Par6, processor.Par7, processor.Par8, processor.Par9 };
+            Array.Copy(par, run.P, par.Length);
+            string result = string.Empty;
+            try
+            {
+                Interpreter.Run(processor.Prg, run);
+            }
+            catch (ScriptException e)
+            {
+                result = e.Message;
+            }
+            processor.LastRun = DateTime.Now;
+            processor.LastRunResult = result;
+            if (result.Length > 0) throw new ScriptException(processor.EntryName + "/Prg: " + result);
+            return null;
+        }
+
+        #endregion
 
         #region Lookup
 
