@@ -463,7 +463,7 @@ public class Panels_Computer_Assistants_System_SystemConfig : Visi2PageBase, Sys
         TextBox ipAddress = new TextBox();
         td.Controls.Add(ipAddress);
         ipAddress.ID = "ipAddress_" + networkInterface.InternalId;
-        ipAddress.Attributes["style"] += "text-align: left; width: 146px";
+        ipAddress.Attributes["style"] = "text-align: left; width: 146px";
         ipAddress.Text = networkInterface.IPAddress;
         ipAddress.Enabled = !networkInterface.DhcpEnabled;
 
@@ -477,7 +477,7 @@ public class Panels_Computer_Assistants_System_SystemConfig : Visi2PageBase, Sys
         TextBox subnetMask = new TextBox();
         td.Controls.Add(subnetMask);
         subnetMask.ID = "subnetMask_" + networkInterface.InternalId;
-        subnetMask.Attributes["style"] += "text-align: left; width: 146px";
+        subnetMask.Attributes["style"] = "text-align: left; width: 146px";
         subnetMask.Text = networkInterface.SubnetMask;
         subnetMask.Enabled = !networkInterface.DhcpEnabled;
 
@@ -491,7 +491,7 @@ public class Panels_Computer_Assistants_System_SystemConfig : Visi2PageBase, Sys
         TextBox gateway = new TextBox();
         td.Controls.Add(gateway);
         gateway.ID = "gateway_" + networkInterface.InternalId;
-        gateway.Attributes["style"] += "text-align: left; width: 146px";
+        gateway.Attributes["style"] = "text-align: left; width: 146px";
         gateway.Text = networkInterface.Gateway;
         gateway.Enabled = !networkInterface.DhcpEnabled;
 
@@ -505,7 +505,7 @@ public class Panels_Computer_Assistants_System_SystemConfig : Visi2PageBase, Sys
         TextBox dns1 = new TextBox();
         td.Controls.Add(dns1);
         dns1.ID = "dns1_" + networkInterface.InternalId;
-        dns1.Attributes["style"] += "text-align: left; width: 146px";
+        dns1.Attributes["style"] = "text-align: left; width: 146px";
         dns1.Text = networkInterface.Dns1;
         dns1.Enabled = !networkInterface.DhcpEnabled;
 
@@ -519,7 +519,7 @@ public class Panels_Computer_Assistants_System_SystemConfig : Visi2PageBase, Sys
         TextBox dns2 = new TextBox();
         td.Controls.Add(dns2);
         dns2.ID = "dns2_" + networkInterface.InternalId;
-        dns2.Attributes["style"] += "text-align: left; width: 146px";
+        dns2.Attributes["style"] = "text-align: left; width: 146px";
         dns2.Text = networkInterface.Dns2;
         dns2.Enabled = !networkInterface.DhcpEnabled;
 

@@ -78,20 +78,36 @@ public static partial class SecurityHelper
     }
 
     /// <summary>
-    /// Whether the terminal may open the main category (right "TopLevel_&lt;category&gt;").
+    /// Whether the terminal may open the main category (right "TopLevel_&lt;tab&gt;", named as the
+    /// rights page ConfigUserLevels.aspx stores it, e.g. "TopLevel_Map" for the map tab).
     /// </summary>
     public static bool HasRight(TopLevelCategories category)
     {
-        return HasRight("TopLevel_" + category.ToString("G"));
+        switch (category)
+        {
+            case TopLevelCategories.Building:
+                return HasRight("TopLevel_Map");
+            case TopLevelCategories.Assistent:
+                return HasRight("TopLevel_Assistants");
+            case TopLevelCategories.Panel:
+                return HasRight("TopLevel_Panels");
+            case TopLevelCategories.Audio:
+                return HasRight("TopLevel_Media");
+            case TopLevelCategories.Configuration:
+                return HasRight("TopLevel_Service");
+            default:
+                return HasRight("TopLevel_" + category.ToString("G"));
+        }
     }
 
     /// <summary>
     /// Whether the terminal may see one element of a main category, e.g. the map "Ground floor"
-    /// (right "Maps_Show_Ground floor"), within a category it may open.
+    /// (right "Maps_ShowGround floor", as <see cref="UserRight.GetFullName"/> names it), within a
+    /// category it may open.
     /// </summary>
     public static bool HasRight(TopLevelCategories category, string entryName)
     {
-        return HasRight(category) && HasRight(Prefix(category) + "_Show_" + entryName);
+        return HasRight(category) && HasRight(Prefix(category) + "_Show" + entryName);
     }
 
     /// <summary>

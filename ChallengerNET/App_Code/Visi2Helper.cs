@@ -413,6 +413,7 @@ public partial class Visi2Helper
                 DisplayText = GetAssistNameLocalized(o.Key.ToString("G")),
                 Url = root + "Panels/Computer/Assistants/" + o.Value,
                 Icon = GetAssistIcon(o.Key.ToString("G")),
+                UserRight = UserRight.Get("CallFunction_" + o.Key.ToString("G")),
             })
             .ToList();
     }

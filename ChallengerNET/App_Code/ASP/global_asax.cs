@@ -9,7 +9,7 @@ namespace ASP
     {
         /// <summary>
         /// Points the data layer at the site's data root (web.config HouseBasePath) and the
-        /// templates beside it, and gives it the script engine and the media library.
+        /// templates beside it, and gives it the script engine.
         /// </summary>
         public override void Init()
         {
@@ -17,7 +17,14 @@ namespace ASP
             InterfacesAndClasses.GlobalParameters.HousBaseRoot = global::Visi2Helper.HouseBasePath;
             InterfacesAndClasses.GlobalParameters.TemplatePath = global::Visi2Helper.TemplatePath;
             InterfacesAndClasses.GlobalParameters.ScriptRunner = new global::ScriptRunner.ScriptRunnerService();
-            // The media library the music and radio pages share.
+        }
+
+        /// <summary>
+        /// The media library the music and radio pages share, made on the first request and again
+        /// after a page dropped it (the main media store's folder changed).
+        /// </summary>
+        protected void Application_BeginRequest(object sender, System.EventArgs e)
+        {
             if (Application["MediaStoreList"] == null)
                 Application["MediaStoreList"] = new global::MediaAccess();
         }

@@ -8,6 +8,18 @@ namespace HouseBaseData.Sensors.Meteo
 
     public class HBMeteoHistory : HBNode
     {
+        /// <summary>
+        /// The date of a history line ("dd.MM.yyyy HH:mm:ss;value"), read in the format it is written
+        /// in; a date in another form is read as the invariant culture reads it.
+        /// </summary>
+        private static DateTime ParseDate(string text)
+        {
+            DateTime date;
+            return DateTime.TryParseExact(text, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, out date)
+                ? date
+                : DateTime.Parse(text, System.Globalization.CultureInfo.InvariantCulture);
+        }
+
         #region Constructor
 
         // Allow creating instance from path
@@ -89,7 +101,7 @@ namespace HouseBaseData.Sensors.Meteo
                     // IndexOf returns -1 when the text has no ';', so Substring throws and the
                     // method falls back to DateTime.Now.
                     dateNow = dateNow.Substring(0, dateNow.IndexOf(';'));
-                    var nowDate = DateTime.Parse(dateNow);
+                    var nowDate = ParseDate(dateNow);
                     return nowDate;
                 }
             }
@@ -194,7 +206,7 @@ namespace HouseBaseData.Sensors.Meteo
 
             try
             {
-                var date = DateTime.Parse(value.Substring(0, value.IndexOf(";")));
+                var date = ParseDate(value.Substring(0, value.IndexOf(";")));
                 var stringValue = value.Substring(value.IndexOf(";") + 1);
                 double currentValue;
                 // Commas are turned into dots before parsing with invariant culture, so "12,5"
@@ -219,7 +231,7 @@ namespace HouseBaseData.Sensors.Meteo
 
             try
             {
-                DateTime date = DateTime.Parse( value.Substring( 0, value.IndexOf( ";" ) ) );
+                DateTime date = ParseDate( value.Substring( 0, value.IndexOf( ";" ) ) );
                 string stringValue = value.Substring( value.IndexOf( ";" ) + 1 );
                 var currentValues = new List<double>();
                 // Each ';'-separated field after the date is parsed on its own. Fields that fail

@@ -278,9 +278,8 @@ namespace HouseBaseData.Sensors.Meters
         public KeyValuePair<DateTime, string> HistoryValue(string value)
         {
             // A history line is "dd.MM.yyyy HH:mm:ss;value", split at the first semicolon; the
-            // value may contain further semicolons. DateTime.Parse uses the current culture, so
-            // the stored format must be readable in it.
-            var dateTime = DateTime.Parse(value.Substring(0, value.IndexOf(";", StringComparison.Ordinal)));
+            // value may contain further semicolons. The date is read in the format it is written in.
+            var dateTime = DateTime.ParseExact(value.Substring(0, value.IndexOf(";", StringComparison.Ordinal)), "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture);
             var val = value.Substring(value.IndexOf(";", StringComparison.Ordinal) + 1);
             return new KeyValuePair<DateTime, string>(dateTime, val);
         }
