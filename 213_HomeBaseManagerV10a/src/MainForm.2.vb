@@ -5,6 +5,7 @@ Imports System.Xml.XPath
 Imports System.IO
 Imports System.Threading
 Imports System.Xml
+Imports Alarm_Functions
 Imports System.Deployment.Application
 Imports Microsoft.Win32
 Imports System.Runtime.InteropServices

@@ -1,5 +1,6 @@
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2
+Imports Rappo
 Imports System.Resources
 
 

@@ -2,6 +2,7 @@ Option Explicit On
 
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2
+Imports Rappo
 Imports System.Windows.Forms
 Imports System.ComponentModel
 

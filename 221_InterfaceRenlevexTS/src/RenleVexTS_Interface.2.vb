@@ -1,5 +1,7 @@
 Imports InterfacesAndClasses2
 Imports InterfacesAndClasses
+Imports Rappo
+Imports InterfacesAndClasses.IMemory
 
 Partial Public Class RenleVexTS_Interface
     Inherits UserControl

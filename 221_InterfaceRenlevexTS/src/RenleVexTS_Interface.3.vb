@@ -2,6 +2,7 @@ Imports System.Math
 Imports System.Net.Sockets
 Imports System.Threading
 Imports System.IO
+Imports Rappo.WP34NP
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2.ModuleFilter
 Imports System.IO.Ports

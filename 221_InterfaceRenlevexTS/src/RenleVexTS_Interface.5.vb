@@ -1,5 +1,6 @@
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2
+Imports Rappo.CRC
 Imports System.Net.Sockets
 Imports System.Threading
 Partial Public Class RenleVexTS_Interface

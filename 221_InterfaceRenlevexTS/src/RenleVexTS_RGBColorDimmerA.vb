@@ -5,6 +5,8 @@ Imports System.Security.Cryptography
 Imports InterfacesAndClasses.ClassShare
 
 
+Imports Rappo
+Imports InterfacesAndClasses.XGatewaySub
 
 Partial Public Class RenleVexTS_RGBColorDimmerA
     Inherits System.Windows.Forms.UserControl

@@ -1,3 +1,4 @@
+Imports InterfacesAndClasses.Functions
 Imports InterfacesAndClasses
 
 Partial Public Class RenleVexTS_Store_Smpl_A

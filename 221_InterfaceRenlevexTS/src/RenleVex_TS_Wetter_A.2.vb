@@ -2,6 +2,8 @@ Imports System.Drawing.Drawing2D
 Imports System.Windows.Forms
 Imports System.Xml.XPath
 Imports Microsoft.VisualBasic.DateAndTime
+Imports Rappo
+Imports rm = Rappo.mathODP
 Imports System.Drawing
 Imports InterfacesAndClasses
 Imports InterfacesAndClasses2

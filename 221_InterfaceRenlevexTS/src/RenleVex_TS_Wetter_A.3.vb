@@ -1,5 +1,6 @@
 Imports System.Security.Permissions
 Imports InterfacesAndClasses
+Imports Rappo
 Imports InterfacesAndClasses2.ModuleFilter
 
 Partial Public Class RenleVex_TS_Wetter_A

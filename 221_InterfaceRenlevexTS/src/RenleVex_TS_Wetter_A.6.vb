@@ -1,5 +1,5 @@
-Imports InterfacesAndClasses
 Imports InterfacesAndClasses2
+Imports Rappo.RappService
 Imports Interface_Renlevex_TS.Helper
 
 Partial Public Class RenleVex_TS_Wetter_A
