@@ -8,6 +8,7 @@ using System.Web.UI.HtmlControls;
 using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using HouseBaseData;
+using HouseBaseData.Controls;
 using static HouseBaseData.Controls.HBFavorites;
 using HouseBaseData.Enum;
 using HouseBaseData.Maps;
@@ -52,7 +53,7 @@ public partial class mobile_Dashboard : Visi2PageBase
     protected void Page_Load(object sender, EventArgs e)
     {
         // Checks the rights.
-        if (!SecurityHelper.HasRight(TopLevelCategories.Dashboard, UserRightCategory.View))
+        if (!SecurityHelper.HasRight(TopLevelCategories.Dashboard, UserRightCategory.Show))
         {
             // Redirect ends the response by default, so the rest of Page_Load does not run for
             // users without the view right.
@@ -96,13 +97,13 @@ public partial class mobile_Dashboard : Visi2PageBase
                 // Types not listed here are skipped without a link.
                 switch (fav.Type)
                 {
-                    case TopLevelCategories.Topographies:
-                    case TopLevelCategories.Assistants:
-                    case TopLevelCategories.Panels:
-                    case TopLevelCategories.Audios:
-                    case TopLevelCategories.Videos:
-                    case TopLevelCategories.Infos:
-                    case TopLevelCategories.Configurations:
+                    case TopLevelCategories.Building:
+                    case TopLevelCategories.Assistent:
+                    case TopLevelCategories.Panel:
+                    case TopLevelCategories.Audio:
+                    case TopLevelCategories.Video:
+                    case TopLevelCategories.Information:
+                    case TopLevelCategories.Configuration:
                         InitFav(fav, null);
                         break;
                 }
@@ -122,13 +123,13 @@ public partial class mobile_Dashboard : Visi2PageBase
         {
             switch (mostUsed.Type)
             {
-                case TopLevelCategories.Topographies:
-                case TopLevelCategories.Assistants:
-                case TopLevelCategories.Panels:
-                case TopLevelCategories.Audios:
-                case TopLevelCategories.Videos:
-                case TopLevelCategories.Infos:
-                case TopLevelCategories.Configurations:
+                case TopLevelCategories.Building:
+                case TopLevelCategories.Assistent:
+                case TopLevelCategories.Panel:
+                case TopLevelCategories.Audio:
+                case TopLevelCategories.Video:
+                case TopLevelCategories.Information:
+                case TopLevelCategories.Configuration:
                     // Most-used entries are added after the favourites, so they appear below them
                     // in the placeholder.
                     if(InitFav(null, mostUsed))
@@ -169,7 +170,7 @@ public partial class mobile_Dashboard : Visi2PageBase
         
         switch (topLevel)
         {
-            case TopLevelCategories.Topographies:
+            case TopLevelCategories.Building:
                 string map = "";
                 string room = "";
                 if (name.StartsWith("map="))
@@ -181,8 +182,8 @@ public partial class mobile_Dashboard : Visi2PageBase
                     // A "room=" entry is read as a room name up to "|", optionally followed by a
                     // map name after "map=", e.g. "room=Kitchen|map=Floor1" gives room "Kitchen"
                     // and map "Floor1".
-                    room = Visi2Helper.GetBetween(name, "room=", "|", true, true, false);
-                    map = Visi2Helper.GetBetween(name, "map=", "", true, true, false);
+                    room = EnumHelper.GetBetween(name, "room=", "|", true, true, false);
+                    map = EnumHelper.GetBetween(name, "map=", "", true, true, false);
 
                     // When no "map=" part is present the helper returns the whole input, so this
                     // case is treated as "no map" and the link opens by room only.
@@ -194,7 +195,7 @@ public partial class mobile_Dashboard : Visi2PageBase
 
                 //check topo access
                 if(!string.IsNullOrWhiteSpace(map))
-                    if(SecurityHelper.HasRight(TopLevelCategories.Topographies, map))
+                    if(SecurityHelper.HasRight(TopLevelCategories.Building, map))
                         if (Maps.Any(o => o.EntryName.Equals(map)))
                             if (Maps.First(o => o.EntryName.Equals(map)).DisplayOnMobile)
                                 if (!Maps.First(o => o.EntryName.Equals(map)).IsHidden)
@@ -231,8 +232,8 @@ public partial class mobile_Dashboard : Visi2PageBase
                 }
                 string topoId = "Topo" + Visi2Helper.GetStringWithoutSpecialChars(name);
                 break;
-            case TopLevelCategories.Panels:
-                if (!SecurityHelper.HasRight(TopLevelCategories.Panels, name))
+            case TopLevelCategories.Panel:
+                if (!SecurityHelper.HasRight(TopLevelCategories.Panel, name))
                     return false;
                 // A panel must exist, be displayed on mobile and not be hidden; the same entry is
                 // looked up again below for its display name.
@@ -250,8 +251,8 @@ public partial class mobile_Dashboard : Visi2PageBase
                 description = string.IsNullOrWhiteSpace(description) ?
                         Panels.First(o => o.EntryName.Equals(name)).LocalizedDisplayName : description;
                 break;
-            case TopLevelCategories.Audios:
-                if (!SecurityHelper.HasRight(TopLevelCategories.Audios, name))
+            case TopLevelCategories.Audio:
+                if (!SecurityHelper.HasRight(TopLevelCategories.Audio, name))
                     return false;
                 // Audio and video entries use DontShowOnPda instead of DisplayOnMobile/IsHidden.
                 if (Tubes.Any(o => o.EntryName.Equals(name)))
@@ -266,8 +267,8 @@ public partial class mobile_Dashboard : Visi2PageBase
                 description = string.IsNullOrWhiteSpace(description) ?
                         Tubes.First(o => o.EntryName.Equals(name)).LocalizedDisplayName : description;
                 break;
-            case TopLevelCategories.Videos:
-                if (!SecurityHelper.HasRight(TopLevelCategories.Videos, name))
+            case TopLevelCategories.Video:
+                if (!SecurityHelper.HasRight(TopLevelCategories.Video, name))
                     return false;
                 if (Videos.Any(o => o.EntryName.Equals(name)))
                     if (!Videos.First(o => o.EntryName.Equals(name)).DontShowOnPda)
@@ -281,8 +282,8 @@ public partial class mobile_Dashboard : Visi2PageBase
                 description = string.IsNullOrWhiteSpace(description) ?
                         Videos.First(o => o.EntryName.Equals(name)).LocalizedDisplayName : description;
                 break;
-            case TopLevelCategories.Infos:
-                if (!SecurityHelper.HasRight(TopLevelCategories.Infos, name))
+            case TopLevelCategories.Information:
+                if (!SecurityHelper.HasRight(TopLevelCategories.Information, name))
                     return false;
                 // Info panels are checked only for existence and rights, with no mobile visibility
                 // flag.
@@ -294,14 +295,14 @@ public partial class mobile_Dashboard : Visi2PageBase
                 description = string.IsNullOrWhiteSpace(description) ?
                         Infos.First(o => o.EntryName.Equals(name)).LocalizedDisplayName : description;
                 break;
-            case TopLevelCategories.Assistants:
+            case TopLevelCategories.Assistent:
                 url = Page.ResolveUrl("~") + "mobile/Assistants.aspx?Name={URL}";
                 Assistants assistId;
                 // The name must parse as an Assistants value (case-insensitive) before the right
                 // can be checked; unknown names yield no link.
                 if (!Enum.TryParse<Assistants>(name, true, out assistId))
                     return false;
-                if (!SecurityHelper.HasRight(assistId, true, UserRightCategory.View))
+                if (!SecurityHelper.HasRight(assistId, true, UserRightCategory.Show))
                     return false;
                 url = url.Replace("{URL}", name);
                 string assistantId = "Assistant" + Visi2Helper.GetStringWithoutSpecialChars(name);
@@ -310,12 +311,12 @@ public partial class mobile_Dashboard : Visi2PageBase
                 description = Visi2Helper.GetAssistNameLocalized(name);
                 icon = Visi2Helper.GetAssistIcon(assistId.ToString("G"));
                 break;
-            case TopLevelCategories.Configurations:
+            case TopLevelCategories.Configuration:
                 url = Page.ResolveUrl("~") + "mobile/Configurations.aspx?Name={URL}";
                 Configuration configId;
                 if (!Enum.TryParse<Configuration>(name, true, out configId))
                     return false;
-                if (!SecurityHelper.HasRight(configId, true, UserRightCategory.View))
+                if (!SecurityHelper.HasRight(configId, true, UserRightCategory.Show))
                     return false;
                 url = url.Replace("{URL}", name);
                 string configurationsId = "Configuration" + Visi2Helper.GetStringWithoutSpecialChars(name);

@@ -18,7 +18,7 @@ public partial class Panels_Mobile_Energy : Visi2PageBase
         }
 
         if (!SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Energy,
-                                     HouseBaseData.Enum.UserRightCategory.View))
+                                     HouseBaseData.Enum.UserRightCategory.Show))
         {
             // This is here to prevent users who logout from seeing the page for a while before there
             // master page goes hay wire

@@ -16,7 +16,8 @@ public class Panels_Mobile_ShowMedia : Visi2PageBase, System.Web.SessionState.IR
     protected HiddenField HiddenFieldSelectedMenuId;
     protected PlaceHolder PlaceHolderMenus;
     protected UpdatePanel UpdatePanelMain;
-    protected HtmlIframe IFrame;
+    // An HtmlGenericControl: Mono 6.8 has no HtmlIframe and makes the iframe so.
+    protected HtmlGenericControl IFrame;
     protected UpdatePanel UpdatePanelContent;
 
     #endregion
@@ -42,7 +43,7 @@ public class Panels_Mobile_ShowMedia : Visi2PageBase, System.Web.SessionState.IR
         // Users without the Show right on Media are sent to Default.aspx.
         // Response.Redirect(string) ends the response by throwing, so the zone list below is never
         // built for them.
-        bool hasRightToEdit = SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Media, HouseBaseData.Enum.UserRightCategory.Show);
+        bool hasRightToEdit = SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Audio, HouseBaseData.Enum.UserRightCategory.Show);
         if (!hasRightToEdit) {
             Response.Redirect("Default.aspx");
         }
@@ -53,7 +54,7 @@ public class Panels_Mobile_ShowMedia : Visi2PageBase, System.Web.SessionState.IR
             if (mediaTube.Disabled)
                 continue;
 
-            if (SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Media, mediaTube.EntryName))
+            if (SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Audio, mediaTube.EntryName))
                 _hbMediaTubes.Add(mediaTube);
         }
     }

@@ -114,14 +114,14 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
 			mainMenus.Add(InitMenuEntry("Menu", "menu", (counter++).ToString(), "tmi-cooking-pan"));
 
 		if (HasRightScenes)
-			mainMenus.Add(InitMenuEntry(Resources.Resource.TAB_ASSISTANT_SUB_SCENES, Enum.Assistants.Scenes.ToString("G"), (counter++).ToString(), Visi2Helper.GetAssistIcon(Enum.Assistants.Scenes.ToString("G"))));
+			mainMenus.Add(InitMenuEntry(Resources.Resource.TAB_ASSISTANT_SUB_SCENES, Enum.Assistants.Scene.ToString("G"), (counter++).ToString(), Visi2Helper.GetAssistIcon(Enum.Assistants.Scene.ToString("G"))));
 
 		if (HasRightWakeups)
-			mainMenus.Add(InitMenuEntry(Resources.Resource.TAB_ASSISTANT_SUB_ALARMCLOCK, Enum.Assistants.Wakeup.ToString("G"), (counter++).ToString(), Visi2Helper.GetAssistIcon(Enum.Assistants.Wakeup.ToString("G"))));
+			mainMenus.Add(InitMenuEntry(Resources.Resource.TAB_ASSISTANT_SUB_ALARMCLOCK, Enum.Assistants.Alarmclock.ToString("G"), (counter++).ToString(), Visi2Helper.GetAssistIcon(Enum.Assistants.Alarmclock.ToString("G"))));
 
 		// The resource text has "|" and "-" removed before it is shown.
 		if (HasRightAttendSim)
-			mainMenus.Add(InitMenuEntry(Resources.Resource.TAB_ASSISTANT_SUB_PRESENCE_SIMULATION.Replace("|", "").Replace("-", ""), Enum.Assistants.AttendSimulation.ToString("G"), (counter++).ToString(), Visi2Helper.GetAssistIcon(Enum.Assistants.AttendSimulation.ToString("G"))));
+			mainMenus.Add(InitMenuEntry(Resources.Resource.TAB_ASSISTANT_SUB_PRESENCE_SIMULATION.Replace("|", "").Replace("-", ""), Enum.Assistants.AttendSim.ToString("G"), (counter++).ToString(), Visi2Helper.GetAssistIcon(Enum.Assistants.AttendSim.ToString("G"))));
 
 		if (HasRightTimeswitch)
 		{
@@ -169,32 +169,32 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
 
 	private bool HasRightHousestate
 	{
-		get { return SecurityHelper.HasRight(Enum.Assistants.Status, true, Enum.UserRightCategory.Assistants); }
+		get { return SecurityHelper.HasRight(Enum.Assistants.Status, true, Enum.UserRightCategory.Show); }
 	}
 
 	private bool HasRightScenes
 	{
-		get { return SecurityHelper.HasRight(Enum.Assistants.Scenes, true, Enum.UserRightCategory.Assistants); }
+		get { return SecurityHelper.HasRight(Enum.Assistants.Scene, true, Enum.UserRightCategory.Show); }
 	}
 
 	private bool HasRightWakeups
 	{
-		get { return SecurityHelper.HasRight(Enum.Assistants.Wakeup, true, Enum.UserRightCategory.Assistants); }
+		get { return SecurityHelper.HasRight(Enum.Assistants.Alarmclock, true, Enum.UserRightCategory.Show); }
 	}
 
 	private bool HasRightAttendSim
 	{
-		get { return SecurityHelper.HasRight(Enum.Assistants.AttendSimulation, true, Enum.UserRightCategory.Assistants); }
+		get { return SecurityHelper.HasRight(Enum.Assistants.AttendSim, true, Enum.UserRightCategory.Show); }
 	}
 
 	private bool HasRightTimeswitch
 	{
-		get { return SecurityHelper.HasRight(Enum.Assistants.Timeswitch, true, Enum.UserRightCategory.Assistants); }
+		get { return SecurityHelper.HasRight(Enum.Assistants.Timeswitch, true, Enum.UserRightCategory.Show); }
 	}
 
 	private bool HasRightAlarmZone
 	{
-		get { return SecurityHelper.HasRight(Enum.Assistants.Alarmzone, true, Enum.UserRightCategory.Assistants); }
+		get { return SecurityHelper.HasRight(Enum.Assistants.Alarmzone, true, Enum.UserRightCategory.Show); }
 	}
 
 	private HtmlGenericControl InitMenuEntry(string text, string id, string index, string symbol)
@@ -211,15 +211,15 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
 		{
 			IFrame.Attributes["src"] = Page.ResolveUrl("~/Panels/Computer/Assistants/Status/Status.aspx?HideButtons=true&ShowTitle=false");
 		}
-		else if (HiddenFieldSelectedMenuId.Value.Equals(Enum.Assistants.Scenes.ToString("G"), StringComparison.CurrentCultureIgnoreCase) && HasRightScenes)
+		else if (HiddenFieldSelectedMenuId.Value.Equals(Enum.Assistants.Scene.ToString("G"), StringComparison.CurrentCultureIgnoreCase) && HasRightScenes)
 		{
 			IFrame.Attributes["src"] = Page.ResolveUrl("~/Panels/Computer/Assistants/Scenes/Scenes.aspx?ShowTitle=false");
 		}
-		else if (HiddenFieldSelectedMenuId.Value.Equals(Enum.Assistants.Wakeup.ToString("G"), StringComparison.CurrentCultureIgnoreCase) && HasRightWakeups)
+		else if (HiddenFieldSelectedMenuId.Value.Equals(Enum.Assistants.Alarmclock.ToString("G"), StringComparison.CurrentCultureIgnoreCase) && HasRightWakeups)
 		{
 			IFrame.Attributes["src"] = Page.ResolveUrl("~/mobile/Assistants/WakeUps.aspx");
 		}
-		else if (HiddenFieldSelectedMenuId.Value.Equals(Enum.Assistants.AttendSimulation.ToString("G"), StringComparison.CurrentCultureIgnoreCase) && HasRightAttendSim)
+		else if (HiddenFieldSelectedMenuId.Value.Equals(Enum.Assistants.AttendSim.ToString("G"), StringComparison.CurrentCultureIgnoreCase) && HasRightAttendSim)
 		{
 			IFrame.Attributes["src"] = Page.ResolveUrl("~/Panels/Computer/Assistants/AttendSim/AttendSim.aspx?ShowTitle=false");
 		}

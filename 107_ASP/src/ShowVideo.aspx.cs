@@ -51,7 +51,7 @@ public partial class Panels_Mobile_ShowVideo : Visi2PageBase
         }
         // Users without the general media right are sent to the start page before the list is
         // built.
-        if (!SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.MediaConsumer, HouseBaseData.Enum.UserRightCategory.Media))
+        if (!SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Video, HouseBaseData.Enum.UserRightCategory.Show))
         {
             // Redirect without a second argument ends the response, so the loop below does not run
             // for these users.
@@ -59,7 +59,7 @@ public partial class Panels_Mobile_ShowVideo : Visi2PageBase
         }
         foreach (HBMediaConsumer hbMediaConsumer in HBMediaConsumer.FindAll())
         {
-            if (SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.MediaConsumer, hbMediaConsumer.EntryName) && !hbMediaConsumer.Disabled)
+            if (SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Video, hbMediaConsumer.EntryName) && !hbMediaConsumer.Disabled)
                 _hbMediaConsumers.Add(hbMediaConsumer);
         }
     }
@@ -106,7 +106,7 @@ public partial class Panels_Mobile_ShowVideo : Visi2PageBase
         // disabled flag are checked again.
         HBMediaConsumer curHBMediaConsumer = HBMediaConsumer.Get(HiddenFieldSelectedMenuId.Value);
         if (!curHBMediaConsumer.Exists()
-            || !SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.MediaConsumer, curHBMediaConsumer.EntryName)
+            || !SecurityHelper.HasRight(HouseBaseData.Enum.TopLevelCategories.Video, curHBMediaConsumer.EntryName)
             || curHBMediaConsumer.Disabled)
         {
             // An unknown, not allowed or disabled consumer ends the request with an exception

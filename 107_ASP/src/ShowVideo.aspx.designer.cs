@@ -7,7 +7,8 @@ public partial class Panels_Mobile_ShowVideo {
     
     protected global::System.Web.UI.UpdatePanel UpdatePanelMain;
 
-    protected global::System.Web.UI.HtmlControls.HtmlIframe IFrame;
+    // An HtmlGenericControl: Mono 6.8 has no HtmlIframe and makes the iframe so.
+    protected global::System.Web.UI.HtmlControls.HtmlGenericControl IFrame;
     
     protected global::System.Web.UI.UpdatePanel UpdatePanelContent;
 }
