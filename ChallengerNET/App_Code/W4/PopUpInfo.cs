@@ -68,7 +68,8 @@ public partial class PopUpInfo
         { PopUpType.RCUSender, new PopUpInfo(PopUpType.RCUSender, "SetRCUSender/PopUpRCUSender.aspx", "SetRCUSender/ConfigRCUSender.aspx", "\\Actors\\RCUSender") },
         { PopUpType.Popup_Vehicle, new PopUpInfo(PopUpType.Popup_Vehicle, "SetVehicle/PopUpVehicle.aspx", "SetVehicle/ConfigVehicle.aspx", "\\Sensors\\Vehicles") },
         { PopUpType.IADisplay, new PopUpInfo(PopUpType.IADisplay, "IADisplays/PopUpIADisplay.aspx", "IADisplays/ConfigIADisplay.aspx", "\\Sensors\\IADisplays") },
-        { PopUpType.MediaVideoDev, new PopUpInfo(PopUpType.MediaVideoDev, "SetVideo/PopUpVideo.aspx", "SetVideo/ConfigVideo.aspx", "\\Sensors\\Cameras") },
+        // The video pop-up (132) sends its media consumer's name: EditConfig (099) configures Actors\MediaConsumer\<entryname>.
+        { PopUpType.MediaVideoDev, new PopUpInfo(PopUpType.MediaVideoDev, "SetVideo/PopUpVideo.aspx", "../Video/EditConfig.aspx", "\\Sensors\\Cameras") },
         { PopUpType.Meteo, new PopUpInfo(PopUpType.Meteo, "SetMeteo/PopUp/PopUpMeteo.aspx", "SetMeteo/ConfigMeteo.aspx", "\\Sensors\\Meteo") },
         { PopUpType.Alarm, new PopUpInfo(PopUpType.Alarm, "SetAlarm/PopUpAlarm.aspx", "SetAlarm/ConfigAlarm.aspx", "\\Sensors\\Alarm") },
         // W3f: the kinds of element a floor-plan map shows, each on one device folder (a folder may stand for one
