@@ -33,10 +33,17 @@ namespace ChallengerNET.Tests.W3
         {
             var request = new HttpRequestMessage(HttpMethod.Get, "mobile/Default.aspx?Map=Ground");
             request.Headers.Add("Cookie", "Visi2MobileMainTab=Assist");
-            HttpResponseMessage response = await _site.NewClient().SendAsync(request);
+            HttpClient client = _site.NewClient();
+            HttpResponseMessage response = await client.SendAsync(request);
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             // The cookie's tab wins and the map is not passed on.
             Assert.EndsWith("/Visi2/mobile/Assistants.aspx", response.Headers.Location.ToString());
+            // The assistants' tab answers itself: its menu, the house state framed.
+            HttpResponseMessage tab = await client.GetAsync(response.Headers.Location);
+            string page = await tab.Content.ReadAsStringAsync();
+            Assert.Equal(HttpStatusCode.OK, tab.StatusCode);
+            Assert.Contains("data-menuid=\"Status\"", page);
+            Assert.Contains("src=\"/Visi2/Panels/Computer/Assistants/Status/Status.aspx?HideButtons=true&amp;ShowTitle=false\"", page);
         }
 
         [Fact]
