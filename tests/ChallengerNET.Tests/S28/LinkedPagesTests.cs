@@ -1,4 +1,6 @@
+using System;
 using System.Collections.Generic;
+using System.IO;
 using System.Net;
 using System.Net.Http;
 using System.Text.RegularExpressions;
@@ -55,6 +57,38 @@ namespace ChallengerNET.Tests.S28
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             Assert.Contains("S28 beamer", await response.Content.ReadAsStringAsync());
+        }
+
+        [Fact]
+        public async Task AnEasyModeElementIsSetUpInTheAssistedEditor()
+        {
+            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Panels", "PC_Web", "S28 Hall", "Objects"));
+            HttpClient client = _site.NewClient();
+            W6.WebForm form = await W6.WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=S28%20Hall&guid=Lamp&x=30&y=40");
+            await form.ClickAsync(form.Field("$Button$ImageButton"));
+            // The new element in easy mode opens the assisted editor in the panel's pop-up (ShowPanel, in this folder).
+            Match link = Regex.Match(form.Html, "showMainPopUp\\('([^']*)'");
+            Assert.True(link.Success, form.Html);
+            var editor = new Uri(new Uri(client.BaseAddress, "Panels/Computer/Panel/ShowPanel.aspx"), link.Groups[1].Value);
+
+            form = await W6.WebForm.OpenAsync(client, editor.PathAndQuery);
+            string type = form.Field("DropDownTypes");
+            await form.PostAsync(new Dictionary<string, string> { ["__EVENTTARGET"] = type, [type] = "Relais" });
+            string who = form.Field("DropDownWho");
+            await form.PostAsync(new Dictionary<string, string> { ["__EVENTTARGET"] = who, [type] = "Relais", [who] = "SampleRelais" });
+            await form.ClickAsync(form.Field("ButtonSave$ImageButton"), new Dictionary<string, string>
+            {
+                ["__EVENTTARGET"] = string.Empty,
+                [type] = "Relais",
+                [who] = "SampleRelais",
+                [form.Field("DropDownWhat")] = "ToggleRelais %device%",
+                [form.Field("TextBoxText")] = "Hall",
+                [form.Field("FontTypeDropDown")] = "\"robotolight\"",
+            });
+
+            Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
+            Assert.Equal("ToggleRelais \"SampleRelais\"", W4c.ConfigPage.Read(_site, "Panels/PC_Web/S28 Hall/Objects/Lamp", "PrgClick"));
+            Assert.Equal("\"Hall\"", W4c.ConfigPage.Read(_site, "Panels/PC_Web/S28 Hall/Objects/Lamp", "Text"));
         }
 
         /// <summary>

@@ -72,7 +72,9 @@ namespace ChallengerNET.Tests.W6
                     form[value.Key] = value.Value;
                 }
             }
-            Response = await _client.PostAsync(Url, new FormUrlEncodedContent(form));
+            // Encoded here: FormUrlEncodedContent refuses a long view state under Mono.
+            string body = string.Join("&", form.Select(field => WebUtility.UrlEncode(field.Key) + "=" + WebUtility.UrlEncode(field.Value)));
+            Response = await _client.PostAsync(Url, new StringContent(body, System.Text.Encoding.UTF8, "application/x-www-form-urlencoded"));
             Html = await Response.Content.ReadAsStringAsync();
             return Response;
         }
