@@ -91,7 +91,8 @@ public partial class PopUpInfo
         { PopUpType.Switch13Button2, new PopUpInfo(PopUpType.Switch13Button2, "SetTaster/PopUpTaster.aspx", "SetTaster/ConfigTaster.aspx", "\\Sensors\\Button2") },
         { PopUpType.Switch14Button4, new PopUpInfo(PopUpType.Switch14Button4, "SetTaster/PopUpTaster.aspx", "SetTaster/ConfigTaster.aspx", "\\Sensors\\Button4") },
         { PopUpType.Switch15GenericButton, new PopUpInfo(PopUpType.Switch15GenericButton, "IADisplays/PopUpIADisplay.aspx", "IADisplays/ConfigIADisplay.aspx", "\\Sensors\\IADisplays") },
-        { PopUpType.AudioVideo16UniversalRadio, new PopUpInfo(PopUpType.AudioVideo16UniversalRadio, "SetMedia/PopUpMedia.aspx", "SetMedia/ConfigMedia.aspx", "\\Actors\\MediaTubes") },
+        // A media tube's configuration is ConfigMediaTube (164, ?entryname= under Actors\MediaTubes), as MediaTubeConf's below.
+        { PopUpType.AudioVideo16UniversalRadio, new PopUpInfo(PopUpType.AudioVideo16UniversalRadio, "SetMedia/PopUpMedia.aspx", "../Media/Config/ConfigMediaTube.aspx", "\\Actors\\MediaTubes") },
         { PopUpType.AudioVideo17UniversalMiscControl, new PopUpInfo(PopUpType.AudioVideo17UniversalMiscControl, "SetDirector/PopUpDirector.aspx", "SetDirector/ConfigDirector.aspx", "\\Actors\\Directors") },
         { PopUpType.Indicator16GenericMessage, new PopUpInfo(PopUpType.Indicator16GenericMessage, "SetIndicator/PopUpIndicator.aspx", "SetIndicator/ConfigIndicator.aspx", "\\Actors\\Indicators") },
         // W10g: the media tube's configuration page (the one 075's PopUpDisplayReferences names for a media tube; last, so that
