@@ -49,7 +49,8 @@ namespace ASP
                 found += "/" + Path.GetFileName(match);
             }
             string query = Request.RawUrl.IndexOf('?') < 0 ? string.Empty : Request.RawUrl.Substring(Request.RawUrl.IndexOf('?') + 1);
-            Context.RewritePath(found, Request.PathInfo, query);
+            // The client path follows, so that the page's form posts back to its own name.
+            Context.RewritePath(found, Request.PathInfo, query, true);
         }
     }
 }

@@ -36,8 +36,11 @@ namespace ChallengerNET.Tests.S28
 
             HttpResponseMessage response = await client.GetAsync(WebUtility.HtmlDecode(link));
 
+            string page = await response.Content.ReadAsStringAsync();
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Contains("id=\"HouseAttendSymbol\"", await response.Content.ReadAsStringAsync());
+            Assert.Contains("id=\"HouseAttendSymbol\"", page);
+            // Its form posts back to the page, beside the address the browser shows.
+            Assert.Contains("action=\"Dashboard.aspx?Standalone=false\"", page);
         }
     }
 }
