@@ -10,7 +10,7 @@ namespace ASP
         /// other cases than the files have (dashboard.aspx for Dashboard.aspx, SunSwitchConfig.aspx
         /// for SunswitchConfig.aspx). A request whose path names no file is sent on to the file whose
         /// path differs from it only in case, where there is one. (MONO_IOMAP, which once did so for
-        /// every file access, does nothing in Mono 6.)
+        /// every file access, maps only backslashes in Mono 6.)
         /// </summary>
         protected void Application_BeginRequest(object sender, EventArgs e)
         {
