@@ -21,10 +21,12 @@ namespace ASP
 
         /// <summary>
         /// The media library the music and radio pages share, made on the first request and again
-        /// after a page dropped it (the main media store's folder changed).
+        /// after a page dropped it (the main media store's folder changed); a path that differs from
+        /// a file's only in case is sent on to that file.
         /// </summary>
         protected void Application_BeginRequest(object sender, System.EventArgs e)
         {
+            RewriteToPathInAnyCase();
             if (Application["MediaStoreList"] == null)
                 Application["MediaStoreList"] = new global::MediaAccess();
         }

@@ -10,9 +10,9 @@ namespace ASP
         /// other cases than the files have (dashboard.aspx for Dashboard.aspx, SunSwitchConfig.aspx
         /// for SunswitchConfig.aspx). A request whose path names no file is sent on to the file whose
         /// path differs from it only in case, where there is one. (MONO_IOMAP, which once did so for
-        /// every file access, maps only backslashes in Mono 6.)
+        /// every file access, maps only backslashes in Mono 6.) Called at the start of each request.
         /// </summary>
-        protected void Application_BeginRequest(object sender, EventArgs e)
+        private void RewriteToPathInAnyCase()
         {
             string physical = Request.PhysicalPath;
             if (File.Exists(physical) || Directory.Exists(physical))
