@@ -47,6 +47,11 @@ http {
     client_max_body_size 50m;
     server {
         listen 127.0.0.1:$PORT;
+        # The pages are written in UTF-8; Mono sends text/html without a charset.
+        charset utf-8;
+        # Mono's ScriptManager writes a script reference's "~/" unresolved (src="~/scripts/..."),
+        # which the browser takes relative to the page: serve it from the site's root.
+        rewrite ^/Visi2/(?:.*/)?~/(.*)\$ /Visi2/\$1 last;
         # The site's pages name its root /Visi2/ in their links.
         location = / { return 302 /Visi2/; }
         location = /Visi2 { return 302 /Visi2/; }

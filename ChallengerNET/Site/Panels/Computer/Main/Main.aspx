@@ -10,6 +10,7 @@
     <link id="AltaVioMainStyleSheetNew" runat="server" rel="stylesheet" type="text/css" href="~/css/altavio-main-new.css" />
     <link id="AltaVioStyleSheet" runat="server" rel="stylesheet" type="text/css" href="~/css/altavio.css" />
     <link id="AltaVioStyleDisableSelection" runat="server" rel="stylesheet" type="text/css" href="~/css/altavio-disable-selection.css" />
+    <script type="text/javascript" src="../../../scripts/altavio.js"></script>
 </head>
 <body id="altaVio_BODY" runat="server" class="altaVio_BODY">
 <form id="MainForm" runat="server">

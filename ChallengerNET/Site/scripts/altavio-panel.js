@@ -1,0 +1,91 @@
+/*
+ * altavio-panel.js: the functions ShowPanel.aspx calls (written from the page and its code-behind):
+ * a button's press and release (data-hasmousedown/-mouseup) run its programs through AjaxUpdate.aspx; in programming
+ * mode an element is dragged to a new place (SavePositionButton) and a right click places a new
+ * one (NewElementButton).
+ */
+
+var altavioPanel = { grid: 5, moving: null, pressed: null };
+
+function setPanelParams(gridMove, gridResize, refreshMs, clickRefreshs, clickRefreshMs) {
+    altavioPanel.grid = parseInt(gridMove, 10) || 1;
+}
+
+function initPanel() {
+}
+
+function altavioPanelPrgMode() {
+    var mode = document.getElementById('PrgMode');
+    return mode && mode.value === '1';
+}
+
+// Runs the element's program for the event (Button: mousedown/mouseup; Slider: the x position).
+function altavioPanelClick(target, event) {
+    var info = encodeURIComponent(target.getAttribute('data-panel')) + '|' + encodeURIComponent(target.getAttribute('data-entryname')) +
+        '|' + target.getAttribute('data-type') + '|' + event;
+    altavioPageMethod('AjaxUpdate.aspx/ClickPanelElement', { info: info }, function () {
+        if (window.__doPostBack && document.getElementById('AutoPostBack')) __doPostBack('AutoPostBack', '');
+    });
+}
+
+function panelelementMouseDown(div, e) {
+    if (altavioPanelPrgMode()) {
+        altavioPanel.moving = { div: div, x: e.clientX - div.offsetLeft, y: e.clientY - div.offsetTop, moved: false };
+        return;
+    }
+    var target = div.querySelector('[data-panel]');
+    if (target && target.getAttribute('data-type') === 'Button') {
+        if (target.getAttribute('data-hasmousedown') === 'true') altavioPanelClick(target, 'mousedown');
+        if (target.getAttribute('data-hasmouseup') === 'true') altavioPanel.pressed = target;
+    }
+}
+
+function panelelementMouseMove(div, e) {
+    panelMouseMove(e);
+}
+
+function panelMouseMove(e) {
+    var m = altavioPanel.moving;
+    if (!m) return;
+    var g = altavioPanel.grid;
+    m.div.style.position = 'absolute';
+    m.div.style.left = Math.round((e.clientX - m.x) / g) * g + 'px';
+    m.div.style.top = Math.round((e.clientY - m.y) / g) * g + 'px';
+    m.moved = true;
+}
+
+function panelMouseDown(e) {
+}
+
+function panelMouseUp(e) {
+    var m = altavioPanel.moving;
+    altavioPanel.moving = null;
+    if (m && m.moved) {
+        document.getElementById('Param1').value = m.div.id;
+        document.getElementById('Param2').value = m.div.style.left;
+        document.getElementById('Param3').value = m.div.style.top;
+        document.getElementById('SavePositionButton').click();
+    }
+    if (altavioPanel.pressed) {
+        altavioPanelClick(altavioPanel.pressed, 'mouseup');
+        altavioPanel.pressed = null;
+    }
+}
+
+// The slider's button: its program with the x position of the click.
+function panelelementClick(button, e) {
+    if (altavioPanelPrgMode()) return false;
+    var x = e.offsetX !== undefined ? e.offsetX : 0;
+    button.setAttribute('data-type', 'Slider');
+    altavioPanelClick(button, x);
+    return false;
+}
+
+// In programming mode a right click places a new element there.
+function showHideContextMenuOnRightClick(e) {
+    if (!altavioPanelPrgMode()) return true;
+    document.getElementById('Param2').value = e.pageX;
+    document.getElementById('Param3').value = e.pageY;
+    document.getElementById('NewElementButton').click();
+    return false;
+}

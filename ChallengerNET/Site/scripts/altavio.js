@@ -1,0 +1,354 @@
+/*
+ * altavio.js: the site's own client functions that its pages call (written from their callers in
+ * the markup and in the scripts the code-behinds send): the main shell's tabs and frame, pop-ups,
+ * alerts, postbacks and the device buttons of the pop-ups and dashboard widgets.
+ * Plain script; the device buttons hand over $(this), so their pages load jQuery first.
+ */
+
+var altavioLocale = 'DE';
+var altavioRoot = '/Visi2/';
+
+/* ---- helpers ---- */
+
+// A text the code-behind sent through Visi2Helper.UrlEncode ("+" for blanks).
+function altavioDecode(text) {
+    if (text === undefined || text === null) return '';
+    text = String(text);
+    try {
+        return decodeURIComponent(text.replace(/\+/g, ' '));
+    } catch (e) {
+        return text;
+    }
+}
+
+// The element of a jQuery object or the element itself.
+function altavioElement(el) {
+    return el && el.jquery ? el[0] : el;
+}
+
+// Calls a page method (ScriptManager's JSON form) and hands its answer ("d") to done.
+function altavioPageMethod(url, args, done) {
+    var xhr = new XMLHttpRequest();
+    xhr.open('POST', url, true);
+    xhr.setRequestHeader('Content-Type', 'application/json; charset=utf-8');
+    xhr.onreadystatechange = function () {
+        if (xhr.readyState !== 4) return;
+        var answer = null;
+        if (xhr.status === 200 && xhr.responseText) {
+            try { answer = JSON.parse(xhr.responseText).d; } catch (e) { answer = null; }
+        }
+        if (done) done(answer, xhr.status);
+    };
+    xhr.send(JSON.stringify(args || {}));
+}
+
+// An address as the calling page means it (relative to that page).
+function altavioAbsoluteUrl(url) {
+    var a = document.createElement('a');
+    a.href = url;
+    return a.href;
+}
+
+/* ---- pop-ups: an absolutely placed frame over the page ---- */
+
+function altavioOpenPopUp(url, width, height, x, y, kind) {
+    width = parseInt(width, 10) || 500;
+    height = parseInt(height, 10) || 300;
+    var div = document.createElement('div');
+    div.className = 'altavio-popup altavio-popup-' + kind;
+    var left = (x !== undefined && x !== null && x !== '') ? parseInt(x, 10) : Math.max(0, (window.innerWidth - width) / 2);
+    var top = (y !== undefined && y !== null && y !== '') ? parseInt(y, 10) : Math.max(0, (window.innerHeight - height) / 2);
+    div.style.cssText = 'position:fixed;z-index:' + (10000 + document.querySelectorAll('.altavio-popup').length) +
+        ';left:' + left + 'px;top:' + top + 'px;width:' + width + 'px;height:' + height + 'px;background:#fff;border:1px solid #888;';
+    var frame = document.createElement('iframe');
+    frame.setAttribute('frameborder', '0');
+    frame.style.cssText = 'width:100%;height:100%;border:0;';
+    frame.src = url;
+    div.appendChild(frame);
+    document.body.appendChild(div);
+    return div;
+}
+
+// Closes the last pop-up of this page, else the pop-up this page is shown in, else the main one.
+function altavioClosePopUp() {
+    var open = document.querySelectorAll('.altavio-popup');
+    if (open.length > 0) {
+        open[open.length - 1].parentNode.removeChild(open[open.length - 1]);
+        return;
+    }
+    var frame = window.frameElement;
+    if (frame && frame.parentNode && /\baltavio-popup\b/.test(frame.parentNode.className)) {
+        frame.parentNode.parentNode.removeChild(frame.parentNode);
+        return;
+    }
+    if (window.top !== window && window.top.altavioClosePopUp) window.top.altavioClosePopUp();
+}
+
+// A pop-up over the page that calls it.
+function showPopUp(url, width, height, x, y) {
+    altavioOpenPopUp(url, width, height, x, y, 'page');
+    return false;
+}
+
+// A pop-up over the main shell; its address counts from the calling page.
+function showMainPopUp(url, width, height, x, y) {
+    url = altavioAbsoluteUrl(url);
+    if (window.top !== window && window.top.showMainPopUp) return window.top.showMainPopUp(url, width, height, x, y);
+    altavioOpenPopUp(url, width, height, x, y, 'main');
+    return false;
+}
+
+// A pop-up of the media page's panels at the given place.
+function showPopUpPanel(qoh, url, x, y) {
+    altavioOpenPopUp(url, 400, parseInt(qoh, 10) || 300, x, y, 'page');
+}
+
+// The map's device pop-up (a map pop-up page hands on to another one).
+function showPopup(url, width, height) {
+    var open = document.querySelectorAll('.altavio-popup');
+    if (open.length > 0 && !width) {
+        width = open[open.length - 1].offsetWidth;
+        height = open[open.length - 1].offsetHeight;
+        altavioClosePopUp();
+    }
+    altavioOpenPopUp(url, width, height, null, null, 'map');
+}
+
+function hidePopUp() { altavioClosePopUp(); }
+function hideMainPopUp() { altavioClosePopUp(); }
+function hidePopup() { altavioClosePopUp(); }
+
+// A map pop-up page asks for its own size.
+function resizeMainPopUp(width, height, x, y, center) {
+    var open = document.querySelectorAll('.altavio-popup');
+    if (open.length === 0) return;
+    var div = open[open.length - 1];
+    div.style.width = width + 'px';
+    div.style.height = height + 'px';
+    if (center) {
+        div.style.left = Math.max(0, (window.innerWidth - width) / 2) + 'px';
+        div.style.top = Math.max(0, (window.innerHeight - height) / 2) + 'px';
+    }
+}
+
+/* ---- alerts, questions, postbacks, loading ---- */
+
+function altavioAlert(message, title, callback) {
+    window.alert(altavioDecode(message));
+    if (typeof callback === 'function') callback();
+    return false;
+}
+
+// Asks; on yes the button does what it does without the question (its postback).
+function altavioConfirm(button, message) {
+    if (!window.confirm(altavioDecode(message))) return false;
+    var el = altavioElement(button);
+    el.onclick = null;
+    el.removeAttribute('onclick');
+    el.click();
+    return false;
+}
+
+function jPrompt(message, value, title, callback) {
+    var answer = window.prompt(altavioDecode(message), value || '');
+    if (typeof callback === 'function') callback(answer);
+}
+
+function manualPostBack() {
+    __doPostBack('', '');
+}
+
+function showAnimatedLoading() {
+    var img = window.top.document.getElementById('AniamtedLoading');
+    if (img) img.style.display = 'block';
+    return true;
+}
+
+/* ---- the main shell (Main.aspx): tabs and the content frame ---- */
+
+function setLocale(locale) {
+    altavioLocale = locale;
+}
+
+function altavioFrame() {
+    return window.top.document.getElementById('Anzeige');
+}
+
+// The content frame fills the window below the menu.
+function resizeIFrame() {
+    var frame = altavioFrame();
+    if (!frame) return;
+    var rect = frame.getBoundingClientRect();
+    frame.style.width = Math.max(200, window.innerWidth - rect.left - 4) + 'px';
+    frame.style.height = Math.max(400, window.innerHeight - rect.top - 4) + 'px';
+}
+
+function contentChangedInIFrame() {
+    var img = document.getElementById('AniamtedLoading');
+    if (img) img.style.display = 'none';
+    resizeIFrame();
+}
+
+function contentChangedInIFrameByIDs() {
+    contentChangedInIFrame();
+}
+
+function setUrlOfCurrentIframe(url) {
+    var frame = altavioFrame();
+    if (frame) {
+        frame.src = url;
+    } else {
+        window.location.href = url;
+    }
+}
+
+function setUrlWithoutTabs(url) {
+    setUrlOfCurrentIframe(url);
+}
+
+// Shows the sub menu of a main tab and opens its chosen (else its first shown) entry.
+function setTab(tab) {
+    var menus = document.querySelectorAll('.MainMenuElement');
+    for (var i = 0; i < menus.length; i++) {
+        var input = menus[i].querySelector('input');
+        var name = input ? input.value : '';
+        var sub = document.getElementById(name);
+        var on = name === tab;
+        menus[i].className = menus[i].className.replace(/\bMainMenuElement(On|Off)\b/, '') + (on ? ' MainMenuElementOn' : ' MainMenuElementOff');
+        if (sub) sub.style.display = on ? '' : 'none';
+    }
+    document.cookie = 'Visi2MainTab=' + encodeURIComponent(tab) + '; path=/';
+    var box = document.getElementById(tab + 'Tabs');
+    if (!box) return;
+    var entry = box.querySelector('.SubMenu_Element.SubmenuOn') || box.querySelector('.SubMenu_Element:not(.Hidden)');
+    if (entry) altavioOpenEntry(entry);
+}
+
+// Opens the page of a sub menu entry (given by its id, or by its address alone).
+function setTab2(tab, url, id) {
+    var entry = id ? document.getElementById(id) : null;
+    if (entry) {
+        altavioOpenEntry(entry, url);
+    } else if (url) {
+        setUrlOfCurrentIframe(url);
+    }
+}
+
+function altavioOpenEntry(entry, url) {
+    var all = document.querySelectorAll('.SubMenu_Element');
+    for (var i = 0; i < all.length; i++) {
+        all[i].className = all[i].className.replace(/\bSubmenu(On|Off)\b/, all[i] === entry ? 'SubmenuOn' : 'SubmenuOff');
+    }
+    if (!url) {
+        var hidden = entry.querySelector('input[name="Url"]');
+        url = hidden ? hidden.value : '';
+    }
+    if (url) setUrlOfCurrentIframe(url);
+}
+
+// The shell's clock format and language (kept for the pages that show a date).
+function initPeriodicMethods(format, locale) {
+    window.altavioClockFormat = format;
+    if (locale) altavioLocale = locale;
+}
+
+function logout(cloudUrl) {
+    if (window.PageMethods && PageMethods.Logout) {
+        PageMethods.Logout(function () { window.top.location.href = cloudUrl || altavioRoot; });
+    } else {
+        window.top.location.href = cloudUrl || altavioRoot;
+    }
+}
+
+document.addEventListener('click', function (e) {
+    var entry = e.target.closest ? e.target.closest('.SubMenu_Element') : null;
+    if (entry && document.getElementById('Anzeige')) altavioOpenEntry(entry);
+});
+
+/* ---- device buttons of the pop-ups and dashboard widgets (WidgetAjax.aspx) ---- */
+
+var altavioWidgetAjax = altavioRoot + 'Panels/Computer/Dashboard/WidgetAjax.aspx/';
+
+// The widget's box: the element with the device's type and entryName.
+function altavioWidget(button) {
+    var el = altavioElement(button);
+    while (el && !(el.getAttribute && el.getAttribute('entryname') !== null)) el = el.parentNode;
+    return el;
+}
+
+function altavioWidgetCall(method, panel, value, done) {
+    var data = { type: panel.getAttribute('type'), entryName: panel.getAttribute('entryname') };
+    if (value !== undefined) data.value = String(value);
+    altavioPageMethod(altavioWidgetAjax + method, { data: JSON.stringify(data) }, done);
+}
+
+// Shows the state the device reports on its box (data-state) and marks the button of that state.
+function altavioShowState(panel, state) {
+    if (!panel) return;
+    panel.setAttribute('data-state', state);
+    var buttons = panel.querySelectorAll('.on, .off, .heat, .cool, .up, .down, .stop, .valueDiv');
+    for (var i = 0; i < buttons.length; i++) {
+        var b = buttons[i];
+        var active = (state === 'true' && /\bon\b/.test(b.className)) || (state === 'false' && /\boff\b/.test(b.className));
+        b.style.opacity = (state === 'true' || state === 'false') ? (active ? '1' : '0.5') : '';
+        if (/\bvalueDiv\b/.test(b.className)) {
+            var label = b.querySelector('span');
+            if (label && state !== undefined && state !== null) label.textContent = state;
+        }
+    }
+}
+
+function altavioSetWidgetValue(button, value) {
+    var panel = altavioWidget(button);
+    if (!panel) return false;
+    altavioWidgetCall('SetValue', panel, value, function (answer) {
+        if (answer && answer.indexOf('[ERR]') === 0) altavioAlert(answer);
+        altavioUpdateWidget(panel);
+    });
+    return false;
+}
+
+function altavioUpdateWidget(panel) {
+    altavioWidgetCall('UpdateWidget', panel, undefined, function (answer) {
+        if (answer !== null && answer !== '[OK]' && answer.indexOf('[ERR]') !== 0) altavioShowState(panel, answer);
+    });
+}
+
+function altavioInitWidget(panelId, state) {
+    var panel = document.getElementById(panelId);
+    if (!panel) return;
+    if (state !== undefined) {
+        altavioShowState(panel, String(state));
+    } else {
+        altavioUpdateWidget(panel);
+    }
+}
+
+function SetRelaisValue(button, on) { return altavioSetWidgetValue(button, on ? 'true' : 'false'); }
+function SetShutterValue(button, value) { return altavioSetWidgetValue(button, value); }
+function SetSceneValue(button, value) { return altavioSetWidgetValue(button, value); }
+function SetAttendSimValue(button, value) { return altavioSetWidgetValue(button, value); }
+function SetAlarmValue(button, value) { return altavioSetWidgetValue(button, value); }
+
+// Heat/cool: the director's value half a degree up or down.
+function SetDirectorValue(button, value) {
+    var panel = altavioWidget(button);
+    if (!panel) return false;
+    altavioWidgetCall('UpdateWidget', panel, undefined, function (answer) {
+        var now = parseFloat(String(answer).replace(',', '.'));
+        if (isNaN(now)) return;
+        altavioSetWidgetValue(button, now + (value === 'heat' ? 0.5 : -0.5));
+    });
+    return false;
+}
+
+function InitRelais(panelId, state) { altavioInitWidget(panelId, state); }
+function InitDimmer(panelId) { altavioInitWidget(panelId); }
+function InitShutter(panelId) { altavioInitWidget(panelId); }
+function InitDirector(panelId) { altavioInitWidget(panelId); }
+function InitAlarm(panelId, state) { altavioInitWidget(panelId, state); }
+function InitMeteo(panelId) { altavioInitWidget(panelId); }
+function InitScene(panelId) { altavioInitWidget(panelId); }
+function InitAudio(panelId) { altavioInitWidget(panelId); }
+function InitAttendSim(panelId, state) { altavioInitWidget(panelId, state); }
+function InitMemo(panelId) { altavioInitWidget(panelId); }
