@@ -133,6 +133,12 @@ function resizeMainPopUp(width, height, x, y, center) {
 
 /* ---- alerts, questions, postbacks, loading ---- */
 
+// Asks; on yes calls callback(argument).
+function altavioConfirmClientCallback(el, message, unused, callback, argument) {
+    if (window.confirm(altavioDecode(message) || '?')) callback(argument);
+    return false;
+}
+
 function altavioAlert(message, title, callback) {
     window.alert(altavioDecode(message));
     if (typeof callback === 'function') callback();
@@ -162,6 +168,11 @@ function showAnimatedLoading() {
     var img = window.top.document.getElementById('AniamtedLoading');
     if (img) img.style.display = 'block';
     return true;
+}
+
+// The error page shown by itself (not in the shell's frame) gets a plain white page.
+function updateBackgroundIfStandalone() {
+    if (window.top === window) document.body.style.backgroundColor = '#fff';
 }
 
 /* ---- the main shell (Main.aspx): tabs and the content frame ---- */
@@ -276,8 +287,12 @@ function altavioWidget(button) {
     return el;
 }
 
+// The widget kinds as WidgetAjax.aspx names them (HBDashboard.WidgetType) where the box names them otherwise.
+var altavioWidgetTypes = { shutter: 'Rolladen', alarm: 'AlarmZone', attendsim: 'Anwesend', audioplayer: 'Tube' };
+
 function altavioWidgetCall(method, panel, value, done) {
-    var data = { type: panel.getAttribute('type'), entryName: panel.getAttribute('entryname') };
+    var type = panel.getAttribute('type');
+    var data = { type: altavioWidgetTypes[type.toLowerCase()] || type, entryName: panel.getAttribute('entryname') };
     if (value !== undefined) data.value = String(value);
     altavioPageMethod(altavioWidgetAjax + method, { data: JSON.stringify(data) }, done);
 }
@@ -352,3 +367,40 @@ function InitScene(panelId) { altavioInitWidget(panelId); }
 function InitAudio(panelId) { altavioInitWidget(panelId); }
 function InitAttendSim(panelId, state) { altavioInitWidget(panelId, state); }
 function InitMemo(panelId) { altavioInitWidget(panelId); }
+
+/* ---- the slider control (UserControls/Slider.ascx): a click on its bar, or on its left or right
+   button, sets its value (ActValue) and posts its hidden click button ---- */
+
+function initSlider(id, min, max, step, stepIntervalMs, unit, alignment, isColor, hasClick, hasProgress) {
+    var div = document.getElementById(id);
+    if (!div) return;
+    div.altavioSlider = { min: min, max: max, step: step || 1, unit: unit };
+    var bar = div.querySelector('.slider-container');
+    var post = function (value) {
+        value = Math.max(min, Math.min(max, Math.round(value / div.altavioSlider.step) * div.altavioSlider.step));
+        setActValue(id, value);
+        var button = div.querySelector('.slider-buttonclick');
+        if (hasClick && button) button.click();
+    };
+    var actual = function () { return parseFloat(div.querySelector('.slider-actvalue input').value) || 0; };
+    if (bar) bar.addEventListener('click', function (e) {
+        var rect = bar.getBoundingClientRect();
+        post(min + (max - min) * (e.clientX - rect.left) / rect.width);
+    });
+    var left = div.querySelector('.slider-leftbutton');
+    var right = div.querySelector('.slider-rightbutton');
+    if (left) left.addEventListener('click', function () { post(actual() - div.altavioSlider.step); });
+    if (right) right.addEventListener('click', function () { post(actual() + div.altavioSlider.step); });
+    setActValue(id, actual());
+}
+
+function setActValue(id, value) {
+    var div = document.getElementById(id);
+    if (!div || value === '' || value === undefined) return;
+    var s = div.altavioSlider || { min: 0, max: 100, unit: '%' };
+    div.querySelector('.slider-actvalue input').value = value;
+    var display = div.querySelector('.slider-display');
+    if (display) display.textContent = value + (s.unit || '');
+    var progress = div.querySelector('.slider-progress');
+    if (progress) progress.style.width = (100 * (value - s.min) / ((s.max - s.min) || 1)) + '%';
+}
