@@ -32,6 +32,9 @@ namespace ASP
             this.title = this.PlaceHolder("title");
             titleElement.Controls.Add(this.title);
             headElement.Controls.Add(titleElement);
+            // The client scripts every master page of the site loads (jQuery, altavio.js).
+            headElement.Controls.Add(new LiteralControl("<script type=\"text/javascript\" src=\"" + System.Web.VirtualPathUtility.ToAbsolute("~/scripts/jquery/jquery-2.1.4.min.js")
+                + "\"></script>\r\n<script type=\"text/javascript\" src=\"" + System.Web.VirtualPathUtility.ToAbsolute("~/scripts/altavio.js") + "\"></script>\r\n"));
             this.head = this.PlaceHolder("head");
             headElement.Controls.Add(this.head);
             parser.AddParsedSubObject(headElement);

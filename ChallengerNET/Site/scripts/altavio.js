@@ -404,3 +404,27 @@ function setActValue(id, value) {
     var progress = div.querySelector('.slider-progress');
     if (progress) progress.style.width = (100 * (value - s.min) / ((s.max - s.min) || 1)) + '%';
 }
+
+/* ---- functions the pages' load scripts call ---- */
+
+// Refreshes an update panel (given by its client id) every ms milliseconds.
+function initTabAutoUpdate(tabIndex, updatePanelClientId, ms) {
+    if (!window.Sys || !Sys.WebForms) return;
+    var prm = Sys.WebForms.PageRequestManager.getInstance();
+    var i = (prm._updatePanelClientIDs || []).indexOf(updatePanelClientId);
+    if (i < 0) return;
+    var uniqueId = prm._updatePanelIDs[i];
+    setInterval(function () {
+        if (!prm.get_isInAsyncPostBack()) __doPostBack(uniqueId, '');
+    }, ms);
+}
+
+// The tab list's scroll buttons, the system table's layout and the tooltips follow the browser's own.
+function updateScrollButtonsTab() {
+}
+
+function contentTableViewAdjust() {
+}
+
+function initTooltips() {
+}
