@@ -428,3 +428,22 @@ function contentTableViewAdjust() {
 
 function initTooltips() {
 }
+
+// The list control UserControls/AnimatedListElements.ascx: a click on an entry selects it (its
+// value into the list's ActValue) and posts the list's hidden button.
+function InitAnimatedList(panel) {
+    panel = typeof panel === 'string' ? document.getElementById(panel) : panel;
+    if (!panel || panel.altavioList) return;
+    panel.altavioList = true;
+    var entries = panel.querySelectorAll('.AnimatedListEntry_Element');
+    for (var i = 0; i < entries.length; i++) {
+        entries[i].addEventListener('click', function () {
+            for (var j = 0; j < entries.length; j++) {
+                entries[j].className = entries[j].className.replace(/\bElement(On|Off)\b/, entries[j] === this ? 'ElementOn' : 'ElementOff');
+            }
+            panel.querySelector('input[id$=_ActValue]').value = this.getAttribute('value');
+            var button = panel.querySelector('input[id$=_ButtonClick]');
+            if (button) button.click();
+        });
+    }
+}
