@@ -160,8 +160,14 @@ function jPrompt(message, value, title, callback) {
     if (typeof callback === 'function') callback(answer);
 }
 
+// Posts the page back; in the shell, the page of its content frame.
 function manualPostBack() {
-    __doPostBack('', '');
+    var frame = document.getElementById('Anzeige');
+    if (frame && frame.contentWindow && frame.contentWindow.__doPostBack) {
+        frame.contentWindow.__doPostBack('', '');
+    } else {
+        __doPostBack('', '');
+    }
 }
 
 function showAnimatedLoading() {
@@ -446,4 +452,63 @@ function InitAnimatedList(panel) {
             if (button) button.click();
         });
     }
+}
+
+/* ---- the new-device assistant (InsertElement/InsertNewElements.aspx, FoundDevice.ascx): a found
+   device is inserted, hidden, shown again or asked to identify itself through AjaxInsertElement.aspx,
+   on the map and at the place the page was opened for ---- */
+
+function altavioInsertCall(method, interfaceName, deviceName, displayName) {
+    var field = function (id) { var el = document.getElementById(id); return el ? el.value : ''; };
+    var data = {
+        InterfaceName: interfaceName, DeviceName: deviceName, DisplayName: displayName,
+        Map: field('InsertNewElementsHiddenMap'), PosX: field('InsertNewElementsHiddenPosX'), PosY: field('InsertNewElementsHiddenPosY')
+    };
+    altavioPageMethod(altavioRoot + 'Panels/Computer/Assistants/InsertElement/AjaxInsertElement.aspx/' + method, { data: JSON.stringify(data) }, function (answer) {
+        if (answer) {
+            altavioAlert(answer);
+        } else if (method === 'InsertDevice') {
+            window.location.reload();
+        }
+    });
+}
+
+function CallInsertDevice(interfaceName, deviceName, displayName) { altavioInsertCall('InsertDevice', interfaceName, deviceName, displayName); }
+function CallHideDevice(interfaceName, deviceName) { altavioInsertCall('HideDevice', interfaceName, deviceName); }
+function CallUnhideDevice(interfaceName, deviceName) { altavioInsertCall('UnhideDevice', interfaceName, deviceName); }
+function CallIdentifyDevice(interfaceName, deviceName) { altavioInsertCall('IdentifyDevice', interfaceName, deviceName); }
+
+/* ---- the function wizard (FunctionWizards/NewAssistant.aspx) over the shell: the program text
+   travels through the session (Main/AjaxUpdate.aspx SetStringToSession, GetStringFromSession) ---- */
+
+var altavioWizardTarget = null;
+var altavioSessionAjax = altavioRoot + 'Panels/Computer/Main/AjaxUpdate.aspx/';
+
+function altavioShowWizard(textbox, returnType) {
+    altavioWizardTarget = textbox;
+    altavioPageMethod(altavioSessionAjax + 'SetStringToSession', { s: textbox.value }, function (id) {
+        if (!id) return;
+        showMainPopUp(altavioRoot + 'Panels/Computer/FunctionWizards/NewAssistant.aspx?TargetId=' + encodeURIComponent(id) +
+            (returnType ? '&TargetType=' + returnType : ''), 1000, 650);
+    });
+    return false;
+}
+
+function showFunctionWizard(textbox) { return altavioShowWizard(textbox); }
+function showStringExpressionWizard(textbox) { return altavioShowWizard(textbox, 'string'); }
+function showIntExpressionWizard(textbox) { return altavioShowWizard(textbox, 'int'); }
+function showFloatExpressionWizard(textbox) { return altavioShowWizard(textbox, 'float'); }
+function showBoolExpressionWizard(textbox) { return altavioShowWizard(textbox, 'bool'); }
+
+// The wizard saved: its program into the text box it was opened for.
+function saveAndHideFunctionWizard(id) {
+    altavioPageMethod(altavioSessionAjax + 'GetStringFromSession', { id: id }, function (text) {
+        if (altavioWizardTarget && text !== null) altavioWizardTarget.value = text;
+        hideFunctionWizard(id);
+    });
+}
+
+function hideFunctionWizard(id) {
+    altavioPageMethod(altavioSessionAjax + 'DeleteStringFromSession', { id: id });
+    hideMainPopUp();
 }
