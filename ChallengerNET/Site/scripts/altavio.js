@@ -151,7 +151,8 @@ function altavioConfirm(button, message) {
     var el = altavioElement(button);
     el.onclick = null;
     el.removeAttribute('onclick');
-    el.click();
+    // Not from inside its own click: the browser ignores that one.
+    setTimeout(function () { el.click(); }, 0);
     return false;
 }
 
@@ -511,4 +512,12 @@ function saveAndHideFunctionWizard(id) {
 function hideFunctionWizard(id) {
     altavioPageMethod(altavioSessionAjax + 'DeleteStringFromSession', { id: id });
     hideMainPopUp();
+}
+
+// The panel element editor (Panel/EditItem.aspx): a choice from the button's direct-connect list
+// goes into its pressed-state text box.
+function BindEvents() {
+    var list = document.querySelector('select[id$=_ButtonPressedDirectConnect]');
+    var box = document.querySelector('input[id$=_ButtonPressedTextBox]');
+    if (list && box) list.addEventListener('change', function () { box.value = list.value; });
 }
