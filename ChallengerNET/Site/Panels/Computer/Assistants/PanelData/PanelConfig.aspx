@@ -3,7 +3,12 @@
 <%-- W3k: the plainest markup 053's PanelConfig.aspx.cs needs: the terminal list and its buttons, the rows the code
      shows and hides, and the fields it reads and saves (list values as the page's generated class gives them). --%>
 <html>
-<head runat="server"><title></title></head>
+<head runat="server"><title></title>
+    <%-- The scripts its generated class (053) loads: jQuery, altavio.js and jscolor, whose init the page calls. --%>
+    <script type="text/javascript" src="<%= Page.ResolveUrl("~/scripts/jquery/jquery-2.1.4.min.js") %>"></script>
+    <script type="text/javascript" src="<%= Page.ResolveUrl("~/scripts/altavio.js?rev16382") %>"></script>
+    <script type="text/javascript" src="<%= Page.ResolveUrl("~/scripts/jscolor/jscolor.js?rev16382") %>"></script>
+</head>
 <body>
 <form id="form" runat="server">
     <asp:ScriptManager ID="MainScriptManager" runat="server" />
