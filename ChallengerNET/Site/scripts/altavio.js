@@ -521,3 +521,10 @@ function BindEvents() {
     var box = document.querySelector('input[id$=_ButtonPressedTextBox]');
     if (list && box) list.addEventListener('change', function () { box.value = list.value; });
 }
+
+// The configuration page opened on one of its tabs (Config.master, ?selectedTab=n): that tab in view.
+function selectTabWhenLoaded(index) {
+    var links = document.querySelectorAll('a[href$="_DivTab"]');
+    var tab = links[index] ? document.getElementById(links[index].getAttribute('href').substring(1)) : null;
+    if (tab) tab.scrollIntoView();
+}
