@@ -1,8 +1,8 @@
 /*
  * altavio-panel.js: the functions ShowPanel.aspx calls (written from the page and its code-behind):
  * a button's press and release (data-hasmousedown/-mouseup) run its programs through AjaxUpdate.aspx; in programming
- * mode an element is dragged to a new place (SavePositionButton) and a right click places a new
- * one (NewElementButton).
+ * mode an element is dragged to a new place (SavePositionButton), a click selects it for the
+ * toolbar's copy, cut and delete (their ids in Param1), and a right click places a new one (NewElementButton).
  */
 
 var altavioPanel = { grid: 5, moving: null, pressed: null };
@@ -60,6 +60,11 @@ function panelMouseDown(e) {
 function panelMouseUp(e) {
     var m = altavioPanel.moving;
     altavioPanel.moving = null;
+    if (m && !m.moved) {
+        // A click on an element in programming mode selects it (or takes it out of the selection).
+        m.div.setAttribute('data-selected', m.div.getAttribute('data-selected') === 'true' ? 'false' : 'true');
+        m.div.style.outline = m.div.getAttribute('data-selected') === 'true' ? '2px dashed red' : '';
+    }
     if (m && m.moved) {
         document.getElementById('Param1').value = m.div.id;
         document.getElementById('Param2').value = m.div.style.left;
@@ -89,3 +94,26 @@ function showHideContextMenuOnRightClick(e) {
     document.getElementById('NewElementButton').click();
     return false;
 }
+
+// The toolbar: the programming mode's switch (the button's postback shows the panel in the new mode).
+function togglePrgMode() {
+    var mode = document.getElementById('PrgMode');
+    mode.value = mode.value === '1' ? '0' : '1';
+}
+
+function altavioPanelSelection() {
+    var ids = [];
+    var selected = document.querySelectorAll('[data-selected="true"]');
+    for (var i = 0; i < selected.length; i++) ids.push(selected[i].id);
+    document.getElementById('Param1').value = ids.join(';');
+}
+
+function copySelectedElements() { altavioPanelSelection(); }
+function cutSelectedElements() { altavioPanelSelection(); }
+// Delete asks first (its button posts only after the question).
+function deleteSelectedElements(button) {
+    altavioPanelSelection();
+    if (button) altavioConfirm(button, '');
+}
+// Paste takes nothing from the page: the button's postback pastes the clipboard.
+function pasteElements() { }

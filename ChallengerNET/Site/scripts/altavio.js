@@ -528,3 +528,22 @@ function selectTabWhenLoaded(index) {
     var tab = links[index] ? document.getElementById(links[index].getAttribute('href').substring(1)) : null;
     if (tab) tab.scrollIntoView();
 }
+
+/* ---- the rename and address pop-ups (Assistants/Common) ---- */
+
+// A running program asks before renaming: yes posts the confirmed button.
+function confirmRename(buttonId, message) {
+    if (window.confirm(altavioDecode(message).replace(/<br\s*\/?>/gi, '\n'))) document.getElementById(buttonId).click();
+}
+
+// The address pop-up's tabs (jQuery UI); the shown one is kept in its selected_tab field.
+function initTabs() {
+    if (!window.jQuery || !jQuery.fn.tabs) return;
+    var kept = jQuery('input[id$=_selected_tab]').val();
+    jQuery('.tabs').tabs({ active: kept ? parseInt(kept, 10) : (window.selectedTab || 0), activate: tabChanged });
+}
+
+function tabChanged() {
+    if (!window.jQuery || !jQuery.fn.tabs) return;
+    jQuery('input[id$=_selected_tab]').val(jQuery('.tabs').tabs('option', 'active'));
+}
