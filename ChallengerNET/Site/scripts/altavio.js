@@ -207,8 +207,14 @@ function contentChangedInIFrame() {
     resizeIFrame();
 }
 
-function contentChangedInIFrameByIDs() {
-    contentChangedInIFrame();
+// A page's own frame (the media page's panel) takes the height of the page it shows.
+function contentChangedInIFrameByIDs(frameId) {
+    var frame = document.getElementById(frameId);
+    try {
+        if (frame && frame.contentWindow.document.body) frame.style.height = frame.contentWindow.document.body.scrollHeight + 'px';
+    } catch (e) {
+        // a page from elsewhere keeps its size
+    }
 }
 
 function setUrlOfCurrentIframe(url) {
@@ -546,4 +552,10 @@ function initTabs() {
 function tabChanged() {
     if (!window.jQuery || !jQuery.fn.tabs) return;
     jQuery('input[id$=_selected_tab]').val(jQuery('.tabs').tabs('option', 'active'));
+}
+
+// A pressed button of the simple mode (UserControls/Button.ascx) shows pressed until its postback answers.
+function toggleButtons(buttonId) {
+    var button = document.getElementById(buttonId);
+    if (button) button.style.opacity = '0.6';
 }
