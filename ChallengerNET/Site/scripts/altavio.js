@@ -480,6 +480,23 @@ function altavioInsertCall(method, interfaceName, deviceName, displayName) {
     });
 }
 
+// The page's basic and expert modes: the entries of the other mode are hidden.
+var allowBasic = 0, allowExpert = 1, _activeMode = allowBasic, _showAllDevices = false;
+
+function changeMode() {
+    var expert = _activeMode === allowExpert;
+    var show = function (selector, on) {
+        var list = document.querySelectorAll(selector);
+        for (var i = 0; i < list.length; i++) list[i].style.display = on ? '' : 'none';
+    };
+    show('.showInAdvancedMode', expert);
+    show('.showInBasicMode', !expert);
+}
+
+document.addEventListener('DOMContentLoaded', function () {
+    if (document.getElementById('InsertNewElementsHiddenMap')) changeMode();
+});
+
 function CallInsertDevice(interfaceName, deviceName, displayName) { altavioInsertCall('InsertDevice', interfaceName, deviceName, displayName); }
 function CallHideDevice(interfaceName, deviceName) { altavioInsertCall('HideDevice', interfaceName, deviceName); }
 function CallUnhideDevice(interfaceName, deviceName) { altavioInsertCall('UnhideDevice', interfaceName, deviceName); }
