@@ -1,0 +1,578 @@
+/*
+ * altavio.js: the site's own client functions that its pages call (written from their callers in
+ * the markup and in the scripts the code-behinds send): the main shell's tabs and frame, pop-ups,
+ * alerts, postbacks and the device buttons of the pop-ups and dashboard widgets.
+ * Plain script; the device buttons hand over $(this), so their pages load jQuery first.
+ */
+
+var altavioLocale = 'DE';
+var altavioRoot = '/Visi2/';
+
+/* ---- helpers ---- */
+
+// A text the code-behind sent through Visi2Helper.UrlEncode ("+" for blanks).
+function altavioDecode(text) {
+    if (text === undefined || text === null) return '';
+    text = String(text);
+    try {
+        return decodeURIComponent(text.replace(/\+/g, ' '));
+    } catch (e) {
+        return text;
+    }
+}
+
+// The element of a jQuery object or the element itself.
+function altavioElement(el) {
+    return el && el.jquery ? el[0] : el;
+}
+
+// Calls a page method (ScriptManager's JSON form) and hands its answer ("d") to done.
+function altavioPageMethod(url, args, done) {
+    var xhr = new XMLHttpRequest();
+    xhr.open('POST', url, true);
+    xhr.setRequestHeader('Content-Type', 'application/json; charset=utf-8');
+    xhr.onreadystatechange = function () {
+        if (xhr.readyState !== 4) return;
+        var answer = null;
+        if (xhr.status === 200 && xhr.responseText) {
+            try { answer = JSON.parse(xhr.responseText).d; } catch (e) { answer = null; }
+        }
+        if (done) done(answer, xhr.status);
+    };
+    xhr.send(JSON.stringify(args || {}));
+}
+
+// An address as the calling page means it (relative to that page).
+function altavioAbsoluteUrl(url) {
+    var a = document.createElement('a');
+    a.href = url;
+    return a.href;
+}
+
+/* ---- pop-ups: an absolutely placed frame over the page ---- */
+
+function altavioOpenPopUp(url, width, height, x, y, kind) {
+    width = parseInt(width, 10) || 500;
+    height = parseInt(height, 10) || 300;
+    var div = document.createElement('div');
+    div.className = 'altavio-popup altavio-popup-' + kind;
+    var left = (x !== undefined && x !== null && x !== '') ? parseInt(x, 10) : Math.max(0, (window.innerWidth - width) / 2);
+    var top = (y !== undefined && y !== null && y !== '') ? parseInt(y, 10) : Math.max(0, (window.innerHeight - height) / 2);
+    div.style.cssText = 'position:fixed;z-index:' + (10000 + document.querySelectorAll('.altavio-popup').length) +
+        ';left:' + left + 'px;top:' + top + 'px;width:' + width + 'px;height:' + height + 'px;background:#fff;border:1px solid #888;';
+    var frame = document.createElement('iframe');
+    frame.setAttribute('frameborder', '0');
+    frame.style.cssText = 'width:100%;height:100%;border:0;';
+    frame.src = url;
+    div.appendChild(frame);
+    document.body.appendChild(div);
+    return div;
+}
+
+// Closes the last pop-up of this page, else the pop-up this page is shown in, else the main one.
+function altavioClosePopUp() {
+    var open = document.querySelectorAll('.altavio-popup');
+    if (open.length > 0) {
+        open[open.length - 1].parentNode.removeChild(open[open.length - 1]);
+        return;
+    }
+    var frame = window.frameElement;
+    if (frame && frame.parentNode && /\baltavio-popup\b/.test(frame.parentNode.className)) {
+        frame.parentNode.parentNode.removeChild(frame.parentNode);
+        return;
+    }
+    if (window.top !== window && window.top.altavioClosePopUp) window.top.altavioClosePopUp();
+}
+
+// A pop-up over the page that calls it.
+function showPopUp(url, width, height, x, y) {
+    altavioOpenPopUp(url, width, height, x, y, 'page');
+    return false;
+}
+
+// A pop-up over the main shell; its address counts from the calling page.
+function showMainPopUp(url, width, height, x, y) {
+    url = altavioAbsoluteUrl(url);
+    if (window.top !== window && window.top.showMainPopUp) return window.top.showMainPopUp(url, width, height, x, y);
+    altavioOpenPopUp(url, width, height, x, y, 'main');
+    return false;
+}
+
+// A pop-up of the media page's panels at the given place.
+function showPopUpPanel(qoh, url, x, y) {
+    altavioOpenPopUp(url, 400, parseInt(qoh, 10) || 300, x, y, 'page');
+}
+
+// The map's device pop-up (a map pop-up page hands on to another one).
+function showPopup(url, width, height) {
+    var open = document.querySelectorAll('.altavio-popup');
+    if (open.length > 0 && !width) {
+        width = open[open.length - 1].offsetWidth;
+        height = open[open.length - 1].offsetHeight;
+        altavioClosePopUp();
+    }
+    altavioOpenPopUp(url, width, height, null, null, 'map');
+}
+
+function hidePopUp() { altavioClosePopUp(); }
+function hideMainPopUp() { altavioClosePopUp(); }
+function hidePopup() { altavioClosePopUp(); }
+
+// A map pop-up page asks for its own size.
+function resizeMainPopUp(width, height, x, y, center) {
+    var open = document.querySelectorAll('.altavio-popup');
+    if (open.length === 0) return;
+    var div = open[open.length - 1];
+    div.style.width = width + 'px';
+    div.style.height = height + 'px';
+    if (center) {
+        div.style.left = Math.max(0, (window.innerWidth - width) / 2) + 'px';
+        div.style.top = Math.max(0, (window.innerHeight - height) / 2) + 'px';
+    }
+}
+
+/* ---- alerts, questions, postbacks, loading ---- */
+
+// Asks; on yes calls callback(argument).
+function altavioConfirmClientCallback(el, message, unused, callback, argument) {
+    if (window.confirm(altavioDecode(message) || '?')) callback(argument);
+    return false;
+}
+
+function altavioAlert(message, title, callback) {
+    window.alert(altavioDecode(message));
+    if (typeof callback === 'function') callback();
+    return false;
+}
+
+// Asks; on yes the button does what it does without the question (its postback).
+function altavioConfirm(button, message) {
+    if (!window.confirm(altavioDecode(message))) return false;
+    var el = altavioElement(button);
+    el.onclick = null;
+    el.removeAttribute('onclick');
+    // Not from inside its own click: the browser ignores that one.
+    setTimeout(function () { el.click(); }, 0);
+    return false;
+}
+
+function jPrompt(message, value, title, callback) {
+    var answer = window.prompt(altavioDecode(message), value || '');
+    if (typeof callback === 'function') callback(answer);
+}
+
+// Posts the page back; in the shell, the page of its content frame.
+function manualPostBack() {
+    var frame = document.getElementById('Anzeige');
+    if (frame && frame.contentWindow && frame.contentWindow.__doPostBack) {
+        frame.contentWindow.__doPostBack('', '');
+    } else {
+        __doPostBack('', '');
+    }
+}
+
+function showAnimatedLoading() {
+    var img = window.top.document.getElementById('AniamtedLoading');
+    if (img) img.style.display = 'block';
+    return true;
+}
+
+// The error page shown by itself (not in the shell's frame) gets a plain white page.
+function updateBackgroundIfStandalone() {
+    if (window.top === window) document.body.style.backgroundColor = '#fff';
+}
+
+/* ---- the main shell (Main.aspx): tabs and the content frame ---- */
+
+function setLocale(locale) {
+    altavioLocale = locale;
+}
+
+function altavioFrame() {
+    return window.top.document.getElementById('Anzeige');
+}
+
+// The content frame fills the window below the menu.
+function resizeIFrame() {
+    var frame = altavioFrame();
+    if (!frame) return;
+    var rect = frame.getBoundingClientRect();
+    frame.style.width = Math.max(200, window.innerWidth - rect.left - 4) + 'px';
+    frame.style.height = Math.max(400, window.innerHeight - rect.top - 4) + 'px';
+}
+
+function contentChangedInIFrame() {
+    var img = document.getElementById('AniamtedLoading');
+    if (img) img.style.display = 'none';
+    resizeIFrame();
+}
+
+// A page's own frame (the media page's panel) takes the height of the page it shows.
+function contentChangedInIFrameByIDs(frameId) {
+    var frame = document.getElementById(frameId);
+    try {
+        if (frame && frame.contentWindow.document.body) frame.style.height = frame.contentWindow.document.body.scrollHeight + 'px';
+    } catch (e) {
+        // a page from elsewhere keeps its size
+    }
+}
+
+function setUrlOfCurrentIframe(url) {
+    var frame = altavioFrame();
+    if (frame) {
+        frame.src = url;
+    } else {
+        window.location.href = url;
+    }
+}
+
+function setUrlWithoutTabs(url) {
+    setUrlOfCurrentIframe(url);
+}
+
+// Shows the sub menu of a main tab and opens its chosen (else its first shown) entry.
+function setTab(tab) {
+    var menus = document.querySelectorAll('.MainMenuElement');
+    for (var i = 0; i < menus.length; i++) {
+        var input = menus[i].querySelector('input');
+        var name = input ? input.value : '';
+        var sub = document.getElementById(name);
+        var on = name === tab;
+        menus[i].className = menus[i].className.replace(/\bMainMenuElement(On|Off)\b/, '') + (on ? ' MainMenuElementOn' : ' MainMenuElementOff');
+        if (sub) sub.style.display = on ? '' : 'none';
+    }
+    document.cookie = 'Visi2MainTab=' + encodeURIComponent(tab) + '; path=/';
+    var box = document.getElementById(tab + 'Tabs');
+    if (!box) return;
+    var entry = box.querySelector('.SubMenu_Element.SubmenuOn') || box.querySelector('.SubMenu_Element:not(.Hidden)');
+    if (entry) altavioOpenEntry(entry);
+}
+
+// Opens the page of a sub menu entry (given by its id, or by its address alone).
+function setTab2(tab, url, id) {
+    var entry = id ? document.getElementById(id) : null;
+    if (entry) {
+        altavioOpenEntry(entry, url);
+    } else if (url) {
+        setUrlOfCurrentIframe(url);
+    }
+}
+
+function altavioOpenEntry(entry, url) {
+    var all = document.querySelectorAll('.SubMenu_Element');
+    for (var i = 0; i < all.length; i++) {
+        all[i].className = all[i].className.replace(/\bSubmenu(On|Off)\b/, all[i] === entry ? 'SubmenuOn' : 'SubmenuOff');
+    }
+    if (!url) {
+        var hidden = entry.querySelector('input[name="Url"]');
+        url = hidden ? hidden.value : '';
+    }
+    if (url) setUrlOfCurrentIframe(url);
+}
+
+// The shell's clock format and language (kept for the pages that show a date).
+function initPeriodicMethods(format, locale) {
+    window.altavioClockFormat = format;
+    if (locale) altavioLocale = locale;
+}
+
+function logout(cloudUrl) {
+    if (window.PageMethods && PageMethods.Logout) {
+        PageMethods.Logout(function () { window.top.location.href = cloudUrl || altavioRoot; });
+    } else {
+        window.top.location.href = cloudUrl || altavioRoot;
+    }
+}
+
+document.addEventListener('click', function (e) {
+    var entry = e.target.closest ? e.target.closest('.SubMenu_Element') : null;
+    if (entry && document.getElementById('Anzeige')) altavioOpenEntry(entry);
+});
+
+/* ---- device buttons of the pop-ups and dashboard widgets (WidgetAjax.aspx) ---- */
+
+var altavioWidgetAjax = altavioRoot + 'Panels/Computer/Dashboard/WidgetAjax.aspx/';
+
+// The widget's box: the element with the device's type and entryName.
+function altavioWidget(button) {
+    var el = altavioElement(button);
+    while (el && !(el.getAttribute && el.getAttribute('entryname') !== null)) el = el.parentNode;
+    return el;
+}
+
+// The widget kinds as WidgetAjax.aspx names them (HBDashboard.WidgetType) where the box names them otherwise.
+var altavioWidgetTypes = { shutter: 'Rolladen', alarm: 'AlarmZone', attendsim: 'Anwesend', audioplayer: 'Tube' };
+
+function altavioWidgetCall(method, panel, value, done) {
+    var type = panel.getAttribute('type');
+    var data = { type: altavioWidgetTypes[type.toLowerCase()] || type, entryName: panel.getAttribute('entryname') };
+    if (value !== undefined) data.value = String(value);
+    altavioPageMethod(altavioWidgetAjax + method, { data: JSON.stringify(data) }, done);
+}
+
+// Shows the state the device reports on its box (data-state) and marks the button of that state.
+function altavioShowState(panel, state) {
+    if (!panel) return;
+    panel.setAttribute('data-state', state);
+    var buttons = panel.querySelectorAll('.on, .off, .heat, .cool, .up, .down, .stop, .valueDiv');
+    for (var i = 0; i < buttons.length; i++) {
+        var b = buttons[i];
+        var active = (state === 'true' && /\bon\b/.test(b.className)) || (state === 'false' && /\boff\b/.test(b.className));
+        b.style.opacity = (state === 'true' || state === 'false') ? (active ? '1' : '0.5') : '';
+        if (/\bvalueDiv\b/.test(b.className)) {
+            var label = b.querySelector('span');
+            if (label && state !== undefined && state !== null) label.textContent = state;
+        }
+    }
+}
+
+function altavioSetWidgetValue(button, value) {
+    var panel = altavioWidget(button);
+    if (!panel) return false;
+    altavioWidgetCall('SetValue', panel, value, function (answer) {
+        if (answer && answer.indexOf('[ERR]') === 0) altavioAlert(answer);
+        altavioUpdateWidget(panel);
+    });
+    return false;
+}
+
+function altavioUpdateWidget(panel) {
+    altavioWidgetCall('UpdateWidget', panel, undefined, function (answer) {
+        if (answer !== null && answer !== '[OK]' && answer.indexOf('[ERR]') !== 0) altavioShowState(panel, answer);
+    });
+}
+
+function altavioInitWidget(panelId, state) {
+    var panel = document.getElementById(panelId);
+    if (!panel) return;
+    if (state !== undefined) {
+        altavioShowState(panel, String(state));
+    } else {
+        altavioUpdateWidget(panel);
+    }
+}
+
+function SetRelaisValue(button, on) { return altavioSetWidgetValue(button, on ? 'true' : 'false'); }
+function SetShutterValue(button, value) { return altavioSetWidgetValue(button, value); }
+function SetSceneValue(button, value) { return altavioSetWidgetValue(button, value); }
+function SetAttendSimValue(button, value) { return altavioSetWidgetValue(button, value); }
+function SetAlarmValue(button, value) { return altavioSetWidgetValue(button, value); }
+
+// Heat/cool: the director's value half a degree up or down.
+function SetDirectorValue(button, value) {
+    var panel = altavioWidget(button);
+    if (!panel) return false;
+    altavioWidgetCall('UpdateWidget', panel, undefined, function (answer) {
+        var now = parseFloat(String(answer).replace(',', '.'));
+        if (isNaN(now)) return;
+        altavioSetWidgetValue(button, now + (value === 'heat' ? 0.5 : -0.5));
+    });
+    return false;
+}
+
+function InitRelais(panelId, state) { altavioInitWidget(panelId, state); }
+function InitDimmer(panelId) { altavioInitWidget(panelId); }
+function InitShutter(panelId) { altavioInitWidget(panelId); }
+function InitDirector(panelId) { altavioInitWidget(panelId); }
+function InitAlarm(panelId, state) { altavioInitWidget(panelId, state); }
+function InitMeteo(panelId) { altavioInitWidget(panelId); }
+function InitScene(panelId) { altavioInitWidget(panelId); }
+function InitAudio(panelId) { altavioInitWidget(panelId); }
+function InitAttendSim(panelId, state) { altavioInitWidget(panelId, state); }
+function InitMemo(panelId) { altavioInitWidget(panelId); }
+
+/* ---- the slider control (UserControls/Slider.ascx): a click on its bar, or on its left or right
+   button, sets its value (ActValue) and posts its hidden click button ---- */
+
+function initSlider(id, min, max, step, stepIntervalMs, unit, alignment, isColor, hasClick, hasProgress) {
+    var div = document.getElementById(id);
+    if (!div) return;
+    div.altavioSlider = { min: min, max: max, step: step || 1, unit: unit };
+    var bar = div.querySelector('.slider-container');
+    var post = function (value) {
+        value = Math.max(min, Math.min(max, Math.round(value / div.altavioSlider.step) * div.altavioSlider.step));
+        setActValue(id, value);
+        var button = div.querySelector('.slider-buttonclick');
+        if (hasClick && button) button.click();
+    };
+    var actual = function () { return parseFloat(div.querySelector('.slider-actvalue input').value) || 0; };
+    if (bar) bar.addEventListener('click', function (e) {
+        var rect = bar.getBoundingClientRect();
+        post(min + (max - min) * (e.clientX - rect.left) / rect.width);
+    });
+    var left = div.querySelector('.slider-leftbutton');
+    var right = div.querySelector('.slider-rightbutton');
+    if (left) left.addEventListener('click', function () { post(actual() - div.altavioSlider.step); });
+    if (right) right.addEventListener('click', function () { post(actual() + div.altavioSlider.step); });
+    setActValue(id, actual());
+}
+
+function setActValue(id, value) {
+    var div = document.getElementById(id);
+    if (!div || value === '' || value === undefined) return;
+    var s = div.altavioSlider || { min: 0, max: 100, unit: '%' };
+    div.querySelector('.slider-actvalue input').value = value;
+    var display = div.querySelector('.slider-display');
+    if (display) display.textContent = value + (s.unit || '');
+    var progress = div.querySelector('.slider-progress');
+    if (progress) progress.style.width = (100 * (value - s.min) / ((s.max - s.min) || 1)) + '%';
+}
+
+/* ---- functions the pages' load scripts call ---- */
+
+// Refreshes an update panel (given by its client id) every ms milliseconds.
+function initTabAutoUpdate(tabIndex, updatePanelClientId, ms) {
+    if (!window.Sys || !Sys.WebForms) return;
+    var prm = Sys.WebForms.PageRequestManager.getInstance();
+    var i = (prm._updatePanelClientIDs || []).indexOf(updatePanelClientId);
+    if (i < 0) return;
+    var uniqueId = prm._updatePanelIDs[i];
+    setInterval(function () {
+        if (!prm.get_isInAsyncPostBack()) __doPostBack(uniqueId, '');
+    }, ms);
+}
+
+// The tab list's scroll buttons, the system table's layout and the tooltips follow the browser's own.
+function updateScrollButtonsTab() {
+}
+
+function contentTableViewAdjust() {
+}
+
+function initTooltips() {
+}
+
+// The list control UserControls/AnimatedListElements.ascx: a click on an entry selects it (its
+// value into the list's ActValue) and posts the list's hidden button.
+function InitAnimatedList(panel) {
+    panel = typeof panel === 'string' ? document.getElementById(panel) : panel;
+    if (!panel || panel.altavioList) return;
+    panel.altavioList = true;
+    var entries = panel.querySelectorAll('.AnimatedListEntry_Element');
+    for (var i = 0; i < entries.length; i++) {
+        entries[i].addEventListener('click', function () {
+            for (var j = 0; j < entries.length; j++) {
+                entries[j].className = entries[j].className.replace(/\bElement(On|Off)\b/, entries[j] === this ? 'ElementOn' : 'ElementOff');
+            }
+            panel.querySelector('input[id$=_ActValue]').value = this.getAttribute('value');
+            var button = panel.querySelector('input[id$=_ButtonClick]');
+            if (button) button.click();
+        });
+    }
+}
+
+/* ---- the new-device assistant (InsertElement/InsertNewElements.aspx, FoundDevice.ascx): a found
+   device is inserted, hidden, shown again or asked to identify itself through AjaxInsertElement.aspx,
+   on the map and at the place the page was opened for ---- */
+
+function altavioInsertCall(method, interfaceName, deviceName, displayName) {
+    var field = function (id) { var el = document.getElementById(id); return el ? el.value : ''; };
+    var data = {
+        InterfaceName: interfaceName, DeviceName: deviceName, DisplayName: displayName,
+        Map: field('InsertNewElementsHiddenMap'), PosX: field('InsertNewElementsHiddenPosX'), PosY: field('InsertNewElementsHiddenPosY')
+    };
+    altavioPageMethod(altavioRoot + 'Panels/Computer/Assistants/InsertElement/AjaxInsertElement.aspx/' + method, { data: JSON.stringify(data) }, function (answer) {
+        if (answer) {
+            altavioAlert(answer);
+        } else if (method === 'InsertDevice') {
+            window.location.reload();
+        }
+    });
+}
+
+// The page's basic and expert modes: the entries of the other mode are hidden.
+var allowBasic = 0, allowExpert = 1, _activeMode = allowBasic, _showAllDevices = false;
+
+function changeMode() {
+    var expert = _activeMode === allowExpert;
+    var show = function (selector, on) {
+        var list = document.querySelectorAll(selector);
+        for (var i = 0; i < list.length; i++) list[i].style.display = on ? '' : 'none';
+    };
+    show('.showInAdvancedMode', expert);
+    show('.showInBasicMode', !expert);
+}
+
+document.addEventListener('DOMContentLoaded', function () {
+    if (document.getElementById('InsertNewElementsHiddenMap')) changeMode();
+});
+
+function CallInsertDevice(interfaceName, deviceName, displayName) { altavioInsertCall('InsertDevice', interfaceName, deviceName, displayName); }
+function CallHideDevice(interfaceName, deviceName) { altavioInsertCall('HideDevice', interfaceName, deviceName); }
+function CallUnhideDevice(interfaceName, deviceName) { altavioInsertCall('UnhideDevice', interfaceName, deviceName); }
+function CallIdentifyDevice(interfaceName, deviceName) { altavioInsertCall('IdentifyDevice', interfaceName, deviceName); }
+
+/* ---- the function wizard (FunctionWizards/NewAssistant.aspx) over the shell: the program text
+   travels through the session (Main/AjaxUpdate.aspx SetStringToSession, GetStringFromSession) ---- */
+
+var altavioWizardTarget = null;
+var altavioSessionAjax = altavioRoot + 'Panels/Computer/Main/AjaxUpdate.aspx/';
+
+function altavioShowWizard(textbox, returnType) {
+    altavioWizardTarget = textbox;
+    altavioPageMethod(altavioSessionAjax + 'SetStringToSession', { s: textbox.value }, function (id) {
+        if (!id) return;
+        showMainPopUp(altavioRoot + 'Panels/Computer/FunctionWizards/NewAssistant.aspx?TargetId=' + encodeURIComponent(id) +
+            (returnType ? '&TargetType=' + returnType : ''), 1000, 650);
+    });
+    return false;
+}
+
+function showFunctionWizard(textbox) { return altavioShowWizard(textbox); }
+function showStringExpressionWizard(textbox) { return altavioShowWizard(textbox, 'string'); }
+function showIntExpressionWizard(textbox) { return altavioShowWizard(textbox, 'int'); }
+function showFloatExpressionWizard(textbox) { return altavioShowWizard(textbox, 'float'); }
+function showBoolExpressionWizard(textbox) { return altavioShowWizard(textbox, 'bool'); }
+
+// The wizard saved: its program into the text box it was opened for.
+function saveAndHideFunctionWizard(id) {
+    altavioPageMethod(altavioSessionAjax + 'GetStringFromSession', { id: id }, function (text) {
+        if (altavioWizardTarget && text !== null) altavioWizardTarget.value = text;
+        hideFunctionWizard(id);
+    });
+}
+
+function hideFunctionWizard(id) {
+    altavioPageMethod(altavioSessionAjax + 'DeleteStringFromSession', { id: id });
+    hideMainPopUp();
+}
+
+// The panel element editor (Panel/EditItem.aspx): a choice from the button's direct-connect list
+// goes into its pressed-state text box.
+function BindEvents() {
+    var list = document.querySelector('select[id$=_ButtonPressedDirectConnect]');
+    var box = document.querySelector('input[id$=_ButtonPressedTextBox]');
+    if (list && box) list.addEventListener('change', function () { box.value = list.value; });
+}
+
+// The configuration page opened on one of its tabs (Config.master, ?selectedTab=n): that tab in view.
+function selectTabWhenLoaded(index) {
+    var links = document.querySelectorAll('a[href$="_DivTab"]');
+    var tab = links[index] ? document.getElementById(links[index].getAttribute('href').substring(1)) : null;
+    if (tab) tab.scrollIntoView();
+}
+
+/* ---- the rename and address pop-ups (Assistants/Common) ---- */
+
+// A running program asks before renaming: yes posts the confirmed button.
+function confirmRename(buttonId, message) {
+    if (window.confirm(altavioDecode(message).replace(/<br\s*\/?>/gi, '\n'))) document.getElementById(buttonId).click();
+}
+
+// The address pop-up's tabs (jQuery UI); the shown one is kept in its selected_tab field.
+function initTabs() {
+    if (!window.jQuery || !jQuery.fn.tabs) return;
+    var kept = jQuery('input[id$=_selected_tab]').val();
+    jQuery('.tabs').tabs({ active: kept ? parseInt(kept, 10) : (window.selectedTab || 0), activate: tabChanged });
+}
+
+function tabChanged() {
+    if (!window.jQuery || !jQuery.fn.tabs) return;
+    jQuery('input[id$=_selected_tab]').val(jQuery('.tabs').tabs('option', 'active'));
+}
+
+// A pressed button of the simple mode (UserControls/Button.ascx) shows pressed until its postback answers.
+function toggleButtons(buttonId) {
+    var button = document.getElementById(buttonId);
+    if (button) button.style.opacity = '0.6';
+}
