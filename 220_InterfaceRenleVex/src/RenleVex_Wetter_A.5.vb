@@ -22,7 +22,7 @@ Partial Public Class RenleVex_Wetter_A
     ''' <summary>
     ''' Keeps the value in the series over the period and writes the series' mean (with
     ''' WithMinMax also its smallest and largest sample) to the node; the RenleVex TS weather
-    ''' module's CalcZeitraum (Helper.vb, compiled in from part 221) does the work.
+    ''' module's CalcZeitraum (Helper.vb in part 221's assembly) does the work.
     ''' </summary>
     Private Sub AddSeriesValue(ByVal Value As Double, ByVal Name As String, ByVal Period As TimeSpan, ByVal Node As HouseBaseAccess, ByVal Series As ValueRecord(), ByVal WithMinMax As Boolean)
         CalcZeitraum(Value, Name, Period, Node, Series, WithMinMax)

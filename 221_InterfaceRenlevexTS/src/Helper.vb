@@ -3,7 +3,7 @@ Imports InterfacesAndClasses
 ''' <summary>
 ''' The statistics the weather module keeps in its value nodes.
 ''' </summary>
-Friend Module Helper
+Public Module Helper
 
     ''' <summary>
     ''' Keeps a series of the value over the period, sampled evenly (period / (slots - 1) apart,
