@@ -1,7 +1,6 @@
 using System;
 using System.Diagnostics;
 using System.Threading;
-using Xunit;
 
 /// <summary>
 /// Windows Forms under Mono needs an X display. Without DISPLAY set, the panel tests get their own
@@ -49,9 +48,4 @@ public class DisplayFixture : IDisposable
             _xvfb.Kill();
         }
     }
-}
-
-[CollectionDefinition("Display")]
-public class DisplayCollection : ICollectionFixture<DisplayFixture>
-{
 }

@@ -42,8 +42,3 @@ Public Class XDisplayFixture
     End Sub
 
 End Class
-
-<CollectionDefinition("X display")>
-Public Class XDisplayCollection
-    Implements ICollectionFixture(Of XDisplayFixture)
-End Class

@@ -7,7 +7,7 @@ using System.Runtime.InteropServices;
 /// sets DTR/RTS through modem-line calls that a pseudo-terminal lacks; here Mono's set_signal is
 /// answered by a function that returns no error (abs of the descriptor), as a real port's lines do.
 /// </summary>
-internal sealed class PlayedSerialDevice : IDisposable
+public sealed class PlayedSerialDevice : IDisposable
 {
     [StructLayout(LayoutKind.Sequential)]
     private struct PollFd
