@@ -8,10 +8,10 @@ public partial class _Library_File : Visi2PageBase
 
     protected void Page_Load(object sender, EventArgs e)
     {
-        // The path arrives in the "path" query value and may be absolute or relative to one of the
-        // two data folders. The same text is used later for the error messages, the download file
+        // The path arrives in the "File" query value (Visi2Helper.GetImageUrl, the common tab's document
+        // links) and may be absolute or relative to one of the two data folders. The same text is used later for the error messages, the download file
         // name and the content type.
-        _originalFilPath = HttpUtility.UrlDecode(Request.QueryString["path"]);
+        _originalFilPath = HttpUtility.UrlDecode(Request.QueryString["File"]);
         var path = _originalFilPath;
 
         // Lookup order matters: the path is first tried as given, then under the house base path,

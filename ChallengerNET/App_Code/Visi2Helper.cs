@@ -613,4 +613,22 @@ public partial class Visi2Helper
     {
         return "window.open('" + HttpUtility.JavaScriptStringEncode(GetImageUrl(file)) + "');";
     }
+
+    /// <summary>
+    /// Whether the path (made absolute, ".." resolved) lies within the data root.
+    /// </summary>
+    public static bool IsPathWithinHouseBasePath(string path)
+    {
+        string folder = Path.GetFullPath(HouseBasePath).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
+        return Path.GetFullPath(path).StartsWith(folder, StringComparison.OrdinalIgnoreCase);
+    }
+
+    /// <summary>
+    /// Whether the path (made absolute, ".." resolved) lies within the templates folder.
+    /// </summary>
+    public static bool IsPathWithinTemplatesPath(string path)
+    {
+        string folder = Path.GetFullPath(TemplatePath).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
+        return Path.GetFullPath(path).StartsWith(folder, StringComparison.OrdinalIgnoreCase);
+    }
 }
