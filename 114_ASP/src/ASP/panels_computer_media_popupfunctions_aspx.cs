@@ -17,7 +17,7 @@ namespace ASP {
     /// The class builds the media popup: a title div and a strip of thirteen buttons inside an
     /// UpdatePanel on the shared master page. All click handling lives in the base class.
     /// </summary>
-    public class panels_computer_media_popupfunctions_aspx : Panels_Computer_Media_PopUpFunctions, System.Web.IHttpHandler {
+    public class panels_computer_media_popupfunctions_aspx : Panels_Computer_Media_PopUpFunctions, System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler {
         
         private static bool initialized;
         
@@ -649,14 +649,14 @@ namespace ASP {
             
             #line default
             #line hidden
-            // This page has no markup of its own outside MainContent. Everything it renders sits
-            // inside the placeholder of that name in this master file.
-            @__ctrl.MasterPageFile = "~/shared/pagestart.inc";
+            // This page has no markup of its own outside its content. Everything it renders sits
+            // inside the placeholder "content" of the media pop-ups' master page.
+            @__ctrl.MasterPageFile = "~/MasterPages/PopUpMedia.master";
             this.InitializeCulture();
             // The content is registered as a template, not built at once. The master page
-            // instantiates it into its MainContent placeholder, so the UpdatePanel and its buttons
+            // instantiates it into its "content" placeholder, so the UpdatePanel and its buttons
             // exist only after the master has been applied.
-            this.AddContentTemplate(@"MainContent", new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControlMainContent)));
+            this.AddContentTemplate(@"content", new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControlMainContent)));
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]

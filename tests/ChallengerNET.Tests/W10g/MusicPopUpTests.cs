@@ -69,7 +69,7 @@ namespace ChallengerNET.Tests.W10g
         {
             _site.WriteProperty("Actors/MediaTubes/Living", "PlayCommand", "None");
 
-            await Click(Media + "PopUpFunctions.aspx?mediatube=Living", "ButtonNext$ImageButton", new Dictionary<string, string>());
+            await Click(Media + "PopUpFunctions.aspx?mediatube=Living", "button_next$ImageButton", new Dictionary<string, string>());
 
             Assert.Equal("PlaylistNext", Read("Actors/MediaTubes/Living", "PlayCommand"));
         }
