@@ -3,7 +3,6 @@ namespace ASP {
     using System.Web;
     using System.Web.Caching;
     using System.Web.DynamicData;
-    using System.Web.HtmlControls;
     using System.Web.Compilation;
     using System.Web.Configuration;
     using System.Web.Profile;
@@ -18,7 +17,7 @@ namespace ASP {
     
     
     [System.Runtime.CompilerServices.CompilerGlobalScopeAttribute()]
-    public class panels_computer_assistants_setreader_configreader_aspx : Panels_Computer_Assistants_SetReader_ConfigReader, System.Web.IHttpHandler {
+    public class panels_computer_assistants_setreader_configreader_aspx : Panels_Computer_Assistants_SetReader_ConfigReader, System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler {
         
         private static bool @__initialized;
         
@@ -121,9 +120,9 @@ namespace ASP {
             // If the application has registered an object activator, such as a
             // dependency-injection container, it supplies the control. Otherwise a plain instance
             // is created. Every builder below follows this pattern.
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configtabcommoncontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcommoncontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configtabcommoncontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcommoncontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabcommoncontrol_ascx();
@@ -143,9 +142,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcustomparameterscontrol_ascx @__BuildControlConfigRowCustomParameters() {
             global::ASP.usercontrols_config_configrowcustomparameterscontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configrowcustomparameterscontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcustomparameterscontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configrowcustomparameterscontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcustomparameterscontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcustomparameterscontrol_ascx();
@@ -162,9 +161,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControlConfigRowSyncDescriptionLabel() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Label)HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+                @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -180,9 +179,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Panel @__BuildControlConfigRowSyncDescription() {
             global::System.Web.UI.WebControls.Panel @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Panel)HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
+                @__ctrl = (global::System.Web.UI.WebControls.Panel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Panel));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Panel();
@@ -206,9 +205,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonSync() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_button_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
+                @__ctrl = (global::ASP.usercontrols_button_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -260,9 +259,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowSyncType() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -283,9 +282,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControlLabelStatus() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Label)HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+                @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -301,9 +300,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonUpdate() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_button_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
+                @__ctrl = (global::ASP.usercontrols_button_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -338,9 +337,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.UpdatePanel @__BuildControlUpdatePanelStatus() {
             global::System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.UpdatePanel)HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel));
+                @__ctrl = (global::System.Web.UI.UpdatePanel)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.UpdatePanel));
             }
             else {
                 @__ctrl = new global::System.Web.UI.UpdatePanel();
@@ -369,9 +368,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowSyncStatus() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -388,9 +387,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonJumpToPersons() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_button_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
+                @__ctrl = (global::ASP.usercontrols_button_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -419,9 +418,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRow1() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -462,9 +461,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabReader() {
             global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configtabcontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configtabcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabcontrol_ascx();
@@ -480,9 +479,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.PlaceHolder @__BuildControlPlaceHolderKeys() {
             global::System.Web.UI.WebControls.PlaceHolder @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.PlaceHolder)HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder));
+                @__ctrl = (global::System.Web.UI.WebControls.PlaceHolder)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.PlaceHolder));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.PlaceHolder();
@@ -496,9 +495,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.TextBox @__BuildControlTextBoxNewKey() {
             global::System.Web.UI.WebControls.TextBox @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.TextBox)HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox));
+                @__ctrl = (global::System.Web.UI.WebControls.TextBox)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.TextBox));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.TextBox();
@@ -515,9 +514,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Label @__BuildControlLabelError() {
             global::System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Label)HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
+                @__ctrl = (global::System.Web.UI.WebControls.Label)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Label));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Label();
@@ -533,9 +532,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_button_ascx @__BuildControlButtonNewKey() {
             global::ASP.usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_button_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
+                @__ctrl = (global::ASP.usercontrols_button_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_button_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_button_ascx();
@@ -568,9 +567,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::System.Web.UI.WebControls.Button @__BuildControlButtonRefreshKeys() {
             global::System.Web.UI.WebControls.Button @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::System.Web.UI.WebControls.Button)HttpRuntime.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button));
+                @__ctrl = (global::System.Web.UI.WebControls.Button)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::System.Web.UI.WebControls.Button));
             }
             else {
                 @__ctrl = new global::System.Web.UI.WebControls.Button();
@@ -611,9 +610,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configrowcontrol_ascx @__BuildControlConfigRowNewKey() {
             global::ASP.usercontrols_config_configrowcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configrowcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configrowcontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configrowcontrol_ascx();
@@ -644,9 +643,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabcontrol_ascx @__BuildControlConfigTabKeys() {
             global::ASP.usercontrols_config_configtabcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configtabcontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configtabcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabcontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabcontrol_ascx();
@@ -662,9 +661,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx @__BuildControlConfigTabVisu() {
             global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabvisualisationcontrol_ascx();
@@ -678,9 +677,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabprgcontrol_ascx @__BuildControlConfigTabPrg() {
             global::ASP.usercontrols_config_configtabprgcontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configtabprgcontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabprgcontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configtabprgcontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabprgcontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabprgcontrol_ascx();
@@ -694,9 +693,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabinterfacecontrol_ascx @__BuildControlConfigTabInterface() {
             global::ASP.usercontrols_config_configtabinterfacecontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configtabinterfacecontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabinterfacecontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configtabinterfacecontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabinterfacecontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabinterfacecontrol_ascx();
@@ -710,9 +709,9 @@ namespace ASP {
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         private global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__BuildControlConfigTabFunctionDesc() {
             global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx @__ctrl;
-            System.IServiceProvider serviceProvider = HttpRuntime.WebObjectActivator;
+            System.IServiceProvider serviceProvider = global::WebObjectActivatorStandIn.WebObjectActivator;
             if (serviceProvider != null) {
-                @__ctrl = (global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx)HttpRuntime.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx));
+                @__ctrl = (global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx)global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx));
             }
             else {
                 @__ctrl = new global::ASP.usercontrols_config_configtabfunctiondescriptioncontrol_ascx();
@@ -739,15 +738,15 @@ namespace ASP {
             @__ctrl3 = this.@__BuildControlConfigTabKeys();
             @__parser.AddParsedSubObject(@__ctrl3);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    "));
-            global::UserControls_Config_ConfigTabVisualisationControl @__ctrl4;
+            global::UserControls_Config_ConfigTabVisualisation @__ctrl4;
             @__ctrl4 = this.@__BuildControlConfigTabVisu();
             @__parser.AddParsedSubObject(@__ctrl4);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    "));
-            global::UserControls_Config_ConfigTabPrgControl @__ctrl5;
+            global::UserControls_Config_ConfigTabPrg @__ctrl5;
             @__ctrl5 = this.@__BuildControlConfigTabPrg();
             @__parser.AddParsedSubObject(@__ctrl5);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    "));
-            global::UserControls_Config_ConfigTabInterfaceControl @__ctrl6;
+            global::UserControls_Config_ConfigTabInterface @__ctrl6;
             @__ctrl6 = this.@__BuildControlConfigTabInterface();
             @__parser.AddParsedSubObject(@__ctrl6);
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n    "));

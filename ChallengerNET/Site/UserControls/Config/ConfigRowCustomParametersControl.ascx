@@ -1,2 +1,0 @@
-<%@ Control Language="C#" AutoEventWireup="true" Inherits="UserControls_Config_ConfigRowCustomParametersControl" %>
-<asp:PlaceHolder ID="PlaceHolder" runat="server" />
