@@ -4,7 +4,6 @@ using System.Web;
 using System.Web.UI;
 using System.Web.UI.WebControls;
 using System.Collections.Generic;
-using WebsocketClientLib.DataModel;
 
 public partial class Panels_Computer_Assistants_InsertElement_CelloCard : System.Web.UI.UserControl
 {
