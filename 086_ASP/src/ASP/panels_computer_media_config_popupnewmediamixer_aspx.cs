@@ -24,7 +24,7 @@ namespace ASP {
     /// Page parser output for PopUpNewMediaMixer.aspx; it takes the code-behind class as its base
     /// and also acts as the HTTP handler for the page URL.
     /// </summary>
-    public class panels_computer_media_config_popupnewmediamixer_aspx : global::Panels_Computer_Media_Config_PopUpNewMediaMixer, System.Web.IHttpHandler {
+    public class panels_computer_media_config_popupnewmediamixer_aspx : global::Panels_Computer_Media_Config_PopUpNewMediaMixer, System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler {
         
         private static bool @__initialized;
         
@@ -274,13 +274,13 @@ namespace ASP {
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void @__BuildControl__control1(panels_computer_media_config_popupnewmediamixer_aspx @__ctrl) {
             // The master page is set during FrameworkInitialize because it cannot be changed after
-            // PreInit.
-            @__ctrl.MasterPageFile = "Menu_Base.Master";
+            // PreInit. The site's pop-ups sit on PopUpMain.master (title and content placeholders).
+            @__ctrl.MasterPageFile = "~/MasterPages/PopUpMain.master";
             this.InitializeCulture();
-            this.AddContentTemplate("body", new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControlbodyContent)));
-            // "ctl201" must match a ContentPlaceHolder ID in Menu_Base.Master, or the form content
-            // fails to bind to the master.
-            this.AddContentTemplate("ctl201", new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControlContent3)));
+            this.AddContentTemplate("title", new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControlbodyContent)));
+            // "content" must match a ContentPlaceHolder ID in the master, or the form content
+            // fails to bind to it.
+            this.AddContentTemplate("content", new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.@__BuildControlContent3)));
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
             @__parser.AddParsedSubObject(new System.Web.UI.LiteralControl("\r\n   \r\n"));
         }
