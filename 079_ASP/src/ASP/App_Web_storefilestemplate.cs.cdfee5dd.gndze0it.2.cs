@@ -12,7 +12,7 @@ namespace ASP {
     
     
     [System.Runtime.CompilerServices.CompilerGlobalScopeAttribute()]
-    public class panels_computer_media_popupmatrix_aspx : global::Panels_Computer_Media_PopUpMatrix, System.Web.IHttpHandler {
+    public class panels_computer_media_popupmatrix_aspx : global::Panels_Computer_Media_PopUpMatrix, System.Web.SessionState.IRequiresSessionState, System.Web.IHttpHandler {
         
         private static bool @__initialized;
         
@@ -54,9 +54,9 @@ namespace ASP {
             usercontrols_mediaentry_ascx @__ctrl;
             // When an object activator is registered, it supplies each control so it can take part
             // in dependency injection; otherwise the control is built directly.
-            System.IServiceProvider _wasa = (System.IServiceProvider)System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider _wasa = (System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((_wasa != null)) {
-                @__ctrl = ((usercontrols_mediaentry_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_mediaentry_ascx))));
+                @__ctrl = ((usercontrols_mediaentry_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_mediaentry_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_mediaentry_ascx();
@@ -74,9 +74,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.WebControls.Label @__BuildControl__control4() {
             System.Web.UI.WebControls.Label @__ctrl;
-            System.IServiceProvider _wasa = (System.IServiceProvider)System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider _wasa = (System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((_wasa != null)) {
-                @__ctrl = ((System.Web.UI.WebControls.Label)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
+                @__ctrl = ((System.Web.UI.WebControls.Label)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.WebControls.Label))));
             }
             else {
                 @__ctrl = new System.Web.UI.WebControls.Label();
@@ -92,9 +92,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_slider_ascx @__BuildControlSliderVolume() {
             usercontrols_slider_ascx @__ctrl;
-            System.IServiceProvider _wasa = (System.IServiceProvider)System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider _wasa = (System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((_wasa != null)) {
-                @__ctrl = ((usercontrols_slider_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_slider_ascx))));
+                @__ctrl = ((usercontrols_slider_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_slider_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_slider_ascx();
@@ -121,9 +121,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCode()]
         private usercontrols_button_ascx @__BuildControlButtonMute() {
             usercontrols_button_ascx @__ctrl;
-            System.IServiceProvider _wasa = (System.IServiceProvider)System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider _wasa = (System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((_wasa != null)) {
-                @__ctrl = ((usercontrols_button_ascx)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
+                @__ctrl = ((usercontrols_button_ascx)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(usercontrols_button_ascx))));
             }
             else {
                 @__ctrl = new usercontrols_button_ascx();
@@ -204,9 +204,9 @@ namespace ASP {
         [global::System.Diagnostics.DebuggerNonUserCode()]
         private System.Web.UI.UpdatePanel @__BuildControlUpdatePanelMain() {
             System.Web.UI.UpdatePanel @__ctrl;
-            System.IServiceProvider _wasa = (System.IServiceProvider)System.Web.HttpRuntime.WebObjectActivator;
+            System.IServiceProvider _wasa = (System.IServiceProvider)global::WebObjectActivatorStandIn.WebObjectActivator;
             if ((_wasa != null)) {
-                @__ctrl = ((System.Web.UI.UpdatePanel)(System.Web.HttpRuntime.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
+                @__ctrl = ((System.Web.UI.UpdatePanel)(global::WebObjectActivatorStandIn.WebObjectActivator.GetService(typeof(System.Web.UI.UpdatePanel))));
             }
             else {
                 @__ctrl = new System.Web.UI.UpdatePanel();

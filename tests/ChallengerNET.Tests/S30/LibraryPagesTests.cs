@@ -28,11 +28,12 @@ namespace ChallengerNET.Tests.S30
         [Fact]
         public async Task TheCommonTabsDocumentLinkServesTheTemplatesDocument()
         {
-            // The dimmer made from a template whose documents the common tab lists (the templates folder beside the data root).
-            string docs = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "Templates", "Actors.Relais.Relay", "$DocsAndTools");
+            // The dimmer made from a template whose documents the common tab lists (the templates folder beside the data
+            // root; a template of its own, as the other tests make nodes from the shipped ones).
+            string docs = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "Templates", "Actors.Dimmer.Documented", "$DocsAndTools");
             Directory.CreateDirectory(docs);
             File.WriteAllText(Path.Combine(docs, "Manual.txt"), "How to wire the dimmer");
-            _site.WriteProperty("Actors/Dimmer/SampleDimmer", "Template", "Actors.Relais.Relay");
+            _site.WriteProperty("Actors/Dimmer/SampleDimmer", "Template", "Actors.Dimmer.Documented");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(ConfigDimmer);
 
