@@ -1,8 +1,11 @@
+using System.Collections.Generic;
 using System.Drawing;
+using System.IO;
 
 /// <summary>
-/// S30: the colours the icon handler ~/_Library/MapElement.aspx (078) paints the smart icons in:
-/// the state colours (green, yellow, orange, red) and one colour per kind of device.
+/// S30: the colours the icon handler ~/_Library/MapElement.aspx (078) paints the smart icons in
+/// (the state colours green, yellow, orange, red and one colour per kind of device), and the icons
+/// the image chooser (029's ImageChooser, 022's PopUp_ChooseIcon) offers.
 /// </summary>
 public static partial class SmartIconHelper
 {
@@ -21,31 +24,25 @@ public static partial class SmartIconHelper
     public static readonly Color SmartIconTypeVideoColor = Color.FromArgb(0x67, 0x3A, 0xB7);
     public static readonly Color SmartIconTypeDisplayColor = Color.FromArgb(0x3F, 0x51, 0xB5);
     public static readonly Color SmartIconTypeReaderColor = Color.FromArgb(0x79, 0x55, 0x48);
-}
 
-/// <summary>
-/// S30: the icons the image chooser (029's ImageChooser, 022's PopUp_ChooseIcon) offers.
-/// </summary>
-public static partial class SmartIconHelper
-{
     /// <summary>
     /// The file names of the pictures in the data root's Ressources/Icons folder, where the image
     /// chooser shows their thumbnails and stores an upload; the given picture (the one chosen so far)
     /// comes first when set. The caller drops doubles.
     /// </summary>
-    public static System.Collections.Generic.List<string> GetIconListFromHouseBase(string picture)
+    public static List<string> GetIconListFromHouseBase(string picture)
     {
-        var icons = new System.Collections.Generic.List<string>();
+        var icons = new List<string>();
         if (!string.IsNullOrEmpty(picture))
         {
             icons.Add(picture);
         }
-        string folder = System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Ressources", "Icons");
-        if (System.IO.Directory.Exists(folder))
+        string folder = Path.Combine(Visi2Helper.HouseBasePath, "Ressources", "Icons");
+        if (Directory.Exists(folder))
         {
-            foreach (string file in System.IO.Directory.GetFiles(folder))
+            foreach (string file in Directory.GetFiles(folder))
             {
-                icons.Add(System.IO.Path.GetFileName(file));
+                icons.Add(Path.GetFileName(file));
             }
         }
         return icons;
