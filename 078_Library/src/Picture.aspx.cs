@@ -32,6 +32,11 @@ public partial class _Library_Picture : System.Web.UI.Page
         Response.Cache.SetExpires(DateTime.Now.AddHours(24));
         Response.Cache.SetCacheability(HttpCacheability.Public);
         Response.Cache.SetValidUntilExpires(false);
+
+        // Write the picture (MkPic gives null where there is none)
+        var stream = MkPic();
+        if (stream != null)
+            stream.WriteTo(Response.OutputStream);
     }
 
     /// <summary>
@@ -61,8 +66,9 @@ public partial class _Library_Picture : System.Web.UI.Page
 
         try
         { 
-            // settings
-            using (var bmp = new Bitmap(filenameWithPath))
+            // settings (read through a stream: Mono maps a path's backslashes for File, not for the image library)
+            using (var file = File.OpenRead(filenameWithPath))
+            using (var bmp = new Bitmap(file))
             {
                 oBitmap = new Bitmap(bmp);
             }

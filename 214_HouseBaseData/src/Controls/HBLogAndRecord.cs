@@ -106,7 +106,7 @@ namespace HouseBaseData.Controls
             var avi = new List<string>();
             var mp4 = new List<string>();
             var jpg = new List<string>();
-            foreach (var file in new HBNode(DataPath).FindAttributes("*.*"))
+            foreach (var file in new HBNode(DataPath).FindAttributes("*.*", false))
             {
                 // Takes the text after the last dot, so "a.b.mp4" gives "mp4". A name without a
                 // dot yields the whole name and falls to default.
