@@ -678,6 +678,12 @@ public partial class Panels_Computer_Dashboard_Dashboard : Visi2PageBase
 
     public class FormlessPage : Visi2PageBase
     {
+        public FormlessPage()
+        {
+            // Mono resolves a control's "~/" address (the slider's script) from its page's path, which a page made in code lacks.
+            AppRelativeVirtualPath = "~/Panels/Computer/Dashboard/Dashboard.aspx";
+        }
+
         public override void VerifyRenderingInServerForm(Control control)
         {
         }

@@ -39,7 +39,7 @@ function setSliderValue(identifier, value) {
     if (range) range.value = value;
     box.querySelector('.hiddenValue input').value = value;
     var url = altavioSliderField(box, 'hiddenPostBackUrl');
-    if (!url) return;
+    if (!url || url === 'disabled') return;
     var xhr = new XMLHttpRequest();
     xhr.open('POST', url, true);
     xhr.setRequestHeader('Content-Type', 'application/json; charset=utf-8');

@@ -11,7 +11,9 @@ function setPanelParams(gridMove, gridResize, refreshMs, clickRefreshs, clickRef
     altavioPanel.grid = parseInt(gridMove, 10) || 1;
 }
 
+// On load and resize: the page takes the window's height, so that a right click anywhere on the panel reaches the body.
 function initPanel() {
+    document.body.style.minHeight = (window.innerHeight - 16) + 'px';
 }
 
 function altavioPanelPrgMode() {
@@ -30,6 +32,13 @@ function altavioPanelClick(target, event) {
 
 function panelelementMouseDown(div, e) {
     if (altavioPanelPrgMode()) {
+        // A double click opens the element in its editor (EditElementButton, ClickEditElement).
+        if (e.detail === 2) {
+            altavioPanel.moving = null;
+            document.getElementById('Param1').value = div.id;
+            document.getElementById('EditElementButton').click();
+            return;
+        }
         altavioPanel.moving = { div: div, x: e.clientX - div.offsetLeft, y: e.clientY - div.offsetTop, moved: false };
         return;
     }

@@ -19,3 +19,65 @@ function removeWidget(button) {
         window.location.reload();
     });
 }
+
+/* ---- the add-widget pop-up (DashboardWidgetPopUp.ascx): a kind's button lists the devices of that kind that
+   are not yet on the dashboard (Dashboard.aspx/LoadType), a device's button shows its form (LoadCreatePage),
+   and the form's OK button adds the widget (CreateType) ---- */
+
+var altavioNewWidgetType = null;
+
+// The pop-up's area for what the page methods answer (below the kinds' buttons).
+function altavioNewWidgetArea() {
+    var popup = document.querySelector('.popupAddNew') || document.body;
+    var area = popup.querySelector('.altavio-widget-choice');
+    if (!area) {
+        area = document.createElement('div');
+        area.className = 'altavio-widget-choice';
+        popup.appendChild(area);
+    }
+    return area;
+}
+
+function altavioNewWidgetShow(html) {
+    if (html === null || html === '[Err]') return;
+    // jQuery runs the answer's own scripts (the form's slider).
+    $(altavioNewWidgetArea()).html(html);
+}
+
+function LoadPopupType(type) {
+    altavioNewWidgetType = type;
+    altavioPageMethod('Dashboard.aspx/LoadType', { data: JSON.stringify({ type: type }) }, altavioNewWidgetShow);
+}
+
+function LoadPopupCreatePage(button) {
+    var data = { type: altavioNewWidgetType, entryName: altavioElement(button).getAttribute('entryName') };
+    altavioPageMethod('Dashboard.aspx/LoadCreatePage', { data: JSON.stringify(data) }, altavioNewWidgetShow);
+}
+
+// The form's name, priority and smallest screen size go to CreateType; the dashboard then shows the new widget.
+function createWidgetElement(button) {
+    var area = altavioNewWidgetArea();
+    var name = area.querySelector('.displayNameTxt');
+    var prio = area.querySelector('select[id$=PriorityDropdown]');
+    var visibility = area.querySelector('.newSlider .hiddenValue input');
+    var data = {
+        type: altavioNewWidgetType, Name: altavioElement(button).getAttribute('entryName'),
+        Description: name ? name.value : '', Prio: prio ? prio.value : '0', DisplaySetting: visibility ? visibility.value || '0' : '0'
+    };
+    altavioPageMethod('Dashboard.aspx/CreateType', { data: JSON.stringify(data) }, function (answer) {
+        if (answer === 'Success') {
+            window.location.reload();
+        } else {
+            altavioAlert(answer);
+        }
+    });
+}
+
+// Back: the kinds' buttons again.
+function resetPopup() {
+    altavioNewWidgetArea().innerHTML = '';
+}
+
+// The add button shows the pop-up (its size is the style sheets' matter, which are not in the tree).
+function SetHeightBasedOnWindow() {
+}
