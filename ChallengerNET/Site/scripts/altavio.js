@@ -465,12 +465,16 @@ function InitAnimatedList(panel) {
    device is inserted, hidden, shown again or asked to identify itself through AjaxInsertElement.aspx,
    on the map and at the place the page was opened for ---- */
 
-function altavioInsertCall(method, interfaceName, deviceName, displayName) {
+function altavioInsertData(interfaceName, deviceName, displayName) {
     var field = function (id) { var el = document.getElementById(id); return el ? el.value : ''; };
-    var data = {
+    return {
         InterfaceName: interfaceName, DeviceName: deviceName, DisplayName: displayName,
         Map: field('InsertNewElementsHiddenMap'), PosX: field('InsertNewElementsHiddenPosX'), PosY: field('InsertNewElementsHiddenPosY')
     };
+}
+
+function altavioInsertCall(method, interfaceName, deviceName, displayName) {
+    var data = altavioInsertData(interfaceName, deviceName, displayName);
     altavioPageMethod(altavioRoot + 'Panels/Computer/Assistants/InsertElement/AjaxInsertElement.aspx/' + method, { data: JSON.stringify(data) }, function (answer) {
         if (answer) {
             altavioAlert(answer);
@@ -501,6 +505,54 @@ function CallInsertDevice(interfaceName, deviceName, displayName) { altavioInser
 function CallHideDevice(interfaceName, deviceName) { altavioInsertCall('HideDevice', interfaceName, deviceName); }
 function CallUnhideDevice(interfaceName, deviceName) { altavioInsertCall('UnhideDevice', interfaceName, deviceName); }
 function CallIdentifyDevice(interfaceName, deviceName) { altavioInsertCall('IdentifyDevice', interfaceName, deviceName); }
+
+// The expert mode's "insert the selected devices" (the page's own CallInsertDeviceForAllSelected splits each id at
+// "_" and hands "btnNewElementMulti~<interface>~<device>" to UserControlMethodParam): the ticked cards' names, each
+// escaped so that a "_" in a name stays inside its part.
+function altavioInsertId(name) {
+    return encodeURIComponent(name).replace(/_/g, '%5F');
+}
+
+function GetDeviceIdsForSelectedCards() {
+    var ids = [];
+    var cards = document.querySelectorAll('.deviceEntry');
+    for (var i = 0; i < cards.length; i++) {
+        var box = cards[i].querySelector('.ChkBoxClass input, input.ChkBoxClass');
+        if (box && box.checked) {
+            ids.push(altavioInsertId(cards[i].getAttribute('data-interfacename')) + '_' + altavioInsertId(cards[i].getAttribute('data-devicename')));
+        }
+    }
+    return ids;
+}
+
+// One device through AjaxInsertElement.aspx/InsertMultipleDevices, with the name its card's text box holds; then
+// the answer's script (UserControlMethodResponse); the page shows what is left once every call has answered.
+var altavioInsertPending = 0, altavioInsertFailed = false;
+
+function UserControlMethodParam(command, async, onOk, onFail) {
+    var part = command.split('~');
+    var interfaceName = decodeURIComponent(part[1]), deviceName = decodeURIComponent(part[2]);
+    var displayName = '';
+    var cards = document.querySelectorAll('.deviceEntry');
+    for (var i = 0; i < cards.length; i++) {
+        if (cards[i].getAttribute('data-interfacename') === interfaceName && cards[i].getAttribute('data-devicename') === deviceName) {
+            var box = cards[i].querySelector('input[type=text]');
+            displayName = box ? box.value : '';
+        }
+    }
+    altavioInsertPending++;
+    altavioPageMethod(altavioRoot + 'Panels/Computer/Assistants/InsertElement/AjaxInsertElement.aspx/InsertMultipleDevices',
+        { data: JSON.stringify([altavioInsertData(interfaceName, deviceName, displayName)]) }, function (answer, status) {
+            new Function(status === 200 && !answer ? onOk : onFail)();
+            if (--altavioInsertPending > 0) return;
+            if (altavioInsertFailed) altavioAlert(answer || String(status));
+            window.location.reload();
+        });
+}
+
+function UserControlMethodResponse(response) {
+    if (/~Fail$/.test(response)) altavioInsertFailed = true;
+}
 
 /* ---- the function wizard (FunctionWizards/NewAssistant.aspx) over the shell: the program text
    travels through the session (Main/AjaxUpdate.aspx SetStringToSession, GetStringFromSession) ---- */
@@ -550,6 +602,40 @@ function selectTabWhenLoaded(index) {
     var links = document.querySelectorAll('a[href$="_DivTab"]');
     var tab = links[index] ? document.getElementById(links[index].getAttribute('href').substring(1)) : null;
     if (tab) tab.scrollIntoView();
+}
+
+/* ---- rooms: the rooms assistant's map entries (Assistants/Rooms/MapEntry.ascx, RoomEntry.ascx) and the room
+   choice of the configuration pages (UserControls/RoomAssign.ascx, its new room through its save button) ---- */
+
+// A map's button shows or hides its rooms.
+function toogleRoomView(button) {
+    var box = $(button).closest('.mainMapDiv').find('.roomContainer')[0];
+    if (box) box.style.display = box.style.display === 'none' ? '' : 'none';
+}
+
+// A room's cancel button: its name as it was.
+function resetRoomName(button) {
+    var entry = $(button).closest('.roomEntryDiv');
+    entry.find('input[type=text]').val(entry.find('.hiddenOrigDiv input').val());
+}
+
+// The room choice's "new room" shows the box for its name.
+document.addEventListener('change', function (e) {
+    var list = e.target;
+    if (!list.classList || !list.classList.contains('roomDropDownList')) return;
+    var box = $(list).closest('.RoomAssignDiv').find('.addNewRoomDiv')[0];
+    if (box) box.style.display = list.value === '{new}' ? '' : 'none';
+});
+
+function ClickSave(button) {
+    $(button).closest('.RoomAssignDiv').find('.saveBtnDiv input')[0].click();
+}
+
+function cancelAddNewRoom(button) {
+    var div = $(button).closest('.RoomAssignDiv');
+    div.find('.NewRoomTxtBox').val('');
+    div.find('.addNewRoomDiv')[0].style.display = 'none';
+    div.find('.roomDropDownList').val(div.find('input[type=hidden]').val());
 }
 
 /* ---- the rename and address pop-ups (Assistants/Common) ---- */
