@@ -81,3 +81,40 @@ function resetPopup() {
 // The add button shows the pop-up (its size is the style sheets' matter, which are not in the tree).
 function SetHeightBasedOnWindow() {
 }
+
+/* ---- the dashboard's settings pop-up (DashboardConfig.ascx): a category's button shows or hides its entries, and
+   an entry's button puts it into the dashboard's menu or takes it out (Dashboard.aspx/CreateRemoveMenuItem) ---- */
+
+function altavioToggleShown(el, shown) {
+    if (!el) return;
+    if (shown === undefined) shown = window.getComputedStyle(el).display === 'none';
+    el.style.display = shown ? 'block' : 'none';
+}
+
+// The first element of the selector after the button (the page's nesting is not to be relied on).
+function altavioNextOf(button, selector) {
+    var el = altavioElement(button), all = document.querySelectorAll(selector);
+    for (var i = 0; i < all.length; i++) {
+        if (el.compareDocumentPosition(all[i]) & (Node.DOCUMENT_POSITION_FOLLOWING | Node.DOCUMENT_POSITION_CONTAINED_BY)) return all[i];
+    }
+    return null;
+}
+
+function showHideBuilding(button) {
+    altavioToggleShown(altavioNextOf(button, '.buildingSectionDiv'));
+}
+
+function showHideConfigSubMenu(button) {
+    altavioToggleShown(altavioNextOf(button, '.menuSectionDiv'));
+}
+
+function ToogleVisibilityBtn(button) {
+    var el = altavioElement(button);
+    var add = el.getAttribute('btnVisible') !== 'true';
+    var data = { type: el.getAttribute('type'), name: el.getAttribute('entryName'), isCreate: add ? 'true' : 'false' };
+    altavioPageMethod('Dashboard.aspx/CreateRemoveMenuItem', { data: JSON.stringify(data) }, function (answer) {
+        if (answer !== 'ok') return;
+        el.setAttribute('btnVisible', add ? 'true' : 'false');
+        altavioToggleShown(altavioNextOf(el, '.configPart'), add);
+    });
+}

@@ -420,6 +420,16 @@ function setActValue(id, value) {
 
 /* ---- functions the pages' load scripts call ---- */
 
+// The smart icon's preview (ConfigTabVisualisation, SceneElementControl): the picture its address draws.
+function updateElement(divId, url) {
+    var div = document.getElementById(divId);
+    if (!div) return;
+    var img = document.createElement('img');
+    img.src = url;
+    div.innerHTML = '';
+    div.appendChild(img);
+}
+
 // Refreshes an update panel (given by its client id) every ms milliseconds.
 function initTabAutoUpdate(tabIndex, updatePanelClientId, ms) {
     if (!window.Sys || !Sys.WebForms) return;
