@@ -91,15 +91,6 @@ function altavioToggleShown(el, shown) {
     el.style.display = shown ? 'block' : 'none';
 }
 
-// The first element of the selector after the button (the page's nesting is not to be relied on).
-function altavioNextOf(button, selector) {
-    var el = altavioElement(button), all = document.querySelectorAll(selector);
-    for (var i = 0; i < all.length; i++) {
-        if (el.compareDocumentPosition(all[i]) & (Node.DOCUMENT_POSITION_FOLLOWING | Node.DOCUMENT_POSITION_CONTAINED_BY)) return all[i];
-    }
-    return null;
-}
-
 function showHideBuilding(button) {
     altavioToggleShown(altavioNextOf(button, '.buildingSectionDiv'));
 }

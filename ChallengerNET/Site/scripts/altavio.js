@@ -42,6 +42,15 @@ function altavioPageMethod(url, args, done) {
     xhr.send(JSON.stringify(args || {}));
 }
 
+// The first element of the selector after the button (the page's nesting is not to be relied on).
+function altavioNextOf(button, selector) {
+    var el = altavioElement(button), all = document.querySelectorAll(selector);
+    for (var i = 0; i < all.length; i++) {
+        if (el.compareDocumentPosition(all[i]) & (Node.DOCUMENT_POSITION_FOLLOWING | Node.DOCUMENT_POSITION_CONTAINED_BY)) return all[i];
+    }
+    return null;
+}
+
 // An address as the calling page means it (relative to that page).
 function altavioAbsoluteUrl(url) {
     var a = document.createElement('a');
@@ -646,6 +655,24 @@ function cancelAddNewRoom(button) {
     div.find('.NewRoomTxtBox').val('');
     div.find('.addNewRoomDiv')[0].style.display = 'none';
     div.find('.roomDropDownList').val(div.find('input[type=hidden]').val());
+}
+
+/* ---- a device's switch in the sharing list (SharingBoolControl: Sharing.aspx/UpdateSharingEntry) and in the
+   attendance simulation's list (AttendSimEntryControl: AttendSim.aspx/UpdateAttendSimEntry); the entry's type,
+   name and, for sharing, its service stand in the hidden fields after its switch ---- */
+
+function findAndUpdate(button) {
+    var field = function (name) {
+        var div = altavioNextOf(button, '.hiddenContainer' + name);
+        return div ? div.querySelector('input') : null;
+    };
+    var api = field('Api'), value = field('Value');
+    var on = /BoolOnButton$/.test(altavioElement(button).id);
+    var data = { type: field('Type').value, name: field('Name').value, value: on ? 'true' : 'false' };
+    if (api) data.api = api.value;
+    altavioPageMethod(api ? 'Sharing.aspx/UpdateSharingEntry' : 'AttendSim.aspx/UpdateAttendSimEntry', { data: JSON.stringify(data) }, function (answer) {
+        if (answer === true && value) value.value = data.value;
+    });
 }
 
 /* ---- the rename and address pop-ups (Assistants/Common) ---- */
