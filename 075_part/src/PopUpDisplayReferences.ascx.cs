@@ -347,7 +347,7 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
                 returnValue += "SetReader/ConfigReader.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Display:
-                returnValue += "IADisplays/ConfigIADisplays.aspx?entryname=" + entryName;
+                returnValue += "IADisplays/ConfigIADisplay.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Taster:
                 returnValue += "SetTaster/Configtaster.aspx?entryname=" + entryName;
@@ -368,7 +368,7 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
                 returnValue += "../Media/Config/MediaMixers.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Einstellungen_Parameter:
-                returnValue += "SetDeviceControl/ConfigDeviceControl.aspx?Devicecontrol=" + entryName;
+                returnValue += "DeviceControl/ConfigDeviceControl.aspx?devicecontrol=" + entryName;
                 break;
             case HouseBaseType.Szene:
                 returnValue += "Scenes/ConfigScene.aspx?Scene=" + entryName;
