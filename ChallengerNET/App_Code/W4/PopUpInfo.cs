@@ -84,7 +84,9 @@ public partial class PopUpInfo
         { PopUpType.Sensor3Relative, new PopUpInfo(PopUpType.Sensor3Relative, "SetRCU/PopUpRCU.aspx", "SetRCU/ConfigRCU.aspx", "\\Sensors\\RCU") },
         { PopUpType.Sensor4Absolute, new PopUpInfo(PopUpType.Sensor4Absolute, "SetReader/PopUpReader.aspx", "SetReader/ConfigReader.aspx", "\\Sensors\\Reader") },
         { PopUpType.Sensor5Motion, new PopUpInfo(PopUpType.Sensor5Motion, "SetDetector/PopUpDetector.aspx", "SetDetector/ConfigDetector.aspx", "\\Sensors\\Detectors") },
-        { PopUpType.Sensor6UniversalContact, new PopUpInfo(PopUpType.Sensor6UniversalContact, "SetDetector/PopUpDetector.aspx", "SetDetector/ConfigDetector.aspx", "\\Sensors\\Alarm") },
+        // S28b: the contacts of Sensors\Alarm open the alarm sensor's pop-up and configuration (as Alarm's above): the
+        // detector's configuration reads Sensors\Detectors only.
+        { PopUpType.Sensor6UniversalContact, new PopUpInfo(PopUpType.Sensor6UniversalContact, "SetAlarm/PopUpAlarm.aspx", "SetAlarm/ConfigAlarm.aspx", "\\Sensors\\Alarm") },
         { PopUpType.Sensor7UniversalDoorWindow, new PopUpInfo(PopUpType.Sensor7UniversalDoorWindow, "SetDetector/PopUpDetector.aspx", "SetDetector/ConfigDetector.aspx", "\\Sensors\\DoorWindow") },
         { PopUpType.Sensor8UniversalValue, new PopUpInfo(PopUpType.Sensor8UniversalValue, "SetItem/PopUpItem.aspx", "SetItem/ConfigItem.aspx", "\\Sensors\\Items") },
         { PopUpType.Switch12Taster, new PopUpInfo(PopUpType.Switch12Taster, "SetTaster/PopUpTaster.aspx", "SetTaster/ConfigTaster.aspx", "\\Sensors\\Switch") },

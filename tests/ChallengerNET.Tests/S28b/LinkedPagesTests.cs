@@ -8,7 +8,9 @@ using Xunit;
 namespace ChallengerNET.Tests.S28b
 {
     /// <summary>
-    /// Pop-ups a configuration page's button opens (showPopUp in the answer to the click) answer themselves.
+    /// Pages the built pages open answer themselves: a pop-up a configuration page's button opens (showPopUp in the
+    /// answer to the click), a device's configuration its pop-up's button sends the shell's frame to, and the pop-up a
+    /// map symbol names.
     /// </summary>
     [Collection("Site")]
     public class LinkedPagesTests
@@ -37,6 +39,52 @@ namespace ChallengerNET.Tests.S28b
             Assert.Equal(HttpStatusCode.OK, popUp.Response.StatusCode);
             Assert.Contains("parent.hidePopUp();", popUp.Html);
             Assert.Equal("RollerBlind", W4c.ConfigPage.Read(_site, "Actors/Shutter/S28b blind", "ShutterType"));
+        }
+
+        [Fact]
+        public async Task TheRelaysConfigurationShowsItsAddress()
+        {
+            _site.WriteProperty("Actors/Relais/S28b pump", "Address", "4/1/7");
+            HttpClient client = _site.NewClient();
+            string url = await ConfigLink(client, "Panels/Computer/Assistants/SetRelais/PopUpRelais.aspx?path=" + WebUtility.UrlEncode("\\Actors\\Relais\\S28b pump"));
+
+            W6.WebForm config = await W6.WebForm.OpenAsync(client, url);
+
+            Assert.Matches("value=\"4/1/7\"[^>]*TextBoxAddress", config.Html);
+        }
+
+        [Fact]
+        public async Task TheMapsContactOpensTheAlarmSensorsConfiguration()
+        {
+            HttpClient client = _site.NewClient();
+            // The shell's first answer sends the browser back to it with its cookies set; its map menu holds Lost + Found.
+            HttpResponseMessage shell = await client.GetAsync("Panels/Computer/Main/Main.aspx");
+            if (shell.StatusCode == HttpStatusCode.Redirect)
+            {
+                shell = await client.GetAsync(shell.Headers.Location);
+            }
+            Match link = Regex.Match(await shell.Content.ReadAsStringAsync(), "/Visi2/(Panels/Computer/Map/ShowMap\\.aspx\\?map=Lost_And_Found[^\"']*)");
+            Assert.True(link.Success);
+            W6.WebForm map = await W6.WebForm.OpenAsync(client, WebUtility.HtmlDecode(link.Groups[1].Value));
+            Match popUp = Regex.Match(map.Html, "data-type=\"Sensor6UniversalContact\"[^>]*data-popuppage=\"([^\"]*Front\\+window[^\"]*)\"");
+            Assert.True(popUp.Success, map.Html);
+
+            string url = await ConfigLink(client, WebUtility.HtmlDecode(popUp.Groups[1].Value));
+            W6.WebForm config = await W6.WebForm.OpenAsync(client, url);
+
+            Assert.Contains("Front window", config.Html);
+        }
+
+        /// <summary>
+        /// Clicks the pop-up's configuration button and gives the address it sends the shell's frame to.
+        /// </summary>
+        private static async Task<string> ConfigLink(HttpClient client, string popUp)
+        {
+            W6.WebForm form = await W6.WebForm.OpenAsync(client, popUp);
+            await form.ClickAsync(form.Field("ButtonCfg$ImageButton"));
+            Match link = Regex.Match(form.Html, "top\\.setUrlOfCurrentIframe\\('([^']*)'\\)");
+            Assert.True(link.Success, form.Html);
+            return link.Groups[1].Value;
         }
     }
 }
