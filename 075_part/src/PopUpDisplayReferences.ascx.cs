@@ -310,7 +310,8 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
     }
 
     /// <summary>
-    /// Returns the configuration page URL for a type. Types without a case return only the
+    /// Returns the configuration page URL for a type; a type a node's folder gives (Shutter) shares the case of its older
+    /// name (Storen). Types without a case return only the
     /// Assistants folder, with the entry name dropped. entryName is appended without URL encoding.
     /// </summary>
     public string CreateLinkBasedOnType(HouseBaseType type, string entryName)
@@ -323,54 +324,73 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
                 returnValue += "SetRelais/ConfigRelais.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Dimmer:
+            case HouseBaseType.ColorDimmer:
+            case HouseBaseType.TunableWhiteDimmer:
+            case HouseBaseType.CctDimmer:
                 returnValue += "SetDimmer/ConfigDimmer.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Storen:
+            case HouseBaseType.Shutter:
                 returnValue += "SetStoren/ConfigShutter.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Wetterstation:
+            case HouseBaseType.Meteo:
                 returnValue += "SetMeteo/ConfigMeteo.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Direktor:
+            case HouseBaseType.Director:
                 returnValue += "SetDirector/ConfigDirector.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Sensor:
+            case HouseBaseType.Detector:
                 returnValue += "SetDetector/ConfigDetector.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Alarm:
                 returnValue += "SetAlarm/ConfigAlarm.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Videokamera:
+            case HouseBaseType.Camera:
                 returnValue += "VideoCamera/ConfigVideocamera.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Türstation:
+            case HouseBaseType.Reader:
                 returnValue += "SetReader/ConfigReader.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Display:
+            case HouseBaseType.IaDisplay:
                 returnValue += "IADisplays/ConfigIADisplay.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Taster:
+            case HouseBaseType.Switch:
                 returnValue += "SetTaster/Configtaster.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Meldungen:
+            case HouseBaseType.Rcu:
                 returnValue += "SetRcu/ConfigRcu.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Schalter:
+            case HouseBaseType.RcuSender:
                 returnValue += "SetRcuSender/ConfigRcuSender.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Geräte_Control:
+            case HouseBaseType.Indicator:
+            case HouseBaseType.ColorIndicator:
+            case HouseBaseType.IconIndicator:
                 returnValue += "SetIndicator/ConfigIndicator.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Player:
+            case HouseBaseType.MediaTube:
                 returnValue += "../Media/Config/ConfigMediaTube.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.MediaMixer:
                 returnValue += "../Media/Config/MediaMixers.aspx?entryname=" + entryName;
                 break;
             case HouseBaseType.Einstellungen_Parameter:
+            case HouseBaseType.DeviceControl:
                 returnValue += "DeviceControl/ConfigDeviceControl.aspx?devicecontrol=" + entryName;
                 break;
             case HouseBaseType.Szene:
+            case HouseBaseType.Scene:
                 returnValue += "Scenes/ConfigScene.aspx?Scene=" + entryName;
                 break;
         }

@@ -915,9 +915,9 @@ namespace HouseBaseData
          var retVal = new List<string>();
          if (Directory.Exists(HouseBasePath))
          {
-            // Windows file matching ignores case, so lower-casing the pattern does not change the
-            // result.
-            string[] files = Directory.GetFiles(HouseBasePath, searchPattern.ToLower());
+            // File matching ignores case, as on Windows (Mono matches a pattern in its case: Prg_Short.txt for prg*.txt).
+            string pattern = "^" + System.Text.RegularExpressions.Regex.Escape(searchPattern).Replace("\\*", ".*").Replace("\\?", ".") + "$";
+            string[] files = Directory.GetFiles(HouseBasePath).Where(file => System.Text.RegularExpressions.Regex.IsMatch(Path.GetFileName(file), pattern, System.Text.RegularExpressions.RegexOptions.IgnoreCase)).ToArray();
             foreach (string file in files)
             {
                string fileName = Path.GetFileNameWithoutExtension(file);

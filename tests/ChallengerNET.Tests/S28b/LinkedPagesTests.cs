@@ -10,7 +10,7 @@ namespace ChallengerNET.Tests.S28b
     /// <summary>
     /// Pages the built pages open answer themselves: a pop-up a configuration page's button opens (showPopUp in the
     /// answer to the click), a device's configuration its pop-up's button sends the shell's frame to, and the pop-up a
-    /// map symbol names.
+    /// map symbol names, and the configuration of a device the references pop-up lists.
     /// </summary>
     [Collection("Site")]
     public class LinkedPagesTests
@@ -73,6 +73,22 @@ namespace ChallengerNET.Tests.S28b
             W6.WebForm config = await W6.WebForm.OpenAsync(client, url);
 
             Assert.Contains("Front window", config.Html);
+        }
+
+        [Fact]
+        public async Task TheReferencesPopUpOpensTheReferringSwitchsConfiguration()
+        {
+            // The sample's switch turns the sample relay on (Sensors/Switch/SampleSwitch/Prg_Short.txt).
+            HttpClient client = _site.NewClient();
+            W6.WebForm config = await W6.WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetRelais/ConfigRelais.aspx?entryname=SampleRelais");
+            await config.ClickAsync(config.Field("ButtonShowReferences$ImageButton"));
+            Match link = Regex.Match(config.Html, "window\\.location\\.href=&#39;([^&]*SampleSwitch.*?)&#39;");
+            Assert.True(link.Success, config.Html);
+
+            HttpResponseMessage response = await client.GetAsync(WebUtility.HtmlDecode(link.Groups[1].Value));
+
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+            Assert.Contains("Sample switch: a short press", await response.Content.ReadAsStringAsync());
         }
 
         /// <summary>
