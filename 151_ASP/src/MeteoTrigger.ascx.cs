@@ -187,7 +187,7 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoTrigger : System.W
         home += "&trigger=" + Visi2Helper.UrlEncode(this.Trigger.EntryName);
         // The back address itself carries an encoded back address, so the configuration page can
         // return here with GoToTrigger set and keep the outer BackAds.
-        home += "&BackAds=" + Visi2Helper.UrlEncode("../" + PopUpInfo.Get(PopUpType.Meteo).ConfigPage + "?entryname=" + Visi2Helper.UrlEncode(this.MeteoEntryName) + "&GoToTrigger=YesPlease&&BackAds=" + this.Request.QueryString["BackAds"]);
+        home += "&BackAds=" + Visi2Helper.UrlEncode(PopUpInfo.Get(PopUpType.Meteo).ConfigPage + "?entryname=" + Visi2Helper.UrlEncode(this.MeteoEntryName) + "&GoToTrigger=YesPlease&&BackAds=" + this.Request.QueryString["BackAds"]);
 
         ScriptManager.RegisterStartupScript(this.Page, this.GetType(), string.Empty,
             "top.setUrlOfCurrentIframe('" + HttpUtility.JavaScriptStringEncode(home) + "');",

@@ -1,3 +1,4 @@
+using System;
 using System.Collections.Generic;
 using System.Net;
 using System.Net.Http;
@@ -10,7 +11,8 @@ namespace ChallengerNET.Tests.S28b
     /// <summary>
     /// Pages the built pages open answer themselves: a pop-up a configuration page's button opens (showPopUp in the
     /// answer to the click), a device's configuration its pop-up's button sends the shell's frame to, and the pop-up a
-    /// map symbol names, and the configuration of a device the references pop-up lists.
+    /// map symbol names, the configuration of a device the references pop-up lists, and the address a configuration
+    /// page's back button returns to.
     /// </summary>
     [Collection("Site")]
     public class LinkedPagesTests
@@ -89,6 +91,30 @@ namespace ChallengerNET.Tests.S28b
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             Assert.Contains("Sample switch: a short press", await response.Content.ReadAsStringAsync());
+        }
+
+        [Fact]
+        public async Task TheMeteoTriggersBackAddressIsTheSensorsConfiguration()
+        {
+            _site.WriteProperty("Sensors/Meteo/S28b roof/Triggers/Frost", "Rule", "VALUE < 0");
+            HttpClient client = _site.NewClient();
+            W6.WebForm meteo = await W6.WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetMeteo/ConfigMeteo.aspx?entryname=S28b+roof");
+            await meteo.ClickAsync(meteo.Field("newEditButtonClick"));
+            Match link = Regex.Match(meteo.Html, "top\\.setUrlOfCurrentIframe\\('([^']*)'\\)");
+            Assert.True(link.Success, meteo.Html);
+            // The shell's frame takes the address from the shell (Panels/Computer/Main/Main.aspx).
+            var trigger = new Uri(new Uri(client.BaseAddress, "Panels/Computer/Main/Main.aspx"), link.Groups[1].Value);
+
+            W6.WebForm config = await W6.WebForm.OpenAsync(client, trigger.PathAndQuery);
+            // The address its back and save buttons return to.
+            string backAds = WebUtility.HtmlDecode(Regex.Match(config.Html, "name=\"ctl00\\$ConfigTabs\\$BackAds\" value=\"([^\"]*)\"").Groups[1].Value);
+            HttpResponseMessage back = await client.GetAsync(new Uri(trigger, backAds).PathAndQuery);
+            // The configuration asked to go to its triggers opens itself on their tab.
+            Assert.Equal(HttpStatusCode.Redirect, back.StatusCode);
+            back = await client.GetAsync(back.Headers.Location);
+
+            Assert.Equal(HttpStatusCode.OK, back.StatusCode);
+            Assert.Contains("meteoTrigger", await back.Content.ReadAsStringAsync());
         }
 
         /// <summary>
