@@ -24,7 +24,12 @@
 </head>
 <body style="padding-right:0px;background-color:white">
     <form id="MainForm" runat="server">
-        <asp:ScriptManager ID="MainScriptManager" runat="server"></asp:ScriptManager>
+        <asp:ScriptManager ID="MainScriptManager" runat="server">
+            <%-- The camera picture's scripts use jQuery. --%>
+            <Scripts>
+                <asp:ScriptReference Path="~/scripts/jquery/jquery-2.1.4.min.js" />
+            </Scripts>
+        </asp:ScriptManager>
         <uc4:CameraPicture ID="CameraPicture" runat="server" />
     </form>
 </body>

@@ -34,7 +34,7 @@ public partial class Panels_Computer_Assistants_VideoCamera_CameraWindow {
     /// Automatisch generiertes Feld.
     /// Zum Ändern den Designer (Panels/Computer/Assistants/VideoCamera/CameraWindow.aspx.designer.cs).
     /// </remarks>
-    protected global::ASP.usercontrols_camerapicture_ascx CameraPicture;
+    protected global::UserControls_CameraPicture CameraPicture;
     
     /// <summary>
     /// MainForm-Steuerelement.

@@ -9,7 +9,7 @@ public class Panels_Computer_Assistants_VideoCamera_ViewVideoCamera : Visi2PageB
 {
     private const int DEFAULT_WIDTH = 700;
 
-    protected global::ASP.usercontrols_camerapicture_ascx CameraPicture;
+    protected global::UserControls_CameraPicture CameraPicture;
 
     protected global::ASP.usercontrols_button_ascx ButtonCfg;
 

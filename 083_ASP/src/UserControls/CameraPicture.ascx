@@ -5,7 +5,8 @@
     <div id="DivCameraPicture" runat="server">
         <img id="CameraPicture" runat="server" alt="" src="" style="width:100%;height:100%" />
     </div>
-    <div id="DivFooter" runat="server" style="position:absolute;bottom:0;width:100%;height:40px;background-color:#ffffff;background-color:rgba(255, 255, 255, 0.2);display:none">
+    <%-- Mono's style parser refuses a property named twice (its white fallback colour is left out). --%>
+    <div id="DivFooter" runat="server" style="position:absolute;bottom:0;width:100%;height:40px;background-color:rgba(255, 255, 255, 0.2);display:none">
         <asp:UpdatePanel ID="UpdatePanel" runat="server" UpdateMode="conditional">
             <ContentTemplate>
                 <asp:HiddenField ID="HiddenFieldRefreshSpeedInMs" runat="server" />
