@@ -699,3 +699,140 @@ function toggleButtons(buttonId) {
     var button = document.getElementById(buttonId);
     if (button) button.style.opacity = '0.6';
 }
+
+/* ---- lists that keep their scroll position over a postback in the page's hidScroll field: the records' table
+   (LogAndRecord/Records.aspx: tableDiv), the statistics pop-up's file list and the CSV pop-up (FilePanel, with
+   its header TitlePanel), a group's entries (EntriesPanel) ---- */
+
+function altavioById(id) {
+    return document.getElementById(id) || document.querySelector('[id$="_' + id + '"]');
+}
+
+// After a postback: the list back at the position kept; its scrolling kept from now on.
+function fScrollMove(panelId) {
+    var panel = panelId ? altavioById(panelId) : null, field = altavioById('hidScroll');
+    if (!panel || !field) return;
+    panel.scrollTop = parseInt(field.value, 10) || 0;
+    panel.onscroll = panel.onscroll || function () { field.value = panel.scrollTop; };
+}
+
+// Before a record's postback: the table's position kept.
+function PreserveScroll(divId, pos) {
+    var div = altavioById(divId), field = altavioById('hidScroll');
+    if (field) field.value = div ? div.scrollTop : pos;
+}
+
+// The CSV pop-up: its header follows the list's sideways scrolling, and the list the header's.
+function SetScroll() {
+    var list = altavioById('FilePanel'), head = altavioById('TitlePanel'), field = altavioById('hidScroll');
+    if (!list) return;
+    if (head) head.scrollLeft = list.scrollLeft;
+    if (field) field.value = list.scrollTop;
+}
+
+function SetScrollTopToLower() {
+    var list = altavioById('FilePanel'), head = altavioById('TitlePanel');
+    if (list && head) list.scrollLeft = head.scrollLeft;
+}
+
+/* ---- the icon chooser (UserControls/IconSelecter.ascx with its IconSelecterPopUp.ascx): a category's button
+   shows its icons; an icon's click puts its class (tmi-...) into the chooser that opened the pop-up (its hidden
+   SelectedIcon field, which the page saves, and its preview) ---- */
+
+function showIconCategory(button) {
+    var box = altavioNextOf(button, '.IconConainter');
+    if (box) box.style.display = box.style.display === 'none' ? '' : 'none';
+}
+
+function selectedIcon(tile) {
+    var el = altavioElement(tile), panel = $(el).closest('.iconMainPanel');
+    var icon = (el.className.match(/\btmi-\S+/) || [''])[0];
+    panel.find('input[type=hidden]').first().val(icon);
+    var trigger = panel.data('triggerSelector');
+    var chooser = trigger ? $(trigger).closest('.selectIcon').parent() : $();
+    chooser.find('.hiddenSelectedIcon input').val(icon);
+    chooser.find('.iconPreview').attr('class', 'iconPreview ' + icon);
+    panel.fadeOut();
+}
+
+/* ---- the new-device assistant: "show all devices" shows the devices the user hid (FoundDevice: hiddenByUser) ---- */
+
+function showAllDevices() {
+    _showAllDevices = true;
+    var hidden = document.querySelectorAll('.deviceEntry.hiddenByUser');
+    for (var i = 0; i < hidden.length; i++) hidden[i].style.display = '';
+}
+
+/* ---- the Hue gateway page (InsertElement/HuePage.aspx): the pairing overlay's cancel closes it ---- */
+
+function HidePairingOverlay() {
+    var overlay = document.querySelector('.PageHuePairingOverlay');
+    if (overlay) overlay.style.display = 'none';
+}
+
+/* ---- the ecology page (Assistants/Ecology/Ecology.aspx): the assistant's answers into the page's boxes, which
+   its save button stores. The building year's value is its use per m², the heating's "type;price;emission",
+   the electricity's its emission; the bio share counts for gas, the annual performance for a heat pump ---- */
+
+function ApplyAssistantValue() {
+    var value = function (id) { var el = document.getElementById(id); return el ? el.value : ''; };
+    var set = function (id, v) { var el = altavioById(id); if (el) el.value = v; };
+    var setText = function (id, v) { var el = document.getElementById(id); if (el) el.textContent = v; };
+    var heater = value('PopUpDropDownBuildingHeater').split(';');
+    var bio = heater[0] === 'Gas' ? value('PopUpTextBoxBio') : '0';
+    var jaz = heater[0] === 'Wp' ? value('PopUpTextBoxJaz') : '0';
+    set('TextBoxEnergyUssageM2', value('PopUpDropDownBuildingYear'));
+    set('TextBoxBuildingSize', value('PopUpBuildingSize'));
+    if (heater.length === 3) {
+        set('TextBoxHeatingCost', heater[1]);
+        set('TextBoxCO2Ussage', heater[2]);
+    }
+    set('HiddenBio', bio);
+    setText('LabelBioMix', bio);
+    set('HiddenJaz', jaz);
+    setText('LabelHeatingJaz', jaz);
+    set('EnergyCost', value('PopUpTextBoxEnergyCost'));
+    set('TextBoxEnergyEmissions', value('PopUpListBoxTypeOfElectricity'));
+}
+
+/* ---- the play area of a media tube (Media/AudioPlay.ascx, in the tube's pop-up PopUpMedia.aspx and on
+   Audio.aspx): its buttons go to Audio.aspx's page methods for the tube in its HEntry field (SetCommand
+   {what, value, tube}; UpdateSettings and Update tell what is on) ---- */
+
+var altavioAudioAjax = altavioRoot + 'Panels/Computer/Media/Audio.aspx/';
+
+function altavioAudioCall(method, data, done) {
+    var entry = document.querySelector('.hiddenFieldEntry input[type=hidden]');
+    data.tube = entry ? entry.value : '';
+    altavioPageMethod(altavioAudioAjax + method, { data: JSON.stringify(data) }, done);
+}
+
+function ajaxSendCommand(what, value) {
+    altavioAudioCall('SetCommand', { what: what, value: String(value) });
+}
+
+// Play or pause, as the tube plays now (Update: "line1|line2|<nothing plays>|...").
+function playMusic() {
+    altavioAudioCall('Update', {}, function (answer) {
+        var idle = answer ? answer.split('|')[2] === 'True' : true;
+        ajaxSendCommand(idle ? 'play' : 'pause', 0);
+    });
+}
+
+// Mute, shuffle and repeat switch what UpdateSettings reports ("volume|treble|bass|balance|muted|shuffle|repeat").
+function altavioAudioToggle(what, index) {
+    altavioAudioCall('UpdateSettings', {}, function (answer) {
+        var on = answer ? answer.split('|')[index] === 'True' : false;
+        ajaxSendCommand(what, on ? 'false' : 'true');
+    });
+}
+
+function toggleMute() { altavioAudioToggle('mute', 4); }
+function toggleShuffle() { altavioAudioToggle('shuffle', 5); }
+function toggleRepeat() { altavioAudioToggle('repeat', 6); }
+
+// The sound settings (Audio.aspx's sliders) shown or hidden.
+function showSettings() {
+    var box = document.getElementById('Settings');
+    if (box) box.style.display = box.style.display === 'none' ? '' : 'none';
+}

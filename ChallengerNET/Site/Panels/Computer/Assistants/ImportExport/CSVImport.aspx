@@ -8,6 +8,7 @@
 <html>
 <head runat="server">
   <link id="AltaVioStyleSheet" runat="server" href="~/css/altavio.css" rel="stylesheet" type="text/css" />
+  <script type="text/javascript" src="<%= Page.ResolveUrl("~/scripts/altavio.js?rev16382") %>"></script>
 </head>
 <body>
   <form id="form" runat="server">
