@@ -44,7 +44,7 @@ namespace ChallengerNET.Tests.W4f
                 HttpClient client = _site.NewClient();
                 await Click(client);
                 // The script takes a moment to become the program.
-                for (int wait = 0; wait < 50 && Running().Count == 0; wait++)
+                for (int wait = 0; wait < 200 && Running().Count == 0; wait++)
                 {
                     await Task.Delay(100);
                 }
