@@ -2,14 +2,17 @@
  * mobile-map-popups.js: the functions the device pop-ups on PopUpMap2.master call as they load
  * (PopUpShutter, PopUpDirector, PopUpDimmer: registerPopupEvents, initDefaultButtons,
  * registerDefaultButtonEvents), written from their code-behinds. The pop-up's box
- * (.ib_mobile_ButtonContainer) names its node (data-subpath); the buttons send the map's page
+ * (.ib_mobile_ButtonContainer; on the mobile map the device button it opens in, mobile.js calling these)
+ * names its node (data-subpath); the buttons send the map's page
  * methods ~/Panels/Computer/Map/AjaxUpdate.aspx (SetShutter, SetDirector). Needs altavio.js.
  */
 
 var mobileMapAjax = '/Visi2/Panels/Computer/Map/AjaxUpdate.aspx/';
 
+// On the mobile map the open pop-up stands in its device button (.ib_mobileButton), which names the node.
 function mobilePopUpBox() {
-    return document.querySelector('.ib_mobile_ButtonContainer[data-subpath]');
+    var open = document.querySelector('.ib_mobileButton[data-subpath] .ib_mobile_ButtonConfiguration');
+    return open ? open.closest('.ib_mobileButton') : document.querySelector('.ib_mobile_ButtonContainer[data-subpath]');
 }
 
 function mobileButton(parent, text, onclick) {
@@ -38,12 +41,13 @@ function registerPopupEvents() {
 function initDefaultButtons() {
     var box = mobilePopUpBox();
     if (!box || !box.hasAttribute('data-slowsteps') || box.querySelector('.ib_mobile_button')) return;
+    var parent = box.querySelector('.ib_mobile_ButtonConfiguration') || box;
     var value = document.createElement('span');
     value.className = 'ib_mobile_value';
     value.textContent = box.getAttribute('data-procvalue');
-    mobileButton(box, '-', function () { mobileSetDirector(box, value, -1); });
-    box.appendChild(value);
-    mobileButton(box, '+', function () { mobileSetDirector(box, value, 1); });
+    mobileButton(parent, '-', function () { mobileSetDirector(box, value, -1); });
+    parent.appendChild(value);
+    mobileButton(parent, '+', function () { mobileSetDirector(box, value, 1); });
 }
 
 function registerDefaultButtonEvents() {

@@ -94,6 +94,8 @@ function mobileBind() {
             if (!controls[m].offsetWidth || !controls[m].offsetHeight) icon.textContent = ' ' + name + ' ';
         }
     }
+    // A pop-up the map opened (a partial postback) gets its device's buttons (mobile-map-popups.js).
+    if (window.registerPopupEvents) { registerPopupEvents(); initDefaultButtons(); }
     mobileUpdateButtons();
 }
 
