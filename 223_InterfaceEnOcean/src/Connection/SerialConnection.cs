@@ -1,6 +1,5 @@
 using System;
 using System.IO.Ports;
-using System.Threading;
 using Interface_ConradRelay.Connection;
 
 namespace Interface_EnOcean.Connection
@@ -33,9 +32,7 @@ namespace Interface_EnOcean.Connection
         public void OpenConnection()
         {
             _Port.Open();
-            Thread reader = new Thread(ReadPort);
-            reader.IsBackground = true;
-            reader.Start();
+            SerialPortReader.Start(_Port, OnDataReceived);
             OnConnectionStateChanged();
         }
 
@@ -68,30 +65,11 @@ namespace Interface_EnOcean.Connection
             }
         }
 
-        /// <summary>
-        /// Reads the port on its own thread and raises DataReceived with each block of bytes, as
-        /// SerialPort.DataReceived, which Mono never raises, would. It ends when the port closes.
-        /// </summary>
-        private void ReadPort()
+        private void OnDataReceived(byte[] bytes)
         {
-            byte[] buffer = new byte[256];
-            while (true)
+            if (DataReceived != null)
             {
-                int count;
-                try
-                {
-                    count = _Port.Read(buffer, 0, buffer.Length);
-                }
-                catch (Exception)
-                {
-                    return;
-                }
-                byte[] bytes = new byte[count];
-                Array.Copy(buffer, bytes, count);
-                if (DataReceived != null)
-                {
-                    DataReceived(this, new DataReceivedEventArgs(bytes));
-                }
+                DataReceived(this, new DataReceivedEventArgs(bytes));
             }
         }
     }

@@ -1,6 +1,5 @@
 using System;
 using System.IO.Ports;
-using System.Threading;
 
 namespace Interface_ConradRelay.Connection
 {
@@ -27,9 +26,7 @@ namespace Interface_ConradRelay.Connection
         public void OpenConnection()
         {
             _Port.Open();
-            Thread reader = new Thread(ReadPort);
-            reader.IsBackground = true;
-            reader.Start();
+            SerialPortReader.Start(_Port, OnDataReceived);
             if (ConnectionStateChanged != null)
             {
                 ConnectionStateChanged(this, new ConnectionStateEventArgs(_Port.IsOpen, ShortDisplayText));
@@ -46,30 +43,11 @@ namespace Interface_ConradRelay.Connection
             _Port.Write(bytes, 0, bytes.Length);
         }
 
-        /// <summary>
-        /// Reads the port on its own thread and raises DataReceived with each block of bytes, as
-        /// SerialPort.DataReceived, which Mono never raises, would. It ends when the port closes.
-        /// </summary>
-        private void ReadPort()
+        private void OnDataReceived(byte[] bytes)
         {
-            byte[] buffer = new byte[256];
-            while (true)
+            if (DataReceived != null)
             {
-                int count;
-                try
-                {
-                    count = _Port.Read(buffer, 0, buffer.Length);
-                }
-                catch (Exception)
-                {
-                    return;
-                }
-                byte[] bytes = new byte[count];
-                Array.Copy(buffer, bytes, count);
-                if (DataReceived != null)
-                {
-                    DataReceived(this, new DataReceivedEventArgs(bytes));
-                }
+                DataReceived(this, new DataReceivedEventArgs(bytes));
             }
         }
     }
