@@ -620,8 +620,7 @@ public partial class Visi2Helper
     /// </summary>
     public static bool IsPathWithinHouseBasePath(string path)
     {
-        string folder = Path.GetFullPath(HouseBasePath).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
-        return Path.GetFullPath(path).StartsWith(folder, StringComparison.OrdinalIgnoreCase);
+        return IsPathWithin(path, HouseBasePath);
     }
 
     /// <summary>
@@ -629,7 +628,12 @@ public partial class Visi2Helper
     /// </summary>
     public static bool IsPathWithinTemplatesPath(string path)
     {
-        string folder = Path.GetFullPath(TemplatePath).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
+        return IsPathWithin(path, TemplatePath);
+    }
+
+    private static bool IsPathWithin(string path, string root)
+    {
+        string folder = Path.GetFullPath(root).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
         return Path.GetFullPath(path).StartsWith(folder, StringComparison.OrdinalIgnoreCase);
     }
 }
