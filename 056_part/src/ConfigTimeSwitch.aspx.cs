@@ -156,6 +156,13 @@ public partial class Panels_Computer_Assistants_TimeSwitch_ConfigTimeSwitch : Vi
     {
         UpdateTimes();
         CreateControls();
+
+        // Mono writes an update panel nested in the tab's panel (the entries, dates, assistant) into
+        // the tab's output, which an asynchronous postback sends only when the tab's panel is updated.
+        if (ScriptManager.GetCurrent(Page).IsInAsyncPostBack)
+        {
+            ConfigTabTimeSwitch.UpdatePanel.Update();
+        }
     }
 
     protected void Page_PreRender(object sender, EventArgs e)

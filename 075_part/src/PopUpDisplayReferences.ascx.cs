@@ -68,10 +68,11 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
                     elementToRender = foundItem.Key.ParentNode.ParentNode;
                     houseBaseType = foundItem.Key.ParentNode.ParentNode.HouseBaseType;
                 }
-                // Items that resolved to a real type get a link to that type's configuration page.
+                // Items that resolved to a real type get a link to that type's configuration page
+                // (Unknown: a folder named after no type, such as a time switch's, is none).
                 // The button text still uses the original item's name, while the link uses the
                 // resolved ancestor.
-                if (houseBaseType != default(HouseBaseType) && houseBaseType != HouseBaseType.Ungültig)
+                if (houseBaseType != default(HouseBaseType) && houseBaseType != HouseBaseType.Ungültig && houseBaseType != HouseBaseType.Unknown)
                 {
                     var GoogleTypeName = houseBaseType.ToString("G");
                     // Type headings compare case-insensitively, but the panel, scene and path
@@ -213,7 +214,7 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
                     lastFound = groupHeader;
                     var clickc = "window.location.href='";
                     var click = "/Visi2/Panels/Computer/Assistants/Timeswitch/ConfigTimeSwitch.aspx?TimeSwitch=" +
-                        foundItem.Key.EntryName;
+                        Visi2Helper.UrlEncode(foundItem.Key.HouseBasePath);
                     if (CurrentNode != null)
                     {
                         // The backads parameter carries the current item's own configuration link,

@@ -836,3 +836,46 @@ function showSettings() {
     var box = document.getElementById('Settings');
     if (box) box.style.display = box.style.display === 'none' ? '' : 'none';
 }
+
+/* ---- #40a: the time-switch assistant's start scripts (TimeAssistant.ascx.cs) and the wake-up tab's time buttons (WakeUpConfigTab.ascx.cs) ---- */
+
+// $(...).stripClass('tmi-') takes off each class that starts with the prefix (the icon's class is swapped after it).
+if (window.jQuery) {
+    jQuery.fn.stripClass = function (prefix) {
+        return this.each(function () {
+            this.className = jQuery.grep(this.className.split(/\s+/), function (name) { return name.indexOf(prefix) !== 0; }).join(' ');
+        });
+    };
+}
+
+// Centres the assistant's category buttons (ConfigTypeButtons) in their row.
+function SetCategoryCenter() {
+    var buttons = jQuery('div[id*=_ConfigTypeButtons_Panel]');
+    var width = 0;
+    buttons.first().css('margin-left', '');
+    buttons.each(function () { width += jQuery(this).outerWidth(true); });
+    buttons.first().css('margin-left', Math.max(0, (buttons.parent().width() - width) / 2) + 'px');
+}
+
+// A wake-up tab's time buttons call adjustTime<its time label's id>(hours, minutes): hours and minutes go round the clock
+// each on its own (as the mobile wake-up page's buttons do) and show in the label ("HH : MM") and in the tab's
+// HiddenFieldHour and HiddenFieldMinute, which its save reads.
+function altavioAdjustTime(label, hours, minutes) {
+    var tab = function (name) {
+        return jQuery('input[id$=_' + name + ']').filter(function () { return label.id.indexOf(this.id.substring(0, this.id.length - name.length)) === 0; })[0];
+    };
+    var hour = tab('HiddenFieldHour'), minute = tab('HiddenFieldMinute');
+    var two = function (value) { return (value < 10 ? '0' : '') + value; };
+    hour.value = two(((parseInt(hour.value, 10) || 0) + hours + 24) % 24);
+    minute.value = two(((parseInt(minute.value, 10) || 0) + minutes + 60) % 60);
+    label.textContent = hour.value + ' : ' + minute.value;
+}
+
+if (window.jQuery) {
+    jQuery(function () {
+        jQuery('span[id$=_LabelTime]').each(function () {
+            var label = this;
+            window['adjustTime' + label.id] = function (hours, minutes) { altavioAdjustTime(label, hours, minutes); };
+        });
+    });
+}
