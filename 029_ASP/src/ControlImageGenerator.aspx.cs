@@ -41,6 +41,7 @@ public partial class UserControls_ControlImageGenerator : Page
     }
 
     static PrivateFontCollection _privateFontCollection;
+    static readonly object _fontLock = new object();
 
     protected MemoryStream MkPic()
     {
@@ -321,9 +322,12 @@ public partial class UserControls_ControlImageGenerator : Page
                 Graphics gp = Graphics.FromImage(pic);
                 gp.DrawLine(new Pen(Color.Red, 1f), 0, 0, pic.Width, pic.Height);
                 gp.DrawLine(new Pen(Color.Red, 1f), pic.Width, 0, 0, pic.Height);
-                gp.DrawString("unlizenziert",
-                    GetFont(9f, FontStyle.Regular),
-                    new SolidBrush(Color.Red), 1, pic.Height - 10);
+                lock (_fontLock)
+                {
+                    gp.DrawString("unlizenziert",
+                        GetFont(9f, FontStyle.Regular),
+                        new SolidBrush(Color.Red), 1, pic.Height - 10);
+                }
             }
         }
     }
@@ -400,12 +404,15 @@ public partial class UserControls_ControlImageGenerator : Page
                 }
                 var font = GetFont(symbolSize, FontStyle.Regular, "true-minimalistic-icons");
                 var ch = ConvertTrueMinimalisticIconToChar(symbol);
-                gp.DrawString(
-                    ch.ToString(),
-                    font,
-                    new SolidBrush(textColor),
-                    (newBmp.Width - symbolSize) / 2 - 3,
-                    (newBmp.Height - symbolSize) / 2);
+                lock (_fontLock)
+                {
+                    gp.DrawString(
+                        ch.ToString(),
+                        font,
+                        new SolidBrush(textColor),
+                        (newBmp.Width - symbolSize) / 2 - 3,
+                        (newBmp.Height - symbolSize) / 2);
+                }
             }
         }
 
@@ -465,7 +472,10 @@ public partial class UserControls_ControlImageGenerator : Page
                     drawFormat.Alignment = StringAlignment.Far;
             }
 
-            gp.DrawString(text, font, b, textRect, drawFormat);
+            lock (_fontLock)
+            {
+                gp.DrawString(text, font, b, textRect, drawFormat);
+            }
         }
 
         return newBmp;
@@ -908,7 +918,10 @@ public partial class UserControls_ControlImageGenerator : Page
             drawFormat.LineAlignment = StringAlignment.Center;
             var textFamilyName = Request.QueryString["TextFont"];
             var font = GetFont(textSize, FontStyle.Regular, textFamilyName);
-            gp.DrawString(text, font, b, new Rectangle(5, 0, width - 10, height), drawFormat);
+            lock (_fontLock)
+            {
+                gp.DrawString(text, font, b, new Rectangle(5, 0, width - 10, height), drawFormat);
+            }
         }
 
 
@@ -1317,24 +1330,27 @@ public partial class UserControls_ControlImageGenerator : Page
             familyName = "Netto";
 
 
-        if (_privateFontCollection == null)
+        lock (_fontLock)
         {
-            _privateFontCollection = new PrivateFontCollection();
-
-            _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/roboto-light-webfont.ttf"));
-            _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/roboto-medium-webfont.ttf"));
-            _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/roboto-regular-webfont.ttf"));
-            _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/roboto-thin-webfont.ttf"));
-
-            _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/true-minimalistic-icons.ttf"));
-            if (System.IO.File.Exists(Server.MapPath("~/css/fonts/ufonts.com_netto-webfont.ttf")))
+            if (_privateFontCollection == null)
             {
-                _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/ufonts.com_netto-webfont.ttf"));
-            }
-        }
+                _privateFontCollection = new PrivateFontCollection();
 
-        return _privateFontCollection.Families.FirstOrDefault(fontFamily => fontFamily.Name.Equals(familyName,
-              StringComparison.CurrentCultureIgnoreCase));
+                _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/roboto-light-webfont.ttf"));
+                _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/roboto-medium-webfont.ttf"));
+                _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/roboto-regular-webfont.ttf"));
+                _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/roboto-thin-webfont.ttf"));
+
+                _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/true-minimalistic-icons.ttf"));
+                if (System.IO.File.Exists(Server.MapPath("~/css/fonts/ufonts.com_netto-webfont.ttf")))
+                {
+                    _privateFontCollection.AddFontFile(Server.MapPath("~/css/fonts/ufonts.com_netto-webfont.ttf"));
+                }
+            }
+
+            return _privateFontCollection.Families.FirstOrDefault(fontFamily => fontFamily.Name.Equals(familyName,
+                  StringComparison.CurrentCultureIgnoreCase));
+        }
     }
 
     private static string ConvertColor(string c, string defaultColor = "4F5D65")
