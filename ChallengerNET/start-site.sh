@@ -36,7 +36,7 @@ worker_processes 1;
 daemon on;
 pid $RUN_DIR/nginx.pid;
 error_log $RUN_DIR/nginx-error.log;
-events { worker_connections 64; }
+events { worker_connections 256; }
 http {
     access_log $RUN_DIR/nginx-access.log;
     client_body_temp_path $RUN_DIR/tmp/body;
