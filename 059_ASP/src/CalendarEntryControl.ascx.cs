@@ -124,7 +124,7 @@ public partial class Panels_Computer_Assistants_Calendar_CalendarEntryControl : 
 	private void ReadScipts()
 	{
 		// Read scripts
-		string lScriptsPath = Path.Combine(Visi2Helper.HouseBasePath, global_asax.BaseName, global_asax.DataName, "Computer_Assistants");
+		string lScriptsPath = Path.Combine(Visi2Helper.HouseBasePath, global_asax.BaseName, global_asax.DataName, "Functions");
 
 		if (!Directory.Exists(lScriptsPath))
 		{
@@ -259,7 +259,7 @@ public partial class Panels_Computer_Assistants_Calendar_CalendarEntryControl : 
 
 		HouseBaseAccess lItemProperties = new HouseBaseAccess(
 			System.IO.Path.Combine(Visi2Helper.HouseBasePath, global_asax.BaseName, global_asax.DataName,
-			"Computer_Assistants", ListBoxFunctions.SelectedValue));
+			"Functions", ListBoxFunctions.SelectedValue));
 
 		// A script folder may set its own popup size; without one, 530 by 330 is used.
 		int lWidth = 530;

@@ -412,6 +412,8 @@ public partial class Panels_Computer_Assistants_Calendar_ConfigTabCalendarContro
         PlaceHolderEntries.Controls.Add(control);
         NumberOfControls++;
         UpdateEntriesHeaderAndFooter();
+        // The tab's panel is rendered again with its entries' panel, so the new row shows.
+        ConfigTab.UpdatePanel.Update();
     }
 
     private bool IsCsvImported

@@ -836,3 +836,10 @@ function showSettings() {
     var box = document.getElementById('Settings');
     if (box) box.style.display = box.style.display === 'none' ? '' : 'none';
 }
+
+/* ---- issue 40b: a calendar entry (Calendar/CalendarEntryControl.ascx) puts the focus into its date box ---- */
+
+function tryToFocus(id) {
+    var box = document.getElementById(id);
+    if (box) box.focus();
+}
