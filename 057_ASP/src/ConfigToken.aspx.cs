@@ -182,8 +182,10 @@ public partial class Panels_Computer_Assistants_IdentityManagement_ConfigToken :
         if (Request.QueryString["Token"] == "new") _reader.Command = "Enroll|" + _idName + "|" + HBIdentities.GetNextTokenID() +
             "|" + Request.QueryString["TokenName"] + "|" + (OptionDropDown.SelectedValue ?? "");
         else _reader.Command = "Enroll|" + _idName + "|" + Request.QueryString["Token"] + "||" + (OptionDropDown.SelectedValue ?? "");
-        // Starts the polling that calls Loop on each tick.
+        // Starts the polling that calls Loop on each tick; the timer's panel is drawn again so the
+        // browser gets the running timer.
         TimerAutoPostBack.Enabled = true;
+        UpdatePanelAutoPostBack.Update();
         ButtonStart.Pressed = true;
         HiddenFieldReader.Value = ReaderDropdown.SelectedValue;
     }
@@ -193,6 +195,7 @@ public partial class Panels_Computer_Assistants_IdentityManagement_ConfigToken :
         _reader = HBReader.FindReaderByName(ReaderDropdown.SelectedValue);
         ButtonStart.Pressed = false;
         TimerAutoPostBack.Enabled = false;
+        UpdatePanelAutoPostBack.Update();
         _reader.CommandDone = "";
         _reader.ConsoleOut = "";
         // Clearing Command withdraws the pending enrollment from the reader.
