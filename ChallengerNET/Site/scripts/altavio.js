@@ -837,9 +837,16 @@ function showSettings() {
     if (box) box.style.display = box.style.display === 'none' ? '' : 'none';
 }
 
-/* ---- issue 40b: a calendar entry (Calendar/CalendarEntryControl.ascx) puts the focus into its date box ---- */
+/* ---- issue 40b: a calendar entry's focus (tryToFocus); without the style sheet an empty edit button shows its name ---- */
 
 function tryToFocus(id) {
     var box = document.getElementById(id);
     if (box) box.focus();
 }
+
+document.addEventListener('DOMContentLoaded', function () {
+    var buttons = document.querySelectorAll('.NewEditButton');
+    for (var i = 0; i < buttons.length; i++) {
+        if (!buttons[i].offsetHeight && !buttons[i].firstChild) buttons[i].textContent = 'NewEditButton';
+    }
+});
