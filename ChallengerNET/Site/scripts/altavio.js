@@ -837,7 +837,7 @@ function showSettings() {
     if (box) box.style.display = box.style.display === 'none' ? '' : 'none';
 }
 
-/* ---- #40a: the time-switch assistant's start scripts (TimeAssistant.ascx.cs) and the wake-up tab's time buttons (WakeUpConfigTab.ascx.cs) ---- */
+// The time-switch assistant's start scripts (TimeAssistant.ascx.cs) and the wake-up tab's time buttons (WakeUpConfigTab.ascx.cs).
 
 // $(...).stripClass('tmi-') takes off each class that starts with the prefix (the icon's class is swapped after it).
 if (window.jQuery) {
@@ -879,3 +879,17 @@ if (window.jQuery) {
         });
     });
 }
+
+// A calendar entry's focus (tryToFocus); without the style sheet an empty edit button shows its name.
+
+function tryToFocus(id) {
+    var box = document.getElementById(id);
+    if (box) box.focus();
+}
+
+document.addEventListener('DOMContentLoaded', function () {
+    var buttons = document.querySelectorAll('.NewEditButton');
+    for (var i = 0; i < buttons.length; i++) {
+        if (!buttons[i].offsetHeight && !buttons[i].firstChild) buttons[i].textContent = 'NewEditButton';
+    }
+});
