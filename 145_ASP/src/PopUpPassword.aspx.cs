@@ -64,5 +64,5 @@ public partial class Panels_Computer_Assistants_Security_PopUpPassword : Visi2Pa
 
     protected new System.Web.Profile.DefaultProfile Profile { get { return (System.Web.Profile.DefaultProfile)Context.Profile; } }
     protected new ASP.global_asax ApplicationInstance { get { return (ASP.global_asax)Context.ApplicationInstance; } }
-    public new ASP.masterpages_popupmain_master Master { get { return (ASP.masterpages_popupmain_master)base.Master; } }
+    public new MasterPages_PopUpMain Master { get { return (MasterPages_PopUpMain)base.Master; } }
 }

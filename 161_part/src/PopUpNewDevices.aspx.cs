@@ -24,9 +24,9 @@ public partial class Panels_Computer_ZeroConfig_PopUpNewDevices : Visi2PageBase
 
     #region Master Page Property
 
-    public new ASP.masterpages_popupmain_master Master
+    public new MasterPages_PopUpMain Master
     {
-        get { return (ASP.masterpages_popupmain_master)base.Master; }
+        get { return (MasterPages_PopUpMain)base.Master; }
     }
 
     #endregion Master Page Property

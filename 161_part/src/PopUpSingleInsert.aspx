@@ -1,5 +1,5 @@
 <%@ Page Language="C#" MasterPageFile="~/MasterPages/PopUpMain.master" AutoEventWireup="true" CodeFile="PopUpSingleInsert.aspx.cs" Inherits="Panels_Computer_ZeroConfig_PopUpSingleInsert" %>
-<%@ MasterType VirtualPath="~/MasterPages/PopUpMain.master" %>
+<%@ MasterType TypeName="MasterPages_PopUpMain" %>
 <%@ Register Src="~/UserControls/Button.ascx" TagName="Button" TagPrefix="uc" %>
 
 <asp:Content ID="ContentHead" ContentPlaceHolderID="head" runat="server">

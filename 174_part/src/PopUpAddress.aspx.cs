@@ -262,9 +262,9 @@ public partial class Panels_Computer_Assistants_Common_PopUpAddress :
     #endregion
     #region MasterPage
 
-    public ASP.masterpages_popupmain_master Master
+    public MasterPages_PopUpMain Master
     {
-        get { return ((ASP.masterpages_popupmain_master)base.Master); }
+        get { return ((MasterPages_PopUpMain)base.Master); }
     }
     #endregion
 }

@@ -16,8 +16,8 @@ public partial class Panels_Computer_ZeroConfig_PopUpSingleInsert
     protected global::ASP.usercontrols_button_ascx ButtonBack;
     protected global::ASP.usercontrols_button_ascx ButtonInsert;
 
-    public new global::ASP.masterpages_popupmain_master Master
+    public new global::MasterPages_PopUpMain Master
     {
-        get { return (global::ASP.masterpages_popupmain_master)base.Master; }
+        get { return (global::MasterPages_PopUpMain)base.Master; }
     }
 }

@@ -1,0 +1,39 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Text.RegularExpressions;
+using System.Threading.Tasks;
+using ChallengerNET.Tests.W3g;
+using Xunit;
+
+namespace ChallengerNET.Tests.S37
+{
+    /// <summary>
+    /// The pop-ups on the PopUpMain master, served from its markup: a browser finds their form.
+    /// </summary>
+    [Collection("Site")]
+    public class PopUpMainTests
+    {
+        private readonly SiteFixture _site;
+
+        public PopUpMainTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        [Fact]
+        public async Task TheLanguagePopUpCarriesItsFormAndSaves()
+        {
+            WebForm form = await WebForm.OpenAsync(_site.NewClient(), "Panels/Computer/Main/PopUpLanguage.aspx");
+
+            // The head closes every tag it opens, so the form follows it as a form.
+            Assert.Matches("</head>\\s*<body>\\s*<form method=\"post\" action=\"PopUpLanguage.aspx\" id=\"ctl00_MainForm\">", form.Body);
+            Assert.DoesNotMatch("href=\"[^\"]*<", form.Body);
+
+            string english = Regex.Match(form.Body, "name=\"([^\"]*ImageButton)\"[^>]*src=\"[^\"]*Text=English").Groups[1].Value;
+            await form.PostAsync(new Dictionary<string, string>(), english);
+
+            Assert.Contains("top.location.href", form.Body);
+            Assert.Equal("EN", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors/MMIs/_default/ViewParameter/ActualLanguage.txt")).Trim('\uFEFF'));
+        }
+    }
+}
