@@ -1,4 +1,5 @@
 using System.Collections.Generic;
+using System.Net.Http;
 using System.IO;
 using System.Text.RegularExpressions;
 using System.Threading.Tasks;
@@ -34,6 +35,20 @@ namespace ChallengerNET.Tests.S37
 
             Assert.Contains("top.location.href", form.Body);
             Assert.Equal("EN", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors/MMIs/_default/ViewParameter/ActualLanguage.txt")).Trim('\uFEFF'));
+        }
+
+        [Fact]
+        public async Task ThePopUpLoadsTheScriptThatSendsItsSaveOnce()
+        {
+            HttpClient client = _site.NewClient();
+            string page = await client.GetStringAsync("Panels/Computer/Map/PopUpNewMap.aspx");
+            string src = Regex.Match(page, "src=\"(~/scripts/altavio-ignore-multiple-postbacks\\.js[^\"]*)\"").Groups[1].Value;
+            Assert.NotEmpty(src);
+
+            // Mono's image button posts back from its click and submits the form too: the second request is dropped.
+            string script = await client.GetStringAsync("Panels/Computer/Map/" + src);
+            Assert.Contains("add_initializeRequest", script);
+            Assert.Contains("args.set_cancel(true)", script);
         }
     }
 }
