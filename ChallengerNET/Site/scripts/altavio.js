@@ -455,6 +455,10 @@ function initTabAutoUpdate(tabIndex, updatePanelClientId, ms) {
 function updateScrollButtonsTab() {
 }
 
+// The assisted element editor's save and close: no overlay blocks the page under its pop-up here.
+function hideContentBlocked() {
+}
+
 function contentTableViewAdjust() {
 }
 
