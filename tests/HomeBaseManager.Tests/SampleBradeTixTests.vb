@@ -1,6 +1,9 @@
+Imports System.Reflection
+
 ''' <summary>
 ''' The RalneTo panel (222) as the manager starts it for the sample's ralneTo folder, on a copy of
-''' the sample data root: the sample's BradeTix switch finds the panel list Visualisation/UI-Panels.
+''' the sample data root beside it (the settings beside the manager name ./HouseBase): the sample's
+''' BradeTix switch lists its UI panels, button icons, panel graphics and media folders.
 ''' The data root is a shared setting, so these run alone.
 ''' </summary>
 <CollectionDefinition("Sample BradeTix", DisableParallelization:=True)>
@@ -11,46 +14,44 @@ End Class
 <Collection("Sample BradeTix")>
 Public Class SampleBradeTixTests
 
-    Private Class RecordingListener
-        Inherits TraceListener
-
-        Public ReadOnly Lines As New List(Of String)
-
-        Public Overrides Sub Write(ByVal Message As String)
-            SyncLock Lines
-                Lines.Add(Message)
-            End SyncLock
-        End Sub
-
-        Public Overrides Sub WriteLine(ByVal Message As String)
-            Write(Message)
-        End Sub
-    End Class
+    Private Shared Function Listed(ByVal Switch As Object, ByVal List As String) As String()
+        Return CType(Switch.GetType().GetField(List, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Switch), ArrayList).Cast(Of String)().ToArray()
+    End Function
 
     <Fact>
-    Public Sub TheSwitchFindsThePanelListOfTheSample()
+    Public Sub TheSwitchListsTheSamplesPanelsIconsAndGraphicsWithNoError()
         Dim Sample As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SampleHouseBase")
-        Dim Root As String = Path.Combine(Path.GetTempPath(), "SampleBradeTix-" & Guid.NewGuid().ToString("N"))
+        Dim Run As String = Path.Combine(Path.GetTempPath(), "SampleBradeTix-" & Guid.NewGuid().ToString("N"))
         For Each File As String In Directory.GetFiles(Sample, "*", SearchOption.AllDirectories)
-            Directory.CreateDirectory(Path.GetDirectoryName(Root & File.Substring(Sample.Length)))
-            IO.File.Copy(File, Root & File.Substring(Sample.Length))
+            Directory.CreateDirectory(Path.GetDirectoryName(Run & "/HouseBase" & File.Substring(Sample.Length)))
+            IO.File.Copy(File, Run & "/HouseBase" & File.Substring(Sample.Length))
         Next
-        Dim Listener As New RecordingListener()
-        Dim Saved As String = InterfacesAndClasses.GlobalParameters.HousBaseRoot
-        Trace.Listeners.Add(Listener)
+        ' The errors the start raises on this thread (the manager lists them).
+        Dim Starter As Threading.Thread = Threading.Thread.CurrentThread
+        Dim Errors As New List(Of String)
+        Dim OnError As Action(Of InterfacesAndClasses.ErrorPointer, String, Integer, String, String) =
+            Sub(Pointer, Where, Number, Message, Source)
+                If Threading.Thread.CurrentThread Is Starter Then Errors.Add(Pointer.DisplayName & " " & Where & " " & Message)
+            End Sub
+        Dim SavedRoot As String = InterfacesAndClasses.GlobalParameters.HousBaseRoot
+        Dim SavedFolder As String = Environment.CurrentDirectory
+        AddHandler InterfacesAndClasses.ErrorPointer.ErrorRaised, OnError
         Try
-            InterfacesAndClasses.GlobalParameters.HousBaseRoot = Root
+            Environment.CurrentDirectory = Run
+            InterfacesAndClasses.GlobalParameters.HousBaseRoot = "./HouseBase"
             Dim Panel As New Interface_RalneTo.ralneToMainPanel()
-            Panel.Start(Root, "ralneTo")
+            Panel.Start("./HouseBase", "ralneTo")
 
-            Assert.NotEmpty(Panel.Controls.OfType(Of Interface_RalneTo.bradeTix_4D)())
-            SyncLock Listener.Lines
-                Assert.DoesNotContain(Listener.Lines, Function(Line) Line.Contains("UI-Panels"))
-            End SyncLock
+            Dim Switch As Interface_RalneTo.bradeTix_4D = Panel.Controls.OfType(Of Interface_RalneTo.bradeTix_4D)().Single()
+            Assert.Empty(Errors)
+            Assert.Equal({"Hall"}, Listed(Switch, "houseFolders"))
+            Assert.Equal({"Light"}, Listed(Switch, "fileNames"))
+            Assert.Equal({"Light"}, Listed(Switch, "lightLog"))
         Finally
-            Trace.Listeners.Remove(Listener)
-            InterfacesAndClasses.GlobalParameters.HousBaseRoot = Saved
-            Directory.Delete(Root, True)
+            RemoveHandler InterfacesAndClasses.ErrorPointer.ErrorRaised, OnError
+            Environment.CurrentDirectory = SavedFolder
+            InterfacesAndClasses.GlobalParameters.HousBaseRoot = SavedRoot
+            Directory.Delete(Run, True)
         End Try
     End Sub
 
