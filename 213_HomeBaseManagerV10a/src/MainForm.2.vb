@@ -113,8 +113,8 @@ Partial Public Class MainForm
             Call LoadDevicePanels()
 
             _configAccess = New HouseBaseAccess(GlobalParameters.HousBaseRoot & "/HouseBase.mdb")
-            BackupHour.Value = Val(_configAccess.ReadText("GlobalParameters.Installation", "0"))
-            BackupMin.Value = Val(_configAccess.ReadText("GlobalParameters.RadioCode", "0"))
+            BackupHour.Value = Val(_configAccess.ReadText("GlobalParameters.Installation", "Geo. Lage Breite"))
+            BackupMin.Value = Val(_configAccess.ReadText("GlobalParameters.RadioCode", "Geo. Lage Länge"))
             Dim I As Integer = Val(_configAccess.ReadIntegerText("GlobalParameters.ComputerUartNumber", False))
             ' Clamp the backup interval to 1..60, e.g. 0 becomes 1 and 90 becomes 60.
             If I < 1 Then I = 1
