@@ -101,11 +101,15 @@ namespace InterfacesAndClasses
         }
 
         /// <summary>
-        /// The map position stored in "PosX" and "PosY"; a missing or unreadable value is 0.
+        /// The map position stored in "PosX" and "PosY", as a number or in CSS form ("260px", as the
+        /// visualisation tab writes it); a missing or unreadable value is 0.
         /// </summary>
         public Point ReadPosXY()
         {
-            return new Point(ReadIntegerText("PosX", 0), ReadIntegerText("PosY", 0));
+            int x, y;
+            int.TryParse(ReadText("PosX", "0").Replace("px", string.Empty), out x);
+            int.TryParse(ReadText("PosY", "0").Replace("px", string.Empty), out y);
+            return new Point(x, y);
         }
 
         public void WritePosXY(Point position)

@@ -2,7 +2,9 @@
  * altavio-map.js: the functions ShowMap.aspx calls (written from the page and its code-behind).
  * A device symbol's click runs its single-click program through AjaxUpdate.aspx where it has one,
  * else opens its pop-up (data-popuppage); the edit menu, layer and zoom icons post the page's hidden
- * buttons; in add mode a click on the map places a new element (NewElementButton).
+ * buttons; in add mode a click on the map places a new element (NewElementButton) where it was clicked;
+ * in move mode a symbol (class moveable) is dragged and its new place saved (SavePositionButton).
+ * Positions are those of the symbols' style (left/top in the box the map picture and symbols share).
  */
 
 var altavioMap = { grid: 5, simple: false };
@@ -45,16 +47,60 @@ function altavioMapPrgMode(mode) {
     altavioMapPost('PrgModeButton');
 }
 
+// Move mode: a symbol follows the pointer on the grid; where it is let go, its path and new place go to
+// Param1-Param3 and SavePositionButton saves them.
+function altavioMapDraggable(div) {
+    div.style.touchAction = 'none';
+    div.addEventListener('dragstart', function (e) { e.preventDefault(); });
+    div.addEventListener('pointerdown', function (e) {
+        if (e.button !== 0) return;
+        e.preventDefault();
+        var startX = e.clientX, startY = e.clientY, left = parseInt(div.style.left, 10) || 0, top = parseInt(div.style.top, 10) || 0;
+        var grid = altavioMap.grid, x = left, y = top;
+        div.setPointerCapture(e.pointerId);
+        function move(ev) {
+            x = Math.round((left + ev.clientX - startX) / grid) * grid;
+            y = Math.round((top + ev.clientY - startY) / grid) * grid;
+            div.style.left = x + 'px';
+            div.style.top = y + 'px';
+        }
+        function up() {
+            div.removeEventListener('pointermove', move);
+            div.removeEventListener('pointerup', up);
+            div.removeEventListener('pointercancel', up);
+            if (x === left && y === top) return;
+            document.getElementById('Param1').value = div.getAttribute('data-hbpath');
+            document.getElementById('Param2').value = x;
+            document.getElementById('Param3').value = y;
+            altavioMapPost('SavePositionButton');
+        }
+        div.addEventListener('pointermove', move);
+        div.addEventListener('pointerup', up);
+        div.addEventListener('pointercancel', up);
+    });
+}
+
 function setMapParams(gridSize, isViewModeSimple) {
     altavioMap.grid = parseInt(gridSize, 10) || 1;
     altavioMap.simple = isViewModeSimple;
     var elements = document.querySelectorAll('.mapelement');
     for (var i = 0; i < elements.length; i++) {
+        if (elements[i].altavioBound) continue;
+        elements[i].altavioBound = true;
         (function (div) {
             div.style.opacity = '1';
             div.addEventListener('click', function () { altavioMapElementClick(div, 'click'); });
             div.addEventListener('contextmenu', function (e) { e.preventDefault(); altavioMapElementClick(div, 'popup'); });
+            if (/\bmoveable\b/.test(div.className)) altavioMapDraggable(div);
         })(elements[i]);
+    }
+    // The menus and the map are bound once (a partial postback runs this again).
+    if (altavioMap.bound) return;
+    altavioMap.bound = true;
+    // Without the style sheet the menus' icons are empty boxes: they show their icon's name.
+    var icons = document.querySelectorAll('#DivUpperRight .icon, .EM_AdditionalIcons .icon');
+    for (var k = 0; k < icons.length; k++) {
+        if (!icons[k].parentNode.offsetHeight) icons[k].textContent = ' ' + icons[k].className.replace(/.*\btmi-/, '') + ' ';
     }
     var menu = { DivEditMenuAdd: 'Add', DivEditMenuMove: 'Move', DivEditMenuChain: 'Chain' };
     Object.keys(menu).forEach(function (id) {
@@ -82,8 +128,9 @@ function setMapParams(gridSize, isViewModeSimple) {
         map.addEventListener('click', function (e) {
             if (altavioMapValue('PrgMode') !== 'Add') return;
             var rect = map.getBoundingClientRect();
-            document.getElementById('Param2').value = Math.round((e.clientX - rect.left) / altavioMap.grid) * altavioMap.grid;
-            document.getElementById('Param3').value = Math.round((e.clientY - rect.top) / altavioMap.grid) * altavioMap.grid;
+            var x = e.clientX - rect.left + (parseInt(map.style.left, 10) || 0), y = e.clientY - rect.top + (parseInt(map.style.top, 10) || 0);
+            document.getElementById('Param2').value = Math.round(x / altavioMap.grid) * altavioMap.grid;
+            document.getElementById('Param3').value = Math.round(y / altavioMap.grid) * altavioMap.grid;
             altavioMapPost('NewElementButton');
         });
     }
