@@ -85,6 +85,8 @@ public partial class Panels_Computer_Assistants_SetTaster_ConfigTaster : Visi2Pa
         else
             TouchModeDropDown.SelectedValue = _hbSwitch.ReadIntegerText("TouchMode", 0).ToString();
         InitScenes();
+        // The page's colour rows load jscolor only where they are shown; the init needs it always.
+        ScriptManager.RegisterClientScriptInclude(Page, Page.GetType(), "jscolor", ResolveUrl("~/scripts/jscolor/jscolor.js?rev16382"));
         ScriptManager.RegisterStartupScript(Page, Page.GetType(), "jscolorInit", "jscolor.init();", true);
     }
 

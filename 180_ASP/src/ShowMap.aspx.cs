@@ -390,6 +390,9 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
         mapElements.AddRange(GetMapElements(PopUpInfo.Get(PopUpType.AudioVideo17UniversalMiscControl), Request.QueryString["map"], DivMapElements, "audiovideo"));
         mapElements.AddRange(GetMapElements(PopUpInfo.Get(PopUpType.AudioVideo16UniversalRadio), Request.QueryString["map"], DivMapElements, "audiovideo"));
         mapElements.AddRange(GetMapIndicators(PopUpInfo.Get(PopUpType.Indicator16GenericMessage), Request.QueryString["map"], DivMapElements, "indicator"));
+        // The map symbols draw cameras and vehicles too (MapControl); their pop-ups open from here alone.
+        mapElements.AddRange(GetMapElements(PopUpInfo.Get(PopUpType.ConfigCamera), Request.QueryString["map"], DivMapElements, "sensor"));
+        mapElements.AddRange(GetMapElements(PopUpInfo.Get(PopUpType.Popup_Vehicle), Request.QueryString["map"], DivMapElements, "sensor"));
         UpdateMapElements(mapElements);
 
         foreach (var mapElement in mapElements)
@@ -941,6 +944,8 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
             InitElementList(hashtable, hashtableGroup, PopUpInfo.Get(PopUpType.Actor21UniversalShutter).HouseBaseSubPath, existingMaps);
             InitElementList(hashtable, hashtableGroup, PopUpInfo.Get(PopUpType.Sensor7UniversalDoorWindow).HouseBaseSubPath, existingMaps);
             InitElementList(hashtable, hashtableGroup, PopUpInfo.Get(PopUpType.Sensor8UniversalValue).HouseBaseSubPath, existingMaps);
+            InitElementList(hashtable, hashtableGroup, PopUpInfo.Get(PopUpType.ConfigCamera).HouseBaseSubPath, existingMaps);
+            InitElementList(hashtable, hashtableGroup, PopUpInfo.Get(PopUpType.Popup_Vehicle).HouseBaseSubPath, existingMaps);
 
 
             Session["MapElements"] = hashtable;

@@ -24,11 +24,12 @@ public static partial class ScriptHelper
 {
     /// <summary>
     /// Shows a page in the parent frame (with script tags); the entry and the page to go back to
-    /// travel as its Entry and BackAds query values.
+    /// travel as its Entry and BackAds query values. A relative address counts from the parent's
+    /// page (the browser would take it from the pop-up's).
     /// </summary>
     public static string GetScriptNewParentPage(string url, string entryName, string backUrl)
     {
         string target = url + (url.Contains("?") ? "&" : "?") + "Entry=" + Visi2Helper.UrlEncode(entryName) + "&BackAds=" + Visi2Helper.UrlEncode(backUrl);
-        return "<script type=\"text/javascript\">parent.location.href='" + target + "';</script>";
+        return "<script type=\"text/javascript\">parent.location.href=new URL('" + target + "', parent.location.href).href;</script>";
     }
 }

@@ -279,10 +279,18 @@ function altavioOpenEntry(entry, url) {
     if (url) setUrlOfCurrentIframe(url);
 }
 
-// The shell's clock format and language (kept for the pages that show a date).
+// The shell's clock format and language (kept for the pages that show a date), and its periodic lock check.
 function initPeriodicMethods(format, locale) {
     window.altavioClockFormat = format;
     if (locale) altavioLocale = locale;
+    // The screen lock (SetSecurity's lock button): while it holds, the shell shows the lock page.
+    var askLock = function () {
+        altavioPageMethod(altavioRoot + 'Panels/Computer/Main/AjaxUpdate.aspx/IsVisiLocked', {}, function (locked) {
+            if (locked === true) window.top.location.href = altavioRoot + 'Panels/Computer/Assistants/Security/Locking.aspx';
+        });
+    };
+    askLock();
+    setInterval(askLock, 5000);
 }
 
 function logout(cloudUrl) {

@@ -30,17 +30,18 @@
     <asp:HiddenField ID="HiddenFieldSortTabsOrder" runat="server" />
     <span id="SpanDebug" runat="server"></span>
 
+    <%-- The icons are drawn by the style sheets, which are not in the tree: each shows its name instead. --%>
     <div id="altaVio_InfoBar">
-        <div id="altaVio_InfoBar_Logo" runat="server"></div>
-        <div id="altaVio_InfoBar_IconMessage_New" runat="server"></div>
+        <div id="altaVio_InfoBar_Logo" runat="server">Logo</div>
+        <div id="altaVio_InfoBar_IconMessage_New" runat="server">Message</div>
         <div id="altaVio_InfoBar_IconLanguage" runat="server"><span id="altaVio_IconLanguage_Language" runat="server"></span></div>
-        <div id="altaVio_InfoBar_IconRefresh_New" runat="server"></div>
+        <div id="altaVio_InfoBar_IconRefresh_New" runat="server">Refresh</div>
         <asp:Button ID="ButtonRefresh" runat="server" OnClick="ButtonRefreshClicked" style="display:none" />
-        <div id="altaVio_InfoBar_IconSettings_New" runat="server"></div>
-        <div id="altaVio_InfoBar_IconCart" runat="server" style="display:none"><span id="altaVio_IconCart" runat="server"></span></div>
+        <div id="altaVio_InfoBar_IconSettings_New" runat="server">Settings</div>
+        <div id="altaVio_InfoBar_IconCart" runat="server" style="display:none"><span id="altaVio_IconCart" runat="server">Cart</span></div>
         <asp:Button ID="ButtonShop" runat="server" OnClick="ButtonCheckOutClicked" style="display:none" />
-        <div id="altaVio_InfoBar_IconSecurityAlert_New" runat="server"><i id="altaVio_InfoBar_IconSecurityAlert_New_Icon" runat="server"></i></div>
-        <div id="altaVio_InfoBar_IconLogout_New" runat="server"></div>
+        <div id="altaVio_InfoBar_IconSecurityAlert_New" runat="server"><i id="altaVio_InfoBar_IconSecurityAlert_New_Icon" runat="server"></i>Security</div>
+        <div id="altaVio_InfoBar_IconLogout_New" runat="server">Logout</div>
         <asp:Button ID="ButtonLogout" runat="server" OnClick="ButtonLogoutClicked" style="display:none" />
         <asp:Button ID="ButtonSortTabs" runat="server" OnClick="SortTabsClicked" style="display:none" />
     </div>
@@ -75,6 +76,21 @@
     <div id="DivWelcomeVersion9" runat="server">
         <uc:usercontrols_button_ascx ID="ButtonContinue" runat="server" OnClick="ButtonContinue_OnClick" />
     </div>
+    <script type="text/javascript">
+        // Without the style sheets the main menu's icons show nothing, and a menu entry with only an icon (or an
+        // empty text) has no size: each shows its tab's or its page's name.
+        (function () {
+            var labels = document.querySelectorAll('.MainMenuElementLabel');
+            for (var i = 0; i < labels.length; i++) {
+                if (!labels[i].textContent.trim()) labels[i].textContent = labels[i].parentNode.querySelector('input').value;
+            }
+            var entries = document.querySelectorAll('.SubMenu_Element');
+            for (var j = 0; j < entries.length; j++) {
+                var url = entries[j].querySelector('input[name="Url"]'), text = entries[j].querySelector('.Text span');
+                if (url && text && !entries[j].textContent.trim()) text.textContent = url.value.replace(/\.aspx.*$/i, '').replace(/.*\//, '');
+            }
+        })();
+    </script>
 </form>
 </body>
 </html>
