@@ -82,15 +82,23 @@ function altavioOpenPopUp(url, width, height, x, y, kind) {
 function altavioClosePopUp() {
     var open = document.querySelectorAll('.altavio-popup');
     if (open.length > 0) {
-        open[open.length - 1].parentNode.removeChild(open[open.length - 1]);
+        altavioDropPopUp(open[open.length - 1]);
         return;
     }
     var frame = window.frameElement;
     if (frame && frame.parentNode && /\baltavio-popup\b/.test(frame.parentNode.className)) {
-        frame.parentNode.parentNode.removeChild(frame.parentNode);
+        altavioDropPopUp(frame.parentNode);
         return;
     }
     if (window.top !== window && window.top.altavioClosePopUp) window.top.altavioClosePopUp();
+}
+
+// A pop-up's box is hidden at once and removed once the script that closed it from inside has run on: the
+// rest of that script (parent.__doPostBack, top.setTab, ...) still reaches the pages through its frame.
+function altavioDropPopUp(div) {
+    div.className = '';
+    div.style.display = 'none';
+    setTimeout(function () { if (div.parentNode) div.parentNode.removeChild(div); }, 0);
 }
 
 // A pop-up over the page that calls it.
