@@ -763,6 +763,23 @@ function selectedIcon(tile) {
     panel.fadeOut();
 }
 
+// The icon chooser control (UserControls/Config/IconChooserControl.ascx): its button opens the icon pop-up with the
+// icon chosen so far; the pop-up's OK puts the icon chosen there into the control's box, which the page's save stores.
+var altavioIconChooserBox = null;
+
+function showIconChooser(textBoxId) {
+    altavioIconChooserBox = document.getElementById(textBoxId);
+    showPopUp(altavioRoot + 'Panels/Computer/Assistants/Common/PopUpChooseIcon.aspx?housebase=.&picture=' +
+        encodeURIComponent(altavioIconChooserBox.value), 500, 420);
+    return false;
+}
+
+function saveAndHideIconChooser(icon) {
+    if (altavioIconChooserBox) altavioIconChooserBox.value = icon;
+    altavioClosePopUp();
+    return false;
+}
+
 /* ---- the new-device assistant: "show all devices" shows the devices the user hid (FoundDevice: hiddenByUser) ---- */
 
 function showAllDevices() {

@@ -40,5 +40,14 @@ namespace ChallengerNET.Tests.S37b
             Assert.Matches("</head>\\s*<body>\\s*<form method=\"post\" [^>]*id=\"ctl00_MainForm\">", form.Body);
             Assert.Contains("id=\"ctl00_content_", form.Body);
         }
+
+        [Fact]
+        public async Task TheIconPopUpListsTheIconChosenSoFarWhereItsOkReadsIt()
+        {
+            string page = await _site.NewClient().GetStringAsync("Panels/Computer/Assistants/Common/PopUpChooseIcon.aspx?housebase=.&picture=S37b.png");
+
+            Assert.Matches("<select class=\"image-picker\" id=\"imagepicker\">\\s*<option [^>]*value='S37b.png'>S37b.png</option>", page);
+            Assert.Contains("saveAndHideIconChooser($('#imagepicker').find(':selected').text())", page.Replace("&#39;", "'"));
+        }
     }
 }

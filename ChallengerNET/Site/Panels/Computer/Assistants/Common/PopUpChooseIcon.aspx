@@ -1,9 +1,13 @@
 <%@ Page Language="C#" MasterPageFile="~/MasterPages/PopUpMain.master" AutoEventWireup="true" Inherits="Panels_Computer_Assistants_Common_PopUpChooseIcon" %>
 <%@ Register Src="~/UserControls/Button.ascx" TagPrefix="uc" TagName="Button" %>
-<%-- Plainest markup for the code-behind 022_ASP/src/PopUp_ChooseIcon.aspx.cs: 174's markup holds the image
-     chooser instead, whose controls (029's ImageChooser.ascx) 022's page declares itself. --%>
+<%@ Register Src="~/UserControls/ImageChooser.ascx" TagPrefix="uc" TagName="ImageChooser" %>
+<%-- Plainest markup for the code-behind 022_ASP/src/PopUp_ChooseIcon.aspx.cs with, as 174's markup, 029's image
+     chooser, whose list (#imagepicker) the OK button reads and whose upload goes where that list reads; the
+     controls 022's page declares for its older list stay, hidden. --%>
 <asp:Content ContentPlaceHolderID="title" runat="server">Icons</asp:Content>
 <asp:Content ContentPlaceHolderID="content" runat="server">
+    <uc:ImageChooser runat="server" />
+    <div style="display:none">
     <div id="DivPictures" runat="server" style="overflow:auto;height:240px;margin:10px">
         <asp:PlaceHolder ID="PlaceHolderIcons" runat="server" />
     </div>
@@ -22,6 +26,7 @@
             </td>
         </tr>
     </table>
+    </div>
     <div id="Div1" runat="server" style="position:absolute;bottom:10px;right:55px">
         <uc:Button ID="ButtonOk" runat="server" Color="Green" Symbol="tmi-ok" Width="40" Height="40" OnClientClick="return parent.saveAndHideIconChooser($('#imagepicker').find(':selected').text());" Tooltip="<%$ Resources:Resource, SAVE_AND_CLOSE %>" />
     </div>
