@@ -82,15 +82,23 @@ function altavioOpenPopUp(url, width, height, x, y, kind) {
 function altavioClosePopUp() {
     var open = document.querySelectorAll('.altavio-popup');
     if (open.length > 0) {
-        open[open.length - 1].parentNode.removeChild(open[open.length - 1]);
+        altavioDropPopUp(open[open.length - 1]);
         return;
     }
     var frame = window.frameElement;
     if (frame && frame.parentNode && /\baltavio-popup\b/.test(frame.parentNode.className)) {
-        frame.parentNode.parentNode.removeChild(frame.parentNode);
+        altavioDropPopUp(frame.parentNode);
         return;
     }
     if (window.top !== window && window.top.altavioClosePopUp) window.top.altavioClosePopUp();
+}
+
+// A pop-up's box is hidden at once and removed once the script that closed it from inside has run on: the
+// rest of that script (parent.__doPostBack, top.setTab, ...) still reaches the pages through its frame.
+function altavioDropPopUp(div) {
+    div.className = '';
+    div.style.display = 'none';
+    setTimeout(function () { if (div.parentNode) div.parentNode.removeChild(div); }, 0);
 }
 
 // A pop-up over the page that calls it.
@@ -765,6 +773,23 @@ function selectedIcon(tile) {
     chooser.find('.hiddenSelectedIcon input').val(icon);
     chooser.find('.iconPreview').attr('class', 'iconPreview ' + icon);
     panel.fadeOut();
+}
+
+// The icon chooser control (UserControls/Config/IconChooserControl.ascx): its button opens the icon pop-up with the
+// icon chosen so far; the pop-up's OK puts the icon chosen there into the control's box, which the page's save stores.
+var altavioIconChooserBox = null;
+
+function showIconChooser(textBoxId) {
+    altavioIconChooserBox = document.getElementById(textBoxId);
+    showPopUp(altavioRoot + 'Panels/Computer/Assistants/Common/PopUpChooseIcon.aspx?housebase=.&picture=' +
+        encodeURIComponent(altavioIconChooserBox.value), 500, 420);
+    return false;
+}
+
+function saveAndHideIconChooser(icon) {
+    if (altavioIconChooserBox) altavioIconChooserBox.value = icon;
+    altavioClosePopUp();
+    return false;
 }
 
 /* ---- the new-device assistant: "show all devices" shows the devices the user hid (FoundDevice: hiddenByUser) ---- */
