@@ -1199,7 +1199,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
         {
             int width = 1220;
             int height = 620;
-            var assistedScript = "showMainPopUp('PopUpAssistedPanelEdit.aspx?BackAds=ShowPanel.aspx?Panel=" + Request.QueryString["Panel"] + "&Panel=" + Request.QueryString["Panel"] + "&guid=" + Param1.Value + "'," + height + "," + width + ",null,0);";
+            var assistedScript = "showMainPopUp('PopUpAssistedPanelEdit.aspx?BackAds=ShowPanel.aspx?Panel=" + Request.QueryString["Panel"] + "&Panel=" + Request.QueryString["Panel"] + "&guid=" + Param1.Value + "'," + width + "," + height + ",null,0);";
 
             ClientScript.RegisterStartupScript(GetType(), "EditAssisted", assistedScript, true);
 

@@ -55,12 +55,14 @@ public partial class Mobile_UserControls_MobileMapPopupShutter : System.Web.UI.U
         }
 
         // Exactly one slat control stays. With disabled but manual slats it is the manual input;
-        // otherwise it is the slider.
+        // otherwise it is the slider. Where the slats were cleared above none is left to remove
+        // (Mono, unlike .NET, throws on removing a control its collection no longer holds, and its
+        // Contains still finds the cleared ones).
         if (_hbNode.LamPosDisabled && _hbNode.LamPosManual)
         {
             DivShutterLamPos.Controls.Remove(DivShutterLamPosSlider);
         }
-        else
+        else if (DivShutterLamPosManual.Parent != null)
         {
             DivShutterLamPos.Controls.Remove(DivShutterLamPosManual);
         }

@@ -42,6 +42,18 @@ namespace ChallengerNET.Tests.W4
             Assert.Contains("id=\"ctl00_ContentPlaceHolder_shutterMobile_DivShutter\"", page);
         }
 
+        [Fact]
+        public async Task ABlindWithoutSlatsShowsItsButtons()
+        {
+            // An awning's type disables the slats: their box is cleared and no manual input is left.
+            _site.WriteProperty("Actors/Shutter/Patio awning", "LamPosDisabled", "True");
+
+            string page = await Get("\\Actors\\Shutter\\Patio awning");
+
+            Assert.Contains("id=\"ctl00_ContentPlaceHolder_shutterMobile_DivShutterButtons\"", page);
+            Assert.DoesNotContain("DivShutterLamPosManual", page);
+        }
+
         private async Task<string> Get(string path)
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync(Page + WebUtility.UrlEncode(path));
