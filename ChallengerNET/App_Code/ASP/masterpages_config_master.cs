@@ -44,6 +44,8 @@ namespace ASP
             this.MainForm = form;
             form.ID = "MainForm";
             this.MainScriptManager = new ScriptManager { ID = "MainScriptManager", EnablePartialRendering = true };
+            // A save sent once: Mono's image buttons post back from their click (where the page has validators) and submit the form too.
+            this.MainScriptManager.Scripts.Add(new ScriptReference("~/scripts/altavio-ignore-multiple-postbacks.js?rev16382"));
             form.Controls.Add(this.MainScriptManager);
             usercontrols_config_configtabscontrol_ascx tabs = new usercontrols_config_configtabscontrol_ascx();
             this.ConfigTabs = tabs;
