@@ -1,7 +1,8 @@
 // Stand-in for the key readers' interface: `mono KeyReader.exe <HouseBase root> [token data]` gives each token a
-// reader of that data root is asked to enroll the token data (default 04A1B2C3) until Enter is pressed. See
+// reader of that data root is asked to enroll the token data (default 04A1B2C3) until it is stopped. See
 // KeyReaderStandIn.cs.
 using System;
+using System.Threading;
 
 namespace KeyReader
 {
@@ -12,7 +13,7 @@ namespace KeyReader
             using (new KeyReaderStandIn(args[0], args.Length > 1 ? args[1] : "04A1B2C3"))
             {
                 Console.WriteLine("Key reader stand-in on " + args[0]);
-                Console.ReadLine();
+                Thread.Sleep(Timeout.Infinite);
             }
         }
     }
