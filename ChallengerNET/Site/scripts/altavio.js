@@ -924,9 +924,18 @@ function tryToFocus(id) {
     if (box) box.focus();
 }
 
-document.addEventListener('DOMContentLoaded', function () {
+function altavioNameEditButtons() {
     var buttons = document.querySelectorAll('.NewEditButton');
     for (var i = 0; i < buttons.length; i++) {
-        if (!buttons[i].offsetHeight && !buttons[i].firstChild) buttons[i].textContent = 'NewEditButton';
+        if (buttons[i].offsetHeight || buttons[i].firstChild) continue;
+        // Only as wide as its name, so a click on the name is not taken by buttons floated beside it.
+        buttons[i].textContent = 'NewEditButton';
+        buttons[i].style.display = 'inline-block';
     }
+}
+
+document.addEventListener('DOMContentLoaded', function () {
+    altavioNameEditButtons();
+    // Again after each partial postback, which renders its panel's edit buttons anew (a process row's on/off).
+    if (window.Sys && Sys.WebForms) Sys.WebForms.PageRequestManager.getInstance().add_endRequest(altavioNameEditButtons);
 });
