@@ -154,7 +154,7 @@ public class Panels_Computer_Panel_PopUpNewPanelElement : Visi2PageBase, IRequir
       // string.
       string panel = HttpUtility.JavaScriptStringEncode(((Page) this).Request.QueryString["Panel"]);
       string guid = HttpUtility.JavaScriptStringEncode(((Page) this).Request.QueryString["guid"]);
-      string script = "parent.showMainPopUp('../../Computer/Panel/PopupAssistedPanelEdit.aspx?BackAds=../Panel/ShowPanel.aspx?Panel=" + panel + "&PrgMode=1&Panel=" + panel + "&guid=" + guid + "&x=700&y= 500', " + (object) num1 + ", " + (object) num2 + ",null,0);";
+      string script = "parent.showMainPopUp('../../Computer/Panel/PopupAssistedPanelEdit.aspx?BackAds=../Panel/ShowPanel.aspx?Panel=" + panel + "&PrgMode=1&Panel=" + panel + "&guid=" + guid + "&x=700&y= 500', " + (object) num2 + ", " + (object) num1 + ",null,0);";
       ScriptManager.RegisterStartupScript((Page) this, this.GetType(), "reloadTopo", script, true);
     }
     else

@@ -107,10 +107,12 @@ function showPopUp(url, width, height, x, y) {
     return false;
 }
 
-// A pop-up over the main shell; its address counts from the calling page.
+// A pop-up over the main shell, in place of the one open there; its address counts from the calling page.
 function showMainPopUp(url, width, height, x, y) {
     url = altavioAbsoluteUrl(url);
     if (window.top !== window && window.top.showMainPopUp) return window.top.showMainPopUp(url, width, height, x, y);
+    var open = document.querySelectorAll('.altavio-popup-main');
+    for (var i = 0; i < open.length; i++) altavioDropPopUp(open[i]);
     altavioOpenPopUp(url, width, height, x, y, 'main');
     return false;
 }
