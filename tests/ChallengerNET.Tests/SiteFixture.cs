@@ -58,6 +58,15 @@ namespace ChallengerNET.Tests
             File.WriteAllText(Path.Combine(folder, name + ".txt"), value);
         }
 
+        /// <summary>
+        /// A property of the data root as the site wrote it, without its byte-order mark and the
+        /// spaces and line ends around it.
+        /// </summary>
+        public string ReadProperty(string node, string name)
+        {
+            return File.ReadAllText(Path.Combine(DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
+        }
+
         public void DeleteProperty(string node, string name)
         {
             File.Delete(Path.Combine(DataRoot, node, name + ".txt"));

@@ -23,11 +23,6 @@ namespace ChallengerNET.Tests.S39
             _site = site;
         }
 
-        private string Read(string node, string name)
-        {
-            return File.ReadAllText(Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
-        }
-
         /// <summary>The style of the map's symbol of the node named.</summary>
         private async Task<string> SymbolStyle(string entryName)
         {
@@ -50,8 +45,8 @@ namespace ChallengerNET.Tests.S39
             Assert.False(string.IsNullOrEmpty(path), map.Body);
             await map.PostAsync(new Dictionary<string, string> { ["Param1"] = path, ["Param2"] = "320", ["Param3"] = "260", ["SavePositionButton"] = "" });
 
-            Assert.Equal("320", Read(node, "PosX"));
-            Assert.Equal("260", Read(node, "PosY"));
+            Assert.Equal("320", _site.ReadProperty(node, "PosX"));
+            Assert.Equal("260", _site.ReadProperty(node, "PosY"));
             Assert.Contains("top:260px;left:320px;", await SymbolStyle("S39 moved"));
         }
 
@@ -66,7 +61,7 @@ namespace ChallengerNET.Tests.S39
             await config.PostAsync(new Dictionary<string, string> { [config.Field("ConfigTabVisu$ConfigTabVisualisation$ctl01$ConfigRowPosition$ctl00$ConfigSubRowPosX$ctl00$TextBoxPosX")] = "260", [config.Field("ConfigTabVisu$ConfigTabVisualisation$ctl01$ConfigRowPosition$ctl00$ConfigSubRowPosY$ctl00$TextBoxPosY")] = "140" },
                 config.Field("ConfigTabVisu$ConfigTabVisualisation$ButtonSave1$ImageButton"));
 
-            Assert.Equal("260px", Read(node, "PosX"));
+            Assert.Equal("260px", _site.ReadProperty(node, "PosX"));
             Assert.Contains("top:140px;left:260px;", await SymbolStyle("S39 typed"));
             string reopened = await _site.NewClient().GetStringAsync(Config);
             Assert.Matches("value=\"260\"[^>]*TextBoxPosX\"", reopened);

@@ -44,7 +44,7 @@ namespace ChallengerNET.Tests.W10g
         {
             await Call("SetCommand", "{\"what\":\"play\",\"value\":\"0\",\"tube\":\"Terrace\"}");
 
-            Assert.Equal("Play", Read(Tube, "PlayCommand"));
+            Assert.Equal("Play", _site.ReadProperty(Tube, "PlayCommand"));
         }
 
         [Fact]
@@ -52,7 +52,7 @@ namespace ChallengerNET.Tests.W10g
         {
             await Call("SetValue", "{\"who\":\"playVolumeSlider_Terrace\",\"value\":\"120\"}");
 
-            Assert.Equal("120", Read(Tube, "ParVolume"));
+            Assert.Equal("120", _site.ReadProperty(Tube, "ParVolume"));
         }
 
         [Fact]
@@ -65,7 +65,7 @@ namespace ChallengerNET.Tests.W10g
 
             Assert.Contains("Terrace Radio", list);
             Assert.Contains("Terrace Radio|News", played);
-            Assert.Equal("PlayRadio|station1", Read(Tube, "PlayCommand"));
+            Assert.Equal("PlayRadio|station1", _site.ReadProperty(Tube, "PlayCommand"));
         }
 
         [Fact]
@@ -114,7 +114,7 @@ namespace ChallengerNET.Tests.W10g
         {
             await Call("SetCommand", "{\"what\":\"mute\",\"value\":\"true\",\"tube\":\"Terrace\"}");
 
-            Assert.Equal("255", Read(Tube, "ParMute"));
+            Assert.Equal("255", _site.ReadProperty(Tube, "ParMute"));
         }
 
         private async Task<string> Call(string method, string data)
@@ -124,11 +124,6 @@ namespace ChallengerNET.Tests.W10g
             string answer = await response.Content.ReadAsStringAsync();
             Assert.True(response.StatusCode == HttpStatusCode.OK, answer);
             return answer;
-        }
-
-        private string Read(string node, string name)
-        {
-            return File.ReadAllText(Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
         }
 
         private static string Hidden(string page, string name)

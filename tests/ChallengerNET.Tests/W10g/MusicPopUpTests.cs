@@ -30,7 +30,7 @@ namespace ChallengerNET.Tests.W10g
 
             await Click(Media + "PopUpEqualizer.aspx?mediatube=Living", "SliderBass$ButtonClick", new Dictionary<string, string> { ["SliderBass$ActValue"] = "30" });
 
-            Assert.Equal("30", Read("Actors/MediaTubes/Living", "ParBass"));
+            Assert.Equal("30", _site.ReadProperty("Actors/MediaTubes/Living", "ParBass"));
         }
 
         [Fact]
@@ -50,7 +50,7 @@ namespace ChallengerNET.Tests.W10g
             HttpResponseMessage response = await _site.NewClient().GetAsync(Media + "PopUpMatrix.aspx?metadata=" + WebUtility.UrlEncode("Living|Tuner"));
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Equal("SelectSource|Tuner", Read("Actors/MediaTubes/Living", "PlayCommand"));
+            Assert.Equal("SelectSource|Tuner", _site.ReadProperty("Actors/MediaTubes/Living", "PlayCommand"));
         }
 
         [Fact]
@@ -61,7 +61,7 @@ namespace ChallengerNET.Tests.W10g
             HttpResponseMessage response = await _site.NewClient().GetAsync(Media + "PopUpMatrix.aspx?metadata=" + WebUtility.UrlEncode("../../Sensors/Reader/Matrix reader|Tuner"));
 
             Assert.NotEqual(HttpStatusCode.OK, response.StatusCode);
-            Assert.Equal("None", Read("Sensors/Reader/Matrix reader", "PlayCommand"));
+            Assert.Equal("None", _site.ReadProperty("Sensors/Reader/Matrix reader", "PlayCommand"));
         }
 
         [Fact]
@@ -71,7 +71,7 @@ namespace ChallengerNET.Tests.W10g
 
             await Click(Media + "PopUpFunctions.aspx?mediatube=Living", "button_next$ImageButton", new Dictionary<string, string>());
 
-            Assert.Equal("PlaylistNext", Read("Actors/MediaTubes/Living", "PlayCommand"));
+            Assert.Equal("PlaylistNext", _site.ReadProperty("Actors/MediaTubes/Living", "PlayCommand"));
         }
 
         [Fact]
@@ -82,8 +82,8 @@ namespace ChallengerNET.Tests.W10g
 
             await Click(Media + "PopUpEqualizer.aspx?mediatube=Living", "ButtonReset$ImageButton", new Dictionary<string, string>());
 
-            Assert.Equal("30", Read("Actors/MediaTubes/Living", "ParVolume"));
-            Assert.Equal("0", Read("Actors/MediaTubes/Living", "ParTrebles"));
+            Assert.Equal("30", _site.ReadProperty("Actors/MediaTubes/Living", "ParVolume"));
+            Assert.Equal("0", _site.ReadProperty("Actors/MediaTubes/Living", "ParTrebles"));
         }
 
         [Fact]
@@ -95,12 +95,7 @@ namespace ChallengerNET.Tests.W10g
 
             await _site.NewClient().GetAsync(Media + "PopUpMatrix.aspx?metadata=" + WebUtility.UrlEncode("Living|Tuner"));
 
-            Assert.Equal("None", Read("Actors/MediaTubes/Living", "PlayCommand"));
-        }
-
-        private string Read(string node, string name)
-        {
-            return File.ReadAllText(Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
+            Assert.Equal("None", _site.ReadProperty("Actors/MediaTubes/Living", "PlayCommand"));
         }
 
         /// <summary>

@@ -42,8 +42,8 @@ namespace ChallengerNET.Tests.W4
 
             string answer = await Click(Assistants + "SetDimmer/PopUpDimmer.aspx?path=" + Path("\\Actors\\Dimmer\\Desk lamp"), "ButtonAus$ImageButton");
 
-            Assert.Equal("0", Read("Actors/Dimmer/Desk lamp", "ProcValue"));
-            Assert.Equal("250", Read("Actors/Dimmer/Desk lamp", "ProcSpeed"));
+            Assert.Equal("0", _site.ReadProperty("Actors/Dimmer/Desk lamp", "ProcValue"));
+            Assert.Equal("250", _site.ReadProperty("Actors/Dimmer/Desk lamp", "ProcSpeed"));
             Assert.Contains("parent.hidePopup();", answer);
         }
 
@@ -55,7 +55,7 @@ namespace ChallengerNET.Tests.W4
             await Click(Assistants + "SetDimmer/PopUpDimmer.aspx?path=" + Path("\\Actors\\Dimmer\\Sofa lamp"), "Slider$ButtonClick",
                 new Dictionary<string, string> { ["Slider$ActValue"] = "128" });
 
-            Assert.Equal("128", Read("Actors/Dimmer/Sofa lamp", "ProcValue"));
+            Assert.Equal("128", _site.ReadProperty("Actors/Dimmer/Sofa lamp", "ProcValue"));
         }
 
         [Fact]
@@ -75,7 +75,7 @@ namespace ChallengerNET.Tests.W4
 
             await Click(Assistants + "SetVideo/PopUpVideo.aspx?path=" + Path("\\Actors\\MediaConsumer\\Beamer"), "ButtonConsumerOn$ImageButton");
 
-            Assert.Equal("1", Read("Actors/Relais/Beamer power", "ProcValue"));
+            Assert.Equal("1", _site.ReadProperty("Actors/Relais/Beamer power", "ProcValue"));
         }
 
         [Fact]
@@ -85,7 +85,7 @@ namespace ChallengerNET.Tests.W4
 
             await Click(Assistants + "SetIndicator/PopUpIndicator.aspx?path=" + Path("\\Actors\\Indicators\\Alarm lamp"), "ButtonPreset1$ImageButton");
 
-            Assert.Equal("1", Read("Actors/Indicators/Alarm lamp", "SetValue"));
+            Assert.Equal("1", _site.ReadProperty("Actors/Indicators/Alarm lamp", "SetValue"));
         }
 
         [Fact]
@@ -138,11 +138,6 @@ namespace ChallengerNET.Tests.W4
         private static string Path(string path)
         {
             return WebUtility.UrlEncode(path);
-        }
-
-        private string Read(string node, string name)
-        {
-            return File.ReadAllText(System.IO.Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
         }
 
         private async Task<string> Get(string url)

@@ -50,7 +50,7 @@ namespace ChallengerNET.Tests.W9e
             await Click(Page + "Mains", "MeterTriggerTab$ButtonSave1$ImageButton", true,
                 new Dictionary<string, string> { ["ValueUpThreshold"] = "50", ["ValueDownThreshold"] = "999" });
 
-            Assert.Equal("Value > 50", Read("Sensors/Meters/Mains/Consumption/Triggers/Peak", "Rule"));
+            Assert.Equal("Value > 50", _site.ReadProperty("Sensors/Meters/Mains/Consumption/Triggers/Peak", "Rule"));
         }
 
         [Fact]
@@ -66,11 +66,11 @@ namespace ChallengerNET.Tests.W9e
             // As the manager's Trigger_Control (224) checks a trigger: the rule with the measured value, then its Prg.
             var runner = new global::ScriptRunner.ScriptRunnerService();
             string trigger = Path.Combine(_site.DataRoot, "Sensors", "Meters", "Solar", "Consumption", "Triggers", "High");
-            string rule = Read("Sensors/Meters/Solar/Consumption/Triggers/High", "Rule");
+            string rule = _site.ReadProperty("Sensors/Meters/Solar/Consumption/Triggers/High", "Rule");
             Assert.False(runner.EvalInternal(_site.DataRoot, rule, null, 40, null, null, null, null, null, null, null, null, null));
             Assert.True(runner.EvalInternal(_site.DataRoot, rule, null, 60, null, null, null, null, null, null, null, null, null));
             runner.RunScriptInternal(_site.DataRoot, new HouseBaseData.HBNode(trigger), "Prg", null, null, 60, null, null, null, null, null, null, null, null, null);
-            Assert.Equal("1", Read("Actors/Relais/SampleRelais", "ProcValue"));
+            Assert.Equal("1", _site.ReadProperty("Actors/Relais/SampleRelais", "ProcValue"));
         }
 
         [Fact]
@@ -83,11 +83,11 @@ namespace ChallengerNET.Tests.W9e
                 new Dictionary<string, string> { ["DescTrigger"] = "Leak alarm", ["PrgMain$Prg"] = "RelaisOn \"SampleRelais\"" });
 
             string trigger = "Sensors/Meters/Pool/Consumption/Triggers/Leak";
-            Assert.Equal("Leak alarm", Read(trigger, "Description"));
-            Assert.Equal("RelaisOn \"SampleRelais\"", Read(trigger, "Prg"));
-            Assert.Equal("Value > 5", Read(trigger, "Rule"));
-            Assert.Equal("0", Read(trigger, "DelayTime"));
-            Assert.Equal("NowMin", Read(trigger, "Value"));
+            Assert.Equal("Leak alarm", _site.ReadProperty(trigger, "Description"));
+            Assert.Equal("RelaisOn \"SampleRelais\"", _site.ReadProperty(trigger, "Prg"));
+            Assert.Equal("Value > 5", _site.ReadProperty(trigger, "Rule"));
+            Assert.Equal("0", _site.ReadProperty(trigger, "DelayTime"));
+            Assert.Equal("NowMin", _site.ReadProperty(trigger, "Value"));
         }
 
         [Fact]
@@ -99,7 +99,7 @@ namespace ChallengerNET.Tests.W9e
             await Click(Deep + "Well&trigger=Dry", "ConfigTabMeteoTrigger$ButtonSave1$ImageButton", true,
                 new Dictionary<string, string> { ["DescTrigger"] = "Dry well", ["DropDownValueType"] = "-" });
 
-            Assert.Equal("Dry well", Read("Sensors/Meters/Well/Consumption/Triggers/Dry", "Description"));
+            Assert.Equal("Dry well", _site.ReadProperty("Sensors/Meters/Well/Consumption/Triggers/Dry", "Description"));
             Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Sensors", "Meters", "Well", "Consumption", "Triggers", "Dry", "Value.txt")));
         }
 
@@ -112,11 +112,6 @@ namespace ChallengerNET.Tests.W9e
             await Click(Deep + "Tank&trigger=Low", "DeleteTriggerButton$ImageButton", true);
 
             Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Sensors", "Meters", "Tank", "Consumption", "Triggers", "Low")));
-        }
-
-        private string Read(string node, string name)
-        {
-            return File.ReadAllText(Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
         }
 
         /// <summary>
