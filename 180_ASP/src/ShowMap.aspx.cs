@@ -189,7 +189,7 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
 
         InitFloorPlan();
         InitMap();
-        ScriptManager.RegisterStartupScript(this, GetType(), "setmapparams", "setMapParams('" + visi2Helper.GetPanelParameter("PanelGridSizeMove", "5") + "', " + (IsViewModeSimple.ToString()).ToLower() + ");", true);
+        ScriptManager.RegisterStartupScript(this, GetType(), "setmapparams", "setMapParams('" + visi2Helper.GetPanelParameter("PanelGridSizeMove", "5") + "', " + (IsViewModeSimple.ToString()).ToLower() + ", '" + _viewAreaDimension.Width + ";" + _viewAreaDimension.Height + "');", true);
 
         if (IsNoInteractivity())
         {
@@ -799,10 +799,10 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
 
     private Size GetMapDimension()
     {
-        var pngPath = Visi2Helper.HouseBasePath + "\\Maps\\" + Request.QueryString["Map"] + "\\Map.png";
+        var pngPath = Path.Combine(Visi2Helper.HouseBasePath, "Maps", Request.QueryString["Map"], "map.png");
         if (!File.Exists(pngPath))
         {
-            pngPath = Visi2Helper.HouseBasePath + "\\Maps\\" + Request.QueryString["Map"] + "\\Map.jpg";
+            pngPath = Path.Combine(Visi2Helper.HouseBasePath, "Maps", Request.QueryString["Map"], "map.jpg");
         }
 
         if (!File.Exists(pngPath))

@@ -5,6 +5,7 @@
  * buttons; in add mode a click on the map places a new element (NewElementButton) where it was clicked;
  * in move mode a symbol (class moveable) is dragged and its new place saved (SavePositionButton).
  * Positions are those of the symbols' style (left/top in the box the map picture and symbols share).
+ * The window's size is the view area the map is zoomed to (AjaxUpdate.aspx/SetViewArea).
  */
 
 var altavioMap = { grid: 5, simple: false };
@@ -80,9 +81,23 @@ function altavioMapDraggable(div) {
     });
 }
 
-function setMapParams(gridSize, isViewModeSimple) {
+// The view area the page was drawn for ("width;height", "-1;-1" when unknown): when it is not the window's (the
+// shell sizes its frame after the page has loaded), the window's size goes to AjaxUpdate.aspx/SetViewArea (kept in
+// the session), and a zoomed map is drawn again.
+function altavioMapViewArea() {
+    var size = window.innerWidth + ';' + window.innerHeight;
+    if (!altavioMap.viewArea || altavioMap.viewArea === size) return;
+    altavioMap.viewArea = size;
+    altavioPageMethod('AjaxUpdate.aspx/SetViewArea', { size: size }, function (answer, status) {
+        if (status === 200 && altavioMapValue('ZoomMode') === '1' && altavioMapValue('PrgMode') === '') location.replace(location.href);
+    });
+}
+
+function setMapParams(gridSize, isViewModeSimple, viewArea) {
     altavioMap.grid = parseInt(gridSize, 10) || 1;
     altavioMap.simple = isViewModeSimple;
+    altavioMap.viewArea = viewArea;
+    altavioMapViewArea();
     var elements = document.querySelectorAll('.mapelement');
     for (var i = 0; i < elements.length; i++) {
         if (elements[i].altavioBound) continue;
@@ -97,6 +112,10 @@ function setMapParams(gridSize, isViewModeSimple) {
     // The menus and the map are bound once (a partial postback runs this again).
     if (altavioMap.bound) return;
     altavioMap.bound = true;
+    window.addEventListener('resize', function () {
+        clearTimeout(altavioMap.resizing);
+        altavioMap.resizing = setTimeout(altavioMapViewArea, 300);
+    });
     // Without the style sheet the menus' icons are empty boxes: they show their icon's name.
     var icons = document.querySelectorAll('#DivUpperRight .icon, .EM_AdditionalIcons .icon');
     for (var k = 0; k < icons.length; k++) {
