@@ -15,7 +15,7 @@
         <div class="clearMediumSpace"></div>
     </div>
 
-    <asp:UpdatePanel ID="MainUpdatePanel" ClientIDMode="Static" runat="server" 
+    <asp:UpdatePanel ID="MainUpdatePanel" runat="server" 
         UpdateMode="Conditional">
         <ContentTemplate>
             <asp:Panel ID="SceneContainer" runat="server" CssClass="container-fluid sceneTabel">

@@ -113,6 +113,14 @@ public partial class Panels_Computer_Assistants_Scenes_Scenes : Visi2PageBase
         {
             DivShowTitle.Visible = showTitle;
         }
+
+        // Mono writes a scene's update panel (the add button and its pop-up) into the main panel's output,
+        // which an asynchronous postback sends only when the main panel is updated (its client id is not
+        // static: Mono's client script finds a panel to refresh by the id its unique id gives).
+        if (ScriptManager.GetCurrent(Page).IsInAsyncPostBack)
+        {
+            MainUpdatePanel.Update();
+        }
     }
 
     private Panels_Computer_Assistants_Scenes_SceneControl GenerateSceneControl(HBScene scene)

@@ -21,7 +21,7 @@ public class Panels_Computer_Assistants_Scenes_SceneControl : UserControl
     protected Panel SceneButtonDiv;
     protected ASP.usercontrols_button_ascx ConfigScene;
     protected Panel PanelConfig;
-    protected ASP.panels_computer_assistants_scenes_popupnewscene_ascx NewScenePopUp;
+    protected Panels_Computer_Assistants_Scenes_PopUpNewScene NewScenePopUp;
     protected UpdatePanel SceneUpdatePanel;
 
     #endregion
