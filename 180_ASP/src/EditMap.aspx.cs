@@ -87,7 +87,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
                 ImgStockwerkMap.Style["display"] = string.Empty;
                 ImgStockwerkMap.Style["border"] = "1px solid";
                 ImgStockwerkMap.Src = "/Visi2/_Library/Picture.aspx?File=" + Visi2Helper.UrlEncode(pathName) + "&Random=" + _random.Next();
-                System.Drawing.Image img = System.Drawing.Image.FromFile(pathName);
+                System.Drawing.Image img = System.Drawing.Image.FromFile(pathName.Replace('\\', Path.DirectorySeparatorChar));
                 DivStockwerkMapInfo.InnerText = System.IO.Path.GetFileName(pathName);
                 float zoom = ((float)ImgStockwerkMap.Width) / ((float)img.Size.Width);
                 DivStockwerkMapInfo.InnerText += string.Format(" ({0},  "+Resources.Resource.ORIGINAL_SIZE+":  {1} x {2})", string.Format("{0:0%}", zoom), img.Size.Width, img.Size.Height);
