@@ -419,7 +419,6 @@ Partial Public Class MainForm
         Me.BackupInterval.Name = NativeLoader.DecryptString(2324)
         Me.BackupInterval.Size = New System.Drawing.Size(40, 20)
         Me.BackupInterval.TabIndex = 13
-        Me.BackupInterval.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.BackupInterval.Value = New Decimal(New Integer() {5, 0, 0, 0})
         '
         'LbBackupInterval
@@ -438,7 +437,6 @@ Partial Public Class MainForm
         Me.BackupHour.Name = NativeLoader.DecryptString(2422)
         Me.BackupHour.Size = New System.Drawing.Size(40, 20)
         Me.BackupHour.TabIndex = 10
-        Me.BackupHour.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.BackupHour.Value = New Decimal(New Integer() {23, 0, 0, 0})
         '
         'BackupMin
@@ -448,7 +446,6 @@ Partial Public Class MainForm
         Me.BackupMin.Name = NativeLoader.DecryptString(2446)
         Me.BackupMin.Size = New System.Drawing.Size(40, 20)
         Me.BackupMin.TabIndex = 9
-        Me.BackupMin.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.BackupMin.Value = New Decimal(New Integer() {54, 0, 0, 0})
         '
         'LbServiceTitle

@@ -7,7 +7,9 @@ namespace Interface_ConradRelay.Connection
     /// <summary>
     /// Reads an open serial port on a thread of its own and hands each block of bytes on, as
     /// SerialPort.DataReceived, which Mono never raises, would. The relay card's and the EnOcean
-    /// transceiver's serial connections read their ports through it. It ends when the port closes.
+    /// transceiver's serial connections read their ports through it. It ends when a read fails (the
+    /// port closed). Mono's exit waits for a thread blocked in a port's read, in the background or
+    /// not, until the port closes; so the port is closed when the process exits.
     /// </summary>
     public static class SerialPortReader
     {
@@ -16,6 +18,7 @@ namespace Interface_ConradRelay.Connection
             Thread reader = new Thread(() => Read(port, received));
             reader.IsBackground = true;
             reader.Start();
+            AppDomain.CurrentDomain.ProcessExit += delegate { port.Close(); };
         }
 
         private static void Read(SerialPort port, Action<byte[]> received)
