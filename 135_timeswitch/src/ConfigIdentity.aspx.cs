@@ -247,9 +247,9 @@ public partial class Panels_Computer_Assistants_IdentityManagement_ConfigIdentit
     protected void ButtonNewToken_OnClick(object sender, EventArgs e)
     {
         Save();
-        // Only the BackAds identity path is URL-encoded; the other parameters, including the typed
-        // token name, go into the query string unencoded.
-        string url = "ConfigToken.aspx?Identity=" + Identity.HouseBasePath + "&ID=" + Identity.EntryName + "&Token=new&TokenName=" + NewTokenName.Text + "&BackAds=ConfigIdentity.aspx?Identity=" + Visi2Helper.UrlEncode(Identity.HouseBasePath);
+        // The typed token name is URL-encoded, as the BackAds identity path is (a name may hold &, + or
+        // #); ConfigToken reads it back decoded.
+        string url = "ConfigToken.aspx?Identity=" + Identity.HouseBasePath + "&ID=" + Identity.EntryName + "&Token=new&TokenName=" + Visi2Helper.UrlEncode(NewTokenName.Text) + "&BackAds=ConfigIdentity.aspx?Identity=" + Visi2Helper.UrlEncode(Identity.HouseBasePath);
         Response.Redirect(url);
     }
 

@@ -132,6 +132,13 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Visi
 	protected void Page_Load(object sender, EventArgs e)
 	{
 		InitSunRiseSet();
+
+		// Mono writes an update panel nested in the tab's panel (the dates, sun heights, assistant) into
+		// the tab's output, which an asynchronous postback sends only when the tab's panel is updated.
+		if (ScriptManager.GetCurrent(Page).IsInAsyncPostBack)
+		{
+			ConfigTabTimeSwitch.UpdatePanel.Update();
+		}
 	}
 
 	protected void Page_PreRender(object sender, EventArgs e)

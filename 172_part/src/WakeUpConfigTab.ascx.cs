@@ -164,6 +164,8 @@ public partial class Panels_Computer_Assistants_WakeUp_WakeUpConfigTab : System.
 
     protected void Page_PreRender(object sender, EventArgs e)
     {
+        // The label shows the hidden fields' time, which the time buttons set in the browser (also after a postback).
+        LabelTime.Text = HiddenFieldHour.Value + " : " + HiddenFieldMinute.Value;
         InitAudio();
         if (!IsPostBack)
         {
@@ -292,8 +294,6 @@ public partial class Panels_Computer_Assistants_WakeUp_WakeUpConfigTab : System.
         int hour = WakeUp.TimeHour;
         HiddenFieldHour.Value = hour.ToString("D2");
         HiddenFieldMinute.Value = min.ToString("D2");
-
-        LabelTime.Text = hour.ToString("00") + " : " + min.ToString("00");
     }
 
     protected void ButtonSnoozeClicked(object sender, EventArgs e)

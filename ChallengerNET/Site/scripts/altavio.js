@@ -898,7 +898,8 @@ function SetCategoryCenter() {
 
 // A wake-up tab's time buttons call adjustTime<its time label's id>(hours, minutes): hours and minutes go round the clock
 // each on its own (as the mobile wake-up page's buttons do) and show in the label ("HH : MM") and in the tab's
-// HiddenFieldHour and HiddenFieldMinute, which its save reads.
+// HiddenFieldHour and HiddenFieldMinute, which its save reads. The label is looked up by its id at each click: a partial
+// postback (a weekday button) replaces it.
 function altavioAdjustTime(label, hours, minutes) {
     var tab = function (name) {
         return jQuery('input[id$=_' + name + ']').filter(function () { return label.id.indexOf(this.id.substring(0, this.id.length - name.length)) === 0; })[0];
@@ -914,7 +915,7 @@ if (window.jQuery) {
     jQuery(function () {
         jQuery('span[id$=_LabelTime]').each(function () {
             var label = this;
-            window['adjustTime' + label.id] = function (hours, minutes) { altavioAdjustTime(label, hours, minutes); };
+            window['adjustTime' + label.id] = function (hours, minutes) { altavioAdjustTime(document.getElementById(label.id), hours, minutes); };
         });
     });
 }
