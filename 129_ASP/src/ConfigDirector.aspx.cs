@@ -209,8 +209,11 @@ public partial class Panels_Computer_Assistants_SetDirector_ConfigDirector : Vis
         if (string.IsNullOrEmpty(linkMeteo))
         {
             // The row is removed from the control tree instead of hidden, so it is not rendered at
-            // all.
+            // all. Mono's ScriptManager still renders its update panel (registered at Init) into an
+            // asynchronous postback's answer while the panel updates always, and the page, which
+            // has no such panel, then drops the whole answer.
             this.ConfigRowMeteo.Parent.Controls.Remove(ConfigRowMeteo);
+            this.UpdatePanelConfigMeteo.UpdateMode = UpdatePanelUpdateMode.Conditional;
             return;
         }
 

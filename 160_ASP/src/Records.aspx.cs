@@ -356,6 +356,8 @@ public partial class Panels_Computer_Assistants_LogAndRecord_Records : Visi2Page
             SelectDayCalendar.SelectedDate = ParseDateTime(SelectedDate.Value);
         }
 
+        // The plug-in after the page's own jQuery, which it extends.
+        ScriptManager.RegisterClientScriptInclude(Page, GetType(), "tableHeadFixer", ResolveUrl("~/scripts/jquery/jquery.tableheadfixer.js"));
         ScriptManager.RegisterStartupScript(Page, GetType(), "fix-table", "$(\".persist-area\").tableHeadFixer({'left' : 1});",
                 true);
         ScriptManager.RegisterStartupScript(Page, GetType(), "scroll-thing", "fScrollMove();", true);

@@ -175,6 +175,22 @@ function altavioConfirm(button, message) {
     return false;
 }
 
+// Asks; yes clicks the first button, no the second (each its postback). A startup script: it asks once the page
+// has loaded and no partial postback is under way, as a postback sent before is lost.
+function confirmRestart(yesButton, message, noButton) {
+    var ask = function () {
+        var prm = window.Sys && Sys.WebForms ? Sys.WebForms.PageRequestManager.getInstance() : null;
+        if (document.readyState !== 'complete' || prm && prm.get_isInAsyncPostBack()) {
+            setTimeout(ask, 100);
+            return;
+        }
+        var el = altavioById(window.confirm(altavioDecode(message)) ? yesButton : noButton);
+        if (el) el.click();
+    };
+    setTimeout(ask, 0);
+    return false;
+}
+
 function jPrompt(message, value, title, callback) {
     var answer = window.prompt(altavioDecode(message), value || '');
     if (typeof callback === 'function') callback(answer);
@@ -736,6 +752,22 @@ function fScrollMove(panelId) {
     if (!panel || !field) return;
     panel.scrollTop = parseInt(field.value, 10) || 0;
     panel.onscroll = panel.onscroll || function () { field.value = panel.scrollTop; };
+}
+
+// A list's scrolling (its onscroll): the position kept for fScrollMove.
+function fScroll(panel) {
+    var field = altavioById('hidScroll');
+    if (field) field.value = panel.scrollTop;
+}
+
+// The records' top (the calendar and the instances) hidden or shown; while it is hidden the bar TopHidden
+// shows it again, and topIsVisible keeps the state.
+function toogleTop() {
+    var top = jQuery('.calendarMain').parents().has('.InstancesDiv').first(), field = altavioById('topIsVisible');
+    var show = top.is(':hidden');
+    top.toggle(show);
+    jQuery('.TopHidden').toggle(!show);
+    if (field) field.value = show ? 'true' : 'false';
 }
 
 // Before a record's postback: the table's position kept.

@@ -20,7 +20,7 @@
             <uc:Button ID="ButtonDeletePanel" runat="server" Color="Red" OnClick="ButtonDeletePanelClicked" /></td></tr>
         <tr id="tr_description" runat="server"><td><asp:TextBox ID="TextBoxDescription" runat="server" /></td></tr>
         <tr id="tr_language" runat="server"><td><asp:ListBox ID="ListBoxLanguage" runat="server" Rows="1"></asp:ListBox></td></tr>
-        <tr id="tr_scrolling" runat="server"><td><asp:ListBox ID="ListBoxScrolling" runat="server" Rows="1"><asp:ListItem Value="0" /><asp:ListItem Value="1" /><asp:ListItem Value="2" /></asp:ListBox> <asp:TextBox ID="TextBoxScrollbarColor" runat="server" /> <asp:TextBox ID="TextBoxScrollbuttonsScrolling" runat="server" /></td></tr>
+        <tr id="tr_scrolling" runat="server"><td><asp:ListBox ID="ListBoxScrolling" runat="server" Rows="1"><asp:ListItem Value="0" /><asp:ListItem Value="1" /><asp:ListItem Value="2" /></asp:ListBox> <asp:TextBox ID="TextBoxScrollbarColor" runat="server" Width="80px" class="color" /> <asp:TextBox ID="TextBoxScrollbuttonsScrolling" runat="server" /></td></tr>
         <tr id="tr_panel_grid" runat="server"><td><asp:TextBox ID="TextBoxGridSizeMove" runat="server" /> <asp:TextBox ID="TextBoxGridSizeResize" runat="server" /></td></tr>
         <tr id="tr_fixed_view" runat="server"><td><asp:ListBox ID="ListBoxFixedView" runat="server" Rows="1"></asp:ListBox> <asp:Label ID="LabelFixedViewUrl" runat="server" /></td></tr>
         <tr id="tr_sidepanel" runat="server"><td><asp:ListBox ID="ListBoxSidePanel" runat="server" Rows="1"></asp:ListBox> <asp:TextBox ID="TextBoxSidePanelMinSize" runat="server" /> <asp:TextBox ID="TextBoxSidePanelMaxSize" runat="server" /></td></tr>
