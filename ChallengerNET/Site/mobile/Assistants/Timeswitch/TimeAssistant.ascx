@@ -7,7 +7,7 @@
 <%@ Register Src="~/UserControls/Slider.ascx" TagPrefix="uc" TagName="Slider" %>
 <%-- Plainest markup (written for the build) of the time-switch assistant (064's TimeAssistant.ascx.cs and
      designer file): the controls its designer file declares, each kind's controls in the panel the
-     code shows or hides. --%>
+     code shows or hides. The choice is kept in SelectedValueChoice, which the code puts back after a postback. --%>
 
 <asp:HiddenField ID="SelectedValueChoice" runat="server" />
 <asp:HiddenField ID="SelectedValueType" runat="server" />
@@ -29,7 +29,7 @@
             </asp:Panel>
             <div id="selectSubCategory" runat="server"></div>
             <asp:Label ID="ChoiceDesc" runat="server" />
-            <asp:DropDownList ID="Choice" runat="server" CssClass="textbox" />
+            <asp:DropDownList ID="Choice" runat="server" CssClass="textbox" onchange="$('#' + this.id.replace(/Choice$/, 'SelectedValueChoice')).val(this.value);" />
             <asp:Panel ID="AudioTextPanel" runat="server">
                 <asp:TextBox ID="AudioTextOutput" runat="server" CssClass="textbox" />
             </asp:Panel>
