@@ -751,7 +751,7 @@ function fScrollMove(panelId) {
     var panel = panelId ? altavioById(panelId) : null, field = altavioById('hidScroll');
     if (!panel || !field) return;
     panel.scrollTop = parseInt(field.value, 10) || 0;
-    panel.onscroll = panel.onscroll || function () { field.value = panel.scrollTop; };
+    panel.onscroll = panel.onscroll || function () { fScroll(panel); };
 }
 
 // A list's scrolling (its onscroll): the position kept for fScrollMove.
