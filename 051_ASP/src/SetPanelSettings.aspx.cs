@@ -73,6 +73,9 @@ public class Panels_Computer_Panel_SetPanelSettings : Visi2PageBase, IRequiresSe
     Master.SaveClicked += new EventHandler(ButtonSaveClicked);
     ButtonDeleteExistingFiles.OnClientClick += "altavioConfirm(this, '" + Visi2Helper.UrlEncode(Resource.CONFIG_PANEL_MSG_CONFIRM_DELETE) + "'); return false;";
     ButtonDeleteNode.OnClientClick += "altavioConfirm(this, '" + Visi2Helper.UrlEncode(Resource.CONFIG_PANEL_MSG_CONFIRM_DELETE_PANEL) + "'); return false;";
+    // Mono's client script finds the upload button's full-postback trigger by its generated id only.
+    ButtonUploadFile.ClientIDMode = ClientIDMode.AutoID;
+    FileUpload.Attributes["onchange"] = "document.getElementById('" + ButtonUploadFile.ClientID + "').click();";
   }
 
   protected void ButtonDeleteClicked(object sender, EventArgs e)
@@ -120,7 +123,7 @@ public class Panels_Computer_Panel_SetPanelSettings : Visi2PageBase, IRequiresSe
         string tempFile = hba.HauseBasePath + "\\" + Path.GetFileNameWithoutExtension(Path.GetTempFileName()) + Path.GetExtension(FileUpload.FileName);
         FileUpload.SaveAs(tempFile);
         DeleteExistingFiles(false);
-        IOAccess.FileMove(tempFile, hba.HauseBasePath + "\\background" + Path.GetExtension(tempFile));
+        IOAccess.FileMove(tempFile, hba.HauseBasePath + "\\background" + Path.GetExtension(tempFile).ToLowerInvariant());
         string message = string.Format(Resource.MSG_SUCCESS_FILE_UPLOADED, FileUpload.PostedFile.FileName, FileUpload.PostedFile.ContentLength / 1024);
         ShowAlert(message);
       }

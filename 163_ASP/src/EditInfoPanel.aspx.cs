@@ -294,7 +294,7 @@ public class Panels_Computer_InfoPanel_EditInfoPanel : Visi2PageBase
             {
                 DeleteMoveExistingPicture();
 
-                var path = hba.HauseBasePath + "\\MenuIcon" + Path.GetExtension(PictureUpload.FileName);
+                var path = hba.HauseBasePath + "\\MenuIcon" + Path.GetExtension(PictureUpload.FileName).ToLowerInvariant();
                 var size = PictureUpload.PostedFile.ContentLength / 1024;
                 PictureUpload.PostedFile.SaveAs(path);
                 PictureUpload.PostedFile.InputStream.Dispose();

@@ -201,7 +201,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
                 }
                 DeleteMoveExistingStockwerkMap();
                 DeleteTransparentAndInvertedStockwerkMap();
-                string fileName = hba.HauseBasePath + "\\map" + extension;
+                string fileName = hba.HauseBasePath + "\\map" + extension.ToLowerInvariant();
                 int filesize = StockwerkMapUpload.PostedFile.ContentLength / 1024;
                 StockwerkMapUpload.PostedFile.SaveAs(fileName);
                 StockwerkMapUpload.PostedFile.InputStream.Dispose();
@@ -245,7 +245,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
 
                 DeleteMoveExistingOverviewMap();
                 DeleteTransparentAndInvertedOverviewMap();
-                string fileName = Visi2Helper.HouseBasePath + "\\Maps\\_Overview\\map" + extension;
+                string fileName = Visi2Helper.HouseBasePath + "\\Maps\\_Overview\\map" + extension.ToLowerInvariant();
                 int filesize = OverviewMapUpload.PostedFile.ContentLength / 1024;
                 OverviewMapUpload.PostedFile.SaveAs(fileName);
                 OverviewMapUpload.PostedFile.InputStream.Dispose();

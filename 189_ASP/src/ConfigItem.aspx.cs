@@ -134,7 +134,7 @@ public class Panels_Computer_Assistants_SetItem_ConfigItem : Visi2PageBase
             // The old picture is removed first because its extension may differ from the new one,
             // and two "Picture" files would otherwise coexist.
             DeleteItemPicture();
-            string destinationPath = System.IO.Path.Combine(_hbItem.HouseBasePath, "Picture" + System.IO.Path.GetExtension(PictureUpload.FileName));
+            string destinationPath = System.IO.Path.Combine(_hbItem.HouseBasePath, "Picture" + System.IO.Path.GetExtension(PictureUpload.FileName).ToLowerInvariant());
             // Size in whole KB rounded up by one, e.g. 500 bytes gives 1 and 2048 bytes gives 3,
             // so a small file never reports 0.
             int contentLength = (PictureUpload.PostedFile.ContentLength / 1024) + 1; // + 1 to avoid 0

@@ -1,4 +1,3 @@
-using System.Collections.Generic;
 using System.Net;
 using System.Net.Http;
 using System.Threading.Tasks;
@@ -50,15 +49,8 @@ namespace ChallengerNET.Tests.W4e
             _site.WriteProperty(Node, "Description", "Keys");
             HttpClient client = _site.NewClient();
             string page = await Form.Open(client, Url);
-            var content = new MultipartFormDataContent();
-            foreach (KeyValuePair<string, string> field in Form.Fields(page))
-            {
-                content.Add(new StringContent(field.Value), field.Key);
-            }
-            content.Add(new StringContent("x"), Form.Name(page, "ButtonUploadPicture"));
-            content.Add(new ByteArrayContent(new byte[] { 1, 2, 3 }), Form.Name(page, "PictureUpload"), "notes.txt");
 
-            HttpResponseMessage response = await client.PostAsync(Url, content);
+            HttpResponseMessage response = await Form.Upload(client, Url, page, "ButtonUploadPicture", "PictureUpload", "notes.txt", new byte[] { 1, 2, 3 });
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             Assert.Contains("color:red", await response.Content.ReadAsStringAsync());

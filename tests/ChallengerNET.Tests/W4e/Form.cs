@@ -57,6 +57,19 @@ namespace ChallengerNET.Tests.W4e
             form[imageButton + ".y"] = "5";
         }
 
+        /// <summary>Posts the page's form with <paramref name="bytes"/> chosen in the file box as <paramref name="fileName"/> and its upload button clicked.</summary>
+        public static Task<HttpResponseMessage> Upload(HttpClient client, string url, string page, string button, string fileBox, string fileName, byte[] bytes)
+        {
+            var content = new MultipartFormDataContent();
+            foreach (KeyValuePair<string, string> field in Fields(page))
+            {
+                content.Add(new StringContent(field.Value), field.Key);
+            }
+            content.Add(new StringContent("x"), Name(page, button));
+            content.Add(new ByteArrayContent(bytes), Name(page, fileBox), fileName);
+            return client.PostAsync(url, content);
+        }
+
         public static Task<HttpResponseMessage> Post(HttpClient client, string url, Dictionary<string, string> form)
         {
             // The view state is longer than FormUrlEncodedContent takes under Mono.
