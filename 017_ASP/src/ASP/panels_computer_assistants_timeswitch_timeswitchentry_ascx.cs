@@ -678,7 +678,9 @@ namespace ASP {
             global::System.Web.UI.WebControls.PlaceHolder PlaceHolderIcons1;
             PlaceHolderIcons1 = this.__BuildControlPlaceHolderIcons();
             @__parser.AddParsedSubObject(PlaceHolderIcons1);
-            @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n    </div>\r\n"));
+            // The div this closed is opened in the resource text above, blank here: its close is
+            // left out, or it would end the entry's own div and the list's panels around it.
+            @__parser.AddParsedSubObject(new global::System.Web.UI.LiteralControl("\r\n"));
             return @__ctrl;
         }
         

@@ -974,3 +974,20 @@ document.addEventListener('DOMContentLoaded', function () {
     // Again after each partial postback, which renders its panel's edit buttons anew (a process row's on/off).
     if (window.Sys && Sys.WebForms) Sys.WebForms.PageRequestManager.getInstance().add_endRequest(altavioNameEditButtons);
 });
+
+// The desktop time-switch list's entries (TimeSwitch/TimeSwitchEntry.ascx): a click on a switching time
+// posts the page back for the entry's update panel with that time, which the list opens in its time
+// pop-up; the switch's name and status show while the mouse is over the entry. The whole page is
+// posted: Mono's answer to a partial postback names the pop-up's own update panel, which the page
+// does not hold yet, and the browser's script refuses it.
+function initEntry(divId, panelId) {
+    jQuery('#' + divId + ' .icon').click(function () {
+        theForm.__EVENTTARGET.value = panelId;
+        theForm.__EVENTARGUMENT.value = jQuery(this).text();
+        theForm.submit();
+    });
+}
+
+function showtimestatus(id) { jQuery('#' + id).show(); }
+
+function hideTimeStatus(id) { jQuery('#' + id).hide(); }
