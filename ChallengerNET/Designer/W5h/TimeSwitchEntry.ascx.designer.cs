@@ -1,5 +1,5 @@
 /// <summary>
-/// The controls of ~/Panels/Computer/Assistants/TimeSwitch/TimeSwitchEntry.ascx (this part's
+/// The controls of ~/Panels/Computer/Assistants/TimeSwitch/TimeSwitchEntry.ascx (017's
 /// code-behind and generated class), typed as the generated class builds them.
 /// </summary>
 public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitchEntry
