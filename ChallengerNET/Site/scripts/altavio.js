@@ -977,7 +977,8 @@ document.addEventListener('DOMContentLoaded', function () {
 
 // The desktop time-switch list's entries (TimeSwitch/TimeSwitchEntry.ascx): a click on a switching time
 // posts the page back for the entry's update panel with that time, which the list opens in its time
-// pop-up; the switch's name and status show while the mouse is over the entry. The whole page is
+// pop-up; the switch's name and status show once the mouse rests on the entry (the timer in the
+// variable time<id> the entry declares), so a press on it still reaches the entry. The whole page is
 // posted: Mono's answer to a partial postback names the pop-up's own update panel, which the page
 // does not hold yet, and the browser's script refuses it.
 function initEntry(divId, panelId) {
@@ -988,6 +989,11 @@ function initEntry(divId, panelId) {
     });
 }
 
-function showtimestatus(id) { jQuery('#' + id).show(); }
+function showtimestatus(id) {
+    window['time' + id] = setTimeout(function () { jQuery('#' + id).show(); }, 1000);
+}
 
-function hideTimeStatus(id) { jQuery('#' + id).hide(); }
+function hideTimeStatus(id) {
+    clearTimeout(window['time' + id]);
+    jQuery('#' + id).hide();
+}
