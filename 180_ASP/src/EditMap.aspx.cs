@@ -16,6 +16,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
 
     private HouseBaseAccess hba;
     private HouseBaseData.Maps.HBMap _hbMap;
+    private string _areaStyle;
 
 
     protected void Page_Init(object sender, EventArgs e)
@@ -32,6 +33,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
         InitViewMode();
         InitZoomMode();
         InitGoogleMap();
+        _areaStyle = DivArea.Attributes["style"];
     }
 
     protected void Page_Load(object sender, EventArgs e)
@@ -127,6 +129,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
                 ButtonDeleteOverviewMap.Attributes["style"] = string.Empty;
 
                 Rectangle rectangle = MapHelper.LoadMapArea(hba.EntryName, true);
+                DivArea.Attributes["style"] = _areaStyle;
                 if (!rectangle.IsEmpty)
                 {
                     DivArea.Attributes["style"] += "left:" + rectangle.X + "px;top:" + rectangle.Y + "px;width:" + rectangle.Width + "px;height:" + rectangle.Height + "px;";
