@@ -990,6 +990,7 @@ function initEntry(divId, panelId) {
 }
 
 function showtimestatus(id) {
+    clearTimeout(window['time' + id]);
     window['time' + id] = setTimeout(function () { jQuery('#' + id).show(); }, 1000);
 }
 
