@@ -12,7 +12,7 @@ namespace ChallengerNET.Tests.S52
 {
     /// <summary>
     /// The desktop time-switch list ~/Panels/Computer/Assistants/TimeSwitch/TimeSwitch.aspx (issue 52): the
-    /// switches of Controls/TimeSwitch, a new switch from its pop-up and a time saved from its time pop-up.
+    /// switches of Controls/TimeSwitch, a new switch from its pop-up, a time saved from its time pop-up and its style sheet.
     /// </summary>
     [Collection("Site")]
     public class TimeSwitchListTests
@@ -68,6 +68,20 @@ namespace ChallengerNET.Tests.S52
 
             Assert.Equal(HttpStatusCode.Redirect, saved.StatusCode);
             Assert.Equal("07:15;09:00", _site.ReadProperty("Controls/TimeSwitch/S52Pond", "Times"));
+        }
+
+        /// <summary>The list's style sheet (issue 55): the list links it and the site serves it with its entries' rules.</summary>
+        [Fact]
+        public async Task TheListsStyleSheetIsServed()
+        {
+            HttpClient client = _site.NewClient();
+            string list = await client.GetStringAsync(List);
+            string href = Regex.Match(list, "href=\"/Visi2/(css/timeswitch/[^\"]+)\"").Groups[1].Value;
+
+            HttpResponseMessage sheet = await client.GetAsync(href);
+
+            Assert.Equal(HttpStatusCode.OK, sheet.StatusCode);
+            Assert.Contains(".timeswitch-entry .icon {", await sheet.Content.ReadAsStringAsync());
         }
     }
 }
