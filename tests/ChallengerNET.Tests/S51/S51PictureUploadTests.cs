@@ -1,5 +1,3 @@
-using System.Drawing;
-using System.Drawing.Imaging;
 using System.IO;
 using System.Linq;
 using System.Net;
@@ -85,15 +83,10 @@ namespace ChallengerNET.Tests.S51
         {
             const string url = "Panels/Computer/InfoPanel/EditInfoPanel.aspx?panel=S51Icon&back=x";
             _site.WriteProperty("Panels/PC_InfoWeb/S51Icon", "Description", "Icon");
-            var picture = new MemoryStream();
-            using (var bitmap = new Bitmap(20, 10))
-            {
-                bitmap.Save(picture, ImageFormat.Png);
-            }
             HttpClient client = _site.NewClient();
             string page = await Form.Open(client, url);
 
-            HttpResponseMessage response = await Form.Upload(client, url, page, "ButtonUploadPicture", "PictureUpload", "Icon.PNG", picture.ToArray());
+            HttpResponseMessage response = await Form.Upload(client, url, page, "ButtonUploadPicture", "PictureUpload", "Icon.PNG", Form.Png(20, 10));
 
             Assert.True(File.Exists(Path.Combine(_site.DataRoot, "Panels", "PC_InfoWeb", "S51Icon", "MenuIcon.png")));
             Assert.Contains("MenuIcon.png (", await response.Content.ReadAsStringAsync());

@@ -1,5 +1,3 @@
-using System.Drawing;
-using System.Drawing.Imaging;
 using System.IO;
 using System.Net.Http;
 using System.Text.RegularExpressions;
@@ -43,13 +41,8 @@ namespace ChallengerNET.Tests.S56
 
         private static async Task<HttpResponseMessage> Upload(HttpClient client, string fileName, int width, int height)
         {
-            var picture = new MemoryStream();
-            using (var bitmap = new Bitmap(width, height))
-            {
-                bitmap.Save(picture, ImageFormat.Png);
-            }
             string page = await Form.Open(client, EditMap);
-            HttpResponseMessage response = await Form.Upload(client, EditMap, page, "ButtonUploadOverviewMap", "OverviewMapUpload", fileName, picture.ToArray());
+            HttpResponseMessage response = await Form.Upload(client, EditMap, page, "ButtonUploadOverviewMap", "OverviewMapUpload", fileName, Form.Png(width, height));
             response.EnsureSuccessStatusCode();
             return response;
         }

@@ -1,4 +1,7 @@
 using System.Collections.Generic;
+using System.Drawing;
+using System.Drawing.Imaging;
+using System.IO;
 using System.Net;
 using System.Net.Http;
 using System.Text;
@@ -68,6 +71,17 @@ namespace ChallengerNET.Tests.W4e
             content.Add(new StringContent("x"), Name(page, button));
             content.Add(new ByteArrayContent(bytes), Name(page, fileBox), fileName);
             return client.PostAsync(url, content);
+        }
+
+        /// <summary>A blank PNG picture of the given size, to upload.</summary>
+        public static byte[] Png(int width, int height)
+        {
+            var picture = new MemoryStream();
+            using (var bitmap = new Bitmap(width, height))
+            {
+                bitmap.Save(picture, ImageFormat.Png);
+            }
+            return picture.ToArray();
         }
 
         public static Task<HttpResponseMessage> Post(HttpClient client, string url, Dictionary<string, string> form)
