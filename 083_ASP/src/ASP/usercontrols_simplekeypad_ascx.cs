@@ -164,6 +164,7 @@ namespace ASP {
             writer.Write(textBoxId);
             writer.Write("').value += key;\r\n\r\n        document.getElementById('");
             writer.Write(textBoxId);
+            writer.Write("').focus();\r\n    }\r\n\r\n    setTimeout('document.getElementById(\\'");
             writer.Write(textBoxId);
             writer.Write("\\').focus();', 500);\r\n</script>\r\n");
         }

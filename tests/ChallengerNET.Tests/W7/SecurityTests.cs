@@ -1,9 +1,11 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 using System.Net;
 using System.Net.Http;
 using System.Text;
+using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using Xunit;
 
@@ -119,6 +121,16 @@ namespace ChallengerNET.Tests.W7
 
             Assert.NotEqual("true", Read("System/Security/VisiLock", "Locked"));
             Assert.Contains("altavioAlert(", form.Body);
+        }
+
+        [Fact]
+        public async Task TheKeypadsScriptIsWhole()
+        {
+            WebForm lockPage = await WebForm.OpenAsync(_site.NewClient(), Security + "Locking.aspx");
+            string script = Regex.Match(lockPage.Body, @"<script type=""text/javascript"">\s*function enterKey\(key\).*?</script>", RegexOptions.Singleline).Value;
+
+            Assert.Equal(script.Count(c => c == '{'), script.Count(c => c == '}'));
+            Assert.Matches(@"\}\s*setTimeout\('document\.getElementById\(\\'\w+\\'\)\.focus\(\);', 500\);\s*</script>$", script);
         }
 
         [Fact]
