@@ -18,7 +18,11 @@
     <script type="text/javascript" src="<%= Page.ResolveUrl("~/scripts/dyndiv/byrei-dyndiv_1.0rc1.js") %>"></script>
     <script type="text/javascript">
         function saveAreaCoordinates() {
-            document.getElementById('<%= Area.ClientID %>');
+            var area = document.getElementById('<%= DivArea.ClientID %>');
+            document.getElementById('<%= Area.ClientID %>').value = [area.offsetLeft, area.offsetTop, area.clientWidth, area.clientHeight].join();
+        }
+        function toggleVisibilityOfArea() {
+            document.getElementById('<%= DivArea.ClientID %>').style.display = document.getElementById('<%= CheckBoxIgnoreArea.ClientID %>').checked ? 'none' : '';
         }
     </script>
 </head>
