@@ -21,7 +21,13 @@
         $('#<%= MainPanel.ClientID %>').off();
         $('#<%= MainPanel.ClientID %>').stop();
 
-        $('#<%= MainPanel.ClientID %><%= ExtraControls.ClientID %>($panel, "135");
+        $('#<%= MainPanel.ClientID %>').on('click', function(e) {
+            if ($(e.target).closest('#<%= ExtraControls.ClientID %>').length) return;
+            var $panel = $(this);
+            $panel.find('.HiddenFieldOpenStatusContainer input[type=hidden]').val($('#<%= ExtraControls.ClientID %>').css('visibility') === 'hidden' ? 'true' : 'false');
+            if ($panel.hasClass('Relais')) {
+                if ($panel.height() < 100)
+                    OpenPanel<%= ExtraControls.ClientID %>($panel, "135");
                 else {
                     ClosePanel<%= ExtraControls.ClientID %>($panel);
                 }
@@ -35,7 +41,13 @@
                 if ($panel.height() < 100)
                     OpenPanel<%= ExtraControls.ClientID %>($panel, "276");
                 else {
-                    ClosePanel<%= ExtraControls.ClientID %><%= ExtraControls.ClientID %>($panel, height) {
+                    ClosePanel<%= ExtraControls.ClientID %>($panel);
+                }
+            }
+        });
+    }
+
+    function OpenPanel<%= ExtraControls.ClientID %>($panel, height) {
         $panel.animate({
             height: height,
         }, "fast", function() {

@@ -5,6 +5,13 @@
 <%@ Register Src="~/UserControls/MultiButtonControl.ascx" TagPrefix="uc" TagName="MultiButtonControl" %>
 <%@ Register Src="~/Panels/Computer/Assistants/IdentityManagement/RoundButtonControl.ascx" TagPrefix="uc" TagName="RoundButtonControl" %>
 
+<asp:Content ContentPlaceHolderID="head" runat="server">
+    <style type="text/css">
+        .ConfigScene-IconPanel { overflow: hidden; }
+        .sceneElement-ExtraControls { visibility: hidden; }
+    </style>
+</asp:Content>
+
 <asp:Content ContentPlaceHolderID="ContentPlaceHolder" runat="server">
     <asp:HiddenField ID="HiddenFieldisLive" runat="server" />
     <uc:Button ID="BackButton" runat="server" Symbol="tmi-arrow-left" OnClick="BackButton_OnClick" />
