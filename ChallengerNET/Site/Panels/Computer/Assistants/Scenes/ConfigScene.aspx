@@ -9,6 +9,7 @@
     <style type="text/css">
         .ConfigScene-IconPanel { overflow: hidden; }
         .sceneElement-ExtraControls { visibility: hidden; }
+        .sceneElement-ExtraControls-shutterSlider { float: left; }
     </style>
 </asp:Content>
 
