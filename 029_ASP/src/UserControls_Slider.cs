@@ -314,6 +314,11 @@ public partial class UserControls_Slider : System.Web.UI.UserControl
     protected bool HasClickEvent { get { return !DisableEvents && Click != null; } }
     protected void ButtonClick_OnClick(Object sender, EventArgs e)
     {
+        // The click posts back to the button's update panel. Mono draws a panel being updated
+        // into the writer of the nearest panel around it, so the slider's own panel (DivSlider's)
+        // is updated with it: else, where a panel around the slider is updated as well (a scene
+        // element's), Mono finds no writer for the button's panel.
+        ((UpdatePanel)DivSlider.Parent.Parent).Update();
         // Without a subscriber the postback does nothing server-side.
         if (Click != null)
         {

@@ -96,8 +96,8 @@ public partial class Panels_Computer_Assistants_Scenes_SceneElementControl : Sys
             MainPanel.CssClass += " Dimmer";
             // Only the panel matching the element kind stays in the control tree; the other two
             // are removed so their controls neither render nor raise events on postback.
-            ExtraRelais.Parent.Controls.Remove(ExtraRelais);
-            ExtraShutter.Parent.Controls.Remove(ExtraShutter);
+            Remove(ExtraRelais);
+            Remove(ExtraShutter);
 
             HBDimmer dimmer = HBDimmer.FindByName(Dimmer.Name);
             node = dimmer;
@@ -185,8 +185,8 @@ public partial class Panels_Computer_Assistants_Scenes_SceneElementControl : Sys
         } else if (Relais != null) {
             MainPanel.CssClass += " Relais";
             node = new HBNode(HBRelais.FindByName(Relais.Name));
-            ExtraDimmer.Parent.Controls.Remove(ExtraDimmer);
-            ExtraShutter.Parent.Controls.Remove(ExtraShutter);
+            Remove(ExtraDimmer);
+            Remove(ExtraShutter);
 
             if (!IsPostBack) {
                 RelaisBool.BoolValue = Relais.IsOn;
@@ -194,8 +194,8 @@ public partial class Panels_Computer_Assistants_Scenes_SceneElementControl : Sys
         } else if (Shutter != null) {
             node = new HBNode(HBShutter.FindByName(Shutter.Name));
             MainPanel.CssClass += " Shutter";
-            ExtraDimmer.Parent.Controls.Remove(ExtraDimmer);
-            ExtraRelais.Parent.Controls.Remove(ExtraRelais);
+            Remove(ExtraDimmer);
+            Remove(ExtraRelais);
             // Called before the postback check so the pressed state of the slat buttons is
             // restored on every request.
             SetShutterPressed();
@@ -210,6 +210,18 @@ public partial class Panels_Computer_Assistants_Scenes_SceneElementControl : Sys
             // registered by later event handlers in the same request, so both can be registered.
             UpdateIconUrl("PageLoad");
         }
+    }
+
+    /// <summary>
+    /// Takes another element kind's controls out of the tree. Their update panel registered with the
+    /// ScriptManager in its Init and Mono keeps it: made conditional, it is no longer named in a
+    /// partial answer's panels to refresh, which the browser would look for in vain.
+    /// </summary>
+    private static void Remove(Panel extra) {
+        foreach (UpdatePanel panel in extra.Controls.OfType<UpdatePanel>()) {
+            panel.UpdateMode = UpdatePanelUpdateMode.Conditional;
+        }
+        extra.Parent.Controls.Remove(extra);
     }
 
     /// <summary>
