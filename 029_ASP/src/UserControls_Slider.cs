@@ -141,7 +141,9 @@ public partial class UserControls_Slider : System.Web.UI.UserControl
             // own script instead of the first one hiding the rest.
             System.Web.UI.ScriptManager.RegisterStartupScript(Page, Page.GetType(), "setActValue" + DivSlider.ClientID, "setActValue('" + DivSlider.ClientID + "', " + GetActValueScriptLiteral() + ");", true);
         }
-        System.Web.UI.ScriptManager.RegisterStartupScript(Page, Page.GetType(), "initSlider" + DivSlider.ClientID, GetInitScript(), true);
+        // Registered on the slider's box, so a partial answer brings it only where it draws the box
+        // anew: run on a box left in place, it would bind the slider's clicks once more.
+        System.Web.UI.ScriptManager.RegisterStartupScript(DivSlider, Page.GetType(), "initSlider" + DivSlider.ClientID, GetInitScript(), true);
     }
 
     private string GetActValueScriptLiteral()
