@@ -141,7 +141,9 @@ public partial class UserControls_Slider : System.Web.UI.UserControl
             // own script instead of the first one hiding the rest.
             System.Web.UI.ScriptManager.RegisterStartupScript(Page, Page.GetType(), "setActValue" + DivSlider.ClientID, "setActValue('" + DivSlider.ClientID + "', " + GetActValueScriptLiteral() + ");", true);
         }
-        System.Web.UI.ScriptManager.RegisterStartupScript(Page, Page.GetType(), "initSlider" + DivSlider.ClientID, GetInitScript(), true);
+        // Registered on the slider's box, so a partial answer brings it only where it draws the box
+        // anew: run on a box left in place, it would bind the slider's clicks once more.
+        System.Web.UI.ScriptManager.RegisterStartupScript(DivSlider, Page.GetType(), "initSlider" + DivSlider.ClientID, GetInitScript(), true);
     }
 
     private string GetActValueScriptLiteral()
@@ -314,6 +316,11 @@ public partial class UserControls_Slider : System.Web.UI.UserControl
     protected bool HasClickEvent { get { return !DisableEvents && Click != null; } }
     protected void ButtonClick_OnClick(Object sender, EventArgs e)
     {
+        // The click posts back to the button's update panel. Mono draws a panel being updated
+        // into the writer of the nearest panel around it, so the slider's own panel (DivSlider's)
+        // is updated with it: else, where a panel around the slider is updated as well (a scene
+        // element's), Mono finds no writer for the button's panel.
+        ((UpdatePanel)DivSlider.Parent.Parent).Update();
         // Without a subscriber the postback does nothing server-side.
         if (Click != null)
         {
