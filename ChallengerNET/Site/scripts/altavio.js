@@ -433,7 +433,7 @@ function initSlider(id, min, max, step, stepIntervalMs, unit, alignment, isColor
     div.altavioSlider = { min: min, max: max, step: step || 1, unit: unit };
     var bar = div.querySelector('.slider-container');
     var post = function (value) {
-        value = Math.max(min, Math.min(max, Math.round(value / div.altavioSlider.step) * div.altavioSlider.step));
+        value = Math.max(Math.min(min, max), Math.min(Math.max(min, max), Math.round(value / div.altavioSlider.step) * div.altavioSlider.step));
         setActValue(id, value);
         var button = div.querySelector('.slider-buttonclick');
         if (hasClick && button) button.click();
@@ -441,7 +441,8 @@ function initSlider(id, min, max, step, stepIntervalMs, unit, alignment, isColor
     var actual = function () { return parseFloat(div.querySelector('.slider-actvalue input').value) || 0; };
     if (bar) bar.addEventListener('click', function (e) {
         var rect = bar.getBoundingClientRect();
-        post(min + (max - min) * (e.clientX - rect.left) / rect.width);
+        post(min + (max - min) * (alignment == 'topdown' ? (e.clientY - rect.top) / rect.height
+            : alignment == 'bottomup' ? (rect.bottom - e.clientY) / rect.height : (e.clientX - rect.left) / rect.width));
     });
     var left = div.querySelector('.slider-leftbutton');
     var right = div.querySelector('.slider-rightbutton');
