@@ -835,6 +835,20 @@ function showAllDevices() {
     for (var i = 0; i < hidden.length; i++) hidden[i].style.display = '';
 }
 
+/* ---- the memo page (Assistants/Memo/Memo.aspx): a memo's save and discard buttons (MemoControl) ---- */
+
+// Stores the memo's value (Memo.aspx/SaveMemoChange).
+function ReuqestAjaxSave(name, value, panel) {
+    altavioPageMethod('Memo.aspx/SaveMemoChange', { memoData: JSON.stringify({ memoName: name, memoValue: value }) });
+}
+
+// Puts the memo's stored value back in its box (Memo.aspx/DiscardMemoChange).
+function ReuqestAjaxDiscard(name, box, panel) {
+    altavioPageMethod('Memo.aspx/DiscardMemoChange', { memoData: JSON.stringify({ memoName: name }) }, function (answer) {
+        if (answer !== null) altavioElement(box).value = answer;
+    });
+}
+
 /* ---- the Hue gateway page (InsertElement/HuePage.aspx): the pairing overlay's cancel closes it ---- */
 
 function HidePairingOverlay() {
