@@ -714,6 +714,20 @@ function findAndUpdate(button) {
     });
 }
 
+// A section's button (SharingApiControl) shows its <name>Elements list where it is hidden and hides it where it is shown.
+function toogleSection(name) {
+    $('.' + name + 'Elements').toggle();
+}
+
+// "Nur Freigegebene anzeigen" hides the entries whose value field isn't "true" (not shared); the next click shows them.
+var altavioSharingOnlyAccess = false;
+function toogleDisplayOnlyAccess() {
+    altavioSharingOnlyAccess = !altavioSharingOnlyAccess;
+    $('.hiddenContainerValue input').each(function () {
+        $(this).closest('.b-bot-1-gray').toggle(!altavioSharingOnlyAccess || this.value === 'true');
+    });
+}
+
 /* ---- the rename and address pop-ups (Assistants/Common) ---- */
 
 // A running program asks before renaming: yes posts the confirmed button.
