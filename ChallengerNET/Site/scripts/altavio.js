@@ -698,7 +698,8 @@ function cancelAddNewRoom(button) {
 
 /* ---- a device's switch in the sharing list (SharingBoolControl: Sharing.aspx/UpdateSharingEntry) and in the
    attendance simulation's list (AttendSimEntryControl: AttendSim.aspx/UpdateAttendSimEntry); the entry's type,
-   name and, for sharing, its service stand in the hidden fields after its switch ---- */
+   name and, for sharing, its service stand in the hidden fields after its switch; the sharing page's section and
+   "shared only" buttons ---- */
 
 function findAndUpdate(button) {
     var field = function (name) {
