@@ -909,6 +909,25 @@ function showSettings() {
     if (box) box.style.display = box.style.display === 'none' ? '' : 'none';
 }
 
+// Audio.aspx's menus: the tube's list of the type (none: its favorites) drawn by LoadAudioControl ("hash|markup", nothing
+// where the tube has no such list) into AudioEntries.
+function loadAudioEntries(type) {
+    altavioAudioCall('LoadAudioControl', { data: '~/Panels/Computer/Media/AudioEntries', type: type }, function (answer) {
+        var box = document.getElementById('AudioEntries');
+        if (box && answer !== null) box.innerHTML = answer.substring(answer.indexOf('|') + 1);
+    });
+}
+
+// A list entry (AudioEntry.ascx, "type|id") plays on the tube; SetActPlaying answers "title|subtitle|..." for the play area.
+function setActPlaying(name) {
+    altavioAudioCall('SetActPlaying', { name: name }, function (answer) {
+        var parts = answer ? answer.split('|') : [];
+        if (parts.length < 2) return;
+        document.getElementById('title').textContent = parts[0];
+        document.getElementById('subTitle').textContent = parts[1];
+    });
+}
+
 // The time-switch assistant's start scripts (TimeAssistant.ascx.cs) and the wake-up tab's time buttons (WakeUpConfigTab.ascx.cs).
 
 // $(...).stripClass('tmi-') takes off each class that starts with the prefix (the icon's class is swapped after it).

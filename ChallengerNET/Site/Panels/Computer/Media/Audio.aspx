@@ -5,14 +5,16 @@
 <html>
 <head runat="server">
     <title>Audio</title>
+    <script type="text/javascript" src="<%= Page.ResolveUrl("~/scripts/jquery/jquery-2.1.4.min.js") %>"></script>
+    <script type="text/javascript" src="<%= Page.ResolveUrl("~/scripts/altavio.js?rev16382") %>"></script>
 </head>
 <body>
 <form id="MainForm" runat="server">
     <asp:ScriptManager ID="MainScriptManager" runat="server" EnablePageMethods="true" />
-    <div id="MenuFavorites">Favorites</div>
-    <div id="MenuPlaylists" runat="server">Playlists</div>
-    <div id="MenuRadio" runat="server">Radio</div>
-    <div id="MenuSources" runat="server">Sources</div>
+    <div id="MenuFavorites" onclick="loadAudioEntries('');">Favorites</div>
+    <div id="MenuPlaylists" runat="server" onclick="loadAudioEntries('Playlists');">Playlists</div>
+    <div id="MenuRadio" runat="server" onclick="loadAudioEntries('RadioFav');">Radio</div>
+    <div id="MenuSources" runat="server" onclick="loadAudioEntries('Sources');">Sources</div>
     <div id="AudioEntries"></div>
     <uc:AudioPlay ID="PlayArea" runat="server" />
     <div id="Settings">
@@ -25,5 +27,6 @@
         <asp:LinkButton ID="ButtonConfigure" runat="server" Text="<%$ Resources:Resource, CONFIGURATION %>" OnClick="ConfigureMediatube_OnClick" />
     </div>
 </form>
+<script type="text/javascript">loadAudioEntries('');</script>
 </body>
 </html>
