@@ -150,6 +150,11 @@ function resizeMainPopUp(width, height, x, y, center) {
     }
 }
 
+// The relation pop-up asks for more room (its first argument is null): the open pop-up takes the size, centred.
+function resizePopup(popup, width, height) {
+    resizeMainPopUp(width, height, null, null, true);
+}
+
 /* ---- alerts, questions, postbacks, loading ---- */
 
 // Asks; on yes calls callback(argument).

@@ -3,7 +3,9 @@
  * A device symbol's click runs its single-click program through AjaxUpdate.aspx where it has one,
  * else opens its pop-up (data-popuppage); the edit menu, layer and zoom icons post the page's hidden
  * buttons; in add mode a click on the map places a new element (NewElementButton) where it was clicked;
- * in move mode a symbol (class moveable) is dragged and its new place saved (SavePositionButton).
+ * in move mode a symbol (class moveable) is dragged and its new place saved (SavePositionButton); in chain
+ * mode an actor dropped on a sensor, or a sensor on an actor, opens the relation pop-up for the two.
+ * A layer drawn without LayerOn hides its symbols (the layer's name is their class).
  * Positions are those of the symbols' style (left/top in the box the map picture and symbols share).
  * The window's size is the view area the map is zoomed to (AjaxUpdate.aspx/SetViewArea).
  */
@@ -49,8 +51,9 @@ function altavioMapPrgMode(mode) {
 }
 
 // Move mode: a symbol follows the pointer on the grid; where it is let go, its path and new place go to
-// Param1-Param3 and SavePositionButton saves them.
-function altavioMapDraggable(div) {
+// Param1-Param3 and SavePositionButton saves them. Chain mode (dropped given): it goes back to its place and
+// dropped(div, the symbol it was let go on) is called.
+function altavioMapDraggable(div, dropped) {
     div.style.touchAction = 'none';
     div.addEventListener('dragstart', function (e) { e.preventDefault(); });
     div.addEventListener('pointerdown', function (e) {
@@ -65,11 +68,20 @@ function altavioMapDraggable(div) {
             div.style.left = x + 'px';
             div.style.top = y + 'px';
         }
-        function up() {
+        function up(ev) {
             div.removeEventListener('pointermove', move);
             div.removeEventListener('pointerup', up);
             div.removeEventListener('pointercancel', up);
             if (x === left && y === top) return;
+            if (dropped) {
+                div.style.left = left + 'px';
+                div.style.top = top + 'px';
+                var under = document.elementsFromPoint(ev.clientX, ev.clientY);
+                for (var i = 0; i < under.length; i++) {
+                    if (under[i] !== div && /\bmapelement\b/.test(under[i].className)) return dropped(div, under[i]);
+                }
+                return;
+            }
             document.getElementById('Param1').value = div.getAttribute('data-hbpath');
             document.getElementById('Param2').value = x;
             document.getElementById('Param3').value = y;
@@ -79,6 +91,25 @@ function altavioMapDraggable(div) {
         div.addEventListener('pointerup', up);
         div.addEventListener('pointercancel', up);
     });
+}
+
+// Chain mode: an actor and a sensor, dropped one on the other, open the relation pop-up (elem1 the sensor).
+function altavioMapChain(div, target) {
+    var sensor = /\bsensor-draggable\b/.test(div.className) && /\bactor-droppable\b/.test(target.className) ? div :
+        /\bactor-draggable\b/.test(div.className) && /\bsensor-droppable\b/.test(target.className) ? target : null;
+    if (!sensor) return;
+    var actor = sensor === div ? target : div;
+    showPopup('PopUpCreateRelation.aspx?elem1=' + sensor.getAttribute('data-hbpath') + '&elem2=' + actor.getAttribute('data-hbpath'), 570, 370);
+}
+
+// The symbols of a layer drawn without LayerOn are hidden, the others shown.
+function altavioMapLayers() {
+    var layers = document.querySelectorAll('.EM_LayerSelection_Layer');
+    for (var i = 0; i < layers.length; i++) {
+        var name = /\blayer_(\w+)/.exec(layers[i].className), on = /\bLayerOn\b/.test(layers[i].className);
+        var symbols = name ? document.querySelectorAll('.mapelement.' + name[1]) : [];
+        for (var j = 0; j < symbols.length; j++) symbols[j].style.display = on ? '' : 'none';
+    }
 }
 
 // The view area the page was drawn for ("width;height", "-1;-1" when unknown): when it is not the window's (the
@@ -107,8 +138,10 @@ function setMapParams(gridSize, isViewModeSimple, viewArea) {
             div.addEventListener('click', function () { altavioMapElementClick(div, 'click'); });
             div.addEventListener('contextmenu', function (e) { e.preventDefault(); altavioMapElementClick(div, 'popup'); });
             if (/\bmoveable\b/.test(div.className)) altavioMapDraggable(div);
+            if (/-draggable\b/.test(div.className)) altavioMapDraggable(div, altavioMapChain);
         })(elements[i]);
     }
+    altavioMapLayers();
     // The menus and the map are bound once (a partial postback runs this again).
     if (altavioMap.bound) return;
     altavioMap.bound = true;
@@ -136,8 +169,10 @@ function setMapParams(gridSize, isViewModeSimple, viewArea) {
         (function (layer) {
             layer.addEventListener('click', function () {
                 var name = /\blayer_(\w+)/.exec(layer.className);
+                layer.classList.toggle('LayerOn');
+                altavioMapLayers();
                 document.getElementById('Param1').value = name ? name[1] : '';
-                document.getElementById('Param2').value = /\bLayerOn\b/.test(layer.className) ? 'false' : 'true';
+                document.getElementById('Param2').value = /\bLayerOn\b/.test(layer.className) ? 'true' : 'false';
                 altavioMapPost('ShowHideLayerButton');
             });
         })(layers[j]);
