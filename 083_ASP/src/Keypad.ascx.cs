@@ -62,9 +62,9 @@ public partial class UserControls_Keypad : System.Web.UI.UserControl
             }
 
             // One line per row of buttons; single characters become keys and "[name]" becomes one
-            // named key. Rows are split on CRLF only.
+            // named key. Rows are split on CRLF or LF.
             var keys = this.houseBaseAccess.ReadText("Keys", "123\r\n456\r\n789\r\n[C]0[OK]");
-            var lineSplitter = new Regex("\r\n");
+            var lineSplitter = new Regex("\r?\n");
 
             #region Set width if defined
 
