@@ -32,6 +32,8 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoTriggers : UserCon
         foreach (HBMeteoTriggers trigger in Meteo.FindAllTriggers())
         {
             var controlTrigger = (Panels_Computer_Assistants_SetMeteo_MeteoTrigger)LoadControl("~/Panels/Computer/Assistants/SetMeteo/MeteoTrigger.ascx");
+            // Named by its place, so the list rebuilt after Save posts back under the names the next request gives it.
+            controlTrigger.ID = "Trigger" + PlaceHolderTriggers.Controls.Count;
             controlTrigger.Trigger = trigger;
             controlTrigger.MeteoEntryName = Meteo.EntryName;
             controlTrigger.MinValue = Meteo.MinValue;
