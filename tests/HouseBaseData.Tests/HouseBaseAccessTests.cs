@@ -71,6 +71,19 @@ namespace HouseBaseData.Tests
         }
 
         [Fact]
+        public void A_leading_backslash_reads_the_elements_Style_subfolder()
+        {
+            using (var root = new TempRoot())
+            {
+                var element = new HouseBaseAccess(root.Sub("Panels", "PC_Web", "Hall", "Grid", "1.1"));
+                new HouseBaseAccess(Path.Combine(element.HauseBasePath, "Style")).WriteText("ButtonWidth", "140");
+
+                Assert.Equal("140", element.ReadText(@"\Style\ButtonWidth", "60"));
+                Assert.True(element.ExistsText(@"\Style\ButtonWidth"));
+            }
+        }
+
+        [Fact]
         public void MakeTemplate_copies_the_node()
         {
             using (var root = new TempRoot())

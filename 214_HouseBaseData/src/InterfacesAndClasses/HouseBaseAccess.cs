@@ -81,6 +81,20 @@ namespace InterfacesAndClasses
         }
 
         /// <summary>
+        /// Reads the property; a leading "\" names a subfolder of this node, as the panel pages
+        /// read an element's style (@"\Style\ButtonWidth").
+        /// </summary>
+        public new string ReadText(string propName, string defaultValue = "")
+        {
+            return base.ReadText(propName?.TrimStart('\\'), defaultValue);
+        }
+
+        public new bool ExistsText(string propName)
+        {
+            return base.ExistsText(propName?.TrimStart('\\'));
+        }
+
+        /// <summary>
         /// Reads a flag whose default is given as text, e.g. "0" or "1".
         /// </summary>
         public bool ReadBooleanText(string propName, string defaultValue)

@@ -5,10 +5,66 @@
  * toolbar's copy, cut and delete (their ids in Param1), and a right click places a new one (NewElementButton).
  */
 
-var altavioPanel = { grid: 5, moving: null, pressed: null };
+var altavioPanel = { grid: 5, moving: null, pressed: null, clickRefreshs: 1, clickRefreshMs: 1000, blinks: {} };
 
+// Press, release and moves reach the panel wherever its elements stand (the page's markup leaves them outside #PageDiv).
+document.addEventListener('mousemove', function (e) { panelMouseMove(e); });
+document.addEventListener('mouseup', function (e) { panelMouseUp(e); });
+
+// On load: the grid, and the panel's refresh every refreshMs (outside programming mode); a click's refreshes are kept.
 function setPanelParams(gridMove, gridResize, refreshMs, clickRefreshs, clickRefreshMs) {
     altavioPanel.grid = parseInt(gridMove, 10) || 1;
+    altavioPanel.clickRefreshs = clickRefreshs;
+    altavioPanel.clickRefreshMs = clickRefreshMs;
+    clearInterval(altavioPanel.refresh);
+    if (refreshMs > 0) altavioPanel.refresh = setInterval(function () { if (!altavioPanelPrgMode()) altavioPanelRefresh(); }, refreshMs);
+}
+
+// The panel drawn again by the AutoPostBack button's partial postback (AutoPostBack_OnTick).
+function altavioPanelRefresh() {
+    if (window.__doPostBack && document.getElementById('AutoPostBack')) __doPostBack('AutoPostBack', '');
+}
+
+// After a click: the refresh in ms, then clickRefreshs times in all, clickRefreshMs apart.
+function clickPostBackInMs(ms) {
+    var left = altavioPanel.clickRefreshs;
+    clearTimeout(altavioPanel.clickRefresh);
+    var next = function () {
+        if (left-- <= 0) return;
+        altavioPanelRefresh();
+        altavioPanel.clickRefresh = setTimeout(next, altavioPanel.clickRefreshMs);
+    };
+    altavioPanel.clickRefresh = setTimeout(next, ms);
+}
+
+// A button's link (ClickButton) opens in the panel's own window.
+function linkOnClick(link) {
+    window.location.href = link;
+}
+
+// A button that posts (its link, ClickButton) stands outside the page's form, after a refresh in none: it posts through
+// the script manager.
+document.addEventListener('click', function (e) {
+    if (e.target.getAttribute('data-panel') && !e.defaultPrevented) {
+        e.preventDefault();
+        __doPostBack(e.target.name, '');
+    }
+});
+
+// A blinking button: its picture swaps between normal and blink every ms, one timer per button.
+function initblink(normal, blink, id, ms) {
+    var on = false;
+    unblink(id);
+    altavioPanel.blinks[id] = setInterval(function () {
+        var image = document.getElementById(id);
+        on = !on;
+        if (image) image.src = on ? blink : normal;
+    }, ms);
+}
+
+function unblink(id) {
+    clearInterval(altavioPanel.blinks[id]);
+    delete altavioPanel.blinks[id];
 }
 
 // On load and resize: the page takes the window's height, so that a right click anywhere on the panel reaches the body.
@@ -26,7 +82,7 @@ function altavioPanelClick(target, event) {
     var info = encodeURIComponent(target.getAttribute('data-panel')) + '|' + encodeURIComponent(target.getAttribute('data-entryname')) +
         '|' + target.getAttribute('data-type') + '|' + event;
     altavioPageMethod('AjaxUpdate.aspx/ClickPanelElement', { info: info }, function () {
-        if (window.__doPostBack && document.getElementById('AutoPostBack')) __doPostBack('AutoPostBack', '');
+        clickPostBackInMs(0);
     });
 }
 
