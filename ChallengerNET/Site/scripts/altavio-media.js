@@ -36,3 +36,9 @@ function mediaEntryNewListClick(metadata, text) {
 function mediaEntryInputsClick(entry, metadata) {
     altavioMediaPostBack(metadata, 'Inputs');
 }
+
+// A pop-up's list button (Select, Album, Artist, Year, Genre, a saved playlist): the page shows that search pattern.
+function mediaSearchPatternPostBack(pattern) {
+    altavioById('SearchPattern').value = pattern;
+    altavioMediaPostBack('', '');
+}

@@ -122,6 +122,17 @@ function showPopUpPanel(qoh, url, x, y) {
     altavioOpenPopUp(url, 400, parseInt(qoh, 10) || 300, x, y, 'page');
 }
 
+// The media page: in the shell, the page of its content frame.
+function altavioMediaPage() {
+    var frame = document.getElementById('Anzeige');
+    return frame && frame.contentWindow && frame.contentWindow.altavioMediaPostBack ? frame.contentWindow : window;
+}
+
+// A media entry's pop-up (over the shell) hands its Play, Play+ or search pattern to the media page's postback.
+function mediaEntryMainClick(metadata) { altavioMediaPage().altavioMediaPostBack(metadata, 'MainClick'); }
+function mediaEntryPlayPlusClick(metadata) { altavioMediaPage().altavioMediaPostBack(metadata, 'PlayPlus'); }
+function setNewSearchPattern(pattern) { altavioMediaPage().mediaSearchPatternPostBack(pattern); }
+
 // The map's device pop-up (a map pop-up page hands on to another one).
 function showPopup(url, width, height) {
     var open = document.querySelectorAll('.altavio-popup');
