@@ -116,11 +116,8 @@ function setMapParams(gridSize, isViewModeSimple, viewArea) {
         clearTimeout(altavioMap.resizing);
         altavioMap.resizing = setTimeout(altavioMapViewArea, 300);
     });
-    // Without the style sheet the menus' icons are empty boxes: they show their icon's name.
-    var icons = document.querySelectorAll('#DivUpperRight .icon, .EM_AdditionalIcons .icon');
-    for (var k = 0; k < icons.length; k++) {
-        if (!icons[k].parentNode.offsetHeight) icons[k].textContent = ' ' + icons[k].className.replace(/.*\btmi-/, '') + ' ';
-    }
+    // Without the style sheet the menus' icons are empty boxes: they show their icon's name (altavio.js).
+    altavioNameIcons(document.querySelectorAll('#DivUpperRight .icon, .EM_AdditionalIcons .icon'));
     var menu = { DivEditMenuAdd: 'Add', DivEditMenuMove: 'Move', DivEditMenuChain: 'Chain' };
     Object.keys(menu).forEach(function (id) {
         var el = document.getElementById(id);
