@@ -482,7 +482,9 @@ public partial class Panels_Computer_Dashboard_Dashboard : Visi2PageBase
         JToken type = jData["type"];
         JToken entryName = jData["entryName"];
 
-        string tp = type.ToString();
+        // The delete button names its type lower-cased ("relais"); the widget's folder bears the type's own name
+        // ("Relais_..."), which a case-sensitive file system needs.
+        string tp = ((WidgetType)Enum.Parse(typeof(WidgetType), type.ToString(), true)).ToString("G");
         string name = "";
         if (entryName != null)
         {
