@@ -76,7 +76,8 @@ namespace ChallengerNET.Tests.W3c
         {
             Directory.CreateDirectory(Path.Combine(Widgets, "Relais_Porch"));
 
-            Assert.Equal("{\"d\":\"Success\"}", await CallAsync(_site.NewClient(), "DeleteWidget", "{\"type\":\"Relais\",\"entryName\":\"Porch\"}"));
+            // The widget's delete button names its type lower-cased (DashboardWidget).
+            Assert.Equal("{\"d\":\"Success\"}", await CallAsync(_site.NewClient(), "DeleteWidget", "{\"type\":\"relais\",\"entryName\":\"Porch\"}"));
             Assert.False(Directory.Exists(Path.Combine(Widgets, "Relais_Porch")));
         }
 
