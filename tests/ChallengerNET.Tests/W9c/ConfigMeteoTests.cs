@@ -86,6 +86,20 @@ namespace ChallengerNET.Tests.W9c
             Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "Barn", "Triggers", "Heat")));
         }
 
+        [Fact]
+        public async Task ASecondSaveOnThePageWritesTheLimitsItWasSent()
+        {
+            _site.WriteProperty("Sensors/Meteo/Attic", "Description", "Attic");
+            _site.WriteProperty("Sensors/Meteo/Attic/Triggers/Hot", "Rule", "Value > 30");
+            W3g.WebForm form = await W3g.WebForm.OpenAsync(_site.NewClient(), Page + "Attic");
+
+            foreach (string limit in new[] { "20", "40" })
+            {
+                await form.PostAsync(new Dictionary<string, string> { [form.Field("ValueUpThreshold")] = limit }, form.Field("ButtonSave1$ImageButton"));
+                Assert.Equal("Value > " + limit, Read("Sensors/Meteo/Attic/Triggers/Hot", "Rule"));
+            }
+        }
+
         private string Read(string node, string name)
         {
             return File.ReadAllText(Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
