@@ -1069,9 +1069,10 @@ function hideTimeStatus(id) {
    shows its icon's name where it has no width or no height, so it can be seen and clicked; the map names its menus'
    icons likewise, each where its menu entry has no size ---- */
 
-// The name goes after what the icon holds (the statistics' "+" holds its hidden CreateButton).
+// The name goes after what the icon holds (the statistics' "+" holds its hidden CreateButton); an icon whose parent takes
+// the click (the statistics' chart tile) is named where that parent has no size.
 function altavioNameIcons(icons) {
-    icons = icons || document.querySelectorAll('[onclick][class^="tmi-"], [onclick][class*=" tmi-"]');
+    icons = icons || document.querySelectorAll('[onclick][class^="tmi-"], [onclick][class*=" tmi-"], [onclick] > [class^="tmi-"], [onclick] > [class*=" tmi-"]');
     for (var i = 0; i < icons.length; i++) {
         var control = icons[i].hasAttribute('onclick') ? icons[i] : icons[i].parentNode;
         if (icons[i].textContent.trim() || (control.offsetWidth && control.offsetHeight)) continue;
