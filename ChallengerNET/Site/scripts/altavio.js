@@ -1034,10 +1034,28 @@ function altavioNameEditButtons() {
     }
 }
 
+// Likewise an icon drawn by its class alone (tmi-...), an empty box without the style sheet: a control that is such an
+// icon (the dashboard's settings and widgets' delete buttons, the statistics' "+", a media tube's play area), or such
+// an icon whose parent takes the click (the statistics' chart tile), shows its icon's name where it has no width or no
+// height, so it can be seen and clicked; the map names its menus' icons likewise (each where its menu entry has no
+// size). The name goes after what the icon holds (the statistics' "+" holds its hidden CreateButton).
+function altavioNameIcons(icons) {
+    icons = icons || document.querySelectorAll('[onclick][class^="tmi-"], [onclick][class*=" tmi-"], [onclick] > [class^="tmi-"], [onclick] > [class*=" tmi-"]');
+    for (var i = 0; i < icons.length; i++) {
+        var control = icons[i].hasAttribute('onclick') ? icons[i] : icons[i].parentNode;
+        if (icons[i].textContent.trim() || (control.offsetWidth && control.offsetHeight)) continue;
+        icons[i].appendChild(document.createTextNode(' ' + /\btmi-(\S+)/.exec(icons[i].className)[1] + ' '));
+    }
+}
+
 document.addEventListener('DOMContentLoaded', function () {
     altavioNameEditButtons();
-    // Again after each partial postback, which renders its panel's edit buttons anew (a process row's on/off).
-    if (window.Sys && Sys.WebForms) Sys.WebForms.PageRequestManager.getInstance().add_endRequest(altavioNameEditButtons);
+    altavioNameIcons();
+    // Again after each partial postback, which renders its panel's edit buttons and icons anew (a process row's on/off).
+    if (window.Sys && Sys.WebForms) Sys.WebForms.PageRequestManager.getInstance().add_endRequest(function () {
+        altavioNameEditButtons();
+        altavioNameIcons();
+    });
 });
 
 // The desktop time-switch list's entries (TimeSwitch/TimeSwitchEntry.ascx): a click on a switching time
@@ -1063,25 +1081,3 @@ function hideTimeStatus(id) {
     clearTimeout(window['time' + id]);
     jQuery('#' + id).hide();
 }
-
-/* ---- icons drawn by their class alone (tmi-...): without the style sheet each is an empty box. A control that is
-   such an icon (the dashboard's settings and widgets' delete buttons, the statistics' "+", a media tube's play area)
-   shows its icon's name where it has no width or no height, so it can be seen and clicked; the map names its menus'
-   icons likewise, each where its menu entry has no size ---- */
-
-// The name goes after what the icon holds (the statistics' "+" holds its hidden CreateButton); an icon whose parent takes
-// the click (the statistics' chart tile) is named where that parent has no size.
-function altavioNameIcons(icons) {
-    icons = icons || document.querySelectorAll('[onclick][class^="tmi-"], [onclick][class*=" tmi-"], [onclick] > [class^="tmi-"], [onclick] > [class*=" tmi-"]');
-    for (var i = 0; i < icons.length; i++) {
-        var control = icons[i].hasAttribute('onclick') ? icons[i] : icons[i].parentNode;
-        if (icons[i].textContent.trim() || (control.offsetWidth && control.offsetHeight)) continue;
-        icons[i].appendChild(document.createTextNode(' ' + /\btmi-(\S+)/.exec(icons[i].className)[1] + ' '));
-    }
-}
-
-document.addEventListener('DOMContentLoaded', function () {
-    altavioNameIcons();
-    // Again after each partial postback, which draws its panel anew.
-    if (window.Sys && Sys.WebForms) Sys.WebForms.PageRequestManager.getInstance().add_endRequest(function () { altavioNameIcons(); });
-});
