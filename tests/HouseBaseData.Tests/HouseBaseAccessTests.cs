@@ -84,6 +84,20 @@ namespace HouseBaseData.Tests
         }
 
         [Fact]
+        public void A_leading_backslash_writes_into_the_elements_Style_subfolder_and_creates_it()
+        {
+            using (var root = new TempRoot())
+            {
+                var element = new HouseBaseAccess(root.Sub("Panels", "PC_Web", "Hall", "Objects", "1"));
+                element.WriteText("Type", "Label");
+
+                element.WriteText(@"\Style\LabelWidth", "100");
+
+                Assert.Equal("100", new HouseBaseAccess(Path.Combine(element.HauseBasePath, "Style")).ReadText("LabelWidth"));
+            }
+        }
+
+        [Fact]
         public void MakeTemplate_copies_the_node()
         {
             using (var root = new TempRoot())

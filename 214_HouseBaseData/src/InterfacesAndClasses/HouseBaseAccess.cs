@@ -95,6 +95,20 @@ namespace InterfacesAndClasses
         }
 
         /// <summary>
+        /// Writes the property; a leading "\" names a subfolder of this node, as ReadText reads it, and
+        /// the subfolder is created when it is missing (a converted panel element's @"\Style\LabelWidth").
+        /// </summary>
+        public new void WriteText(string propName, string value)
+        {
+            if (propName.StartsWith(@"\"))
+            {
+                propName = propName.TrimStart('\\');
+                CheckAndMake(Path.Combine(HouseBasePath, propName.Substring(0, Math.Max(0, propName.LastIndexOf('\\')))), true);
+            }
+            base.WriteText(propName, value);
+        }
+
+        /// <summary>
         /// Reads a flag whose default is given as text, e.g. "0" or "1".
         /// </summary>
         public bool ReadBooleanText(string propName, string defaultValue)

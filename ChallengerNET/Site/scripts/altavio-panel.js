@@ -182,3 +182,10 @@ function deleteSelectedElements(button) {
 }
 // Paste takes nothing from the page: the button's postback pastes the clipboard.
 function pasteElements() { }
+
+// A grid panel's cell (InitHtmlGrid): its hidden field takes the control's place in the grid, "x;y" in px from the
+// grid's top left, which Convert (ConvertGridCell) makes the element's PosX and PosY.
+function extractXY(fieldId, controlId) {
+    var field = document.getElementById(fieldId), control = jQuery('#' + controlId).offset(), grid = jQuery(field).closest('table').offset();
+    if (field && control) field.value = Math.round(control.left - grid.left) + ';' + Math.round(control.top - grid.top);
+}
