@@ -490,6 +490,22 @@ function updateElement(divId, url) {
     div.appendChild(img);
 }
 
+// The processor page (VisuProcessor): its countdown label counts down from seconds ("00.0"); when it
+// runs out, the page's timer ticks at once, as on its own tick. A new call replaces a running countdown.
+function UpdateRemaining(seconds) {
+    clearInterval(window.altavioRemaining);
+    var end = new Date().getTime() + seconds * 1000;
+    window.altavioRemaining = setInterval(function () {
+        var left = Math.max(0, (end - new Date().getTime()) / 1000).toFixed(1);
+        $('.CountDownLabelClass').text(left.length < 4 ? '0' + left : left);
+        if (left > 0) return;
+        clearInterval(window.altavioRemaining);
+        Sys.Application.getComponents().forEach(function (c) {
+            if (c instanceof Sys.UI._Timer) { c._stopTimer(); c._raiseTick(); }
+        });
+    }, 100);
+}
+
 // Refreshes an update panel (given by its client id) every ms milliseconds.
 function initTabAutoUpdate(tabIndex, updatePanelClientId, ms) {
     if (!window.Sys || !Sys.WebForms) return;
