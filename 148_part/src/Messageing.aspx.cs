@@ -35,6 +35,13 @@ public partial class Panels_Computer_Assistants_Messageing_Messageing : Visi2Pag
             PlaceHolderMessageGroup.Controls.Add(configTabMessageGroup);
             tabIndex++;
         }
+
+        // Mono writes a group's tab panel (its new recipient's box and channel buttons) into the main panel's
+        // output, which an asynchronous postback sends only when the main panel is updated.
+        if (ScriptManager.GetCurrent(Page).IsInAsyncPostBack)
+        {
+            MainUpdatePanel.Update();
+        }
     }
 
     protected void ButtonCreateMessageGroup_OnClick(object sender, EventArgs e)

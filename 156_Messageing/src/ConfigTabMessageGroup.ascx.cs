@@ -93,7 +93,7 @@ public partial class Panels_Computer_Assistants_Messageing_ConfigTabMessageGroup
         if (TextBoxNewMessageGroupEntry.Visible)
         {
             ScriptManager.RegisterStartupScript(this.Page, GetType(), "BindTextBox",
-                "BindTextBox(false)", true);
+                "BindTextBox(false);", true);
         }
     }
 
@@ -212,7 +212,7 @@ public partial class Panels_Computer_Assistants_Messageing_ConfigTabMessageGroup
         if (TextBoxNewMessageGroupEntry.Visible)
         {
             ScriptManager.RegisterStartupScript(this.Page, GetType(), "BindTextBox",
-                "BindTextBox()", true);
+                "BindTextBox();", true);
         }
         if (PanelLocalButtons.Visible)
         {

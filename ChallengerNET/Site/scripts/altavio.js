@@ -770,6 +770,23 @@ function toggleButtons(buttonId) {
     if (button) button.style.opacity = '0.6';
 }
 
+// A message group's new recipient (Messageing.aspx, ConfigTabMessageGroup): its box focused unless false is passed;
+// Enter in it presses Add.
+function BindTextBox(focus) {
+    $('.new-entry-TextBox').each(function () {
+        var box = this;
+        if (focus !== false) box.focus();
+        if (box.altavioBound) return;
+        box.altavioBound = true;
+        $(box).on('keydown', function (e) {
+            if (e.which !== 13) return;
+            e.preventDefault();
+            var add = $(box).parents().has('.AddEntry').first().find('.AddEntry .altavio-image-button')[0];
+            if (add) add.click();
+        });
+    });
+}
+
 /* ---- lists that keep their scroll position over a postback in the page's hidScroll field: the records' table
    (LogAndRecord/Records.aspx: tableDiv), the statistics pop-up's file list and the CSV pop-up (FilePanel, with
    its header TitlePanel), a group's entries (EntriesPanel) ---- */
