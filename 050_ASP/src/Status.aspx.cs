@@ -170,6 +170,7 @@ public partial class Panels_Computer_Assistants_Status_Status :  Visi2PageBase
                 }
             }
         }
+        UpdatePanelMain.Update();
 
         // Runs client-side code after the tick so the shown selection follows the refreshed state.
         ScriptManager.RegisterStartupScript(Page, GetType(), "update", "UpdateSelectionBasedOnHiddenField();" + "if(console)console.log('Updatre!');", true);

@@ -516,22 +516,41 @@ function contentTableViewAdjust() {
 function initTooltips() {
 }
 
-// The list control UserControls/AnimatedListElements.ascx: a click on an entry selects it (its
-// value into the list's ActValue) and posts the list's hidden button.
+// The list control UserControls/AnimatedListElements.ascx: a click on an entry of an initialised list
+// selects it (its value into the list's ActValue) and posts the list's hidden button. The click is
+// taken at the document, so entries a partial postback redraws take it too.
+var altavioAnimatedLists = {};
+
 function InitAnimatedList(panel) {
     panel = typeof panel === 'string' ? document.getElementById(panel) : panel;
-    if (!panel || panel.altavioList) return;
-    panel.altavioList = true;
+    if (panel && panel.id) altavioAnimatedLists[panel.id] = true;
+}
+
+document.addEventListener('click', function (e) {
+    var entry = e.target.closest ? e.target.closest('.AnimatedListEntry_Element') : null;
+    var panel = entry ? entry.closest('.AnimatedList') : null;
+    if (!panel || !altavioAnimatedLists[panel.id]) return;
+    altavioMarkAnimatedList(panel, entry.getAttribute('value'));
+    panel.querySelector('input[id$=_ActValue]').value = entry.getAttribute('value');
+    var button = panel.querySelector('input[id$=_ButtonClick]');
+    if (button) button.click();
+});
+
+function altavioMarkAnimatedList(panel, value) {
     var entries = panel.querySelectorAll('.AnimatedListEntry_Element');
     for (var i = 0; i < entries.length; i++) {
-        entries[i].addEventListener('click', function () {
-            for (var j = 0; j < entries.length; j++) {
-                entries[j].className = entries[j].className.replace(/\bElement(On|Off)\b/, entries[j] === this ? 'ElementOn' : 'ElementOff');
-            }
-            panel.querySelector('input[id$=_ActValue]').value = this.getAttribute('value');
-            var button = panel.querySelector('input[id$=_ButtonClick]');
-            if (button) button.click();
-        });
+        var on = entries[i].getAttribute('value') === value;
+        entries[i].classList.toggle('ElementOn', on);
+        entries[i].classList.toggle('ElementOff', !on);
+    }
+}
+
+// Marks in each list the entry its ActValue names (the server writes an entry's id with "_" as "PlaceHolder").
+function UpdateSelectionBasedOnHiddenField() {
+    var lists = document.querySelectorAll('.AnimatedList');
+    for (var i = 0; i < lists.length; i++) {
+        var actValue = lists[i].querySelector('input[id$=_ActValue]');
+        if (actValue) altavioMarkAnimatedList(lists[i], actValue.value.replace(/_/g, 'PlaceHolder'));
     }
 }
 
