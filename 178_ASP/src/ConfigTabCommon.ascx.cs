@@ -160,7 +160,10 @@ public partial class UserControls_Config_ConfigTabCommon : System.Web.UI.UserCon
         if (HideDuplicate)
         {
             // Removed from the control tree rather than hidden, so the row is not rendered at all;
-            // InitTab sets HideDuplicate for elements that have a device address.
+            // InitTab sets HideDuplicate for elements that have a device address. Its update panel stays
+            // registered with the script manager, so it is made conditional: otherwise every asynchronous
+            // postback names it for refresh, and the page, having no element for it, stops there.
+            UpdatePanelDuplicate.UpdateMode = UpdatePanelUpdateMode.Conditional;
             ConfigRowDuplicateNode.Parent.Controls.Remove(ConfigRowDuplicateNode);
         }
 

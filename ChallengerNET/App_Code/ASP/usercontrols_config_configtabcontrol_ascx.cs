@@ -31,6 +31,19 @@ namespace ASP
             ((IParserAccessor)this).AddParsedSubObject(tab);
         }
 
+        protected override void Render(HtmlTextWriter writer)
+        {
+            // Mono writes an update panel nested in the tab's panel (a row's rename, status, smart icon, timer
+            // display, ...) into the tab panel's output whenever the tab's panel takes its children as triggers,
+            // also when an asynchronous postback does not send the tab's panel, so what the row drew was lost.
+            // While such a postback renders the tab, each nested panel that changed is sent on its own; the
+            // answer's list of panels, written afterwards, keeps the tab's panel taking its children.
+            bool tabSent = !ScriptManager.GetCurrent(Page).IsInAsyncPostBack || this.UpdatePanelMain.IsInPartialRendering;
+            this.UpdatePanelMain.ChildrenAsTriggers = tabSent;
+            base.Render(writer);
+            this.UpdatePanelMain.ChildrenAsTriggers = true;
+        }
+
         private void BuildContentTemplate(Control container)
         {
             HtmlGenericControl header = Div("DivHeader", "top-bar");
