@@ -816,7 +816,7 @@ function BindTextBox(focus) {
         $(box).on('keydown', function (e) {
             if (e.which !== 13) return;
             e.preventDefault();
-            var add = $(box).parents().has('.AddEntry').first().find('.AddEntry .altavio-image-button')[0];
+            var add = altavioNextOf(box, '.AddEntry .altavio-image-button');
             if (add) add.click();
         });
     });
