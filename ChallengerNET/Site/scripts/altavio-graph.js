@@ -6,6 +6,7 @@
  */
 
 var altavioGraphUrl = null;
+var altavioGraphDrawn = null;
 
 function altavioGraphData(values) {
     var rows = [], keys = [];
@@ -16,7 +17,8 @@ function altavioGraphData(values) {
         entry.substring(at + 1).split('*').forEach(function (pair) {
             var bar = pair.lastIndexOf('|');
             if (bar < 0) return;
-            var key = pair.substring(0, bar);
+            // An entry with no name (the history names its sensor on the first only) joins the series before it.
+            var key = pair.substring(0, bar) || keys[keys.length - 1] || '';
             row[key] = parseFloat(pair.substring(bar + 1));
             if (keys.indexOf(key) < 0) keys.push(key);
         });
@@ -29,6 +31,7 @@ function altavioDrawGraph(kind, elementId, values, unit, min, max) {
     var element = document.getElementById(elementId);
     if (!element || !window.Morris) return;
     element.innerHTML = '';
+    altavioGraphDrawn = { elementId: elementId, unit: unit, min: min, max: max };
     var data = altavioGraphData(values);
     if (data.rows.length === 0) return;
     var options = { element: elementId, data: data.rows, xkey: 'x', ykeys: data.keys, labels: data.keys, postUnits: unit ? ' ' + unit : '', hideHover: 'auto' };
@@ -42,9 +45,21 @@ function drawLine(elementId, values, unused, unit, min, max) { altavioDrawGraph(
 function drawArea(elementId, values, unused, unit) { altavioDrawGraph('Area', elementId, values, unit); }
 function drawBar(elementId, values, unused, unit) { altavioDrawGraph('Bar', elementId, values, unit); }
 
-// The page method the graph's time span asks (kept for the control's postbacks).
+// The page method the graph's time span asks: a span chosen in the graph's list (which doesn't post
+// back) is fetched for the sensor of the meteo graph (its HiddenMeteo) and drawn as the page drew it.
 function InitGraph(url) {
     altavioGraphUrl = url;
+}
+
+function altavioGraphTimeSpan(list, span) {
+    var meteo = document.querySelector('input[id$=_HiddenMeteo]');
+    if (!altavioGraphUrl || !altavioGraphDrawn || !meteo || !list.closest('.AnimatedSlider')) return;
+    showAnimation();
+    altavioPageMethod(altavioGraphUrl, { meteoData: JSON.stringify({ meteoEntryName: meteo.value, SelectedTimeSpan: span }) }, function (answer) {
+        var drawn = altavioGraphDrawn;
+        AdjustSizes();
+        if (answer !== null) drawLine(drawn.elementId, answer, '', drawn.unit, drawn.min, drawn.max);
+    });
 }
 
 // The loading picture while a new time span is fetched.

@@ -533,13 +533,27 @@ function initTooltips() {
 }
 
 // The list control UserControls/AnimatedListElements.ascx: a click on an entry of an initialised list
-// selects it (its value into the list's ActValue) and posts the list's hidden button. The click is
-// taken at the document, so entries a partial postback redraws take it too.
+// selects it (its value into the list's ActValue) and posts the list's hidden button, unless the list
+// was initialised with postBack false (a chooser the page's Save reads, the graph's time span, which
+// the graph asks for itself). The click is taken at the document, so entries a partial postback
+// redraws take it too. An entry with no text and no size (its text a resource) shows its value.
 var altavioAnimatedLists = {};
 
-function InitAnimatedList(panel) {
+function InitAnimatedList(panel, unused, postBack) {
     panel = typeof panel === 'string' ? document.getElementById(panel) : panel;
-    if (panel && panel.id) altavioAnimatedLists[panel.id] = true;
+    if (panel && panel.id) altavioAnimatedLists[panel.id] = postBack === false ? 'select' : 'post';
+    altavioNameAnimatedListEntries();
+}
+
+function altavioNameAnimatedListEntries() {
+    for (var id in altavioAnimatedLists) {
+        var panel = document.getElementById(id);
+        var entries = panel ? panel.querySelectorAll('.AnimatedListEntry_Element') : [];
+        for (var i = 0; i < entries.length; i++) {
+            var label = entries[i].querySelector('span');
+            if (label && !entries[i].textContent.trim() && !(entries[i].offsetWidth && entries[i].offsetHeight)) label.textContent = entries[i].getAttribute('value');
+        }
+    }
 }
 
 document.addEventListener('click', function (e) {
@@ -548,6 +562,10 @@ document.addEventListener('click', function (e) {
     if (!panel || !altavioAnimatedLists[panel.id]) return;
     altavioMarkAnimatedList(panel, entry.getAttribute('value'));
     panel.querySelector('input[id$=_ActValue]').value = entry.getAttribute('value');
+    if (altavioAnimatedLists[panel.id] === 'select') {
+        if (window.altavioGraphTimeSpan) altavioGraphTimeSpan(panel, entry.getAttribute('value'));
+        return;
+    }
     var button = panel.querySelector('input[id$=_ButtonClick]');
     if (button) button.click();
 });
@@ -1107,6 +1125,7 @@ document.addEventListener('DOMContentLoaded', function () {
     if (window.Sys && Sys.WebForms) Sys.WebForms.PageRequestManager.getInstance().add_endRequest(function () {
         altavioNameEditButtons();
         altavioNameIcons();
+        altavioNameAnimatedListEntries();
     });
 });
 

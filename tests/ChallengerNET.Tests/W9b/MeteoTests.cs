@@ -70,6 +70,19 @@ namespace ChallengerNET.Tests.W9b
         }
 
         [Fact]
+        public async Task TheDataPagesSpanListSitsBelowTheChartAndAsksThePageMethod()
+        {
+            WriteMeteo("Lawn", "TempNow", "1");
+
+            string page = await Get(SetMeteo + "ShowMeteoData.aspx?EntryName=Lawn");
+
+            Assert.Matches("HiddenMeteo\"[^<>]*value=\"Lawn\"", page);
+            Assert.Contains("InitGraph(\"/Visi2/Panels/Computer/Assistants/SetMeteo/MeteoWebService.aspx/GetDataForDuration\")", page);
+            Assert.Matches("InitAnimatedList\\('[^']*AnimatedSelectTimeSpan_MainPanel',true,false\\)", page);
+            Assert.InRange(page.IndexOf("clear: both; height: 30px;"), page.IndexOf("id=\"chartArea\""), page.IndexOf("AnimatedSelectTimeSpan_MainPanel"));
+        }
+
+        [Fact]
         public async Task TheBackButtonReturnsOnlyToAnAddressOfTheSite()
         {
             WriteMeteo("Pond", "Temp1hAvg", "8");

@@ -8,7 +8,7 @@ namespace ASP
     /// The control class of ~/UserControls/GraphControl.ascx (094), which the meteo graph names as
     /// a type: what its markup (094_part/src/GraphControl.ascx) holds, built as the generated class
     /// would: the chosen time frame, the update panel with the axis labels and the chart area, the
-    /// time-span list in its panel and the loading picture. Served precompiled.
+    /// time-span list in its panel below it and the loading picture, these in the graph's box. Served precompiled.
     /// </summary>
     public class usercontrols_graphcontrol_ascx : global::UserControls_GraphControl
     {
@@ -32,7 +32,7 @@ namespace ASP
             this.AnimatedPanel = new Panel { ID = "AnimatedPanel", CssClass = "AnimatedSlider", Width = 700 };
             this.AnimatedPanel.Controls.Add(this.AnimatedSelectTimeSpan);
             this.AniamtedLoading = new HtmlImage { ID = "AniamtedLoading", Src = "~/Theme/Symbols/loading_animated.gif" };
-            foreach (Control control in new Control[] { this.HiddenSelectedTimeFrame, this.GraphUpdatePanel, this.AnimatedPanel, this.AniamtedLoading })
+            foreach (Control control in new Control[] { this.HiddenSelectedTimeFrame, new LiteralControl("<div class=\"graphMain\">"), this.GraphUpdatePanel, new LiteralControl("<div style=\"clear: both; height: 30px;\"></div>"), this.AnimatedPanel, this.AniamtedLoading, new LiteralControl("</div>") })
             {
                 ((IParserAccessor)this).AddParsedSubObject(control);
             }
