@@ -560,10 +560,11 @@ document.addEventListener('click', function (e) {
     var entry = e.target.closest ? e.target.closest('.AnimatedListEntry_Element') : null;
     var panel = entry ? entry.closest('.AnimatedList') : null;
     if (!panel || !altavioAnimatedLists[panel.id]) return;
-    altavioMarkAnimatedList(panel, entry.getAttribute('value'));
-    panel.querySelector('input[id$=_ActValue]').value = entry.getAttribute('value');
+    var value = entry.getAttribute('value');
+    altavioMarkAnimatedList(panel, value);
+    panel.querySelector('input[id$=_ActValue]').value = value;
     if (altavioAnimatedLists[panel.id] === 'select') {
-        if (window.altavioGraphTimeSpan) altavioGraphTimeSpan(panel, entry.getAttribute('value'));
+        if (window.altavioGraphTimeSpan) altavioGraphTimeSpan(panel, value);
         return;
     }
     var button = panel.querySelector('input[id$=_ButtonClick]');
