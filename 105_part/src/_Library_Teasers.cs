@@ -61,14 +61,14 @@ public class _Library_Teasers : Visi2PageBase
             // becomes transparent; images smaller than 2x2 throw here.
             bmp.MakeTransparent(bmp.GetPixel(1, 1));
         }
-        catch (Exception Ex)
+        catch (Exception)
         {
             //Fehler ausgeben
             bmp = new Bitmap(500, 200);
-            // On any failure the exception text is drawn onto a 500x200 image, so the response is
+            // On any failure a short generic notice is drawn onto a 500x200 image, so the response is
             // still a PNG.
             Graphics g = Graphics.FromImage(bmp);
-            g.DrawString(Ex.ToString(), new Font("Arial", 7, FontStyle.Regular, GraphicsUnit.Point), new SolidBrush(Color.Black), 1, 1);
+            g.DrawString("Image not available", new Font("Arial", 7, FontStyle.Regular, GraphicsUnit.Point), new SolidBrush(Color.Black), 1, 1);
         }
 
         ImageFormat PicType = ImageFormat.Png;
