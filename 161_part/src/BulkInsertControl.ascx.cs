@@ -74,8 +74,10 @@ public partial class UserControls_BulkInsertControl : System.Web.UI.UserControl
         _SortAlphabeticallyAIN(ref ocBulkInControllerList);
         // Clearing first stops items from being added twice on repeat calls.
         placeHolderNewDevices.Controls.Clear();
-        // Errors are reset before items are listed, so old error text never stays.
-        displayMethod("");
+        // Errors are reset before items are listed only when an item is selected, so an error
+        // set for a missing or unselected list stays visible.
+        if (IsInsertAllAvailableInDisplay())
+            displayMethod("");
 
         foreach (ASP.usercontrols_zeroconfig_bulkinsertitem_ascx BulkController in ocBulkInControllerList)
         {
