@@ -93,7 +93,7 @@ namespace GarsaVex.Helper
                 Int32 virtualAdr = 1;
                 if (module.Lines != null)
                 {
-                    foreach (var section in module.Lines.Line.Sections.Section)
+                    foreach (var section in module.Lines.LineList.SelectMany(line => line.Sections.Section))
                     {
                         try
                         {

@@ -329,14 +329,19 @@ namespace GarsaVex.Helper
         }
 
         /// <summary>
-        /// Only one Line is mapped; with several Line elements the serializer keeps just one of
-        /// them.
+        /// Every Line element is kept in LineList in file order; Line exposes the first of them.
         /// </summary>
         [XmlRoot(ElementName = "Lines")]
         public class Lines
         {
+            [XmlIgnore]
+            public Line Line
+            {
+                get { return LineList != null && LineList.Count > 0 ? LineList[0] : null; }
+                set { LineList = value == null ? null : new List<Line> { value }; }
+            }
             [XmlElement(ElementName = "Line")]
-            public Line Line { get; set; }
+            public List<Line> LineList { get; set; }
         }
 
         /// <summary>
