@@ -2884,7 +2884,7 @@ internal partial class Module1
               }
               catch (OutOfMemoryException)
               {
-                IntPtr newBlock = Marshal.ReAllocHGlobal(new IntPtr((void*) voidPtr2), new IntPtr((int) (*__pexit_list_size * 4U + 8U)));
+                IntPtr newBlock = Marshal.ReAllocHGlobal(new IntPtr((void*) voidPtr2), new IntPtr((int) (*__pexit_list_size * 4U + 16U)));
                 // The end pointer is rebased by its distance from the old block start, because
                 // ReAllocHGlobal may move the block.
                 voidPtr1 = (delegate*<void>*) ((nint) newBlock.ToPointer() - (nint) voidPtr2 + (nint) voidPtr1);
