@@ -6,7 +6,7 @@ namespace HouseBaseData.Tests
 {
     /// <summary>
     /// A meteo history line is "dd.MM.yyyy HH:mm:ss;value" and is read in that format, whatever the
-    /// server's culture (the meter values' lines alike: the site's manual meter values, S29).
+    /// server's culture (the meter values' lines alike: the site's manual meter values).
     /// </summary>
     public class HistoryDateTests
     {

@@ -5,7 +5,7 @@ using Xunit;
 namespace Interface_EnOcean.Tests
 {
     /// <summary>
-    /// Issue 48: a process that exits while the transceiver's port is open and read, as HomeBase
+    /// A process that exits while the transceiver's port is open and read, as HomeBase
     /// Manager does on its window's close, ends. The process is Mono's C# shell on the built
     /// assemblies, with a transceiver played on a pseudo-terminal of its own. It starts its process while no
     /// panel test runs (the test host crashed now and then when both ran at once).

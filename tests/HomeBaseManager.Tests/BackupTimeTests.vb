@@ -2,7 +2,7 @@ Imports System.Threading
 Imports HomeBase_Manager_V1._0a
 
 ''' <summary>
-''' Issue 41: the backup hour, minute and interval set on the service tab are shown again after a
+''' The backup hour, minute and interval set on the service tab are shown again after a
 ''' restart (a second main form started on the same data root, as the program starts).
 ''' </summary>
 Partial Public Class ManagerTests
