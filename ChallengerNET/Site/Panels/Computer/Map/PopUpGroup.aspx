@@ -1,6 +1,6 @@
 <%@ Page Language="C#" MasterPageFile="~/MasterPages/PopUpMap.master" AutoEventWireup="true" Inherits="Panels_Computer_Map_PopUpGroup" %>
 <%@ Register Src="~/UserControls/Button.ascx" TagPrefix="uc" TagName="Button" %>
-<%-- W3f: the plainest markup PopUpGroup.aspx.cs (180) needs: the group's name, its 4 x 4 cells (li<y>_<x>),
+<%-- The plainest markup PopUpGroup.aspx.cs (180) needs: the group's name, its 4 x 4 cells (li<y>_<x>),
      the fields the page's script fills (cells "<path>|li<y>_<x>;", trash "<path>;") and the Ok button. --%>
 <asp:Content ID="Content" ContentPlaceHolderID="ContentPlaceHolder" runat="server">
     <asp:TextBox ID="TextBoxGroupName" runat="server" />

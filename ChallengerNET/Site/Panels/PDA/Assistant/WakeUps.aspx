@@ -1,6 +1,6 @@
 <%@ Page Language="C#" AutoEventWireup="true" Inherits="Panels_PDA_Assistant_WakeUps" %>
 <%@ Register Src="~/UserControls/Button.ascx" TagPrefix="uc" TagName="Button" %>
-<%-- W3k: the plainest markup 143's Wakeups.aspx.cs needs: the title, the place its list buttons go and the
+<%-- The plainest markup 143's Wakeups.aspx.cs needs: the title, the place its list buttons go and the
      button for a new wake-up call. --%>
 <!DOCTYPE html>
 <html>

@@ -1,6 +1,6 @@
 <%@ Page Language="C#" AutoEventWireup="true" Inherits="Panels_Computer_Assistants_PanelData_PanelConfig" %>
 <%@ Register Src="~/UserControls/Button.ascx" TagPrefix="uc" TagName="Button" %>
-<%-- W3k: the plainest markup 053's PanelConfig.aspx.cs needs: the terminal list and its buttons, the rows the code
+<%-- The plainest markup 053's PanelConfig.aspx.cs needs: the terminal list and its buttons, the rows the code
      shows and hides, and the fields it reads and saves (list values as the page's generated class gives them). --%>
 <html>
 <head runat="server"><title></title>
