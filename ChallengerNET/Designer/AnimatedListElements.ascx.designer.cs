@@ -1,4 +1,4 @@
-// The controls the generated class App_Code/ASP/W7b/usercontrols_animatedlistelements_ascx.cs
+// The controls the generated class ASP.usercontrols_animatedlistelements_ascx (App_Code/ASP)
 // builds; the code-behind (083_ASP/src/AnimatedListElements.ascx.cs) has no designer file.
 public partial class UserControls_AnimatedListElements
 {

@@ -1,6 +1,6 @@
 /// <summary>
 /// The controls of ~/UserControls/Config/ApplicationStartStopControl.ascx, which has neither markup
-/// nor a generated class in the tree (App_Code/ASP/W2e builds the plainest); the common tab (178)
+/// nor a generated class in the tree (App_Code/ASP builds the plainest); the common tab (178)
 /// reads UpdatePanel from outside.
 /// </summary>
 public partial class UserControls_Config_ApplicationStartStopControl
