@@ -83,7 +83,7 @@ http {
 EOF
 
 # MONO_IOMAP=all: the code writes its data paths with backslashes, which Mono 6 maps; it no longer maps a path's case,
-# so the site itself opens the file whose path differs from the one asked for only in case (App_Code/S28).
+# so the site itself opens the file whose path differs from the one asked for only in case (App_Code/ASP/global_asax.PathCase.cs).
 export MONO_IOMAP=all
 # The first request compiles the markup pages; Mono keeps its own temporary files.
 nohup fastcgi-mono-server4 "/applications=/Visi2:$SITE_DIR" "/socket=tcp:127.0.0.1:$FCGI_PORT" \

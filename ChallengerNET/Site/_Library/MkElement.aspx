@@ -1,2 +1,2 @@
 <%@ Page Language="C#" AutoEventWireup="true" Inherits="_Library_MkElement" %>
-<%-- Plainest markup for ~/_Library/MkElement.aspx (App_Code/S28a/MkElement.aspx.cs): it draws the tile itself. --%>
+<%-- Plainest markup for ~/_Library/MkElement.aspx (App_Code/MkElement.aspx.cs): it draws the tile itself. --%>

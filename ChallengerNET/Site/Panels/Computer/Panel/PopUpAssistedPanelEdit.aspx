@@ -3,7 +3,7 @@
 <%@ Register Src="~/UserControls/Config/ConfigRowControl.ascx" TagPrefix="uc" TagName="ConfigRowControl" %>
 <%@ Register Src="~/UserControls/Config/ColorChooserControl.ascx" TagPrefix="uc" TagName="ColorChooserControl" %>
 <%@ Register Src="~/UserControls/Config/IconChooserControl.ascx" TagPrefix="uc" TagName="IconChooserControl" %>
-<%-- Plainest markup for the assisted panel element editor (App_Code/S28/PopUpAssistedPanelEdit.aspx.cs), with the rows
+<%-- Plainest markup for the assisted panel element editor (App_Code/PopUpAssistedPanelEdit.aspx.cs), with the rows
      and buttons of 051's generated class. --%>
 <asp:Content ContentPlaceHolderID="title" runat="server">
     <asp:Label runat="server" Text="<%$ Resources:Resource, ASSISTANT_EDIT_ITEM %>" />
