@@ -4,7 +4,7 @@ using System.Web.UI;
 using HouseBaseData.Actors;
 
 /// <summary>
-/// W10g: what the pages holding the play area (Audio, Assistants/SetMedia/PopUpMedia) set and call on it, which
+/// What the pages holding the play area (Audio, Assistants/SetMedia/PopUpMedia) set and call on it, which
 /// 079_ASP/src/AudioPlay.ascx.cs does not carry: the media tube it plays on, whether it sits in a pop-up, hiding the
 /// settings button, and its go-to button (GoToBtn) that shows the tube's media page.
 /// </summary>

@@ -1,6 +1,6 @@
 /// <summary>
 /// What the interface and device lists (139, 146) use of ~/UserControls/Config/BoolControl.ascx
-/// beyond 042's code-behind: the text size of the two buttons (the Click event is in W6b's part).
+/// beyond 042's code-behind: the text size of the two buttons (the Click event is in BoolControl.Click.cs).
 /// </summary>
 public partial class UserControls_Config_BoolControl
 {

@@ -2,7 +2,7 @@ using System;
 using System.Web.UI;
 
 /// <summary>
-/// W10f: the rename button of ~/Panels/Computer/Media/Config/ConfigExternalSource.aspx, which the markup wires and the
+/// The rename button of ~/Panels/Computer/Media/Config/ConfigExternalSource.aspx, which the markup wires and the
 /// kept code-behind (167) lacks: it opens the common rename pop-up on the source, as the configuration tabs' rename
 /// button does (178's ConfigTabCommon).
 /// </summary>

@@ -8,7 +8,7 @@ using System.Web;
 using InterfacesAndClasses;
 
 /// <summary>
-/// W3f: the building's overview map (node Maps\_Overview of the data root, image map.png or
+/// The building's overview map (node Maps\_Overview of the data root, image map.png or
 /// map.jpg, as EditMap uploads it) and the area each map covers on it. Written from its callers
 /// (ShowMap, EditMap); it stands nowhere else. The areas are kept on the overview node, one line
 /// "map;x;y;width;height" per map (in the overview image's pixels), so that they outlive nothing

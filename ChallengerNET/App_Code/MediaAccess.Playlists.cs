@@ -1,7 +1,7 @@
 using System.IO;
 
 /// <summary>
-/// W10d: the playlist pop-up's list handling (rename, copy, empty, delete a playlist or a favourites list).
+/// The playlist pop-up's list handling (rename, copy, empty, delete a playlist or a favourites list).
 /// </summary>
 public partial class MediaAccess
 {

@@ -1,5 +1,5 @@
 /// <summary>
-/// W3f: the pop-up's size on the floor-plan map (ShowMap) and the kind of a device folder
+/// The pop-up's size on the floor-plan map (ShowMap) and the kind of a device folder
 /// (CreateNewElement).
 /// </summary>
 public partial class PopUpInfo

@@ -1,5 +1,5 @@
 /// <summary>
-/// W10: the configuration page of the video panel (ShowVideo's configuration button); W10e: the cameras' pop-up and
+/// The configuration page of the video panel (ShowVideo's configuration button), and the cameras' pop-up and
 /// configuration page (the camera view's and pop-up's configuration buttons).
 /// </summary>
 public partial class PopUpInfo

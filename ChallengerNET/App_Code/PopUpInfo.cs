@@ -1,7 +1,7 @@
 using System.Collections.Generic;
 
 /// <summary>
-/// The kinds of pop-up the map and the device pages open (W4: the device pop-ups and their
+/// The kinds of pop-up the map and the device pages open (the device pop-ups and their
 /// configuration pages).
 /// </summary>
 public enum PopUpType
@@ -29,14 +29,14 @@ public enum PopUpType
     ConfigCamera,
     Meteo,
     Alarm,
-    // W3f: the kinds of element a floor-plan map shows (ShowMap); see App_Code/W3f/PopUpInfo.W3f.cs.
+    // The kinds of element a floor-plan map shows (ShowMap); see App_Code/PopUpInfo.Map.cs.
     Actor11Radio, Actor19UniversalDimmer, Actor20UniversalSwitch, Actor21UniversalShutter,
     Sensor1Meteo, Sensor2Temperature, Sensor3Relative, Sensor4Absolute, Sensor5Motion, Sensor6UniversalContact,
     Sensor7UniversalDoorWindow, Sensor8UniversalValue, Switch12Taster, Switch13Button2, Switch14Button4,
     Switch15GenericButton, AudioVideo16UniversalRadio, AudioVideo17UniversalMiscControl, Indicator16GenericMessage,
-    // W3f: no pop-up kind (PopUpInfo.GetPopUpType of a folder none has).
+    // No pop-up kind (PopUpInfo.GetPopUpType of a folder none has).
     Undefined,
-    // W10g: the media tube's configuration (the configuration buttons of Audio and SetMedia/PopUpMedia); last, so no other member's value moves.
+    // The media tube's configuration (the configuration buttons of Audio and SetMedia/PopUpMedia); last, so no other member's value moves.
     MediaTubeConf,
 }
 
@@ -72,7 +72,7 @@ public partial class PopUpInfo
         { PopUpType.MediaVideoDev, new PopUpInfo(PopUpType.MediaVideoDev, "SetVideo/PopUpVideo.aspx", "../Video/EditConfig.aspx", "\\Sensors\\Cameras") },
         { PopUpType.Meteo, new PopUpInfo(PopUpType.Meteo, "SetMeteo/PopUp/PopUpMeteo.aspx", "SetMeteo/ConfigMeteo.aspx", "\\Sensors\\Meteo") },
         { PopUpType.Alarm, new PopUpInfo(PopUpType.Alarm, "SetAlarm/PopUpAlarm.aspx", "SetAlarm/ConfigAlarm.aspx", "\\Sensors\\Alarm") },
-        // W3f: the kinds of element a floor-plan map shows, each on one device folder (a folder may stand for one
+        // The kinds of element a floor-plan map shows, each on one device folder (a folder may stand for one
         // kind only: ShowMap files the elements by folder). Nothing in the tree names their folders; they are taken
         // from the kinds' names and the device kinds the map symbol handler (~/_Library/MapElement.aspx) draws.
         { PopUpType.Actor11Radio, new PopUpInfo(PopUpType.Actor11Radio, "SetRCUSender/PopUpRCUSender.aspx", "SetRCUSender/ConfigRCUSender.aspx", "\\Actors\\RCUSender") },
@@ -84,7 +84,7 @@ public partial class PopUpInfo
         { PopUpType.Sensor3Relative, new PopUpInfo(PopUpType.Sensor3Relative, "SetRCU/PopUpRCU.aspx", "SetRCU/ConfigRCU.aspx", "\\Sensors\\RCU") },
         { PopUpType.Sensor4Absolute, new PopUpInfo(PopUpType.Sensor4Absolute, "SetReader/PopUpReader.aspx", "SetReader/ConfigReader.aspx", "\\Sensors\\Reader") },
         { PopUpType.Sensor5Motion, new PopUpInfo(PopUpType.Sensor5Motion, "SetDetector/PopUpDetector.aspx", "SetDetector/ConfigDetector.aspx", "\\Sensors\\Detectors") },
-        // S28b: the contacts of Sensors\Alarm open the alarm sensor's pop-up and configuration (as Alarm's above): the
+        // The contacts of Sensors\Alarm open the alarm sensor's pop-up and configuration (as Alarm's above): the
         // detector's configuration reads Sensors\Detectors only.
         { PopUpType.Sensor6UniversalContact, new PopUpInfo(PopUpType.Sensor6UniversalContact, "SetAlarm/PopUpAlarm.aspx", "SetAlarm/ConfigAlarm.aspx", "\\Sensors\\Alarm") },
         { PopUpType.Sensor7UniversalDoorWindow, new PopUpInfo(PopUpType.Sensor7UniversalDoorWindow, "SetDetector/PopUpDetector.aspx", "SetDetector/ConfigDetector.aspx", "\\Sensors\\DoorWindow") },
@@ -97,7 +97,7 @@ public partial class PopUpInfo
         { PopUpType.AudioVideo16UniversalRadio, new PopUpInfo(PopUpType.AudioVideo16UniversalRadio, "SetMedia/PopUpMedia.aspx", "../Media/Config/ConfigMediaTube.aspx", "\\Actors\\MediaTubes") },
         { PopUpType.AudioVideo17UniversalMiscControl, new PopUpInfo(PopUpType.AudioVideo17UniversalMiscControl, "SetDirector/PopUpDirector.aspx", "SetDirector/ConfigDirector.aspx", "\\Actors\\Directors") },
         { PopUpType.Indicator16GenericMessage, new PopUpInfo(PopUpType.Indicator16GenericMessage, "SetIndicator/PopUpIndicator.aspx", "SetIndicator/ConfigIndicator.aspx", "\\Actors\\Indicators") },
-        // W10g: the media tube's configuration page (the one 075's PopUpDisplayReferences names for a media tube; last, so that
+        // The media tube's configuration page (the one 075's PopUpDisplayReferences names for a media tube; last, so that
         // GetPopUpType still takes AudioVideo16UniversalRadio for the media tubes' folder).
         { PopUpType.MediaTubeConf, new PopUpInfo(PopUpType.MediaTubeConf, "SetMedia/PopUpMedia.aspx", "../Media/Config/ConfigMediaTube.aspx", "\\Actors\\MediaTubes") },
     };

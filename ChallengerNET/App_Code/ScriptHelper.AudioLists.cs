@@ -5,7 +5,7 @@ using System.Web.UI.WebControls;
 using HouseBaseData;
 
 /// <summary>
-/// W5d: the choice lists the time-switch assistant (064) and the wake-up tab (172) fill their
+/// The choice lists the time-switch assistant (064) and the wake-up tab (172) fill their
 /// audio drop-downs from, read from the data root.
 /// </summary>
 public static partial class ScriptHelper

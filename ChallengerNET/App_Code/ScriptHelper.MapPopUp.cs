@@ -1,5 +1,5 @@
 /// <summary>
-/// W4: the scripts the device pop-ups send.
+/// The scripts the device pop-ups send.
 /// </summary>
 public static partial class ScriptHelper
 {

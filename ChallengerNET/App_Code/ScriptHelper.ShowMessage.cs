@@ -1,5 +1,5 @@
 /// <summary>
-/// W3b: the scripts the panel page sends.
+/// The scripts the panel page sends.
 /// </summary>
 public static partial class ScriptHelper
 {

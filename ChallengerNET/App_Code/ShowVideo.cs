@@ -1,7 +1,7 @@
 using System.Web.UI;
 
 /// <summary>
-/// W10i: Mono's Control.ID setter leaves the page's table of control names as it was built, so the source buttons
+/// Mono's Control.ID setter leaves the page's table of control names as it was built, so the source buttons
 /// InitSources renames ("ButtonSource1" to "Button&lt;source&gt;") are not found under their new names: neither by the
 /// click's post data nor by UpdateSourceButtons. .NET renews the table; here a name the table misses is looked up
 /// among the page's controls.

@@ -3,7 +3,7 @@ using System.Drawing;
 using System.IO;
 
 /// <summary>
-/// S30: the colours the icon handler ~/_Library/MapElement.aspx (078) paints the smart icons in
+/// The colours the icon handler ~/_Library/MapElement.aspx (078) paints the smart icons in
 /// (the state colours green, yellow, orange, red and one colour per kind of device), and the icons
 /// the image chooser (029's ImageChooser, 022's PopUp_ChooseIcon) offers.
 /// </summary>

@@ -5,7 +5,7 @@ using System.Web;
 using InterfacesAndClasses;
 
 /// <summary>
-/// W3f: what the map page uses of the icon helper.
+/// What the map page uses of the icon helper.
 /// </summary>
 public static partial class SmartIconHelper
 {

@@ -3,7 +3,7 @@ using HouseBaseData;
 using InterfacesAndClasses;
 
 /// <summary>
-/// W4: what the device pop-ups use of the icon helper.
+/// What the device pop-ups use of the icon helper.
 /// </summary>
 public static partial class SmartIconHelper
 {

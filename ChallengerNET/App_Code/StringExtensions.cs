@@ -1,5 +1,5 @@
 /// <summary>
-/// S30: the string test the insert-element cards (008's CelloCard.2) call on their query values.
+/// The string test the insert-element cards (008's CelloCard.2) call on their query values.
 /// </summary>
 public static class StringExtensions
 {

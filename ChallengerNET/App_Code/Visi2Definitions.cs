@@ -1,5 +1,5 @@
 /// <summary>
-/// S30: the names of the site's query values that 022's PopUp_ChooseIcon reads through it.
+/// The names of the site's query values that 022's PopUp_ChooseIcon reads through it.
 /// </summary>
 public static class Visi2Definitions
 {

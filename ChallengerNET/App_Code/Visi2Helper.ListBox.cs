@@ -1,5 +1,5 @@
 /// <summary>
-/// W10h: the members of the site helper that the media zone's configuration (164's ConfigMediaTube) calls.
+/// The members of the site helper that the media zone's configuration (164's ConfigMediaTube) calls.
 /// </summary>
 public partial class Visi2Helper
 {

@@ -3,7 +3,7 @@ using System.Web;
 using InterfacesAndClasses;
 
 /// <summary>
-/// W3f: the members the map pages use.
+/// The members the map pages use.
 /// </summary>
 public partial class Visi2Helper
 {

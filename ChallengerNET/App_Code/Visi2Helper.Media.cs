@@ -2,7 +2,7 @@ using System;
 using System.Globalization;
 
 /// <summary>
-/// W10: what the media, video and camera pages use of the site helper.
+/// What the media, video and camera pages use of the site helper.
 /// </summary>
 public partial class Visi2Helper
 {

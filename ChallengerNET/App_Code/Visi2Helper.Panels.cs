@@ -3,7 +3,7 @@ using System.Web.UI;
 using System.Web.UI.HtmlControls;
 
 /// <summary>
-/// W3b: the members the panel and map pages use.
+/// The members the panel and map pages use.
 /// </summary>
 public partial class Visi2Helper
 {

@@ -1,7 +1,7 @@
 using System.Web;
 
 /// <summary>
-/// The helper members the W8 pages (messages, memos) call.
+/// The helper members the message and memo pages call.
 /// </summary>
 public partial class Visi2Helper
 {

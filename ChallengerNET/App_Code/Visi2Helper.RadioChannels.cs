@@ -4,7 +4,7 @@ using System.Linq;
 using InterfacesAndClasses;
 
 /// <summary>
-/// W5d: the radio channels the mobile wake-up call (171) offers.
+/// The radio channels the mobile wake-up call (171) offers.
 /// </summary>
 public partial class Visi2Helper
 {

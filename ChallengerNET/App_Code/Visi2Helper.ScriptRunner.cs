@@ -1,5 +1,5 @@
 /// <summary>
-/// W4: what the device pages use of the site helper.
+/// What the device pages use of the site helper.
 /// </summary>
 public partial class Visi2Helper
 {

@@ -5,7 +5,7 @@ using System.Web.UI;
 using System.Web.UI.HtmlControls;
 
 /// <summary>
-/// The helper members the W7 pages (security, alarm zones) call.
+/// The helper members the security and alarm zone pages call.
 /// </summary>
 public partial class Visi2Helper
 {

@@ -140,7 +140,7 @@ namespace ASP
 
     /// <summary>
     /// The control class ASP.NET makes from ~/Panels/Computer/FunctionWizards/HelperPopUp.ascx (036_part/src/HelperPopUp.ascx),
-    /// which the wizard page names as a type; built here from that markup (its fields in Designer/W6g) and served precompiled.
+    /// which the wizard page names as a type; built here from that markup (its fields in Designer) and served precompiled.
     /// </summary>
     public class panels_computer_functionwizards_helperpopup_ascx : global::Panels_Computer_FunctionWizards_HelperPopUp
     {

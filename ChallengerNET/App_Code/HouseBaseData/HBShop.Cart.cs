@@ -5,7 +5,7 @@ using System.Linq;
 namespace HouseBaseData
 {
     /// <summary>
-    /// W3b: putting a product the user placed on a map into the cart, and the shop's address that
+    /// Putting a product the user placed on a map into the cart, and the shop's address that
     /// shows the cart.
     /// </summary>
     public partial class HBShop

@@ -1,7 +1,7 @@
 namespace Resources
 {
     /// <summary>
-    /// W10e: the culture ids the camera window compares the page's culture with (zh-CN and zh-TW), and the resource keys of the new media tube pop-up, which the
+    /// The culture ids the camera window compares the page's culture with (zh-CN and zh-TW), and the resource keys of the new media tube pop-up, which the
     /// pieces in 001_Resources do not declare.
     /// </summary>
     public partial class Resource

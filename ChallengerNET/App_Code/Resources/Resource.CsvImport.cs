@@ -2,7 +2,7 @@ namespace Resources
 {
     public partial class Resource
     {
-        // Keys the CSV import (W11d) uses that the pieces in 001_Resources do not declare.
+        // Keys the CSV import uses that the pieces in 001_Resources do not declare.
         public static string MSG_INFO_PLEASE_SELECT_A_FILE
         {
             get { return ResourceManager.GetString("MSG_INFO_PLEASE_SELECT_A_FILE", resourceCulture); }

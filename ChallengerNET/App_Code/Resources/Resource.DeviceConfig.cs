@@ -1,7 +1,7 @@
 namespace Resources
 {
     /// <summary>
-    /// Keys the W4e pages and kit controls use that the pieces in 001_Resources do not declare (hidden, as the rest).
+    /// Keys the device configuration pages and kit rows use that the pieces in 001_Resources do not declare (hidden, as the rest).
     /// </summary>
     public partial class Resource
     {

@@ -1,7 +1,7 @@
 namespace Resources
 {
     /// <summary>
-    /// W11f: resource keys the documentation, cloud and subscription pages use that the pieces in
+    /// Resource keys the documentation, cloud and subscription pages use that the pieces in
     /// 001_Resources do not declare.
     /// </summary>
     public partial class Resource

@@ -2,7 +2,7 @@ namespace Resources
 {
     public partial class Resource
     {
-        // Keys the W11b controls (found devices) use that the pieces in 001_Resources do not declare.
+        // Keys the found-device controls use that the pieces in 001_Resources do not declare.
         public static string FIRST_SEEN
         {
             get { return ResourceManager.GetString("FIRST_SEEN", resourceCulture); }

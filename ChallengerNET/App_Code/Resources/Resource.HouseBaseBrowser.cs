@@ -2,7 +2,7 @@ namespace Resources
 {
     public partial class Resource
     {
-        // Keys the W12 pages (the HouseBase browser, remote access) use that the pieces in
+        // Keys the HouseBase browser and the remote-access pages use that the pieces in
         // 001_Resources do not declare.
         public static string BUTTON_BACK
         {

@@ -2,7 +2,7 @@ namespace Resources
 {
     public partial class Resource
     {
-        // Keys the W11 pages (interfaces, devices, system) use that the pieces in 001_Resources
+        // Keys the interface, device and system pages use that the pieces in 001_Resources
         // do not declare.
         public static string BUTTON_SHOW
         {

@@ -2,7 +2,7 @@ namespace Resources
 {
     public partial class Resource
     {
-        // Keys the W11e controls (KNX connection, bus address rows) use that the pieces in
+        // Keys the KNX connection and bus address row controls use that the pieces in
         // 001_Resources do not declare.
         public static string MSG_NOT_CONNECTED
         {

@@ -1,7 +1,7 @@
 namespace Resources
 {
     /// <summary>
-    /// W10: resource keys the media pages use that the pieces in 001_Resources do not declare.
+    /// Resource keys the media pages use that the pieces in 001_Resources do not declare.
     /// </summary>
     public partial class Resource
     {

@@ -1,7 +1,7 @@
 namespace Resources
 {
     /// <summary>
-    /// Keys the W8 pages use that the pieces in 001_Resources do not declare (hidden, as the rest).
+    /// Keys the message and status pages use that the pieces in 001_Resources do not declare (hidden, as the rest).
     /// </summary>
     public partial class Resource
     {

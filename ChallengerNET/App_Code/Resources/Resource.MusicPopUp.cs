@@ -1,7 +1,7 @@
 namespace Resources
 {
     /// <summary>
-    /// W10b: resource keys the music pop-up and the media tile use that the pieces in 001_Resources do not declare.
+    /// Resource keys the music pop-up and the media tile use that the pieces in 001_Resources do not declare.
     /// </summary>
     public partial class Resource
     {

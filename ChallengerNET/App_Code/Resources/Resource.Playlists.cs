@@ -1,7 +1,7 @@
 namespace Resources
 {
     /// <summary>
-    /// W10d: resource keys the playlist pop-up uses that the pieces in 001_Resources do not declare.
+    /// Resource keys the playlist pop-up uses that the pieces in 001_Resources do not declare.
     /// </summary>
     public partial class Resource
     {

@@ -2,7 +2,7 @@ namespace Resources
 {
     public partial class Resource
     {
-        // Keys the W6 pages use that the pieces in 001_Resources do not declare.
+        // Keys the scene and function pages use that the pieces in 001_Resources do not declare.
         public static string MSG_ERROR_NOT_ENOUGH_RIGHTS
         {
             get { return ResourceManager.GetString("MSG_ERROR_NOT_ENOUGH_RIGHTS", resourceCulture); }

@@ -1,7 +1,7 @@
 namespace Resources
 {
     /// <summary>
-    /// W10h: the resource keys of the video pages that the pieces in 001_Resources do not declare.
+    /// The resource keys of the video pages that the pieces in 001_Resources do not declare.
     /// </summary>
     public partial class Resource
     {
