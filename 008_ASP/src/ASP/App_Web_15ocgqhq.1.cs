@@ -518,7 +518,7 @@ namespace __ASP {
     using System.Web.Security.AntiXss;
 
     
-    // Left out of the build (W11b): the factory names generated classes that stand nowhere in the
+    // Left out of the build: the factory names generated classes that stand nowhere in the
     // tree (cellopage, founddevice, ajaxinsertelement, wagocard, foundgateway); nothing calls it.
 #if FAST_OBJECT_FACTORY
     /// <summary>
