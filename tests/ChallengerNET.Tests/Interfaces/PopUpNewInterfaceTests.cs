@@ -1,0 +1,55 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Threading.Tasks;
+using Xunit;
+
+namespace ChallengerNET.Tests.Interfaces
+{
+    /// <summary>
+    /// The new interface pop-up ~/Panels/Computer/Assistants/Interface/PopUpNewInterface.aspx (009):
+    /// a new interface is made in Interface/ from an InterfaceComputerAssistant-* template.
+    /// </summary>
+    [Collection("Site")]
+    public class PopUpNewInterfaceTests
+    {
+        private const string Page = AssistantClient.Assistants + "Interface/PopUpNewInterface.aspx";
+        private readonly SiteFixture _site;
+
+        public PopUpNewInterfaceTests(SiteFixture site)
+        {
+            _site = site;
+            string template = Path.Combine(Path.GetDirectoryName(site.DataRoot), "Templates", "InterfaceComputerAssistant-W11f");
+            Directory.CreateDirectory(template);
+            File.WriteAllText(Path.Combine(template, "Type.txt"), "W11f.Bus");
+        }
+
+        [Fact]
+        public async Task ANewInterfaceIsMadeFromItsTemplate()
+        {
+            string answer = await new AssistantClient(_site).Click(Page, "ButtonSave$ImageButton", new Dictionary<string, string>
+            {
+                { "TextBoxName", "Bus W11f" },
+                { "TextBoxDescription", "Cellar bus" },
+                { "ListBoxType", "InterfaceComputerAssistant-W11f" },
+            });
+
+            Assert.Contains("ConfigInterface.aspx?interface=Bus", answer);
+            Assert.Equal("W11f.Bus", new AssistantClient(_site).Read("Interface/Bus W11f", "Type"));
+        }
+
+        [Fact]
+        public async Task ATakenNameIsRefused()
+        {
+            _site.WriteProperty("Interface/Taken W11f", "Type", "KNX.Falcon");
+
+            string answer = await new AssistantClient(_site).Click(Page, "ButtonSave$ImageButton", new Dictionary<string, string>
+            {
+                { "TextBoxName", "Taken W11f" },
+                { "ListBoxType", "InterfaceComputerAssistant-W11f" },
+            });
+
+            Assert.DoesNotContain("ConfigInterface.aspx", answer);
+            Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Interface", "Taken W11f", "Description.txt")));
+        }
+    }
+}

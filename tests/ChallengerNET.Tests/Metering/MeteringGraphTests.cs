@@ -1,0 +1,54 @@
+using System.Collections.Generic;
+using System.Net;
+using System.Net.Http;
+using System.Text;
+using System.Threading.Tasks;
+using Xunit;
+using static ChallengerNET.Tests.Energy.Browser;
+
+namespace ChallengerNET.Tests.Metering
+{
+    /// <summary>
+    /// The meter graph's data method (066), asked where the graph's script asks it, in the served site.
+    /// </summary>
+    [Collection("Site")]
+    public class MeteringGraphTests
+    {
+        private const string Data = "Panels/Computer/Assistants/Metering/MeteringGraph.ascx/GetDataForDuration";
+        private readonly SiteFixture _site;
+
+        public MeteringGraphTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        private async Task<string> GraphData(string meter)
+        {
+            HttpResponseMessage response = await _site.NewClient().PostAsync(Data, new StringContent(
+                "{\"meteoData\":\"{\\\"meteoEntryName\\\":\\\"" + meter + "\\\",\\\"SelectedTimeSpan\\\":\\\"1t\\\"}\"}", Encoding.UTF8, "application/json"));
+            string answer = await response.Content.ReadAsStringAsync();
+            Assert.True(response.StatusCode == HttpStatusCode.OK, response.StatusCode + answer);
+            return answer;
+        }
+
+        [Fact]
+        public async Task AValueAddedByHandShowsInTheGraphsData()
+        {
+            const string Metering = "Panels/Computer/Assistants/Metering/ConfigMetering.aspx";
+            _site.WriteProperty("Sensors/Meters/W9fHouse", "Medium", "Heating");
+            HttpClient client = _site.NewClient();
+
+            string page = await Send(client, Metering + "?selectedTab=2", null, @"HeatingTab\$[^""]*AddValueManualy\$ImageButton");
+            await Send(client, Metering + "?selectedTab=2", page, @"HeatingTab\$[^""]*PopUpManualEntry\$Save\$ImageButton",
+                new Dictionary<string, string> { [@"InputTextbox"] = "4321.5", [@"SelectButtons\$Selected"] = "CONSUMPTION" });
+
+            Assert.Contains("&W9fHouse Consumption|4321.5", await GraphData("W9fHouse"));
+        }
+
+        [Fact]
+        public async Task AMeterThatIsNotThereHasNoData()
+        {
+            Assert.Equal("{\"d\":\"error\"}", await GraphData("W9fNowhere"));
+        }
+    }
+}

@@ -1,0 +1,35 @@
+using System.Net;
+using System.Net.Http;
+using System.Threading.Tasks;
+using Xunit;
+
+namespace ChallengerNET.Tests.PresenceSimulation
+{
+    /// <summary>
+    /// The presence simulation, an assistant the free version lacks, requested over HTTP from the
+    /// served site, which runs unlicensed: it refuses, and the browser goes to the error page.
+    /// </summary>
+    [Collection("Site")]
+    public class LicenceClosedPagesTests
+    {
+        private readonly SiteFixture _site;
+
+        public LicenceClosedPagesTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        [Fact]
+        public async Task PresenceSimulationRefuses()
+        {
+            HttpClient client = _site.NewClient();
+            // An error kept for the whole site is shown before the session's: it is read off first.
+            await client.GetStringAsync("Errors/GeneralError.aspx?redirected=true");
+            HttpResponseMessage response = await client.GetAsync("Panels/Computer/Assistants/AttendSim/AttendSim.aspx");
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
+            string error = await client.GetStringAsync("Errors/GeneralError.aspx?redirected=true");
+            Assert.Contains("System.UnauthorizedAccessException", error);
+        }
+    }
+}

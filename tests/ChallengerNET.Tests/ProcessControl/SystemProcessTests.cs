@@ -1,0 +1,32 @@
+using System.Threading.Tasks;
+using ChallengerNET.Tests.Scenes;
+using Xunit;
+
+namespace ChallengerNET.Tests.ProcessControl
+{
+    /// <summary>
+    /// The system processes page (~/Panels/Computer/Assistants/ProcessControl/ProcessControl.aspx):
+    /// a row per program under System/ProcessControl/_Main and the system's uptime.
+    /// </summary>
+    [Collection("Site")]
+    public class SystemProcessTests
+    {
+        private readonly SiteFixture _site;
+
+        public SystemProcessTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        [Fact]
+        public async Task ThePageShowsARowPerProgram()
+        {
+            _site.WriteProperty("System/ProcessControl/_Main/W6fProgram", "Description", "W6f program");
+            _site.WriteProperty("System/ProcessControl/_Main", "UpTimeH", "W6f-uptime");
+
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), "Panels/Computer/Assistants/ProcessControl/ProcessControl.aspx");
+
+            Assert.Contains("W6f program", page.Html);
+        }
+    }
+}

@@ -1,0 +1,70 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Net;
+using System.Net.Http;
+using System.Text.RegularExpressions;
+using System.Threading.Tasks;
+using ChallengerNET.Tests.Scenes;
+using Xunit;
+
+namespace ChallengerNET.Tests.Processors
+{
+    /// <summary>
+    /// A processor's page (VisuProcessor.aspx, where a new processor opens) and its settings
+    /// (ConfigProcessor.aspx with the program editor), opened with ?Processor=name as the callers do.
+    /// </summary>
+    [Collection("Site")]
+    public class ProcessorPageTests
+    {
+        private const string Folder = "Panels/Computer/Assistants/Processors/";
+
+        private readonly SiteFixture _site;
+
+        public ProcessorPageTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        private string Read(string processor, string name)
+        {
+            return File.ReadAllText(Path.Combine(_site.DataRoot, "Controls", "Processors", processor, name + ".txt"));
+        }
+
+        [Fact]
+        public async Task SavingAParameterOnTheProcessorPageWritesItIntoTheNode()
+        {
+            _site.WriteProperty("Controls/Processors/W6eVisu", "Par1_Description", "Set point");
+            _site.WriteProperty("Controls/Processors/W6eVisu", "Par1_Value", "20");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "VisuProcessor.aspx?Processor=W6eVisu");
+            Assert.Contains("Set point = ", page.Html);
+            // The first round button under the parameters is the ok (save) button.
+            string save = WebUtility.HtmlDecode(Regex.Match(page.Html, "name=\"([^\"]*altaVioButton\\$ImageButton)\"").Groups[1].Value);
+
+            HttpResponseMessage response = await page.ClickAsync(save,
+                new Dictionary<string, string> { [page.Field("TextBoxParamter1Value")] = "22.5" });
+
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+            Assert.Equal("22.5", Read("W6eVisu", "Par1_Value"));
+        }
+
+        [Fact]
+        public async Task SavingTheProgramInTheSettingsWritesItIntoTheNode()
+        {
+            _site.WriteProperty("Controls/Processors/W6eConfig", "Description", "W6e heating");
+            _site.WriteProperty("Controls/Processors/W6eConfig", "Prg", "x = 1");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcessor.aspx?Processor=W6eConfig");
+            Assert.Contains("x = 1", page.Html);
+
+            await page.ClickAsync(page.Field("ProcessorTab$ButtonSave1$ImageButton"), new Dictionary<string, string>
+            {
+                [page.Field("PrgEntry$Prg")] = "x = 2",
+                [page.Field("ScanRateTextBox")] = "30"
+            });
+
+            Assert.Equal("x = 2", Read("W6eConfig", "Prg"));
+            Assert.Equal("30", Read("W6eConfig", "IntervalInSec"));
+            Assert.Equal("W6e heating", Read("W6eConfig", "Description"));
+        }
+    }
+}

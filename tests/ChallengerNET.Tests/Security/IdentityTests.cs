@@ -1,0 +1,98 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Net;
+using System.Threading.Tasks;
+using Xunit;
+
+namespace ChallengerNET.Tests.Security
+{
+    /// <summary>
+    /// Identities and their tokens (~/Panels/Computer/Assistants/IdentityManagement/): identities
+    /// are kept under Controls/Identity/Identities of the data root.
+    /// </summary>
+    [Collection("Site")]
+    public class IdentityTests
+    {
+        private const string Identities = "Panels/Computer/Assistants/IdentityManagement/Identities.aspx";
+        private const string Categories = "Panels/Computer/Assistants/IdentityManagement/ConfigCategories.aspx";
+        private const string ConfigIdentity = "Panels/Computer/Assistants/IdentityManagement/ConfigIdentity.aspx?Identity=";
+        private const string Sample = "Controls/Identity/Identities/ID000000001";
+        private readonly SiteFixture _site;
+
+        public IdentityTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        private string IdentityNamed(string name)
+        {
+            string folder = Path.Combine(_site.DataRoot, "Controls", "Identity", "Identities");
+            return Directory.Exists(folder)
+                ? Directory.GetDirectories(folder).FirstOrDefault(d => File.Exists(Path.Combine(d, "Name.txt")) && File.ReadAllText(Path.Combine(d, "Name.txt")).TrimStart('\uFEFF') == name)
+                : null;
+        }
+
+        [Fact]
+        public async Task ANewIdentityLandsInTheDataRootAndIsListed()
+        {
+            var form = new BrowserForm(_site.NewClient());
+            await form.GetAsync(Identities);
+            await form.ClickAsync("ButtonNewIdentity");
+            await form.ClickAsync("PopUpNewIdentity$SaveClicked", new Dictionary<string, string> { ["PopUpNewIdentity$InputTextbox"] = "W7e Alice" });
+
+            Assert.NotNull(IdentityNamed("W7e Alice"));
+            await form.GetAsync(Identities);
+            Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
+            Assert.Contains(">W7e Alice<", form.Body);
+        }
+
+        private string Read(string node, string name)
+        {
+            string file = Path.Combine(_site.DataRoot, node, name + ".txt");
+            return File.Exists(file) ? File.ReadAllText(file).TrimStart('\uFEFF') : string.Empty;
+        }
+
+        [Fact]
+        public async Task ANewCategoryIsStoredAndListedAndTheSameKeyTwiceIsRefused()
+        {
+            var form = new BrowserForm(_site.NewClient());
+            await form.GetAsync(Categories);
+            await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "w7eguest", ["TextBoxNewValue"] = "Guest" });
+            Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
+            Assert.Contains("w7eguest=Guest", Read("Controls/Identity/Identities", "Categories"));
+
+            await form.GetAsync(Categories);
+            Assert.Contains(">w7eguest<", form.Body);
+            await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "w7eguest", ["TextBoxNewValue"] = "Other" });
+            Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
+            Assert.Contains("altavioAlert(", form.Body);
+            Assert.DoesNotContain("Other", Read("Controls/Identity/Identities", "Categories"));
+        }
+
+        [Fact]
+        public async Task TheIdentityPageGivesTheIdentityACategoryAndAnAttribute()
+        {
+            _site.WriteProperty("Controls/Identity/Identities", "Categories", "w7estaff=Staff");
+            var form = new BrowserForm(_site.NewClient());
+            string page = ConfigIdentity + WebUtility.UrlEncode(Path.Combine(_site.DataRoot, Sample));
+            try
+            {
+                await form.GetAsync(page);
+                await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "W7eCompany", ["TextBoxNewValue"] = "ACME" });
+                Assert.Contains("W7eCompany=ACME", Read("Controls/Identity/Identities", "Attributes"));
+                Assert.Equal("ACME", Read(Sample + "/Attributes", "W7eCompany"));
+
+                await form.GetAsync(page);
+                Assert.Contains(">W7eCompany<", form.Body);
+                await form.ClickAsync("EditIdentityTab$ButtonSave1", new Dictionary<string, string> { ["CategoryDropdown"] = "w7estaff" });
+                Assert.Equal("w7estaff", Read(Sample, "Category"));
+            }
+            finally
+            {
+                _site.DeleteProperty("Controls/Identity/Identities", "Attributes");
+                _site.DeleteProperty(Sample + "/Attributes", "W7eCompany");
+            }
+        }
+    }
+}

@@ -1,0 +1,59 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Net;
+using System.Net.Http;
+using System.Threading.Tasks;
+using Xunit;
+
+namespace ChallengerNET.Tests.TimeSwitch
+{
+    /// <summary>
+    /// The sun-switch list ~/Panels/Computer/Assistants/Sunswitch/Sunswitch.aspx: the switches of
+    /// Controls/TimeSwitchSun with the day's sun times for the house's position, and a new switch.
+    /// </summary>
+    [Collection("Site")]
+    public class SunswitchListTests
+    {
+        private const string List = "Panels/Computer/Assistants/Sunswitch/Sunswitch.aspx";
+        private const string Content = "ctl00$ContentPlaceHolder$";
+        private readonly SiteFixture _site;
+
+        public SunswitchListTests(SiteFixture site)
+        {
+            _site = site;
+        }
+
+        [Fact]
+        public async Task ANewSunSwitchIsMadeFromThePopUpAndListed()
+        {
+            _site.WriteProperty("Controls/TimeSwitchSun/W5eListed", "Description", "W5e listed");
+            HttpClient client = _site.NewClient();
+            string page = await client.GetStringAsync(List);
+            Assert.Contains("W5e listed", page);
+
+            string[] before = Directory.GetDirectories(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun"));
+            string opened = await TimeSwitch.SitePost.Answer(await TimeSwitch.SitePost.Click(client, List, page, Content + "ButtonCreateNew$ImageButton"));
+            HttpResponseMessage saved = await TimeSwitch.SitePost.Click(client, List, opened, Content + "PopUpNewSunSwitch$SaveClicked$ImageButton",
+                new Dictionary<string, string> { [Content + "PopUpNewSunSwitch$InputTextbox"] = "W5e evening" });
+
+            Assert.Equal(HttpStatusCode.Redirect, saved.StatusCode);
+            string made = Directory.GetDirectories(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun")).Except(before).Single();
+            Assert.Equal("W5e evening", File.ReadAllText(Path.Combine(made, "Description.txt")).Trim('\uFEFF', ' ', '\r', '\n'));
+            Assert.Contains("W5e evening", await client.GetStringAsync(List));
+        }
+
+        [Fact]
+        public async Task TheSunsetSliderStoresTheAngleWithItsSignFlipped()
+        {
+            _site.WriteProperty("Controls/TimeSwitchSun/W5eDusk", "Description", "W5e dusk");
+            // The slider's 0..100 is -18..18 degrees; a sunset angle is stored negated.
+            var body = new StringContent("{\"data\":\"{\\\"type\\\":\\\"sunSet\\\",\\\"name\\\":\\\"W5eDusk\\\",\\\"value\\\":25}\"}",
+                System.Text.Encoding.UTF8, "application/json");
+            string answer = await (await _site.NewClient().PostAsync(List + "/UpdateSunTimes", body)).Content.ReadAsStringAsync();
+
+            Assert.Equal("{\"d\":\"9\"}", answer);
+            Assert.Equal("9", File.ReadAllText(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun", "W5eDusk", "SunOff.txt")).Trim('\uFEFF', ' ', '\r', '\n'));
+        }
+    }
+}
