@@ -13,7 +13,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Cameras
 {
     /// <summary>
-    /// The camera's configuration (W10h): ConfigVideoCamera on a camera node under Sensors/Cameras.
+    /// The camera's configuration: ConfigVideoCamera on a camera node under Sensors/Cameras.
     /// </summary>
     [Collection("Site")]
     public class CameraConfigTests

@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Cameras
 {
     /// <summary>
-    /// The camera pages (W10e): a camera node under Sensors/Cameras whose video service is the stand-in camera.
+    /// The camera pages: a camera node under Sensors/Cameras whose video service is the stand-in camera.
     /// </summary>
     [Collection("Site")]
     public class CameraTests

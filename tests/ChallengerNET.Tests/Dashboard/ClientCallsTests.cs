@@ -7,7 +7,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Dashboard
 {
     /// <summary>
-    /// Page methods the site's own scripts call (issue 33), sent as the scripts send them.
+    /// Page methods the site's own scripts call, sent as the scripts send them.
     /// </summary>
     [Collection("Site")]
     public class ClientCallsTests

@@ -9,7 +9,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Devices
 {
     /// <summary>
-    /// The vehicle's configuration page (077) with the five configuration tabs of the W2 kit
+    /// The vehicle's configuration page (077) with the five configuration tabs of the configuration-form kit
     /// (common, visualisation, programs, interface, function description) in the served site,
     /// opened as the vehicle pop-up opens it (?entryname=...).
     /// </summary>

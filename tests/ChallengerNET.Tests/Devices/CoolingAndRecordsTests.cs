@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Devices
 {
     /// <summary>
-    /// Issue 45: a director's cooling mode switched where another director keeps one too asks (confirmRestart) and the
+    /// A director's cooling mode switched where another director keeps one too asks (confirmRestart) and the
     /// answer's button sets them all; the records page loads the table-head plug-in its startup script calls.
     /// </summary>
     [Collection("Site")]

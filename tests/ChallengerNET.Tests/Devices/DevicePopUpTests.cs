@@ -9,7 +9,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Devices
 {
     /// <summary>
-    /// The device pop-ups (W4) in the served site, opened as the map opens them (?path=\Actors\...)
+    /// The device pop-ups in the served site, opened as the map opens them (?path=\Actors\...)
     /// and operated by their buttons.
     /// </summary>
     [Collection("Site")]

@@ -60,7 +60,7 @@ namespace ChallengerNET.Tests.Devices
         [Fact]
         public async Task TheDimmerPopUpSwitchesTheDimmerItsLinkNamesOn()
         {
-            // Off, the slider and a path out of the data root: W4's DevicePopUpTests.
+            // Off, the slider and a path out of the data root: DevicePopUpTests.
             await Click(MapLink("SetDimmer/PopUpDimmer.aspx", "\\Actors\\Dimmer\\SampleDimmer"), "ButtonEin$ImageButton");
 
             Assert.Equal("255", Read("Actors/Dimmer/SampleDimmer", "ProcValue"));

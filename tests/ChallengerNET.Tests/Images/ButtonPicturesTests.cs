@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Images
 {
     /// <summary>
-    /// A browser asks for a page's button pictures several at a time (issue 36): the picture generator draws every one
+    /// A browser asks for a page's button pictures several at a time: the picture generator draws every one
     /// of them and the site keeps serving.
     /// </summary>
     [Collection("Site")]

@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Images
 {
     /// <summary>
-    /// Pictures uploaded with an upper-case extension, as a camera names them (issue 51): each page stores the picture
+    /// Pictures uploaded with an upper-case extension, as a camera names them: each page stores the picture
     /// under the lower-case name its readers look for.
     /// </summary>
     [Collection("Site")]

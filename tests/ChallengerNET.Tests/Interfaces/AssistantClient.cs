@@ -9,7 +9,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Interfaces
 {
     /// <summary>
-    /// Opens the W11 pages in the served site and posts them back as a user's click would.
+    /// Opens the assistant pages in the served site and posts them back as a user's click would.
     /// </summary>
     internal sealed class AssistantClient
     {

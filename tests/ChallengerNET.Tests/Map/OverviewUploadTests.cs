@@ -9,8 +9,8 @@ using Xunit;
 namespace ChallengerNET.Tests.Map
 {
     /// <summary>
-    /// EditMap's overview upload while an overview map is in place (issue 56): the answer shows the new overview and
-    /// the map's area on it as the first render writes them. EditMap's area on the overview map (issue 59): a Save with
+    /// EditMap's overview upload while an overview map is in place: the answer shows the new overview and
+    /// the map's area on it as the first render writes them. EditMap's area on the overview map: a Save with
     /// the area field as the page's script fills it (the box's place and size on the 200% view) keeps the map's area,
     /// which EditMap shows again and ShowMap's overview leads from to the map; with "ignore area" ticked the Save drops it.
     /// </summary>

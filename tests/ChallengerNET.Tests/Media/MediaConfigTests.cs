@@ -9,7 +9,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The media hardware configuration (W10e): new media tubes made from their templates.
+    /// The media hardware configuration: new media tubes made from their templates.
     /// </summary>
     [Collection("Site")]
     public class MediaConfigTests

@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The media hardware configuration (W10f): new mixers, sources and stores, and a source's configuration page.
+    /// The media hardware configuration: new mixers, sources and stores, and a source's configuration page.
     /// </summary>
     [Collection("Site")]
     public class MediaHardwareTests

@@ -11,7 +11,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The radio and music pop-ups (W10b) on the media library in the served site.
+    /// The radio and music pop-ups on the media library in the served site.
     /// </summary>
     [Collection("Site")]
     public class MediaPopUpTests

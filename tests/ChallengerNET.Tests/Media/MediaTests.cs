@@ -9,7 +9,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The video panel and the media file manager (W10) in the served site.
+    /// The video panel and the media file manager in the served site.
     /// </summary>
     [Collection("Site")]
     public class MediaTests

@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The media zone's and the mixer's configuration pages (W10h).
+    /// The media zone's and the mixer's configuration pages.
     /// </summary>
     [Collection("Site")]
     public class MediaZoneTests

@@ -9,7 +9,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The music pop-ups ShowMedia opens (W10g) on the sample media tube Living in the served site.
+    /// The music pop-ups ShowMedia opens on the sample media tube Living in the served site.
     /// </summary>
     [Collection("Site")]
     public class MusicPopUpTests

@@ -11,7 +11,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The playlist pop-up (W10d), as ShowMedia opens it on a playlist tile of the sample media tube Living.
+    /// The playlist pop-up, as ShowMedia opens it on a playlist tile of the sample media tube Living.
     /// </summary>
     [Collection("Site")]
     public class PopUpPlaylistTests

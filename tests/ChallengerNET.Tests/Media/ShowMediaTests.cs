@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The media page ShowMedia (W10c) on the sample media tube Living in the served site.
+    /// The media page ShowMedia on the sample media tube Living in the served site.
     /// </summary>
     [Collection("Site")]
     public class ShowMediaTests

@@ -9,7 +9,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The video panel (099's ShowVideo, W10i) with the distributions the configuration pages make under Actors/MediaConsumer.
+    /// The video panel (099's ShowVideo) with the distributions the configuration pages make under Actors/MediaConsumer.
     /// </summary>
     [Collection("Site")]
     public class ShowVideoTests

@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Media
 {
     /// <summary>
-    /// The video distributions' configuration (W10h): PopUpNewVideo, EditConfig and EditSource under Actors/MediaConsumer.
+    /// The video distributions' configuration: PopUpNewVideo, EditConfig and EditSource under Actors/MediaConsumer.
     /// </summary>
     [Collection("Site")]
     public class VideoTests

@@ -11,7 +11,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Meteo
 {
     /// <summary>
-    /// The weather pages (W9b) in the served site, opened with the query their callers send.
+    /// The weather pages in the served site, opened with the query their callers send.
     /// </summary>
     [Collection("Site")]
     public class MeteoTests

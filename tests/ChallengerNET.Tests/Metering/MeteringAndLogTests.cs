@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Metering
 {
     /// <summary>
-    /// The metering, energy and log pages (W9) in the served site, opened with the query their
+    /// The metering, energy and log pages in the served site, opened with the query their
     /// callers send and operated by their buttons.
     /// </summary>
     [Collection("Site")]

@@ -6,7 +6,7 @@ using Xunit;
 namespace ChallengerNET.Tests.PopUps
 {
     /// <summary>
-    /// The second half of issue 37's pop-ups on the PopUpMain master, as their openers send them (the new-devices
+    /// More pop-ups on the PopUpMain master, as their openers send them (the new-devices
     /// assistant and its bulk insert, the security level's password, the change of a password, the calendar's
     /// rename, the icon chooser, a device's address, the relation between two map symbols, the shutter's type):
     /// each answers with its form after the head, where a browser finds it and its save button posts it.

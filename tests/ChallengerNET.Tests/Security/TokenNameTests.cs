@@ -7,7 +7,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Security
 {
     /// <summary>
-    /// A new token's name typed on the identity page (issue 47, item 2) reaches the token page's enrollment whole,
+    /// A new token's name typed on the identity page reaches the token page's enrollment whole,
     /// with its &amp;, + and #.
     /// </summary>
     [Collection("Site")]

@@ -6,7 +6,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Site
 {
     /// <summary>
-    /// Pages whose scripts the browser needs (issue 33): the camera picture's refresh and the CSV import's question.
+    /// Pages whose scripts the browser needs: the camera picture's refresh and the CSV import's question.
     /// </summary>
     [Collection("Site")]
     public class ClientScriptPagesTests

@@ -8,7 +8,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Site
 {
     /// <summary>
-    /// A row's update panel nested in a configuration tab's panel (issue 80): the answer to the browser's
+    /// A row's update panel nested in a configuration tab's panel: the answer to the browser's
     /// asynchronous postback sends what the row drew though the tab's panel is not sent, and names no panel the
     /// page has no element for.
     /// </summary>

@@ -12,7 +12,7 @@ using Xunit;
 namespace ChallengerNET.Tests.Site
 {
     /// <summary>
-    /// What a user could not click or reach (issue 38): the shell's info bar, the camera's and vehicle's pop-ups and
+    /// What a user could not click or reach: the shell's info bar, the camera's and vehicle's pop-ups and
     /// the camera view, the item's configuration, the push button's configuration scripts and the screen lock.
     /// </summary>
     [Collection("Site")]

@@ -23,7 +23,7 @@ namespace ChallengerNET.Tests.Site
     }
 
     /// <summary>
-    /// The jobs that read a folder, node or template the sample ships (issue 27), each run as a
+    /// The jobs that read a folder, node or template the sample ships, each run as a
     /// user runs it on the sample: nothing here writes the folder, node or template its page reads.
     /// </summary>
     [Collection("Sample")]

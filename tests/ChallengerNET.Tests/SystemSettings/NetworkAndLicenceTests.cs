@@ -9,7 +9,7 @@ namespace ChallengerNET.Tests.SystemSettings
 {
     /// <summary>
     /// The system settings ~/Panels/Computer/Assistants/System/SystemConfig.aspx (104): the network
-    /// adapters and the licence check through CPPS (the position is saved in W11's tests).
+    /// adapters and the licence check through CPPS (the position is saved in SystemConfigTests).
     /// </summary>
     [Collection("Site")]
     public class NetworkAndLicenceTests

@@ -8,7 +8,7 @@ using Xunit;
 namespace ChallengerNET.Tests.TimeSwitch
 {
     /// <summary>
-    /// The sun switch's dates and assistant (issue 47, item 3) in the answers to the browser's asynchronous postbacks:
+    /// The sun switch's dates and assistant in the answers to the browser's asynchronous postbacks:
     /// their update panels are nested in the tab's, which the answer sends.
     /// </summary>
     [Collection("Site")]

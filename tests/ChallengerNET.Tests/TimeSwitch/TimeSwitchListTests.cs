@@ -11,7 +11,7 @@ using Xunit;
 namespace ChallengerNET.Tests.TimeSwitch
 {
     /// <summary>
-    /// The desktop time-switch list ~/Panels/Computer/Assistants/TimeSwitch/TimeSwitch.aspx (issue 52): the
+    /// The desktop time-switch list ~/Panels/Computer/Assistants/TimeSwitch/TimeSwitch.aspx: the
     /// switches of Controls/TimeSwitch, a new switch from its pop-up, a time saved from its time pop-up and its style sheet.
     /// </summary>
     [Collection("Site")]
@@ -70,7 +70,7 @@ namespace ChallengerNET.Tests.TimeSwitch
             Assert.Equal("07:15;09:00", _site.ReadProperty("Controls/TimeSwitch/S52Pond", "Times"));
         }
 
-        /// <summary>The list's style sheet (issue 55): the list links it and the site serves it with its entries' rules.</summary>
+        /// <summary>The list's style sheet: the list links it and the site serves it with its entries' rules.</summary>
         [Fact]
         public async Task TheListsStyleSheetIsServed()
         {

@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.TimeSwitch
 {
     /// <summary>
-    /// The time-switch configuration (issue 40, item 1): its new-entry button's asynchronous postback, as the browser
+    /// The time-switch configuration: its new-entry button's asynchronous postback, as the browser
     /// sends it, brings the new row back; the references pop-up of a device the switch runs opens the switch.
     /// </summary>
     [Collection("Site")]

@@ -10,7 +10,7 @@ using Xunit;
 namespace ChallengerNET.Tests.WakeUp
 {
     /// <summary>
-    /// The wake-up calls' time buttons (issue 40, item 2): each calls adjustTime with its tab's time label's id, which
+    /// The wake-up calls' time buttons: each calls adjustTime with its tab's time label's id, which
     /// altavio.js defines for the label and the tab's hour and minute fields that the save reads.
     /// </summary>
     [Collection("Site")]

@@ -7,7 +7,7 @@ using Xunit;
 namespace ChallengerNET.Tests.WakeUp
 {
     /// <summary>
-    /// A wake-up call's time label (issue 47, item 1) shows, after a postback such as a weekday button's, the time its
+    /// A wake-up call's time label shows, after a postback such as a weekday button's, the time its
     /// buttons set in the hidden fields.
     /// </summary>
     [Collection("Site")]

@@ -20,7 +20,7 @@ namespace ChallengerNET.Tests.ZeroConfig
         public BulkInsertTests(SiteFixture site)
         {
             _site = site;
-            // The relay template the W11 tests copy into the site's templates.
+            // The relay template the zero-config tests copy into the site's templates.
             new ZeroConfigTests(site);
         }
 
