@@ -43,6 +43,8 @@ namespace ChallengerNET.Tests.Dashboard
         [Fact]
         public async Task TheDashboardShowsTheScenesItFillsItselfWith()
         {
+            // It fills itself until a user adds or deletes a widget, as the other tests here do.
+            _site.DeleteProperty("Controls/Dashboard", "UserInteracted");
             HttpResponseMessage response = await _site.NewClient().GetAsync(Dashboard);
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);

@@ -71,9 +71,9 @@ namespace ChallengerNET.Tests.Devices
         public async Task TheVideoPopUpRunsTheConsumersProgram()
         {
             _site.WriteProperty("Actors/Relais/Beamer power", "ProcValue", "0");
-            _site.WriteProperty("Actors/MediaConsumer/Beamer", "Prg_On", "RelaisOn \"Beamer power\"");
+            _site.WriteProperty("Actors/MediaConsumer/HallBeamer", "Prg_On", "RelaisOn \"Beamer power\"");
 
-            await Click(Assistants + "SetVideo/PopUpVideo.aspx?path=" + Path("\\Actors\\MediaConsumer\\Beamer"), "ButtonConsumerOn$ImageButton");
+            await Click(Assistants + "SetVideo/PopUpVideo.aspx?path=" + Path("\\Actors\\MediaConsumer\\HallBeamer"), "ButtonConsumerOn$ImageButton");
 
             Assert.Equal("1", _site.ReadProperty("Actors/Relais/Beamer power", "ProcValue"));
         }

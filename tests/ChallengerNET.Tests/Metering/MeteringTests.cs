@@ -1,8 +1,10 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 using System.Net;
 using System.Net.Http;
+using System.Text;
 using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using Xunit;
@@ -30,7 +32,10 @@ namespace ChallengerNET.Tests.Metering
             _site.WriteProperty("Sensors/Meters/House", "Medium", "Electricity");
             HttpClient client = _site.NewClient();
 
-            string page = await Send(client, Metering, null, @"ElectricityTab\$[^""]*AddValueManualy\$ImageButton");
+            // House's own row: the other tests' electricity meters have rows too.
+            string page = await client.GetStringAsync(Metering);
+            string row = Regex.Match(page, @">House<.*?name=""([^""]*ElectricityTab\$[^""]*\$)AddValueManualy\$ImageButton""", RegexOptions.Singleline).Groups[1].Value;
+            page = await Send(client, Metering, page, Regex.Escape(row) + @"AddValueManualy\$ImageButton");
             page = await Send(client, Metering, page, @"ElectricityTab\$[^""]*PopUpManualEntry\$Save\$ImageButton",
                 new Dictionary<string, string> { [@"InputTextbox"] = "1234.5", [@"SelectButtons\$Selected"] = "CONSUMPTION" });
 
@@ -123,7 +128,8 @@ namespace ChallengerNET.Tests.Metering
                 Assert.False(string.IsNullOrEmpty(field), value.Key + page);
                 form[field] = value.Value;
             }
-            HttpResponseMessage response = await client.PostAsync(url, new FormUrlEncodedContent(form));
+            // Encoded here: FormUrlEncodedContent refuses a field as long as a big view state.
+            HttpResponseMessage response = await client.PostAsync(url, new StringContent(string.Join("&", form.Select(field => WebUtility.UrlEncode(field.Key) + "=" + WebUtility.UrlEncode(field.Value))), Encoding.UTF8, "application/x-www-form-urlencoded"));
             string answer = await response.Content.ReadAsStringAsync();
             Assert.True(response.StatusCode == expected, response.StatusCode + " " + response.Headers.Location + answer);
             return expected == HttpStatusCode.Found ? response.Headers.Location.ToString() : answer;

@@ -1,7 +1,9 @@
 using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 using System.Net;
 using System.Net.Http;
+using System.Text;
 using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using Xunit;
@@ -43,7 +45,8 @@ namespace ChallengerNET.Tests.Rooms
                 ["__VIEWSTATE"] = Hidden(page, "__VIEWSTATE"),
                 ["__EVENTVALIDATION"] = Hidden(page, "__EVENTVALIDATION"),
             };
-            HttpResponseMessage response = await client.PostAsync(RoomsPage, new FormUrlEncodedContent(fields));
+            // Encoded here: FormUrlEncodedContent refuses a field as long as a big view state.
+            HttpResponseMessage response = await client.PostAsync(RoomsPage, new StringContent(string.Join("&", fields.Select(field => WebUtility.UrlEncode(field.Key) + "=" + WebUtility.UrlEncode(field.Value))), Encoding.UTF8, "application/x-www-form-urlencoded"));
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             Assert.Equal("W3e Hall", File.ReadAllText(Path.Combine(_site.DataRoot, "Actors", "Relais", "SampleRelais", "Room.txt")).Trim('\uFEFF'));

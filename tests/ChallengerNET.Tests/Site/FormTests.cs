@@ -131,7 +131,7 @@ namespace ChallengerNET.Tests.Site
             foreach (string value in new[] { "100.5", "101.25", null })
             {
                 form = await WebForm.OpenAsync(_site.NewClient(), Metering + "?selectedTab=2");
-                await form.PostAsync(new Dictionary<string, string>(), Regex.Match(form.Body, "name=\"([^\"]*HeatingTab\\$[^\"]*AddValueManualy\\$ImageButton)\"").Groups[1].Value);
+                await form.PostAsync(new Dictionary<string, string>(), Regex.Match(form.Body, "S29Heat.*?name=\"([^\"]*HeatingTab\\$[^\"]*AddValueManualy\\$ImageButton)\"", RegexOptions.Singleline).Groups[1].Value);
                 await form.PostAsync(new Dictionary<string, string>
                 {
                     [form.Field("PopUpManualEntry$InputTextbox")] = value ?? "7",
