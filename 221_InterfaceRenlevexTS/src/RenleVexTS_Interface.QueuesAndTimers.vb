@@ -68,7 +68,7 @@ Partial Public Class RenleVexTS_Interface
 
     ''' <summary>
     ''' The constructor's work: the designer's controls, then the tables. Each register range
-    ''' declared with its arrays in RenleVexTS_Interface.2.vb serves one block: its first array
+    ''' declared with its arrays in RenleVexTS_Interface.RegisterArrays.vb serves one block: its first array
     ''' holds the values written (the cache WriteRegister masks against), the second the values
     ''' received, the third the values last announced, and its flags mark the registers to read.
     ''' </summary>

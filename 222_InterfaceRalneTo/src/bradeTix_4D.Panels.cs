@@ -10,7 +10,7 @@ namespace Interface_RalneTo
     public partial class bradeTix_4D : UserControl
     {
         /// <summary>
-        /// What a key did. The key handlers (bradeTix_4D.4.cs) raise BeginDown on the push,
+        /// What a key did. The key handlers (bradeTix_4D.KeysAndSensors.cs) raise BeginDown on the push,
         /// StepUpdate on each repeat while held and ToEnd on the release, then one of CommandOff,
         /// CommandToLow and CommandToHigh by how long the key was held (no repeat, up to nine, ten
         /// or more). The other names are the same events as the button handlers read them: Push,
