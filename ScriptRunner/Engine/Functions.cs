@@ -135,7 +135,7 @@ namespace ScriptRunner.Engine
         {
             if (start < 1) throw new ScriptException("Invalid start " + start);
             if (start > s.Length) return string.Empty;
-            return s.Substring(start - 1, (int)Math.Min((long)length, s.Length - start + 1));
+            return s.Substring(start - 1, Math.Min(length, s.Length - start + 1));
         }
 
         /// <summary>
