@@ -168,7 +168,7 @@ namespace HouseBaseData.Controls
                     }
                 }
             }
-            dayData.GenerateFilteredData(0.1, (double)ReadFloatText("FilterAmmount", 200));
+            dayData.GenerateFilteredData(0.1, ReadFloatText("FilterAmmount", 200));
 
             HBNode summary = SummaryNode(day);
             summary.MakePath();
