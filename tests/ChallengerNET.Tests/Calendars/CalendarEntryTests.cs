@@ -32,10 +32,10 @@ namespace ChallengerNET.Tests.Calendars
         [Fact]
         public async Task ANewEntryShowsItsFieldsInThePartialAnswer()
         {
-            _site.WriteProperty("Controls/Calendars/S40bNew", "Description", "S40b new");
+            _site.WriteProperty("Controls/Calendars/Appointments", "Description", "New appointments");
             HttpClient client = _site.NewClient();
             WebForm page = await WebForm.OpenAsync(client, CalendarsPage);
-            string entries = Tab(page, "S40b new") + "ConfigRowEntries$ctl00$";
+            string entries = Tab(page, "New appointments") + "ConfigRowEntries$ctl00$";
             client.DefaultRequestHeaders.Add("X-MicrosoftAjax", "Delta=true");
 
             // As the browser sends the button's click inside the entries' update panel.
@@ -50,15 +50,15 @@ namespace ChallengerNET.Tests.Calendars
         [Fact]
         public async Task AnEntrysFunctionIsListedFromTheFunctions()
         {
-            _site.WriteProperty("Controls/Functions/Functions/S40bWater", "Prg", "RelaisOn \"SampleRelais\"");
-            _site.WriteProperty("Controls/Calendars/S40bFun", "Description", "S40b fun");
-            _site.WriteProperty("Controls/Calendars/S40bFun", "CalendarData", "01.05.2027;07:00;S40bWater");
+            _site.WriteProperty("Controls/Functions/Functions/Watering", "Prg", "RelaisOn \"SampleRelais\"");
+            _site.WriteProperty("Controls/Calendars/GardenDays", "Description", "Garden days");
+            _site.WriteProperty("Controls/Calendars/GardenDays", "CalendarData", "01.05.2027;07:00;Watering");
 
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), CalendarsPage);
 
-            string functions = Regex.Match(page.Html, "<select name=\"" + Regex.Escape(Tab(page, "S40b fun")) + "[^\"]*ListBoxFunctions\".*?</select>", RegexOptions.Singleline).Value;
-            Assert.Contains("selected=\"selected\" value=\"S40bWater\"", functions);
-            Assert.DoesNotContain("<b>S40bWater</b>", page.Html);
+            string functions = Regex.Match(page.Html, "<select name=\"" + Regex.Escape(Tab(page, "Garden days")) + "[^\"]*ListBoxFunctions\".*?</select>", RegexOptions.Singleline).Value;
+            Assert.Contains("selected=\"selected\" value=\"Watering\"", functions);
+            Assert.DoesNotContain("<b>Watering</b>", page.Html);
         }
     }
 }

@@ -30,14 +30,14 @@ namespace ChallengerNET.Tests.Calendars
         {
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(CalendarsPage);
-            HttpResponseMessage created = await CreateCalendar(client, page, "W5cHolidays", "W5c holidays");
+            HttpResponseMessage created = await CreateCalendar(client, page, "Vacation", "School vacation");
             Assert.Equal(HttpStatusCode.Redirect, created.StatusCode);
-            string calendar = Path.Combine(_site.DataRoot, "Controls", "Calendars", "W5cHolidays");
+            string calendar = Path.Combine(_site.DataRoot, "Controls", "Calendars", "Vacation");
             Assert.True(Directory.Exists(calendar));
 
             // The calendar's tab: the one whose description box holds the description given.
             page = await client.GetStringAsync(CalendarsPage);
-            string tab = Regex.Match(page, "value=\"W5c holidays\" name=\"([^\"]*\\$ConfigTab\\$)ctl01\\$ConfigRowDescription").Groups[1].Value;
+            string tab = Regex.Match(page, "value=\"School vacation\" name=\"([^\"]*\\$ConfigTab\\$)ctl01\\$ConfigRowDescription").Groups[1].Value;
             Assert.NotEmpty(tab);
             page = await Post(client, page, Click(tab + "ctl01$ConfigRowEntries$ctl00$ButtonNewEntry$ImageButton"));
 
@@ -58,14 +58,14 @@ namespace ChallengerNET.Tests.Calendars
         [Fact]
         public async Task CalendarOfAnExistingNameIsRefused()
         {
-            _site.WriteProperty("Controls/Calendars/W5cWork", "Description", "");
+            _site.WriteProperty("Controls/Calendars/Workdays", "Description", "");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(CalendarsPage);
 
             // Names differing only in case count as the same: the page stays, no second node is made.
-            HttpResponseMessage response = await CreateCalendar(client, page, "w5cwork", "");
+            HttpResponseMessage response = await CreateCalendar(client, page, "workdays", "");
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Controls", "Calendars", "w5cwork")));
+            Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Controls", "Calendars", "workdays")));
         }
 
         private static Task<HttpResponseMessage> CreateCalendar(HttpClient client, string page, string name, string description)

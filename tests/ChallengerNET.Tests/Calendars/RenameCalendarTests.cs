@@ -26,23 +26,23 @@ namespace ChallengerNET.Tests.Calendars
         [Fact]
         public async Task CalendarIsRenamed()
         {
-            _site.WriteProperty("Controls/Calendars/W5dOld", "Description", "");
+            _site.WriteProperty("Controls/Calendars/Former", "Description", "");
 
-            await Rename("W5dOld", "W5dNew");
+            await Rename("Former", "Renamed");
 
-            Assert.False(Directory.Exists(Calendar("W5dOld")));
-            Assert.True(Directory.Exists(Calendar("W5dNew")));
+            Assert.False(Directory.Exists(Calendar("Former")));
+            Assert.True(Directory.Exists(Calendar("Renamed")));
         }
 
         [Fact]
         public async Task NameOfAnotherCalendarIsRefused()
         {
-            _site.WriteProperty("Controls/Calendars/W5dHome", "Description", "");
-            _site.WriteProperty("Controls/Calendars/W5dWork2", "Description", "");
+            _site.WriteProperty("Controls/Calendars/HomeOffice", "Description", "");
+            _site.WriteProperty("Controls/Calendars/Office", "Description", "");
 
-            string answer = await Rename("W5dHome", "W5dWork2");
+            string answer = await Rename("HomeOffice", "Office");
 
-            Assert.True(Directory.Exists(Calendar("W5dHome")));
+            Assert.True(Directory.Exists(Calendar("HomeOffice")));
             Assert.DoesNotContain("hidePopUp(); parent.__doPostBack", answer);
         }
 

@@ -27,8 +27,8 @@ namespace ChallengerNET.Tests.Functions
         [Fact]
         public async Task SavingTheProfileWritesRoomGroupAndSwitchesIntoTheDevice()
         {
-            _site.WriteProperty("Actors/Relais/W6fProfile", "Description", "W6f profile lamp");
-            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Page + WebUtility.UrlEncode("/Actors/Relais/W6fProfile"));
+            _site.WriteProperty("Actors/Relais/ProfileLamp", "Description", "Profile lamp");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Page + WebUtility.UrlEncode("/Actors/Relais/ProfileLamp"));
 
             await page.ClickAsync(page.Field("ConfigTabFunctionProfile$ButtonSave1$ImageButton"), new Dictionary<string, string>
             {
@@ -36,7 +36,7 @@ namespace ChallengerNET.Tests.Functions
                 [page.Field("TextBoxGroup")] = "Lights"
             });
 
-            string node = Path.Combine(_site.DataRoot, "Actors", "Relais", "W6fProfile");
+            string node = Path.Combine(_site.DataRoot, "Actors", "Relais", "ProfileLamp");
             Assert.Equal("Kitchen", File.ReadAllText(Path.Combine(node, "PosR.txt")));
             Assert.Equal("Lights", File.ReadAllText(Path.Combine(node, "UseProfiles", "Group.txt")));
             Assert.True(File.Exists(Path.Combine(node, "UseProfiles", "AutoOff", "Enabled.txt")));
@@ -45,7 +45,7 @@ namespace ChallengerNET.Tests.Functions
         [Fact]
         public async Task APathOutsideTheDataRootIsRefused()
         {
-            HttpResponseMessage response = await _site.NewClient().GetAsync(Page + WebUtility.UrlEncode("/../W6fOutside"));
+            HttpResponseMessage response = await _site.NewClient().GetAsync(Page + WebUtility.UrlEncode("/../OutsideProfile"));
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.EndsWith("/Errors/GeneralError.aspx", response.Headers.Location.ToString());

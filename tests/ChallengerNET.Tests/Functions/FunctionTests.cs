@@ -36,16 +36,16 @@ namespace ChallengerNET.Tests.Functions
 
             HttpResponseMessage response = await page.ClickAsync("ButtonSave$ImageButton", new Dictionary<string, string>
             {
-                ["TextBoxFunctionName"] = "W6LightOn",
+                ["TextBoxFunctionName"] = "LightOn",
                 ["TextBoxDescription"] = "Turns the light on",
                 ["Prg"] = "SetRelaisValue \"SampleRelais\", 1",
             });
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.EndsWith("/Functions.aspx", response.Headers.Location.ToString());
-            Assert.Equal("SetRelaisValue \"SampleRelais\", 1", File.ReadAllText(Path.Combine(FunctionFolder("W6LightOn"), "Prg.txt")).Trim('\uFEFF'));
+            Assert.Equal("SetRelaisValue \"SampleRelais\", 1", File.ReadAllText(Path.Combine(FunctionFolder("LightOn"), "Prg.txt")).Trim('\uFEFF'));
 
-            WebForm edit = await WebForm.OpenAsync(_site.NewClient(), EditPage + "?function=edit&name=W6LightOn");
+            WebForm edit = await WebForm.OpenAsync(_site.NewClient(), EditPage + "?function=edit&name=LightOn");
             Assert.Contains("Turns the light on", edit.Html);
         }
 

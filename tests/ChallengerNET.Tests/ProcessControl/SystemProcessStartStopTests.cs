@@ -17,9 +17,9 @@ namespace ChallengerNET.Tests.ProcessControl
     [Collection("Site")]
     public class SystemProcessStartStopTests
     {
-        private const string Node = "System/ProcessControl/_Main/W4fProgram";
+        private const string Node = "System/ProcessControl/_Main/SleepProgram";
         private const string Url = "Panels/Computer/Assistants/ProcessControl/ProcessControl.aspx";
-        private const string ProcessName = "w4fprogram";
+        private const string ProcessName = "sleepprogram";
         private readonly SiteFixture _site;
 
         public SystemProcessStartStopTests(SiteFixture site)
@@ -31,13 +31,13 @@ namespace ChallengerNET.Tests.ProcessControl
         public async Task TheRowsButtonStartsTheProgramAndThenStopsIt()
         {
             // The program: a copy of sleep, started by a script of the same name as the entry's ExeFile.
-            string folder = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "w4fprogram");
+            string folder = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "sleepprogram");
             Directory.CreateDirectory(folder);
             File.Copy("/bin/sleep", Path.Combine(folder, ProcessName), true);
             string script = Path.Combine(folder, ProcessName + ".sh");
             File.WriteAllText(script, "#!/bin/sh\nexec \"$(dirname \"$0\")/" + ProcessName + "\" 300\n");
             Process.Start("chmod", "+x " + script + " " + Path.Combine(folder, ProcessName)).WaitForExit();
-            _site.WriteProperty(Node, "Description", "W4f program");
+            _site.WriteProperty(Node, "Description", "Sleep program");
             _site.WriteProperty(Node, "ExeFile", script);
             try
             {
@@ -68,7 +68,7 @@ namespace ChallengerNET.Tests.ProcessControl
         {
             string page = await Form.Open(client, Url);
             Dictionary<string, string> form = Form.Fields(page);
-            string row = page.Substring(page.IndexOf("W4f program"));
+            string row = page.Substring(page.IndexOf("Sleep program"));
             Form.Click(form, Regex.Match(row, "name=\"([^\"]*AppStartStop\\$StartStop\\$ImageButton)\"").Groups[1].Value);
             HttpResponseMessage response = await Form.Post(client, Url, form);
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);

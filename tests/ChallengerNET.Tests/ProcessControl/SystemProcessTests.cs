@@ -21,12 +21,12 @@ namespace ChallengerNET.Tests.ProcessControl
         [Fact]
         public async Task ThePageShowsARowPerProgram()
         {
-            _site.WriteProperty("System/ProcessControl/_Main/W6fProgram", "Description", "W6f program");
-            _site.WriteProperty("System/ProcessControl/_Main", "UpTimeH", "W6f-uptime");
+            _site.WriteProperty("System/ProcessControl/_Main/ListedProgram", "Description", "Listed program");
+            _site.WriteProperty("System/ProcessControl/_Main", "UpTimeH", "long-uptime");
 
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), "Panels/Computer/Assistants/ProcessControl/ProcessControl.aspx");
 
-            Assert.Contains("W6f program", page.Html);
+            Assert.Contains("Listed program", page.Html);
         }
     }
 }

@@ -29,7 +29,7 @@ namespace ChallengerNET.Tests.Processors
 
         private async Task Execute(string par1, string par2)
         {
-            WebForm settings = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcessor.aspx?Processor=S29Night");
+            WebForm settings = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcessor.aspx?Processor=Night");
             await settings.PostAsync(new Dictionary<string, string>
             {
                 [settings.Field("PrgEntry$Prg")] = "If P1 = \"on\" Then\nRelaisOn P2\nElse\nRelaisOff P2\nEnd If",
@@ -44,17 +44,17 @@ namespace ChallengerNET.Tests.Processors
         {
             WebForm list = await WebForm.OpenAsync(_site.NewClient(), Folder + "Processors.aspx");
             await list.PostAsync(new Dictionary<string, string>(), list.Field("ButtonNewProcessor$ImageButton"));
-            await list.PostAsync(new Dictionary<string, string> { [list.Field("PopUpNewProcessor$InputTextbox")] = "S29Night" }, list.Field("PopUpNewProcessor$SaveClicked$ImageButton"));
+            await list.PostAsync(new Dictionary<string, string> { [list.Field("PopUpNewProcessor$InputTextbox")] = "Night" }, list.Field("PopUpNewProcessor$SaveClicked$ImageButton"));
             Assert.Equal(HttpStatusCode.Found, list.Response.StatusCode);
 
             await Execute("on", "Garden pump");
             Assert.Equal("1", Read("Actors/Relais/Garden pump", "ProcValue"));
-            Assert.Equal(string.Empty, Read("Controls/Processors/S29Night", "LastRun_Result"));
+            Assert.Equal(string.Empty, Read("Controls/Processors/Night", "LastRun_Result"));
             await Execute("off", "Garden pump");
             Assert.Equal("0", Read("Actors/Relais/Garden pump", "ProcValue"));
 
-            await Execute("on", "S29 nowhere");
-            Assert.Contains("'S29 nowhere' not found", Read("Controls/Processors/S29Night", "LastRun_Result"));
+            await Execute("on", "Nowhere");
+            Assert.Contains("'Nowhere' not found", Read("Controls/Processors/Night", "LastRun_Result"));
         }
     }
 }

@@ -34,9 +34,9 @@ namespace ChallengerNET.Tests.Processors
         [Fact]
         public async Task SavingAParameterOnTheProcessorPageWritesItIntoTheNode()
         {
-            _site.WriteProperty("Controls/Processors/W6eVisu", "Par1_Description", "Set point");
-            _site.WriteProperty("Controls/Processors/W6eVisu", "Par1_Value", "20");
-            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "VisuProcessor.aspx?Processor=W6eVisu");
+            _site.WriteProperty("Controls/Processors/Setpoint", "Par1_Description", "Set point");
+            _site.WriteProperty("Controls/Processors/Setpoint", "Par1_Value", "20");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "VisuProcessor.aspx?Processor=Setpoint");
             Assert.Contains("Set point = ", page.Html);
             // The first round button under the parameters is the ok (save) button.
             string save = WebUtility.HtmlDecode(Regex.Match(page.Html, "name=\"([^\"]*altaVioButton\\$ImageButton)\"").Groups[1].Value);
@@ -45,15 +45,15 @@ namespace ChallengerNET.Tests.Processors
                 new Dictionary<string, string> { [page.Field("TextBoxParamter1Value")] = "22.5" });
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Equal("22.5", Read("W6eVisu", "Par1_Value"));
+            Assert.Equal("22.5", Read("Setpoint", "Par1_Value"));
         }
 
         [Fact]
         public async Task SavingTheProgramInTheSettingsWritesItIntoTheNode()
         {
-            _site.WriteProperty("Controls/Processors/W6eConfig", "Description", "W6e heating");
-            _site.WriteProperty("Controls/Processors/W6eConfig", "Prg", "x = 1");
-            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcessor.aspx?Processor=W6eConfig");
+            _site.WriteProperty("Controls/Processors/Thermostat", "Description", "Heating control");
+            _site.WriteProperty("Controls/Processors/Thermostat", "Prg", "x = 1");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcessor.aspx?Processor=Thermostat");
             Assert.Contains("x = 1", page.Html);
 
             await page.ClickAsync(page.Field("ProcessorTab$ButtonSave1$ImageButton"), new Dictionary<string, string>
@@ -62,9 +62,9 @@ namespace ChallengerNET.Tests.Processors
                 [page.Field("ScanRateTextBox")] = "30"
             });
 
-            Assert.Equal("x = 2", Read("W6eConfig", "Prg"));
-            Assert.Equal("30", Read("W6eConfig", "IntervalInSec"));
-            Assert.Equal("W6e heating", Read("W6eConfig", "Description"));
+            Assert.Equal("x = 2", Read("Thermostat", "Prg"));
+            Assert.Equal("30", Read("Thermostat", "IntervalInSec"));
+            Assert.Equal("Heating control", Read("Thermostat", "Description"));
         }
     }
 }

@@ -39,11 +39,11 @@ namespace ChallengerNET.Tests.Processors
         [Fact]
         public async Task TheListShowsEachProcessorNode()
         {
-            _site.WriteProperty("Controls/Processors/W6dListed", "Description", "W6d listed processor");
+            _site.WriteProperty("Controls/Processors/Listed", "Description", "Listed processor");
 
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), ProcessorsPage);
 
-            Assert.Contains("W6d listed processor", page.Html);
+            Assert.Contains("Listed processor", page.Html);
         }
 
         [Fact]
@@ -51,21 +51,21 @@ namespace ChallengerNET.Tests.Processors
         {
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), ProcessorsPage);
 
-            HttpResponseMessage response = await CreateAsync(page, "W6dNew");
+            HttpResponseMessage response = await CreateAsync(page, "NewProcessor");
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
-            Assert.Contains("VisuProcessor.aspx?Processor=W6dNew", response.Headers.Location.ToString());
-            Assert.True(Directory.Exists(Path.Combine(ProcessorsFolder, "W6dNew")));
+            Assert.Contains("VisuProcessor.aspx?Processor=NewProcessor", response.Headers.Location.ToString());
+            Assert.True(Directory.Exists(Path.Combine(ProcessorsFolder, "NewProcessor")));
         }
 
         [Fact]
         public async Task AProcessorOfAnExistingNameIsRefused()
         {
-            _site.WriteProperty("Controls/Processors/W6dTwice", "Description", "W6d twice");
+            _site.WriteProperty("Controls/Processors/Twice", "Description", "Twice");
             int before = Directory.GetDirectories(ProcessorsFolder).Length;
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), ProcessorsPage);
 
-            HttpResponseMessage response = await CreateAsync(page, "W6dTwice");
+            HttpResponseMessage response = await CreateAsync(page, "Twice");
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             Assert.Contains("altavioAlert(", page.Html);

@@ -40,25 +40,25 @@ namespace ChallengerNET.Tests.Processors
         [Fact]
         public async Task ANewSequenceMakesItsNodeAndOpensIt()
         {
-            _site.WriteProperty("Controls/Processes/W6fListed", "Description", "W6f listed sequence");
+            _site.WriteProperty("Controls/Processes/Listed", "Description", "Listed sequence");
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "Processes.aspx");
-            Assert.Contains("W6f listed sequence", page.Html);
+            Assert.Contains("Listed sequence", page.Html);
 
-            HttpResponseMessage response = await CreateAsync(page, "W6fNew");
+            HttpResponseMessage response = await CreateAsync(page, "NewSequence");
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
-            Assert.Contains("VisuProcess.aspx?Process=W6fNew", response.Headers.Location.ToString());
-            Assert.True(Directory.Exists(Path.Combine(ProcessesFolder, "W6fNew")));
+            Assert.Contains("VisuProcess.aspx?Process=NewSequence", response.Headers.Location.ToString());
+            Assert.True(Directory.Exists(Path.Combine(ProcessesFolder, "NewSequence")));
         }
 
         [Fact]
         public async Task ASequenceOfAnExistingNameIsRefused()
         {
-            _site.WriteProperty("Controls/Processes/W6fTwice", "Description", "W6f twice");
+            _site.WriteProperty("Controls/Processes/Twice", "Description", "Twice");
             int before = Directory.GetDirectories(ProcessesFolder).Length;
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "Processes.aspx");
 
-            HttpResponseMessage response = await CreateAsync(page, "w6ftwice");
+            HttpResponseMessage response = await CreateAsync(page, "twice");
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             Assert.Contains("altavioAlert", page.Html);
@@ -68,12 +68,12 @@ namespace ChallengerNET.Tests.Processors
         [Fact]
         public async Task TheSequencesPageShowsItsStepsInOrderWithTheActiveStep()
         {
-            _site.WriteProperty("Controls/Processes/W6fVisu", "FirstStep", "Open");
-            _site.WriteProperty("Controls/Processes/W6fVisu", "ActStep", "Close");
-            _site.WriteProperty("Controls/Processes/W6fVisu/Steps/Close", "PrevStep", "Open");
-            _site.WriteProperty("Controls/Processes/W6fVisu/Steps/Open", "NextStep", "Close");
+            _site.WriteProperty("Controls/Processes/Visu", "FirstStep", "Open");
+            _site.WriteProperty("Controls/Processes/Visu", "ActStep", "Close");
+            _site.WriteProperty("Controls/Processes/Visu/Steps/Close", "PrevStep", "Open");
+            _site.WriteProperty("Controls/Processes/Visu/Steps/Open", "NextStep", "Close");
 
-            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "VisuProcess.aspx?Process=W6fVisu");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "VisuProcess.aspx?Process=Visu");
 
             int open = page.Html.IndexOf(">Open<");
             Assert.True(open > 0 && open < page.Html.IndexOf(">Close<"), page.Html);
@@ -83,9 +83,9 @@ namespace ChallengerNET.Tests.Processors
         [Fact]
         public async Task ANewStepAtTheEndIsLinkedToTheLastStep()
         {
-            _site.WriteProperty("Controls/Processes/W6fConfig/Steps/Start", "Description", "Start");
-            _site.WriteProperty("Controls/Processes/W6fConfig", "FirstStep", "Start");
-            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcess.aspx?Process=W6fConfig");
+            _site.WriteProperty("Controls/Processes/Config/Steps/Start", "Description", "Start");
+            _site.WriteProperty("Controls/Processes/Config", "FirstStep", "Start");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcess.aspx?Process=Config");
 
             HttpResponseMessage response = await page.ClickAsync(page.Field("ButtonNewProcessStep$ImageButton"), new Dictionary<string, string>
             {
@@ -94,7 +94,7 @@ namespace ChallengerNET.Tests.Processors
             });
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
-            string steps = Path.Combine(ProcessesFolder, "W6fConfig", "Steps");
+            string steps = Path.Combine(ProcessesFolder, "Config", "Steps");
             Assert.Equal("Wait", File.ReadAllText(Path.Combine(steps, "Start", "NextStep.txt")));
             Assert.Equal("Start", File.ReadAllText(Path.Combine(steps, "Wait", "PrevStep.txt")));
         }
@@ -102,27 +102,27 @@ namespace ChallengerNET.Tests.Processors
         [Fact]
         public async Task SwitchingASequenceOnEntersItsFirstStep()
         {
-            _site.WriteProperty("Controls/Processes/W6fRun", "FirstStep", "Begin");
-            _site.WriteProperty("Controls/Processes/W6fRun", "AbortStep", "End");
-            _site.WriteProperty("Controls/Processes/W6fRun/Steps/Begin", "Prg_Entry", "RelaisOn \"W6fLamp\"");
-            _site.WriteProperty("Controls/Processes/W6fRun/Steps/End", "PrevStep", "Begin");
-            _site.WriteProperty("Actors/Relais/W6fLamp", "Description", "W6f lamp");
-            _site.WriteProperty("Controls/Processes/W6fRun", "Description", "W6f run sequence");
+            _site.WriteProperty("Controls/Processes/Run", "FirstStep", "Begin");
+            _site.WriteProperty("Controls/Processes/Run", "AbortStep", "End");
+            _site.WriteProperty("Controls/Processes/Run/Steps/Begin", "Prg_Entry", "RelaisOn \"Sequence lamp\"");
+            _site.WriteProperty("Controls/Processes/Run/Steps/End", "PrevStep", "Begin");
+            _site.WriteProperty("Actors/Relais/Sequence lamp", "Description", "Sequence lamp");
+            _site.WriteProperty("Controls/Processes/Run", "Description", "Run sequence");
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "Processes.aspx");
             // The switch in the row that follows the sequence's title.
-            string on = Regex.Match(page.Html.Substring(page.Html.IndexOf("W6f run sequence")), "name=\"([^\"]*EntryActive\\$BoolOnButton)\"").Groups[1].Value;
+            string on = Regex.Match(page.Html.Substring(page.Html.IndexOf("Run sequence")), "name=\"([^\"]*EntryActive\\$BoolOnButton)\"").Groups[1].Value;
 
             await page.PostAsync(new Dictionary<string, string> { [WebUtility.HtmlDecode(on)] = string.Empty });
 
-            Assert.Equal("Begin", File.ReadAllText(Path.Combine(ProcessesFolder, "W6fRun", "ActStep.txt")));
-            Assert.Equal("1", File.ReadAllText(Path.Combine(_site.DataRoot, "Actors", "Relais", "W6fLamp", "ProcValue.txt")));
+            Assert.Equal("Begin", File.ReadAllText(Path.Combine(ProcessesFolder, "Run", "ActStep.txt")));
+            Assert.Equal("1", File.ReadAllText(Path.Combine(_site.DataRoot, "Actors", "Relais", "Sequence lamp", "ProcValue.txt")));
         }
 
         [Fact]
         public async Task SavingTheSettingsWritesTheSequenceAndItsSteps()
         {
-            _site.WriteProperty("Controls/Processes/W6fSave/Steps/Heat", "Description", "Heat");
-            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcess.aspx?Process=W6fSave");
+            _site.WriteProperty("Controls/Processes/Save/Steps/Heat", "Description", "Heat");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcess.aspx?Process=Save");
 
             await page.ClickAsync(page.Field("ProcessTab$ButtonSave1$ImageButton"), new Dictionary<string, string>
             {
@@ -131,7 +131,7 @@ namespace ChallengerNET.Tests.Processors
                 [page.Field("DropDownFirstEntry")] = "Heat"
             });
 
-            string process = Path.Combine(ProcessesFolder, "W6fSave");
+            string process = Path.Combine(ProcessesFolder, "Save");
             Assert.Equal("5", File.ReadAllText(Path.Combine(process, "ScanRateInSec.txt")));
             Assert.Equal("Heat", File.ReadAllText(Path.Combine(process, "FirstStep.txt")));
             Assert.Equal("30", File.ReadAllText(Path.Combine(process, "Steps", "Heat", "Timeout_TimeInSec.txt")));
@@ -140,18 +140,18 @@ namespace ChallengerNET.Tests.Processors
         [Fact]
         public async Task DeletingAMiddleStepLinksItsNeighbours()
         {
-            _site.WriteProperty("Controls/Processes/W6fDelete", "FirstStep", "A");
-            _site.WriteProperty("Controls/Processes/W6fDelete/Steps/A", "NextStep", "B");
-            _site.WriteProperty("Controls/Processes/W6fDelete/Steps/B", "PrevStep", "A");
-            _site.WriteProperty("Controls/Processes/W6fDelete/Steps/B", "NextStep", "C");
-            _site.WriteProperty("Controls/Processes/W6fDelete/Steps/C", "PrevStep", "B");
-            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcess.aspx?Process=W6fDelete");
+            _site.WriteProperty("Controls/Processes/Delete", "FirstStep", "A");
+            _site.WriteProperty("Controls/Processes/Delete/Steps/A", "NextStep", "B");
+            _site.WriteProperty("Controls/Processes/Delete/Steps/B", "PrevStep", "A");
+            _site.WriteProperty("Controls/Processes/Delete/Steps/B", "NextStep", "C");
+            _site.WriteProperty("Controls/Processes/Delete/Steps/C", "PrevStep", "B");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcess.aspx?Process=Delete");
             // The sequence's own delete button comes first, then one per step in order A, B, C.
             string deleteB = Regex.Matches(page.Html, "name=\"([^\"]*ButtonDelete\\$ImageButton)\"")[2].Groups[1].Value;
 
             await page.ClickAsync(WebUtility.HtmlDecode(deleteB));
 
-            string steps = Path.Combine(ProcessesFolder, "W6fDelete", "Steps");
+            string steps = Path.Combine(ProcessesFolder, "Delete", "Steps");
             Assert.False(Directory.Exists(Path.Combine(steps, "B")));
             Assert.Equal("C", File.ReadAllText(Path.Combine(steps, "A", "NextStep.txt")));
             Assert.Equal("A", File.ReadAllText(Path.Combine(steps, "C", "PrevStep.txt")));

@@ -27,8 +27,8 @@ namespace ChallengerNET.Tests.Scenes
         [Fact]
         public async Task TheAddButtonsPartialAnswerBringsThePopUpThatSavesACopyInARoom()
         {
-            _site.WriteProperty("Maps/S46Floor", "Rooms", "S46 Kitchen");
-            _site.WriteProperty("Controls/Scenes/S46Evening", "RelaisValues", "SampleRelais=1");
+            _site.WriteProperty("Maps/DiningFloor", "Rooms", "Dining room");
+            _site.WriteProperty("Controls/Scenes/Dinner", "RelaisValues", "SampleRelais=1");
             HttpClient client = _site.NewClient();
             WebForm page = await WebForm.OpenAsync(client, ScenesPage);
             string add = page.Field("SceneControlAdd$SceneButton$ImageButton");
@@ -45,9 +45,9 @@ namespace ChallengerNET.Tests.Scenes
             client.DefaultRequestHeaders.Remove("X-MicrosoftAjax");
             var values = new Dictionary<string, string>
             {
-                [page.Field("NewScenePopUp$InputTextbox")] = "S46 copy",
-                [page.Field("NewScenePopUp$DropDownCreateSceneCopy")] = "S46Evening",
-                [page.Field("NewScenePopUp$DropDownListRooms")] = "S46 Kitchen",
+                [page.Field("NewScenePopUp$InputTextbox")] = "Dinner copy",
+                [page.Field("NewScenePopUp$DropDownCreateSceneCopy")] = "Dinner",
+                [page.Field("NewScenePopUp$DropDownListRooms")] = "Dining room",
             };
             foreach (string field in new[] { "__VIEWSTATE", "__EVENTVALIDATION" })
             {
@@ -56,8 +56,8 @@ namespace ChallengerNET.Tests.Scenes
             HttpResponseMessage response = await page.ClickAsync(page.Field("NewScenePopUp$SaveClicked$ImageButton"), values);
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
-            string scene = Path.Combine(_site.DataRoot, "Controls", "Scenes", "S46_copy");
-            Assert.Equal("S46 Kitchen", File.ReadAllText(Path.Combine(scene, "Room.txt")).Trim('\uFEFF'));
+            string scene = Path.Combine(_site.DataRoot, "Controls", "Scenes", "Dinner_copy");
+            Assert.Equal("Dining room", File.ReadAllText(Path.Combine(scene, "Room.txt")).Trim('\uFEFF'));
             Assert.Equal("SampleRelais=1", File.ReadAllText(Path.Combine(scene, "RelaisValues.txt")).Trim('\uFEFF'));
         }
     }

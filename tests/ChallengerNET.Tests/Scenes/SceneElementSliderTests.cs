@@ -24,9 +24,9 @@ namespace ChallengerNET.Tests.Scenes
         [Fact]
         public async Task TheDimmersSliderAnswersWithTheElementsPanel()
         {
-            _site.WriteProperty("Controls/Scenes/S60Scene", "DimmerValues", "SampleDimmer=0");
+            _site.WriteProperty("Controls/Scenes/Slider", "DimmerValues", "SampleDimmer=0");
             HttpClient client = _site.NewClient();
-            WebForm page = await WebForm.OpenAsync(client, "Panels/Computer/Assistants/Scenes/ConfigScene.aspx?Scene=S60Scene");
+            WebForm page = await WebForm.OpenAsync(client, "Panels/Computer/Assistants/Scenes/ConfigScene.aspx?Scene=Slider");
             string html = page.Html;
             string button = page.Field("DimmerValueSlider$ButtonClick");
             client.DefaultRequestHeaders.Add("X-MicrosoftAjax", "Delta=true");
@@ -38,7 +38,7 @@ namespace ChallengerNET.Tests.Scenes
                 ["__ASYNCPOST"] = "true",
             });
 
-            Assert.Equal("SampleDimmer=180", _site.ReadProperty("Controls/Scenes/S60Scene", "DimmerValues"));
+            Assert.Equal("SampleDimmer=180", _site.ReadProperty("Controls/Scenes/Slider", "DimmerValues"));
             Assert.Contains("|updatePanel|" + button.Replace("DimmerValueSlider$ButtonClick", "DimmerSliderUpdatePanel").Replace('$', '_') + "|", page.Html);
             foreach (string panel in Regex.Match(page.Html, @"\|panelsToRefreshIDs\|\|([^|]*)\|").Groups[1].Value.Split(','))
             {

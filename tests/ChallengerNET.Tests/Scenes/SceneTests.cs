@@ -31,21 +31,21 @@ namespace ChallengerNET.Tests.Scenes
         [Fact]
         public async Task CallingASceneSetsItsDevicesValues()
         {
-            _site.WriteProperty("Actors/Relais/W6 scene relay", "ProcValue", "0");
-            _site.WriteProperty("Actors/Dimmer/W6 scene dimmer", "ProcValue", "0");
-            _site.WriteProperty("Controls/Scenes/W6Call", "Description", "W6 call scene");
-            _site.WriteProperty("Controls/Scenes/W6Call", "RelaisValues", "W6 scene relay=1");
-            _site.WriteProperty("Controls/Scenes/W6Call", "DimmerValues", "W6 scene dimmer=200");
+            _site.WriteProperty("Actors/Relais/Scene relay", "ProcValue", "0");
+            _site.WriteProperty("Actors/Dimmer/Scene dimmer", "ProcValue", "0");
+            _site.WriteProperty("Controls/Scenes/Call", "Description", "Call scene");
+            _site.WriteProperty("Controls/Scenes/Call", "RelaisValues", "Scene relay=1");
+            _site.WriteProperty("Controls/Scenes/Call", "DimmerValues", "Scene dimmer=200");
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), ScenesPage);
-            int title = page.Html.IndexOf(">W6 call scene<");
+            int title = page.Html.IndexOf(">Call scene<");
             Assert.True(title > 0);
             string button = System.Text.RegularExpressions.Regex.Match(page.Html.Substring(title), "name=\"([^\"]*SceneButton\\$ImageButton)\"").Groups[1].Value;
 
             HttpResponseMessage response = await page.ClickAsync(button);
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Equal("1", Read("Actors/Relais/W6 scene relay", "ProcValue"));
-            Assert.Equal("200", Read("Actors/Dimmer/W6 scene dimmer", "ProcValue"));
+            Assert.Equal("1", Read("Actors/Relais/Scene relay", "ProcValue"));
+            Assert.Equal("200", Read("Actors/Dimmer/Scene dimmer", "ProcValue"));
         }
 
         [Fact]
@@ -55,11 +55,11 @@ namespace ChallengerNET.Tests.Scenes
             await page.ClickAsync(page.Field("SceneControlAdd$SceneButton$ImageButton"));
 
             HttpResponseMessage response = await page.ClickAsync(page.Field("NewScenePopUp$SaveClicked$ImageButton"),
-                new Dictionary<string, string> { [page.Field("NewScenePopUp$InputTextbox")] = "W6NewScene" });
+                new Dictionary<string, string> { [page.Field("NewScenePopUp$InputTextbox")] = "NewScene" });
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
-            Assert.Contains("ConfigScene.aspx?Scene=W6NewScene", WebUtility.UrlDecode(response.Headers.Location.ToString()));
-            Assert.Equal("W6NewScene", Read("Controls/Scenes/W6NewScene", "Description"));
+            Assert.Contains("ConfigScene.aspx?Scene=NewScene", WebUtility.UrlDecode(response.Headers.Location.ToString()));
+            Assert.Equal("NewScene", Read("Controls/Scenes/NewScene", "Description"));
         }
 
         [Fact]
@@ -80,16 +80,16 @@ namespace ChallengerNET.Tests.Scenes
         [Fact]
         public async Task ScenesWithARoomComeFirstUnderTheirRoomsHeading()
         {
-            _site.WriteProperty("Controls/Scenes/W6Roomless", "Description", "W6 roomless scene");
-            _site.WriteProperty("Controls/Scenes/W6Cellar", "Description", "W6 cellar scene");
-            _site.WriteProperty("Controls/Scenes/W6Cellar", "Room", "W6Cellar");
+            _site.WriteProperty("Controls/Scenes/Roomless", "Description", "Roomless scene");
+            _site.WriteProperty("Controls/Scenes/Cellar", "Description", "Cellar scene");
+            _site.WriteProperty("Controls/Scenes/Cellar", "Room", "Cellar");
 
             WebForm page = await WebForm.OpenAsync(_site.NewClient(), ScenesPage);
 
-            int heading = page.Html.IndexOf("<span class='font-20'>W6Cellar</span>");
+            int heading = page.Html.IndexOf("<span class='font-20'>Cellar</span>");
             Assert.True(heading > 0);
-            Assert.True(heading < page.Html.IndexOf(">W6 cellar scene<"));
-            Assert.True(page.Html.IndexOf(">W6 cellar scene<") < page.Html.IndexOf(">W6 roomless scene<"));
+            Assert.True(heading < page.Html.IndexOf(">Cellar scene<"));
+            Assert.True(page.Html.IndexOf(">Cellar scene<") < page.Html.IndexOf(">Roomless scene<"));
         }
     }
 }

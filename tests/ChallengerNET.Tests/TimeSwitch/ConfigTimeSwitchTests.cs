@@ -30,24 +30,24 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task SavedTimeShowsInTheListWithItsNextSwitchingTime()
         {
-            string url = CreateSwitch("W5dGarden", "07:00;19:30");
+            string url = CreateSwitch("Lawn", "07:00;19:30");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(url);
 
             await SitePost.Answer(await SitePost.Click(client, url, page, Tab + "ButtonSave1$ImageButton", new Dictionary<string, string>
             {
-                [Tab + "ctl01$ConfigRowDescription$ctl00$TextBoxDescription"] = "W5d garden",
+                [Tab + "ctl01$ConfigRowDescription$ctl00$TextBoxDescription"] = "Lawn",
                 [Entry + "ListBoxHourFrom"] = "00",
                 [Entry + "ListBoxMinuteFrom"] = "00",
                 [Entry + "ListBoxHourTo"] = "23",
                 [Entry + "ListBoxMinuteTo"] = "59",
             }));
 
-            Assert.Equal("00:00;23:59", Read("W5dGarden", "Times"));
+            Assert.Equal("00:00;23:59", Read("Lawn", "Times"));
             // The mobile list: the switch under its new description, next switching at 23:59 today
             // (the on time has passed unless it is midnight).
             string list = await client.GetStringAsync("mobile/Assistants/Timeswitch/Timeswitch.aspx");
-            string entry = Regex.Match(list, "id=\"(ctl00_ContentPlaceHolder_ctl\\d+_)TimeswitchEntry_TextLabel\"[^>]*>W5d garden<").Groups[1].Value;
+            string entry = Regex.Match(list, "id=\"(ctl00_ContentPlaceHolder_ctl\\d+_)TimeswitchEntry_TextLabel\"[^>]*>Lawn<").Groups[1].Value;
             Assert.NotEmpty(entry);
             Assert.Matches("id=\"" + entry + "TimeStatus_LabelStatusNext\"[^>]*>(23:59|00:00)<", list);
         }
@@ -55,7 +55,7 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task AssistantSavesTheRelaysPrograms()
         {
-            string url = CreateSwitch("W5dPump", "06:00;07:00");
+            string url = CreateSwitch("Fountain", "06:00;07:00");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(url);
 
@@ -68,14 +68,14 @@ namespace ChallengerNET.Tests.TimeSwitch
                 [Assistant + "Choice"] = WebUtility.HtmlDecode(pump),
             }));
 
-            Assert.Equal("RelaisOn \"Garden pump\"", Read("W5dPump", "PrgOn"));
-            Assert.Equal("RelaisOff \"Garden pump\"", Read("W5dPump", "PrgOff"));
+            Assert.Equal("RelaisOn \"Garden pump\"", Read("Fountain", "PrgOn"));
+            Assert.Equal("RelaisOff \"Garden pump\"", Read("Fountain", "PrgOff"));
         }
 
         [Fact]
         public async Task TimeOutsideTheDayIsRefused()
         {
-            string url = CreateSwitch("W5dPorch", "18:00;23:00");
+            string url = CreateSwitch("Veranda", "18:00;23:00");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(url);
 
@@ -86,7 +86,7 @@ namespace ChallengerNET.Tests.TimeSwitch
             });
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
-            Assert.Equal("18:00;23:00", Read("W5dPorch", "Times"));
+            Assert.Equal("18:00;23:00", Read("Veranda", "Times"));
         }
 
         private string CreateSwitch(string name, string times)

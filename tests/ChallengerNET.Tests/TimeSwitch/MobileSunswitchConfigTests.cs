@@ -23,12 +23,12 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task RefusesUnlicensed()
         {
-            _site.WriteProperty("Controls/TimeSwitchSun/W5dMobileDusk", "Description", "Dusk");
+            _site.WriteProperty("Controls/TimeSwitchSun/MobileDusk", "Description", "Dusk");
             HttpClient client = _site.NewClient();
             // An error kept for the whole site is shown before the session's: it is read off first.
             await client.GetStringAsync("Errors/GeneralError.aspx?redirected=true");
 
-            HttpResponseMessage response = await client.GetAsync("mobile/Assistants/SunSwitch/SunswitchConfig.aspx?id=W5dMobileDusk");
+            HttpResponseMessage response = await client.GetAsync("mobile/Assistants/SunSwitch/SunswitchConfig.aspx?id=MobileDusk");
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());

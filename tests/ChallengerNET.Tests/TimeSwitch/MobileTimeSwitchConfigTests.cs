@@ -23,12 +23,12 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task RefusesUnlicensed()
         {
-            _site.WriteProperty("Controls/TimeSwitch/W5eMobileGarden", "Times", "07:00;19:30");
+            _site.WriteProperty("Controls/TimeSwitch/MobileGarden", "Times", "07:00;19:30");
             HttpClient client = _site.NewClient();
             // An error kept for the whole site is shown before the session's: it is read off first.
             await client.GetStringAsync("Errors/GeneralError.aspx?redirected=true");
 
-            HttpResponseMessage response = await client.GetAsync("mobile/Assistants/Timeswitch/TimeswitchConfig.aspx?id=W5eMobileGarden");
+            HttpResponseMessage response = await client.GetAsync("mobile/Assistants/Timeswitch/TimeswitchConfig.aspx?id=MobileGarden");
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());

@@ -29,12 +29,12 @@ namespace ChallengerNET.Tests.TimeSwitch
             // Active only tomorrow (Days: 1 = Sunday ... 7 = Saturday): the next switch is the
             // first on time, tomorrow.
             DateTime tomorrow = DateTime.Now.AddDays(1);
-            SaveTimeSwitch("W5bGarden", ((int)tomorrow.DayOfWeek + 1).ToString(), "07:00;19:30");
+            SaveTimeSwitch("Orchard", ((int)tomorrow.DayOfWeek + 1).ToString(), "07:00;19:30");
 
             HttpResponseMessage response = await _site.NewClient().GetAsync(ListPage);
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             string page = await response.Content.ReadAsStringAsync();
-            string entry = EntryPrefix(page, "W5bGarden");
+            string entry = EntryPrefix(page, "Orchard");
             Assert.Equal("07:00", Span(page, entry + "TimeStatus_LabelStatusNext"));
             Assert.EndsWith(", " + tomorrow.Day + "." + tomorrow.Month, Span(page, entry + "TimeStatus_LabelStatusNextDate"));
             Assert.Matches("id=\"" + entry + "Span" + tomorrow.DayOfWeek + "\" class=\"selected\"", page);
@@ -47,19 +47,19 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task LongNameIsCutAfter23Characters()
         {
-            SaveTimeSwitch("W5bAVeryLongTimeSwitchName", "1,2,3,4,5,6,7", "06:15");
+            SaveTimeSwitch("AnEvenLongerTimeSwitchName", "1,2,3,4,5,6,7", "06:15");
 
             string page = await _site.NewClient().GetStringAsync(ListPage);
-            Assert.NotEmpty(EntryPrefix(page, "W5bAVeryLongTimeSwitchN..."));
+            Assert.NotEmpty(EntryPrefix(page, "AnEvenLongerTimeSwitchN..."));
         }
 
         [Fact]
         public async Task SettingsButtonOpensTheEntrysConfiguration()
         {
-            SaveTimeSwitch("W5bPorch", "1,2,3,4,5,6,7", "18:00;23:00");
+            SaveTimeSwitch("Porch", "1,2,3,4,5,6,7", "18:00;23:00");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(ListPage);
-            string button = EntryPrefix(page, "W5bPorch").Replace('_', '$') + "ButtonGotoConfig$ImageButton";
+            string button = EntryPrefix(page, "Porch").Replace('_', '$') + "ButtonGotoConfig$ImageButton";
 
             HttpResponseMessage response = await client.PostAsync(ListPage, new FormUrlEncodedContent(new Dictionary<string, string>
             {
@@ -69,7 +69,7 @@ namespace ChallengerNET.Tests.TimeSwitch
                 [button + ".y"] = "5",
             }));
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
-            Assert.EndsWith("/Visi2/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx?id=W5bPorch", response.Headers.Location.ToString());
+            Assert.EndsWith("/Visi2/mobile/Assistants/Timeswitch/TimeswitchConfig.aspx?id=Porch", response.Headers.Location.ToString());
         }
 
         private void SaveTimeSwitch(string name, string days, string times)

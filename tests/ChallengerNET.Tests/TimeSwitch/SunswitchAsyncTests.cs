@@ -55,8 +55,8 @@ namespace ChallengerNET.Tests.TimeSwitch
         /// </summary>
         private async Task<string> PostAsync(string panel, string control, Dictionary<string, string> values)
         {
-            _site.WriteProperty("Controls/TimeSwitchSun/S47Dusk", "Description", "S47 dusk");
-            string url = "Panels/Computer/Assistants/Sunswitch/SunswitchConfig.aspx?id=S47Dusk";
+            _site.WriteProperty("Controls/TimeSwitchSun/Sundown", "Description", "Sundown");
+            string url = "Panels/Computer/Assistants/Sunswitch/SunswitchConfig.aspx?id=Sundown";
             HttpClient client = _site.NewClient();
             WebForm page = await WebForm.OpenAsync(client, url);
             client.DefaultRequestHeaders.Add("X-MicrosoftAjax", "Delta=true");

@@ -27,7 +27,7 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task SunAnglesAreSaved()
         {
-            string url = CreateSwitch("W5dDusk");
+            string url = CreateSwitch("Twilight");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(url);
 
@@ -37,29 +37,29 @@ namespace ChallengerNET.Tests.TimeSwitch
             {
                 [Content + "SunRise"] = "50",
                 [Content + "SunSet"] = "-1",
-                [Tab + "ctl01$ConfigRowDescription$ctl00$TextBoxDescription"] = "W5d dusk",
+                [Tab + "ctl01$ConfigRowDescription$ctl00$TextBoxDescription"] = "Twilight",
             });
 
             // Saved, the browser goes back to the sun-switch list.
             Assert.Equal(HttpStatusCode.Redirect, saved.StatusCode);
             Assert.EndsWith("/Sunswitch/Sunswitch.aspx", saved.Headers.Location.ToString());
 
-            Assert.Equal("0", Read("W5dDusk", "SunOn"));
-            Assert.Equal("-360", Read("W5dDusk", "SunOff"));
-            Assert.Equal("W5d dusk", Read("W5dDusk", "Description"));
+            Assert.Equal("0", Read("Twilight", "SunOn"));
+            Assert.Equal("-360", Read("Twilight", "SunOff"));
+            Assert.Equal("Twilight", Read("Twilight", "Description"));
         }
 
         [Fact]
         public async Task DeleteIsRefusedWithoutTheAssistant()
         {
-            string url = CreateSwitch("W5dDawn");
+            string url = CreateSwitch("Dawn");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(url);
 
             // Unlicensed, the time-switch assistant is not there: the switch stays.
             string answer = await SitePost.Answer(await SitePost.Click(client, url, page, Tab + "ctl01$ConfigRowDeleteCalendar$ctl00$ButtonDeleteTimeSwitch$ImageButton"));
             Assert.Contains("altavioAlert(", answer);
-            Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun", "W5dDawn")));
+            Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun", "Dawn")));
         }
 
         private string CreateSwitch(string name)

@@ -27,33 +27,33 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task ANewSunSwitchIsMadeFromThePopUpAndListed()
         {
-            _site.WriteProperty("Controls/TimeSwitchSun/W5eListed", "Description", "W5e listed");
+            _site.WriteProperty("Controls/TimeSwitchSun/Listed", "Description", "Listed sunswitch");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(List);
-            Assert.Contains("W5e listed", page);
+            Assert.Contains("Listed sunswitch", page);
 
             string[] before = Directory.GetDirectories(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun"));
             string opened = await TimeSwitch.SitePost.Answer(await TimeSwitch.SitePost.Click(client, List, page, Content + "ButtonCreateNew$ImageButton"));
             HttpResponseMessage saved = await TimeSwitch.SitePost.Click(client, List, opened, Content + "PopUpNewSunSwitch$SaveClicked$ImageButton",
-                new Dictionary<string, string> { [Content + "PopUpNewSunSwitch$InputTextbox"] = "W5e evening" });
+                new Dictionary<string, string> { [Content + "PopUpNewSunSwitch$InputTextbox"] = "Evening" });
 
             Assert.Equal(HttpStatusCode.Redirect, saved.StatusCode);
             string made = Directory.GetDirectories(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun")).Except(before).Single();
-            Assert.Equal("W5e evening", File.ReadAllText(Path.Combine(made, "Description.txt")).Trim('\uFEFF', ' ', '\r', '\n'));
-            Assert.Contains("W5e evening", await client.GetStringAsync(List));
+            Assert.Equal("Evening", File.ReadAllText(Path.Combine(made, "Description.txt")).Trim('\uFEFF', ' ', '\r', '\n'));
+            Assert.Contains("Evening", await client.GetStringAsync(List));
         }
 
         [Fact]
         public async Task TheSunsetSliderStoresTheAngleWithItsSignFlipped()
         {
-            _site.WriteProperty("Controls/TimeSwitchSun/W5eDusk", "Description", "W5e dusk");
+            _site.WriteProperty("Controls/TimeSwitchSun/Nightfall", "Description", "Nightfall");
             // The slider's 0..100 is -18..18 degrees; a sunset angle is stored negated.
-            var body = new StringContent("{\"data\":\"{\\\"type\\\":\\\"sunSet\\\",\\\"name\\\":\\\"W5eDusk\\\",\\\"value\\\":25}\"}",
+            var body = new StringContent("{\"data\":\"{\\\"type\\\":\\\"sunSet\\\",\\\"name\\\":\\\"Nightfall\\\",\\\"value\\\":25}\"}",
                 System.Text.Encoding.UTF8, "application/json");
             string answer = await (await _site.NewClient().PostAsync(List + "/UpdateSunTimes", body)).Content.ReadAsStringAsync();
 
             Assert.Equal("{\"d\":\"9\"}", answer);
-            Assert.Equal("9", File.ReadAllText(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun", "W5eDusk", "SunOff.txt")).Trim('\uFEFF', ' ', '\r', '\n'));
+            Assert.Equal("9", File.ReadAllText(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun", "Nightfall", "SunOff.txt")).Trim('\uFEFF', ' ', '\r', '\n'));
         }
     }
 }

@@ -35,7 +35,7 @@ namespace ChallengerNET.Tests.TimeSwitch
             // A typed name is the new switch's description; with none it is listed by its folder's name,
             // as on the sun-switch list.
             string folder = Path.Combine(_site.DataRoot, "Controls", "TimeSwitch");
-            foreach (string name in new[] { "S52 porch", "" })
+            foreach (string name in new[] { "Porch lights", "" })
             {
                 string[] before = Directory.GetDirectories(folder);
                 await list.ClickAsync(list.Field("ButtonCreateNew$ImageButton"));
@@ -52,11 +52,11 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task TheTimePopUpSavesItsTimeToItsSwitch()
         {
-            _site.WriteProperty("Controls/TimeSwitch/S52Pond", "Times", "08:00;09:00");
+            _site.WriteProperty("Controls/TimeSwitch/Pond", "Times", "08:00;09:00");
             WebForm list = await WebForm.OpenAsync(_site.NewClient(), List);
 
             // A click on the entry's on time posts its update panel with that time.
-            string entry = Regex.Match(list.Html, "id=\"(\\w+)_HiddenFieldTimeSwitchName\"[^>]*value=\"S52Pond\"").Groups[1].Value;
+            string entry = Regex.Match(list.Html, "id=\"(\\w+)_HiddenFieldTimeSwitchName\"[^>]*value=\"Pond\"").Groups[1].Value;
             await list.PostAsync(new Dictionary<string, string> { ["__EVENTTARGET"] = entry + "_UpdatePanelEntry", ["__EVENTARGUMENT"] = "08:00" });
             HttpResponseMessage saved = await list.ClickAsync(list.Field("ButtonSaveTime$ImageButton"), new Dictionary<string, string>
             {
@@ -67,7 +67,7 @@ namespace ChallengerNET.Tests.TimeSwitch
             });
 
             Assert.Equal(HttpStatusCode.Redirect, saved.StatusCode);
-            Assert.Equal("07:15;09:00", _site.ReadProperty("Controls/TimeSwitch/S52Pond", "Times"));
+            Assert.Equal("07:15;09:00", _site.ReadProperty("Controls/TimeSwitch/Pond", "Times"));
         }
 
         /// <summary>The list's style sheet: the list links it and the site serves it with its entries' rules.</summary>

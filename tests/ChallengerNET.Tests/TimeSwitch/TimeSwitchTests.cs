@@ -28,10 +28,10 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task NewEntryComesBackInTheAsyncAnswerAndBothTimesAreSaved()
         {
-            _site.WriteProperty("Controls/TimeSwitch/S40aGarden", "Times", "07:00;19:30");
-            _site.WriteProperty("Controls/TimeSwitch/S40aGarden", "Index", "3");
+            _site.WriteProperty("Controls/TimeSwitch/Garden", "Times", "07:00;19:30");
+            _site.WriteProperty("Controls/TimeSwitch/Garden", "Index", "3");
             string url = "Panels/Computer/Assistants/TimeSwitch/ConfigTimeSwitch.aspx?TimeSwitch=" +
-                Uri.EscapeDataString(Path.Combine(_site.DataRoot, "Controls", "TimeSwitch", "S40aGarden"));
+                Uri.EscapeDataString(Path.Combine(_site.DataRoot, "Controls", "TimeSwitch", "Garden"));
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(url);
 
@@ -59,7 +59,7 @@ namespace ChallengerNET.Tests.TimeSwitch
             }
             await SitePost.Answer(await SitePost.Click(client, url, page, Tab + "ButtonSave1$ImageButton", values));
 
-            string folder = Path.Combine(_site.DataRoot, "Controls", "TimeSwitch", "S40aGarden");
+            string folder = Path.Combine(_site.DataRoot, "Controls", "TimeSwitch", "Garden");
             Assert.Equal(new[] { "07:00;19:30", "21:15;22:45" }, File.ReadAllText(Path.Combine(folder, "Times.txt")).Trim('\uFEFF', '\r', '\n').Split(new[] { "\r\n", "\n" }, StringSplitOptions.None));
             Assert.Equal("3", File.ReadAllText(Path.Combine(folder, "Index.txt")).Trim('\uFEFF', ' ', '\r', '\n'));
         }
@@ -67,18 +67,18 @@ namespace ChallengerNET.Tests.TimeSwitch
         [Fact]
         public async Task TheReferencesPopUpOpensTheSwitchThatRunsTheRelay()
         {
-            _site.WriteProperty("Controls/TimeSwitch/S40a pump", "Description", "S40a pump hours");
-            _site.WriteProperty("Controls/TimeSwitch/S40a pump", "PrgOn", "RelaisOn \"Garden pump\"");
+            _site.WriteProperty("Controls/TimeSwitch/Pump", "Description", "Pump hours");
+            _site.WriteProperty("Controls/TimeSwitch/Pump", "PrgOn", "RelaisOn \"Garden pump\"");
             HttpClient client = _site.NewClient();
             string url = "Panels/Computer/Assistants/SetRelais/ConfigRelais.aspx?entryname=Garden+pump";
             Scenes.WebForm config = await Scenes.WebForm.OpenAsync(client, url);
             await config.ClickAsync(config.Field("ButtonShowReferences$ImageButton"));
-            Match link = Regex.Match(config.Html, "window\\.location\\.href=&#39;([^&]*ConfigTimeSwitch[^&]*S40a\\+pump)&");
+            Match link = Regex.Match(config.Html, "window\\.location\\.href=&#39;([^&]*ConfigTimeSwitch[^&]*Pump)&");
             Assert.True(link.Success, config.Html);
 
             string page = await client.GetStringAsync(WebUtility.HtmlDecode(link.Groups[1].Value));
 
-            Assert.Contains("value=\"S40a pump hours\"", page);
+            Assert.Contains("value=\"Pump hours\"", page);
         }
     }
 }

@@ -25,25 +25,25 @@ namespace ChallengerNET.Tests.WakeUp
         [Fact]
         public async Task HourButtonSetsTheWakeUpTime()
         {
-            _site.WriteProperty("Controls/WakeUpCalls/W5dPhone", "TimeHour", "06");
-            _site.WriteProperty("Controls/WakeUpCalls/W5dPhone", "TimeMinute", "45");
+            _site.WriteProperty("Controls/WakeUpCalls/Phone", "TimeHour", "06");
+            _site.WriteProperty("Controls/WakeUpCalls/Phone", "TimeMinute", "45");
 
-            await Click("W5dPhone", "ButtonHoursPlus");
+            await Click("Phone", "ButtonHoursPlus");
 
-            Assert.Equal("7", Read("W5dPhone", "TimeHour"));
-            Assert.Equal("45", Read("W5dPhone", "TimeMinute"));
+            Assert.Equal("7", Read("Phone", "TimeHour"));
+            Assert.Equal("45", Read("Phone", "TimeMinute"));
         }
 
         [Fact]
         public async Task SaveIsRefusedWithoutTheAssistant()
         {
-            _site.WriteProperty("Controls/WakeUpCalls/W5dTablet", "Description", "Tablet");
+            _site.WriteProperty("Controls/WakeUpCalls/Tablet", "Description", "Tablet");
 
             // Unlicensed, the alarm-clock assistant is not there: nothing is saved.
-            string answer = await Click("W5dTablet", "ButtonSave", "Changed");
+            string answer = await Click("Tablet", "ButtonSave", "Changed");
 
             Assert.Contains("altavioAlert(", answer);
-            Assert.Equal("Tablet", Read("W5dTablet", "Description"));
+            Assert.Equal("Tablet", Read("Tablet", "Description"));
         }
 
         private async Task<string> Click(string call, string button, string description = null)

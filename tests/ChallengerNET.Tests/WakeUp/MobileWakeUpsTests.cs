@@ -22,7 +22,7 @@ namespace ChallengerNET.Tests.WakeUp
         [Fact]
         public async Task ListIsRefusedWithoutTheAssistant()
         {
-            _site.WriteProperty("Controls/WakeUpCalls/W5fMorning", "Description", "Morning");
+            _site.WriteProperty("Controls/WakeUpCalls/Morning", "Description", "Morning");
             HttpClient client = _site.NewClient();
             // An error kept for the whole site is shown before the session's: it is read off first.
             await client.GetStringAsync("Errors/GeneralError.aspx?redirected=true");

@@ -22,7 +22,7 @@ namespace ChallengerNET.Tests.WakeUp
         [Fact]
         public async Task TheAssistantsWakeUpButtonShowsTheWakeUpLists()
         {
-            _site.WriteProperty("REPEATINGALARMS/LISTS/w3kweekdays", "LABEL", "Weekdays");
+            _site.WriteProperty("REPEATINGALARMS/LISTS/weekdays", "LABEL", "Weekdays");
             HttpClient client = _site.NewClient();
             string assistants = await client.GetStringAsync("Panels/PDA/Assistant/Assistants.aspx");
             var form = new Dictionary<string, string>
@@ -35,7 +35,7 @@ namespace ChallengerNET.Tests.WakeUp
             HttpResponseMessage response = await client.GetAsync(sent.Headers.Location);
             string page = await response.Content.ReadAsStringAsync();
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Contains("OnOpenConfig(&#39;panelconfig.aspx?HBlist=w3kweekdays&#39;)", page);
+            Assert.Contains("OnOpenConfig(&#39;panelconfig.aspx?HBlist=weekdays&#39;)", page);
         }
     }
 }

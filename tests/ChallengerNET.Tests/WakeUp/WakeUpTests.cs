@@ -30,25 +30,25 @@ namespace ChallengerNET.Tests.WakeUp
         public async Task CallCreatedAndItsTimeSaved()
         {
             HttpClient client = _site.NewClient();
-            await Create(client, "W5dMorning");
+            await Create(client, "Workday");
 
             await Save(client, "06", "30");
 
-            Assert.Equal("06", Read("W5dMorning", "TimeHour"));
-            Assert.Equal("30", Read("W5dMorning", "TimeMinute"));
-            Assert.Equal("W5d W5dMorning", Read("W5dMorning", "Description"));
+            Assert.Equal("06", Read("Workday", "TimeHour"));
+            Assert.Equal("30", Read("Workday", "TimeMinute"));
+            Assert.Equal("Wake Workday", Read("Workday", "Description"));
         }
 
         [Fact]
         public async Task TimeThatIsNoNumberIsRefused()
         {
             HttpClient client = _site.NewClient();
-            await Create(client, "W5dEarly");
+            await Create(client, "Daybreak");
 
             HttpResponseMessage response = await Save(client, "six", "00");
 
             Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
-            Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Controls", "WakeUpCalls", "W5dEarly", "TimeHour.txt")));
+            Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Controls", "WakeUpCalls", "Daybreak", "TimeHour.txt")));
         }
 
         /// <summary>
@@ -64,7 +64,7 @@ namespace ChallengerNET.Tests.WakeUp
             HttpResponseMessage created = await SitePost.Click(client, Url, page, NewTab + "ConfigRowCreateStatus$ctl00$ButtonCreateWakeUp$ImageButton", new Dictionary<string, string>
             {
                 [NewTab + "ConfigRowName$ctl00$TextBoxName"] = name,
-                [NewTab + "ConfigRowDescription$ctl00$TextBoxDescription"] = "W5d " + name,
+                [NewTab + "ConfigRowDescription$ctl00$TextBoxDescription"] = "Wake " + name,
             });
             Assert.Equal(HttpStatusCode.Redirect, created.StatusCode);
             Assert.True(Directory.Exists(Path.Combine(calls, name)));

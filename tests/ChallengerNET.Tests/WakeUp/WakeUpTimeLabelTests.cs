@@ -23,11 +23,11 @@ namespace ChallengerNET.Tests.WakeUp
         [Fact]
         public async Task TheLabelShowsThePostedTimeAfterAWeekdayButton()
         {
-            _site.WriteProperty("Controls/WakeUpCalls/S47Early", "Description", "S47 early");
+            _site.WriteProperty("Controls/WakeUpCalls/Early", "Description", "Early");
             var form = new BrowserForm(_site.NewClient());
             await form.GetAsync("Panels/Computer/Assistants/WakeUp/WakeUp.aspx");
             // The call's tab: the one whose description box holds its description.
-            string tab = Regex.Match(form.Body, "value=\"S47 early\" name=\"([^\"]*\\$ConfigTab\\$)ctl01\\$ConfigRowDescription\\$ctl00\\$TextBoxDescription\"").Groups[1].Value;
+            string tab = Regex.Match(form.Body, "value=\"Early\" name=\"([^\"]*\\$ConfigTab\\$)ctl01\\$ConfigRowDescription\\$ctl00\\$TextBoxDescription\"").Groups[1].Value;
             Assert.NotEmpty(tab);
 
             await form.ClickAsync(tab + "ctl01$ConfigRowWeekdays$ctl00$Week$Monday", new Dictionary<string, string>
