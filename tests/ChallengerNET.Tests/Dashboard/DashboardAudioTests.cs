@@ -14,7 +14,7 @@ namespace ChallengerNET.Tests.Dashboard
     [Collection("Site")]
     public class DashboardAudioTests : IDisposable
     {
-        private const string Zone = "Actors/MediaTubes/W3j kitchen";
+        private const string Zone = "Actors/MediaTubes/Kitchen speaker";
 
         private readonly SiteFixture _site;
 
@@ -26,18 +26,18 @@ namespace ChallengerNET.Tests.Dashboard
         public void Dispose()
         {
             Directory.Delete(Path.Combine(_site.DataRoot, Zone), true);
-            Directory.Delete(Path.Combine(_site.DataRoot, "Controls", "Dashboard", "Audio_W3j kitchen"), true);
+            Directory.Delete(Path.Combine(_site.DataRoot, "Controls", "Dashboard", "Audio_Kitchen speaker"), true);
         }
 
         [Fact]
         public async Task TheAudioWidgetShowsWhetherItsZonePlays()
         {
             _site.WriteProperty(Zone, "ActPlaying", "Radio");
-            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Controls", "Dashboard", "Audio_W3j kitchen"));
+            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Controls", "Dashboard", "Audio_Kitchen speaker"));
 
             string page = await _site.NewClient().GetStringAsync("Panels/Computer/Dashboard/Dashboard.aspx");
 
-            string widget = Regex.Match(page, "type=\"AudioPlayer\" entryName=\"W3j kitchen\".*?tmi-(play|pause)", RegexOptions.Singleline).Groups[1].Value;
+            string widget = Regex.Match(page, "type=\"AudioPlayer\" entryName=\"Kitchen speaker\".*?tmi-(play|pause)", RegexOptions.Singleline).Groups[1].Value;
             Assert.Equal("pause", widget);
         }
     }

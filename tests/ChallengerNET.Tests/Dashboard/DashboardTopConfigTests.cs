@@ -36,10 +36,10 @@ namespace ChallengerNET.Tests.Dashboard
             WebForm form = await WebForm.OpenAsync(_site.NewClient(), Page);
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
 
-            await form.PostAsync(new Dictionary<string, string> { [form.Field("TextBoxName")] = "W3g House" }, form.Field("ConfigTabMainSettings$ButtonSave1$ImageButton"));
+            await form.PostAsync(new Dictionary<string, string> { [form.Field("TextBoxName")] = "Our House" }, form.Field("ConfigTabMainSettings$ButtonSave1$ImageButton"));
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.Equal("W3g House", Read("", "Owner"));
+            Assert.Equal("Our House", Read("", "Owner"));
         }
 
         [Fact]
@@ -48,10 +48,10 @@ namespace ChallengerNET.Tests.Dashboard
             HttpClient client = _site.NewClient();
             WebForm form = await WebForm.OpenAsync(client, Page);
 
-            await form.PostAsync(new Dictionary<string, string> { [form.Field("TextBox1")] = "W3gSym" }, form.Field("ButtonCreatSymbol$ImageButton"));
+            await form.PostAsync(new Dictionary<string, string> { [form.Field("TextBox1")] = "Bell" }, form.Field("ButtonCreatSymbol$ImageButton"));
 
             Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
-            string symbol = Path.Combine("Controls", "Dashboard", "Symbol_W3gSym");
+            string symbol = Path.Combine("Controls", "Dashboard", "Symbol_Bell");
             Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, symbol)));
             // The page opened for the new symbol switches to its tab.
             HttpResponseMessage opened = await client.GetAsync(form.Response.Headers.Location);

@@ -58,12 +58,12 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
         [Fact]
         public async Task TheBrowserStaysClosedInTheFreeVersion()
         {
-            _site.WriteProperty("W12Closed/Keep", "Level", "1");
+            _site.WriteProperty("Closed/Keep", "Level", "1");
             HttpClient client = _site.NewClient();
 
             HttpResponseMessage response = await client.PostAsync(Browser + "HBBrowser_MainFrame.aspx", new FormUrlEncodedContent(new Dictionary<string, string>
             {
-                ["HBPath"] = Node("W12Closed/Keep"),
+                ["HBPath"] = Node("Closed/Keep"),
                 ["DoDelete"] = "1",
             }));
 
@@ -71,17 +71,17 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
             // no tree is drawn and the delete is not done.
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             Assert.DoesNotContain("HBBrowser_MainFrame.aspx?ActPath=", await response.Content.ReadAsStringAsync());
-            Assert.True(Directory.Exists(Node("W12Closed/Keep")));
+            Assert.True(Directory.Exists(Node("Closed/Keep")));
         }
 
         [Fact]
         public async Task NewNodeOffersTheTemplatesOfThePlace()
         {
-            string lamp = Template("W12Place.Lamp", "Lamp");
+            string lamp = Template("Shelf.Lamp", "Lamp");
             Template("Other.Dimmer", "Dimmer");
-            Directory.CreateDirectory(Node("W12Place"));
+            Directory.CreateDirectory(Node("Shelf"));
 
-            string page = await _site.NewClient().GetStringAsync(Browser + "BHBrowser_NewNode.aspx?Path=" + WebUtility.UrlEncode(Node("W12Place")));
+            string page = await _site.NewClient().GetStringAsync(Browser + "BHBrowser_NewNode.aspx?Path=" + WebUtility.UrlEncode(Node("Shelf")));
 
             Assert.Contains("&Insert=" + lamp + "\"><font color=\"#444444\">Lamp</font>", page);
             Assert.DoesNotContain("Dimmer", page);
@@ -90,46 +90,46 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
         [Fact]
         public async Task ANodeMadeFromATemplateLandsInTheDataRoot()
         {
-            string lamp = Template("W12Made.Lamp", "Lamp");
-            _site.WriteProperty("Maps/W12 floor", "Description", "Upstairs");
+            string lamp = Template("Workshop.Lamp", "Lamp");
+            _site.WriteProperty("Maps/Upper floor", "Description", "Upstairs");
             HttpClient client = _site.NewClient();
-            string form = await client.GetStringAsync(Browser + "BHBrowser_NewNode_Insert.aspx?Path=" + WebUtility.UrlEncode(Node("W12Made")) + "&Insert=" + WebUtility.UrlEncode(lamp));
-            Assert.Contains("<Option value=\"W12 floor\" index=0>W12 floor: Upstairs</Option>", form);
+            string form = await client.GetStringAsync(Browser + "BHBrowser_NewNode_Insert.aspx?Path=" + WebUtility.UrlEncode(Node("Workshop")) + "&Insert=" + WebUtility.UrlEncode(lamp));
+            Assert.Contains("<Option value=\"Upper floor\" index=0>Upper floor: Upstairs</Option>", form);
 
             HttpResponseMessage response = await client.PostAsync(Browser + "BHBrowser_NewNode_Insert.aspx", new FormUrlEncodedContent(new Dictionary<string, string>
             {
-                ["InsertPath"] = Node("W12Made"),
+                ["InsertPath"] = Node("Workshop"),
                 ["TemplatePath"] = lamp,
                 ["NodeName"] = "Kitchen lamp",
                 ["#Description"] = "Over the table",
-                ["#PosP"] = "W12 floor",
+                ["#PosP"] = "Upper floor",
                 ["Submit"] = ">",
             }));
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.Contains("HBBrowser_MainFrame.aspx?ActPath=", response.Headers.Location.ToString());
-            string node = Node("W12Made/Kitchen lamp");
+            string node = Node("Workshop/Kitchen lamp");
             Assert.Equal("Lamp", File.ReadAllText(Path.Combine(node, "Type.txt")).Trim('\uFEFF'));
             Assert.Equal("Over the table", File.ReadAllText(Path.Combine(node, "Description.txt")).Trim('\uFEFF'));
-            Assert.Equal("W12 floor", File.ReadAllText(Path.Combine(node, "PosP.txt")).Trim('\uFEFF'));
+            Assert.Equal("Upper floor", File.ReadAllText(Path.Combine(node, "PosP.txt")).Trim('\uFEFF'));
         }
 
         [Fact]
         public async Task AnExistingNodeIsNotMadeAgain()
         {
-            _site.WriteProperty("W12Twice/Lamp", "Description", "First");
+            _site.WriteProperty("Twice/Lamp", "Description", "First");
 
-            await InsertAsync(Node("W12Twice"), "Lamp", "Second");
+            await InsertAsync(Node("Twice"), "Lamp", "Second");
 
-            Assert.Equal("First", File.ReadAllText(Node("W12Twice/Lamp/Description.txt")));
+            Assert.Equal("First", File.ReadAllText(Node("Twice/Lamp/Description.txt")));
         }
 
         [Fact]
         public async Task NoNodeIsMadeOutsideTheDataRoot()
         {
-            await InsertAsync(Node("W12Outside"), "../../../W12Escaped", "Out");
+            await InsertAsync(Node("Inside"), "../../../Escaped", "Out");
 
-            Assert.False(Directory.Exists(Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(_site.DataRoot)), "W12Escaped")));
+            Assert.False(Directory.Exists(Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(_site.DataRoot)), "Escaped")));
         }
 
         private async Task<HttpResponseMessage> UploadAsync(string folder, string fileName, string text)
@@ -151,18 +151,18 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
         [Fact]
         public async Task AnUploadedFileLandsInTheNode()
         {
-            Directory.CreateDirectory(Node("W12Upload"));
+            Directory.CreateDirectory(Node("Uploads"));
 
-            HttpResponseMessage response = await UploadAsync(Node("W12Upload"), "Notes.txt", "hello");
+            HttpResponseMessage response = await UploadAsync(Node("Uploads"), "Notes.txt", "hello");
 
             Assert.Contains("window.opener.location.href=", await response.Content.ReadAsStringAsync());
-            Assert.Equal("hello", File.ReadAllText(Node("W12Upload/Notes.txt")));
+            Assert.Equal("hello", File.ReadAllText(Node("Uploads/Notes.txt")));
         }
 
         [Fact]
         public async Task NoFileIsUploadedOutsideTheDataRoot()
         {
-            string outside = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "W12NotData");
+            string outside = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "NotData");
             Directory.CreateDirectory(outside);
 
             await UploadAsync(outside, "Notes.txt", "hello");
@@ -183,13 +183,13 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
         [Fact]
         public async Task APictureIsScaledToTheWidthAskedFor()
         {
-            Directory.CreateDirectory(Node("W12Picture"));
+            Directory.CreateDirectory(Node("Photos"));
             using (var bitmap = new Bitmap(100, 50))
             {
-                bitmap.Save(Node("W12Picture/Photo.bmp"), ImageFormat.Bmp);
+                bitmap.Save(Node("Photos/Photo.bmp"), ImageFormat.Bmp);
             }
 
-            Size size = await ImageSizeAsync(Browser + "GetPicture.aspx?File=" + WebUtility.UrlEncode(Node("W12Picture/Photo.bmp")) + "&Width=50&MaxHeight=20");
+            Size size = await ImageSizeAsync(Browser + "GetPicture.aspx?File=" + WebUtility.UrlEncode(Node("Photos/Photo.bmp")) + "&Width=50&MaxHeight=20");
 
             // Width 50 keeps the shape (50x25); MaxHeight then caps it at 20 high.
             Assert.Equal(new Size(40, 20), size);
@@ -216,10 +216,10 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
         [Fact]
         public async Task ANodeWithoutIconShowsItsParentsIcon()
         {
-            WriteIcon("W12Icons");
-            Directory.CreateDirectory(Node("W12Icons/Child"));
+            WriteIcon("IconNode");
+            Directory.CreateDirectory(Node("IconNode/Child"));
 
-            Size size = await ImageSizeAsync(Browser + "GetBrowserIcon.aspx?HBPath=" + WebUtility.UrlEncode(Node("W12Icons/Child")));
+            Size size = await ImageSizeAsync(Browser + "GetBrowserIcon.aspx?HBPath=" + WebUtility.UrlEncode(Node("IconNode/Child")));
 
             Assert.Equal(new Size(16, 16), size);
         }
@@ -227,9 +227,9 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
         [Fact]
         public async Task WithNoIconUpToTheRootNothingIsSent()
         {
-            Directory.CreateDirectory(Node("W12NoIcon"));
+            Directory.CreateDirectory(Node("NoIcon"));
 
-            HttpResponseMessage response = await _site.NewClient().GetAsync(Browser + "GetBrowserIcon.aspx?HBPath=" + WebUtility.UrlEncode(Node("W12NoIcon")));
+            HttpResponseMessage response = await _site.NewClient().GetAsync(Browser + "GetBrowserIcon.aspx?HBPath=" + WebUtility.UrlEncode(Node("NoIcon")));
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             Assert.Empty(await response.Content.ReadAsByteArrayAsync());
@@ -239,11 +239,11 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
         public async Task BrowserVersionShowsTheBrowsersNameEncoded()
         {
             var request = new HttpRequestMessage(HttpMethod.Get, "Panels/Computer/Main/BrowserVersion.aspx");
-            request.Headers.TryAddWithoutValidation("User-Agent", "W12Agent \"x\" & co");
+            request.Headers.TryAddWithoutValidation("User-Agent", "Agent \"x\" & co");
 
             string page = await (await _site.NewClient().SendAsync(request)).Content.ReadAsStringAsync();
 
-            Assert.Contains("W12Agent &quot;x&quot; &amp; co", page);
+            Assert.Contains("Agent &quot;x&quot; &amp; co", page);
             Assert.Contains("<li>Cookies = ", page);
         }
 

@@ -40,7 +40,7 @@ namespace ChallengerNET.Tests.Images
                 await Task.WhenAll(Enumerable.Range(0, 20).Select(async i =>
                 {
                     string button = buttons[i % buttons.Length];
-                    HttpResponseMessage response = await client.GetAsync(button + "&Text=S36-" + round + "-" + i);
+                    HttpResponseMessage response = await client.GetAsync(button + "&Text=Label-" + round + "-" + i);
                     Assert.Equal("image/png", response.Content.Headers.ContentType.MediaType);
                     using (var image = new Bitmap(new MemoryStream(await response.Content.ReadAsByteArrayAsync())))
                     {

@@ -19,7 +19,7 @@ namespace ChallengerNET.Tests.Images
     [Collection("Site")]
     public class ImagePagesTests
     {
-        private const string EditMap = "Panels/Computer/Map/EditMap.aspx?map=S28aMap";
+        private const string EditMap = "Panels/Computer/Map/EditMap.aspx?map=Yard";
         private const string Records = "Panels/Computer/Assistants/LogAndRecord/Records.aspx";
 
         private readonly SiteFixture _site;
@@ -27,7 +27,7 @@ namespace ChallengerNET.Tests.Images
         public ImagePagesTests(SiteFixture site)
         {
             _site = site;
-            _site.WriteProperty("Maps/S28aMap", "Description", "S28a map");
+            _site.WriteProperty("Maps/Yard", "Description", "Yard map");
         }
 
         [Fact]
@@ -44,7 +44,7 @@ namespace ChallengerNET.Tests.Images
         [Fact]
         public async Task TheMapsPictureIsShown()
         {
-            string map = Path.Combine(_site.DataRoot, "Maps", "S28aMap");
+            string map = Path.Combine(_site.DataRoot, "Maps", "Yard");
             using (var bitmap = new Bitmap(64, 48))
             {
                 bitmap.Save(Path.Combine(map, "map.png"), ImageFormat.Png);
@@ -72,17 +72,17 @@ namespace ChallengerNET.Tests.Images
         public async Task ARecordingShowsItsThumbnailAndPlays()
         {
             string name = "Porch." + DateTime.Today.ToString("yyyy-MM-dd") + ".10-00-00-000.30";
-            string data = Path.Combine(_site.DataRoot, "Log", "LogAndRecord", "S28aCam");
-            _site.WriteProperty("Controls/LogAndRecord/S28aCam", "Description", "S28a camera");
-            _site.WriteProperty("Controls/LogAndRecord/S28aCam", "DataPath", "S28aCam");
+            string data = Path.Combine(_site.DataRoot, "Log", "LogAndRecord", "YardCam");
+            _site.WriteProperty("Controls/LogAndRecord/YardCam", "Description", "Yard camera");
+            _site.WriteProperty("Controls/LogAndRecord/YardCam", "DataPath", "YardCam");
             Directory.CreateDirectory(data);
             using (var bitmap = new Bitmap(320, 240))
             {
                 bitmap.Save(Path.Combine(data, name + ".jpg"), ImageFormat.Jpeg);
             }
-            File.WriteAllText(Path.Combine(data, name + ".mp4"), "S28a video");
+            File.WriteAllText(Path.Combine(data, name + ".mp4"), "Yard video");
 
-            Scenes.WebForm form = await Scenes.WebForm.OpenAsync(_site.NewClient(), Records + "?LogInstance=S28aCam");
+            Scenes.WebForm form = await Scenes.WebForm.OpenAsync(_site.NewClient(), Records + "?LogInstance=YardCam");
             using (Bitmap image = await Image(Address(form.Html, "/Visi2/_Library/CreateThumbnail.aspx"), "image/jpeg"))
             {
                 Assert.Equal(new Size(160, 120), image.Size);
@@ -94,7 +94,7 @@ namespace ChallengerNET.Tests.Images
 
             Assert.Equal(HttpStatusCode.OK, video.StatusCode);
             Assert.Equal("video/mp4", video.Content.Headers.ContentType.MediaType);
-            Assert.Equal("S28a video", await video.Content.ReadAsStringAsync());
+            Assert.Equal("Yard video", await video.Content.ReadAsStringAsync());
         }
 
         /// <summary>

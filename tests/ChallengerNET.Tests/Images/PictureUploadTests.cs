@@ -16,7 +16,7 @@ namespace ChallengerNET.Tests.Images
     [Collection("Site")]
     public class PictureUploadTests
     {
-        private const string EditMap = "Panels/Computer/Map/EditMap.aspx?map=S51Upload";
+        private const string EditMap = "Panels/Computer/Map/EditMap.aspx?map=Terrace";
         private readonly SiteFixture _site;
 
         public PictureUploadTests(SiteFixture site)
@@ -28,13 +28,13 @@ namespace ChallengerNET.Tests.Images
         [Fact]
         public async Task AMapWithACapitalisedExtensionIsStoredInLowerCaseAndMovedAsideByTheNext()
         {
-            _site.WriteProperty("Maps/S51Upload", "Description", "S51 upload");
+            _site.WriteProperty("Maps/Terrace", "Description", "Terrace map");
             HttpClient client = _site.NewClient();
 
             await UploadMap(client, "Plan.PNG");
             await UploadMap(client, "IMG_0042.JPG");
 
-            string map = Path.Combine(_site.DataRoot, "Maps", "S51Upload");
+            string map = Path.Combine(_site.DataRoot, "Maps", "Terrace");
             Assert.True(File.Exists(Path.Combine(map, "map.jpg")));
             Assert.False(File.Exists(Path.Combine(map, "map.PNG")) || File.Exists(Path.Combine(map, "map.JPG")) || File.Exists(Path.Combine(map, "map.png")));
             Assert.Single(Directory.GetFiles(map, "*_map.png"));
@@ -44,8 +44,8 @@ namespace ChallengerNET.Tests.Images
         [Fact]
         public async Task ABackgroundWithAnUpperCaseExtensionIsStoredUnderTheNameShowPanelReads()
         {
-            _site.WriteProperty("Panels/PC_Web/S51 Den", "Description", "Den");
-            const string url = "Panels/Computer/Panel/SetPanelSettings.aspx?Panel=S51%20Den";
+            _site.WriteProperty("Panels/PC_Web/Den", "Description", "Den");
+            const string url = "Panels/Computer/Panel/SetPanelSettings.aspx?Panel=Den";
             HttpClient client = _site.NewClient();
             string page = await Form.Open(client, url);
             // Choosing the file clicks the upload button, which must be among the page's full-postback triggers.
@@ -56,16 +56,16 @@ namespace ChallengerNET.Tests.Images
             HttpResponseMessage response = await Form.Upload(client, url, page, "ButtonUploadFile", "FileUpload", "Back.PNG", new byte[] { 0x89, 0x50, 0x4E, 0x47 });
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Equal(new[] { "background.png" }, Directory.GetFiles(Path.Combine(_site.DataRoot, "Panels", "PC_Web", "S51 Den"), "background*").Select(Path.GetFileName));
-            Assert.Contains("background.png", await client.GetStringAsync("Panels/Computer/Panel/ShowPanel.aspx?Panel=S51%20Den"));
+            Assert.Equal(new[] { "background.png" }, Directory.GetFiles(Path.Combine(_site.DataRoot, "Panels", "PC_Web", "Den"), "background*").Select(Path.GetFileName));
+            Assert.Contains("background.png", await client.GetStringAsync("Panels/Computer/Panel/ShowPanel.aspx?Panel=Den"));
         }
 
         /// <summary>An item's picture through 189's ConfigItem.</summary>
         [Fact]
         public async Task AnItemsJpgIsStoredAsPictureJpgAndShown()
         {
-            const string node = "Sensors/Items/S51 cup";
-            const string url = "Panels/Computer/Assistants/SetItem/ConfigItem.aspx?entryname=S51+cup";
+            const string node = "Sensors/Items/Cup";
+            const string url = "Panels/Computer/Assistants/SetItem/ConfigItem.aspx?entryname=Cup";
             _site.WriteProperty(node, "Description", "Cup");
             HttpClient client = _site.NewClient();
             string page = await Form.Open(client, url);
@@ -81,14 +81,14 @@ namespace ChallengerNET.Tests.Images
         [Fact]
         public async Task AnIconNamedPNGIsStoredAsMenuIconPng()
         {
-            const string url = "Panels/Computer/InfoPanel/EditInfoPanel.aspx?panel=S51Icon&back=x";
-            _site.WriteProperty("Panels/PC_InfoWeb/S51Icon", "Description", "Icon");
+            const string url = "Panels/Computer/InfoPanel/EditInfoPanel.aspx?panel=IconPanel&back=x";
+            _site.WriteProperty("Panels/PC_InfoWeb/IconPanel", "Description", "Icon");
             HttpClient client = _site.NewClient();
             string page = await Form.Open(client, url);
 
             HttpResponseMessage response = await Form.Upload(client, url, page, "ButtonUploadPicture", "PictureUpload", "Icon.PNG", Form.Png(20, 10));
 
-            Assert.True(File.Exists(Path.Combine(_site.DataRoot, "Panels", "PC_InfoWeb", "S51Icon", "MenuIcon.png")));
+            Assert.True(File.Exists(Path.Combine(_site.DataRoot, "Panels", "PC_InfoWeb", "IconPanel", "MenuIcon.png")));
             Assert.Contains("MenuIcon.png (", await response.Content.ReadAsStringAsync());
         }
 

@@ -47,32 +47,32 @@ namespace ChallengerNET.Tests.InfoPanels
         [Fact]
         public async Task ANewPanelIsCreatedAndItsNameIsNotTakenTwice()
         {
-            WebForm form = await NewPanelAsync("W2dWeather", "Weather");
+            WebForm form = await NewPanelAsync("Forecast", "Weather");
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.Equal("Weather", Read(Panel("W2dWeather"), "Description"));
+            Assert.Equal("Weather", Read(Panel("Forecast"), "Description"));
             Assert.Contains("top.location.href", form.Body);
 
-            WebForm again = await NewPanelAsync("W2dWeather", "Other");
+            WebForm again = await NewPanelAsync("Forecast", "Other");
 
             Assert.Equal(HttpStatusCode.OK, again.Response.StatusCode);
             Assert.DoesNotContain("top.location.href", again.Body);
-            Assert.Equal("Weather", Read(Panel("W2dWeather"), "Description"));
+            Assert.Equal("Weather", Read(Panel("Forecast"), "Description"));
         }
 
         [Fact]
         public async Task APanelWithoutDescriptionIsNamedAfterItsFolder()
         {
-            await NewPanelAsync("W2dNews", "");
+            await NewPanelAsync("News", "");
 
-            Assert.Equal("W2dNews", Read(Panel("W2dNews"), "Description"));
+            Assert.Equal("News", Read(Panel("News"), "Description"));
         }
 
         [Fact]
         public async Task TheConfigurationSavesTheSiteAddressAndItsParameters()
         {
-            _site.WriteProperty(Path.Combine("Panels", "PC_InfoWeb", "W2dTraffic"), "Description", "Traffic");
-            WebForm form = await WebForm.OpenAsync(_site.NewClient(), InfoPanel + "EditInfoPanel.aspx?panel=W2dTraffic&back=x");
+            _site.WriteProperty(Path.Combine("Panels", "PC_InfoWeb", "Traffic"), "Description", "Traffic");
+            WebForm form = await WebForm.OpenAsync(_site.NewClient(), InfoPanel + "EditInfoPanel.aspx?panel=Traffic&back=x");
             Assert.Contains("value=\"Traffic\"", form.Body);
 
             await form.ClickAsync("ButtonSave", new Dictionary<string, string>
@@ -83,22 +83,22 @@ namespace ChallengerNET.Tests.InfoPanels
                 ["TextBoxWidth"] = "640",
             });
 
-            Assert.Equal("Traffic news", Read(Panel("W2dTraffic"), "Description"));
-            Assert.Equal("http://127.0.0.1/traffic?road=#P1#", Read(Panel("W2dTraffic"), "SiteUrl"));
-            Assert.Equal("A1", Read(Panel("W2dTraffic"), "P1"));
-            Assert.Equal("640", Read(Panel("W2dTraffic"), "Width"));
-            Assert.Null(Read(Panel("W2dTraffic"), "P2"));
+            Assert.Equal("Traffic news", Read(Panel("Traffic"), "Description"));
+            Assert.Equal("http://127.0.0.1/traffic?road=#P1#", Read(Panel("Traffic"), "SiteUrl"));
+            Assert.Equal("A1", Read(Panel("Traffic"), "P1"));
+            Assert.Equal("640", Read(Panel("Traffic"), "Width"));
+            Assert.Null(Read(Panel("Traffic"), "P2"));
         }
 
         [Fact]
         public async Task AConfigurationWithoutAddressOrScriptIsNotSaved()
         {
-            _site.WriteProperty(Path.Combine("Panels", "PC_InfoWeb", "W2dEmpty"), "Description", "Empty");
-            WebForm form = await WebForm.OpenAsync(_site.NewClient(), InfoPanel + "EditInfoPanel.aspx?panel=W2dEmpty&back=x");
+            _site.WriteProperty(Path.Combine("Panels", "PC_InfoWeb", "Empty"), "Description", "Empty");
+            WebForm form = await WebForm.OpenAsync(_site.NewClient(), InfoPanel + "EditInfoPanel.aspx?panel=Empty&back=x");
 
             await form.ClickAsync("ButtonSave", new Dictionary<string, string> { ["TextBoxDescription"] = "Changed" });
 
-            Assert.Equal("Empty", Read(Panel("W2dEmpty"), "Description"));
+            Assert.Equal("Empty", Read(Panel("Empty"), "Description"));
             Assert.DoesNotContain("location.href = 'x'", form.Body);
         }
 

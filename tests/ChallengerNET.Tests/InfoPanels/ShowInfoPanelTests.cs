@@ -42,7 +42,7 @@ namespace ChallengerNET.Tests.InfoPanels
         [Fact]
         public async Task APanelsScriptIsShownWithItsPlaceholdersFilledIn()
         {
-            string page = await ShowAsync("W8dScript", ("Description", "Weather"), ("SiteScript", "<b>on #DATE_SHORT#</b>"), ("Width", "300"));
+            string page = await ShowAsync("ScriptPanel", ("Description", "Weather"), ("SiteScript", "<b>on #DATE_SHORT#</b>"), ("Width", "300"));
 
             Assert.Contains("Weather", page);
             Assert.Contains("<b>on " + DateTime.Now.ToString("MM/dd/yyyy") + "</b>", page);
@@ -52,7 +52,7 @@ namespace ChallengerNET.Tests.InfoPanels
         [Fact]
         public async Task APanelsSiteAddressIsShownInItsFrame()
         {
-            string page = await ShowAsync("W8dSite", ("SiteUrl", "http://127.0.0.1/#USER#/forecast"), ("USER", "anna"));
+            string page = await ShowAsync("SitePanel", ("SiteUrl", "http://127.0.0.1/#USER#/forecast"), ("USER", "anna"));
 
             Assert.Contains("src=\"http://127.0.0.1/anna/forecast\"", page);
         }

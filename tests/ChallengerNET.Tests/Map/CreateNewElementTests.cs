@@ -37,11 +37,11 @@ namespace ChallengerNET.Tests.Map
         [Fact]
         public async Task ANewDeviceStandsOnTheMap()
         {
-            HttpResponseMessage response = await Save("W3fLamp");
+            HttpResponseMessage response = await Save("NewLamp");
 
             Assert.Equal(HttpStatusCode.Found, response.StatusCode);
-            Assert.Contains("SetRelais/ConfigRelais.aspx?entryname=W3fLamp", response.Headers.Location.OriginalString);
-            string lamp = Path.Combine(_site.DataRoot, "Actors", "Relais", "W3fLamp");
+            Assert.Contains("SetRelais/ConfigRelais.aspx?entryname=NewLamp", response.Headers.Location.OriginalString);
+            string lamp = Path.Combine(_site.DataRoot, "Actors", "Relais", "NewLamp");
             Assert.Equal("SampleMap", File.ReadAllText(Path.Combine(lamp, "PosP.txt")).Trim('\uFEFF'));
             Assert.Equal("40", File.ReadAllText(Path.Combine(lamp, "PosX.txt")).Trim('\uFEFF'));
             Assert.Equal("Actors.Relais.Relay", File.ReadAllText(Path.Combine(lamp, "Template.txt")).Trim('\uFEFF'));
@@ -80,7 +80,7 @@ namespace ChallengerNET.Tests.Map
                 [device] = "Relais",
                 [Prefix + "ctl01$ctl03$ctl00$ListBoxTemplate"] = "Actors.Relais.Relay",
                 [Prefix + "ctl01$ctl04$ctl00$TextBoxNodeName"] = name,
-                [Prefix + "ctl01$ctl05$ctl00$TextBoxDescription"] = "W3f lamp",
+                [Prefix + "ctl01$ctl05$ctl00$TextBoxDescription"] = "New lamp",
                 [Prefix + "ctl01$ConfigRowInterface$ctl00$ListBoxInterface"] = "",
                 [Prefix + "ButtonSave1$ImageButton.x"] = "5",
                 [Prefix + "ButtonSave1$ImageButton.y"] = "5",

@@ -15,7 +15,7 @@ namespace ChallengerNET.Tests.Map
     [Collection("Site")]
     public class EditMapTests
     {
-        private const string Page = "Panels/Computer/Map/EditMap.aspx?map=W3fEdit";
+        private const string Page = "Panels/Computer/Map/EditMap.aspx?map=Edited";
 
         private readonly SiteFixture _site;
 
@@ -27,12 +27,12 @@ namespace ChallengerNET.Tests.Map
         [Fact]
         public async Task SavedSettingsLandInTheMapNode()
         {
-            _site.WriteProperty(Path.Combine("Maps", "W3fEdit"), "Description", "W3f edit");
+            _site.WriteProperty(Path.Combine("Maps", "Edited"), "Description", "Edited map");
             HttpClient client = _site.NewClient();
             string form = await client.GetStringAsync(Page);
             var fields = new Dictionary<string, string>
             {
-                ["TextBoxDescription"] = "W3f ground floor",
+                ["TextBoxDescription"] = "Ground floor",
                 ["TextBoxBackgroundOpacity"] = "5",
                 ["TextBoxRefreshInMs"] = "5000",
                 ["Area"] = "20,40,60,80",
@@ -47,12 +47,12 @@ namespace ChallengerNET.Tests.Map
             HttpResponseMessage response = await client.PostAsync(Page, new FormUrlEncodedContent(fields));
             response.EnsureSuccessStatusCode();
 
-            string map = Path.Combine(_site.DataRoot, "Maps", "W3fEdit");
-            Assert.Equal("W3f ground floor", File.ReadAllText(Path.Combine(map, "Description.txt")).Trim('\uFEFF'));
+            string map = Path.Combine(_site.DataRoot, "Maps", "Edited");
+            Assert.Equal("Ground floor", File.ReadAllText(Path.Combine(map, "Description.txt")).Trim('\uFEFF'));
             Assert.Equal("5000", File.ReadAllText(Path.Combine(map, "RefreshInMs.txt")).Trim('\uFEFF'));
             Assert.Equal("10", File.ReadAllText(Path.Combine(map, "BackgroundOpacity.txt")).Trim('\uFEFF'));
             // The area on the overview map, drawn on its 200% view, is kept at the image's size.
-            Assert.Contains("W3fEdit;10;20;30;40", File.ReadAllText(Path.Combine(_site.DataRoot, "Maps", "_Overview", "Areas.txt")));
+            Assert.Contains("Edited;10;20;30;40", File.ReadAllText(Path.Combine(_site.DataRoot, "Maps", "_Overview", "Areas.txt")));
         }
 
         private static string Selected(string page, string name)

@@ -35,26 +35,26 @@ namespace ChallengerNET.Tests.Map
         [Fact]
         public async Task ASymbolLetGoInMoveModeIsSavedAndShownAtItsNewPlace()
         {
-            string node = Path.Combine("Actors", "Relais", "S39 moved");
+            string node = Path.Combine("Actors", "Relais", "Moved relay");
             _site.WriteProperty(node, "PosP", "SampleMap");
             _site.WriteProperty(node, "PosX", "100");
             _site.WriteProperty(node, "PosY", "100");
 
             WebForm map = await WebForm.OpenAsync(_site.NewClient(), Map);
-            string path = Regex.Match(map.Body, "data-hbpath=\"([^\"]*S39\\+moved)\"").Groups[1].Value;
+            string path = Regex.Match(map.Body, "data-hbpath=\"([^\"]*Moved\\+relay)\"").Groups[1].Value;
             Assert.False(string.IsNullOrEmpty(path), map.Body);
             await map.PostAsync(new Dictionary<string, string> { ["Param1"] = path, ["Param2"] = "320", ["Param3"] = "260", ["SavePositionButton"] = "" });
 
             Assert.Equal("320", _site.ReadProperty(node, "PosX"));
             Assert.Equal("260", _site.ReadProperty(node, "PosY"));
-            Assert.Contains("top:260px;left:320px;", await SymbolStyle("S39 moved"));
+            Assert.Contains("top:260px;left:320px;", await SymbolStyle("Moved relay"));
         }
 
         [Fact]
         public async Task APlaceTypedOnTheVisualisationTabIsWhereTheMapAndTheTabShowIt()
         {
-            const string Config = "Panels/Computer/Assistants/SetRelais/ConfigRelais.aspx?entryname=S39+typed";
-            string node = Path.Combine("Actors", "Relais", "S39 typed");
+            const string Config = "Panels/Computer/Assistants/SetRelais/ConfigRelais.aspx?entryname=Typed+relay";
+            string node = Path.Combine("Actors", "Relais", "Typed relay");
             _site.WriteProperty(node, "PosP", "SampleMap");
 
             WebForm config = await WebForm.OpenAsync(_site.NewClient(), Config);
@@ -62,7 +62,7 @@ namespace ChallengerNET.Tests.Map
                 config.Field("ConfigTabVisu$ConfigTabVisualisation$ButtonSave1$ImageButton"));
 
             Assert.Equal("260px", _site.ReadProperty(node, "PosX"));
-            Assert.Contains("top:140px;left:260px;", await SymbolStyle("S39 typed"));
+            Assert.Contains("top:140px;left:260px;", await SymbolStyle("Typed relay"));
             string reopened = await _site.NewClient().GetStringAsync(Config);
             Assert.Matches("value=\"260\"[^>]*TextBoxPosX\"", reopened);
         }

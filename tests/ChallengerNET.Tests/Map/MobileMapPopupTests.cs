@@ -67,17 +67,17 @@ namespace ChallengerNET.Tests.Map
         [InlineData("tunablewhite")]
         public async Task AWhiteDimmersPopUpHoldsTheColourTemperatureSliderThatSetsIt(string kind)
         {
-            string node = "Actors/Dimmer/W3j " + kind;
+            string node = "Actors/Dimmer/White " + kind;
             Place(node);
             _site.WriteProperty(node, "ColorChanger", kind);
             _site.WriteProperty(node, "ProcTemperature", "4000");
 
-            string popUp = await OpenPopUpAsync("W3j " + kind);
+            string popUp = await OpenPopUpAsync("White " + kind);
 
             Assert.Contains("_WidgetDimmer_DimmerPanel", popUp);
             Assert.Contains("_WidgetColorTemperature_ColorTemperaturePanel", popUp);
             string identifier = Regex.Match(popUp, "data-identifier=\"(CT_[^\"]*)\"").Groups[1].Value;
-            Assert.Equal("CT_W3j " + kind, identifier);
+            Assert.Equal("CT_White " + kind, identifier);
 
             string json = "{\"data\":\"{\\\"who\\\":\\\"" + identifier + "\\\",\\\"value\\\":\\\"3000\\\"}\"}";
             HttpResponseMessage set = await _site.NewClient().PostAsync("Panels/Computer/Dashboard/WidgetAjax.aspx/SetColorTemperatureValue",
@@ -89,20 +89,20 @@ namespace ChallengerNET.Tests.Map
         [Fact]
         public async Task AMediaZonesPopUpHoldsTheAudioPlayer()
         {
-            Place("Actors/MediaTubes/W3j radio");
+            Place("Actors/MediaTubes/Bedroom radio");
 
-            Assert.Contains("_PlayArea_", await OpenPopUpAsync("W3j radio"));
+            Assert.Contains("_PlayArea_", await OpenPopUpAsync("Bedroom radio"));
         }
 
         [Fact]
         public async Task AnItemsPopUpLinksToItsPosition()
         {
-            Place("Sensors/Items/W3j keys");
+            Place("Sensors/Items/Spare keys");
 
-            string popUp = await OpenPopUpAsync("W3j keys");
+            string popUp = await OpenPopUpAsync("Spare keys");
 
             Assert.Contains("Positions.aspx?path=", popUp);
-            Assert.Contains("W3j keys", Regex.Match(popUp, "<span id=\"[^\"]*_LabelTitle\">[^<]*</span>").Value);
+            Assert.Contains("Spare keys", Regex.Match(popUp, "<span id=\"[^\"]*_LabelTitle\">[^<]*</span>").Value);
         }
     }
 }

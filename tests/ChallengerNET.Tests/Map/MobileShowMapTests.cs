@@ -25,24 +25,24 @@ namespace ChallengerNET.Tests.Map
         public MobileShowMapTests(SiteFixture site)
         {
             _site = site;
-            _site.WriteProperty("Actors/Relais/W3i lamp", "ActValue", "0");
-            _site.WriteProperty("Actors/Relais/W3i lamp", "PosP", "SampleMap");
-            _site.WriteProperty("Actors/Dimmer/W3i dimmer", "ActValue", "0");
-            _site.WriteProperty("Actors/Dimmer/W3i dimmer", "PosP", "SampleMap");
+            _site.WriteProperty("Actors/Relais/Mobile lamp", "ActValue", "0");
+            _site.WriteProperty("Actors/Relais/Mobile lamp", "PosP", "SampleMap");
+            _site.WriteProperty("Actors/Dimmer/Mobile dimmer", "ActValue", "0");
+            _site.WriteProperty("Actors/Dimmer/Mobile dimmer", "PosP", "SampleMap");
         }
 
         [Fact]
         public async Task ARelaysButtonOnTheMapSwitchesIt()
         {
             string map = await _site.NewClient().GetStringAsync(Page);
-            Match button = Regex.Match(map, "<div id=\"([^\"]*)\" class=\"ib_mobileButton\" hbpath=\"([^\"]*)\"[^>]*data-entryname=\"W3i lamp\"");
+            Match button = Regex.Match(map, "<div id=\"([^\"]*)\" class=\"ib_mobileButton\" hbpath=\"([^\"]*)\"[^>]*data-entryname=\"Mobile lamp\"");
             Assert.True(button.Success, map);
 
             HttpResponseMessage response = await _site.NewClient().PostAsync("Panels/Computer/Map/AjaxUpdate.aspx/SingleClickElement",
                 new StringContent("{\"info\":\"" + button.Groups[1].Value + "|click|" + button.Groups[2].Value + "\"}", Encoding.UTF8, "application/json"));
             response.EnsureSuccessStatusCode();
 
-            Assert.Equal("1", File.ReadAllText(Path.Combine(_site.DataRoot, "Actors", "Relais", "W3i lamp", "ProcValue.txt")).Trim('\uFEFF'));
+            Assert.Equal("1", File.ReadAllText(Path.Combine(_site.DataRoot, "Actors", "Relais", "Mobile lamp", "ProcValue.txt")).Trim('\uFEFF'));
         }
 
         [Fact]
@@ -50,7 +50,7 @@ namespace ChallengerNET.Tests.Map
         {
             HttpClient client = _site.NewClient();
             string map = await client.GetStringAsync(Page);
-            string button = Regex.Match(map, "data-entryname=\"W3i dimmer\".*?name=\"([^\"]*ButtonShowPopup)\"", RegexOptions.Singleline).Groups[1].Value;
+            string button = Regex.Match(map, "data-entryname=\"Mobile dimmer\".*?name=\"([^\"]*ButtonShowPopup)\"", RegexOptions.Singleline).Groups[1].Value;
             var fields = new Dictionary<string, string> { [button] = "" };
             foreach (Match hidden in Regex.Matches(map, "<input type=\"hidden\" name=\"([^\"]*)\" id=\"[^\"]*\" value=\"([^\"]*)\""))
             {
@@ -66,7 +66,7 @@ namespace ChallengerNET.Tests.Map
         [Fact]
         public async Task AMapThatDoesNotExistIsNotShown()
         {
-            HttpResponseMessage response = await _site.NewClient().GetAsync("mobile/ShowMap.aspx?map=W3i+nowhere");
+            HttpResponseMessage response = await _site.NewClient().GetAsync("mobile/ShowMap.aspx?map=Nowhere");
 
             Assert.Equal(HttpStatusCode.Found, response.StatusCode);
             Assert.Contains("ShowMap.aspx?map=", response.Headers.Location.OriginalString);

@@ -17,8 +17,8 @@ namespace ChallengerNET.Tests.Map
     [Collection("Site")]
     public class OverviewUploadTests
     {
-        private const string EditMap = "Panels/Computer/Map/EditMap.aspx?map=S56Upload";
-        private const string AreaEditMap = "Panels/Computer/Map/EditMap.aspx?map=S59Area";
+        private const string EditMap = "Panels/Computer/Map/EditMap.aspx?map=Plan";
+        private const string AreaEditMap = "Panels/Computer/Map/EditMap.aspx?map=Area";
         private readonly SiteFixture _site;
 
         public OverviewUploadTests(SiteFixture site)
@@ -29,10 +29,10 @@ namespace ChallengerNET.Tests.Map
         [Fact]
         public async Task AnOverviewUploadedOverAnotherIsShownAtOnceWithTheMapsArea()
         {
-            _site.WriteProperty("Maps/S56Upload", "Description", "S56 upload");
+            _site.WriteProperty("Maps/Plan", "Description", "Plan map");
             HttpClient client = _site.NewClient();
             await Upload(client, EditMap, "Overview.png", 40, 25);
-            File.AppendAllText(Path.Combine(_site.DataRoot, "Maps", "_Overview", "Areas.txt"), "\r\nS56Upload;5;6;7;8\r\n");
+            File.AppendAllText(Path.Combine(_site.DataRoot, "Maps", "_Overview", "Areas.txt"), "\r\nPlan;5;6;7;8\r\n");
 
             string answer = await (await Upload(client, EditMap, "overview2.png", 30, 20)).Content.ReadAsStringAsync();
 
@@ -46,7 +46,7 @@ namespace ChallengerNET.Tests.Map
         [Fact]
         public async Task TheAreaSavedFromTheBoxIsShownAgainAndLeadsFromTheOverviewToTheMap()
         {
-            _site.WriteProperty("Maps/S59Area", "Description", "S59 area");
+            _site.WriteProperty("Maps/Area", "Description", "Area map");
             HttpClient client = _site.NewClient();
             await Upload(client, AreaEditMap, "overview.png", 400, 240);
 
@@ -54,12 +54,12 @@ namespace ChallengerNET.Tests.Map
 
             Assert.Matches("id=\"DivArea\"[^>]*left:278px;top:158px;width:170px;height:100px;\"", await Form.Open(client, AreaEditMap));
             Assert.DoesNotMatch("id=\"CheckBoxIgnoreArea\"[^>]*checked", await Form.Open(client, AreaEditMap));
-            string show = await Form.Open(client, "Panels/Computer/Map/ShowMap.aspx?map=S59Area");
+            string show = await Form.Open(client, "Panels/Computer/Map/ShowMap.aspx?map=Area");
             Assert.Contains("CoordX=139&CoordY=79&CoordWidth=85&CoordHeight=50", show);
-            Assert.Contains("coords=\"139,79,224,129\" href=\"/Visi2/Panels/Computer/Map/ShowMap.aspx?Map=S59Area\"", show);
+            Assert.Contains("coords=\"139,79,224,129\" href=\"/Visi2/Panels/Computer/Map/ShowMap.aspx?Map=Area\"", show);
 
             await SaveArea(client, true);
-            Assert.DoesNotContain("S59Area", File.ReadAllText(Path.Combine(_site.DataRoot, "Maps", "_Overview", "Areas.txt")));
+            Assert.DoesNotContain("Area", File.ReadAllText(Path.Combine(_site.DataRoot, "Maps", "_Overview", "Areas.txt")));
         }
 
         private static async Task SaveArea(HttpClient client, bool ignoreArea)

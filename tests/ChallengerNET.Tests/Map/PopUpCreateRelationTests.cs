@@ -15,8 +15,8 @@ namespace ChallengerNET.Tests.Map
     [Collection("Site")]
     public class PopUpCreateRelationTests
     {
-        private const string Switch = "Sensors/Switch/W3i switch";
-        private const string Page = "Panels/Computer/Map/PopUpCreateRelation.aspx?elem1=%5cSensors%5cSwitch%5cW3i+switch&elem2=%5cActors%5cRelais%5cKNX+Light";
+        private const string Switch = "Sensors/Switch/Relation switch";
+        private const string Page = "Panels/Computer/Map/PopUpCreateRelation.aspx?elem1=%5cSensors%5cSwitch%5cRelation+switch&elem2=%5cActors%5cRelais%5cKNX+Light";
 
         private readonly SiteFixture _site;
 
@@ -54,11 +54,11 @@ namespace ChallengerNET.Tests.Map
         [Fact]
         public async Task TheOnOffMacroFillsTheRockersOnAndOffPrograms()
         {
-            const string rocker = "Sensors/Switch/W3i rocker";
+            const string rocker = "Sensors/Switch/Rocker";
             _site.WriteProperty(rocker, "Prg_On", "");
             _site.WriteProperty(rocker, "Prg_Off", "");
             HttpClient client = _site.NewClient();
-            string page = Page.Replace("W3i+switch", "W3i+rocker");
+            string page = Page.Replace("Relation+switch", "Rocker");
             string form = await client.GetStringAsync(page);
             Assert.Equal("#MacroOnOff", Option(form, "ListBoxWhat"));
 

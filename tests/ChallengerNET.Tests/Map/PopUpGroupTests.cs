@@ -37,7 +37,7 @@ namespace ChallengerNET.Tests.Map
             string light = Path.Combine(_site.DataRoot, "Actors", "Relais", "KNX Light");
             var fields = new Dictionary<string, string>
             {
-                ["ctl00$ContentPlaceHolder$TextBoxGroupName"] = "W3f garden",
+                ["ctl00$ContentPlaceHolder$TextBoxGroupName"] = "Garden beds",
                 ["ctl00$ContentPlaceHolder$HiddenFieldData"] = pump + "|li0_0;" + light + "|li1_2;",
                 ["ctl00$ContentPlaceHolder$HiddenFieldTrash"] = "",
                 ["ctl00$ContentPlaceHolder$ButtonOk$ImageButton.x"] = "5",
@@ -48,10 +48,10 @@ namespace ChallengerNET.Tests.Map
             HttpResponseMessage response = await client.PostAsync(page, new FormUrlEncodedContent(fields));
             response.EnsureSuccessStatusCode();
 
-            Assert.Equal("W3f garden", File.ReadAllText(Path.Combine(light, "PosG.txt")).Trim('\uFEFF'));
+            Assert.Equal("Garden beds", File.ReadAllText(Path.Combine(light, "PosG.txt")).Trim('\uFEFF'));
             Assert.Equal("1", File.ReadAllText(Path.Combine(light, "PosGy.txt")).Trim('\uFEFF'));
             Assert.Equal("2", File.ReadAllText(Path.Combine(light, "PosGx.txt")).Trim('\uFEFF'));
-            Assert.Equal("W3f garden", File.ReadAllText(Path.Combine(pump, "PosG.txt")).Trim('\uFEFF'));
+            Assert.Equal("Garden beds", File.ReadAllText(Path.Combine(pump, "PosG.txt")).Trim('\uFEFF'));
         }
 
         [Fact]

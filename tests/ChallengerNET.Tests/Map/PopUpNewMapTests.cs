@@ -26,11 +26,11 @@ namespace ChallengerNET.Tests.Map
         [Fact]
         public async Task ANewMapLandsInTheDataRoot()
         {
-            string page = await Save("W3fCellar", "W3f cellar floor");
+            string page = await Save("Cellar", "Cellar floor");
 
             Assert.Contains("top.location.href", page);
-            string map = Path.Combine(_site.DataRoot, "Maps", "W3fCellar");
-            Assert.Equal("W3f cellar floor", File.ReadAllText(Path.Combine(map, "Description.txt")).Trim('\uFEFF'));
+            string map = Path.Combine(_site.DataRoot, "Maps", "Cellar");
+            Assert.Equal("Cellar floor", File.ReadAllText(Path.Combine(map, "Description.txt")).Trim('\uFEFF'));
             Assert.Equal("Simple", File.ReadAllText(Path.Combine(map, "ViewMode.txt")).Trim('\uFEFF'));
         }
 

@@ -55,7 +55,7 @@ namespace ChallengerNET.Tests.Messaging
             _site.WriteProperty(Path.Combine("System", "Security", "UserRights"), "CallFunction_Meldungssystem", "3");
             try
             {
-                var response = await _site.NewClient().GetAsync(Page + "?MMIName=W2dGuest");
+                var response = await _site.NewClient().GetAsync(Page + "?MMIName=Guest");
 
                 Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
                 Assert.Contains("GeneralError.aspx", response.Headers.Location.OriginalString);

@@ -26,20 +26,20 @@ namespace ChallengerNET.Tests.Mobile
             string menu = Path.Combine(_site.DataRoot, "Controls", "Menu", "Menu.txt");
             Directory.CreateDirectory(Path.GetDirectoryName(menu));
             // No season given: the menu fits all four (kept as Winter, Spring, Summer, Autumn).
-            File.WriteAllText(menu, ";Soup;W5e pumpkin soup\n");
+            File.WriteAllText(menu, ";Soup;Onion soup\n");
             Security.WebForm form = await Security.WebForm.OpenAsync(_site.NewClient(), Page);
 
-            Assert.Contains("W5e pumpkin soup", form.Body);
+            Assert.Contains("Onion soup", form.Body);
             string[] history = Directory.GetFiles(Path.Combine(_site.DataRoot, "Controls", "Menu", "History"));
-            Assert.Contains("4,1,2,3;Soup;W5e pumpkin soup", File.ReadAllText(Assert.Single(history)));
+            Assert.Contains("4,1,2,3;Soup;Onion soup", File.ReadAllText(Assert.Single(history)));
 
             await form.ClickAsync("AddMenu", new Dictionary<string, string>
             {
                 ["Spring"] = "on",
                 ["TypeDropdown"] = "Soup",
-                ["TitleTextBox"] = "W5e risotto",
+                ["TitleTextBox"] = "Mushroom risotto",
             });
-            Assert.EndsWith("\n1;Soup;W5e risotto", File.ReadAllText(menu).TrimEnd());
+            Assert.EndsWith("\n1;Soup;Mushroom risotto", File.ReadAllText(menu).TrimEnd());
         }
     }
 }

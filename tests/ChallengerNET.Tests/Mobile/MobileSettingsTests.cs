@@ -28,21 +28,21 @@ namespace ChallengerNET.Tests.Mobile
         [Fact]
         public async Task ALevelButtonSetsTheTerminalsLevel()
         {
-            Security.WebForm form = await Security.WebForm.OpenAsync(_site.NewClient(), Settings + "W5eMobileLevel");
-            Assert.Contains("W5eMobileLevel", form.Body);
+            Security.WebForm form = await Security.WebForm.OpenAsync(_site.NewClient(), Settings + "MobileLevel");
+            Assert.Contains("MobileLevel", form.Body);
             await form.ClickAsync("ButtonSecLevel3");
 
-            Assert.Equal("3", Read("Sensors/MMIs/W5eMobileLevel/Security", "ActUserLevel"));
+            Assert.Equal("3", Read("Sensors/MMIs/MobileLevel/Security", "ActUserLevel"));
         }
 
         [Fact]
         public async Task ALevelOutsideTheTerminalsRangeIsRefused()
         {
-            _site.WriteProperty("Sensors/MMIs/W5eMobileRange/Security", "UserLevel_To", "2");
-            Security.WebForm form = await Security.WebForm.OpenAsync(_site.NewClient(), Settings + "W5eMobileRange");
+            _site.WriteProperty("Sensors/MMIs/MobileRange/Security", "UserLevel_To", "2");
+            Security.WebForm form = await Security.WebForm.OpenAsync(_site.NewClient(), Settings + "MobileRange");
             await form.ClickAsync("ButtonSecLevel6");
 
-            Assert.Null(Read("Sensors/MMIs/W5eMobileRange/Security", "ActUserLevel"));
+            Assert.Null(Read("Sensors/MMIs/MobileRange/Security", "ActUserLevel"));
             Assert.Contains("altavioAlert(", form.Body);
         }
     }

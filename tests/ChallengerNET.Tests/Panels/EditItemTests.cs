@@ -64,9 +64,9 @@ namespace ChallengerNET.Tests.Panels
         [Fact]
         public async Task AButtonsChangedPositionSizeAndFontSizeAreSavedInItsNode()
         {
-            WebForm form = await OpenNewElement(_site.NewClient(), "W3h Hall", "Hall light", "Button");
+            WebForm form = await OpenNewElement(_site.NewClient(), "Hallway", "Hall light", "Button");
             Assert.Contains("value=\"30\"", form.Body);
-            string text = Read(Element("W3h Hall", "Hall light"), "Text");
+            string text = Read(Element("Hallway", "Hall light"), "Text");
 
             await form.PostAsync(new Dictionary<string, string>(TextAreas(form))
             {
@@ -79,7 +79,7 @@ namespace ChallengerNET.Tests.Panels
             // Saving goes back to the panel in edit mode (Master.Back()).
             Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
             Assert.Contains("ShowPanel.aspx", form.Response.Headers.Location.ToString());
-            string element = Element("W3h Hall", "Hall light");
+            string element = Element("Hallway", "Hall light");
             Assert.Equal("120px", Read(element, "PosX"));
             Assert.Equal("64px", Read(element, "PosY"));
             Assert.Equal("90", Read(Path.Combine(element, "Style"), "ButtonWidth"));
@@ -90,7 +90,7 @@ namespace ChallengerNET.Tests.Panels
         [Fact]
         public async Task ALabelShowsOnlyItsOwnTabsAndSavesItsTextAndAlignment()
         {
-            WebForm form = await OpenNewElement(_site.NewClient(), "W3h Hall", "Hall label", "Label");
+            WebForm form = await OpenNewElement(_site.NewClient(), "Hallway", "Hall label", "Label");
             Assert.DoesNotContain("ButtonSizeTextbox", form.Body);
             Assert.DoesNotContain("TextBoxSliderMinValue", form.Body);
 
@@ -101,7 +101,7 @@ namespace ChallengerNET.Tests.Panels
             await form.PostAsync(values, form.Field("GeneralTab$ConfigTabCommon$ButtonSave1$ImageButton"));
 
             Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
-            string element = Element("W3h Hall", "Hall label");
+            string element = Element("Hallway", "Hall label");
             Assert.Equal("\"Welcome\"", Read(element, "Text"));
             Assert.Equal("2", Read(Path.Combine(element, "Style"), "LabelAlignment"));
             Assert.Equal("18", Read(Path.Combine(element, "Style"), "LabelFontSize"));
@@ -110,18 +110,18 @@ namespace ChallengerNET.Tests.Panels
         [Fact]
         public async Task DeletingTheElementInItsCommonTabRemovesItsNode()
         {
-            WebForm form = await OpenNewElement(_site.NewClient(), "W3h Hall", "Hall frame", "Frame");
+            WebForm form = await OpenNewElement(_site.NewClient(), "Hallway", "Hall frame", "Frame");
 
             await form.PostAsync(TextAreas(form), form.Field("ButtonDeleteNode$ImageButton"));
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.False(Directory.Exists(Element("W3h Hall", "Hall frame")));
+            Assert.False(Directory.Exists(Element("Hallway", "Hall frame")));
         }
 
         [Fact]
         public async Task AnElementOutsideThePanelsObjectsIsRefused()
         {
-            HttpResponseMessage response = await _site.NewClient().GetAsync("Panels/Computer/Panel/EditItem.aspx?ObjectType=Objects&Panel=W3h%20Hall&guid=..%2F..%2F..%2FActors");
+            HttpResponseMessage response = await _site.NewClient().GetAsync("Panels/Computer/Panel/EditItem.aspx?ObjectType=Objects&Panel=Hallway&guid=..%2F..%2F..%2FActors");
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
             Assert.Contains("GeneralError.aspx", response.Headers.Location.ToString());

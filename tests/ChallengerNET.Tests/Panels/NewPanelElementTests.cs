@@ -20,12 +20,12 @@ namespace ChallengerNET.Tests.Panels
         [Fact]
         public async Task TheAssistedEditorOpensAtItsWidthAndHeight()
         {
-            WebForm form = await WebForm.OpenAsync(_site.NewClient(), "Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=Default_Panel&guid=S37c%20Button&x=30&y=40");
+            WebForm form = await WebForm.OpenAsync(_site.NewClient(), "Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=Default_Panel&guid=Assisted%20Button&x=30&y=40");
 
             await form.PostAsync(new Dictionary<string, string>(), form.Field("$Button$ImageButton"));
 
             // 1220 wide and 620 high, as ShowPanel opens it: its Save stays on a 900 px high screen.
-            Assert.Contains("&guid=S37c Button&x=700&y= 500', 1220, 620,null,0);", form.Body);
+            Assert.Contains("&guid=Assisted Button&x=700&y= 500', 1220, 620,null,0);", form.Body);
         }
     }
 }

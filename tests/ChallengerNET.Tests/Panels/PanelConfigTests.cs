@@ -16,14 +16,14 @@ namespace ChallengerNET.Tests.Panels
     public class PanelConfigTests
     {
         // The main menu's link; the terminal (MMIName) is the one the browser works at.
-        private const string PanelConfig = "Panels/Computer/Assistants/PanelData/PanelConfig.aspx?MMIName=w3klobby";
+        private const string PanelConfig = "Panels/Computer/Assistants/PanelData/PanelConfig.aspx?MMIName=lobby";
         private readonly SiteFixture _site;
 
         public PanelConfigTests(SiteFixture site)
         {
             _site = site;
-            _site.WriteProperty("Sensors/MMIs/w3khall", "Description", "Hall");
-            _site.WriteProperty("Sensors/MMIs/w3klobby", "Description", "Lobby");
+            _site.WriteProperty("Sensors/MMIs/corridor", "Description", "Hall");
+            _site.WriteProperty("Sensors/MMIs/lobby", "Description", "Lobby");
         }
 
         [Fact]
@@ -32,8 +32,8 @@ namespace ChallengerNET.Tests.Panels
             HttpResponseMessage response = await _site.NewClient().GetAsync(PanelConfig);
             string page = await response.Content.ReadAsStringAsync();
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Matches("<option selected=\"selected\" value=\"w3klobby\">Lobby \\(", page);
-            Assert.Contains("value=\"w3khall\">Hall</option>", page);
+            Assert.Matches("<option selected=\"selected\" value=\"lobby\">Lobby \\(", page);
+            Assert.Contains("value=\"corridor\">Hall</option>", page);
         }
 
         [Fact]
@@ -45,9 +45,9 @@ namespace ChallengerNET.Tests.Panels
                 ["TextBoxDescription"] = "Entrance",
                 ["TextBoxScrollbarColor"] = "ffffff",
             });
-            Assert.Equal("Entrance", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "w3klobby", "Description.txt")).Trim());
+            Assert.Equal("Entrance", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "lobby", "Description.txt")).Trim());
             // White bars on the white page are refused: black is stored instead.
-            Assert.Equal("000000", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "w3klobby", "ViewParameter", "ScrollBarsColor.txt")).Trim());
+            Assert.Equal("000000", File.ReadAllText(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "lobby", "ViewParameter", "ScrollBarsColor.txt")).Trim());
         }
 
         [Fact]
@@ -55,7 +55,7 @@ namespace ChallengerNET.Tests.Panels
         {
             string page = await Send(_site.NewClient(), PanelConfig, "ButtonDeletePanel\\$ImageButton");
             Assert.Contains("altavioAlert(", page);
-            Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "w3klobby")));
+            Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Sensors", "MMIs", "lobby")));
         }
 
         /// <summary>

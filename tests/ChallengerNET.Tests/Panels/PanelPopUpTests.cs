@@ -39,51 +39,51 @@ namespace ChallengerNET.Tests.Panels
             WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpNewPanel.aspx");
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
 
-            await form.PostAsync(new Dictionary<string, string> { [form.Field("TextBoxPanelName")] = "W3g Cellar", [form.Field("TextBoxDescription")] = "Cellar panel" }, form.Field("ButtonSave$ImageButton"));
+            await form.PostAsync(new Dictionary<string, string> { [form.Field("TextBoxPanelName")] = "Storeroom", [form.Field("TextBoxDescription")] = "Cellar panel" }, form.Field("ButtonSave$ImageButton"));
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.Equal("Cellar panel", Read(PanelPath("W3g Cellar"), "Description"));
-            Assert.True(Directory.Exists(Path.Combine(PanelPath("W3g Cellar"), "Objects")));
-            HttpResponseMessage shown = await client.GetAsync("Panels/Computer/Panel/ShowPanel.aspx?Panel=W3g%20Cellar");
+            Assert.Equal("Cellar panel", Read(PanelPath("Storeroom"), "Description"));
+            Assert.True(Directory.Exists(Path.Combine(PanelPath("Storeroom"), "Objects")));
+            HttpResponseMessage shown = await client.GetAsync("Panels/Computer/Panel/ShowPanel.aspx?Panel=Storeroom");
             Assert.Equal(HttpStatusCode.OK, shown.StatusCode);
         }
 
         [Fact]
         public async Task ANewPanelUnderTheNameOfOneThatExistsIsRefused()
         {
-            _site.WriteProperty("Panels/PC_Web/W3g Attic", "Description", "Attic");
+            _site.WriteProperty("Panels/PC_Web/Attic", "Description", "Attic");
             HttpClient client = _site.NewClient();
             WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpNewPanel.aspx");
 
-            await form.PostAsync(new Dictionary<string, string> { [form.Field("TextBoxPanelName")] = "W3g Attic", [form.Field("TextBoxDescription")] = "Other" }, form.Field("ButtonSave$ImageButton"));
+            await form.PostAsync(new Dictionary<string, string> { [form.Field("TextBoxPanelName")] = "Attic", [form.Field("TextBoxDescription")] = "Other" }, form.Field("ButtonSave$ImageButton"));
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.Equal("Attic", Read(PanelPath("W3g Attic"), "Description"));
+            Assert.Equal("Attic", Read(PanelPath("Attic"), "Description"));
         }
             [Fact]
         public async Task ANewElementPutOnAPanelLandsInItsObjects()
         {
-            Directory.CreateDirectory(Path.Combine(PanelPath("W3g Porch"), "Objects"));
+            Directory.CreateDirectory(Path.Combine(PanelPath("Porch"), "Objects"));
             HttpClient client = _site.NewClient();
-            WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=W3g%20Porch&guid=Porch%20light&x=30&y=40.5");
+            WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=Porch&guid=Porch%20light&x=30&y=40.5");
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
 
             await form.PostAsync(new Dictionary<string, string>(), form.Field("$Button$ImageButton"));
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            string element = Path.Combine(PanelPath("W3g Porch"), "Objects", "Porch light");
+            string element = Path.Combine(PanelPath("Porch"), "Objects", "Porch light");
             Assert.Equal("\"Button\"", Read(element, "Type"));
             Assert.Equal("30px", Read(element, "PosX"));
             Assert.Equal("40px", Read(element, "PosY"));
             Assert.Equal("True", Read(element, "EasyMode"));
-            string shown = await client.GetStringAsync("Panels/Computer/Panel/ShowPanel.aspx?Panel=W3g%20Porch");
+            string shown = await client.GetStringAsync("Panels/Computer/Panel/ShowPanel.aspx?Panel=Porch");
             Assert.Contains("data-entryname=\"Porch light\"", shown);
         }
 
         [Fact]
         public async Task AnElementOutsideThePanelIsRefused()
         {
-            HttpResponseMessage response = await _site.NewClient().GetAsync("Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=W3g%20Porch&guid=..%2F..%2FOther&x=1&y=1");
+            HttpResponseMessage response = await _site.NewClient().GetAsync("Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=Porch&guid=..%2F..%2FOther&x=1&y=1");
 
             Assert.NotEqual(HttpStatusCode.OK, response.StatusCode);
         }
@@ -91,9 +91,9 @@ namespace ChallengerNET.Tests.Panels
         [Fact]
         public async Task ThePanelSettingsAreSaved()
         {
-            _site.WriteProperty("Panels/PC_Web/W3g Garage", "Description", "Garage");
+            _site.WriteProperty("Panels/PC_Web/Garage", "Description", "Garage");
             HttpClient client = _site.NewClient();
-            WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/SetPanelSettings.aspx?Panel=W3g%20Garage");
+            WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/SetPanelSettings.aspx?Panel=Garage");
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
             Assert.Contains("value=\"Garage\"", form.Body);
 
@@ -105,9 +105,9 @@ namespace ChallengerNET.Tests.Panels
             }, form.Field("ButtonSave1$ImageButton"));
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.Equal("Garage and drive", Read(PanelPath("W3g Garage"), "Description"));
-            Assert.Equal("5000", Read(PanelPath("W3g Garage"), "PanelRefreshInMs"));
-            Assert.Equal("False", Read(PanelPath("W3g Garage"), "DisplayOnPDA"));
+            Assert.Equal("Garage and drive", Read(PanelPath("Garage"), "Description"));
+            Assert.Equal("5000", Read(PanelPath("Garage"), "PanelRefreshInMs"));
+            Assert.Equal("False", Read(PanelPath("Garage"), "DisplayOnPDA"));
         }
     }
 }

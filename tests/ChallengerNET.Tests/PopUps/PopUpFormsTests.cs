@@ -44,9 +44,9 @@ namespace ChallengerNET.Tests.PopUps
         [Fact]
         public async Task TheIconPopUpListsTheIconChosenSoFarWhereItsOkReadsIt()
         {
-            string page = await _site.NewClient().GetStringAsync("Panels/Computer/Assistants/Common/PopUpChooseIcon.aspx?housebase=.&picture=S37b.png");
+            string page = await _site.NewClient().GetStringAsync("Panels/Computer/Assistants/Common/PopUpChooseIcon.aspx?housebase=.&picture=Chosen.png");
 
-            Assert.Matches("<select class=\"image-picker\" id=\"imagepicker\">\\s*<option [^>]*value='S37b.png'>S37b.png</option>", page);
+            Assert.Matches("<select class=\"image-picker\" id=\"imagepicker\">\\s*<option [^>]*value='Chosen.png'>Chosen.png</option>", page);
             Assert.Contains("saveAndHideIconChooser($('#imagepicker').find(':selected').text())", page.Replace("&#39;", "'"));
         }
     }

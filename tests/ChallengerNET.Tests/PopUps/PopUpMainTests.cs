@@ -54,16 +54,16 @@ namespace ChallengerNET.Tests.PopUps
         [Fact]
         public async Task TheAssistedEditorSavesAndClosesThroughAFunctionTheSiteDefines()
         {
-            _site.WriteProperty("Panels/PC_Web/Default_Panel/Objects/S37Button", "Type", "\"Button\"");
-            _site.WriteProperty("Panels/PC_Web/Default_Panel/Objects/S37Button", "EasyMode", "True");
+            _site.WriteProperty("Panels/PC_Web/Default_Panel/Objects/AssistedButton", "Type", "\"Button\"");
+            _site.WriteProperty("Panels/PC_Web/Default_Panel/Objects/AssistedButton", "EasyMode", "True");
             HttpClient client = _site.NewClient();
-            WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpAssistedPanelEdit.aspx?Panel=Default_Panel&guid=S37Button");
+            WebForm form = await WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpAssistedPanelEdit.aspx?Panel=Default_Panel&guid=AssistedButton");
 
             // A browser sends nothing for the empty who/what lists.
-            var values = new Dictionary<string, string> { [form.Field("TextBoxText")] = "S37 Lamp", [form.Field("DropDownWho")] = null, [form.Field("DropDownWhat")] = null };
+            var values = new Dictionary<string, string> { [form.Field("TextBoxText")] = "Desk Lamp", [form.Field("DropDownWho")] = null, [form.Field("DropDownWhat")] = null };
             await form.PostAsync(values, form.Field("ButtonSave$ImageButton"));
 
-            Assert.Equal("\"S37 Lamp\"", File.ReadAllText(Path.Combine(_site.DataRoot, "Panels/PC_Web/Default_Panel/Objects/S37Button/Text.txt")).Trim('\uFEFF'));
+            Assert.Equal("\"Desk Lamp\"", File.ReadAllText(Path.Combine(_site.DataRoot, "Panels/PC_Web/Default_Panel/Objects/AssistedButton/Text.txt")).Trim('\uFEFF'));
             Assert.Contains("parent.hideContentBlocked();parent.hideMainPopUp();", form.Body);
             Assert.Contains("function hideContentBlocked(", await client.GetStringAsync("scripts/altavio.js"));
         }

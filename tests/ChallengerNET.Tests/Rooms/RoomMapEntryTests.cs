@@ -44,7 +44,7 @@ namespace ChallengerNET.Tests.Rooms
         [Fact]
         public async Task ANewRoomIsAddedToTheMap()
         {
-            string[] rooms = await AddRoomAsync("W3gGround", "Pantry");
+            string[] rooms = await AddRoomAsync("Downstairs", "Pantry");
 
             Assert.Contains("Pantry", rooms);
         }
@@ -52,9 +52,9 @@ namespace ChallengerNET.Tests.Rooms
         [Fact]
         public async Task ARoomTheMapHasAlreadyIsNotAddedAgain()
         {
-            string[] rooms = await AddRoomAsync("W3gUpper", "w3gupper kitchen");
+            string[] rooms = await AddRoomAsync("Loft", "loft kitchen");
 
-            Assert.DoesNotContain("w3gupper kitchen", rooms);
+            Assert.DoesNotContain("loft kitchen", rooms);
         }
     }
 }

@@ -29,18 +29,18 @@ namespace ChallengerNET.Tests.Rooms
         [Fact]
         public async Task TheRoomsAreListedAndARoomChosenForADeviceIsSaved()
         {
-            _site.WriteProperty(Path.Combine("Maps", "W3eFloor"), "Rooms", "W3e Kitchen\r\nW3e Hall");
+            _site.WriteProperty(Path.Combine("Maps", "Apartment"), "Rooms", "Apartment kitchen\r\nApartment hall");
             HttpClient client = _site.NewClient();
 
             string page = await client.GetStringAsync(RoomsPage);
-            Assert.Contains("value=\"W3e Kitchen\" name=\"ctl00$ContentPlaceHolder$", page);
-            Assert.Contains("value=\"W3e Hall\" name=\"ctl00$ContentPlaceHolder$", page);
+            Assert.Contains("value=\"Apartment kitchen\" name=\"ctl00$ContentPlaceHolder$", page);
+            Assert.Contains("value=\"Apartment hall\" name=\"ctl00$ContentPlaceHolder$", page);
 
             // The room picker in SampleRelais's row of the devices without a room.
             string picker = Regex.Match(page, "name=\"([^\"]*RoomDropDownList)\"(?:(?!<select).)*?SampleRelais", RegexOptions.Singleline).Groups[1].Value;
             var fields = new Dictionary<string, string>
             {
-                [picker] = "W3e Hall",
+                [picker] = "Apartment hall",
                 ["ctl00$ContentPlaceHolder$SaveRoomAssignments"] = "",
                 ["__VIEWSTATE"] = Hidden(page, "__VIEWSTATE"),
                 ["__EVENTVALIDATION"] = Hidden(page, "__EVENTVALIDATION"),
@@ -49,7 +49,7 @@ namespace ChallengerNET.Tests.Rooms
             HttpResponseMessage response = await client.PostAsync(RoomsPage, new StringContent(string.Join("&", fields.Select(field => WebUtility.UrlEncode(field.Key) + "=" + WebUtility.UrlEncode(field.Value))), Encoding.UTF8, "application/x-www-form-urlencoded"));
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Equal("W3e Hall", File.ReadAllText(Path.Combine(_site.DataRoot, "Actors", "Relais", "SampleRelais", "Room.txt")).Trim('\uFEFF'));
+            Assert.Equal("Apartment hall", File.ReadAllText(Path.Combine(_site.DataRoot, "Actors", "Relais", "SampleRelais", "Room.txt")).Trim('\uFEFF'));
         }
 
         private static string Hidden(string page, string id)
