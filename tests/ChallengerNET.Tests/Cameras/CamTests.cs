@@ -24,14 +24,14 @@ namespace ChallengerNET.Tests.Cameras
         [Fact]
         public async Task TheCamerasLastPictureIsAnswered()
         {
-            string camera = Path.Combine(_site.DataRoot, "Sensors", "Cameras", "W3fCam");
+            string camera = Path.Combine(_site.DataRoot, "Sensors", "Cameras", "Driveway");
             Directory.CreateDirectory(camera);
             using (var picture = new Bitmap(120, 90))
             {
                 picture.Save(Path.Combine(camera, "StandPic_Picture.jpg"), ImageFormat.Jpeg);
             }
 
-            using (Image answer = await Get("W3fCam"))
+            using (Image answer = await Get("Driveway"))
             {
                 Assert.Equal(new Size(120, 90), answer.Size);
             }
@@ -40,7 +40,7 @@ namespace ChallengerNET.Tests.Cameras
         [Fact]
         public async Task AnUnknownCameraGetsTheMessagePicture()
         {
-            using (Image answer = await Get("W3fNoSuchCam"))
+            using (Image answer = await Get("NoSuchCam"))
             {
                 Assert.Equal(new Size(640, 480), answer.Size);
             }

@@ -26,7 +26,7 @@ namespace ChallengerNET.Tests.Cloud
         [Fact]
         public async Task ThePageListsTheRelaysToShare()
         {
-            _site.WriteProperty("Actors/Relais/Share relay W11e", "Description", "Terrace lights");
+            _site.WriteProperty("Actors/Relais/Terrace relay", "Description", "Terrace lights");
 
             string page = await new AssistantClient(_site).Get(Page);
 
@@ -36,18 +36,18 @@ namespace ChallengerNET.Tests.Cloud
         [Fact]
         public async Task SharingARelayWithAlexaIsKept()
         {
-            _site.WriteProperty("Actors/Relais/Alexa relay W11e", "Description", "Porch");
+            _site.WriteProperty("Actors/Relais/Porch relay", "Description", "Porch");
 
-            string answer = await Update("r", "Alexa relay W11e");
+            string answer = await Update("r", "Porch relay");
 
             Assert.Equal("{\"d\":true}", answer);
-            Assert.Contains("Alexa relay W11e;True;", File.ReadAllText(Path.Combine(_site.DataRoot, "Controls", "Sharing", "Alexa.txt")));
+            Assert.Contains("Porch relay;True;", File.ReadAllText(Path.Combine(_site.DataRoot, "Controls", "Sharing", "Alexa.txt")));
         }
 
         [Fact]
         public async Task AnUnknownKindOfElementIsNotShared()
         {
-            string answer = await Update("x", "Alexa relay W11e");
+            string answer = await Update("x", "Porch relay");
 
             Assert.Equal("{\"d\":false}", answer);
         }

@@ -27,13 +27,13 @@ namespace ChallengerNET.Tests.Devices
         [Fact]
         public async Task SwitchingOneDirectorToCoolingAsksAndTheAllButtonSetsTheOthers()
         {
-            foreach (string director in new[] { "Actors/Directors/S45 hall", "Actors/Directors/S45 attic" })
+            foreach (string director in new[] { "Actors/Directors/Hall cooling", "Actors/Directors/Attic cooling" })
             {
                 _site.WriteProperty(director, "DirectorLocal", "0");
                 _site.WriteProperty(director, "IsCooling", "0");
                 _site.WriteProperty(director, "IsHeating", "1");
             }
-            const string url = "Panels/Computer/Assistants/SetDirector/ConfigDirector.aspx?entryname=S45+hall";
+            const string url = "Panels/Computer/Assistants/SetDirector/ConfigDirector.aspx?entryname=Hall+cooling";
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(url);
             string coolingOn = Regex.Match(page, "name=\"([^\"]*BoolIsCooling\\$BoolOnButton)\"").Groups[1].Value;
@@ -57,22 +57,22 @@ namespace ChallengerNET.Tests.Devices
             }
             string saved = await SitePost.Answer(await SitePost.Click(client, url, page, Tab + "ButtonSave1$ImageButton", state));
             Assert.Matches(@"confirmRestart\('[^']*ButtonIsCoolingAll_ImageButton', '[^']*', '[^']*ButtonIsCoolingSingle_ImageButton'\);", saved);
-            Assert.Equal("0", ConfigPage.Read(_site, "Actors/Directors/S45 attic", "IsCooling"));
+            Assert.Equal("0", ConfigPage.Read(_site, "Actors/Directors/Attic cooling", "IsCooling"));
 
             string all = Regex.Match(saved, "name=\"([^\"]*ButtonIsCoolingAll\\$ImageButton)\"").Groups[1].Value;
             await SitePost.Answer(await SitePost.Click(client, url, saved, all));
 
-            Assert.Equal("True", ConfigPage.Read(_site, "Actors/Directors/S45 hall", "IsCooling"));
-            Assert.Equal("True", ConfigPage.Read(_site, "Actors/Directors/S45 attic", "IsCooling"));
-            Assert.Equal("False", ConfigPage.Read(_site, "Actors/Directors/S45 attic", "IsHeating"));
+            Assert.Equal("True", ConfigPage.Read(_site, "Actors/Directors/Hall cooling", "IsCooling"));
+            Assert.Equal("True", ConfigPage.Read(_site, "Actors/Directors/Attic cooling", "IsCooling"));
+            Assert.Equal("False", ConfigPage.Read(_site, "Actors/Directors/Attic cooling", "IsHeating"));
         }
 
         [Fact]
         public async Task TheRecordsPageLoadsTheTableHeadPlugInBeforeItsCall()
         {
-            _site.WriteProperty("Controls/LogAndRecord/S45Cam", "DataPath", "S45Cam");
+            _site.WriteProperty("Controls/LogAndRecord/Carport", "DataPath", "Carport");
             HttpClient client = _site.NewClient();
-            string page = await client.GetStringAsync("Panels/Computer/Assistants/LogAndRecord/Records.aspx?LogInstance=S45Cam");
+            string page = await client.GetStringAsync("Panels/Computer/Assistants/LogAndRecord/Records.aspx?LogInstance=Carport");
 
             int jquery = page.IndexOf("<script src=\"./../../../../scripts/jquery/jquery-2.1.4.min.js\"", StringComparison.Ordinal);
             int plugIn = page.IndexOf("<script src=\"/Visi2/scripts/jquery/jquery.tableheadfixer.js\"", StringComparison.Ordinal);

@@ -23,31 +23,31 @@ namespace ChallengerNET.Tests.Documentation
         [Fact]
         public async Task TheSheetLabelsTheButtonsOfTheBuildingPartAsked()
         {
-            _site.WriteProperty("Sensors/Switch/W11fEntrance", "PosP", "W11fFloor");
-            _site.WriteProperty("Sensors/Switch/W11fEntrance", "PDT_Loc_Location_Num", "7");
-            _site.WriteProperty("Sensors/Switch/W11fEntrance", "PDT_Loc_Location_Desc", "W11f entrance hall");
-            _site.WriteProperty("Sensors/Switch/W11fCellar", "PosP", "W11fCellar");
-            _site.WriteProperty("Sensors/Switch/W11fCellar", "PDT_Loc_Location_Num", "8");
-            _site.WriteProperty("Sensors/Switch/W11fCellar", "PDT_Loc_Location_Desc", "W11f cellar stairs");
+            _site.WriteProperty("Sensors/Switch/Entrance switch", "PosP", "Landing");
+            _site.WriteProperty("Sensors/Switch/Entrance switch", "PDT_Loc_Location_Num", "7");
+            _site.WriteProperty("Sensors/Switch/Entrance switch", "PDT_Loc_Location_Desc", "Entrance hall");
+            _site.WriteProperty("Sensors/Switch/Cellar switch", "PosP", "Basement");
+            _site.WriteProperty("Sensors/Switch/Cellar switch", "PDT_Loc_Location_Num", "8");
+            _site.WriteProperty("Sensors/Switch/Cellar switch", "PDT_Loc_Location_Desc", "Cellar stairs");
 
             HttpResponseMessage response;
             string page;
             try
             {
                 response = await _site.NewClient().GetAsync(
-                    "Panels/Computer/Assistants/Lists/Doc_Tasterbeschriftung%20-%20Feller%20Edizio%20-%20Symbol%20A.aspx?Object=Hall&PosP=W11fFloor");
+                    "Panels/Computer/Assistants/Lists/Doc_Tasterbeschriftung%20-%20Feller%20Edizio%20-%20Symbol%20A.aspx?Object=Hall&PosP=Landing");
                 page = await response.Content.ReadAsStringAsync();
             }
             finally
             {
                 // Other pages list the push-buttons too: the two are taken out again.
-                Directory.Delete(Path.Combine(_site.DataRoot, "Sensors", "Switch", "W11fEntrance"), true);
-                Directory.Delete(Path.Combine(_site.DataRoot, "Sensors", "Switch", "W11fCellar"), true);
+                Directory.Delete(Path.Combine(_site.DataRoot, "Sensors", "Switch", "Entrance switch"), true);
+                Directory.Delete(Path.Combine(_site.DataRoot, "Sensors", "Switch", "Cellar switch"), true);
             }
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Contains("W11f entrance hall", page);
-            Assert.DoesNotContain("W11f cellar stairs", page);
+            Assert.Contains("Entrance hall", page);
+            Assert.DoesNotContain("Cellar stairs", page);
         }
     }
 }

@@ -28,16 +28,16 @@ namespace ChallengerNET.Tests.Documentation
         [Fact]
         public async Task TheDescriptionListsTheSectionsDevicesWithTheirFunction()
         {
-            _site.WriteProperty("Actors/Relais/Doc relay W11e", "PosP", "Doc section W11e");
-            _site.WriteProperty("Actors/Relais/Doc relay W11e", "Description", "Pond pump");
-            _site.WriteProperty("Actors/Relais/Doc relay W11e", "PDT_FuncDesc", "Runs from dawn to dusk");
-            _site.WriteProperty("Actors/Relais/Other relay W11e", "PosP", "Elsewhere");
+            _site.WriteProperty("Actors/Relais/Pond relay", "PosP", "Pond section");
+            _site.WriteProperty("Actors/Relais/Pond relay", "Description", "Pond pump");
+            _site.WriteProperty("Actors/Relais/Pond relay", "PDT_FuncDesc", "Runs from dawn to dusk");
+            _site.WriteProperty("Actors/Relais/Elsewhere relay", "PosP", "Elsewhere");
 
-            string page = await new AssistantClient(_site).Get(AssistantClient.Assistants + "Lists/Doc_Funktionsbeschrieb_V1.aspx?Object=Anlage&PosP=Doc+section+W11e&Version=1");
+            string page = await new AssistantClient(_site).Get(AssistantClient.Assistants + "Lists/Doc_Funktionsbeschrieb_V1.aspx?Object=Anlage&PosP=Pond+section&Version=1");
 
             Assert.Contains("Pond pump", page);
             Assert.Contains("Runs from dawn to dusk", page);
-            Assert.DoesNotContain("Other relay W11e", page);
+            Assert.DoesNotContain("Elsewhere relay", page);
         }
     }
 }

@@ -35,7 +35,7 @@ namespace ChallengerNET.Tests.Energy
         [Fact]
         public async Task TheEnergyFlowShowsTheWeekValuesOfItsSolarSensor()
         {
-            HBMeteoHistoryAvro history = Meteo("W9gSolar", "kW", "3.5");
+            HBMeteoHistoryAvro history = Meteo("Solar panels", "kW", "3.5");
             DateTime day = DateTime.UtcNow.Date.AddDays(-2);
             history.WriteRecord(new HBValueRecord { Timestamp = day.AddHours(10), Value = 2 }, day.AddHours(10));
             history.WriteRecord(new HBValueRecord { Timestamp = day.AddHours(34), Value = 4 }, day.AddHours(34));
@@ -43,7 +43,7 @@ namespace ChallengerNET.Tests.Energy
             {
                 _site.WriteProperty("Controls/EnergyFlow", name, "");
             }
-            _site.WriteProperty("Controls/EnergyFlow", "MeteoSol", "W9gSolar");
+            _site.WriteProperty("Controls/EnergyFlow", "MeteoSol", "Solar panels");
 
             string page = await _site.NewClient().GetStringAsync("Panels/Computer/Assistants/Energy/EnergyFlow.aspx");
 
@@ -58,9 +58,9 @@ namespace ChallengerNET.Tests.Energy
         {
             // The same moment for both: one point, 900 kWmin bought (the grid inverted) of 3600 used.
             DateTime now = DateTime.UtcNow.AddMinutes(-1);
-            Meteo("W9gMains", "W", "-900000").WriteRecord(new HBValueRecord { Timestamp = now, Value = -900000 }, now);
-            Meteo("W9gHome", "W", "3600000").WriteRecord(new HBValueRecord { Timestamp = now, Value = 3600000 }, now);
-            _site.WriteProperty("Controls/ProductionConsumption", "Meteos", "W9gMains;true\nW9gHome");
+            Meteo("Mains meter", "W", "-900000").WriteRecord(new HBValueRecord { Timestamp = now, Value = -900000 }, now);
+            Meteo("House use", "W", "3600000").WriteRecord(new HBValueRecord { Timestamp = now, Value = 3600000 }, now);
+            _site.WriteProperty("Controls/ProductionConsumption", "Meteos", "Mains meter;true\nHouse use");
 
             string page = await _site.NewClient().GetStringAsync("mobile/Assistants/EnergyFlow.aspx");
 
@@ -71,9 +71,9 @@ namespace ChallengerNET.Tests.Energy
         [Fact]
         public async Task TheMobileEnergyFlowsValuesAnswerTheFixedLineWhenFourSensorsAreNotConfigured()
         {
-            Meteo("W9gMains", "W", "-900000");
-            Meteo("W9gHome", "W", "3600000");
-            _site.WriteProperty("Controls/ProductionConsumption", "Meteos", "W9gMains;true\nW9gHome");
+            Meteo("Mains meter", "W", "-900000");
+            Meteo("House use", "W", "3600000");
+            _site.WriteProperty("Controls/ProductionConsumption", "Meteos", "Mains meter;true\nHouse use");
 
             HttpResponseMessage response = await _site.NewClient().PostAsync("mobile/Assistants/EnergyFlow.aspx/UpdateValues",
                 new StringContent("{}", Encoding.UTF8, "application/json"));

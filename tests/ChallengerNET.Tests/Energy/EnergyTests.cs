@@ -34,14 +34,14 @@ namespace ChallengerNET.Tests.Energy
         [Fact]
         public async Task TheChosenSolarSensorIsSavedAndAScaleWithoutNumberStoresNought()
         {
-            Meteo("W9fSolar", "kW", "3.5");
+            Meteo("Solar", "kW", "3.5");
             HttpClient client = _site.NewClient();
 
             await Send(client, Energy + "ConfigEnergyFlow.aspx", null, @"ButtonSave1\$ImageButton",
-                new Dictionary<string, string> { [@"ListBoxSol"] = "W9fSolar", [@"TextBoxMaxForScale"] = "many" });
+                new Dictionary<string, string> { [@"ListBoxSol"] = "Solar", [@"TextBoxMaxForScale"] = "many" });
 
             string node = Path.Combine(_site.DataRoot, "Controls", "EnergyFlow");
-            Assert.Equal("W9fSolar", File.ReadAllText(Path.Combine(node, "MeteoSol.txt")).TrimStart('\uFEFF'));
+            Assert.Equal("Solar", File.ReadAllText(Path.Combine(node, "MeteoSol.txt")).TrimStart('\uFEFF'));
             Assert.Equal("0", File.ReadAllText(Path.Combine(node, "MaxForScale.txt")).TrimStart('\uFEFF'));
         }
 
@@ -59,10 +59,10 @@ namespace ChallengerNET.Tests.Energy
         [Fact]
         public async Task TheEnergyDataPageSendsASensorsHistory()
         {
-            Meteo("W9fGrid", "kW", "2.75");
-            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "W9fGrid")).UpdateHistoryValues();
+            Meteo("Grid", "kW", "2.75");
+            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "Grid")).UpdateHistoryValues();
 
-            string answer = await GetMeteoData("{\\\"meteoEntryName\\\":\\\"W9fGrid\\\",\\\"date\\\":\\\"" + System.DateTime.Now.AddMinutes(1).ToString("s")
+            string answer = await GetMeteoData("{\\\"meteoEntryName\\\":\\\"Grid\\\",\\\"date\\\":\\\"" + System.DateTime.Now.AddMinutes(1).ToString("s")
                 + "\\\",\\\"timeSpan\\\":\\\"TwoHours\\\",\\\"aggregate\\\":\\\"Mean\\\"}");
 
             Assert.Contains("2.75", answer);
@@ -72,7 +72,7 @@ namespace ChallengerNET.Tests.Energy
         [Fact]
         public async Task TheEnergyDataPageRefusesASensorThatIsNotThere()
         {
-            string answer = await GetMeteoData("{\\\"meteoEntryName\\\":\\\"W9fNowhere\\\"}");
+            string answer = await GetMeteoData("{\\\"meteoEntryName\\\":\\\"Nowhere\\\"}");
 
             Assert.Contains("Invalid EntryName for Meteo", answer);
         }
@@ -80,17 +80,17 @@ namespace ChallengerNET.Tests.Energy
         [Fact]
         public async Task TheOverviewChartsTodaysValuesOfItsSensors()
         {
-            Meteo("W9fMains", "W", "1500");
-            Meteo("W9fHome", "W", "900");
-            _site.WriteProperty("Controls/ProductionConsumption", "Meteos", "W9fMains;true\nW9fHome");
-            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "W9fMains")).UpdateHistoryValues();
-            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "W9fHome")).UpdateHistoryValues();
+            Meteo("Mains", "W", "1500");
+            Meteo("Household", "W", "900");
+            _site.WriteProperty("Controls/ProductionConsumption", "Meteos", "Mains;true\nHousehold");
+            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "Mains")).UpdateHistoryValues();
+            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "Household")).UpdateHistoryValues();
 
             string page = await _site.NewClient().GetStringAsync(Energy + "Energy.aspx");
 
             Assert.Contains("drawArea('energyOverview'", page);
             // Both sensors' points: the home's value counts from its own record on (0 before).
-            Assert.Matches(@"&W9fMains\|-1500\*W9fHome\|(900|0;[^']*\|-1500\*\|900)'", page);
+            Assert.Matches(@"&Mains\|-1500\*Household\|(900|0;[^']*\|-1500\*\|900)'", page);
         }
 
         [Fact]

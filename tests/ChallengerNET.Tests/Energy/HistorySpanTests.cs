@@ -41,10 +41,10 @@ namespace ChallengerNET.Tests.Energy
         [Fact]
         public async Task TheEnergyMonitorsWeekButtonGetsTheSensorsValues()
         {
-            Meteo("W9hGrid", 4.25f);
+            Meteo("Grid feed", 4.25f);
             Assert.Contains("value=\"Week\"", await _site.NewClient().GetStringAsync(Assistants + "Energy/EnergyMonitor.aspx"));
 
-            string answer = await Post(Assistants + "Energy/AjaxEnergy.aspx/GetMeteoData", "data", "{\\\"meteoEntryName\\\":\\\"W9hGrid\\\",\\\"date\\\":\\\""
+            string answer = await Post(Assistants + "Energy/AjaxEnergy.aspx/GetMeteoData", "data", "{\\\"meteoEntryName\\\":\\\"Grid feed\\\",\\\"date\\\":\\\""
                 + DateTime.Today.AddDays(-3).ToString("s") + "\\\",\\\"timeSpan\\\":\\\"Week\\\",\\\"offset\\\":\\\"0\\\",\\\"aggregate\\\":\\\"Max\\\"}");
 
             Assert.Contains("4.25", answer);
@@ -54,10 +54,10 @@ namespace ChallengerNET.Tests.Energy
         [Fact]
         public async Task TheWeatherGraphsSevenDaysSendTheHistory()
         {
-            Meteo("W9hGarden", 47);
+            Meteo("Garden temperature", 47);
 
             string answer = await Post(Assistants + "SetMeteo/MeteoWebService.aspx/GetDataForDuration", "meteoData",
-                "{\\\"meteoEntryName\\\":\\\"W9hGarden\\\",\\\"SelectedTimeSpan\\\":\\\"SevenDays\\\"}");
+                "{\\\"meteoEntryName\\\":\\\"Garden temperature\\\",\\\"SelectedTimeSpan\\\":\\\"SevenDays\\\"}");
 
             Assert.Contains("|47", answer);
         }

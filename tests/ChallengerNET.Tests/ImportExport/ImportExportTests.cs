@@ -24,7 +24,7 @@ namespace ChallengerNET.Tests.ImportExport
         public ImportExportTests(SiteFixture site)
         {
             _site = site;
-            string template = Path.Combine(Path.GetDirectoryName(site.DataRoot), "Templates", "Actors.W11f.Relay");
+            string template = Path.Combine(Path.GetDirectoryName(site.DataRoot), "Templates", "Actors.Exported.Relay");
             Directory.CreateDirectory(template);
             File.WriteAllText(Path.Combine(template, "ActValue.txt"), "0");
             File.WriteAllText(Path.Combine(template, "Description.txt"), string.Empty);
@@ -39,7 +39,7 @@ namespace ChallengerNET.Tests.ImportExport
             string page = await client.GetStringAsync(Folder + "ImportExport.aspx");
             var form = Fields(page);
             form[Name(page, "ListBoxFunctions")] = function;
-            form[Name(page, "ListBoxDevice")] = "W11f";
+            form[Name(page, "ListBoxDevice")] = "Exported";
             form[Name(page, "ButtonNext$ImageButton") + ".x"] = "5";
             form[Name(page, "ButtonNext$ImageButton") + ".y"] = "5";
             HttpResponseMessage response = await client.PostAsync(Folder + "ImportExport.aspx", new FormUrlEncodedContent(form));
@@ -90,19 +90,19 @@ namespace ChallengerNET.Tests.ImportExport
         [Fact]
         public async Task ACsvExportedAndImportedAgainGivesTheSameNodes()
         {
-            _site.WriteProperty("Actors/W11f/Cellar_pump", "Description", "Pump in the cellar");
-            _site.WriteProperty("Actors/W11f/Porch_light", "Description", "Light by the door");
+            _site.WriteProperty("Actors/Exported/Cellar_pump", "Description", "Pump in the cellar");
+            _site.WriteProperty("Actors/Exported/Porch_light", "Description", "Light by the door");
             HttpClient client = _site.NewClient();
 
             // export: [Node-Name] (preset) and Description
             string export = await Next(client, "CSVEXport");
-            Assert.EndsWith("CSVExport.aspx?function=CSVEXport&category=Actors&device=W11f", export);
+            Assert.EndsWith("CSVExport.aspx?function=CSVEXport&category=Actors&device=Exported", export);
             string step1 = await client.GetStringAsync(export);
             string step2 = await (await Click(client, export, step1, "Button2", new Dictionary<string, string> { { "ListBoxAttr2", "Description" } })).Content.ReadAsStringAsync();
             string csv = await (await Click(client, export, step2, "ButtonDownloadCSV", new Dictionary<string, string>())).Content.ReadAsStringAsync();
             Assert.True(csv.StartsWith("[Node-Name];Description"), csv);
-            Directory.Delete(Path.Combine(_site.DataRoot, "Actors", "W11f", "Cellar_pump"), true);
-            Directory.Delete(Path.Combine(_site.DataRoot, "Actors", "W11f", "Porch_light"), true);
+            Directory.Delete(Path.Combine(_site.DataRoot, "Actors", "Exported", "Cellar_pump"), true);
+            Directory.Delete(Path.Combine(_site.DataRoot, "Actors", "Exported", "Porch_light"), true);
 
             // import the same file: template, node-name column, Description to Description
             string import = await Next(client, "CSVImport");
@@ -120,7 +120,7 @@ namespace ChallengerNET.Tests.ImportExport
             step2 = await (await client.PostAsync(import, upload)).Content.ReadAsStringAsync();
 
             form = Fields(step2);
-            form[Name(step2, "ListBoxStandardTemplate")] = "Actors.W11f.Relay";
+            form[Name(step2, "ListBoxStandardTemplate")] = "Actors.Exported.Relay";
             form["__EVENTTARGET"] = Name(step2, "ListBoxStandardTemplate");
             string withTemplate = await (await client.PostAsync(import, new FormUrlEncodedContent(form))).Content.ReadAsStringAsync();
             HttpResponseMessage done = await Click(client, import, withTemplate, "Button2", new Dictionary<string, string>
@@ -133,9 +133,9 @@ namespace ChallengerNET.Tests.ImportExport
             Assert.Equal(HttpStatusCode.OK, done.StatusCode);
 
             var assistantClient = new AssistantClient(_site);
-            Assert.Equal("Pump in the cellar", assistantClient.Read("Actors/W11f/Cellar_pump", "Description"));
-            Assert.Equal("Light by the door", assistantClient.Read("Actors/W11f/Porch_light", "Description"));
-            Assert.Equal(2, Directory.GetDirectories(Path.Combine(_site.DataRoot, "Actors", "W11f")).Length);
+            Assert.Equal("Pump in the cellar", assistantClient.Read("Actors/Exported/Cellar_pump", "Description"));
+            Assert.Equal("Light by the door", assistantClient.Read("Actors/Exported/Porch_light", "Description"));
+            Assert.Equal(2, Directory.GetDirectories(Path.Combine(_site.DataRoot, "Actors", "Exported")).Length);
         }
     }
 }

@@ -21,11 +21,11 @@ namespace ChallengerNET.Tests.InsertElement
         [Fact]
         public async Task TheOblerioPageListsTheOblerioControllersFound()
         {
-            _site.WriteProperty("Interface/Oblerio W11f", "Type", "oblerio.galrator");
+            _site.WriteProperty("Interface/Oblerio gateway", "Type", "oblerio.galrator");
 
             string page = await new AssistantClient(_site).Get(AssistantClient.Assistants + "InsertElement/OblerioPage.aspx?Map=Ground");
 
-            Assert.Contains("data-interfacename=\"Oblerio W11f\"", page);
+            Assert.Contains("data-interfacename=\"Oblerio gateway\"", page);
             Assert.Contains("ShowMap.aspx?Map=Ground", page);
         }
 

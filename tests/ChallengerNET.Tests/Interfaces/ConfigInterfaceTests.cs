@@ -24,15 +24,15 @@ namespace ChallengerNET.Tests.Interfaces
         [Fact]
         public async Task SavingAKnxInterfaceKeepsItsConnectionAndWritesTheNewName()
         {
-            _site.WriteProperty("Interface/KNX W11e", "Type", "KNX.Falcon");
-            _site.WriteProperty("Interface/KNX W11e", "ConnectionGID", "13bec8e3-969d-4604-83f4-5ebf418e54f6");
-            _site.WriteProperty("Interface/KNX W11e", "ConnectionParameter", "Name='Router';IpAddr='127.0.0.1';Port='3671'");
+            _site.WriteProperty("Interface/KNX router", "Type", "KNX.Falcon");
+            _site.WriteProperty("Interface/KNX router", "ConnectionGID", "13bec8e3-969d-4604-83f4-5ebf418e54f6");
+            _site.WriteProperty("Interface/KNX router", "ConnectionParameter", "Name='Router';IpAddr='127.0.0.1';Port='3671'");
 
-            await ConfigPage.SaveName(_site, Page + "KNX+W11e", "Garage gateway");
+            await ConfigPage.SaveName(_site, Page + "KNX+router", "Garage gateway");
 
-            Assert.Equal("Garage gateway", ConfigPage.Read(_site, "Interface/KNX W11e", "Description"));
-            Assert.Equal("13bec8e3-969d-4604-83f4-5ebf418e54f6", ConfigPage.Read(_site, "Interface/KNX W11e", "ConnectionGID"));
-            Assert.Contains("IpAddr='127.0.0.1'", ConfigPage.Read(_site, "Interface/KNX W11e", "ConnectionParameter"));
+            Assert.Equal("Garage gateway", ConfigPage.Read(_site, "Interface/KNX router", "Description"));
+            Assert.Equal("13bec8e3-969d-4604-83f4-5ebf418e54f6", ConfigPage.Read(_site, "Interface/KNX router", "ConnectionGID"));
+            Assert.Contains("IpAddr='127.0.0.1'", ConfigPage.Read(_site, "Interface/KNX router", "ConnectionParameter"));
         }
 
         [Fact]

@@ -22,34 +22,34 @@ namespace ChallengerNET.Tests.Interfaces
         [Fact]
         public async Task TheListShowsEveryInterfaceWithItsDescription()
         {
-            _site.WriteProperty("Interface/Gateway W11", "Description", "Garden gateway");
+            _site.WriteProperty("Interface/Listed gateway", "Description", "Garden gateway");
 
             string page = await new AssistantClient(_site).Get(Page);
 
-            Assert.Contains("<td>Gateway W11</td><td>Garden gateway</td>", page);
+            Assert.Contains("<td>Listed gateway</td><td>Garden gateway</td>", page);
             Assert.Contains("<td>KNX</td>", page);
         }
 
         [Fact]
         public async Task TheLogSwitchTurnsTheInterfacesAnalyzerLogOn()
         {
-            _site.WriteProperty("Interface/Logger W11", "Analyzer_LogPossible", "true");
+            _site.WriteProperty("Interface/Logger", "Analyzer_LogPossible", "true");
             var client = new AssistantClient(_site);
 
-            await client.Click(Page, "LogOnOffLogger W11$BoolOnButton");
+            await client.Click(Page, "LogOnOffLogger$BoolOnButton");
 
-            Assert.Equal("True", client.Read("Interface/Logger W11", "Analyzer_LogOn"));
+            Assert.Equal("True", client.Read("Interface/Logger", "Analyzer_LogOn"));
         }
 
         [Fact]
         public async Task TheEditButtonOpensTheInterfacesConfiguration()
         {
-            _site.WriteProperty("Interface/Edit W11", "Description", "x");
+            _site.WriteProperty("Interface/Editable", "Description", "x");
 
-            HttpResponseMessage response = await new AssistantClient(_site).Post(Page, "EditEdit W11$ImageButton");
+            HttpResponseMessage response = await new AssistantClient(_site).Post(Page, "EditEditable$ImageButton");
 
             Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
-            Assert.StartsWith("/Visi2/Panels/Computer/Assistants/Interface/ConfigInterface.aspx?interface=Edit+W11&BackAds=", response.Headers.Location.OriginalString);
+            Assert.StartsWith("/Visi2/Panels/Computer/Assistants/Interface/ConfigInterface.aspx?interface=Editable&BackAds=", response.Headers.Location.OriginalString);
         }
 
         [Fact]

@@ -18,9 +18,9 @@ namespace ChallengerNET.Tests.Interfaces
         public PopUpNewInterfaceTests(SiteFixture site)
         {
             _site = site;
-            string template = Path.Combine(Path.GetDirectoryName(site.DataRoot), "Templates", "InterfaceComputerAssistant-W11f");
+            string template = Path.Combine(Path.GetDirectoryName(site.DataRoot), "Templates", "InterfaceComputerAssistant-Fieldbus");
             Directory.CreateDirectory(template);
-            File.WriteAllText(Path.Combine(template, "Type.txt"), "W11f.Bus");
+            File.WriteAllText(Path.Combine(template, "Type.txt"), "Fieldbus.Bus");
         }
 
         [Fact]
@@ -28,28 +28,28 @@ namespace ChallengerNET.Tests.Interfaces
         {
             string answer = await new AssistantClient(_site).Click(Page, "ButtonSave$ImageButton", new Dictionary<string, string>
             {
-                { "TextBoxName", "Bus W11f" },
+                { "TextBoxName", "Bus line" },
                 { "TextBoxDescription", "Cellar bus" },
-                { "ListBoxType", "InterfaceComputerAssistant-W11f" },
+                { "ListBoxType", "InterfaceComputerAssistant-Fieldbus" },
             });
 
             Assert.Contains("ConfigInterface.aspx?interface=Bus", answer);
-            Assert.Equal("W11f.Bus", new AssistantClient(_site).Read("Interface/Bus W11f", "Type"));
+            Assert.Equal("Fieldbus.Bus", new AssistantClient(_site).Read("Interface/Bus line", "Type"));
         }
 
         [Fact]
         public async Task ATakenNameIsRefused()
         {
-            _site.WriteProperty("Interface/Taken W11f", "Type", "KNX.Falcon");
+            _site.WriteProperty("Interface/Taken bus", "Type", "KNX.Falcon");
 
             string answer = await new AssistantClient(_site).Click(Page, "ButtonSave$ImageButton", new Dictionary<string, string>
             {
-                { "TextBoxName", "Taken W11f" },
-                { "ListBoxType", "InterfaceComputerAssistant-W11f" },
+                { "TextBoxName", "Taken bus" },
+                { "ListBoxType", "InterfaceComputerAssistant-Fieldbus" },
             });
 
             Assert.DoesNotContain("ConfigInterface.aspx", answer);
-            Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Interface", "Taken W11f", "Description.txt")));
+            Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Interface", "Taken bus", "Description.txt")));
         }
     }
 }

@@ -35,20 +35,20 @@ namespace ChallengerNET.Tests.Metering
         public async Task AValueAddedByHandShowsInTheGraphsData()
         {
             const string Metering = "Panels/Computer/Assistants/Metering/ConfigMetering.aspx";
-            _site.WriteProperty("Sensors/Meters/W9fHouse", "Medium", "Heating");
+            _site.WriteProperty("Sensors/Meters/Heater", "Medium", "Heating");
             HttpClient client = _site.NewClient();
 
             string page = await Send(client, Metering + "?selectedTab=2", null, @"HeatingTab\$[^""]*AddValueManualy\$ImageButton");
             await Send(client, Metering + "?selectedTab=2", page, @"HeatingTab\$[^""]*PopUpManualEntry\$Save\$ImageButton",
                 new Dictionary<string, string> { [@"InputTextbox"] = "4321.5", [@"SelectButtons\$Selected"] = "CONSUMPTION" });
 
-            Assert.Contains("&W9fHouse Consumption|4321.5", await GraphData("W9fHouse"));
+            Assert.Contains("&Heater Consumption|4321.5", await GraphData("Heater"));
         }
 
         [Fact]
         public async Task AMeterThatIsNotThereHasNoData()
         {
-            Assert.Equal("{\"d\":\"error\"}", await GraphData("W9fNowhere"));
+            Assert.Equal("{\"d\":\"error\"}", await GraphData("NoMeter"));
         }
     }
 }

@@ -71,10 +71,10 @@ namespace ChallengerNET.Tests.Security
         {
             try
             {
-                BrowserForm form = await OpenWithNewSectionAsync("W7bGarten");
-                Assert.Equal("W7bGarten", Read("W7bGarten", "Description"));
+                BrowserForm form = await OpenWithNewSectionAsync("Garten");
+                Assert.Equal("Garten", Read("Garten", "Description"));
 
-                string row = Row(form, "W7bGarten");
+                string row = Row(form, "Garten");
                 await form.ClickAsync("ConfigTabSections$ButtonSave1", new Dictionary<string, string>
                 {
                     [row + "redundencySlection$ActValue"] = "3",
@@ -82,12 +82,12 @@ namespace ChallengerNET.Tests.Security
                     [row + "SectionPositionSlection$ActValue"] = "5",
                 });
 
-                Assert.Equal("3", Read("W7bGarten", "RedundanceCount"));
-                Assert.Equal("2,5", Read("W7bGarten", "SectionPosition"));
+                Assert.Equal("3", Read("Garten", "RedundanceCount"));
+                Assert.Equal("2,5", Read("Garten", "SectionPosition"));
             }
             finally
             {
-                DeleteSection("W7bGarten");
+                DeleteSection("Garten");
             }
         }
 
@@ -96,16 +96,16 @@ namespace ChallengerNET.Tests.Security
         {
             try
             {
-                BrowserForm form = await OpenWithNewSectionAsync("W7bTor");
-                string row = Row(form, "W7bTor");
+                BrowserForm form = await OpenWithNewSectionAsync("Tor");
+                string row = Row(form, "Tor");
                 await form.ClickAsync(row + "ButtonConfigSection");
                 await form.ClickAsync(row + "popUpEditAlarmSection$SaveClicked", new Dictionary<string, string>
                 {
                     [row + "popUpEditAlarmSection$InputTextbox"] = "Gartentor",
                     [row + "popUpEditAlarmSection$AutoResetTextBox"] = "30",
                 });
-                Assert.Equal("Gartentor", Read("W7bTor", "Description"));
-                Assert.Equal("30", Read("W7bTor", "AutoResetTimeInSec"));
+                Assert.Equal("Gartentor", Read("Tor", "Description"));
+                Assert.Equal("30", Read("Tor", "AutoResetTimeInSec"));
 
                 await form.ClickAsync(row + "ButtonConfigSection");
                 await form.ClickAsync(row + "popUpEditAlarmSection$SaveClicked", new Dictionary<string, string>
@@ -113,12 +113,12 @@ namespace ChallengerNET.Tests.Security
                     [row + "popUpEditAlarmSection$AutoResetTextBox"] = "half a minute",
                 });
 
-                Assert.Equal("30", Read("W7bTor", "AutoResetTimeInSec"));
+                Assert.Equal("30", Read("Tor", "AutoResetTimeInSec"));
                 Assert.Contains("altavioAlert(", form.Body);
             }
             finally
             {
-                DeleteSection("W7bTor");
+                DeleteSection("Tor");
             }
         }
 

@@ -84,11 +84,11 @@ namespace ChallengerNET.Tests.Security
         public async Task TheZoneTabIsClosedToALevelBelowItsRight()
         {
             _site.WriteProperty("System/Security/UserRights", "AlarmZone_Show", "5");
-            _site.WriteProperty("Sensors/MMIs/W7Alarm5/Security", "ActUserLevel", "5");
+            _site.WriteProperty("Sensors/MMIs/AlarmLevel5/Security", "ActUserLevel", "5");
             try
             {
                 HttpResponseMessage refused = await _site.NewClient().GetAsync(Page);
-                HttpResponseMessage allowed = await _site.NewClient().GetAsync(Page + "?MMIName=W7Alarm5");
+                HttpResponseMessage allowed = await _site.NewClient().GetAsync(Page + "?MMIName=AlarmLevel5");
 
                 Assert.Equal(HttpStatusCode.Redirect, refused.StatusCode);
                 Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", refused.Headers.Location.ToString());

@@ -31,35 +31,35 @@ namespace ChallengerNET.Tests.Security
         [Fact]
         public async Task SavingTheAlarmTabWritesTheInputModeAndTheAutoReset()
         {
-            _site.WriteProperty("Sensors/Alarm/W7eWindow", "Alarm1Mode", "NO");
-            _site.WriteProperty("Sensors/Alarm/W7eWindow", "AutoResetTime", "30");
+            _site.WriteProperty("Sensors/Alarm/Window", "Alarm1Mode", "NO");
+            _site.WriteProperty("Sensors/Alarm/Window", "AutoResetTime", "30");
             var form = new BrowserForm(_site.NewClient());
-            await form.GetAsync(Config + "W7eWindow");
+            await form.GetAsync(Config + "Window");
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
 
             // The switch is a plain submit button (no image button to click).
             await form.ClickAsync("NoImageButton", new Dictionary<string, string> { ["BoolAlarm1Mode$BoolOnButton"] = string.Empty });
             await form.ClickAsync("ConfigTabAlarm$ButtonSave1", new Dictionary<string, string> { ["AutoResetTextBox"] = "45" });
 
-            Assert.Equal("NC", Read("Sensors/Alarm/W7eWindow", "Alarm1Mode"));
-            Assert.Equal("45", Read("Sensors/Alarm/W7eWindow", "AutoResetTime"));
+            Assert.Equal("NC", Read("Sensors/Alarm/Window", "Alarm1Mode"));
+            Assert.Equal("45", Read("Sensors/Alarm/Window", "AutoResetTime"));
         }
 
         [Fact]
         public async Task ConnectingAnInputToAZoneAddsTheSectionCommandToItsPrograms()
         {
-            _site.WriteProperty("Sensors/Alarm/W7eGate", "Alarm1Mode", "NC");
-            string section = Path.Combine(_site.DataRoot, "Controls", "AlarmZones", "Haus", "Sections", "Alarm_W7eGate_Alarm1");
+            _site.WriteProperty("Sensors/Alarm/Gate", "Alarm1Mode", "NC");
+            string section = Path.Combine(_site.DataRoot, "Controls", "AlarmZones", "Haus", "Sections", "Alarm_Gate_Alarm1");
             try
             {
                 var form = new BrowserForm(_site.NewClient());
-                await form.GetAsync(Config + "W7eGate");
+                await form.GetAsync(Config + "Gate");
                 await form.ClickAsync("ConnectToAlarmZoneAlarm1$ButtonConnect",
                     new Dictionary<string, string> { ["ConnectToAlarmZoneAlarm1$ListBoxAlarmZones"] = "Haus" });
 
                 Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
-                Assert.Equal("AlarmSectionSet \"Haus\", \"Alarm_W7eGate_Alarm1\", 1", Read("Sensors/Alarm/W7eGate", "Prg_Alarm1"));
-                Assert.Equal("AlarmSectionSet \"Haus\", \"Alarm_W7eGate_Alarm1\", 0", Read("Sensors/Alarm/W7eGate", "Prg_Alarm1Reset"));
+                Assert.Equal("AlarmSectionSet \"Haus\", \"Alarm_Gate_Alarm1\", 1", Read("Sensors/Alarm/Gate", "Prg_Alarm1"));
+                Assert.Equal("AlarmSectionSet \"Haus\", \"Alarm_Gate_Alarm1\", 0", Read("Sensors/Alarm/Gate", "Prg_Alarm1Reset"));
                 Assert.True(Directory.Exists(section));
             }
             finally

@@ -39,12 +39,12 @@ namespace ChallengerNET.Tests.Security
             var form = new BrowserForm(_site.NewClient());
             await form.GetAsync(Identities);
             await form.ClickAsync("ButtonNewIdentity");
-            await form.ClickAsync("PopUpNewIdentity$SaveClicked", new Dictionary<string, string> { ["PopUpNewIdentity$InputTextbox"] = "W7e Alice" });
+            await form.ClickAsync("PopUpNewIdentity$SaveClicked", new Dictionary<string, string> { ["PopUpNewIdentity$InputTextbox"] = "Alice" });
 
-            Assert.NotNull(IdentityNamed("W7e Alice"));
+            Assert.NotNull(IdentityNamed("Alice"));
             await form.GetAsync(Identities);
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.Contains(">W7e Alice<", form.Body);
+            Assert.Contains(">Alice<", form.Body);
         }
 
         private string Read(string node, string name)
@@ -58,13 +58,13 @@ namespace ChallengerNET.Tests.Security
         {
             var form = new BrowserForm(_site.NewClient());
             await form.GetAsync(Categories);
-            await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "w7eguest", ["TextBoxNewValue"] = "Guest" });
+            await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "guest", ["TextBoxNewValue"] = "Guest" });
             Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
-            Assert.Contains("w7eguest=Guest", Read("Controls/Identity/Identities", "Categories"));
+            Assert.Contains("guest=Guest", Read("Controls/Identity/Identities", "Categories"));
 
             await form.GetAsync(Categories);
-            Assert.Contains(">w7eguest<", form.Body);
-            await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "w7eguest", ["TextBoxNewValue"] = "Other" });
+            Assert.Contains(">guest<", form.Body);
+            await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "guest", ["TextBoxNewValue"] = "Other" });
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
             Assert.Contains("altavioAlert(", form.Body);
             Assert.DoesNotContain("Other", Read("Controls/Identity/Identities", "Categories"));
@@ -73,25 +73,25 @@ namespace ChallengerNET.Tests.Security
         [Fact]
         public async Task TheIdentityPageGivesTheIdentityACategoryAndAnAttribute()
         {
-            _site.WriteProperty("Controls/Identity/Identities", "Categories", "w7estaff=Staff");
+            _site.WriteProperty("Controls/Identity/Identities", "Categories", "staff=Staff");
             var form = new BrowserForm(_site.NewClient());
             string page = ConfigIdentity + WebUtility.UrlEncode(Path.Combine(_site.DataRoot, Sample));
             try
             {
                 await form.GetAsync(page);
-                await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "W7eCompany", ["TextBoxNewValue"] = "ACME" });
-                Assert.Contains("W7eCompany=ACME", Read("Controls/Identity/Identities", "Attributes"));
-                Assert.Equal("ACME", Read(Sample + "/Attributes", "W7eCompany"));
+                await form.ClickAsync("NewEntry", new Dictionary<string, string> { ["TextBoxNewKey"] = "Company", ["TextBoxNewValue"] = "ACME" });
+                Assert.Contains("Company=ACME", Read("Controls/Identity/Identities", "Attributes"));
+                Assert.Equal("ACME", Read(Sample + "/Attributes", "Company"));
 
                 await form.GetAsync(page);
-                Assert.Contains(">W7eCompany<", form.Body);
-                await form.ClickAsync("EditIdentityTab$ButtonSave1", new Dictionary<string, string> { ["CategoryDropdown"] = "w7estaff" });
-                Assert.Equal("w7estaff", Read(Sample, "Category"));
+                Assert.Contains(">Company<", form.Body);
+                await form.ClickAsync("EditIdentityTab$ButtonSave1", new Dictionary<string, string> { ["CategoryDropdown"] = "staff" });
+                Assert.Equal("staff", Read(Sample, "Category"));
             }
             finally
             {
                 _site.DeleteProperty("Controls/Identity/Identities", "Attributes");
-                _site.DeleteProperty(Sample + "/Attributes", "W7eCompany");
+                _site.DeleteProperty(Sample + "/Attributes", "Company");
             }
         }
     }

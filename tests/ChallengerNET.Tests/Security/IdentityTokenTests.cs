@@ -9,21 +9,21 @@ using Xunit;
 namespace ChallengerNET.Tests.Security
 {
     /// <summary>
-    /// An identity of its own (Controls/Identity/Identities/S40bAnn): the token page's start, clicked
+    /// An identity of its own (Controls/Identity/Identities/Ann): the token page's start, clicked
     /// in the browser, starts the page's polling of the reader; saving the identity keeps its days
     /// and hours as set.
     /// </summary>
     [Collection("Site")]
     public class IdentityTokenTests
     {
-        private const string Identity = "Controls/Identity/Identities/S40bAnn";
+        private const string Identity = "Controls/Identity/Identities/Ann";
         private const string Folder = "Panels/Computer/Assistants/IdentityManagement/";
         private readonly SiteFixture _site;
 
         public IdentityTokenTests(SiteFixture site)
         {
             _site = site;
-            _site.WriteProperty(Identity, "Name", "S40b Ann");
+            _site.WriteProperty(Identity, "Name", "Ann");
         }
 
         private string IdentityPath
@@ -39,9 +39,9 @@ namespace ChallengerNET.Tests.Security
         [Fact]
         public async Task StartingAnEnrollmentStartsThePagesPolling()
         {
-            _site.WriteProperty("Sensors/Reader/S40bGate", "Description", "S40b gate");
+            _site.WriteProperty("Sensors/Reader/Front gate", "Description", "Front gate");
             HttpClient client = _site.NewClient();
-            Scenes.WebForm page = await Scenes.WebForm.OpenAsync(client, Folder + "ConfigToken.aspx?Identity=" + IdentityPath + "&ID=S40bAnn&Token=new&TokenName=Key");
+            Scenes.WebForm page = await Scenes.WebForm.OpenAsync(client, Folder + "ConfigToken.aspx?Identity=" + IdentityPath + "&ID=Ann&Token=new&TokenName=Key");
             string start = page.Field("ButtonStart$ImageButton");
             client.DefaultRequestHeaders.Add("X-MicrosoftAjax", "Delta=true");
 
@@ -49,7 +49,7 @@ namespace ChallengerNET.Tests.Security
             await page.ClickAsync(start, new Dictionary<string, string>
             {
                 ["ctl00$MainScriptManager"] = start.Substring(0, start.IndexOf("ctl01$")) + "UpdatePanelMain|" + start,
-                [page.Field("ReaderDropdown")] = "S40bGate"
+                [page.Field("ReaderDropdown")] = "Front gate"
             });
 
             Assert.Matches("Sys.UI._Timer.*\"enabled\":true", page.Html);

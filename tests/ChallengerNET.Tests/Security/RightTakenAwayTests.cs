@@ -25,7 +25,7 @@ namespace ChallengerNET.Tests.Security
         public async Task ARightRaisedAboveTheTerminalsLevelClosesThePageThatChecksIt()
         {
             var form = new BrowserForm(_site.NewClient());
-            await form.GetAsync(UserLevels + "?MMIName=W7eRights");
+            await form.GetAsync(UserLevels + "?MMIName=Rights");
             string row = Regex.Match(form.Body, "id=\"([^\"]*)_ConfigRow_TdTitle\"><span[^>]*>Security_Edit_UserRights</span>").Groups[1].Value;
             Assert.NotEqual(string.Empty, row);
 
@@ -35,7 +35,7 @@ namespace ChallengerNET.Tests.Security
                 await form.ClickAsync(row.Replace('_', '$') + "$ConfigRow$ctl00$SecurityLevelControl$ButtonLevel3");
                 Assert.Equal("3", File.ReadAllText(Path.Combine(_site.DataRoot, "System", "Security", "UserRights", "Security_Edit_UserRights.txt")).TrimStart('\uFEFF'));
 
-                await form.GetAsync(UserLevels + "?MMIName=W7eRights");
+                await form.GetAsync(UserLevels + "?MMIName=Rights");
                 Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
                 Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", form.Response.Headers.Location.ToString());
             }

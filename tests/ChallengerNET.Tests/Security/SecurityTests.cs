@@ -48,20 +48,20 @@ namespace ChallengerNET.Tests.Security
         [Fact]
         public async Task ALevelButtonSetsTheTerminalsLevel()
         {
-            WebForm form = await WebForm.OpenAsync(_site.NewClient(), Security + "SetSecurity.aspx?MMIName=W7Level");
+            WebForm form = await WebForm.OpenAsync(_site.NewClient(), Security + "SetSecurity.aspx?MMIName=Level");
             await form.ClickAsync("ButtonSecLevel2");
 
-            Assert.Equal("2", Read("Sensors/MMIs/W7Level/Security", "ActUserLevel"));
+            Assert.Equal("2", Read("Sensors/MMIs/Level/Security", "ActUserLevel"));
         }
 
         [Fact]
         public async Task ALevelOutsideTheTerminalsRangeIsRefused()
         {
-            _site.WriteProperty("Sensors/MMIs/W7Range/Security", "UserLevel_To", "3");
-            WebForm form = await WebForm.OpenAsync(_site.NewClient(), Security + "SetSecurity.aspx?MMIName=W7Range");
+            _site.WriteProperty("Sensors/MMIs/Range/Security", "UserLevel_To", "3");
+            WebForm form = await WebForm.OpenAsync(_site.NewClient(), Security + "SetSecurity.aspx?MMIName=Range");
             await form.ClickAsync("ButtonSecLevel5");
 
-            Assert.Null(Read("Sensors/MMIs/W7Range/Security", "ActUserLevel"));
+            Assert.Null(Read("Sensors/MMIs/Range/Security", "ActUserLevel"));
             Assert.Contains("altavioAlert(", form.Body);
         }
 
@@ -71,16 +71,16 @@ namespace ChallengerNET.Tests.Security
             await ChangePasswordAsync("System/Security/UserLevels/7", "", "4711");
             try
             {
-                WebForm levels = await WebForm.OpenAsync(_site.NewClient(), Security + "SetSecurity.aspx?MMIName=W7Password");
+                WebForm levels = await WebForm.OpenAsync(_site.NewClient(), Security + "SetSecurity.aspx?MMIName=Password");
                 await levels.ClickAsync("ButtonSecLevel7");
                 Assert.Contains("PopUpPassword.aspx?seclevel=7", levels.Body);
-                Assert.Null(Read("Sensors/MMIs/W7Password/Security", "ActUserLevel"));
+                Assert.Null(Read("Sensors/MMIs/Password/Security", "ActUserLevel"));
 
-                WebForm popUp = await WebForm.OpenAsync(_site.NewClient(), Security + "PopUpPassword.aspx?seclevel=7&MMIName=W7Password");
+                WebForm popUp = await WebForm.OpenAsync(_site.NewClient(), Security + "PopUpPassword.aspx?seclevel=7&MMIName=Password");
                 await popUp.ClickAsync("content$ButtonOk", new Dictionary<string, string> { ["TextBoxPassword"] = "1111" });
-                Assert.Null(Read("Sensors/MMIs/W7Password/Security", "ActUserLevel"));
+                Assert.Null(Read("Sensors/MMIs/Password/Security", "ActUserLevel"));
                 await popUp.ClickAsync("content$ButtonOk", new Dictionary<string, string> { ["TextBoxPassword"] = "4711" });
-                Assert.Equal("7", Read("Sensors/MMIs/W7Password/Security", "ActUserLevel"));
+                Assert.Equal("7", Read("Sensors/MMIs/Password/Security", "ActUserLevel"));
             }
             finally
             {

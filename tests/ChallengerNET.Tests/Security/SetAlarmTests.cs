@@ -30,22 +30,22 @@ namespace ChallengerNET.Tests.Security
         [Fact]
         public async Task TheAlarmButtonsArmAndDisarmTheSensorAndRunItsPrograms()
         {
-            _site.WriteProperty("Sensors/Alarm/W7eDoor", "Prg_Alarm1", "RelaisOn \"W7eSiren\"");
-            _site.WriteProperty("Sensors/Alarm/W7eDoor", "Prg_Alarm1Reset", "RelaisOff \"W7eSiren\"");
-            _site.WriteProperty("Actors/Relais/W7eSiren", "Description", "Siren");
+            _site.WriteProperty("Sensors/Alarm/Door", "Prg_Alarm1", "RelaisOn \"Siren\"");
+            _site.WriteProperty("Sensors/Alarm/Door", "Prg_Alarm1Reset", "RelaisOff \"Siren\"");
+            _site.WriteProperty("Actors/Relais/Siren", "Description", "Siren");
 
             var form = new BrowserForm(_site.NewClient());
-            await form.GetAsync(PopUp + "W7eDoor");
+            await form.GetAsync(PopUp + "Door");
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
             // The first button raises alarm 1, the second (next row) resets it.
             await form.ClickAsync("ContentPlaceHolder$ctl01");
-            Assert.Equal("1", Read("Sensors/Alarm/W7eDoor", "Alarm1"));
-            Assert.Equal("1", Read("Actors/Relais/W7eSiren", "ProcValue"));
+            Assert.Equal("1", Read("Sensors/Alarm/Door", "Alarm1"));
+            Assert.Equal("1", Read("Actors/Relais/Siren", "ProcValue"));
 
-            await form.GetAsync(PopUp + "W7eDoor");
+            await form.GetAsync(PopUp + "Door");
             await form.ClickAsync("ContentPlaceHolder$ctl03");
-            Assert.Equal("0", Read("Sensors/Alarm/W7eDoor", "Alarm1"));
-            Assert.Equal("0", Read("Actors/Relais/W7eSiren", "ProcValue"));
+            Assert.Equal("0", Read("Sensors/Alarm/Door", "Alarm1"));
+            Assert.Equal("0", Read("Actors/Relais/Siren", "ProcValue"));
         }
 
         [Fact]

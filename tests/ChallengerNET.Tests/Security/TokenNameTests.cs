@@ -13,7 +13,7 @@ namespace ChallengerNET.Tests.Security
     [Collection("Site")]
     public class TokenNameTests
     {
-        private const string Identity = "Controls/Identity/Identities/S47Cleo";
+        private const string Identity = "Controls/Identity/Identities/Cleo";
         private readonly SiteFixture _site;
 
         public TokenNameTests(SiteFixture site)
@@ -24,8 +24,8 @@ namespace ChallengerNET.Tests.Security
         [Fact]
         public async Task TheTypedNameReachesTheReadersEnrollCommand()
         {
-            _site.WriteProperty(Identity, "Name", "S47 Cleo");
-            _site.WriteProperty("Sensors/Reader/S47Gate", "Description", "S47 gate");
+            _site.WriteProperty(Identity, "Name", "Cleo");
+            _site.WriteProperty("Sensors/Reader/Side gate", "Description", "Side gate");
             var form = new BrowserForm(_site.NewClient());
             await form.GetAsync("Panels/Computer/Assistants/IdentityManagement/ConfigIdentity.aspx?Identity=" +
                 WebUtility.UrlEncode(Path.Combine(_site.DataRoot, Identity)));
@@ -33,9 +33,9 @@ namespace ChallengerNET.Tests.Security
             await form.ClickAsync("ButtonNewToken", new Dictionary<string, string> { ["NewTokenName"] = "R&D Key#2 a+b" });
             Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
             await form.GetAsync(form.Response.Headers.Location.ToString());
-            await form.ClickAsync("ButtonStart", new Dictionary<string, string> { ["ReaderDropdown"] = "S47Gate" });
+            await form.ClickAsync("ButtonStart", new Dictionary<string, string> { ["ReaderDropdown"] = "Side gate" });
 
-            Assert.Matches("^Enroll\\|S47Cleo\\|TK\\d{9}\\|R&D Key#2 a\\+b\\|$", _site.ReadProperty("Sensors/Reader/S47Gate", "Command"));
+            Assert.Matches("^Enroll\\|Cleo\\|TK\\d{9}\\|R&D Key#2 a\\+b\\|$", _site.ReadProperty("Sensors/Reader/Side gate", "Command"));
         }
     }
 }

@@ -7,20 +7,20 @@ using Xunit;
 namespace ChallengerNET.Tests.Security
 {
     /// <summary>
-    /// Access tokens of an identity of its own (Controls/Identity/Identities/W7eBob): ConfigToken.aspx
+    /// Access tokens of an identity of its own (Controls/Identity/Identities/Bob): ConfigToken.aspx
     /// enrolls a new token on a reader; the token rows of ConfigIdentity.aspx associate a token with
     /// a key that reads its kind.
     /// </summary>
     [Collection("Site")]
     public class TokenTests
     {
-        private const string Identity = "Controls/Identity/Identities/W7eBob";
+        private const string Identity = "Controls/Identity/Identities/Bob";
         private readonly SiteFixture _site;
 
         public TokenTests(SiteFixture site)
         {
             _site = site;
-            _site.WriteProperty(Identity, "Name", "W7e Bob");
+            _site.WriteProperty(Identity, "Name", "Bob");
         }
 
         private string IdentityPath
@@ -37,7 +37,7 @@ namespace ChallengerNET.Tests.Security
         private async Task<BrowserForm> EnrollAsync(string reader)
         {
             var form = new BrowserForm(_site.NewClient());
-            await form.GetAsync("Panels/Computer/Assistants/IdentityManagement/ConfigToken.aspx?Identity=" + IdentityPath + "&ID=W7eBob&Token=new&TokenName=Green%20card");
+            await form.GetAsync("Panels/Computer/Assistants/IdentityManagement/ConfigToken.aspx?Identity=" + IdentityPath + "&ID=Bob&Token=new&TokenName=Green%20card");
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
             await form.ClickAsync("ButtonStart", new Dictionary<string, string> { ["ReaderDropdown"] = reader });
             return form;
@@ -46,29 +46,29 @@ namespace ChallengerNET.Tests.Security
         [Fact]
         public async Task StartingAnEnrollmentSendsTheEnrollCommandToTheReader()
         {
-            _site.WriteProperty("Sensors/Reader/W7eGate", "CompatibilityKey", "RFID");
+            _site.WriteProperty("Sensors/Reader/Yard gate", "CompatibilityKey", "RFID");
 
-            await EnrollAsync("W7eGate");
+            await EnrollAsync("Yard gate");
 
-            Assert.Matches("^Enroll\\|W7eBob\\|TK\\d{9}\\|Green card\\|$", Read("Sensors/Reader/W7eGate", "Command"));
+            Assert.Matches("^Enroll\\|Bob\\|TK\\d{9}\\|Green card\\|$", Read("Sensors/Reader/Yard gate", "Command"));
         }
 
         [Fact]
         public async Task ADisabledReaderIsRefused()
         {
-            _site.WriteProperty("Sensors/Reader/W7eOff", "Disabled", "True");
+            _site.WriteProperty("Sensors/Reader/Disabled reader", "Disabled", "True");
 
-            BrowserForm form = await EnrollAsync("W7eOff");
+            BrowserForm form = await EnrollAsync("Disabled reader");
 
             Assert.Contains("altavioAlert(", form.Body);
-            Assert.Equal(string.Empty, Read("Sensors/Reader/W7eOff", "Command") ?? string.Empty);
+            Assert.Equal(string.Empty, Read("Sensors/Reader/Disabled reader", "Command") ?? string.Empty);
         }
 
         [Fact]
         public async Task ATokenIsAssociatedWithAKeyOfItsKind()
         {
-            _site.WriteProperty(Identity + "/Tokens/TK900000001", "CompatibilityKey", "W7eTag");
-            _site.WriteProperty("Controls/Identity/Keys/W7e door", "CompatibilityKey", "W7eTag");
+            _site.WriteProperty(Identity + "/Tokens/TK900000001", "CompatibilityKey", "Tag");
+            _site.WriteProperty("Controls/Identity/Keys/Door key", "CompatibilityKey", "Tag");
             var form = new BrowserForm(_site.NewClient());
             await form.GetAsync("Panels/Computer/Assistants/IdentityManagement/ConfigIdentity.aspx?Identity=" + IdentityPath);
 
@@ -76,7 +76,7 @@ namespace ChallengerNET.Tests.Security
             await form.ClickAsync("NoImageButton", new Dictionary<string, string> { ["BoolAssosiated$BoolOnButton"] = string.Empty });
             await form.ClickAsync("EditIdentityTab$ButtonSave1");
 
-            Assert.Equal("True", Read("Controls/Identity/Keys/W7e door/Association", "TK900000001"));
+            Assert.Equal("True", Read("Controls/Identity/Keys/Door key/Association", "TK900000001"));
         }
     }
 }

@@ -21,9 +21,9 @@ namespace ChallengerNET.Tests.Site
         [Fact]
         public async Task TheCameraWindowDefinesThePictureRefreshItsCodeBehindStartsAndLoadsJQueryForIt()
         {
-            _site.WriteProperty("Sensors/Cameras/S33cGate", "IsCamOn", "True");
+            _site.WriteProperty("Sensors/Cameras/Gate", "IsCamOn", "True");
 
-            string page = await _site.NewClient().GetStringAsync("Panels/Computer/Assistants/VideoCamera/CameraWindow.aspx?cam=S33cGate");
+            string page = await _site.NewClient().GetStringAsync("Panels/Computer/Assistants/VideoCamera/CameraWindow.aspx?cam=Gate");
 
             string started = Regex.Match(page, @"(UpdatePicture\w+)\(\);").Groups[1].Value;
             Assert.NotEmpty(started);

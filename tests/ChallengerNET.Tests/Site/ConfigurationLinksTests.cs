@@ -27,9 +27,9 @@ namespace ChallengerNET.Tests.Site
         [Fact]
         public async Task TheShuttersTypeButtonOpensThePopUpThatChangesTheType()
         {
-            _site.WriteProperty("Actors/Shutter/S28b blind", "ShutterType", "Shutter");
+            _site.WriteProperty("Actors/Shutter/Study blind", "ShutterType", "Shutter");
             HttpClient client = _site.NewClient();
-            Scenes.WebForm config = await Scenes.WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetStoren/ConfigShutter.aspx?entryname=S28b+blind");
+            Scenes.WebForm config = await Scenes.WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetStoren/ConfigShutter.aspx?entryname=Study+blind");
             await config.ClickAsync(config.Field("ButtonChangeShutterType$ImageButton"));
             Match link = Regex.Match(config.Html, "showPopUp\\('([^']*)'");
             Assert.True(link.Success, config.Html);
@@ -40,15 +40,15 @@ namespace ChallengerNET.Tests.Site
 
             Assert.Equal(HttpStatusCode.OK, popUp.Response.StatusCode);
             Assert.Contains("parent.hidePopUp();", popUp.Html);
-            Assert.Equal("RollerBlind", Devices.ConfigPage.Read(_site, "Actors/Shutter/S28b blind", "ShutterType"));
+            Assert.Equal("RollerBlind", Devices.ConfigPage.Read(_site, "Actors/Shutter/Study blind", "ShutterType"));
         }
 
         [Fact]
         public async Task TheRelaysConfigurationShowsItsAddress()
         {
-            _site.WriteProperty("Actors/Relais/S28b pump", "Address", "4/1/7");
+            _site.WriteProperty("Actors/Relais/Well pump", "Address", "4/1/7");
             HttpClient client = _site.NewClient();
-            string url = await ConfigLink(client, "Panels/Computer/Assistants/SetRelais/PopUpRelais.aspx?path=" + WebUtility.UrlEncode("\\Actors\\Relais\\S28b pump"));
+            string url = await ConfigLink(client, "Panels/Computer/Assistants/SetRelais/PopUpRelais.aspx?path=" + WebUtility.UrlEncode("\\Actors\\Relais\\Well pump"));
 
             Scenes.WebForm config = await Scenes.WebForm.OpenAsync(client, url);
 
@@ -96,9 +96,9 @@ namespace ChallengerNET.Tests.Site
         [Fact]
         public async Task TheMeteoTriggersBackAddressIsTheSensorsConfiguration()
         {
-            _site.WriteProperty("Sensors/Meteo/S28b roof/Triggers/Frost", "Rule", "VALUE < 0");
+            _site.WriteProperty("Sensors/Meteo/Roof frost/Triggers/Frost", "Rule", "VALUE < 0");
             HttpClient client = _site.NewClient();
-            Scenes.WebForm meteo = await Scenes.WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetMeteo/ConfigMeteo.aspx?entryname=S28b+roof");
+            Scenes.WebForm meteo = await Scenes.WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetMeteo/ConfigMeteo.aspx?entryname=Roof+frost");
             await meteo.ClickAsync(meteo.Field("newEditButtonClick"));
             Match link = Regex.Match(meteo.Html, "top\\.setUrlOfCurrentIframe\\('([^']*)'\\)");
             Assert.True(link.Success, meteo.Html);

@@ -55,26 +55,26 @@ namespace ChallengerNET.Tests.Site
             const string Edit = "Panels/Computer/Assistants/Functions/EditFunction.aspx";
             WebForm form = await WebForm.OpenAsync(_site.NewClient(), Edit + "?function=new");
             var values = BrowserFields(form.Body);
-            values[form.Field("TextBoxFunctionName")] = "S29Fn";
+            values[form.Field("TextBoxFunctionName")] = "SwitchOff";
             values[form.Field("Prg")] = "RelaisOn \"SampleRelais\"";
             await form.PostAsync(values, form.Field("ButtonSave$ImageButton"));
 
-            form = await WebForm.OpenAsync(_site.NewClient(), Edit + "?function=edit&name=S29Fn");
+            form = await WebForm.OpenAsync(_site.NewClient(), Edit + "?function=edit&name=SwitchOff");
             Assert.Contains("&lt;", Regex.Match(form.Body, "<textarea[^>]*name=\"TextBoxHttpUrl\".*?</textarea>", RegexOptions.Singleline).Value);
             values = BrowserFields(form.Body);
             values[form.Field("Prg")] = "RelaisOff \"SampleRelais\"";
             await form.PostAsync(values, form.Field("ButtonSave$ImageButton"));
 
             Assert.Equal(HttpStatusCode.Redirect, form.Response.StatusCode);
-            Assert.Equal("RelaisOff \"SampleRelais\"", Read("Controls/Functions/Functions/S29Fn", "Prg"));
+            Assert.Equal("RelaisOff \"SampleRelais\"", Read("Controls/Functions/Functions/SwitchOff", "Prg"));
 
-            form = await WebForm.OpenAsync(_site.NewClient(), Edit + "?function=edit&name=S29Fn");
+            form = await WebForm.OpenAsync(_site.NewClient(), Edit + "?function=edit&name=SwitchOff");
             values = BrowserFields(form.Body);
             values[form.Field("TextBoxFunctionName")] = string.Empty;
             values[form.Field("Prg")] = "x = 1";
             await form.PostAsync(values, form.Field("ButtonSave$ImageButton"));
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.Equal("RelaisOff \"SampleRelais\"", Read("Controls/Functions/Functions/S29Fn", "Prg"));
+            Assert.Equal("RelaisOff \"SampleRelais\"", Read("Controls/Functions/Functions/SwitchOff", "Prg"));
         }
 
         [Fact]
@@ -94,12 +94,12 @@ namespace ChallengerNET.Tests.Site
         [Fact]
         public async Task TheMediaPagesOpenAfterTheMainStoresFolderIsSet()
         {
-            string first = Path.GetFullPath(Path.Combine(_site.DataRoot, "..", "S29Music1"));
-            string second = Path.GetFullPath(Path.Combine(_site.DataRoot, "..", "S29Music2"));
+            string first = Path.GetFullPath(Path.Combine(_site.DataRoot, "..", "Music1"));
+            string second = Path.GetFullPath(Path.Combine(_site.DataRoot, "..", "Music2"));
             Directory.CreateDirectory(first);
             Directory.CreateDirectory(second);
             WebForm store = await WebForm.OpenAsync(_site.NewClient(), "Panels/Computer/Media/Config/PopUpNewMediaStore.aspx?postbackid=x");
-            await store.PostAsync(new Dictionary<string, string> { [store.Field("TextBoxName")] = "S29Store", [store.Field("TextBoxMusicFilePath")] = first }, store.Field("ButtonSave$ImageButton"));
+            await store.PostAsync(new Dictionary<string, string> { [store.Field("TextBoxName")] = "Store", [store.Field("TextBoxMusicFilePath")] = first }, store.Field("ButtonSave$ImageButton"));
 
             foreach (string folder in new[] { first, second, Path.Combine(second, "Nowhere") })
             {
@@ -124,14 +124,14 @@ namespace ChallengerNET.Tests.Site
         {
             const string Metering = "Panels/Computer/Assistants/Metering/ConfigMetering.aspx";
             WebForm form = await WebForm.OpenAsync(_site.NewClient(), Metering);
-            await form.PostAsync(new Dictionary<string, string> { [Regex.Match(form.Body, "name=\"([^\"]*HeatingTab\\$[^\"]*TextBoxName)\"").Groups[1].Value] = "S29Heat" },
+            await form.PostAsync(new Dictionary<string, string> { [Regex.Match(form.Body, "name=\"([^\"]*HeatingTab\\$[^\"]*TextBoxName)\"").Groups[1].Value] = "Radiator" },
                 Regex.Match(form.Body, "name=\"([^\"]*HeatingTab\\$[^\"]*ButtonCreateMetering)\\$ImageButton\"").Groups[1].Value + "$ImageButton");
             Assert.Equal(HttpStatusCode.Found, form.Response.StatusCode);
 
             foreach (string value in new[] { "100.5", "101.25", null })
             {
                 form = await WebForm.OpenAsync(_site.NewClient(), Metering + "?selectedTab=2");
-                await form.PostAsync(new Dictionary<string, string>(), Regex.Match(form.Body, "S29Heat.*?name=\"([^\"]*HeatingTab\\$[^\"]*AddValueManualy\\$ImageButton)\"", RegexOptions.Singleline).Groups[1].Value);
+                await form.PostAsync(new Dictionary<string, string>(), Regex.Match(form.Body, "Radiator.*?name=\"([^\"]*HeatingTab\\$[^\"]*AddValueManualy\\$ImageButton)\"", RegexOptions.Singleline).Groups[1].Value);
                 await form.PostAsync(new Dictionary<string, string>
                 {
                     [form.Field("PopUpManualEntry$InputTextbox")] = value ?? "7",
@@ -142,8 +142,8 @@ namespace ChallengerNET.Tests.Site
 
             // The value without its kind is refused (an alert); both others are in the last hour's history.
             Assert.Contains("altavioAlert(", form.Body);
-            Assert.Equal("101.25", Read("Sensors/Meters/S29Heat/Consumption", "ActValue"));
-            string hour = Read("Sensors/Meters/S29Heat/Consumption/History", "InP1h");
+            Assert.Equal("101.25", Read("Sensors/Meters/Radiator/Consumption", "ActValue"));
+            string hour = Read("Sensors/Meters/Radiator/Consumption/History", "InP1h");
             Assert.Contains(";100.5", hour);
             Assert.Contains(";101.25", hour);
         }

@@ -49,22 +49,22 @@ namespace ChallengerNET.Tests.Site
         [Fact]
         public async Task TheVideoPopUpsConfigurationOpensTheConsumer()
         {
-            _site.WriteProperty("Actors/MediaConsumer/S28Beamer", "Description", "S28 beamer");
-            _site.WriteProperty("Actors/MediaConsumer/S28Beamer/Sources/Door", "Description", "Door camera");
-            string url = await ConfigLink(Assistants + "SetVideo/PopUpVideo.aspx?path=" + WebUtility.UrlEncode("\\Actors\\MediaConsumer\\S28Beamer"));
+            _site.WriteProperty("Actors/MediaConsumer/Projector", "Description", "Projector");
+            _site.WriteProperty("Actors/MediaConsumer/Projector/Sources/Door", "Description", "Door camera");
+            string url = await ConfigLink(Assistants + "SetVideo/PopUpVideo.aspx?path=" + WebUtility.UrlEncode("\\Actors\\MediaConsumer\\Projector"));
 
             HttpResponseMessage response = await _site.NewClient().GetAsync(url);
 
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            Assert.Contains("S28 beamer", await response.Content.ReadAsStringAsync());
+            Assert.Contains("Projector", await response.Content.ReadAsStringAsync());
         }
 
         [Fact]
         public async Task AnEasyModeElementIsSetUpInTheAssistedEditor()
         {
-            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Panels", "PC_Web", "S28 Hall", "Objects"));
+            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Panels", "PC_Web", "Lounge", "Objects"));
             HttpClient client = _site.NewClient();
-            Scenes.WebForm form = await Scenes.WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=S28%20Hall&guid=Lamp&x=30&y=40");
+            Scenes.WebForm form = await Scenes.WebForm.OpenAsync(client, "Panels/Computer/Panel/PopUpNewPanelElement.aspx?Panel=Lounge&guid=Lamp&x=30&y=40");
             await form.ClickAsync(form.Field("$Button$ImageButton"));
             // The new element in easy mode opens the assisted editor in the panel's pop-up (ShowPanel, in this folder).
             Match link = Regex.Match(form.Html, "showMainPopUp\\('([^']*)'");
@@ -87,8 +87,8 @@ namespace ChallengerNET.Tests.Site
             });
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.Equal("ToggleRelais \"SampleRelais\"", Devices.ConfigPage.Read(_site, "Panels/PC_Web/S28 Hall/Objects/Lamp", "PrgClick"));
-            Assert.Equal("\"Hall\"", Devices.ConfigPage.Read(_site, "Panels/PC_Web/S28 Hall/Objects/Lamp", "Text"));
+            Assert.Equal("ToggleRelais \"SampleRelais\"", Devices.ConfigPage.Read(_site, "Panels/PC_Web/Lounge/Objects/Lamp", "PrgClick"));
+            Assert.Equal("\"Hall\"", Devices.ConfigPage.Read(_site, "Panels/PC_Web/Lounge/Objects/Lamp", "Text"));
         }
 
         /// <summary>

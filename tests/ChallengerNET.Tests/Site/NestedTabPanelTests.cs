@@ -26,10 +26,10 @@ namespace ChallengerNET.Tests.Site
         [Fact]
         public async Task TheStatusRowsUpdateSendsTheNewValue()
         {
-            _site.WriteProperty("Actors/Relais/S80 pump", "ActValue", "0");
+            _site.WriteProperty("Actors/Relais/Pool pump", "ActValue", "0");
             HttpClient client = _site.NewClient();
-            WebForm page = await WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetRelais/ConfigRelais.aspx?entryname=S80+pump");
-            _site.WriteProperty("Actors/Relais/S80 pump", "ActValue", "77");
+            WebForm page = await WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetRelais/ConfigRelais.aspx?entryname=Pool+pump");
+            _site.WriteProperty("Actors/Relais/Pool pump", "ActValue", "77");
 
             string delta = await PostAsync(client, page, Common + "ConfigRowStatus$ctl00$UpdatePanelStatus", Common + "ConfigRowStatus$ctl00$ButtonUpdate$ImageButton");
 

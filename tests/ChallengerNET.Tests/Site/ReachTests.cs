@@ -89,16 +89,16 @@ namespace ChallengerNET.Tests.Site
         [Fact]
         public async Task TheItemsConfigurationButtonRunsAfterTheAddressLookupAndListsThePositions()
         {
-            const string Node = "Sensors/Items/S38 keys";
+            const string Node = "Sensors/Items/Shed keys";
             _site.WriteProperty(Node, "ActPosition", "47.3769;8.5417");
             _site.WriteProperty(Node, "PositionLog", "2026-12-14 10:00;47.3769;8.5417\r\n2026-12-14 11:00;no fix\r\n");
             HttpClient client = _site.NewClient();
-            WebForm popUp = await WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetItem/PopUpItem.aspx?path=%5cSensors%5cItems%5cS38+keys");
+            WebForm popUp = await WebForm.OpenAsync(client, "Panels/Computer/Assistants/SetItem/PopUpItem.aspx?path=%5cSensors%5cItems%5cShed+keys");
             await popUp.PostAsync(new Dictionary<string, string>(), popUp.Field("ButtonCfg$ImageButton"));
 
-            Assert.Contains("top.setUrlOfCurrentIframe('/Visi2/Panels/Computer/Assistants/SetItem/ConfigItem.aspx?entryname=S38+keys", popUp.Body);
+            Assert.Contains("top.setUrlOfCurrentIframe('/Visi2/Panels/Computer/Assistants/SetItem/ConfigItem.aspx?entryname=Shed+keys", popUp.Body);
             Assert.Contains("function findOutAddresses()", await client.GetStringAsync("scripts/positioning/positions.js?rev16382"));
-            string config = await client.GetStringAsync("Panels/Computer/Assistants/SetItem/ConfigItem.aspx?entryname=S38+keys&HasPosition=True");
+            string config = await client.GetStringAsync("Panels/Computer/Assistants/SetItem/ConfigItem.aspx?entryname=Shed+keys&HasPosition=True");
             Assert.Contains("<span class='coordinates resolve'>47.3769,8.5417</span>", config);
             Assert.Contains("2026-12-14 11:00;no fix", config);
         }

@@ -79,7 +79,7 @@ namespace ChallengerNET.Tests.Site
         public async Task AMediaStoreMadeByItsPopUpIsBrowsedFromTheMusicUpdate()
         {
             // The music folder is the user's own, outside the data root.
-            string music = Path.Combine(_site.DataRoot, "..", "S27 music");
+            string music = Path.Combine(_site.DataRoot, "..", "Own music");
             Directory.CreateDirectory(music);
             HttpClient client = _site.NewClient();
             await Form.Open(client, "Panels/Computer/Media/MusicUpdate.aspx");

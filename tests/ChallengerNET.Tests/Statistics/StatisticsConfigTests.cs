@@ -39,10 +39,10 @@ namespace ChallengerNET.Tests.Statistics
         [Fact]
         public async Task ClickingAPickersTileShowsItsFilesInThePopUp()
         {
-            Picker("W9fTile");
+            Picker("Tile");
             HttpClient client = _site.NewClient();
             string page = await client.GetStringAsync(Folder + "Statistics.aspx");
-            string tile = System.Text.RegularExpressions.Regex.Match(page, @"(ctl\d+)_LabelName"">W9fTile<").Groups[1].Value;
+            string tile = System.Text.RegularExpressions.Regex.Match(page, @"(ctl\d+)_LabelName"">Tile<").Groups[1].Value;
 
             page = await Send(client, Folder + "Statistics.aspx", page, tile + @"\$ImageButton");
 
@@ -52,17 +52,17 @@ namespace ChallengerNET.Tests.Statistics
         [Fact]
         public async Task AValueAddedToAPickerAndConfiguredLandsInTheDataRoot()
         {
-            string picker = Picker("W9fValues");
-            string url = Folder + "ConfigCSVPicker.aspx?csv=W9fValues";
+            string picker = Picker("Values");
+            string url = Folder + "ConfigCSVPicker.aspx?csv=Values";
             HttpClient client = _site.NewClient();
 
             string page = await Send(client, url, null, @"CreateNewValue\$ImageButton");
             await Send(client, url, page, @"PopUpTwo\$SaveClicked\$ImageButton",
                 new Dictionary<string, string> { [@"PopUpTwo\$InputTextbox"] = "Power", [@"PopUpTwo\$InputTextboxTwo"] = "kW" }, HttpStatusCode.Found);
             string location = await Send(client, url, null, @"\$newEditButtonClick", null, HttpStatusCode.Found);
-            Assert.EndsWith("ConfigCSVValue.aspx?CSV=W9fValues&CSVVALUE=Power", location);
+            Assert.EndsWith("ConfigCSVValue.aspx?CSV=Values&CSVVALUE=Power", location);
 
-            string value = Folder + "ConfigCSVValue.aspx?CSV=W9fValues&CSVVALUE=Power";
+            string value = Folder + "ConfigCSVValue.aspx?CSV=Values&CSVVALUE=Power";
             await Send(client, value, null, @"ButtonSave1\$ImageButton", new Dictionary<string, string>
             {
                 [@"TextBoxDesc"] = "House", [@"TextBoxPath"] = @"sensors\meters\House\Consumption\actvalue",
@@ -77,9 +77,9 @@ namespace ChallengerNET.Tests.Statistics
         [Fact]
         public async Task AValueWithBothARuleAndAPathIsRefused()
         {
-            string picker = Picker("W9fBoth");
-            _site.WriteProperty("Controls/Statistics/CSVPickers/W9fBoth/Values/Power", "ColumnTitle", "kW");
-            string value = Folder + "ConfigCSVValue.aspx?CSV=W9fBoth&CSVVALUE=Power";
+            string picker = Picker("Both");
+            _site.WriteProperty("Controls/Statistics/CSVPickers/Both/Values/Power", "ColumnTitle", "kW");
+            string value = Folder + "ConfigCSVValue.aspx?CSV=Both&CSVVALUE=Power";
             HttpClient client = _site.NewClient();
 
             await Send(client, value, null, @"ButtonSave1\$ImageButton", new Dictionary<string, string>
@@ -94,9 +94,9 @@ namespace ChallengerNET.Tests.Statistics
         [Fact]
         public async Task ASecondValueWithTheSameColumnTitleIsRefused()
         {
-            string picker = Picker("W9fTwice");
-            _site.WriteProperty("Controls/Statistics/CSVPickers/W9fTwice/Values/Power", "ColumnTitle", "kW");
-            string url = Folder + "ConfigCSVPicker.aspx?csv=W9fTwice";
+            string picker = Picker("Twice");
+            _site.WriteProperty("Controls/Statistics/CSVPickers/Twice/Values/Power", "ColumnTitle", "kW");
+            string url = Folder + "ConfigCSVPicker.aspx?csv=Twice";
             HttpClient client = _site.NewClient();
 
             string page = await Send(client, url, null, @"CreateNewValue\$ImageButton");
@@ -110,8 +110,8 @@ namespace ChallengerNET.Tests.Statistics
         [Fact]
         public async Task AGraphicsSizeSavedLandsInTheDataRoot()
         {
-            _site.WriteProperty("Controls/Statistics/Graphics/W9fChart", "Type", "Graphic.Plain.A");
-            string url = Folder + "ConfigGraphics.aspx?graphic=W9fChart";
+            _site.WriteProperty("Controls/Statistics/Graphics/Chart", "Type", "Graphic.Plain.A");
+            string url = Folder + "ConfigGraphics.aspx?graphic=Chart";
             HttpClient client = _site.NewClient();
 
             await Send(client, url, null, @"ButtonSave1\$ImageButton", new Dictionary<string, string>
@@ -119,7 +119,7 @@ namespace ChallengerNET.Tests.Statistics
                 [@"TextBoxHeight"] = "300", [@"TextBoxWidth"] = "400px", [@"Prg\$Prg"] = "",
             });
 
-            string node = Path.Combine(_site.DataRoot, "Controls", "Statistics", "Graphics", "W9fChart");
+            string node = Path.Combine(_site.DataRoot, "Controls", "Statistics", "Graphics", "Chart");
             Assert.Equal("300", File.ReadAllText(Path.Combine(node, "Height.txt")).TrimStart('\uFEFF'));
             Assert.Equal("400", File.ReadAllText(Path.Combine(node, "Width.txt")).TrimStart('\uFEFF'));
         }

@@ -55,10 +55,10 @@ namespace ChallengerNET.Tests.Status
         [Fact]
         public async Task EachStatusHasItsTabWithOneRowPerChoice()
         {
-            (StatusPage form, string _) = await OpenAsync("W8cLight", "Bright", "Dim");
+            (StatusPage form, string _) = await OpenAsync("Lighting", "Bright", "Dim");
 
             Assert.Equal(HttpStatusCode.OK, form.Response.StatusCode);
-            Assert.Contains(">W8cLight</a></li>", form.Body);
+            Assert.Contains(">Lighting</a></li>", form.Body);
             Assert.Contains("Bright_ConfigRow_TdTitle\"><span style=\"font-weight:bold\">Bright</span>", form.Body);
             Assert.Contains("Dim_ConfigRow_TdTitle\"><span style=\"font-weight:bold\">Dim</span>", form.Body);
         }
@@ -66,28 +66,28 @@ namespace ChallengerNET.Tests.Status
         [Fact]
         public async Task SavingTheTabWritesTheStatusDescription()
         {
-            (StatusPage form, string tab) = await OpenAsync("W8cHeating", "Eco");
+            (StatusPage form, string tab) = await OpenAsync("Heating", "Eco");
 
             await form.ClickAsync(tab + "ButtonSave1", new Dictionary<string, string> { [tab + "ctl01$ConfigRowDescription$ctl00$TextBoxDescription"] = "Heating mode" });
 
-            Assert.Equal("Heating mode", Read(Status("W8cHeating"), "Description"));
-            Assert.Equal("False", Read(Status("W8cHeating"), "DontShow"));
+            Assert.Equal("Heating mode", Read(Status("Heating"), "Description"));
+            Assert.Equal("False", Read(Status("Heating"), "DontShow"));
         }
 
         [Fact]
         public async Task SetOnAChoiceRowMakesItTheStatusChoice()
         {
-            (StatusPage form, string tab) = await OpenAsync("W8cAlarm", "Armed", "Off");
+            (StatusPage form, string tab) = await OpenAsync("Alarm", "Armed", "Off");
 
             await form.ClickAsync(tab + "ctl01$Armed$ConfigRow$ctl00$ButtonSet");
 
-            Assert.Equal("Armed", Read(Status("W8cAlarm"), "ProcStatus"));
+            Assert.Equal("Armed", Read(Status("Alarm"), "ProcStatus"));
         }
 
         [Fact]
         public async Task EditOnAChoiceRowOpensTheChoiceEditor()
         {
-            (StatusPage form, string tab) = await OpenAsync("W8cMusic", "Jazz");
+            (StatusPage form, string tab) = await OpenAsync("Music", "Jazz");
 
             await form.ClickAsync(tab + "ctl01$Jazz$ConfigRow$ctl00$ButtonEdit");
 
@@ -103,14 +103,14 @@ namespace ChallengerNET.Tests.Status
         [Fact]
         public async Task ANewChoiceIsAddedAndAnEmptyNameAddsNone()
         {
-            (StatusPage form, string tab) = await OpenAsync("W8cBlinds", "Open");
+            (StatusPage form, string tab) = await OpenAsync("Blinds", "Open");
             string box = tab + "ctl01$ConfigRowNewEntry$ctl00$TextBoxNewChoice";
 
             await form.ClickAsync(tab + "ctl01$ConfigRowNewEntry$ctl00$ButtonNewChoice", new Dictionary<string, string> { [box] = "" });
-            Assert.Single(Directory.GetDirectories(Status("W8cBlinds")));
+            Assert.Single(Directory.GetDirectories(Status("Blinds")));
 
             await form.ClickAsync(tab + "ctl01$ConfigRowNewEntry$ctl00$ButtonNewChoice", new Dictionary<string, string> { [box] = "Shaded" });
-            Assert.Equal("Shaded", Read(Path.Combine(Status("W8cBlinds"), "Shaded"), "Description"));
+            Assert.Equal("Shaded", Read(Path.Combine(Status("Blinds"), "Shaded"), "Description"));
         }
     }
 

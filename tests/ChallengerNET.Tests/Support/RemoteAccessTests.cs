@@ -30,7 +30,7 @@ namespace ChallengerNET.Tests.Support
         [Fact]
         public async Task StartingRemoteSupportRecordsTheDialWithoutThePassword()
         {
-            _site.WriteProperty("System/RemoteSupport", "RasEntry", "W12 line");
+            _site.WriteProperty("System/RemoteSupport", "RasEntry", "Dial line");
             _site.WriteProperty("System/RemoteSupport", "Username", "tech");
             _site.WriteProperty("System/RemoteSupport", "Passwort", "s3cret");
             HttpClient client = _site.NewClient();
@@ -40,7 +40,7 @@ namespace ChallengerNET.Tests.Support
             await client.GetAsync(RemoteAccess + "RemoteSopport.aspx?CMD=Start");
 
             Assert.Equal("Started", RemoteSupportText("Status"));
-            Assert.Equal("RasDial \"W12 line\" \"tech\" \"[Password]\"\r\n", RemoteSupportText("DialProtocol"));
+            Assert.Equal("RasDial \"Dial line\" \"tech\" \"[Password]\"\r\n", RemoteSupportText("DialProtocol"));
             string page = await client.GetStringAsync(RemoteAccess + "Default.aspx");
             Assert.Contains("RemoteSopport.aspx?CMD=Stop", page);
         }
@@ -48,14 +48,14 @@ namespace ChallengerNET.Tests.Support
         [Fact]
         public async Task StoppingRemoteSupportHangsUp()
         {
-            _site.WriteProperty("System/RemoteSupport", "RasEntry", "W12 line");
+            _site.WriteProperty("System/RemoteSupport", "RasEntry", "Dial line");
             _site.WriteProperty("System/RemoteSupport", "Status", "Started");
             HttpClient client = _site.NewClient();
 
             await client.GetAsync(RemoteAccess + "RemoteSopport.aspx?CMD=Stop");
 
             Assert.Equal("Stoped", RemoteSupportText("Status"));
-            Assert.Equal("RasDial \"W12 line\" /DISCONNECT \r\n", RemoteSupportText("DialProtocol"));
+            Assert.Equal("RasDial \"Dial line\" /DISCONNECT \r\n", RemoteSupportText("DialProtocol"));
             HttpResponseMessage response = await client.GetAsync(RemoteAccess + "RemoteSopport.aspx");
             Assert.Equal(HttpStatusCode.OK, response.StatusCode);
             Assert.Contains("RemoteSopport.aspx?CMD=Start", await response.Content.ReadAsStringAsync());
@@ -64,9 +64,9 @@ namespace ChallengerNET.Tests.Support
         [Fact]
         public async Task TheLogFileIsShownLineByLine()
         {
-            _site.WriteProperty("W12Log", "Dial", "CONNECT 9600\r\n<ok>");
+            _site.WriteProperty("DialLog", "Dial", "CONNECT 9600\r\n<ok>");
 
-            string page = await _site.NewClient().GetStringAsync(RemoteAccess + "GetLogFile.aspx?File=" + WebUtility.UrlEncode(Path.Combine(_site.DataRoot, "W12Log", "Dial.txt")));
+            string page = await _site.NewClient().GetStringAsync(RemoteAccess + "GetLogFile.aspx?File=" + WebUtility.UrlEncode(Path.Combine(_site.DataRoot, "DialLog", "Dial.txt")));
 
             Assert.Contains("CONNECT 9600<br>&lt;ok&gt;", page);
         }
@@ -74,13 +74,13 @@ namespace ChallengerNET.Tests.Support
         [Fact]
         public async Task NoFileOutsideTheDataRootIsShown()
         {
-            string outside = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "W12Secret.txt");
-            File.WriteAllText(outside, "W12 not for the browser");
-            string file = Path.Combine(_site.DataRoot, "log") + "\\..\\..\\W12Secret.txt";
+            string outside = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "Secret.txt");
+            File.WriteAllText(outside, "Not for the browser");
+            string file = Path.Combine(_site.DataRoot, "log") + "\\..\\..\\Secret.txt";
 
             string page = await _site.NewClient().GetStringAsync(RemoteAccess + "GetLogFile.aspx?File=" + WebUtility.UrlEncode(file));
 
-            Assert.DoesNotContain("W12 not for the browser", page);
+            Assert.DoesNotContain("Not for the browser", page);
         }
 
         [Fact]
