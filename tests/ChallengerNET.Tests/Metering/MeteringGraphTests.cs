@@ -2,6 +2,7 @@ using System.Collections.Generic;
 using System.Net;
 using System.Net.Http;
 using System.Text;
+using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using Xunit;
 using static ChallengerNET.Tests.Energy.Browser;
@@ -38,7 +39,10 @@ namespace ChallengerNET.Tests.Metering
             _site.WriteProperty("Sensors/Meters/Heater", "Medium", "Heating");
             HttpClient client = _site.NewClient();
 
-            string page = await Send(client, Metering + "?selectedTab=2", null, @"HeatingTab\$[^""]*AddValueManualy\$ImageButton");
+            // Heater's own row: the other tests' heating meters have rows too.
+            string page = await client.GetStringAsync(Metering + "?selectedTab=2");
+            string row = Regex.Match(page, @">Heater<.*?name=""([^""]*HeatingTab\$[^""]*\$)AddValueManualy\$ImageButton""", RegexOptions.Singleline).Groups[1].Value;
+            page = await Send(client, Metering + "?selectedTab=2", page, Regex.Escape(row) + @"AddValueManualy\$ImageButton");
             await Send(client, Metering + "?selectedTab=2", page, @"HeatingTab\$[^""]*PopUpManualEntry\$Save\$ImageButton",
                 new Dictionary<string, string> { [@"InputTextbox"] = "4321.5", [@"SelectButtons\$Selected"] = "CONSUMPTION" });
 
