@@ -1,13 +1,12 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
-using System.Linq;
 using System.Net;
 using System.Net.Http;
-using System.Text;
 using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using Xunit;
+using static ChallengerNET.Tests.Energy.Browser;
 
 namespace ChallengerNET.Tests.Metering
 {
@@ -93,46 +92,6 @@ namespace ChallengerNET.Tests.Metering
             Assert.Equal("yyyy-MM-dd", File.ReadAllText(Path.Combine(picker, "FileNameFormat.txt")));
             page = await client.GetStringAsync(Statistics);
             Assert.Contains(">Daily</span>", page);
-        }
-
-        /// <summary>
-        /// Posts the page (fetched first when not given) back as the browser does on a click on the
-        /// button whose name ends with the pattern given (the first match): its text and hidden fields
-        /// with their values, changed by the given values (their names matched likewise). A redirect answers
-        /// its address.
-        /// </summary>
-        private static async Task<string> Send(HttpClient client, string url, string page, string button,
-            Dictionary<string, string> values = null, HttpStatusCode expected = HttpStatusCode.OK)
-        {
-            page = page ?? await client.GetStringAsync(url);
-            var form = new Dictionary<string, string>();
-            foreach (Match input in Regex.Matches(page, "<input[^<>]*type=\"(?:text|hidden)\"[^<>]*>"))
-            {
-                form[Regex.Match(input.Value, "name=\"([^\"]*)\"").Groups[1].Value] =
-                    WebUtility.HtmlDecode(Regex.Match(input.Value, "value=\"([^\"]*)\"").Groups[1].Value);
-            }
-            string name = Regex.Match(page, "name=\"([^\"]*" + button + ")\"").Groups[1].Value;
-            Assert.False(string.IsNullOrEmpty(name), page);
-            if (name.EndsWith("ImageButton"))
-            {
-                form[name + ".x"] = "5";
-                form[name + ".y"] = "5";
-            }
-            else
-            {
-                form[name] = "x";
-            }
-            foreach (KeyValuePair<string, string> value in values ?? new Dictionary<string, string>())
-            {
-                string field = Regex.Match(page, "name=\"([^\"]*" + value.Key + ")\"").Groups[1].Value;
-                Assert.False(string.IsNullOrEmpty(field), value.Key + page);
-                form[field] = value.Value;
-            }
-            // Encoded here: FormUrlEncodedContent refuses a field as long as a big view state.
-            HttpResponseMessage response = await client.PostAsync(url, new StringContent(string.Join("&", form.Select(field => WebUtility.UrlEncode(field.Key) + "=" + WebUtility.UrlEncode(field.Value))), Encoding.UTF8, "application/x-www-form-urlencoded"));
-            string answer = await response.Content.ReadAsStringAsync();
-            Assert.True(response.StatusCode == expected, response.StatusCode + " " + response.Headers.Location + answer);
-            return expected == HttpStatusCode.Found ? response.Headers.Location.ToString() : answer;
         }
     }
 }
