@@ -31,7 +31,7 @@ public partial class Panels_Computer_Assistants_Groups_ConfigTabGroupControl : S
     public void init()
     {
         // HiddenFieldIndex must hold an integer. It is the position of the first shown entry
-        // within groupObj.GetTypes(), not within the matching groups only.
+        // within mGroupContainer.GetTypes(), not within the matching groups only.
         int startIndex = Convert.ToInt32(HiddenFieldIndex.Value);
         // The window is five entries wide. endIndex becomes exclusive below. For example, start 2
         // with 10 groups gives 6, then 7, so positions 2 to 6 are shown. Start 0 with 4 groups is
@@ -81,10 +81,16 @@ public partial class Panels_Computer_Assistants_Groups_ConfigTabGroupControl : S
             ConfigTabGroup.Title = "";
         }
 
+        foreach (Panels_Computer_Assistants_Groups_ConfigRowGroupControl row in
+            EntriesPlaceholder.Controls.OfType<Panels_Computer_Assistants_Groups_ConfigRowGroupControl>().ToList())
+        {
+            EntriesPlaceholder.Controls.Remove(row);
+        }
+
         int i = 0;
         // i counts every type in the list, matching or not, so the window applies to list
         // positions.
-        foreach (string type in groupObj.GetTypes())
+        foreach (string type in mGroupContainer.GetTypes())
         {
 
             if (type == GroupType)
@@ -92,7 +98,7 @@ public partial class Panels_Computer_Assistants_Groups_ConfigTabGroupControl : S
                 if(i < endIndex && i >= startIndex)
                 {
 
-                    Entity_Group group = groupObj.GetGroupsByType(type);
+                    Entity_Group group = mGroupContainer.GetGroupsByType(type);
                     this.AddGroupControl(group);
 
                     // Only the first shown group sets the title and the reference link. IsNotNull
