@@ -260,6 +260,7 @@ public partial class Panels_Computer_Assistants_Groups_ConfigTabGroupControl : U
         // Save if requested
         if (HiddenFieldShouldSave.Value == "true")
         {
+            HiddenFieldShouldSave.Value = "false";
             SaveNow();
         }
         ScriptManager.RegisterStartupScript(Page, GetType(), "SetScrollPos", "fScrollMove('EntriesPanel');", true);
