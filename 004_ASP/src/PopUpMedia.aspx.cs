@@ -35,7 +35,11 @@ public class Panels_Computer_Assistants_SetMedia_PopUpMedia : Visi2PageBase, Sys
             _referer = Request.UrlReferrer == null ? string.Empty : Request.UrlReferrer.ToString();
         }
 
-        Tube = new HouseBaseData.Actors.HBMediaTube(Visi2Helper.HouseBasePath + HttpUtility.UrlDecode(Request.QueryString["path"]));
+        string mediaPath = Visi2Helper.HouseBasePath + HttpUtility.UrlDecode(Request.QueryString["path"]);
+        string baseFull = System.IO.Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(System.IO.Path.DirectorySeparatorChar, System.IO.Path.AltDirectorySeparatorChar) + System.IO.Path.DirectorySeparatorChar;
+        if (!System.IO.Path.GetFullPath(mediaPath).StartsWith(baseFull, StringComparison.OrdinalIgnoreCase))
+            throw new HttpException(403, "Forbidden");
+        Tube = new HouseBaseData.Actors.HBMediaTube(mediaPath);
         PlayArea.Tube = Tube;
         
         CfgPanel.Visible = SecurityHelper.HasRight("MediaAudio_Edit");
@@ -52,7 +56,7 @@ public class Panels_Computer_Assistants_SetMedia_PopUpMedia : Visi2PageBase, Sys
     private string GetShowMediaUrl()
     {
         String script = "top.setTab('Media'); ";
-        script += "top.setTab2('Media', '/Visi2/Panels/Computer/Media/ShowMedia.aspx?mediatube=" + HttpUtility.JavaScriptStringEncode(Tube.EntryName) + "', '', false);";
+        script += "top.setTab2('Media', '/Visi2/Panels/Computer/Media/ShowMedia.aspx?mediatube=" + HttpUtility.JavaScriptStringEncode(Visi2Helper.UrlEncode(Tube.EntryName)) + "', '', false);";
         return script;
     }
 
