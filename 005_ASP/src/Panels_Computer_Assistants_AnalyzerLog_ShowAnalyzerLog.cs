@@ -397,9 +397,9 @@ public class Panels_Computer_Assistants_AnalyzerLog_ShowAnalyzerLog : Visi2PageB
 			}
 		}
 
-		// The description column is kept only if some line carries free text outside a key=value
-		// pair.
-		if (!emptyDescription)
+		// The description column is kept if some line carries free text outside a key=value
+		// pair, or if no key column follows it, so the header never has fewer than five columns.
+		if (!emptyDescription && columns.Count > 5)
 		{
 			columns.Remove(Resources.Resource.CONFIG_LOG_COLUMN_DESCRIPTION);
 		}

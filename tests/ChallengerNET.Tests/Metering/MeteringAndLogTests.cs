@@ -65,6 +65,20 @@ namespace ChallengerNET.Tests.Metering
         }
 
         [Fact]
+        public async Task TheAnalyzerLogHeadsEveryCellOfALineWithOnlyTheFixedFields()
+        {
+            WriteLog("Interface_KNXPlain", "Log-2020-03-01.txt", ">;01.03.2020 10:00:00;<<<;Telegram;Read 1/2/5");
+
+            string answer = await Click(Assistants + "AnalyzerLog/ShowAnalyzerLog.aspx?interface=KNXPlain", "ButtonRefresh$ImageButton",
+                new Dictionary<string, string> { ["ListBoxLogFiles"] = "Log-2020-03-01.txt" });
+
+            string head = Regex.Match(answer, "<thead>\\s*<tr>(.*?)</tr>", RegexOptions.Singleline).Groups[1].Value;
+            string row = Regex.Match(answer, "<tr class=\"data_in\">(.*?)</tr>", RegexOptions.Singleline).Groups[1].Value;
+            Assert.Contains("Read 1/2/5", row);
+            Assert.Equal(Regex.Matches(row, "<td").Count, Regex.Matches(head, "<th").Count);
+        }
+
+        [Fact]
         public async Task TheAnalyzerLogDeletesTheChosenLogFile()
         {
             string file = WriteLog("Interface_KNXDelete", "Log-2020-02-01.txt", ">;01.02.2020 10:00:00;<<<;Telegram;Read 1/2/4");
