@@ -138,12 +138,12 @@ public partial class Panels_Computer_Assistants_InsertElement_AjaxInsertElement 
             return "Error serializing Json";
         }
 
-        InsertDevice(insertDeviceDto);
+        var retVal = InsertDevice(insertDeviceDto);
 
         //VI3066
         HttpContext.Current.Session["MapElements"] = null;
 
-        return string.Empty;
+        return retVal;
     }
 
     [WebMethod(EnableSession = true)]

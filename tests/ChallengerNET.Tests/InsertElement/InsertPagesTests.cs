@@ -59,6 +59,16 @@ namespace ChallengerNET.Tests.InsertElement
             Assert.Equal("{\"d\":\"Error serializing Json\"}", answer);
         }
 
+        [Fact]
+        public async Task InsertingADeviceNoLongerFoundSaysSo()
+        {
+            _site.WriteProperty(Queue + "KissNet_0074", "Interface", "KissNet");
+
+            string answer = await Call("InsertDevice", "{\\\"InterfaceName\\\":\\\"KissNet\\\",\\\"DeviceName\\\":\\\"KissNet_0073\\\"}");
+
+            Assert.Equal("{\"d\":\"Error: Device not found\"}", answer);
+        }
+
         private async Task<string> Call(string method, string data)
         {
             HttpResponseMessage response = await _site.NewClient().PostAsync(Folder + "AjaxInsertElement.aspx/" + method,
