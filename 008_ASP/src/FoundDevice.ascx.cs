@@ -1,5 +1,6 @@
 using System;
 using System.IO;
+using System.Web;
 using HouseBaseData;
 using HouseBaseData.Controls.ReadyToAssign;
 using HouseBaseData.Enum;
@@ -25,10 +26,12 @@ public partial class Panels_Computer_Assistants_InsertElement_FoundDevice : Syst
         {
             DeviceEntry.Attributes["data-InterfaceName"] = ReadyToAssignDevice.Interface;
             DeviceEntry.Attributes["data-DeviceName"] = ReadyToAssignDevice.EntryName;
+            string jsInterface = HttpUtility.JavaScriptStringEncode(ReadyToAssignDevice.Interface);
+            string jsEntryName = HttpUtility.JavaScriptStringEncode(ReadyToAssignDevice.EntryName);
 
             ButtonInsertElement.Attributes["onclick"] = string.Format("CallInsertDevice('{0}', '{1}', $('#{2}')[0].value);", 
-                                                                        ReadyToAssignDevice.Interface, 
-                                                                        ReadyToAssignDevice.EntryName,
+                                                                        jsInterface, 
+                                                                        jsEntryName,
                                                                         TextBoxDisplayName.ClientID);
 
 
@@ -41,18 +44,18 @@ public partial class Panels_Computer_Assistants_InsertElement_FoundDevice : Syst
             }
             UnhideDeviceFunction.Style["Display"] = "none";
             HideDeviceFunction.Attributes["onclick"] = string.Format("CallHideDevice('{0}', '{1}');$(this).closest('.deviceEntry').fadeOut();return false;",
-                                                                        ReadyToAssignDevice.Interface,
-                                                                        ReadyToAssignDevice.EntryName);
+                                                                        jsInterface,
+                                                                        jsEntryName);
             UnhideDeviceFunction.Attributes["onclick"] = string.Format("CallUnhideDevice('{0}', '{1}');$(this).fadeOut();return false;",
-                                                                        ReadyToAssignDevice.Interface,
-                                                                        ReadyToAssignDevice.EntryName);
+                                                                        jsInterface,
+                                                                        jsEntryName);
             var displayCanIdentify = ReadyToAssignDevice.DisplayCanIdentify;
             if (displayCanIdentify != null && displayCanIdentify.CanIdentify)
             {
                 IdentifyDeviceFunction.Visible = true;
                 IdentifyDeviceFunction.Attributes["onclick"] = string.Format("CallIdentifyDevice('{0}', '{1}');return false;",
-                                                                             ReadyToAssignDevice.Interface,
-                                                                             ReadyToAssignDevice.EntryName);
+                                                                             jsInterface,
+                                                                             jsEntryName);
             } else
             {
                 IdentifyDeviceFunction.Visible = false;
