@@ -113,7 +113,7 @@ public partial class Panels_Computer_Assistants_InsertElement_FoundInterface : S
             }
             catch (Exception)
             {
-
+                Page.ClientScript.RegisterStartupScript(GetType(), "DocsAndToolsUploadFailed", "alert('Die Datei konnte nicht hochgeladen werden.');", true);
             }
         }
     }
