@@ -23,7 +23,7 @@ public partial class Panels_Computer_Assistants_InsertElement_HueCard : System.W
 
         if (!Map.IsNullOrEmpty())
         {
-            queryStrings.Add(string.Format("Map={0}", Map));
+            queryStrings.Add(string.Format("Map={0}", System.Web.HttpUtility.UrlEncode(Map)));
         }
         if (!PosX.IsNullOrEmpty())
         {
@@ -44,7 +44,7 @@ public partial class Panels_Computer_Assistants_InsertElement_HueCard : System.W
             queryString = "?" + queryString;
         }
 
-        ButtonRunPage.ClientClick = string.Format("window.location.replace('{0}{1}');", Page.ResolveUrl("~/panels/Computer/Assistants/InsertElement/HuePage.aspx"), queryString);
+        ButtonRunPage.ClientClick = string.Format("window.location.replace('{0}');", System.Web.HttpUtility.JavaScriptStringEncode(Page.ResolveUrl("~/panels/Computer/Assistants/InsertElement/HuePage.aspx") + queryString));
     }
     #endregion
 }
