@@ -28,6 +28,14 @@ namespace ChallengerNET.Tests.InsertElement
         }
 
         [Fact]
+        public async Task TheManualCardLeadsBackAlsoWithoutAPlace()
+        {
+            string page = await new AssistantClient(_site).Get(Page);
+
+            Assert.Contains("/Visi2/Panels/Computer/Map/CreateNewElement.aspx?BackAds=", page);
+        }
+
+        [Fact]
         public async Task ADeviceAnInterfaceFoundIsOfferedForInsertion()
         {
             QueueDevice("KissNet_0007");
