@@ -93,7 +93,7 @@ public partial class Panels_Computer_Assistants_Interface_Interfaces : Visi2Page
         td = new HtmlTableCell();
         td.Attributes["class"] = "right";
 
-        if (hba.ReadBooleanText("HideIsActiveSwitch", bool.FalseString))
+        if (!hba.ReadBooleanText("HideIsActiveSwitch", bool.FalseString))
         {
             td.Controls.Add(ShowIsActive(hba));
         }
@@ -182,7 +182,7 @@ public partial class Panels_Computer_Assistants_Interface_Interfaces : Visi2Page
 
     protected void ButtonShowLogClicked(object sender, EventArgs e)
     {
-        string hbName = ((UserControls_Button)sender).Parent.ID.Substring("ButtonShowLog".Length);
+        string hbName = ((UserControls_Button)sender).ID.Substring("ButtonShowLog".Length);
         Response.Redirect("Interfaces_edit.aspx?name=" + Visi2Helper.UrlEncode(hbName));
     }
 
@@ -192,7 +192,7 @@ public partial class Panels_Computer_Assistants_Interface_Interfaces : Visi2Page
         // redirect always requires the right.
         SecurityHelper.CheckRight(ClientRights.ComputerAssistantsInterfaceEdit);
 
-        string hbName = ((UserControls_Button)sender).Parent.ID.Substring("ButtonEdit".Length);
+        string hbName = ((UserControls_Button)sender).ID.Substring("ButtonEdit".Length);
         string ReturnUrl = "&returnurl=" + Visi2Helper.UrlEncode(Request.Url.ToString()); ;
         Response.Redirect("Interfaces_edit.aspx?name=" + Visi2Helper.UrlEncode(hbName) + ReturnUrl);
     }
