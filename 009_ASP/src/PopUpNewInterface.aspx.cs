@@ -83,7 +83,7 @@ public class Panels_Computer_Assistants_Interface_PopUpNewInterface: Visi2PageBa
 
 		// The paths are computed before validation, but nothing is written unless both validators
 		// passed.
-		if (Page.IsValid)
+		if (Page.IsValid && !string.IsNullOrEmpty(ListBoxType.SelectedValue))
 		{
 			try
 			{

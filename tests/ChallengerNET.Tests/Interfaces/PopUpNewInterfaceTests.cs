@@ -38,6 +38,18 @@ namespace ChallengerNET.Tests.Interfaces
         }
 
         [Fact]
+        public async Task WithoutATypeNoInterfaceIsMade()
+        {
+            string answer = await new AssistantClient(_site).Click(Page, "ButtonSave$ImageButton", new Dictionary<string, string>
+            {
+                { "TextBoxName", "Untyped bus" },
+            });
+
+            Assert.DoesNotContain("ConfigInterface.aspx", answer);
+            Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Interface", "Untyped bus")));
+        }
+
+        [Fact]
         public async Task ATakenNameIsRefused()
         {
             _site.WriteProperty("Interface/Taken bus", "Type", "KNX.Falcon");
