@@ -130,10 +130,10 @@ public partial class Panels_Computer_Assistants_Interface_ShowAnalyzerLog : Visi
                 DateTime toTime = DateTime.Now.Add(new TimeSpan(1, 0, 0));
                 // At hour 0 or hour 23, a one-hour window would cross midnight into another day's
                 // file, so fixed values are used instead.
-                TextBoxFromHour.Text = DateTime.Now.Hour == 0 ? "23" : fromTime.ToString("HH");
-                TextBoxFromMinute.Text = DateTime.Now.Hour == 0 ? "59" : fromTime.ToString("mm");
-                TextBoxToHour.Text = DateTime.Now.Hour >= 23 ? "0" : toTime.ToString("HH");
-                TextBoxToMinute.Text = DateTime.Now.Hour >= 23 ? "0" : toTime.ToString("mm");
+                TextBoxFromHour.Text = DateTime.Now.Hour == 0 ? "0" : fromTime.ToString("HH");
+                TextBoxFromMinute.Text = DateTime.Now.Hour == 0 ? "0" : fromTime.ToString("mm");
+                TextBoxToHour.Text = DateTime.Now.Hour >= 23 ? "23" : toTime.ToString("HH");
+                TextBoxToMinute.Text = DateTime.Now.Hour >= 23 ? "59" : toTime.ToString("mm");
             }
             else
             { 
@@ -286,7 +286,7 @@ public partial class Panels_Computer_Assistants_Interface_ShowAnalyzerLog : Visi
                 tablebody.Controls.Add(htmlRow);
             }
         }
-        PlaceHolderData.Controls.Add(tablebody);
+        table.Controls.Add(tablebody);
     }
 
     private static List<string> GetLogFileColumns(string logFile)
