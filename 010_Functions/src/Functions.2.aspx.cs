@@ -14,6 +14,11 @@ public partial class Panels_Computer_Assistants_Functions_Functions : PageBase
     /// </summary>
     protected void Page_Load()
     {
+        if (IsPostBack && Request.QueryString["id_house"] != null)
+        {
+            LoadAndDisplayData(Convert.ToInt32(Request.QueryString["id_house"]), Convert.ToInt32(Session["id_user"]));
+        }
+
         if (!IsPostBack)
         {
             if (Request.QueryString["id_house"] != null)
