@@ -133,17 +133,15 @@ public class Panels_Computer_Assistants_TimeSwitch_TimeControl : System.Web.UI.U
     }
 
     private void SetTime(string timeOn, string timeOff) {
-        if (Time != null) {
-            if (!string.IsNullOrEmpty(Time.TimeOn)) {
-                SetDropdownToValue(ListBoxHourFrom, Time.TimeOn.Substring(0, 2));
-                // Assumes "HH:MM". The hour is the first two characters and the minutes run from
-                // index 3 to the end.
-                SetDropdownToValue(ListBoxMinuteFrom, Time.TimeOn.Substring(3, Time.TimeOn.Length - 3));
-            }
-            if (!string.IsNullOrEmpty(Time.TimeOff)) {
-                SetDropdownToValue(ListBoxHourTo, Time.TimeOff.Substring(0, 2));
-                SetDropdownToValue(ListBoxMinuteTo, Time.TimeOff.Substring(3, Time.TimeOff.Length - 3));
-            }
+        if (!string.IsNullOrEmpty(timeOn)) {
+            SetDropdownToValue(ListBoxHourFrom, timeOn.Substring(0, 2));
+            // Assumes "HH:MM". The hour is the first two characters and the minutes run from
+            // index 3 to the end.
+            SetDropdownToValue(ListBoxMinuteFrom, timeOn.Substring(3, timeOn.Length - 3));
+        }
+        if (!string.IsNullOrEmpty(timeOff)) {
+            SetDropdownToValue(ListBoxHourTo, timeOff.Substring(0, 2));
+            SetDropdownToValue(ListBoxMinuteTo, timeOff.Substring(3, timeOff.Length - 3));
         }
         switch (HiddenTimeMode.Value) {
             case "both":
