@@ -30,13 +30,15 @@ public partial class Panels_Computer_Assistants_TimeSwitch_TimeControl : UserCon
             // Seconds and milliseconds are always reset to "00.000".
             HiddenTimeOn.Value = (newTimeMode ? hour + ":" + minute + ":" + "00.000"
                                               : HiddenTimeOn.Value.Substring(0, 24) + hour + ":" + minute + ":" + "00.000");
+            FillDropdown60(ListBoxMinuteFrom);
+            ListBoxMinuteFrom.SelectedValue = minute;
         }
 
         if (currentTimeMode && newTimeMode)
         {
-            ListBoxHourFrom.SelectedValue = HiddenTimeOn.Value.Substring(24, 2);
+            ListBoxHourFrom.SelectedValue = HiddenTimeOn.Value.Substring(0, 2);
             FillDropdown60(ListBoxMinuteFrom);
-            ListBoxMinuteFrom.SelectedValue = HiddenTimeOn.Value.Substring(27, 2);
+            ListBoxMinuteFrom.SelectedValue = HiddenTimeOn.Value.Substring(3, 2);
         }
 
         // Time to
@@ -53,15 +55,17 @@ public partial class Panels_Computer_Assistants_TimeSwitch_TimeControl : UserCon
 
             HiddenTimeOff.Value = (newTimeMode ? hour + ":" + minute + ":" + "00.000"
                                                : HiddenTimeOff.Value.Substring(0, 24) + hour + ":" + minute + ":" + "00.000");
+            FillDropdown60(ListBoxMinuteTo);
+            ListBoxMinuteTo.SelectedValue = minute;
         }
 
         HiddenTimeMode.Value = timeMode;
 
         if (currentTimeMode && newTimeMode)
         {
-            ListBoxHourTo.SelectedValue = HiddenTimeOff.Value.Substring(24, 2);
+            ListBoxHourTo.SelectedValue = HiddenTimeOff.Value.Substring(0, 2);
             FillDropdown60(ListBoxMinuteTo);
-            ListBoxMinuteTo.SelectedValue = HiddenTimeOff.Value.Substring(27, 2);
+            ListBoxMinuteTo.SelectedValue = HiddenTimeOff.Value.Substring(3, 2);
         }
 
         FillDropdownWeekend();
