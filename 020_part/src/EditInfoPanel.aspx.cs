@@ -252,9 +252,34 @@ public partial class Panels_Computer_InfoPanel_EditInfoPanel : Visi2PageBase
 
     protected void ButtonBackClicked(object sender, EventArgs e)
     {
+        string backUrl = this.Request.QueryString["panelname"];
         ScriptManager.RegisterStartupScript(this, GetType(), string.Empty, "window.location = self.location = '" +
-            HttpUtility.JavaScriptStringEncode(this.Request.QueryString["panelname"]) +
+            HttpUtility.JavaScriptStringEncode(IsLocalUrl(backUrl) ? backUrl : string.Empty) +
             "';", true);
+    }
+
+    private static bool IsLocalUrl(string url)
+    {
+        if (string.IsNullOrEmpty(url))
+        {
+            return false;
+        }
+        var sb = new System.Text.StringBuilder();
+        foreach (char c in url)
+        {
+            if (c >= ' ')
+            {
+                sb.Append(c);
+            }
+        }
+        string s = sb.ToString().TrimStart(' ');
+        if (s.Length > 1 && (s[0] == '/' || s[0] == '\\') && (s[1] == '/' || s[1] == '\\'))
+        {
+            return false;
+        }
+        int end = s.IndexOfAny(new[] { '/', '?', '#' });
+        int colon = s.IndexOf(':');
+        return colon < 0 || (end >= 0 && colon > end);
     }
 
     protected void ButtonUploadPictureClicked(object sender, EventArgs e)
