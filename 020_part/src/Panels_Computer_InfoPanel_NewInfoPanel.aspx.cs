@@ -94,7 +94,7 @@ public class Panels_Computer_InfoPanel_NewInfoPanel : Visi2PageBase, System.Web.
                         strVersion = nodTitle["Version"].InnerText;
 
                     // Add Title-Information to Panel
-                    Add_TitleInformation(strName, strType, strIcon, strLanguage, strZipLocation, strVersion);
+                    Add_TitleInformation(strName, strType, strIcon, strZipLocation, strVersion, string.Empty);
                 }
             }
 
@@ -190,7 +190,7 @@ public class Panels_Computer_InfoPanel_NewInfoPanel : Visi2PageBase, System.Web.
             strVersion = HbA.ReadText(Cons.VersionIdentifier, String.Empty);
         }
 
-        detailLine.InnerHtml = "Version: " + strVersion + @", Letzte Änderung : " + strLastModify + "<br>";
+        detailLine.InnerHtml = "Version: " + HttpUtility.HtmlEncode(strVersion) + @", Letzte Änderung : " + HttpUtility.HtmlEncode(strLastModify) + "<br>";
 
         // add the detail line to the cell
         nextCell.Controls.Add(detailLine);
