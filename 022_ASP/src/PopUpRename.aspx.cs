@@ -206,6 +206,19 @@ public class Panels_Computer_Assistants_Common_PopUpRename : Visi2PageBase, IReq
         return (CheckProcessWordpadIsRunning && Visi2Helper.IsProcessRunning("Wordpad"));
     }
 
+    private static bool IsLocalUrl(string url)
+    {
+        foreach (char c in url)
+        {
+            if (c < ' ') return false;
+        }
+        string u = url.TrimStart(' ');
+        if (u.StartsWith("//") || u.StartsWith("/\\") || u.StartsWith("\\")) return false;
+        int colon = u.IndexOf(':');
+        int sep = u.IndexOfAny(new char[] { '/', '?', '#' });
+        return colon < 0 || (sep >= 0 && sep < colon);
+    }
+
     private void RenameHouseOrFolder()
     {
         try
@@ -224,7 +237,7 @@ public class Panels_Computer_Assistants_Common_PopUpRename : Visi2PageBase, IReq
             else
             {
                 string script = @"window.location.href = 'panel.aspx';";
-                if (!string.IsNullOrEmpty(RefreshExplorerUrl))
+                if (!string.IsNullOrEmpty(RefreshExplorerUrl) && IsLocalUrl(Visi2Helper.UrlDecode(RefreshExplorerUrl)))
                 {
                     script = script + "window.location.href = '" + HttpUtility.JavaScriptStringEncode(Visi2Helper.UrlDecode(RefreshExplorerUrl)) + "';";
                 }
