@@ -64,10 +64,10 @@ public class Panels_Computer_Assistants_Common_PopUpChooseIcon : Visi2PageBase, 
             LiteralControl InsertButton = new LiteralControl();
             InsertButton.Text = @"
                     <script language=""javascript"" type=""text/javascript"">
-                        addImage('" + i + @"_big',
-                                 '" + i + @"',
-                                 '" + LocalPath + @"');
-                        //addImage('" + i + @"_small','" + i + @"');
+                        addImage('" + HttpUtility.JavaScriptStringEncode(i) + @"_big',
+                                 '" + HttpUtility.JavaScriptStringEncode(i) + @"',
+                                 '" + HttpUtility.JavaScriptStringEncode(LocalPath) + @"');
+                        //addImage('" + HttpUtility.JavaScriptStringEncode(i) + @"_small','" + HttpUtility.JavaScriptStringEncode(i) + @"');
                     </script>";
 
             this.PlaceHolderIcons.Controls.Add(InsertButton);
