@@ -42,11 +42,18 @@ public class Panels_Computer_Assistants_Common_PopUpDuplicate : Visi2PageBase, S
         // Instantiate content.
         if (!string.IsNullOrEmpty(Request.QueryString["entryPath"]))
         {
-            currentEntryFullName = Visi2Helper.UrlDecode(Request.QueryString["entryPath"]);
+            currentEntryFullName = System.IO.Path.GetFullPath(Visi2Helper.UrlDecode(Request.QueryString["entryPath"]));
         }
         else
         {
             throw new ArgumentException("Missing entryPath parameter.");
+        }
+
+        // The entry must be located inside the HouseBase folder.
+        string houseBaseRoot = Visi2Helper.HouseBasePath + System.IO.Path.DirectorySeparatorChar;
+        if (!currentEntryFullName.StartsWith(houseBaseRoot, StringComparison.OrdinalIgnoreCase))
+        {
+            throw new ArgumentException("Invalid entryPath parameter.");
         }
 
         // Create the HouseBase object.
