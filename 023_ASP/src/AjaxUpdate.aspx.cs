@@ -23,7 +23,7 @@ public partial class Panels_Computer_Main_AjaxUpdate : System.Web.UI.Page
     }
 
     [WebMethod]
-    private static string GetDateTime()
+    public static string GetDateTime()
     {
         return DateTime.Now.ToString("HH:mm:ss");
     }
@@ -83,13 +83,13 @@ public partial class Panels_Computer_Main_AjaxUpdate : System.Web.UI.Page
         return null;
     }
 
-    [WebMethod]
+    [WebMethod(EnableSession = true)]
     public static void SetLastAccessed()
     {
         HttpContext.Current.Session["LastAccessed"] = DateTime.Now;
     }
 
-    [WebMethod]
+    [WebMethod(EnableSession = true)]
     public static bool IsInactiveTooLong()
     {
         // A session without a timestamp starts its hour now instead of timing out at once.
