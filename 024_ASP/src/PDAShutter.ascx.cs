@@ -98,6 +98,7 @@ public partial class PDA_UserControls_PDAShutter : UserControl
     protected void ButtonLamPos00Clicked(object sender, EventArgs e)
     {
         ProcLamPos.Value = "0";
+        ProcHeight.Value = _hv.ReadText("CmdKey", string.Empty);
         WriteResultAndReadStatus();
     }
 
@@ -109,6 +110,7 @@ public partial class PDA_UserControls_PDAShutter : UserControl
     {
         // Presets map 25% steps onto 0..255: 63, 127, 191, 255.
         ProcLamPos.Value = "63" + string.Empty;
+        ProcHeight.Value = _hv.ReadText("CmdKey", string.Empty);
         WriteResultAndReadStatus();
     }
 
@@ -118,6 +120,7 @@ public partial class PDA_UserControls_PDAShutter : UserControl
     protected void ButtonLamPos50Clicked(object sender, EventArgs e)
     {
         ProcLamPos.Value = "127" + string.Empty;
+        ProcHeight.Value = _hv.ReadText("CmdKey", string.Empty);
         WriteResultAndReadStatus();
     }
 
@@ -127,6 +130,7 @@ public partial class PDA_UserControls_PDAShutter : UserControl
     protected void ButtonLamPos75Clicked(object sender, EventArgs e)
     {
         ProcLamPos.Value = "191" + string.Empty;
+        ProcHeight.Value = _hv.ReadText("CmdKey", string.Empty);
         WriteResultAndReadStatus();
     }
 
@@ -136,6 +140,7 @@ public partial class PDA_UserControls_PDAShutter : UserControl
     protected void ButtonLamPos100Clicked(object sender, EventArgs e)
     {
         ProcLamPos.Value = "255" + string.Empty;
+        ProcHeight.Value = _hv.ReadText("CmdKey", string.Empty);
         WriteResultAndReadStatus();
     }
 
@@ -255,8 +260,8 @@ public partial class PDA_UserControls_PDAShutter : UserControl
         // Fallback 30000 shows when nothing is stored; it parses to a height that matches neither
         // end, so neither up nor down looks pressed.
         string valh = _hv.ReadText("CmdKey", "30000");
-        // Up and Down are commands, not heights, so the numeric lift position is shown instead.
-        if (valh == "Up" || valh == "Down")
+        // Up, Down and Step are commands, not heights, so the numeric lift position is shown instead.
+        if (valh == "Up" || valh == "Down" || valh == "Step")
         {
             valh = _hv.ReadText("PLCValueLift", "255");
         }
@@ -307,7 +312,7 @@ public partial class PDA_UserControls_PDAShutter : UserControl
     {
         double val;
         int valInt=0;
-        // Non-numeric height such as "Step" or an unparsed read leaves valInt at 0, which also
+        // Non-numeric height or an unparsed read leaves valInt at 0, which also
         // marks the down button pressed.
         if (double.TryParse(ProcHeight.Value, out val))
         {
