@@ -120,10 +120,17 @@ public partial class Panels_Computer_Assistants_SetProcess_ConfigProcess : Visi2
         HBProcessStep newStep = Process.AddNewStep(NewProcessStepTextBox.Text, "");
         if (!NewProcessStepAtEndCheckBox.Checked)
         {
-            // Between two steps, only the new step's links are set; the chosen neighbours keep
-            // their own Next and Prev values.
+            // Between two steps, the new step and the chosen neighbours are linked to each other.
             newStep.NextStep = NewNextStepDropDown.SelectedValue;
             newStep.PrevStep = NewPrevStepDropDown.SelectedValue;
+            if (!string.IsNullOrEmpty(newStep.NextStep))
+            {
+                Process.GetProcessStepByName(newStep.NextStep).PrevStep = newStep.EntryName;
+            }
+            if (!string.IsNullOrEmpty(newStep.PrevStep))
+            {
+                Process.GetProcessStepByName(newStep.PrevStep).NextStep = newStep.EntryName;
+            }
         }
         else
         {

@@ -100,6 +100,29 @@ namespace ChallengerNET.Tests.Processors
         }
 
         [Fact]
+        public async Task ANewStepBetweenTwoStepsIsLinkedToBoth()
+        {
+            _site.WriteProperty("Controls/Processes/Insert", "FirstStep", "Open");
+            _site.WriteProperty("Controls/Processes/Insert/Steps/Open", "NextStep", "Close");
+            _site.WriteProperty("Controls/Processes/Insert/Steps/Close", "PrevStep", "Open");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "ConfigProcess.aspx?Process=Insert");
+
+            HttpResponseMessage response = await page.ClickAsync(page.Field("ButtonNewProcessStep$ImageButton"), new Dictionary<string, string>
+            {
+                [page.Field("NewProcessStepTextBox")] = "Wait",
+                [page.Field("NewPrevStepDropDown")] = "Open",
+                [page.Field("NewNextStepDropDown")] = "Close"
+            });
+
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            string steps = Path.Combine(ProcessesFolder, "Insert", "Steps");
+            Assert.Equal("Wait", File.ReadAllText(Path.Combine(steps, "Open", "NextStep.txt")));
+            Assert.Equal("Wait", File.ReadAllText(Path.Combine(steps, "Close", "PrevStep.txt")));
+            Assert.Equal("Open", File.ReadAllText(Path.Combine(steps, "Wait", "PrevStep.txt")));
+            Assert.Equal("Close", File.ReadAllText(Path.Combine(steps, "Wait", "NextStep.txt")));
+        }
+
+        [Fact]
         public async Task SwitchingASequenceOnEntersItsFirstStep()
         {
             _site.WriteProperty("Controls/Processes/Run", "FirstStep", "Begin");
