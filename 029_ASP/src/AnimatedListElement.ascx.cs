@@ -25,7 +25,8 @@ public class UserControls_AnimatedListElement : System.Web.UI.UserControl
 
     public void UpdateWithSelected()
     {
-        ElementMainPanel.CssClass += Selected ? " ElementOn" : " ElementOff";
+        ElementMainPanel.CssClass = ElementMainPanel.CssClass.Replace(" ElementOn", "").Replace(" ElementOff", "")
+            + (Selected ? " ElementOn" : " ElementOff");
     }
        
 
@@ -45,7 +46,7 @@ public class UserControls_AnimatedListElement : System.Web.UI.UserControl
             else
             {
                 Image.Visible = true;
-                Image.ImageUrl = "/Visi2/_Library/CreateThumbnail.aspx?path=" + System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Ressources", "Icons" , Symbol) + "&Width=40&Height=40";
+                Image.ImageUrl = "/Visi2/_Library/CreateThumbnail.aspx?path=" + HttpUtility.UrlEncode(System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Ressources", "Icons" , symbol)) + "&Width=40&Height=40";
             }
             ElementMainPanel.CssClass += " AnimatedListEntry_Element_WithImage";
         }
