@@ -118,7 +118,7 @@ public partial class UserControls_ControlImageGenerator : Page
             case "mediaentry":
                 bmp = CreateMediaEntry();
                 break;
-            case "functionImage":
+            case "functionimage":
                 bmp = CreateFunctionImage(Request.QueryString["location1"], Request.QueryString["location2"]);
                 break;
             case "colorpalette":
@@ -150,9 +150,9 @@ public partial class UserControls_ControlImageGenerator : Page
         Image outputPic = new Bitmap(inputPic.Width, inputPic.Height);
 
         Rectangle pic1Dimensions = new Rectangle(0, 0, outputPic.Width, outputPic.Height);
-        Rectangle pic2Dimensions = new Rectangle(0, 0, inputPic2.Width, inputPic.Height);
+        Rectangle pic2Dimensions = new Rectangle(0, 0, inputPic2.Width, inputPic2.Height);
 
-        using (Graphics graphics = Graphics.FromImage(inputPic))
+        using (Graphics graphics = Graphics.FromImage(outputPic))
         {
             graphics.SmoothingMode = SmoothingMode.AntiAlias;
 
@@ -169,7 +169,8 @@ public partial class UserControls_ControlImageGenerator : Page
             graphics.Dispose();
         }
 
-        outputPic.Save(saveLoation, ImageFormat.Png);
+        if (!string.IsNullOrEmpty(saveLoation))
+            outputPic.Save(saveLoation, ImageFormat.Png);
 
         return (Bitmap)outputPic;
     }
