@@ -68,7 +68,7 @@ public class UserControls_ImageChooser : System.Web.UI.UserControl {
 		if( Page.IsPostBack ) {
 			string selectedImage = SelectedImage.Value;
 
-			foreach( System.Web.UI.WebControls.Image image in PlaceHolderIcons.Controls ) {
+			foreach( System.Web.UI.WebControls.Image image in PlaceHolderIcons.Controls.OfType<System.Web.UI.WebControls.Image>() ) {
 				if( image.ImageUrl.Equals(selectedImage, StringComparison.CurrentCultureIgnoreCase) ) {
 					image.CssClass += " thumbnail-center";
 				}
@@ -105,7 +105,7 @@ public class UserControls_ImageChooser : System.Web.UI.UserControl {
 
 					Button bControl = sender as Button;
 					HouseBaseData.Icons.HouseIconLoader iconLoader = new HouseBaseData.Icons.HouseIconLoader(HouseBaseData.Icons.HouseIconLoader.LoadTypes.FiveIcons);
-					iconLoader.ConstructHouseIcon(testName, bControl.NamingContainer.NamingContainer.FindControl("Repeater_list") as UserControls_ImageChooser);
+					iconLoader.ConstructHouseIcon(testName, this);
 
 					if( LoggingThread.Enabled ) LoggingThread.Add("Control_ImageChooser:Upload:CONFIRM_UPLOADED["+Visi2Helper.MakeValidFileForAnyOS(FileUpload.FileName)+"]");
 					LabelUpload.Text += "<br />"+Convert.ToString(GetGlobalResourceObject("Resource", "UPLOADED"), System.Globalization.CultureInfo.CurrentCulture)+" "+Visi2Helper.MakeValidFileForAnyOS(FileUpload.FileName);
