@@ -117,7 +117,8 @@ public class UserControls_ImageChooser : System.Web.UI.UserControl
 
                     // dropdown menu item
                     var dropDownMenu = new LiteralControl();
-                    dropDownMenu.Text = "<option title='" + smallIcon + "' data-img-label='" + smallIcon + "' data-img-src='" + thumbnailSource + "' value='" + smallIcon + "'>" + smallIcon + "</option>";
+                    string encodedIcon = HttpUtility.HtmlEncode(smallIcon);
+                    dropDownMenu.Text = "<option title='" + encodedIcon + "' data-img-label='" + encodedIcon + "' data-img-src='" + HttpUtility.HtmlEncode(thumbnailSource) + "' value='" + encodedIcon + "'>" + encodedIcon + "</option>";
                     PlaceHolderIcons.Controls.Add(dropDownMenu);
                 }
             }
