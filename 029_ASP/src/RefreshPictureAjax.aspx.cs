@@ -135,7 +135,7 @@ public class UserControls_RefreshPictureAjax : System.Web.UI.UserControl
             string retVal;
             if (!String.IsNullOrEmpty(HttpSource))
             {
-                retVal = HttpSource + "?";
+                retVal = HttpSource + (HttpSource.Contains("?") ? "&" : "?");
             }
             else
                 if (!String.IsNullOrEmpty(Source))
