@@ -98,6 +98,11 @@ public class UserControls_RoomAssign : System.Web.UI.UserControl {
 
 		if( String.IsNullOrWhiteSpace(newRoomText) ) {
 			selectedRoom = RoomDropDownList.SelectedValue;
+			if( selectedRoom == "{new}" ) {
+				AddNewRoom.Visible = true;
+				AddNewRoom.Style.Remove("display");
+				return;
+			}
 		}
 		else {
 			string posp = Node.ReadText("PosP", "", false);
