@@ -121,8 +121,13 @@ public partial class UserControls_Slider : System.Web.UI.UserControl
 			// renders with a current layout.
 			ActValue.Value = value + String.Empty;
 			UpdateSlider();
+			// A value set after Page_Load (by a click handler) is pushed to the client in OnPreRender.
+			_valueSetAfterLoad = _loaded;
 		}
 	}
+
+	private bool _loaded;
+	private bool _valueSetAfterLoad;
 
 	/*
      *  Page events
@@ -144,6 +149,17 @@ public partial class UserControls_Slider : System.Web.UI.UserControl
         // Registered on the slider's box, so a partial answer brings it only where it draws the box
         // anew: run on a box left in place, it would bind the slider's clicks once more.
         System.Web.UI.ScriptManager.RegisterStartupScript(DivSlider, Page.GetType(), "initSlider" + DivSlider.ClientID, GetInitScript(), true);
+        _loaded = true;
+    }
+
+    protected override void OnPreRender(EventArgs e)
+    {
+        base.OnPreRender(e);
+        // Registered after the one of Page_Load, so the value a click handler set wins.
+        if (_valueSetAfterLoad)
+        {
+            System.Web.UI.ScriptManager.RegisterStartupScript(Page, Page.GetType(), "setActValueAfterLoad" + DivSlider.ClientID, "setActValue('" + DivSlider.ClientID + "', " + GetActValueScriptLiteral() + ");", true);
+        }
     }
 
     private string GetActValueScriptLiteral()
@@ -164,7 +180,7 @@ public partial class UserControls_Slider : System.Web.UI.UserControl
         // Unit and Alignment go between single quotes unescaped, so they must not contain a single
         // quote.
         string scriptTemplate = "initSlider('{0}',{1},{2},{3},{4},'{5}','{6}',{7},{8},{9},{10},'{11}','{12}');";
-        string script = String.Format(scriptTemplate, DivSlider.ClientID, MinVal, MaxVal, StepVal, StepIntervalInMs, Unit, Alignment, IsColorSlider.ToString().ToLower(), HasClickEvent.ToString().ToLower(), HasProgressEvent.ToString().ToLower(), PostBackIntervalInMs, HiddenFieldLeftButtonUrl.Value, HiddenFieldRightButtonUrl.Value);
+        string script = String.Format(CultureInfo.InvariantCulture, scriptTemplate, DivSlider.ClientID, MinVal, MaxVal, StepVal, StepIntervalInMs, Unit, Alignment, IsColorSlider.ToString().ToLower(), HasClickEvent.ToString().ToLower(), HasProgressEvent.ToString().ToLower(), PostBackIntervalInMs, HiddenFieldLeftButtonUrl.Value, HiddenFieldRightButtonUrl.Value);
         return script;
     }
 
