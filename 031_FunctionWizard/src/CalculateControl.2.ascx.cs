@@ -23,13 +23,14 @@ public partial class UserControls_FunctionWizard_CalculateControl : System.Web.U
 
         Remove.ParentToken = ParentToken;
         Remove.Token = Token;
+
+        // The selection is set from the token before the posted value is loaded, so a postback
+        // keeps the operator the user picked.
+        SetDropDown(((Calculation)Token).Operator.ToString());
     }
 
     protected void Page_Load(object sender, EventArgs e)
     {
-        // The selection is reset from the token on every request, including postbacks.
-        SetDropDown(((Calculation)Token).Operator.ToString());
-
         if (!IsPostBack)
         {
             addRemove.Visible = false;
