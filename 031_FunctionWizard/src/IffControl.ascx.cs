@@ -74,7 +74,7 @@ public partial class UserControls_FunctionWizard_IffControl : System.Web.UI.User
             {
                 // Assumes Expression is a BinaryExpression here; the cast throws if it is null or
                 // another type.
-                IffStmt.Expression = new BinaryExpression(left ?? new BrickExpression(IffStmt.FunctionId, IffStmt.FunctionexExpression), ((BinaryExpression)IffStmt.Expression).Op,
+                IffStmt.Expression = new BinaryExpression(new BrickExpression(IffStmt.FunctionId, IffStmt.FunctionexExpression), ((BinaryExpression)IffStmt.Expression).Op,
                                                           ((BinaryExpression)IffStmt.Expression).Right);
                 
             }
