@@ -256,7 +256,7 @@ public partial class Panels_Computer_Assistants_Alarm_ConfigAlarmZone : ConfigSt
         setScriptData("" + alarmID, buf);
         buf.AppendLine(";");
 
-        buf.Append(" window.currentAlarm=");
+        buf.Append(" window.currentAlarm={");
 
         void _emitAlarm(int nr, Alarm alarm)
         {
@@ -283,7 +283,7 @@ public partial class Panels_Computer_Assistants_Alarm_ConfigAlarmZone : ConfigSt
 
         _emitAlarm(alarmID, this.AlarmData);
 
-        buf.Append(";");
+        buf.Append("};");
 
         ScriptManager.RegisterStartupScript(this,
             this.GetType(), "Alarm", buf.ToString(), true);
@@ -657,7 +657,7 @@ public partial class Panels_Computer_Assistants_Alarm_ConfigAlarmZone : ConfigSt
                     Controls =
                     {
                         new Literal(){
-                            Text = Description
+                            Text = HttpUtility.HtmlEncode(Description)
                         }
                     }
                 }
@@ -857,6 +857,8 @@ public partial class Panels_Computer_Assistants_Alarm_ConfigAlarmZone : ConfigSt
                     this.AlarmData.PrgTechString = this.PrgTechAlarm.RetrievePrgString();
                     this.AlarmData.DpDeactivateString = this.PrgDeaktivate.RetrievePrgString();
                     this.AlarmData.DpActivateString = this.PrgAktivate.RetrievePrgString();
+                    this.AlarmData.PrgAlarmOffString = this.PrgAlarmOff.RetrievePrgString();
+                    this.AlarmData.PrgResetString = this.PrgReset.RetrievePrgString();
 
                     // Save because the housedata is a temp instance that we currently edit
                     // when doing this it will write this to disk only this time because the hdata
