@@ -29,8 +29,8 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : GeoPage
 		if (!Page.IsPostBack)
 		{
 			InitControls();
-			SetVisibilityOfDynamicControls();
 		}
+		SetVisibilityOfDynamicControls();
 	}
 
 	private void InitControls()
@@ -181,6 +181,9 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : GeoPage
 		string filename = FileUpload.FileName;
 		if (!filename.Equals(CSVFileName.Value) || FileImportWithFormatFile_step1.Visible)
 		{ // In case the user has forgotten to press import
+			if (!Directory.Exists(path))
+				Directory.CreateDirectory(path);
+			FileUpload.SaveAs(path + filename);
 			ErrorLabel.Text = ExecuteImport(path + filename);
 			if (filename.Equals(CSVFileName.Value)) 
 				File.Delete(path + filename);
@@ -452,7 +455,7 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : GeoPage
 
 			Controls.Add(literalControl);
 
-			ListBox listBox = ListBoxFileAttributeType;
+			ListBox listBox = FindControl("ListBoxFileAttributeType" + i) as ListBox ?? NewFileAttributeTypeListBox();
 			listBox.ID = "ListBoxFileAttributeType" + i;
 			listBox.Attributes.Add("onselectedindexchanged", "ListFileAttributeTypeChanged(this, " + i + ")");
 			listBox.SelectedIndex = Logic.GetInstance().GetIndexInFileAttributeType(this, colList[i].Type);
@@ -462,7 +465,7 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : GeoPage
                 <td>");
 			Controls.Add(literalControl);
 
-			TextBox textBox = TextBoxAttributeName;
+			TextBox textBox = FindControl("TextBoxAttributeName" + i) as TextBox ?? new TextBox();
 			textBox.ID = "TextBoxAttributeName" + i;
 			textBox.BackColor = Utils.ParseColor(Resource.COLOR_TEXTBOX_BACKGROUND);
 			textBox.ReadOnly = true;
@@ -631,11 +634,11 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : GeoPage
 			{
 				for (int i = 0; i < columnCount; i++)
 				{
-					ListBox listBox = ListBoxFileAttributeType;
+					ListBox listBox = NewFileAttributeTypeListBox();
 					listBox.ID = "ListBoxFileAttributeType" + i;
 					listBox.Attributes.Add("onselectedindexchanged", "ListFileAttributeTypeChanged(this, " + i + ")");
 					Controls.Add(ReloadControl(listBox));
-					TextBox textBox = TextBoxAttributeName;
+					TextBox textBox = new TextBox();
 					textBox.ID = "TextBoxAttributeName" + i;
 					Controls.Add(ReloadControl(textBox));
 				}
@@ -648,6 +651,15 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : GeoPage
 		Control parent = cntrl.Parent;
 		parent?.Controls.Remove(cntrl);
 		return cntrl;
+	}
+
+	private ListBox NewFileAttributeTypeListBox()
+	{
+		ListBox listBox = new ListBox();
+		// Own items for each list box, as a ListItem keeps its own selection.
+		foreach (ListItem item in ListBoxFileAttributeType.Items)
+			listBox.Items.Add(new ListItem(item.Text, item.Value));
+		return listBox;
 	}
 
 	protected void ButtonPrevStep2Clicked(object sender, ImageClickEventArgs e)
