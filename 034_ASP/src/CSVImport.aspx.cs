@@ -199,7 +199,7 @@ public class Panels_Computer_Assistants_ImportExport_CSVImport : Visi2PageBase {
 
     private void Initialize() {
         CurrentStep.Value = STEP_1;
-        LabelTitle.Text += " (" + Request.QueryString["category"] + "->" + Request.QueryString["device"] + ")";
+        LabelTitle.Text += " (" + HttpUtility.HtmlEncode(Request.QueryString["category"]) + "->" + HttpUtility.HtmlEncode(Request.QueryString["device"]) + ")";
 
         if (!string.IsNullOrEmpty(Request.QueryString["template"]) && !ImportExportXmlHelper.IsImportXml(Request.QueryString["template"])) {
             ScriptManager.RegisterStartupScript(this, this.GetType(), "import_warning", "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.CONFIG_CSV_IMPORT_MSG_ERR_TEMPLATE_HAS_NO_PARAMETER) + "');", true);
@@ -209,7 +209,9 @@ public class Panels_Computer_Assistants_ImportExport_CSVImport : Visi2PageBase {
     protected void ButtonStep1NextClicked(object sender, EventArgs e) {
         if (CurrentStep.Value == STEP_1) {
             UploadCSV();
-            InitStep2();
+            if (CurrentStep.Value == STEP_2) {
+                InitStep2();
+            }
         }
         UpdateSteps();
     }
@@ -799,6 +801,7 @@ public class Panels_Computer_Assistants_ImportExport_CSVImport : Visi2PageBase {
         System.Collections.ArrayList deletedNodes = new System.Collections.ArrayList();
 
         string currentNode = string.Empty;
+        LumenWorks.Framework.IO.Csv.CsvReader csv = null;
         try {
             // create backupfolder, copy import file and create reader
             string csvFile = GetCSVFilePath();
@@ -806,7 +809,7 @@ public class Panels_Computer_Assistants_ImportExport_CSVImport : Visi2PageBase {
             HouseBaseData.HBNode backupNode = new HouseBaseData.HBNode(backupPath);
             backupNode.MakePath();
             HouseBaseData.IOAccess.FileCopy(csvFile, backupNode.HouseBasePath + System.IO.Path.DirectorySeparatorChar + System.IO.Path.GetFileName(csvFile), false);
-            LumenWorks.Framework.IO.Csv.CsvReader csv = new LumenWorks.Framework.IO.Csv.CsvReader(
+            csv = new LumenWorks.Framework.IO.Csv.CsvReader(
                 new System.IO.StreamReader(csvFile, System.Text.Encoding.Default), CheckBoxHasHeaderRow.Checked, ';'
             );
             if (CheckBoxHasHeaderRow.Checked) {
@@ -917,6 +920,9 @@ public class Panels_Computer_Assistants_ImportExport_CSVImport : Visi2PageBase {
             LiteralSummaryError.Text = string.Format(Resources.Resource.MSG_ERROR_ON_IMPORT + "<br/><br/>", ex.Message);
             LiteralSummaryErrorMessage.Text = Resources.Resource.LINE + ": <b>" + currentNode + "</b><br/>" + System.Web.HttpUtility.HtmlEncode(ex.StackTrace);
         } finally {
+            if (csv != null) {
+                csv.Dispose();
+            }
             // logging
             LiteralCreated.Text = string.Empty;
             DivCreated.Attributes["style"] = addedNodes.Count > 0 ? string.Empty : "display:none";
@@ -1105,6 +1111,11 @@ public class Panels_Computer_Assistants_ImportExport_CSVImport : Visi2PageBase {
                 category = ListBoxConditionCategory8.SelectedValue;
                 device = ListBoxConditionDevice8.SelectedValue;
             }
+        }
+        string baseDir = System.IO.Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(System.IO.Path.DirectorySeparatorChar) + System.IO.Path.DirectorySeparatorChar;
+        string nodePath = System.IO.Path.GetFullPath(System.IO.Path.Combine(Visi2Helper.HouseBasePath, category, device));
+        if (!nodePath.StartsWith(baseDir, StringComparison.OrdinalIgnoreCase)) {
+            throw new UnauthorizedAccessException("Node is not located in the housebase folder.");
         }
         return new HouseBaseData.HBNode(System.IO.Path.Combine(Visi2Helper.HouseBasePath, category, device));
     }

@@ -158,6 +158,20 @@ namespace ChallengerNET.Tests.ImportExport
             Assert.False(Directory.Exists(Path.Combine(_site.DataRoot, "Actors", "Relais", "Stair_lamp")));
         }
 
+        [Fact]
+        public async Task NextWithoutAFileStaysOnTheFirstStep()
+        {
+            HttpClient client = _site.NewClient();
+            string step1 = await client.GetStringAsync(Page);
+            Dictionary<string, string> form = Form(step1);
+            Click(form, step1, "ButtonStep1Next");
+
+            string answer = await Post(client, form);
+
+            Assert.Contains("ButtonStep1Next", answer);
+            Assert.Contains("id=\"div_step2\" style=\"display:none;\"", answer);
+        }
+
         private static string SampleData()
         {
             string dir = System.AppDomain.CurrentDomain.BaseDirectory;
