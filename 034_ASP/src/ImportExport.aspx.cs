@@ -73,6 +73,11 @@ public partial class Panels_Computer_Assistants_ImportExport_ImportExport : Visi
         {
             url += "CSVImport.aspx?function=CSVImport";
         }
+        else
+        {
+            // No function chosen, so there is no page to go to.
+            return;
+        }
 
         // Category
         url += "&category=" + ListBoxCategory.SelectedValue;
