@@ -79,7 +79,7 @@ public class Panels_Computer_Assistants_ImportExport_CSVExport : Visi2PageBase, 
 
     private void Initialize()
     {
-        Title.Text += " (" + Request.QueryString["category"] + "->" + Request.QueryString["device"] + ")";
+        Title.Text += " (" + HttpUtility.HtmlEncode(Request.QueryString["category"]) + "->" + HttpUtility.HtmlEncode(Request.QueryString["device"]) + ")";
 
         if (!String.IsNullOrEmpty(Request.QueryString["template"])
             && !ImportExportXmlHelper.IsExportXml(Request.QueryString["template"]))
@@ -133,77 +133,77 @@ public class Panels_Computer_Assistants_ImportExport_CSVExport : Visi2PageBase, 
             ImportExportXmlHelper.ExportSettings exportSettings = ImportExportXmlHelper.LoadExportXml(template);
             ArrayList attributes = new ArrayList(exportSettings.Attributes);
 
-            if (attributes.Count > 0 && !String.IsNullOrEmpty((string)attributes[0]))
+            if (attributes.Count > 0 && !String.IsNullOrEmpty((string)attributes[0]) && ListBoxAttr1.Items.FindByValue((string)attributes[0]) != null)
             {
                 ListBoxAttr1.SelectedValue = (string)attributes[0];
             }
 
-            if (attributes.Count > 1 && !String.IsNullOrEmpty((string)attributes[1]))
+            if (attributes.Count > 1 && !String.IsNullOrEmpty((string)attributes[1]) && ListBoxAttr2.Items.FindByValue((string)attributes[1]) != null)
             {
                 ListBoxAttr2.SelectedValue = (string)attributes[1];
             }
 
-            if (attributes.Count > 2 && !String.IsNullOrEmpty((string)attributes[2]))
+            if (attributes.Count > 2 && !String.IsNullOrEmpty((string)attributes[2]) && ListBoxAttr3.Items.FindByValue((string)attributes[2]) != null)
             {
                 ListBoxAttr3.SelectedValue = (string)attributes[2];
             }
 
-            if (attributes.Count > 3 && !String.IsNullOrEmpty((string)attributes[3]))
+            if (attributes.Count > 3 && !String.IsNullOrEmpty((string)attributes[3]) && ListBoxAttr4.Items.FindByValue((string)attributes[3]) != null)
             {
                 ListBoxAttr4.SelectedValue = (string)attributes[3];
             }
 
-            if (attributes.Count > 4 && !String.IsNullOrEmpty((string)attributes[4]))
+            if (attributes.Count > 4 && !String.IsNullOrEmpty((string)attributes[4]) && ListBoxAttr5.Items.FindByValue((string)attributes[4]) != null)
             {
                 ListBoxAttr5.SelectedValue = (string)attributes[4];
             }
 
-            if (attributes.Count > 5 && !String.IsNullOrEmpty((string)attributes[5]))
+            if (attributes.Count > 5 && !String.IsNullOrEmpty((string)attributes[5]) && ListBoxAttr6.Items.FindByValue((string)attributes[5]) != null)
             {
                 ListBoxAttr6.SelectedValue = (string)attributes[5];
             }
 
-            if (attributes.Count > 6 && !String.IsNullOrEmpty((string)attributes[6]))
+            if (attributes.Count > 6 && !String.IsNullOrEmpty((string)attributes[6]) && ListBoxAttr7.Items.FindByValue((string)attributes[6]) != null)
             {
                 ListBoxAttr7.SelectedValue = (string)attributes[6];
             }
 
-            if (attributes.Count > 7 && !String.IsNullOrEmpty((string)attributes[7]))
+            if (attributes.Count > 7 && !String.IsNullOrEmpty((string)attributes[7]) && ListBoxAttr8.Items.FindByValue((string)attributes[7]) != null)
             {
                 ListBoxAttr8.SelectedValue = (string)attributes[7];
             }
 
-            if (attributes.Count > 8 && !String.IsNullOrEmpty((string)attributes[8]))
+            if (attributes.Count > 8 && !String.IsNullOrEmpty((string)attributes[8]) && ListBoxAttr9.Items.FindByValue((string)attributes[8]) != null)
             {
                 ListBoxAttr9.SelectedValue = (string)attributes[8];
             }
 
-            if (attributes.Count > 9 && !String.IsNullOrEmpty((string)attributes[9]))
+            if (attributes.Count > 9 && !String.IsNullOrEmpty((string)attributes[9]) && ListBoxAttr10.Items.FindByValue((string)attributes[9]) != null)
             {
                 ListBoxAttr10.SelectedValue = (string)attributes[9];
             }
 
-            if (attributes.Count > 10 && !String.IsNullOrEmpty((string)attributes[10]))
+            if (attributes.Count > 10 && !String.IsNullOrEmpty((string)attributes[10]) && ListBoxAttr11.Items.FindByValue((string)attributes[10]) != null)
             {
                 ListBoxAttr11.SelectedValue = (string)attributes[10];
             }
 
-            if (attributes.Count > 11 && !String.IsNullOrEmpty((string)attributes[11]))
+            if (attributes.Count > 11 && !String.IsNullOrEmpty((string)attributes[11]) && ListBoxAttr12.Items.FindByValue((string)attributes[11]) != null)
             {
                 ListBoxAttr12.SelectedValue = (string)attributes[11];
             }
 
-            if (attributes.Count > 12 && !String.IsNullOrEmpty((string)attributes[12]))
+            if (attributes.Count > 12 && !String.IsNullOrEmpty((string)attributes[12]) && ListBoxAttr13.Items.FindByValue((string)attributes[12]) != null)
             {
                 ListBoxAttr13.SelectedValue = (string)attributes[12];
             }
 
-            if (attributes.Count > 13 && !String.IsNullOrEmpty((string)attributes[13]))
+            if (attributes.Count > 13 && !String.IsNullOrEmpty((string)attributes[13]) && ListBoxAttr14.Items.FindByValue((string)attributes[13]) != null)
             {
                 ListBoxAttr14.SelectedValue = (string)attributes[13];
             }
 
-            if (attributes.Count > 14 && !String.IsNullOrEmpty((string)attributes[14]))
+            if (attributes.Count > 14 && !String.IsNullOrEmpty((string)attributes[14]) && ListBoxAttr15.Items.FindByValue((string)attributes[14]) != null)
             {
                 ListBoxAttr15.SelectedValue = (string)attributes[14];
             }
@@ -460,7 +460,7 @@ public class Panels_Computer_Assistants_ImportExport_CSVExport : Visi2PageBase, 
 
     private static void AddData(string value, StringBuilder stringBuilder)
     {
-        stringBuilder.Append(value.Replace(';', ' '));
+        stringBuilder.Append(value.TrimEnd('\r', '\n').Replace(';', ' ').Replace('\r', ' ').Replace('\n', ' '));
         stringBuilder.Append(";");
     }
 
