@@ -8,7 +8,7 @@ using System.Web;
 using System.Data.Sql;
 using System.Data.SqlClient;
 
-public class Panels_Computer_Assistants_Metering_ConfigMeteringRow : System.Web.UI.UserControl
+public partial class Panels_Computer_Assistants_Metering_ConfigMeteringRow : System.Web.UI.UserControl
 {
     protected System.Web.UI.WebControls.HiddenField SelectedMeterToAddManualData;
     protected System.Web.UI.WebControls.Label DescriptionLabel;
