@@ -59,6 +59,11 @@ public class Panels_Computer_Assistants_Diagnosis_ConfigTabBusAddress : System.W
         Addresses = new List<string>();
         foreach (var dev in devices) {
             Addresses.Add(dev.ReadText("Address", "",false));
+            foreach (var item in dev.FindAttributes("*.txt", true)) {
+                if (item.Contains("Address_") && !String.IsNullOrEmpty(dev.ReadText(item, "", false))) {
+                    Addresses.Add(dev.ReadText(item, "", false));
+                }
+            }
         }
 
         //From Addresses-list select items with addresses item that have 
@@ -69,9 +74,9 @@ public class Panels_Computer_Assistants_Diagnosis_ConfigTabBusAddress : System.W
             where g.Count() > 1
             select g.Key;
 
-        // The query is lazy. Each Contains call re-runs it over the current list, including
-        // addresses appended later by AddBusControl.
-        return duplicates;
+        // The query is evaluated once here, so addresses appended later by AddBusControl do not
+        // change the result.
+        return duplicates.ToList();
     }
 
     public void AddBusControls(HBDevice deviceStruct, bool isActor, List<Panels_Computer_Assistants_Diagnosis_DeviceControl> devices) {
@@ -98,7 +103,7 @@ public class Panels_Computer_Assistants_Diagnosis_ConfigTabBusAddress : System.W
     public void AddBusControl(string address, string name, string desc, bool isActor, string deviceType, bool isDuplicate, List<Panels_Computer_Assistants_Diagnosis_DeviceControl> devices) {
         var busControl = (Panels_Computer_Assistants_Diagnosis_DeviceControl)LoadControl("DeviceControl.ascx"); //Create device control form user control (file)
         busControl.Address = address;
-        // Appends to the same list that the pending duplicate query enumerates.
+        // Appends to the Addresses list; the duplicate result was already evaluated.
         Addresses.Add(address);
         busControl.DeviceDescription = desc;
         busControl.DeviceName = name;
