@@ -173,9 +173,8 @@ public partial class Panels_Computer_Assistants_Scenes_SceneElementControl : Sys
                     DimmerSatSlider.ActualVal = (int)(s * 255);
                 }
                 if (dimmer.ColorChanger == HBDimmer.ColorType.RGBW || dimmer.ColorChanger == HBDimmer.ColorType.TunableWhite) {
-                    // The temperature slider is seeded from the device's current temperature
-                    // rather than a value stored in the scene element.
-                    DimmerColorTemperatureSlider.ActualVal = dimmer.ActTemperature;
+                    // The temperature slider is seeded from the value stored in the scene element.
+                    DimmerColorTemperatureSlider.ActualVal = Dimmer.ColorTemperature;
                 }
             }
 

@@ -55,6 +55,18 @@ namespace ChallengerNET.Tests.Scenes
         }
 
         [Fact]
+        public async Task TheTemperatureSliderShowsTheScenesTemperature()
+        {
+            _site.WriteProperty("Actors/Dimmer/TunableLamp", "ColorChanger", "tunablewhite");
+            _site.WriteProperty("Actors/Dimmer/TunableLamp", "ActTemperature", "5000");
+            _site.WriteProperty("Controls/Scenes/Warm", "DimmerValues", "TunableLamp=100=0=0=0=ColorTemperature=3000");
+
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), ConfigScenePage + "?Scene=Warm");
+
+            Assert.Matches("setActValue\\('[^']*DimmerColorTemperatureSlider[^']*', 3000\\);", page.Html);
+        }
+
+        [Fact]
         public async Task TheSceneListsOffButtonTurnsTheScenesDevicesOff()
         {
             _site.WriteProperty("Actors/Relais/SampleRelais", "ProcValue", "1");
