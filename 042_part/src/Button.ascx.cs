@@ -48,8 +48,10 @@ public partial class UserControls_Button : System.Web.UI.UserControl
             if (StyleBar.Style.Value == "")
             {
                 StyleBar.Style.Value = newImageUrl;
-            } else {
+            } else if (StyleBar.Style.Value.Contains("background: url(")) {
                 StyleBar.Style.Value = StyleBar.Style.Value.Replace(ImageUrl, value);
+            } else {
+                StyleBar.Style.Value = StyleBar.Style.Value + newImageUrl;
             }
         }
     }
