@@ -1,5 +1,6 @@
 using System;
 using System.Collections;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Web.Profile;
@@ -119,8 +120,6 @@ public class Panels_Computer_Assistants_System_System : Visi2PageBase, IRequires
 
     #region global
 
-    private static bool _changedByClick = false;
-
     protected void Page_PreRender(object sender, EventArgs e)
     {
         if (IsPostBack) return;
@@ -156,7 +155,7 @@ public class Panels_Computer_Assistants_System_System : Visi2PageBase, IRequires
         {
             ScriptManager.RegisterStartupScript(Page, Page.GetType(), "InitLocation",
                                                 "setTimeout(function(){initialize(13);SetInitialPosition(" +
-                                                Root.PosLongitudeAsFloat + "," + Root.PosLatitudeAsFloat +
+                                                Root.PosLongitudeAsFloat.ToString(CultureInfo.InvariantCulture) + "," + Root.PosLatitudeAsFloat.ToString(CultureInfo.InvariantCulture) +
                                                 "); }, 300);",
                                                 true);
         }
@@ -164,7 +163,7 @@ public class Panels_Computer_Assistants_System_System : Visi2PageBase, IRequires
         {
             ScriptManager.RegisterStartupScript(Page, Page.GetType(), "InitLocation",
                                                 "setTimeout(function(){initialize(13);SetInitialPosition(0,0,encodeURIComponent('" +
-                                                Root.LocCode + "," + Root.LocationWithoutNewline +
+                                                System.Web.HttpUtility.JavaScriptStringEncode(Root.LocCode + "," + Root.LocationWithoutNewline) +
                                                 "')); }, 300);", true);
         }
         else
@@ -179,7 +178,9 @@ public class Panels_Computer_Assistants_System_System : Visi2PageBase, IRequires
         Root.Owner = SystenNameTextBox.Text;
         Root.Location = SystemAddressTextBox.Text;
         Root.LocCode = SystenPostalCodeTextBox.Text;
-        if (!_changedByClick)
+        var changedByClick = Session["SystemChangedByClick"] as bool?;
+        Session.Remove("SystemChangedByClick");
+        if (changedByClick != true)
         {
             Root.PosLongitude = TextBoxPosLongitude.Text;
             Root.PosLatitude = TextBoxPosLatitude.Text;
@@ -342,16 +343,17 @@ public class Panels_Computer_Assistants_System_System : Visi2PageBase, IRequires
         TextBoxDNS2.Text = nic.Dns2;
     }
 
-    [WebMethod]
+    [WebMethod(EnableSession = true)]
     public static string SetLatLong(object latLong)
     {
+        SecurityHelper.CheckRight("System_Edit");
         var jobj = JObject.Parse(latLong.ToString());
         var latitude = jobj["latitude"];
         var longitude = jobj["longitude"];
         var root = new HBRoot();
         root.PosLatitude = latitude.ToString();
         root.PosLongitude = longitude.ToString();
-        _changedByClick = true;
+        System.Web.HttpContext.Current.Session["SystemChangedByClick"] = true;
         return "sucess";
     }
 

@@ -2,6 +2,7 @@ using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Net.Http;
+using System.Text;
 using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using Xunit;
@@ -51,6 +52,25 @@ namespace ChallengerNET.Tests.SystemSettings
             // The page saves, then shows itself again.
             Assert.Equal(HttpStatusCode.Found, response.StatusCode);
             Assert.Equal("Holiday flat", File.ReadAllText(Path.Combine(_site.DataRoot, "Owner.txt")));
+        }
+
+        [Fact]
+        public async Task TypedCoordinatesAreSavedAfterAnotherUserPickedThePositionOnTheMap()
+        {
+            HttpClient other = _site.NewClient();
+            await other.GetAsync(Page);
+            await other.PostAsync(Page + "/SetLatLong", new StringContent(
+                "{\"latLong\":\"{\\\"latitude\\\":47.1,\\\"longitude\\\":8.2}\"}", Encoding.UTF8, "application/json"));
+
+            HttpClient client = _site.NewClient();
+            string page = await (await client.GetAsync(Page)).Content.ReadAsStringAsync();
+            Dictionary<string, string> form = Form(page, "ConfigTabGeneralSettings\\$ButtonSave1\\$ImageButton");
+            form[Field(page, "TextBoxPosLongitude")] = "9.5";
+            form[Field(page, "TextBoxPosLatitude")] = "46.5";
+
+            await client.PostAsync(Page, new FormUrlEncodedContent(form));
+
+            Assert.Equal("9.5", File.ReadAllText(Path.Combine(_site.DataRoot, "Pos_Longitude.txt")));
         }
 
         [Fact]
