@@ -157,13 +157,14 @@ public partial class Panels_Computer_Assistants_System_System : ConfigPage
 
     protected void ButtonSaveIpClicked(object sender, EventArgs e)
     {
+        String Ip = null;
         try
         {
             String NetzwerkkarteText = ListBoxNic.SelectedItem.Text;
             if (NetzwerkkarteText != "")
             {
                 String[] Ausschnitt = NetzwerkkarteText.Split(' ');
-                String Ip = Ausschnitt[0].Substring(1, Ausschnitt[0].Length - 2);
+                Ip = Ausschnitt[0].Substring(1, Ausschnitt[0].Length - 2);
 
                 if (BoolDHCP.BoolValue == true)
                 {
@@ -210,7 +211,14 @@ public partial class Panels_Computer_Assistants_System_System : ConfigPage
                         "UserControls.SYSTEM.InfoSystem_Info".addBraces(),
                         "user interface".addLogParam(WebTool.IPBehindProxyServerString(this.Request)));
 
-                    ManagementBaseObject objdic = mo1.InvokeMethod("disableStatic", null, null);
+                    try
+                    {
+                        ManagementBaseObject objdic = mo1.InvokeMethod("disableStatic", null, null);
+                    }
+                    catch (ManagementException)
+                    {
+                        // Win32_NetworkAdapterConfiguration offers no such method; EnableDHCP/EnableStatic below replace the configuration
+                    }
                 }
             }
 
@@ -231,7 +239,7 @@ public partial class Panels_Computer_Assistants_System_System : ConfigPage
             } else {
                 foreach (ManagementObject mo1 in moc)
                 {
-                    if ((bool)mo1["IPEnabled"] == true)
+                    if ((bool)mo1["IPEnabled"] == true && mo1["IPAddress"] != null && Array.IndexOf((String[])mo1["IPAddress"], Ip) >= 0)
                     {
                         new LogEntry("Enable Static IP, Network Card: ".addBraces() + mo1["Caption"].ToString(),
                             LogEntry.EntryType.ERROR,
