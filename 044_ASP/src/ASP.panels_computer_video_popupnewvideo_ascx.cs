@@ -55,9 +55,9 @@ public class Panels_Computer_Video_PopUpNewVideo : Visi2PageBase, global::System
     protected void ButtonSaveClicked(object sender, System.EventArgs e) {
         InterfacesAndClasses.HouseBaseAccess newVideo = new InterfacesAndClasses.HouseBaseAccess(
                 Visi2Helper.HouseBasePath + StringDecoder.Neni2brCeB(14268) + TextBoxName.Text + StringDecoder.Neni2brCeB(14316));
-        if (this.Page.IsValid) {
+        if (this.Page.IsValid && TextBoxName.Text.IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) < 0 && TextBoxName.Text.Trim('.', ' ').Length > 0) {
             try {
-                System.IO.Directory.CreateDirectory(newVideo.HauseBasePath); if (ListBoxCopyOf.SelectedIndex == 0) {
+                System.IO.Directory.CreateDirectory(newVideo.HauseBasePath); if (ListBoxCopyOf.SelectedIndex <= 0) {
                     System.IO.Directory.CreateDirectory(newVideo.HauseBasePath + StringDecoder.Neni2brCeB(14322)); string subFolder = newVideo.HauseBasePath + StringDecoder.Neni2brCeB(14344);
                     System.IO.Directory.CreateDirectory(subFolder); InterfacesAndClasses.HouseBaseAccess subFolderAccess = new InterfacesAndClasses.HouseBaseAccess(subFolder);
                     subFolderAccess.WriteText(StringDecoder.Neni2brCeB(14374), string.Empty); subFolderAccess.WriteText(StringDecoder.Neni2brCeB(14400), string.Empty);
