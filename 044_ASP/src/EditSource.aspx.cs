@@ -278,25 +278,25 @@ public partial class Panels_Computer_Video_EditSource : Visi2PageBase
             // Matches by path suffix, because CurrentSymbol holds only the file name.
             if (!string.IsNullOrEmpty(CurrentSymbol.Value) && (((string)allAvailableSymbols[i]).EndsWith(CurrentSymbol.Value)))
             {
-                ImageSymbol.ImageUrl = Visi2Helper.BestPicPath + "/" + (string)allAvailableSymbols[i];
+                ImageSymbol.ImageUrl = Visi2Helper.BestPicPath + "/" + Path.GetFileName((string)allAvailableSymbols[i]);
                 ImageSymbol.ToolTip = Path.GetFileNameWithoutExtension((string)allAvailableSymbols[i]).Substring("Menu_".Length);
                 // Previous and next wrap around. With three symbols, the first shows the third as
                 // previous, and the last shows the first as next.
                 if (i > 0)
                 {
-                    ImageSymbolPrev.ImageUrl = Visi2Helper.BestPicPath + "/" + (string)allAvailableSymbols[i - 1];
+                    ImageSymbolPrev.ImageUrl = Visi2Helper.BestPicPath + "/" + Path.GetFileName((string)allAvailableSymbols[i - 1]);
                 }
                 else
                 {
-                    ImageSymbolPrev.ImageUrl = Visi2Helper.BestPicPath + "/" + (string)allAvailableSymbols[allAvailableSymbols.Count - 1];
+                    ImageSymbolPrev.ImageUrl = Visi2Helper.BestPicPath + "/" + Path.GetFileName((string)allAvailableSymbols[allAvailableSymbols.Count - 1]);
                 }
                 if (i < allAvailableSymbols.Count - 1)
                 {
-                    ImageSymbolNext.ImageUrl = Visi2Helper.BestPicPath + "/" + (string)allAvailableSymbols[i + 1];
+                    ImageSymbolNext.ImageUrl = Visi2Helper.BestPicPath + "/" + Path.GetFileName((string)allAvailableSymbols[i + 1]);
                 }
                 else
                 {
-                    ImageSymbolNext.ImageUrl = Visi2Helper.BestPicPath + "/" + (string)allAvailableSymbols[0];
+                    ImageSymbolNext.ImageUrl = Visi2Helper.BestPicPath + "/" + Path.GetFileName((string)allAvailableSymbols[0]);
                 }
             }
         }
@@ -306,11 +306,11 @@ public partial class Panels_Computer_Video_EditSource : Visi2PageBase
         if (string.IsNullOrEmpty(ImageSymbol.ImageUrl))
         {
             CurrentSymbol.Value = Path.GetFileName((string)allAvailableSymbols[0]);
-            ImageSymbol.ImageUrl = Visi2Helper.BestPicPath + "/" + (string)allAvailableSymbols[0];
-            ImageSymbolPrev.ImageUrl = Visi2Helper.BestPicPath + "/" + (string)allAvailableSymbols[allAvailableSymbols.Count - 1];
+            ImageSymbol.ImageUrl = Visi2Helper.BestPicPath + "/" + Path.GetFileName((string)allAvailableSymbols[0]);
+            ImageSymbolPrev.ImageUrl = Visi2Helper.BestPicPath + "/" + Path.GetFileName((string)allAvailableSymbols[allAvailableSymbols.Count - 1]);
             // 1 % Count gives 0 when only one symbol exists, so next and current are the same
             // image.
-            ImageSymbolNext.ImageUrl = Visi2Helper.BestPicPath + "/" + (string)allAvailableSymbols[1 % allAvailableSymbols.Count];
+            ImageSymbolNext.ImageUrl = Visi2Helper.BestPicPath + "/" + Path.GetFileName((string)allAvailableSymbols[1 % allAvailableSymbols.Count]);
         }
     }
 
