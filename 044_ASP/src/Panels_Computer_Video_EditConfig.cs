@@ -1031,8 +1031,8 @@ public class Panels_Computer_Video_EditConfig : Visi2PageBase, System.Web.Sessio
         CheckBoxDisableF1.Checked = configAccess.ReadBooleanText(GetString(30640), GetString(30666));
         TextBoxColorF1.Text = configAccess.ReadText(GetString(30680), GetString(30700));
         TextBoxTextSizeF1.Text = configAccess.ReadText(GetString(30716), GetString(30742));
-        ListBoxPanelF1.SelectedValue = configAccess.ReadText(GetString(30750), string.Empty);
-        ListBoxPanelPdaF1.SelectedValue = configAccess.ReadText(GetString(30770), string.Empty);
+        SelectPanel(ListBoxPanelF1, configAccess.ReadText(GetString(30750), string.Empty));
+        SelectPanel(ListBoxPanelPdaF1, configAccess.ReadText(GetString(30770), string.Empty));
         TextBoxPanelF1_P1.Text = configAccess.ReadText(GetString(30798), string.Empty);
         TextBoxPanelF1_P2.Text = configAccess.ReadText(GetString(30824), string.Empty);
         TextBoxPanelF1_P3.Text = configAccess.ReadText(GetString(30850), string.Empty);
@@ -1042,8 +1042,8 @@ public class Panels_Computer_Video_EditConfig : Visi2PageBase, System.Web.Sessio
         CheckBoxDisableF2.Checked = configAccess.ReadBooleanText(GetString(30932), GetString(30958));
         TextBoxColorF2.Text = configAccess.ReadText(GetString(30972), GetString(30992));
         TextBoxTextSizeF2.Text = configAccess.ReadText(GetString(31008), GetString(31034));
-        ListBoxPanelF2.SelectedValue = configAccess.ReadText(GetString(31042), string.Empty);
-        ListBoxPanelPdaF2.SelectedValue = configAccess.ReadText(GetString(31062), string.Empty);
+        SelectPanel(ListBoxPanelF2, configAccess.ReadText(GetString(31042), string.Empty));
+        SelectPanel(ListBoxPanelPdaF2, configAccess.ReadText(GetString(31062), string.Empty));
         TextBoxPanelF2_P1.Text = configAccess.ReadText(GetString(31090), string.Empty);
         TextBoxPanelF2_P2.Text = configAccess.ReadText(GetString(31116), string.Empty);
         TextBoxPanelF2_P3.Text = configAccess.ReadText(GetString(31142), string.Empty);
@@ -1053,8 +1053,8 @@ public class Panels_Computer_Video_EditConfig : Visi2PageBase, System.Web.Sessio
         CheckBoxDisableF3.Checked = configAccess.ReadBooleanText(GetString(31224), GetString(31250));
         TextBoxColorF3.Text = configAccess.ReadText(GetString(31264), GetString(31284));
         TextBoxTextSizeF3.Text = configAccess.ReadText(GetString(31300), GetString(31326));
-        ListBoxPanelF3.SelectedValue = configAccess.ReadText(GetString(31334), string.Empty);
-        ListBoxPanelPdaF3.SelectedValue = configAccess.ReadText(GetString(31354), string.Empty);
+        SelectPanel(ListBoxPanelF3, configAccess.ReadText(GetString(31334), string.Empty));
+        SelectPanel(ListBoxPanelPdaF3, configAccess.ReadText(GetString(31354), string.Empty));
         TextBoxPanelF3_P1.Text = configAccess.ReadText(GetString(31382), string.Empty);
         TextBoxPanelF3_P2.Text = configAccess.ReadText(GetString(31408), string.Empty);
         TextBoxPanelF3_P3.Text = configAccess.ReadText(GetString(31434), string.Empty);
@@ -1064,8 +1064,8 @@ public class Panels_Computer_Video_EditConfig : Visi2PageBase, System.Web.Sessio
         CheckBoxDisableF4.Checked = configAccess.ReadBooleanText(GetString(31516), GetString(31542));
         TextBoxColorF4.Text = configAccess.ReadText(GetString(31556), GetString(31576));
         TextBoxTextSizeF4.Text = configAccess.ReadText(GetString(31592), GetString(31618));
-        ListBoxPanelF4.SelectedValue = configAccess.ReadText(GetString(31626), string.Empty);
-        ListBoxPanelPdaF4.SelectedValue = configAccess.ReadText(GetString(31646), string.Empty);
+        SelectPanel(ListBoxPanelF4, configAccess.ReadText(GetString(31626), string.Empty));
+        SelectPanel(ListBoxPanelPdaF4, configAccess.ReadText(GetString(31646), string.Empty));
         TextBoxPanelF4_P1.Text = configAccess.ReadText(GetString(31674), string.Empty);
         TextBoxPanelF4_P2.Text = configAccess.ReadText(GetString(31700), string.Empty);
         TextBoxPanelF4_P3.Text = configAccess.ReadText(GetString(31726), string.Empty);
@@ -1090,8 +1090,22 @@ public class Panels_Computer_Video_EditConfig : Visi2PageBase, System.Web.Sessio
         }
     }
     
+    private static void SelectPanel(ListBox listBox, string value) {
+        if (listBox.Items.FindByValue(value) != null) {
+            listBox.SelectedValue = value;
+        }
+    }
+    
+    private bool IsLocalUrl(string url) {
+        Uri target;
+        if (!Uri.TryCreate(Request.Url, url, out target)) {
+            return false;
+        }
+        return string.Equals(target.Host, Request.Url.Host, StringComparison.OrdinalIgnoreCase);
+    }
+    
     protected void ButtonBackClicked(object sender, EventArgs e) {
-        if (!string.IsNullOrEmpty(BackAds.Value)) {
+        if (!string.IsNullOrEmpty(BackAds.Value) && IsLocalUrl(BackAds.Value)) {
             Response.Redirect(BackAds.Value);
         }
     }
