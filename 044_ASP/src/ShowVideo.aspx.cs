@@ -305,7 +305,7 @@ public partial class Panels_Computer_Video_ShowVideo : Visi2PageBase
       if (!Visi2HelperInstance.IsPanelAllowed(lButtonHouseBase))
         continue;
 
-      if (IsPdaUsed && PdaExtendedMode.Value == "1" && i >= 4)
+      if (IsPdaUsed && PdaExtendedMode.Value == "0" && i >= 4)
         continue;
 
       // ReSharper disable once CanBeReplacedWithTryCastAndCheckForNull
@@ -481,7 +481,8 @@ public partial class Panels_Computer_Video_ShowVideo : Visi2PageBase
 
   private static string GetHousePath(object sender)
   {
-    return ((Control) sender).Parent.ID.Substring("ButtonSource".Length);
+    var lId = ((Control) sender).Parent.ID;
+    return lId.StartsWith("ButtonSource") ? lId.Substring("ButtonSource".Length) : @"Off";
   }
 
   private void InvokeClientSideAction(int delay = 500)
