@@ -95,10 +95,10 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
         DivMessagesMessage.InnerHtml = "";
         DivMessagesArchive.InnerHtml = "";
 
-        // Keyed by timestamp, so messages sharing a When keep only the first one added. Types are
-        // queried A, W, I, M, X, which gives that order priority on a tie. The dictionary sorts
+        // Keyed by timestamp, with messages sharing a When kept together in the order added. Types
+        // are queried A, W, I, M, X, which gives that order on a tie. The dictionary sorts
         // ascending, so the oldest message renders first.
-        SortedDictionary<DateTime, Message> mess2show = new SortedDictionary<DateTime, Message>();
+        SortedDictionary<DateTime, List<Message>> mess2show = new SortedDictionary<DateTime, List<Message>>();
 
         if (type == null || type == Message.TYPE.A)
         {
@@ -106,7 +106,8 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
             foreach (Message m in msgs)
             {
                 if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, m);
+                    mess2show.Add(m.When, new List<Message>());
+                mess2show[m.When].Add(m);
             }
         }
         if (type == null || type == Message.TYPE.W)
@@ -115,7 +116,8 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
             foreach (Message m in msgs)
             {
                 if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, m);
+                    mess2show.Add(m.When, new List<Message>());
+                mess2show[m.When].Add(m);
             }
         }
         if (type == null || type == Message.TYPE.I)
@@ -124,7 +126,8 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
             foreach (Message m in msgs)
             {
                 if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, m);
+                    mess2show.Add(m.When, new List<Message>());
+                mess2show[m.When].Add(m);
             }
         }
         if (type == null || type == Message.TYPE.M)
@@ -133,7 +136,8 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
             foreach (Message m in msgs)
             {
                 if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, m);
+                    mess2show.Add(m.When, new List<Message>());
+                mess2show[m.When].Add(m);
             }
         }
         if (type == null || type == Message.TYPE.X)
@@ -142,13 +146,15 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
             foreach (Message m in msgs)
             {
                 if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, m);
+                    mess2show.Add(m.When, new List<Message>());
+                mess2show[m.When].Add(m);
             }
         }
 
         // Each builder holds only the current message, because ShowMessage resets it. So appending
         // it to the div once per message builds the list without duplicates.
-        foreach (Message m in mess2show.Values)
+        foreach (List<Message> sameTime in mess2show.Values)
+        foreach (Message m in sameTime)
         {
             switch (m.Type)
             {
