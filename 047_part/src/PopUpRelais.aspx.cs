@@ -5,16 +5,26 @@ using InterfacesAndClasses2;
 
 public partial class Panels_Computer_Assistants_SetRelais_PopUpRelais : Visi2PageBase
 {
-    private static string referer = string.Empty;
+    private string referer = string.Empty;
     private InterfacesAndClasses.HouseBaseAccess houseBaseAccess;
 
     protected void Page_Load(object sender, EventArgs e)
     {
-        houseBaseAccess = new InterfacesAndClasses.HouseBaseAccess(Visi2Helper.HouseBasePath + Visi2Helper.UrlDecode(Request.QueryString["path"]));
+        var path = Visi2Helper.UrlDecode(Request.QueryString["path"]);
+        if (path != null && Array.Exists(path.Split('/', '\\'), s => s.Trim() == ".."))
+        {
+            throw new System.Web.HttpException(400, "Invalid path.");
+        }
+        houseBaseAccess = new InterfacesAndClasses.HouseBaseAccess(Visi2Helper.HouseBasePath + path);
 
         if (!IsPostBack)
         {
             referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+            ViewState["referer"] = referer;
+        }
+        else
+        {
+            referer = ViewState["referer"] as string ?? string.Empty;
         }
 
         // Ermitteln, ob der Benutzer die Berechtigung zur Bearbeitung hat

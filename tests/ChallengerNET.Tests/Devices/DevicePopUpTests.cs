@@ -1,3 +1,4 @@
+using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Net;
@@ -32,6 +33,25 @@ namespace ChallengerNET.Tests.Devices
 
             Assert.Contains("','true');", page);
             Assert.Contains("entryName=\"Porch light\"", page);
+        }
+
+        [Fact]
+        public async Task TheRelayPopUpsConfigurationReturnsToThePageItWasOpenedFrom()
+        {
+            string popUp = Assistants + "SetRelais/PopUpRelais.aspx?path=" + Path("\\Actors\\Relais\\Porch light");
+            HttpClient client = _site.NewClient();
+            client.DefaultRequestHeaders.Referrer = new Uri(client.BaseAddress, "Panels/Computer/Map/ShowMap.aspx?map=Ground");
+            Scenes.WebForm form = await Scenes.WebForm.OpenAsync(client, popUp);
+            // Another user opens the same pop-up from another page meanwhile.
+            HttpClient other = _site.NewClient();
+            other.DefaultRequestHeaders.Referrer = new Uri(other.BaseAddress, "Panels/Computer/Map/ShowMap.aspx?map=Cellar");
+            await other.GetAsync(popUp);
+
+            await form.ClickAsync(form.Field("ButtonCfg$ImageButton"));
+
+            Match link = Regex.Match(form.Html, "top\\.setUrlOfCurrentIframe\\('([^']*)'\\)");
+            Assert.True(link.Success, form.Html);
+            Assert.Contains("Ground", link.Groups[1].Value);
         }
 
         [Fact]
