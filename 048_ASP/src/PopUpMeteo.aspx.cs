@@ -15,7 +15,11 @@ public class Panels_Computer_Assistants_SetMeteo_PopUpMeteo : Visi2PageBase, Sys
 
     private HBMeteo _hbMeteo;
 
-    private static string referer = string.Empty;
+    private string referer
+    {
+        get { return ViewState["referer"] as string ?? string.Empty; }
+        set { ViewState["referer"] = value; ViewState.SetItemDirty("referer", true); }
+    }
 
     protected System.Web.Profile.DefaultProfile Profile
     {
