@@ -4,6 +4,7 @@ using System.Web.UI;
 using System.Web.UI.WebControls;
 using System.Web.Services;
 using System.IO;
+using System.Globalization;
 using HouseBaseData;
 using ScriptRunner;
 
@@ -61,7 +62,7 @@ public partial class Panels_Computer_Panel_AjaxUpdate : Page
                 break;
             case "Slider":
                 if (strParts.Length < 4) break;
-                double dblX = double.Parse(Visi2Helper.UrlDecode(strParts[3]));
+                double dblX = double.Parse(Visi2Helper.UrlDecode(strParts[3]), CultureInfo.InvariantCulture);
                 // Run slider_click script and pass the X-position
                 ScriptRunnerWrapper.RunScript(element, "SliderClick", null, null, dblX);
                 break;
