@@ -116,7 +116,9 @@ public class Panels_Computer_Panel_SetPanelSettings : Visi2PageBase, IRequiresSe
 
   protected void ButtonUploadClicked(object sender, EventArgs e)
   {
-    if (!string.IsNullOrEmpty(FileUpload.FileName))
+    SecurityHelper.CheckRight("Panel_Edit", null);
+    string extension = Path.GetExtension(FileUpload.FileName);
+    if (!string.IsNullOrEmpty(FileUpload.FileName) && (string.Equals(extension, ".png", StringComparison.OrdinalIgnoreCase) || string.Equals(extension, ".jpg", StringComparison.OrdinalIgnoreCase)))
     {
       try
       {
