@@ -956,6 +956,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
     #region *** Edit Panel ***
     protected void ClickConvert(object sender, EventArgs e)
     {
+        SecurityHelper.CheckRight("Panel_Edit", null);
         try
         {
             if (!string.IsNullOrEmpty(Request.UserAgent))
@@ -1044,6 +1045,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
 
     protected void ClickUndoConvert(object sender, EventArgs e)
     {
+        SecurityHelper.CheckRight("Panel_Edit", null);
         houseBaseAccess.WriteText("Type", TypeHtmlGrid);
         if (Directory.Exists(houseBaseAccess.HauseBasePath + ObjectsDirectory))
         {
@@ -1084,6 +1086,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
     #region *** Save hidden fields from popups ***
     protected void ClickSavePosition(object sender, EventArgs e)
     {
+        SecurityHelper.CheckRight("Panel_Prg", null);
         Regex seperatorRegex = new Regex(";");
 
         string[] parts = seperatorRegex.Split(Param1.Value);
@@ -1113,6 +1116,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
 
     protected void ClickSaveResize(object sender, EventArgs e)
     {
+        SecurityHelper.CheckRight("Panel_Prg", null);
         if (!IsObjectEntryName(Param1.Value)) { return; }
         HouseBaseAccess hba = new HouseBaseAccess(houseBaseAccess.HauseBasePath + ObjectsDirectory + @"\" + Param1.Value + @"\Style\");
         HtmlControl htmlControl = (HtmlControl)Content.FindControl(Param1.Value);
@@ -1250,6 +1254,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
 
     private void CutCopyElements(CutCopyDelete cutCopyDelete)
     {
+        SecurityHelper.CheckRight("Panel_Prg", null);
         Regex seperatorRegex = new Regex(";");
 
         string[] targetDirs = seperatorRegex.Split(Param1.Value);
@@ -1289,6 +1294,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
 
     protected void ClickPasteElements(object sender, EventArgs e)
     {
+        SecurityHelper.CheckRight("Panel_Prg", null);
         string sourceDir = Path.Combine(Visi2Helper.HouseBasePath, "Sensors\\MMIs\\" + visi2Helper.Panel + "\\Clipboard");
         if (!Directory.Exists(sourceDir)) { return; }
         string destinationDir = houseBaseAccess.HauseBasePath + ObjectsDirectory;
@@ -1488,28 +1494,28 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
     #region ** Eval Functions
     private bool EvalBool(string script)
     {
-        return ScriptRunnerWrapper.EvalBool(script, null, double.MinValue, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P5.Value, P6.Value, P7.Value, P9.Value);
+        return ScriptRunnerWrapper.EvalBool(script, null, double.MinValue, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P6.Value, P7.Value, P8.Value, P9.Value);
     }
 
     private int EvalInt(string script)
     {
-        return ScriptRunnerWrapper.EvalInt(script, null, double.MinValue, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P5.Value, P6.Value, P7.Value, P9.Value);
+        return ScriptRunnerWrapper.EvalInt(script, null, double.MinValue, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P6.Value, P7.Value, P8.Value, P9.Value);
     }
 
     private float EvalFloat(string script)
     {
-        return ScriptRunnerWrapper.EvalFloat(script, null, double.MinValue, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P5.Value, P6.Value, P7.Value, P9.Value);
+        return ScriptRunnerWrapper.EvalFloat(script, null, double.MinValue, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P6.Value, P7.Value, P8.Value, P9.Value);
     }
 
     private string EvalString(string script)
     {
-        return ScriptRunnerWrapper.EvalString(script, null, double.MinValue, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P5.Value, P6.Value, P7.Value, P9.Value);
+        return ScriptRunnerWrapper.EvalString(script, null, double.MinValue, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P6.Value, P7.Value, P8.Value, P9.Value);
     }
     #endregion
     #region ** Run Script Function
     private string RunScript(HouseBaseAccess hba, string attribute, string text = null, double value = double.MinValue)
     {
-        return ScriptRunnerWrapper.RunScript(new HBNode(hba.HauseBasePath), attribute, null, text, value, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P5.Value, P6.Value, P7.Value, P9.Value);
+        return ScriptRunnerWrapper.RunScript(new HBNode(hba.HauseBasePath), attribute, null, text, value, P1.Value, P2.Value, P3.Value, P4.Value, P5.Value, P6.Value, P7.Value, P8.Value, P9.Value);
     }
 
     #endregion

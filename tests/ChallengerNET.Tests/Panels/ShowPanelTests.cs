@@ -57,6 +57,18 @@ namespace ChallengerNET.Tests.Panels
         }
 
         [Fact]
+        public async Task TheSixthParameterReachesTheElementsText()
+        {
+            WriteButton("Hall", "Parameter button", "");
+            _site.WriteProperty("Panels/PC_Web/Hall/Objects/Parameter button", "Text", "P6");
+
+            string html = await _site.NewClient().GetStringAsync("Panels/Computer/Panel/ShowPanel.aspx?Panel=Hall&P5=fifth&P6=sixth");
+
+            Assert.Contains("Text=sixth&amp;", html);
+            Assert.DoesNotContain("Text=fifth&amp;", html);
+        }
+
+        [Fact]
         public async Task APanelThatDoesNotExistLeadsToOneThatDoes()
         {
             WriteButton("Hall", "Hall lamp button", "RelaisOn \"Hall lamp\"");
