@@ -20,6 +20,8 @@ public class Panels_Computer_Assistants_IdentityManagement_ConfigCategories : Vi
 	protected ASP.usercontrols_button_ascx NewEntry;
 	protected ASP.usercontrols_config_configrowcontrol_ascx ConfigrowNewEntry;
 	protected ASP.usercontrols_config_configtabcontrol_ascx ConfigTokenTab;
+
+	private bool saveFailed;
 	
 	/// <summary>
 	/// Hides the base Profile with the typed DefaultProfile; the cast fails for any other profile
@@ -120,6 +122,7 @@ public class Panels_Computer_Assistants_IdentityManagement_ConfigCategories : Vi
             ScriptManager.RegisterStartupScript(Page, GetType(), "alert", "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.CONFIG_IDENTITY_ATTRIBUTE_MSG_SAVE_SUCCESS) + "');", true);
 		}
 		else {
+            saveFailed = true;
             ScriptManager.RegisterStartupScript(Page, GetType(), "alert", "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.Resource_CONFIG_IDENTITY_ATTRIBUTE_MSG_SAVE_ERROR) + "');", true);
 			}
 
@@ -172,6 +175,10 @@ public class Panels_Computer_Assistants_IdentityManagement_ConfigCategories : Vi
 
         // Save changes
         this.Save();
+        if (saveFailed)
+        {
+            return;
+        }
 
         // Add new entry
         var success = new HBIdentities().AddCategory(keyToAdd, valToAdd);
