@@ -685,7 +685,7 @@ public partial class Panels_Computer_Assistants_PanelData_PanelConfig : Visi2Pag
     {
         // Navigates the top window, not just this frame, to the application root, or to its
         // /mobile path in PDA mode.
-        var mobileUrlExtension = Page.ResolveUrl("~") + "/mobile";
+        var mobileUrlExtension = Page.ResolveUrl("~/mobile");
 
         ScriptManager.RegisterStartupScript(this, GetType(), String.Empty, "top.location.href = '" + (IsPdaMode.Value == "1" ? mobileUrlExtension : Page.ResolveUrl("~")) + "';", true);
     }
