@@ -255,8 +255,12 @@ namespace UserControls.ZeroConfig
                     BulkSingleUpdate.Update();
                 }
             }
-            catch (Exception)
+            catch (Exception ex)
             {
+                NewMapMessage.Text = Server.HtmlEncode(ex.Message);
+                NewMapMessage.Attributes["style"] += "color:red;";
+                NewMapMessage.Visible = true;
+                BulkSingleUpdate.Update();
             }
         }
 
