@@ -62,8 +62,11 @@ public partial class UserControls_FunctionWizard_ReturnMenuPicker : System.Web.U
                 break;
             case "fr":
             case "fr (schweiz)":
+            case "fr (switzerland)":
             case "fr (france)":
+            case "french":
             case "french (schweiz)":
+            case "french (switzerland)":
             case "french (france)":
                 _listOfFuntions = UserControlScriptAssistant.XmlToFunctionMaperFr.GetFunctionList();
                 break;
