@@ -92,6 +92,7 @@ public partial class Panels_Computer_Assistants_TimeSwitch_ConfigTimeSwitch : Vi
         else
         {
             ConfigTabTimeSwitch.Tab = "TimeSwitch path not given";
+            return;
         }
 
         if (!IsPostBack)
@@ -154,6 +155,8 @@ public partial class Panels_Computer_Assistants_TimeSwitch_ConfigTimeSwitch : Vi
     /// </summary>
     protected void Page_Load(object sender, EventArgs e)
     {
+        if (_timeSwitch == null) return;
+
         UpdateTimes();
         CreateControls();
 
