@@ -13,8 +13,8 @@ using System.Web.UI.WebControls.WebParts;
 public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : AuthenticatedPage
 {
     /// <summary>
-    /// Editor state for the popup. Instance fields are not kept in view state, so this starts as
-    /// idle on every request and only handlers running later in the same request see a change.
+    /// Editor state for the popup. The field is kept in view state between postbacks, restored in
+    /// Page_Load and stored in PreRender.
     /// </summary>
     public enum Modus
     {
@@ -36,6 +36,8 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
     void Page_Load(object sender, EventArgs e)
     {
         Session["LastPageAccessTime"] = DateTime.Now;     // Track last time page was accessed.
+        if (ViewState["currentModus"] != null)
+            currentModus = (Modus)(int)ViewState["currentModus"];
         if (!IsPostBack)
         {
             PlaceHolderEntries.Controls.Clear();
@@ -190,6 +192,7 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
                 }
             }
         }
+        ViewState["currentModus"] = (int)currentModus;
     }
 
     /// <summary>
@@ -305,10 +308,9 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
         DateTime dtNow = DateTime.Now;
         // Byte 1 of WriteBytes is a hex string, so "42" parses to 0x42.
         int day = Convert.ToInt32(byteArray[1], 16);
-        // Maps today to the DayOfWeek array with a shift. On Monday, index 0 gives Sunday. On
-        // Sunday, index 6 gives Saturday. So weekday is Saturday or Sunday when today is Sunday or
-        // Monday.
-        DayOfWeek weekday = ((DayOfWeek[])Enum.GetValues(typeof(DayOfWeek)))[dtNow.DayOfWeek == DayOfWeek.Sunday ? 6 : (int)dtNow.DayOfWeek - 1];
+        // Today's day of the week. So weekday is Saturday or Sunday when today is Saturday or
+        // Sunday.
+        DayOfWeek weekday = dtNow.DayOfWeek;
 
         if (((day == 0x42) || (day == 0x62)) && (weekday == DayOfWeek.Saturday || weekday == DayOfWeek.Sunday))
         {
@@ -524,8 +526,8 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
 
         ButtonCloseMessageTimeSwitch.Visible = false;
 
-        // The default is Allowed.No. Paths that do not assign it reach the No branch below, which
-        // overwrites SelectedTimeSwitchMessage with the incompatibility text.
+        // The default is Allowed.No. Paths other than selected units that do not assign it reach
+        // the No branch below, which overwrites SelectedTimeSwitchMessage with the incompatibility text.
         BoardSupportSwitch.AllowOperation.Result operationResult = new BoardSupportSwitch.AllowOperation.Result(Resources.Resource.TIMESWITCH_DETECTED_INCOMPATIBILITY, BoardSupportSwitch.AllowOperation.Allowed.No);
 
 
@@ -541,7 +543,7 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
                         ModalPopupEvents.OkControlID = ButtonCloseMessageSelectedTimeSwitch.GetLinkButton().ID;
                     }
                     ModalPopupSelectedTimeSwitchMessage.Show();
-                    break;
+                    return;
                 }
             case BoardSupportSwitch.PossibleOperations.Operation_NotAllowed:
                 {
