@@ -13,8 +13,8 @@ using System.Web.UI.WebControls.WebParts;
 public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : AuthenticatedPage
 {
     /// <summary>
-    /// Editor state for the popup. Instance fields are not kept in view state, so this starts as
-    /// idle on every request and only handlers running later in the same request see a change.
+    /// Editor state for the popup. The current mode is kept in view state between postbacks, so a
+    /// mode set in one request is still seen by handlers in a later request.
     /// </summary>
     public enum Modus
     {
@@ -36,6 +36,10 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
     void Page_Load(object sender, EventArgs e)
     {
         Session["LastPageAccessTime"] = DateTime.Now;     // Track last time page was accessed.
+        if (ViewState["TimeSwitchModus"] != null)
+        {
+            currentModus = (Modus)(int)ViewState["TimeSwitchModus"];
+        }
         if (!IsPostBack)
         {
             PlaceHolderEntries.Controls.Clear();
@@ -145,7 +149,7 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
     }
 
     /// <summary>
-    /// Runs on postbacks only. When no entries exist yet, it closes the popup and either reports
+    /// Loading runs on postbacks only. When no entries exist yet, it closes the popup and either reports
     /// why nothing can load or seeds a default table.
     /// </summary>
     public void Page_PreRender(object sender, EventArgs e){
@@ -190,6 +194,7 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
                 }
             }
         }
+        ViewState["TimeSwitchModus"] = (int)currentModus;
     }
 
     /// <summary>
@@ -305,10 +310,8 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
         DateTime dtNow = DateTime.Now;
         // Byte 1 of WriteBytes is a hex string, so "42" parses to 0x42.
         int day = Convert.ToInt32(byteArray[1], 16);
-        // Maps today to the DayOfWeek array with a shift. On Monday, index 0 gives Sunday. On
-        // Sunday, index 6 gives Saturday. So weekday is Saturday or Sunday when today is Sunday or
-        // Monday.
-        DayOfWeek weekday = ((DayOfWeek[])Enum.GetValues(typeof(DayOfWeek)))[dtNow.DayOfWeek == DayOfWeek.Sunday ? 6 : (int)dtNow.DayOfWeek - 1];
+        // Today's day of the week.
+        DayOfWeek weekday = dtNow.DayOfWeek;
 
         if (((day == 0x42) || (day == 0x62)) && (weekday == DayOfWeek.Saturday || weekday == DayOfWeek.Sunday))
         {
@@ -334,9 +337,10 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
         if (CheckErrorsBeforeSaving())
             return;
 
-        // Writes at the edited entry's own Index first. In create mode, the loop below also copies
-        // it into the first slot with On 0 and Off 0xFFF.
-        EntryTimes[timeToEdit.TimerEntryTime.Index] = timeToEdit.TimerEntryTime;
+        // Outside create mode, writes at the edited entry's own Index. In create mode, the loop
+        // below copies it into the first slot with On 0 and Off 0xFFF.
+        if (currentModus != Modus.create)
+            EntryTimes[timeToEdit.TimerEntryTime.Index] = timeToEdit.TimerEntryTime;
 
         // On Modus Create
         if (currentModus == Modus.create)
@@ -541,7 +545,7 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
                         ModalPopupEvents.OkControlID = ButtonCloseMessageSelectedTimeSwitch.GetLinkButton().ID;
                     }
                     ModalPopupSelectedTimeSwitchMessage.Show();
-                    break;
+                    return;
                 }
             case BoardSupportSwitch.PossibleOperations.Operation_NotAllowed:
                 {
