@@ -67,7 +67,7 @@ public partial class Panels_Computer_Assistants_IdentityManagement_ConfigToken :
             {
                 // On postback an existing token is reloaded from the hidden field, not from the
                 // query value.
-                _token = _identity.GetTokenByName(HiddenFieldToken.Value);
+                _token = _identity.GetTokenByName(Request.Form[HiddenFieldToken.UniqueID]);
                 ConfigTokenTab.Title = _token.Name;
                 ConfigTokenTab.Subtitle = _token.TypeDescription;
             }
