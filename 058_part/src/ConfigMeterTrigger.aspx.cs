@@ -50,13 +50,13 @@ public partial class Panels_Computer_Assistants_Metering_ConfigMeterTrigger : Sy
             UpdateContent();
         }
 
-        // Runs on every request, postbacks included, so each postback refills the text boxes from
-        // the stored values.
+        // Runs on every request, postbacks included; the text boxes are filled from the stored
+        // values only on the first load.
         double minValue, maxValue;
         configObtainedMinMax = GetMinMaxConfigMeterTriggers();
 
         // Null means the min/max query returned no rows; the boxes then keep their posted text.
-        if (configObtainedMinMax != null)
+        if (!IsPostBack && configObtainedMinMax != null)
         {
             minValue = configObtainedMinMax.MinValue;
             maxValue = configObtainedMinMax.MaxValue;
@@ -158,9 +158,10 @@ public partial class Panels_Computer_Assistants_Metering_ConfigMeterTrigger : Sy
                 t = ParseCompoundOption(compoundOption);
                 if (t != null)
                 {
-                    // Clearing drops the TIME entry, so the displays that switch on Pattern[TIME]
-                    // depend on it no longer being present.
+                    // Clearing drops the TIME entry, so it is set again for the displays that
+                    // switch on Pattern[TIME].
                     config.Pattern.Clear();
+                    config.Pattern[TimePattern.ConfigType.TIME] = "Time Pattern";
                     if (t.Y != null && t.Y.Count > 0)
                         config.Pattern[TimePattern.ConfigType.YEAR] = t.Y[0].Name;
 
