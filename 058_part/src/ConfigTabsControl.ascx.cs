@@ -22,8 +22,8 @@ public partial class UserControls_Config_ConfigTabsControl : System.Web.UI.UserC
         //INIT
         if (!IsPostBack)
         {
-            // Looked up by ClientID, not by ID; btn is assumed to be non-null.
-            Button btn = (Button)PlaceHolderTabsComtrol.FindControl(ButtonSelected.ClientID);
+            // Looked up by ID; btn is assumed to be non-null.
+            Button btn = (Button)PlaceHolderTabsComtrol.FindControl(ButtonSelected.ID);
 
             if (btn.Text == null || btn.Text == "")
             {
