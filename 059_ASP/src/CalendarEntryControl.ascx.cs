@@ -53,9 +53,8 @@ public partial class Panels_Computer_Assistants_Calendar_CalendarEntryControl : 
 
 		if (CsvFields.Length > 2)
 		{
-			// The script name is matched case-insensitively only to check that it exists; the
-			// stored value is then assigned, so a name that differs only in case may still not be
-			// selected.
+			// The script name is matched case-insensitively and the matching list value is then
+			// assigned, so a name that differs only in case is still selected.
 			System.Web.UI.WebControls.ListItem lItem = ListBoxFunctions.Items.Cast<System.Web.UI.WebControls.ListItem>().Where( delegate (System.Web.UI.WebControls.ListItem lI)
 			{
 				return lI.Value.ToLower() == CsvFields[2].Trim().ToLower();
@@ -63,7 +62,7 @@ public partial class Panels_Computer_Assistants_Calendar_CalendarEntryControl : 
 
 			if (lItem != null)
 			{
-				ListBoxFunctions.SelectedValue = CsvFields[2].Trim();
+				ListBoxFunctions.SelectedValue = lItem.Value;
 			}
 		}
 
@@ -168,11 +167,11 @@ public partial class Panels_Computer_Assistants_Calendar_CalendarEntryControl : 
 
 			if (ListBoxFunctions.SelectedIndex > 0)
 			{
-					lResult = lResult + HiddenFieldP1.Value + ";";
-					lResult = lResult + HiddenFieldP2.Value + ";";
-					lResult = lResult + HiddenFieldP3.Value + ";";
-					lResult = lResult + HiddenFieldP4.Value + ";";
-					lResult = lResult + HiddenFieldP5.Value;
+					lResult = lResult + HttpUtility.UrlDecode(HiddenFieldP1.Value) + ";";
+					lResult = lResult + HttpUtility.UrlDecode(HiddenFieldP2.Value) + ";";
+					lResult = lResult + HttpUtility.UrlDecode(HiddenFieldP3.Value) + ";";
+					lResult = lResult + HttpUtility.UrlDecode(HiddenFieldP4.Value) + ";";
+					lResult = lResult + HttpUtility.UrlDecode(HiddenFieldP5.Value);
 					// Trailing empty parameters are dropped, so a script without parameters gives
 					// "date;hh:mm;name".
 					lResult = lResult.TrimEnd(";".ToCharArray());

@@ -60,5 +60,25 @@ namespace ChallengerNET.Tests.Calendars
             Assert.Contains("selected=\"selected\" value=\"Watering\"", functions);
             Assert.DoesNotContain("<b>Watering</b>", page.Html);
         }
+
+        [Fact]
+        public async Task SavingKeepsAnEntrysParameterAsItIs()
+        {
+            _site.WriteProperty("Controls/Functions/Functions/Watering", "Prg", "RelaisOn \"SampleRelais\"");
+            _site.WriteProperty("Controls/Calendars/LawnDays", "Description", "Lawn days");
+            _site.WriteProperty("Controls/Calendars/LawnDays", "CalendarData", "02.06.2027;08:15;Watering;front lawn");
+            WebForm page = await WebForm.OpenAsync(_site.NewClient(), CalendarsPage);
+            string tab = Tab(page, "Lawn days");
+            string entry = tab + "ConfigRowEntries$ctl00$ControlID_Line0$";
+
+            await page.ClickAsync(tab.Substring(0, tab.Length - "ctl01$".Length) + "ButtonSave1$ImageButton", new Dictionary<string, string>
+            {
+                [entry + "ListBoxHour"] = "08",
+                [entry + "ListBoxMinute"] = "15",
+                [entry + "ListBoxFunctions"] = "Watering"
+            });
+
+            Assert.Equal("02.06.2027;08:15;Watering;front lawn", _site.ReadProperty("Controls/Calendars/LawnDays", "CalendarData"));
+        }
     }
 }
