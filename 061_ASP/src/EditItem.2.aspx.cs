@@ -18,7 +18,6 @@ public partial class Panels_Computer_Panel_EditItem : System.Web.UI.Page
         // call throws before anything else runs.
         block = Request.QueryString["Block"].ToString();
 
-        if (!IsPostBack)
         {
             // ItemIndex loads an existing item. If NewItem is also present, it replaces the loaded
             // item with a fresh one.
@@ -97,7 +96,10 @@ public partial class Panels_Computer_Panel_EditItem : System.Web.UI.Page
                 item.position.zIndex = Int32.Parse(Request.QueryString["Rank"].ToString());
                 item.displayMode = Int32.Parse(Request.QueryString["Mode"].ToString());
             }
+        }
 
+        if (!IsPostBack)
+        {
             // Title
 
             PageHeaderTextLabel.Text = item.name;
