@@ -213,7 +213,7 @@ public partial class Panels_Computer_Panel_EditItem : Visi2PageBase
         foreach (var dir in ScriptHelper.GetDirsFromLocation(path, "*"))
         {
             ButtonPressedDirectConnect.Items.Add(new ListItem(HBNode.GetResourcedType(HouseBaseType.Shutter) + ": " + dir + " -" + Resources.Resource.UP, "GetShutterValue(\"" + dir.Value + "\")>250"));
-            ButtonPressedDirectConnect.Items.Add(new ListItem(HBNode.GetResourcedType(HouseBaseType.Shutter) + ": " + dir + " -" + Resources.Resource.DOWN, "GetShutterValue(\"" + dir.Value + "\")>10"));
+            ButtonPressedDirectConnect.Items.Add(new ListItem(HBNode.GetResourcedType(HouseBaseType.Shutter) + ": " + dir + " -" + Resources.Resource.DOWN, "GetShutterValue(\"" + dir.Value + "\")<10"));
             ButtonPressedDirectConnect.Items.Add(new ListItem(HBNode.GetResourcedType(HouseBaseType.Shutter) + ": " + dir + " -" + Resources.Resource.BLINDS_CLOSE, "GetShutterLamPos(\"" + dir.Value + "\")<10"));
             ButtonPressedDirectConnect.Items.Add(new ListItem(HBNode.GetResourcedType(HouseBaseType.Shutter) + ": " + dir + " -" + Resources.Resource.BLINDS_OPEN, "GetShutterLamPos(\"" + dir.Value + "\")>10"));
         }
