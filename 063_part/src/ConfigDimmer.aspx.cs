@@ -254,11 +254,11 @@ public partial class Panels_Computer_Assistants_SetDimmer_ConfigDimmer : Visi2Pa
         if (ConfigRowMinMaxValue.Visible)
         {
             //Save MinValue
-            int j = (int)Math.Floor((double)IntMinValue.ActualVal / 100 * 255);
+            int j = (int)Math.Ceiling((double)IntMinValue.ActualVal * 255 / 100);
             _hba.WriteText("MinValue", j.ToString());
 
             //Save Max
-            j = (int)Math.Floor((double)IntMaxValue.ActualVal / 100 * 255);
+            j = (int)Math.Ceiling((double)IntMaxValue.ActualVal * 255 / 100);
             _hba.WriteText("MaxValue", j.ToString());
         }
 
