@@ -22,7 +22,11 @@ public partial class Panels_Computer_Assistants_SetDimmer_PopUpDimmer : Visi2Pag
     /// Otherwise, we dont have the correct url for the backNaviation.
     /// 
     /// </summary>
-    static String referer = string.Empty;
+    String referer
+    {
+        get { return (ViewState["referer"] as String) ?? string.Empty; }
+        set { ViewState["referer"] = value; }
+    }
 
     HBDimmer _hbNode;
     protected void Page_Init(object sender, EventArgs e)
@@ -89,8 +93,7 @@ public partial class Panels_Computer_Assistants_SetDimmer_PopUpDimmer : Visi2Pag
 
         if (!IsPostBack)
         {
-            // The referrer is stored in a static field, so it is shared by every request and user
-            // of this page, and the latest first load wins.
+            // The referrer is stored in the view state of this page, so each request keeps its own.
             referer = (Request.UrlReferrer != null) ? Request.UrlReferrer.ToString() : string.Empty;
         }
     }
