@@ -843,7 +843,8 @@ public partial class mobile_Assistants_Timeswitch_TimeAssistant : UserControl
     private void LoadDimmer()
     {
         DefaultLoad();
-        DimmerOn.ActualVal = 25;
+        if (!HelperNode.ExistsText("Visi_DimmerOn"))
+            DimmerOn.ActualVal = 25;
     }
 
     /// <summary>

@@ -73,6 +73,18 @@ namespace ChallengerNET.Tests.TimeSwitch
         }
 
         [Fact]
+        public async Task AssistantShowsTheDimmersStoredOnLevel()
+        {
+            string url = CreateSwitch("Porch", "19:00;23:00");
+            _site.WriteProperty("Controls/TimeSwitch/Porch", "TimeSwitch_Helper_Type", "dimmer");
+            _site.WriteProperty("Controls/TimeSwitch/Porch/VisiFiles", "Visi_DimmerOn", "180");
+
+            string page = await _site.NewClient().GetStringAsync(url);
+
+            Assert.Matches("name=\"" + Regex.Escape(Assistant + "DimmerOn$ActValue") + "\"[^>]*value=\"180\"", page);
+        }
+
+        [Fact]
         public async Task TimeOutsideTheDayIsRefused()
         {
             string url = CreateSwitch("Veranda", "18:00;23:00");
