@@ -1216,7 +1216,7 @@ namespace ASP {
         
         private global::System.Web.UI.WebControls.ListItem __BuildControl__control67() {
             global::System.Web.UI.WebControls.ListItem __ctrl = new global::System.Web.UI.WebControls.ListItem();
-            __ctrl.Value = "blue";
+            __ctrl.Value = "gray";
             __ctrl.Text = global::System.Convert.ToString(this.GetGlobalResourceObject("Resource", "CONFIG_CHOICE_COLOR_GRAY"), global::System.Globalization.CultureInfo.CurrentCulture);
             return __ctrl;
         }
