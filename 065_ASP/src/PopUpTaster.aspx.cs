@@ -27,10 +27,10 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
     private int left = -55;
     private int top;
     /// <summary>
-    /// Static, so this one value is shared by every request and user of the page; it is only set on
-    /// the first (non-postback) load and later read when building BackAds links.
+    /// Per page instance; set on the first (non-postback) load, kept in the view state for postbacks,
+    /// and later read when building BackAds links.
     /// </summary>
-    private static string referer = string.Empty;
+    private string referer = string.Empty;
 
     /// <summary>
     /// HouseBaseAccess-Objekt
@@ -74,6 +74,11 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
             // Captured only on the first load, because on a postback the referrer would be this
             // page itself and the back link would point at the pop-up.
             referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+            this.ViewState["referer"] = referer;
+        }
+        else
+        {
+            referer = this.ViewState["referer"] as string ?? string.Empty;
         }
 
         // Buttons are recreated on every load, postbacks included; dynamically loaded controls
@@ -491,6 +496,10 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
         }
 
         int index2 = prg.IndexOf("\"", index);
+        if (index2 < 0)
+        {
+            return;
+        }
         string name = prg.Substring(index, index2 - index);
         string url = "/Visi2/Panels/Computer/Assistants/Scenes/ConfigScene.aspx";
 
