@@ -1,4 +1,5 @@
 using System;
+using System.Globalization;
 using System.Web.UI.HtmlControls;
 using System.Text.RegularExpressions;
 using System.Web.UI;
@@ -22,7 +23,7 @@ public partial class Panels_Computer_Assistants_Metering_MeterTrigger : System.W
         if (IsSimpleMode)
         {
             DrawTime(Trigger.Rule);
-            ScriptManager.RegisterStartupScript(this, GetType(), "initTrigger" + ClientID, "initTriggerEntry('" + DivMain.ClientID + "',15," + CalculateStepValue() + "," + MinValue + "," + MaxValue + ");", true);
+            ScriptManager.RegisterStartupScript(this, GetType(), "initTrigger" + ClientID, "initTriggerEntry('" + DivMain.ClientID + "',15," + CalculateStepValue().ToString(CultureInfo.InvariantCulture) + "," + MinValue.ToString(CultureInfo.InvariantCulture) + "," + MaxValue.ToString(CultureInfo.InvariantCulture) + ");", true);
             DragArea.ToolTip = Trigger.DisplayName;
         }
         else
