@@ -24,6 +24,7 @@ public partial class Panels_Computer_Assistants_Alarm_PopUpEditAlarmSection : Us
                 InputTextbox.Text = AlarmSection.Description;
                 CheckBoxAlwaysOn.Checked = AlarmSection.AlwaysArmed;
                 CurentAlarmSection = AlarmSection;
+                Session["PopUpEditAlarmSection.CurentAlarmSection"] = AlarmSection;
                 AutoResetTextBox.Text = AlarmSection.AutoResetTimeInSec.ToString();
             }
         }
@@ -57,13 +58,14 @@ public partial class Panels_Computer_Assistants_Alarm_PopUpEditAlarmSection : Us
     protected void SaveClicked_OnClick(object sender, EventArgs e)
     {
 
-        CurentAlarmSection.AlwaysArmed = CheckBoxAlwaysOn.Checked;
-        CurentAlarmSection.Description = InputTextbox.Text;
+        var section = (HBSection)Session["PopUpEditAlarmSection.CurentAlarmSection"];
+        section.AlwaysArmed = CheckBoxAlwaysOn.Checked;
+        section.Description = InputTextbox.Text;
 
         int time;
         if (int.TryParse(AutoResetTextBox.Text, out time))
         {
-            CurentAlarmSection.AutoResetTimeInSec = time;
+            section.AutoResetTimeInSec = time;
         }
         else
         {
@@ -94,7 +96,7 @@ public partial class Panels_Computer_Assistants_Alarm_PopUpEditAlarmSection : Us
 
     protected void DeleteAlarmSection_OnClick(object sender, EventArgs e)
     {
-        CurentAlarmSection.Delete();
+        ((HBSection)Session["PopUpEditAlarmSection.CurentAlarmSection"]).Delete();
         PopUpVisible = false;
         string rawUrl = Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", "1");
         Response.Redirect(rawUrl);

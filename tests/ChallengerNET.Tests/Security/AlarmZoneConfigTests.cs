@@ -123,6 +123,36 @@ namespace ChallengerNET.Tests.Security
         }
 
         [Fact]
+        public async Task TheSectionPopUpSavesTheSectionItsUserOpened()
+        {
+            try
+            {
+                BrowserForm first = await OpenWithNewSectionAsync("Keller");
+                BrowserForm second = await OpenWithNewSectionAsync("Dach");
+                await first.GetAsync(first.Url);
+                string keller = Row(first, "Keller");
+                string dach = Row(second, "Dach");
+
+                // Two users each open the pop-up of a section of their own; the first one saves.
+                await first.ClickAsync(keller + "ButtonConfigSection");
+                await second.ClickAsync(dach + "ButtonConfigSection");
+                await first.ClickAsync(keller + "popUpEditAlarmSection$SaveClicked", new Dictionary<string, string>
+                {
+                    [keller + "popUpEditAlarmSection$InputTextbox"] = "Weinkeller",
+                    [keller + "popUpEditAlarmSection$AutoResetTextBox"] = "30",
+                });
+
+                Assert.Equal("Weinkeller", Read("Keller", "Description"));
+                Assert.Equal("Dach", Read("Dach", "Description"));
+            }
+            finally
+            {
+                DeleteSection("Keller");
+                DeleteSection("Dach");
+            }
+        }
+
+        [Fact]
         public async Task WithoutTheCodeTheZoneIsNotOpenedForEditing()
         {
             string zone = WebUtility.UrlEncode(Path.Combine(_site.DataRoot, "Controls/AlarmZones/Haus"));
