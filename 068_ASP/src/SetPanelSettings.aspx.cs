@@ -125,12 +125,24 @@ public partial class Panels_Computer_Panel_SetPanelSettings : Visi2PageBase
     /// <param name="e"></param>
     protected void ButtonBackClicked(object sender, EventArgs e)
     {
+        string returnUrl = this.Request.QueryString["ReturnUrl"];
+        Uri target;
+        if (!Uri.TryCreate(this.Request.Url, returnUrl ?? String.Empty, out target) ||
+            Uri.Compare(target, this.Request.Url, UriComponents.SchemeAndServer, UriFormat.SafeUnescaped, StringComparison.OrdinalIgnoreCase) != 0)
+        {
+            returnUrl = this.Page.ResolveUrl(@"~/Panels/Computer/WebMenu.aspx");
+        }
+        else
+        {
+            returnUrl = target.AbsoluteUri;
+        }
         this.ClientScript.RegisterStartupScript(GetType(), String.Empty,
-            ScriptHelper.GetScript(@"document.location.href = """ + HttpUtility.JavaScriptStringEncode(this.Request.QueryString["ReturnUrl"]) + @""";"));
+            ScriptHelper.GetScript(@"document.location.href = """ + HttpUtility.JavaScriptStringEncode(returnUrl) + @""";"));
     }
 
     protected void ButtonUploadClicked(object sender, EventArgs e)
     {
+        SecurityHelper.CheckRight("Panel.Save", null);
         if (!string.IsNullOrEmpty(FileUpload.FileName))
         {
             try
@@ -140,6 +152,7 @@ public partial class Panels_Computer_Panel_SetPanelSettings : Visi2PageBase
 
                 DeleteInternal(false);
 
+                File.Delete(m_panel.HauseBasePath + @"\default" + Path.GetExtension(path));
                 File.Move(path, m_panel.HauseBasePath + @"\default" + Path.GetExtension(path));// always expects there to be a default file  
 
                 string sMessage = "Datei erfolgreich hochgeladen: " + FileUpload.PostedFile.FileName + "<br />" +
@@ -160,6 +173,7 @@ public partial class Panels_Computer_Panel_SetPanelSettings : Visi2PageBase
 
     protected void ButtonDeleteExistingFilesClicked(object sender, EventArgs e)
     {
+        SecurityHelper.CheckRight("Panel.Save", null);
         DeleteInternal(true);
     }
 
