@@ -1356,7 +1356,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
         for (int i = 0; i < ids.Length; i++)
         {
             //save one modified control
-            if (!string.IsNullOrEmpty(ids[i]) && !string.IsNullOrEmpty(xs[i]) && !string.IsNullOrEmpty(ys[i]))
+            if (!string.IsNullOrEmpty(ids[i]) && !string.IsNullOrEmpty(xs[i]) && !string.IsNullOrEmpty(ys[i]) && IsObjectEntryName(ids[i]))
             {
                 //get id
                 string id = ids[i];
@@ -1515,7 +1515,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
     /// <param name = "e">The <see cref = "System.EventArgs" /> instance containing the event data.</param>
     protected void ClickEditElement(object sender, EventArgs e)
     {
-        string fullRedirectUrl = Page.ResolveUrl("/Panels/Panel.aspx?Method=EDIT&UrlBefore=" + Request.QueryString["Panel"] + "&Panel=" + Param1.Value);
+        string fullRedirectUrl = Page.ResolveUrl("/Panels/Panel.aspx?Method=EDIT&UrlBefore=" + EncodeForScriptUrl(Request.QueryString["Panel"]) + "&Panel=" + EncodeForScriptUrl(Param1.Value));
         ClientScript.RegisterStartupScript(GetType(), string.Empty, ScriptHelper.GetScript("document.location = '" + fullRedirectUrl + "';"));
     }
 
@@ -1602,6 +1602,11 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
     /// </summary>
     private void ClickCutCopyDeleteElements(ClipboardAction clipboardOperation)
     {
+        if (!SecurityHelper.HasRight("EditPanel", null))
+        {
+            return;
+        }
+
         Regex regEx = new Regex(",");
         String[] elements = regEx.Split(Param1.Value);
 
@@ -1619,6 +1624,11 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
         {
             if (!string.IsNullOrEmpty(element))
             {
+                if (!IsObjectEntryName(element))
+                {
+                    continue;
+                }
+
                 //get element path
                 string elementPath = Path.Combine(houseBaseAccess.HauseBasePath + ObjectsDirectory + @"\", element);
 
@@ -1895,6 +1905,23 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
     #endregion
 
     #region helper functions & classes
+
+    /// <summary>
+    /// Checks that the name denotes a direct entry of the objects directory.
+    /// </summary>
+    private bool IsObjectEntryName(string name)
+    {
+        string objectsPath = Path.GetFullPath(houseBaseAccess.HauseBasePath + ObjectsDirectory);
+        return string.Equals(Path.GetDirectoryName(Path.GetFullPath(Path.Combine(objectsPath, name))), objectsPath, StringComparison.OrdinalIgnoreCase);
+    }
+
+    /// <summary>
+    /// Encodes a query string value for use inside a quoted script string.
+    /// </summary>
+    private static string EncodeForScriptUrl(string value)
+    {
+        return (HttpUtility.UrlEncode(value) + string.Empty).Replace("'", "%27");
+    }
 
     /// <summary>
     /// Gets the additional style of an element.
