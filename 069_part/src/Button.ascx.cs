@@ -132,7 +132,7 @@ public partial class UserControls_Button : System.Web.UI.UserControl
             }
             else
             {
-                renderTimerScript = "document.getElementById('" + ImageButton.ClientID + "').src = '";
+                renderTimerScript = "document.getElementById('" + ImageButton.ClientID + "').src = " + currentImageUrl + "';";
             }
 
             // The script is keyed by UniqueID, so several buttons on one page each register their
