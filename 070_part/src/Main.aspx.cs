@@ -1122,7 +1122,8 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
         string[] orders = HiddenFieldSortTabsOrder.Value.Split(';');
         foreach (string dirname in orders)
         {
-            if (string.IsNullOrEmpty(dirname) || dirname.Trim().Length == 0)
+            if (string.IsNullOrEmpty(dirname) || dirname.Trim().Length == 0 || string.IsNullOrEmpty(path)
+                || dirname != Path.GetFileName(dirname) || dirname.Trim('.').Length == 0)
             {
                 continue;
             }
