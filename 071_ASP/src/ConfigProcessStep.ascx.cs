@@ -19,7 +19,7 @@ public partial class Panels_Computer_Assistants_SetProcess_ConfigProcessStep : S
         ProcessStepMainTab.Title = Resources.Resource.CONFIG_SETTINGS_FOR + " " + Step.DisplayName;
         // The handler ends with "return false", so the button's own postback is cancelled here and
         // DeleteClicked runs only if the confirmation script raises it.
-        ButtonDelete.OnClientClick += "altavioConfirm(this, " + Visi2Helper.UrlEncode(Resources.Resource.CONFIG_PROCESS_STEP_SETTINGS_MSG_CONFIRM_DELETE) + "); return false;";
+        ButtonDelete.OnClientClick += "altavioConfirm(this, \"" + Visi2Helper.UrlEncode(Resources.Resource.CONFIG_PROCESS_STEP_SETTINGS_MSG_CONFIRM_DELETE) + "\"); return false;";
 
         if (!IsPostBack)
         {
