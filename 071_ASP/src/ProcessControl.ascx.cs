@@ -35,6 +35,8 @@ public partial class Panels_Computer_Assistants_SetProcess_ProcessControl : User
         PanelConnection2.CssClass = "";
         PanelStatusMiddle.CssClass = "CenterImage";
         PanelStatusRight.CssClass = "";
+        Panel1Running.Visible = true;
+        Panel2Running.Visible = true;
 
         EntryRow.Subtitle = "<br/>" + Resource.CONFIG_PROCESS_LAST_RUN + " : <br/>" + Process.LastRun;
         try
