@@ -11,7 +11,7 @@ using HouseBaseData.Controls;
 /// Code-behind for a relay widget. RelaisNode must be set before Page_Load, otherwise a null
 /// reference is thrown.
 /// </summary>
-public class Panels_Computer_Dashboard_WidgetRelais : System.Web.UI.UserControl
+public partial class Panels_Computer_Dashboard_WidgetRelais : System.Web.UI.UserControl
 {
     protected ASP.usercontrols_bootstrapbutton_ascx ButtonOff;
     protected ASP.usercontrols_bootstrapbutton_ascx ButtonOn;
