@@ -202,6 +202,11 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
                     {
                         renderHeader = true;
                     }
+                    uc.Text = foundItem.Value;
+                    uc.Icon = "tmi-scene";
+                    uc.IconX = "5";
+                    uc.TextX = "30";
+                    uc.ClientClick = CreateRedirectBasedOnType(HouseBaseType.Szene, foundItem.Key.EntryName);
                 }
                 else if (foundItem.Key.HouseBasePath.IndexOf("Controls", StringComparison.CurrentCultureIgnoreCase) >= 0 && foundItem.Key.HouseBasePath.IndexOf("TimeSwitch", StringComparison.CurrentCultureIgnoreCase) >= 0)
                 {
@@ -289,10 +294,11 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
         }
         else
         {
-            // If the list is empty or null, a "none found" message is shown. The early return
-            // skips HideLoading, so a loading animation started by DisplayLoading stays visible.
+            // If the list is empty or null, a "none found" message is shown. The loading
+            // animation is hidden before the early return.
             PlaceHolderLinks.Controls.Add(new LiteralControl("<div class=\"clearMediumSpace\" style=\"width:100%;height:10px;\"></div>"));
             PlaceHolderLinks.Controls.Add(new LiteralControl("<span>" + Resource.CONFIG_REFERENCES_NONE_FOUND + "</span>"));
+            HideLoading();
             return;
         }
         HideLoading();
