@@ -32,7 +32,11 @@ public class Cam : System.Web.IHttpHandler {
         _cam = HttpUtility.UrlDecode(context.Request.QueryString["cam"]);
         if (!string.IsNullOrEmpty(_cam))
         {
-            _hba = new HouseBaseAccess(System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Cameras", _cam));
+            var camRoot = System.IO.Path.GetFullPath(System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Cameras")).TrimEnd(System.IO.Path.DirectorySeparatorChar) + System.IO.Path.DirectorySeparatorChar;
+            if (System.IO.Path.GetFullPath(System.IO.Path.Combine(camRoot, _cam)).StartsWith(camRoot, StringComparison.OrdinalIgnoreCase))
+            {
+                _hba = new HouseBaseAccess(System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Cameras", _cam));
+            }
         }
         if (CloudDataStoreHelper.IsCloud)
         {
@@ -112,8 +116,9 @@ public class Cam : System.Web.IHttpHandler {
                 try
                 {
                     using (var webResponse = webRequest.GetResponse())
+                    using (var streamImage = Image.FromStream(webResponse.GetResponseStream()))
                     {
-                        image = Image.FromStream(webResponse.GetResponseStream());
+                        image = new Bitmap(streamImage);
                     }
                 }
                 catch (Exception ex)
