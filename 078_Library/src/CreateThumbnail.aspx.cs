@@ -8,13 +8,15 @@ using System.Web.UI.HtmlControls;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
+using System.Linq;
+using HouseBaseData.Controls;
 
 public partial class _Library_CreateThumbnail : System.Web.UI.Page 
 {
     private void Page_Load(object sender, EventArgs e)
     {
       string lcPath = Request.QueryString["Path"];
-      if (lcPath == null)
+      if (lcPath == null || !IsInPictureFolder(lcPath))
       {
         ErrorResult();
         return;
@@ -44,7 +46,7 @@ public partial class _Library_CreateThumbnail : System.Web.UI.Page
       outputFilename = Request.QueryString["OutputFilename"];
       if (outputFilename != null)
       {
-        if (this.User.Identity.Name == "")
+        if (this.User.Identity.Name == "" || !IsInPictureFolder(outputFilename))
         {
           loThumb.Dispose();
           ErrorResult();
@@ -102,6 +104,25 @@ public partial class _Library_CreateThumbnail : System.Web.UI.Page
       Response.Clear();
       Response.StatusCode = 404;
       Response.End();
+    }
+
+    /// <summary>
+    /// True for a file in the site's folder, the house base or the data folder of a
+    /// log-and-record instance: the pictures the site's pages link here.
+    /// </summary>
+    private bool IsInPictureFolder(string path)
+    {
+      try
+      {
+        string full = Path.GetFullPath(path);
+        Func<string, bool> isIn = root => full.StartsWith(Path.GetFullPath(root).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase);
+        return isIn(Request.PhysicalApplicationPath) || isIn(Visi2Helper.HouseBasePath)
+          || HBLogAndRecord.FindAll().Any(instance => isIn(instance.DataPath));
+      }
+      catch
+      {
+        return false;
+      }
     }
 
     public static Bitmap CreateThumbnail(string lcFilename, int lnWidth, int lnHeight)
