@@ -59,6 +59,9 @@ public partial class _Library_Picture : System.Web.UI.Page
             if (!File.Exists(filenameWithPath))
                 return null;
         }
+        string basePath = Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
+        if (!Path.GetFullPath(filenameWithPath).StartsWith(basePath, StringComparison.OrdinalIgnoreCase))
+            return null;
 
         // Create bitmap
         System.Drawing.Bitmap oBitmap = null;
