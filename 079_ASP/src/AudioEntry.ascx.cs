@@ -49,6 +49,7 @@ public partial class Panels_Computer_Media_AudioEntry : System.Web.UI.UserContro
         if (string.IsNullOrWhiteSpace(imageString) && AudioType == AudioType.Books)
         {
             imagePanel.Attributes["class"] += " tmi-inputs";
+            AudioContainer.Attributes["onClick"] = "setActPlaying('" + HttpUtility.JavaScriptStringEncode(AudioType + "|" + Content.id) + "');";
         }
         else if (string.IsNullOrWhiteSpace(imageString))
         {
