@@ -176,10 +176,16 @@ public class Panels_Computer_Media_MusicUpdate : Visi2PageBase, System.Web.Sessi
         string filename = (string)((ArrayList)parameters)[0];
         string dir = (string)((ArrayList)parameters)[1];
 
-        if (!Directory.Exists(dir))
-            IOAccess.DirectoryCreate(dir);
+        try
+        {
+            if (!Directory.Exists(dir))
+                IOAccess.DirectoryCreate(dir);
 
-        ZipHelper.UnZipFiles(filename, dir, string.Empty, true, false);
+            ZipHelper.UnZipFiles(filename, dir, string.Empty, true, false);
+        }
+        catch (Exception)
+        {
+        }
 
         Session["SessionUploadState"] = "ExtractFinished";
     }
@@ -226,7 +232,7 @@ public class Panels_Computer_Media_MusicUpdate : Visi2PageBase, System.Web.Sessi
             return;
         }
 
-        if (File.Exists(GetSelectedMusicMediaStorePath() + "\\" + TextBoxRename.Text))
+        if (File.Exists(GetSelectedMusicMediaStorePath() + "\\" + Path.GetFileName(TextBoxRename.Text)))
         {
             ShowError(string.Format(Resources.Resource.CONFIG_MUSIC_FILE_ALREADY_EXISTS, TextBoxRename.Text, ListBoxMediaStore.SelectedValue));
             DivRename.Attributes["style"] = "display:";
@@ -235,7 +241,7 @@ public class Panels_Computer_Media_MusicUpdate : Visi2PageBase, System.Web.Sessi
         
         
 
-        IOAccess.FileMove(savedFilePath, GetSelectedMusicMediaStorePath() + "\\" + TextBoxRename.Text);
+        IOAccess.FileMove(savedFilePath, GetSelectedMusicMediaStorePath() + "\\" + Path.GetFileName(TextBoxRename.Text));
         ShowInfo(string.Format(Resources.Resource.MSG_SUCCESS_FILE_UPLOADED_AND_RENAMED, TextBoxRename.Text), true);
     }
 
