@@ -213,6 +213,7 @@ public partial class Panels_Computer_Media_PopUpFunctions : System.Web.UI.Page
 
     protected void ButtonRandomClicked(object Sender, EventArgs e)
     {
+        HbMediaService.HBMediaMba.mediaPlayer.Random = !HbMediaService.HBMediaMba.mediaPlayer.Random;
         if (HbMediaService.HBMediaMba.mediaPlayer.Random)
         {
             ButtonRandom.Button.CssClass = "ButtonBlue";
@@ -225,6 +226,7 @@ public partial class Panels_Computer_Media_PopUpFunctions : System.Web.UI.Page
 
     protected void ButtonLoopClicked(object Sender, EventArgs e)
     {
+        HbMediaService.HBMediaMba.mediaPlayer.Loop = !HbMediaService.HBMediaMba.mediaPlayer.Loop;
         if (HbMediaService.HBMediaMba.mediaPlayer.Loop)
         {
             ButtonLoop.Button.CssClass = "ButtonBlue";
@@ -237,7 +239,7 @@ public partial class Panels_Computer_Media_PopUpFunctions : System.Web.UI.Page
 
     protected void ButtonResetClicked(object Sender, EventArgs e)
     {
-        Response.Write("<script location=\"'/Panels/Computer/Select.aspx'\"></script>");
+        Response.Write("<script>window.location='/Panels/Computer/Select.aspx';</script>");
     }
 
     protected void ButtonSaveAdHocPlaylistClicked(object Sender, EventArgs e)
