@@ -142,7 +142,7 @@ public partial class Panels_Computer_Media_PopUpMusic : System.Web.UI.Page
     /// </summary>
     protected void ButtonAlbumClicked(object sender, EventArgs e)
     {
-        if (ButtonAlbum.Text == "" || ButtonAlbum.Text == null)
+        if (ButtonAlbum.Text != "" && ButtonAlbum.Text != null)
         {
             ButtonAlbum.Symbol = "tmi-disc";
             ButtonAlbum.Text = "";
@@ -171,7 +171,7 @@ public partial class Panels_Computer_Media_PopUpMusic : System.Web.UI.Page
 
     protected void ButtonArtistClicked(object sender, EventArgs e)
     {
-        if (ButtonArtist.Text == "" || ButtonArtist.Text == null)
+        if (ButtonArtist.Text != "" && ButtonArtist.Text != null)
         {
             ButtonAlbum.Symbol = "tmi-disc";
             ButtonAlbum.Text = "";
@@ -236,7 +236,7 @@ public partial class Panels_Computer_Media_PopUpMusic : System.Web.UI.Page
 
     protected void ButtonGenreClicked(object sender, EventArgs e)
     {
-        if (ButtonGenre.Text == "" || ButtonGenre.Text == null)
+        if (ButtonGenre.Text != "" && ButtonGenre.Text != null)
         {
             ButtonAlbum.Symbol = "tmi-disc";
             ButtonAlbum.Text = "";
@@ -276,18 +276,18 @@ public partial class Panels_Computer_Media_PopUpMusic : System.Web.UI.Page
 
     #region getDictionaryValues
     /// <summary>
-    /// Only lists shared with everyone or made by this user are shown. The name is the dictionary
-    /// key, so two visible lists with the same name throw on Add.
+    /// Only lists shared with everyone or made by this user are shown. Lists with the same name
+    /// are each shown with their own ID.
     /// </summary>
     private void refreshList()
     {
-        var pairs = new Dictionary<string, string>();
+        var pairs = new List<KeyValuePair<string, string>>();
         String sql = "SELECT * FROM Playlist WHERE (ShareWithAll=1 OR Creator=@creator) AND Name IS NOT NULL";
         List<DB.Parameter> parameters = new List<DB.Parameter>();
         parameters.Add(new DB.Parameter("@creator", LogedUser.Identifier));
         DataTable dt = new DB().SQLExecuteDataTable(sql, parameters);
         foreach (DataRow dr in dt.Rows)
-            pairs.Add(dr["Name"].ToString(), dr["ID"].ToString());
+            pairs.Add(new KeyValuePair<string, string>(dr["Name"].ToString(), dr["ID"].ToString()));
         ListBoxPlaylists.DataSource = pairs;
         ListBoxPlaylists.DataValueField = "Value";
         ListBoxPlaylists.DataTextField = "Key";
