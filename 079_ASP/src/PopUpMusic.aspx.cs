@@ -207,6 +207,9 @@ public partial class Panels_Computer_Media_PopUpMusic : Visi2PageBase
 
     protected void ListBoxPlaylists_SelectedIndexChanged(object sender, EventArgs e)
     {
+        if (!SecurityHelper.HasRight("MediaAudio_EditPlaylists", null))
+            return;
+
         string playlistName = ListBoxPlaylists.SelectedValue;
         // The message is built before the try block so it can still be used when the failure comes
         // from the add call.
@@ -240,6 +243,9 @@ public partial class Panels_Computer_Media_PopUpMusic : Visi2PageBase
 
     protected void ButtonCreateNewListClicked(object sender, EventArgs e)
     {
+        if (!SecurityHelper.HasRight("MediaAudio_EditPlaylists", null))
+            return;
+
         if (string.IsNullOrEmpty(NewList.Value))
         {
             ScriptManager.RegisterStartupScript(this, GetType(), string.Empty, "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.MSG_ERR_NAME_CANNOT_BE_EMPTY) + "');", true);
