@@ -372,13 +372,13 @@ public partial class Panels_Computer_Media_ShowMedia : System.Web.UI.Page
                         Thread.Sleep(1000);
                         return;
                     case "PLAYLISTS_SHOW":
-                        // If the folder loads on the first try, the method returns without showing
-                        // the list. Otherwise it asks the player to show its playlists, retries
+                        // If the folder loads on the first try, the list is shown at once.
+                        // Otherwise it asks the player to show its playlists, retries
                         // once, and shows the list only if that retry succeeds.
                         var resultz = mediaInterface.LoadMedialFolder(thisPcStatus.Instance.GetPath());
                         if (resultz.Item1 == Status.OK)
                         {
-                            var dataa = mediaInterface.LoadMedialFolder(thisPcStatus.Instance.GetPath());
+                            ShowMediaList(thisPcStatus.Instance.GetPath());
                             return;
                         }
                         else
