@@ -8,7 +8,11 @@ using HouseBaseData;
 
 public partial class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2PageBase
 {
-    static string referer = String.Empty;
+    string referer
+    {
+        get { return (string)ViewState["referer"] ?? String.Empty; }
+        set { ViewState["referer"] = value; }
+    }
 
     HouseBaseAccess houseBaseAccess;
     string _prgDefaultRec;

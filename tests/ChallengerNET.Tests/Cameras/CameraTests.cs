@@ -84,6 +84,24 @@ namespace ChallengerNET.Tests.Cameras
         }
 
         [Fact]
+        public async Task PopUpCameraKeepsEachVisitorsWayBack()
+        {
+            _site.WriteProperty(Path.Combine("Sensors", "Cameras", "Porch"), "StandPic_PicPerMin", "30");
+            string url = "Panels/Computer/Assistants/VideoCamera/PopUpCamera.aspx?path=" + WebUtility.UrlEncode("/Sensors/Cameras/Porch");
+            HttpClient first = _site.NewClient();
+            first.DefaultRequestHeaders.Referrer = new System.Uri("http://localhost/Visi2/FirstVisitorsMap.aspx");
+            string page = await first.GetStringAsync(url);
+            HttpClient second = _site.NewClient();
+            second.DefaultRequestHeaders.Referrer = new System.Uri("http://localhost/Visi2/SecondVisitorsMap.aspx");
+            await second.GetStringAsync(url);
+
+            string answer = await Post(first, url, page, "ButtonViewCamPic");
+
+            Assert.Contains("FirstVisitorsMap", answer);
+            Assert.DoesNotContain("SecondVisitorsMap", answer);
+        }
+
+        [Fact]
         public async Task ViewVideoCameraOpensTheCameraConfiguration()
         {
             HttpClient client = _site.NewClient();
@@ -95,7 +113,11 @@ namespace ChallengerNET.Tests.Cameras
 
         private static async Task<string> Click(HttpClient client, string url, string button)
         {
-            string page = await client.GetStringAsync(url);
+            return await Post(client, url, await client.GetStringAsync(url), button);
+        }
+
+        private static async Task<string> Post(HttpClient client, string url, string page, string button)
+        {
             var form = new System.Collections.Generic.Dictionary<string, string>
             {
                 ["__VIEWSTATE"] = WebUtility.HtmlDecode(Regex.Match(page, "id=\"__VIEWSTATE\" value=\"([^\"]*)\"").Groups[1].Value),
