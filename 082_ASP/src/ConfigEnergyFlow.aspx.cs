@@ -76,9 +76,9 @@ public partial class Panels_Computer_Assistants_Energy_ConfigEnergyFlow : Visi2P
 
     private void LoadEnergyFlow()
     {
-        // This replaces the object created in Page_Load, using GlobalParameters.HouseBaseRoot
-        // instead of Visi2Helper.HouseBasePath.
-        EnergyFlow = HBEnergyFlow.Create(GlobalParameters.HouseBaseRoot);
+        // This replaces the object created in Page_Load, using the same Visi2Helper.HouseBasePath
+        // that SaveEnergyFlow writes to.
+        EnergyFlow = HBEnergyFlow.Create(Visi2Helper.HouseBasePath);
 
         if (!string.IsNullOrEmpty(EnergyFlow.MeteoSol))
         {
