@@ -214,7 +214,9 @@ public class Panels_Computer_Assistants_Energy_Energy : Visi2PageBase
             // 360000 in all. For example, a sum of 720000 gives 2.0.
             var youseUsedKw = ((EnergyUsed/1000)/60)/6;
             var youseBoughtKw = ((EnerygBought/1000)/60)/6;
-            var youseSoldKw = ((EnergySold/1000)/60)/6;
+            // Sold energy builds up as a negative sum (as the day summary stores it), so its sign
+            // is flipped for display.
+            var youseSoldKw = ((-EnergySold/1000)/60)/6;
             LabelEnergyBoughtUsed.Text = youseUsedKw.ToString("0.0") + " / " + youseBoughtKw.ToString("0.0") + " KW";
             LabelEnergySold.Text = youseSoldKw.ToString("00.00") + " KW";
 
@@ -339,7 +341,7 @@ public class Panels_Computer_Assistants_Energy_Energy : Visi2PageBase
 
             PercentageStandalone = (EnerygBought / EnergyUsed * 100);
             // Drops the final ";" that closes the last point.
-            var data = stringBuilder.ToString(0, stringBuilder.Length - 1);
+            var data = stringBuilder.Length > 0 ? stringBuilder.ToString(0, stringBuilder.Length - 1) : "";
             if (data.EndsWith(";"))
                 data = data.Substring(0, stringBuilder.Length - 1);
 
@@ -474,7 +476,7 @@ public class Panels_Computer_Assistants_Energy_Energy : Visi2PageBase
         }
 
         PercentageStandalone = (EnerygBought / EnergyUsed * 100);
-        var data2 = stringBuilder.ToString(0, stringBuilder.Length - 1);
+        var data2 = stringBuilder.Length > 0 ? stringBuilder.ToString(0, stringBuilder.Length - 1) : "";
         if (data2.EndsWith(";"))
             data2 = data2.Substring(0, stringBuilder.Length - 1);
 

@@ -94,6 +94,21 @@ namespace ChallengerNET.Tests.Energy
         }
 
         [Fact]
+        public async Task EnergyFedIntoTheGridIsShownAsSold()
+        {
+            // The feed-in meter is inverted, so its reading counts as energy sold to the grid.
+            Meteo("FeedIn", "W", "36000000");
+            Meteo("HomeUse", "W", "900");
+            _site.WriteProperty("Controls/ProductionConsumption", "Meteos", "FeedIn;true\nHomeUse");
+            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "FeedIn")).UpdateHistoryValues();
+            new HBMeteo(Path.Combine(_site.DataRoot, "Sensors", "Meteo", "HomeUse")).UpdateHistoryValues();
+
+            string page = await _site.NewClient().GetStringAsync(Energy + "Energy.aspx");
+
+            Assert.Matches(@"LabelEnergySold""[^>]*>\d+[.,]\d\d KW<", page);
+        }
+
+        [Fact]
         public async Task GoingBackADayKeepsItsSummaryAndOnlyThenOffersTheWayForward()
         {
             HttpClient client = _site.NewClient();
