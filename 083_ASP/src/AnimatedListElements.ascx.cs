@@ -44,6 +44,7 @@ public partial class UserControls_AnimatedListElements : System.Web.UI.UserContr
 
         if (this.Elements != null && this.Elements.Any())
         {
+            var hasSymbol = false;
             foreach (var controlElement in this.Elements)
             {
                 var anEntry = (UserControls_AnimatedListElement)this.LoadControl("~/UserControls/AnimatedListElement.ascx");
@@ -59,9 +60,10 @@ public partial class UserControls_AnimatedListElements : System.Web.UI.UserContr
                     // A symbol needs the tall 90 px layout; it wins over the slim 57 px one, and
                     // once set it is not lowered by later elements without symbols.
                     MainPanel.Height = new Unit(90)  ;
+                    hasSymbol = true;
                     ElementPanel.Height = new Unit(90);
                 }
-                else if (IsSlim)
+                else if (IsSlim && !hasSymbol)
                 {
                     MainPanel.Height = new Unit(57);
                     ElementPanel.Height = new Unit(57);
