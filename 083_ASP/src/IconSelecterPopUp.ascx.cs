@@ -37,10 +37,10 @@ public partial class UserControls_IconSelecterPopUp : System.Web.UI.UserControl
     protected void Page_PreRender(object sender, EventArgs e)
     {
         // Controls added at run time are not recreated by ASP.NET on postback. After a postback
-        // the placeholders start empty, and this method does not refill them; a host that shows
-        // the pop-up after a postback must call LoadIcons itself.
-        if (!IsPostBack && !ManualLoading)
+        // the placeholders start empty, so this method clears and refills them on every request.
+        if (!ManualLoading)
         {
+            ClearIcons();
             LoadIcons();
         }
     }
