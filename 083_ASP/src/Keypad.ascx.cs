@@ -112,6 +112,7 @@ public partial class UserControls_Keypad : System.Web.UI.UserControl
 
             var buttonNumber = 0;
             var maxColumn = 0;
+            var widestRow = 0;
 
             foreach (var line in lineSplitter.Split(keys))
             {
@@ -215,12 +216,13 @@ public partial class UserControls_Keypad : System.Web.UI.UserControl
 
                     maxColumn++;
                 }
+                widestRow = Math.Max(widestRow, maxColumn);
                 buttonNumber++;
             }
 
-            // maxColumn holds the button count of the last row only, so the overall width follows
-            // the last line of the layout.
-            var calculatedWidth = maxColumn * (this.buttonWidth);
+            // widestRow holds the button count of the widest row, so the overall width follows
+            // the widest line of the layout.
+            var calculatedWidth = widestRow * (this.buttonWidth);
 
             var calculatedHeight = (buttonNumber * this.buttonHeight) + TextBoxHeight;
 
