@@ -323,10 +323,9 @@ public partial class UserControls_MultiButtonControl : UserControl
 			{
 				Selected.Value = string.Empty;
 			}
-			// Contains is a substring test on the comma-separated list, so an ID that is part of
-			// another selected ID (e.g. "A" inside "AB") is treated as already selected and is not
-			// added.
-			if (!Selected.Value.Contains(buttonOfSender.ID))
+			// The comma-separated list is split so only whole IDs match; an ID that is part of
+			// another selected ID (e.g. "A" inside "AB") is still added.
+			if (!Selected.Value.Split(',').Contains(buttonOfSender.ID))
 			{
 				Selected.Value += (String.IsNullOrEmpty(Selected.Value) ? string.Empty : ",") + buttonOfSender.ID;
 			}
@@ -338,15 +337,13 @@ public partial class UserControls_MultiButtonControl : UserControl
 			{
 				return;
 			}
-			// Replace removes every occurrence of the ID as a substring, including inside longer
-			// IDs; e.g. removing "A" from "A,AB" gives ",B", then the leading comma is trimmed to
-			// "B".
-			Selected.Value = Selected.Value.Replace(buttonOfSender.ID, string.Empty);
-			// Collapses the double comma left when a middle ID is removed, e.g. "X,Y,Z" minus "Y"
-			// becomes "X,,Z" then "X,Z".
+			// Only list entries equal to the ID are removed, so longer IDs containing it are kept;
+			// e.g. removing "A" from "A,AB" gives "AB".
+			Selected.Value = string.Join(",", Selected.Value.Split(',').Where(id => id != buttonOfSender.ID));
+			// Collapses any double comma in the list, e.g. "X,,Z" becomes "X,Z".
 			Selected.Value = Selected.Value.Replace(",,", ",");
 		}
-		// Removing the first or last ID leaves a stray separator at that end; these two trims keep
+		// A stray separator at either end is removed; these two trims keep
 		// the stored value as "id,id,...".
 		if (Selected.Value.StartsWith(","))
 		{
