@@ -67,6 +67,10 @@ public partial class Panels_Computer_Assistants_Groups_Groups : Visi2PageBase, I
 
     public static void UpdateGrouEntry(object data)
     {
+        // The terminal's rights the page asks for to save; the free version's limit stays with the page.
+        if (!SecurityHelper.HasRight("CallFunction_Group") || !SecurityHelper.HasRight("Group_Edit"))
+            return;
+
         var pars = JObject.Parse(data.ToString());
 
         var entrytoken = pars["entry"];
