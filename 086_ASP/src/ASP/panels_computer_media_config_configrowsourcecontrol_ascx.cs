@@ -83,15 +83,17 @@ namespace ASP {
             global::UserControls_Button @__ctrl4 = @__ctrl;
             @__ctrl4.Color = "yellow";
             global::UserControls_Button @__ctrl5 = @__ctrl;
-            // The confirm text reads the label of an element whose id is fixed to the generated
-            // client id "ctl102_ButtonEditSource_TextLabel". If the control tree or naming
-            // containers change, that id may not match, getElementById returns null and the prompt
-            // script fails. Returning false from confirm stops the postback, so the folder is
-            // deleted only after the user agrees.
-            @__ctrl5.OnClientClick = "return confirm(\'האם למחוק את מקור התוכניות \\\'\' + document.getElementById(\'ctl" +
-                    "102_ButtonEditSource_TextLabel\').innerHTML + \'\\\' ?\');";
+            // The confirm text reads the label inside this row's edit button; its client id is
+            // taken at PreRender, once the control tree is complete. Returning false from confirm
+            // stops the postback, so the folder is deleted only after the user agrees.
+            this.PreRender += new System.EventHandler(this.@__SetDeleteConfirm);
             @__ctrl.Click += new System.EventHandler(this.ButtonDeleteSourceClicked);
             return @__ctrl;
+        }
+        
+        private void @__SetDeleteConfirm(object sender, System.EventArgs e) {
+            this.ButtonDeleteSource.OnClientClick = "return confirm(\'האם למחוק את מקור התוכניות \\\'\' + document.getElementById(\'" +
+                    this.ButtonEditSource.ClientID + "_TextLabel\').innerHTML + \'\\\' ?\');";
         }
         
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
