@@ -188,7 +188,7 @@ public partial class mobile_Assistants_SunSwitch_SunswitchConfig : Visi2PageBase
             setSunDown = -1;
         }
 
-        ScriptManager.RegisterStartupScript(this, GetType(), "InitialSunSettings", "setTimeout(function(){InitiSunSwitch('" + suns.ClientID + "','" + SunSwitch.EntryName + "'," + setSunUp + "," + setSunDown + ",true," + (!IsPostBack).ToString().ToLower() + ");} , 40);", true);
+        ScriptManager.RegisterStartupScript(this, GetType(), "InitialSunSettings", "setTimeout(function(){InitiSunSwitch('" + suns.ClientID + "','" + HttpUtility.JavaScriptStringEncode(SunSwitch.EntryName) + "'," + setSunUp + "," + setSunDown + ",true," + (!IsPostBack).ToString().ToLower() + ");} , 40);", true);
     }
     //****************************************************************************
     void Week_Click(object sender, EventArgs e)
@@ -485,6 +485,12 @@ public partial class mobile_Assistants_SunSwitch_SunswitchConfig : Visi2PageBase
     [WebMethod(EnableSession = true)]
     public static void UpdateSunTimes(object data)
     {
+        // The terminal's right the page asks for; the free version's limit stays with the page.
+        if (!SecurityHelper.HasRight("CallFunction_Sunswitch"))
+        {
+            return;
+        }
+
         JToken packet = JObject.Parse(data.ToString());
         JToken type = packet["type"];
         JToken entryName = packet["name"];
