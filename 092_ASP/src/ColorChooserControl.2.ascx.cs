@@ -18,9 +18,11 @@ public partial class UserControls_Config_ColorChooserControl : System.Web.UI.Use
             if (ColorTable.Rows.Count > 0 && button.ID.Length > 6)
             {
                 int colorNumber = colorButtonInSession;
-                // The row index is the last two characters of the button ID, so "Button25" reads
-                // row 25; a failed parse sets it to 0.
-                int.TryParse(button.ID.Substring((button.ID.Length - 2)), out colorNumber);
+                // The row index is the trailing one or two digits of the button ID, so "Button25" reads
+                // row 25 and "Button2" row 2; a failed parse sets it to 0.
+                string numberPart = button.ID.Substring((button.ID.Length - 2));
+                if (!char.IsDigit(numberPart[0])) numberPart = numberPart.Substring(1);
+                int.TryParse(numberPart, out colorNumber);
                 string label = "";
                 string subject = "";
                 // Out-of-range indices leave label and subject empty, which clears the assistant
