@@ -1,4 +1,5 @@
 using System;
+using System.Globalization;
 using System.Web;
 using System.Web.UI;
 using System.Web.UI.WebControls;
@@ -22,10 +23,10 @@ public partial class UserControls_Config_DirectorControl : System.Web.UI.UserCon
         if (!IsPostBack)
         {
             // Declare only once
-            ButtonUp.OnClientClick = this.GetIncName() + '(' + _minValue + ',' + _maxValue + ',' + _slowSteps + "); return false;";
-            ButtonUp2.OnClientClick = this.GetIncName() + '(' + _minValue + ',' + _maxValue + ',' + _fastSteps + "); return false;";
-            ButtonDown.OnClientClick = this.GetDecName() + '(' + _minValue + ',' + _maxValue + ',' + _slowSteps + "); return false;";
-            ButtonDown2.OnClientClick = this.GetDecName() + '(' + _minValue + ',' + _maxValue + ',' + _fastSteps + "); return false;";
+            ButtonUp.OnClientClick = this.GetIncName() + '(' + _minValue.ToString(CultureInfo.InvariantCulture) + ',' + _maxValue.ToString(CultureInfo.InvariantCulture) + ',' + _slowSteps.ToString(CultureInfo.InvariantCulture) + "); return false;";
+            ButtonUp2.OnClientClick = this.GetIncName() + '(' + _minValue.ToString(CultureInfo.InvariantCulture) + ',' + _maxValue.ToString(CultureInfo.InvariantCulture) + ',' + _fastSteps.ToString(CultureInfo.InvariantCulture) + "); return false;";
+            ButtonDown.OnClientClick = this.GetDecName() + '(' + _minValue.ToString(CultureInfo.InvariantCulture) + ',' + _maxValue.ToString(CultureInfo.InvariantCulture) + ',' + _slowSteps.ToString(CultureInfo.InvariantCulture) + "); return false;";
+            ButtonDown2.OnClientClick = this.GetDecName() + '(' + _minValue.ToString(CultureInfo.InvariantCulture) + ',' + _maxValue.ToString(CultureInfo.InvariantCulture) + ',' + _fastSteps.ToString(CultureInfo.InvariantCulture) + "); return false;";
             LabelUnit.Text = _unit;
             // Set the caption
             ContentPreset.InnerText = _caption;
