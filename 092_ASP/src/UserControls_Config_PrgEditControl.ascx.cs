@@ -115,11 +115,15 @@ public partial class UserControls_Config_PrgEditControl : System.Web.UI.UserCont
 
                         while (elseStmt.ElseStatement != null)
                         {
+                            elseStmt = elseStmt.ElseStatement;
+                            if (elseStmt.FalseBlocks == null)
+                            {
+                                continue;
+                            }
                             foreach (var falseBlock in elseStmt.FalseBlocks)
                             {
                                 CheckStatement(falseBlock);
                             }
-                            elseStmt = elseStmt.ElseStatement;
                         }
                     }
                 }
