@@ -156,7 +156,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
             .TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
         var fullPath = Path.GetFullPath(string.IsNullOrEmpty(path) ? "." : path)
             .TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
-        return fullPath.StartsWith(fullBase, StringComparison.OrdinalIgnoreCase);
+        return fullPath.Length > fullBase.Length && fullPath.StartsWith(fullBase, StringComparison.OrdinalIgnoreCase);
     }
 
     private void FillZoomModes()
@@ -388,6 +388,7 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
 
         if (string.IsNullOrEmpty(TextBoxTextLink.Text))
         {
+            this._houseBase.DeleteText("TextLink");
             //remove image map link
             if (File.Exists(_houseBase.HauseBasePath + "ImageMapLink.jpg"))
             {
