@@ -295,7 +295,7 @@ public class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.SessionStat
     {
         SingleClickMode.Value = (SingleClickMode.Value == "single" ? "double" : "single");
         visi2Helper.SetPanelParameter("webcommandmode_" + Request.QueryString["floor"],
-                                      SingleClickMode.Value == @"double" ? @"False" : @"True");
+                                      SingleClickMode.Value == @"double" ? @"True" : @"False");
 
         Response.Redirect(Request.RawUrl);
     }
@@ -304,7 +304,7 @@ public class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.SessionStat
     {
         ZoomMode.Value = (ZoomMode.Value == "single" ? "double" : "single");
         visi2Helper.SetPanelParameter("webzoomaction_" + Request.QueryString["floor"],
-                                      ZoomMode.Value == @"double" ? @"False" : @"True");
+                                      ZoomMode.Value == @"double" ? @"True" : @"False");
 
         Response.Redirect(Request.RawUrl);
     }
