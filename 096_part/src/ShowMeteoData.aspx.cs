@@ -8,10 +8,13 @@ using Resources;
 public partial class Panels_Computer_Assistants_SetMeteo_ShowMeteoData : Visi2PageBase
 {
     /// <summary>
-    /// Static, so the back address is shared by every request and user of this page, not kept per
-    /// visitor.
+    /// Kept in view state, so each visitor of this page has their own back address.
     /// </summary>
-    public static string BackAds;
+    public string BackAds
+    {
+        get { return ViewState["BackAds"] as string; }
+        set { ViewState["BackAds"] = value; }
+    }
 
     #region Page_Init(object sender, EventArgs e)
 
@@ -36,7 +39,7 @@ public partial class Panels_Computer_Assistants_SetMeteo_ShowMeteoData : Visi2Pa
 
                 if (!IsPostBack)
                 {
-                    // Read only on the first request; postbacks reuse the stored static value for
+                    // Read only on the first request; postbacks reuse the value kept in view state for
                     // the back button.
                     BackAds = Visi2Helper.UrlDecode(Request.QueryString["BackAds"]);
                     LoadMeteoValues();

@@ -97,6 +97,20 @@ namespace ChallengerNET.Tests.Meteo
         }
 
         [Fact]
+        public async Task TheBackButtonReturnsToTheAddressItsOwnVisitorCameFrom()
+        {
+            WriteMeteo("Shed", "Temp1hAvg", "6");
+            string page = SetMeteo + "ShowMeteoData.aspx?EntryName=Shed&BackAds=";
+
+            // A second visitor opens the page from another address before the first one clicks back.
+            HttpResponseMessage back = await Click("buttonBack", page + Uri.EscapeDataString("/Visi2/Panels/Computer/Main/Default.aspx"),
+                () => Get(page + Uri.EscapeDataString("/Visi2/Panels/Computer/Main/Main.aspx")));
+
+            Assert.Equal(HttpStatusCode.Found, back.StatusCode);
+            Assert.Equal("/Visi2/Panels/Computer/Main/Default.aspx", back.Headers.Location.OriginalString);
+        }
+
+        [Fact]
         public async Task TheMeteoPopUpShowsTheSensorsGraph()
         {
             WriteMeteo("Balcony", "Temp1hAvg", "18");
@@ -122,10 +136,14 @@ namespace ChallengerNET.Tests.Meteo
         /// <summary>
         /// Opens the page and posts it back as the browser does on a click on the image button named.
         /// </summary>
-        private async Task<HttpResponseMessage> Click(string name, string url)
+        private async Task<HttpResponseMessage> Click(string name, string url, Func<Task> beforeClick = null)
         {
             HttpClient client = _site.NewClient();
             string page = await (await client.GetAsync(url)).Content.ReadAsStringAsync();
+            if (beforeClick != null)
+            {
+                await beforeClick();
+            }
             var form = new Dictionary<string, string>();
             foreach (Match input in Regex.Matches(page, "<input[^<>]*type=\"hidden\"[^<>]*>"))
             {
