@@ -238,6 +238,10 @@ public partial class Panels_Computer_Assistants_AttendSim_AttendSim : Visi2PageB
     [WebMethod(EnableSession = true)]
     public static bool UpdateAttendSimEntry(object data)
     {
+        //Prüft die Berechtigungen für den Assistenten Anwesenheitssimulation
+        if (!SecurityHelper.HasRight("CallFunction_AttendSim") || !SecurityHelper.HasRight("AttendSim_Edit"))
+            return false;
+
         //JSON-Konvertierung des Eingabewertes
         var jObject = Newtonsoft.Json.Linq.JObject.Parse(data.ToString());
         Newtonsoft.Json.Linq.JToken type = jObject["type"];
@@ -274,6 +278,10 @@ public partial class Panels_Computer_Assistants_AttendSim_AttendSim : Visi2PageB
     [WebMethod(EnableSession = true)]
     public static bool UpdateAttendSimStatus(string status)
     {
+        //Prüft die Berechtigungen für den Assistenten Anwesenheitssimulation
+        if (!SecurityHelper.HasRight("CallFunction_AttendSim") || !SecurityHelper.HasRight("AttendSim_Edit"))
+            return false;
+
         switch (status)
         {
             case "rec": //Record
