@@ -134,8 +134,8 @@ public partial class UserControls_Button : UserControl
 
     protected void Page_Load(object Sender, EventArgs E)
     {
-        // A toggle button starts in the on state on every load, postbacks included.
-        if (Type == "toggle")
+        // A toggle button starts in the on state on the first load; postbacks keep the posted state.
+        if (!IsPostBack && Type == "toggle")
             Toggle.Value = "1";
     }
 
