@@ -38,12 +38,12 @@ public partial class Panels_Computer_Video_EditConfig : MyCommonPage
                 
         Video.Config.GetCreateSection(source);
 
-        // Each non-empty line of the text box becomes one entry; a trailing carriage return from
-        // Windows line ends stays on the value.
-        string[] allowed = TextBoxAllowedMMIs.Text.Split(new[] { '\n' }, StringSplitOptions.RemoveEmptyEntries);
+        // Each non-empty line of the text box becomes one entry; carriage returns from
+        // Windows line ends are treated as separators too.
+        string[] allowed = TextBoxAllowedMMIs.Text.Split(new[] { '\r', '\n' }, StringSplitOptions.RemoveEmptyEntries);
         Video.Config.SetValues(source, new MTV(VIDEO.ALLOWED_MMIS, allowed));
 
-        string[] forbidden = TextBoxForbiddenMMIs.Text.Split(new[] { '\n' }, StringSplitOptions.RemoveEmptyEntries);
+        string[] forbidden = TextBoxForbiddenMMIs.Text.Split(new[] { '\r', '\n' }, StringSplitOptions.RemoveEmptyEntries);
         Video.Config.SetValues(source, new MTV(VIDEO.FORBIDDEN_MMIS, forbidden));
 
         // An empty description is stored as null rather than as an empty string.
