@@ -319,7 +319,11 @@ public class Panels_Computer_Video_EditConfig : Visi2PageBase, System.Web.Sessio
 
     protected void ButtonBackClicked(object sender, EventArgs e)
     {
-        if (!string.IsNullOrEmpty(BackAds.Value))
+        Uri target;
+        if (!string.IsNullOrEmpty(BackAds.Value)
+            && Uri.TryCreate(Request.Url, BackAds.Value, out target)
+            && (target.Scheme == Uri.UriSchemeHttp || target.Scheme == Uri.UriSchemeHttps)
+            && string.Equals(target.Host, Request.Url.Host, StringComparison.OrdinalIgnoreCase))
         {
             Response.Redirect(BackAds.Value);
         }
@@ -523,7 +527,7 @@ public class Panels_Computer_Video_EditConfig : Visi2PageBase, System.Web.Sessio
     {
         HouseBaseAccess houseBaseAccess = new HouseBaseAccess(directory);
 
-        string name = System.IO.Path.GetFileNameWithoutExtension(directory);
+        string name = System.IO.Path.GetFileName(directory);
         HtmlTableRow tableRow = new HtmlTableRow();
         HtmlTableCell tableCell = new HtmlTableCell();
 
@@ -570,6 +574,11 @@ public class Panels_Computer_Video_EditConfig : Visi2PageBase, System.Web.Sessio
         }
 
         string directoryName = _houseBaseAccess.HauseBasePath + "\\Sources\\" + TextBoxNewSourceName.Text;
+        if (TextBoxNewSourceName.Text.IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) >= 0
+            || !IsInsideFolder(_houseBaseAccess.HauseBasePath + "\\Sources", directoryName))
+        {
+            return;
+        }
 
         // Create new directory and config file
         HouseBaseData.IOAccess.DirectoryCreate(directoryName);
