@@ -163,6 +163,7 @@ public partial class Panels_Computer_Video_EditSource : CommonSourceConfigPage
 		// Runs the property handler first so the status command and value fields are reset before
 		// a new device fills the list.
 		ListBoxPopertiesSelectedIndexChanged(null, null);
+		ListBoxDevicesProperties.Items.Clear();
 		foreach (Source Device in CSRelatedHardware)
 		{
 			if (Device.Name == ListBoxDevices.SelectedValue)
@@ -216,8 +217,9 @@ public partial class Panels_Computer_Video_EditSource : CommonSourceConfigPage
 						ListBoxValue.Items.Add(Device.functions[Variable].functionValues[i].value);
 					}
 				}
-				// Reads element 0 with no count check, so a function with no values throws here.
-				TextBoxStatusCommand.Text = Device.functions[Variable].functionValues[0].StateFunctionVideo;
+				// Reads element 0 only when the function has values; otherwise the field stays empty.
+				if (Device.functions[Variable].functionValues.Count > 0)
+					TextBoxStatusCommand.Text = Device.functions[Variable].functionValues[0].StateFunctionVideo;
 			}
 		}
 	}
