@@ -44,7 +44,9 @@ public class Panels_Computer_Video_PopUpNewVideo : Visi2PageBase, System.Web.Ses
     }
 
     protected void CustomValidation(object sender, ServerValidateEventArgs e) {
-        e.IsValid = !Directory.Exists(Visi2Helper.HouseBasePath + "\\Actors\\MediaConsumer\\" + TextBoxName.Text);
+        string name = TextBoxName.Text;
+        e.IsValid = name.IndexOfAny(Path.GetInvalidFileNameChars()) < 0 && name.IndexOf('\\') < 0 && name.Trim('.').Length > 0
+            && !Directory.Exists(Visi2Helper.HouseBasePath + "\\Actors\\MediaConsumer\\" + name);
     }
 
     protected void ButtonSaveClicked(object sender, EventArgs e) {
