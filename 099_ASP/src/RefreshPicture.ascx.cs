@@ -72,9 +72,9 @@ public partial class UserControls_RefreshPicture : UserControl
                     if (BuildThumbnail(videoloadedPath, out string thumbnailFilename))
                         thumbnailUrl = ResolveClientUrl("~/temp/" + UrlEncode(thumbnailFilename) + "?" + NowString());
 
-                    // The session value is replaced with the still-image name before the temp path
-                    // is prefixed further down.
-                    Session["RefreshPictureUrl"] = "still-image/" + Path.GetFileName(thumbnailFilename);
+                    // The session value keeps the video name before the temp path is prefixed
+                    // further down.
+                    Session["RefreshPictureUrl"] = videoloadedPath.Substring(Path.GetTempPath().Length);
                 }
                 catch
                 {
@@ -174,10 +174,10 @@ public partial class UserControls_RefreshPicture : UserControl
                 return;
             }
 
-            Session["RefreshPictureUrl"] = HttpContext.Current.Request.PhysicalApplicationPath + "temp\\" + (string)Session["RefreshPictureUrl"];
+            Session["RefreshPictureUrl"] = "~/temp/" + (string)Session["RefreshPictureUrl"];
 
             // A missing temp file shows a warning image rather than a broken picture.
-            if (!File.Exists((string)Session["RefreshPictureUrl"]))
+            if (!File.Exists(Server.MapPath((string)Session["RefreshPictureUrl"])))
                 Session["RefreshPictureUrl"] = "~/images/Warning.png";
 
             Media.Visible = false;
