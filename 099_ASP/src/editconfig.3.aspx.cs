@@ -44,6 +44,10 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
         MyControlData.AddRecord(Daten.globalControlElementId, MyControl.ID, "true");
         listControlData.Add(new ControlData(MyControlData));
 
+        List<string[]> savedElements = controlElements;
+        if (savedElements.Count == 0 && Daten.globalObjectTyp == "8192")
+            savedElements = ReadControlElements();
+
         foreach (Control control in MyForm.Controls)
         {
             if (control is HtmlInputHidden || control is TextBox || control is CheckBox || control is ListBox)
@@ -76,9 +80,9 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
                 {
                     ShortcutProcessed = false;
                     
-                    if (controlElements.Count > 0)
+                    if (savedElements.Count > 0)
                     {
-                        foreach (string[] element in controlElements)                    
+                        foreach (string[] element in savedElements)                    
                         {
                             // Index 0 of each entry is the ControlElementId and is compared with
                             // the two characters after "Button_", so "Button_F3" matches an
@@ -160,7 +164,7 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
         }
         // forceSave is always true from this page.
         SubmitConfiguration(Daten.globalPanelId, listControlData, true);
-        // When the object type is 8192, the script below is registered under the same key "saved".
+        // When the object type is 8192, the reload script below gets its own key, beside "saved".
         RegisterStartupScript("saved", "<script>alert('saved')</script>");
         if (Daten.globalObjectTyp == "8192")
         {
@@ -168,7 +172,7 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
             // page with the same panel, object and page ids.
             string script = "<script language=\"javascript\">" + "top.main_left.location.href=\"../../controller.aspx?P1=" + Daten.globalPanelId + "&P12=" + Daten.globalPageId + "&P99=Y\";";
             script = script + "top.frames['main_right'].location.replace('EditConfig.aspx?P99=Y&P1=" + Daten.globalPanelId + "&P3=" + Daten.globalObjectId + "&P12=" + Daten.globalPageId + "');</script>";
-            RegisterStartupScript("saved", script);
+            RegisterStartupScript("reload", script);
         }
     }
     protected string getValueString(Control _Control)
@@ -311,6 +315,28 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
 
     public List<string[]> controlElements = new List<string[]>();
     public List<string[]> actionElements = new List<string[]>();
+
+    private List<string[]> ReadControlElements()
+    {
+        List<string[]> elements = new List<string[]>();
+        if (globalConnectionOpen == false) OpenDB();
+        using (SqlCommand cmd = new SqlCommand("PT_GET_PANEL_CONTROL_ELEMENTS", globalConnection))
+        {
+            cmd.CommandType = CommandType.StoredProcedure;
+            cmd.Parameters.AddWithValue("@iPageId", Daten.globalPageId);
+            cmd.Parameters.AddWithValue("@iLanguage", Daten.globalLanguage);
+            using (SqlDataReader myReader = cmd.ExecuteReader())
+            {
+                while (myReader.Read())
+                {
+                    string key1;
+                    string Result0 = HBData.LookupWord("Beschreibung.PageId", Daten.globalLanguage, myReader["ControlElementDescriptionKey"].ToString(), out key1);
+                    elements.Add(new string[] { myReader["ControlElementId"].ToString(), Result0, myReader["ControlElementTypeId"].ToString() });
+                }
+            }
+        }
+        return elements;
+    }
     
     
     protected void Page_PreRender(object sender, EventArgs e)
