@@ -352,8 +352,7 @@ public partial class UserControls_FunctionWizard_FunctionControl : UserControl, 
                 }
 
                 // Only the last helper of each parameter decides its control. _numberOfInput goes
-                // up only when a control was created, so a parameter with no matching helper
-                // shifts every later index by one against _userInput.
+                // up for every parameter, so indices stay in line with _userInput.
                 Control tempControl = AddFromHlp(parameter.ParameterHelpers[parameter.ParameterHelpers.Count - 1]);
                 if (tempControl != null)
                 {
@@ -378,6 +377,11 @@ public partial class UserControls_FunctionWizard_FunctionControl : UserControl, 
 
                     _numberOfInput++;
 
+                }
+
+                if (tempControl == null)
+                {
+                    _numberOfInput++;
                 }
 
                 //Infoimage
@@ -953,9 +957,8 @@ public partial class UserControls_FunctionWizard_FunctionControl : UserControl, 
                 
             }
 
-            // SelectedValue is the empty first item when nothing matched, and Contains("") is
-            // always true, so this check never catches a miss.
-            if (setString.ToUpper().Contains(dropDown.SelectedValue.ToUpper()))
+            // i stays below the item count only when the loop found a match.
+            if (i < items.Count)
             {
                 return;
             }
@@ -1239,13 +1242,12 @@ public partial class UserControls_FunctionWizard_FunctionControl : UserControl, 
             ParamStruct parameter = FunctionXmlElement.Parameters[counter];
             if (parameter.ParameterType.Replace("\"", "").ToLower() == ("int") || parameter.ParameterType.Replace("\"", "").ToLower() == ("integer") || parameter.ParameterType.Replace("\"", "").ToLower() == ("byte 0..255") || parameter.ParameterType.Replace("\"", "").ToLower() == ("byte [0..255]") || parameter.ParameterType.Replace("\"", "").ToLower() == ("byte") || parameter.ParameterType.Replace("\"", "").ToLower() == ("float") || parameter.ParameterType.Replace("\"", "").ToLower() == ("single") || parameter.ParameterType.Replace("\"", "").ToLower() == ("real"))
             {
-                // The first element is always an IntLiteral of the raw input, even when empty or
-                // not numeric. The type check and the "0" fallback below apply only from the
-                // second parameter on.
+                // The first element gets the same "0" fallback and type check as the later
+                // parameters.
                 var literal = new IntLiteral(inputs.First());
                 if (mySequence == null)
                 {
-                    mySequence = new Sequence<Expression>(literal);
+                    mySequence = new Sequence<Expression>(string.IsNullOrEmpty(inputs.First()) ? new IntLiteral("0") : !CrossCheckInputWithType(inputs.First(), parameter.ParameterType.Replace("\"", "").ToLower()) ? new StringLiteral(inputs.First()) : (Expression)literal);
                 }
                 else
                 {
