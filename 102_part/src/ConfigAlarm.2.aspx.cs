@@ -9,7 +9,7 @@ using System.Net.Sockets;
 using System.Net.NetworkInformation;
 using System.Net.Mail;
 
-public partial class Panels_Computer_Assistants_SetAlarm_ConfigAlarm : Device
+public partial class Panels_Computer_Assistants_SetAlarm_ConfigAlarm : Visi2PageBase
 {
     protected override void DefaultPageInitialize()
     {
