@@ -6,7 +6,7 @@ using System.Web.UI.HtmlControls;
 using HouseBaseData.Sensors;
 using HouseBaseData;
 
-public class Mobile_UserControls_MobileMapPopupCamera : System.Web.UI.UserControl
+public partial class Mobile_UserControls_MobileMapPopupCamera : System.Web.UI.UserControl
 {
     #region Members
 
