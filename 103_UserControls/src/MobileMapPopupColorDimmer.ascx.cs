@@ -8,7 +8,7 @@ using HouseBaseData.Actors;
 /// <summary>
 /// Popup panel for a colour dimmer. Only the brightness widget receives the node here.
 /// </summary>
-public class Mobile_UserControls_MobileMapPopupColorDimmer : System.Web.UI.UserControl
+public partial class Mobile_UserControls_MobileMapPopupColorDimmer : System.Web.UI.UserControl
 {
     #region Members
 
