@@ -4,7 +4,7 @@ using System.Web.UI;
 using System.Web.UI.WebControls;
 using HouseBaseData.Actors;
 
-public class Mobile_UserControls_MobileMapPopupDirector : System.Web.UI.UserControl
+public partial class Mobile_UserControls_MobileMapPopupDirector : System.Web.UI.UserControl
 {
     #region Members
 
