@@ -9,7 +9,7 @@ using HouseBaseData.Actors;
 /// Popup panel for a tunable-white dimmer. It feeds one node to both the brightness and
 /// colour-temperature widgets.
 /// </summary>
-public class Mobile_UserControls_MobileMapPopupTunableWhiteDimmer : System.Web.UI.UserControl
+public partial class Mobile_UserControls_MobileMapPopupTunableWhiteDimmer : System.Web.UI.UserControl
 {
     #region Members
 
