@@ -660,11 +660,15 @@ public class Panels_Computer_Assistants_System_SystemConfig : Visi2PageBase, Sys
 
         if (GetLocalTime(out systemTime))
         {
-            short.TryParse(TextBoxSystemTimeHour.Text, out systemTime.Hour);
-            short.TryParse(TextBoxSystemTimeMinute.Text, out systemTime.Minute);
+            bool timeParsed = short.TryParse(TextBoxSystemTimeHour.Text, out systemTime.Hour);
+            timeParsed &= short.TryParse(TextBoxSystemTimeMinute.Text, out systemTime.Minute);
             systemTime.Second = 0;
             systemTime.Milliseconds = 0;
-            if (SetLocalTime(ref systemTime))
+            if (!timeParsed)
+            {
+                tpMessage = "Ungültige Uhrzeit.";
+            }
+            else if (SetLocalTime(ref systemTime))
             {
                 tpMessage = "Zeit wurde erfolgreich geändert.";
             }
@@ -689,7 +693,7 @@ public class Panels_Computer_Assistants_System_SystemConfig : Visi2PageBase, Sys
         TextBoxSystemTimeHour.Text = DateTime.Now.Hour.ToString();
         TextBoxSystemTimeMinute.Text = DateTime.Now.Minute.ToString();
 
-        ScriptManager.RegisterStartupScript(this, GetType(), "alert", @"alert(""Systemzeit setzen\n\n"" + '" + tpMessage + "');", true);
+        ScriptManager.RegisterStartupScript(this, GetType(), "alert", @"alert(""Systemzeit setzen\n\n"" + '" + tpMessage.Replace("'", "\\'") + "');", true);
     }
 
     #endregion view events
