@@ -47,9 +47,9 @@ public partial class _Library_File : Visi2PageBase
         {
             var subPath = houseSubPath;
             // This is a lowercase prefix test on the path relative to the house base. For example,
-            // "Procs\a.prc" passes because it starts with "procs", while "Other\a.prc" is refused.
-            if (!subPath.ToLower().StartsWith("xfonts") && !subPath.ToLower().StartsWith("houseend") &&
-                !subPath.ToLower().StartsWith("procs") && !subPath.ToLower().StartsWith("blockfiles"))
+            // "Procs\a.prc" passes because it starts with "procs\", while "Other\a.prc" is refused.
+            if (!subPath.ToLower().StartsWith("xfonts" + Path.DirectorySeparatorChar) && !subPath.ToLower().StartsWith("houseend" + Path.DirectorySeparatorChar) &&
+                !subPath.ToLower().StartsWith("procs" + Path.DirectorySeparatorChar) && !subPath.ToLower().StartsWith("blockfiles" + Path.DirectorySeparatorChar))
             {
                 throw new AccessViolationException("PATH VIOLATION - The path " + _originalFilPath +
                     " is not located within the allowed Library directory.");

@@ -56,6 +56,26 @@ namespace ChallengerNET.Tests.Site
         }
 
         [Fact]
+        public async Task TheDocumentPageServesOnlyTheLibraryFolderItselfNotOneWhoseNameBeginsLikeIt()
+        {
+            // Procs is a library folder; ProcsOld only begins with its name.
+            foreach (string folder in new[] { "Procs", "ProcsOld" })
+            {
+                Directory.CreateDirectory(Path.Combine(_site.DataRoot, folder));
+                File.WriteAllText(Path.Combine(_site.DataRoot, folder, "Notes.txt"), "Notes of " + folder);
+            }
+
+            HttpResponseMessage library = await _site.NewClient().GetAsync("_Library/File.aspx?File="
+                + WebUtility.UrlEncode(Path.Combine(_site.DataRoot, "Procs", "Notes.txt")));
+            HttpResponseMessage other = await _site.NewClient().GetAsync("_Library/File.aspx?File="
+                + WebUtility.UrlEncode(Path.Combine(_site.DataRoot, "ProcsOld", "Notes.txt")));
+
+            Assert.Equal(HttpStatusCode.OK, library.StatusCode);
+            Assert.Equal("Notes of Procs", (await library.Content.ReadAsStringAsync()).Trim());
+            Assert.NotEqual(HttpStatusCode.OK, other.StatusCode);
+        }
+
+        [Fact]
         public async Task TheVisualisationTabsPreviewIsDrawnByTheIconHandler()
         {
             HttpClient client = _site.NewClient();
