@@ -237,7 +237,7 @@
 
                 File.Copy(importPath, Path.Combine(HouseBase.HauseBasePath, "EntriesCSV.Std"), true);
 
-                ViewState["ImportSuccess"] = true;
+                ViewStateReadOnly = true;
                 DivImportInfo.InnerText = "Successfully updated calendar with the new source."
                     + " Format <" + ListBoxImportFrom.SelectedItem.Text + ">,"
                     + " Path <" + TextBoxImportPath.Text + ">";
@@ -251,7 +251,7 @@
                 }
             }
 
-            if (!keepEmpty)
+            if (!keepEmpty && !ViewStateReadOnly)
             {
                 ViewState["ViewStateReadOnly"] = null;
             }
@@ -342,7 +342,7 @@
             int amount = NumberOfControls;
             for (int i = 0; i < amount; ++i)
             {
-                string id = "CalendarEntry" + i;
+                string id = "CalendarNewEntry" + i;
                 if (DeletedControlIds(id)) { continue; }
 
                 Panels_Computer_Assistants_Calendar_CalendarEntryControl entryControl =
@@ -365,7 +365,7 @@
                    (Panels_Computer_Assistants_Calendar_CalendarEntryControl)this.LoadControl("~/app/Panels/Computer/Assistants/Calendar/CalendarEntryControl.ascx");
             entryControl.CsvRow = string.Empty;
             entryControl.ReadOnly = ViewStateReadOnly;
-            entryControl.ID = "CalendarEntry" + NumberOfControls;
+            entryControl.ID = "CalendarNewEntry" + NumberOfControls;
             entryControl.DeleteClicked += OnDeleteClicked;
 
             PlaceHolderEntries.Controls.Add(entryControl);
