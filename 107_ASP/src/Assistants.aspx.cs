@@ -93,7 +93,8 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
             {
                 HiddenFieldSelectedMenuId.Value = Visi2Helper.UrlDecode(Request.QueryString["asst"]);
             }
-            else if (!string.IsNullOrEmpty(Visi2Helper.ReadCookie(Request, "Visi2MobileTabAssistant")))
+            else if (!string.IsNullOrEmpty(Visi2Helper.ReadCookie(Request, "Visi2MobileTabAssistant"))
+                && _hbAssistants.Any(a => a.EntryName.Equals(Visi2Helper.ReadCookie(Request, "Visi2MobileTabAssistant"))))
             {
                 HiddenFieldSelectedMenuId.Value = Visi2Helper.ReadCookie(Request, "Visi2MobileTabAssistant");
             }
