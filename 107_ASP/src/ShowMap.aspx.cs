@@ -32,11 +32,10 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
     protected HiddenField ImageRefreshTimer;
     protected HiddenField ImageRefreshTimerId;
     /// <summary>
-    /// Static, so the counter is shared by every request in the application domain; Page_Init
-    /// resets it to 0 on each request, and the data-menuindex values it hands out come in the order
-    /// the menu entries are visited.
+    /// Held per page instance, so each request has its own counter; Page_Init resets it to 0, and
+    /// the data-menuindex values it hands out come in the order the menu entries are visited.
     /// </summary>
-    private static int ItemIndex { get; set; }
+    private int ItemIndex { get; set; }
 
     #region Page overrides
 
@@ -293,7 +292,7 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
         // starts with "room=" but has no "|" sets neither request.
         if (selectedItemId.StartsWith("map="))
             mapRequest = selectedItemId.Substring("map=".Length);
-        else if (!selectedItemId.StartsWith("room="))
+        else if (!selectedItemId.StartsWith("room=") || selectedItemId.Contains("|"))
         {
             if (selectedItemId.Contains("|"))
             {
@@ -316,11 +315,11 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
 
         bool isRoomDone = false;
         // typeUnknown lets a bare name match a room on any plan. With an explicit plan the room
-        // must sit on that plan. FirstOrDefault below matches by name only, so when two plans
-        // share a room name it may pick the one on the other plan.
+        // must sit on that plan. FirstOrDefault below uses the same condition, so the room is
+        // taken from the requested plan.
         if (!string.IsNullOrEmpty(roomRequest) && _roomList.Any(o => o.Name.Equals(roomRequest, StringComparison.CurrentCultureIgnoreCase) && (typeUnknown || o.PosP.Equals(mapRequest, StringComparison.CurrentCultureIgnoreCase))))
         {
-            info = _roomList.FirstOrDefault(o => o.Name.Equals(roomRequest, StringComparison.CurrentCultureIgnoreCase));
+            info = _roomList.FirstOrDefault(o => o.Name.Equals(roomRequest, StringComparison.CurrentCultureIgnoreCase) && (typeUnknown || o.PosP.Equals(mapRequest, StringComparison.CurrentCultureIgnoreCase)));
             if (info != null)
             {
                 selectedRoom = info.NameWithPosp;
@@ -331,9 +330,9 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
         if (!isRoomDone)
         {
             requestedMap = new HBMap(mapRequest);
-            if (!requestedMap.Exists())
+            if (!requestedMap.Exists() || !SecurityHelper.HasRight(TopLevelCategories.Building, requestedMap.EntryName))
             {
-                // When the plan does not exist and the value names no room, the user is redirected
+                // When the plan does not exist or is not permitted and the value names no room, the user is redirected
                 // to the first plan they have rights to, with the query string replaced by
                 // "?map=".
                 if (!_roomList.Any(o => o.Name.Equals(HiddenFieldSelectedMenuId.Value, StringComparison.CurrentCultureIgnoreCase))

@@ -64,6 +64,24 @@ namespace ChallengerNET.Tests.Map
         }
 
         [Fact]
+        public async Task ARoomNamedOnTwoPlansIsShownOnThePlanAsked()
+        {
+            _site.WriteProperty("Maps/Attic", "Description", "Attic");
+            _site.WriteProperty("Maps/Vault", "Description", "Vault");
+            _site.WriteProperty("Actors/Relais/Attic guest lamp", "PosP", "Attic");
+            _site.WriteProperty("Actors/Relais/Attic guest lamp", "PosRoom", "Guest room");
+            _site.WriteProperty("Actors/Relais/Attic guest lamp", "PosI", "1");
+            _site.WriteProperty("Actors/Relais/Vault guest lamp", "PosP", "Vault");
+            _site.WriteProperty("Actors/Relais/Vault guest lamp", "PosRoom", "Guest room");
+            _site.WriteProperty("Actors/Relais/Vault guest lamp", "PosI", "2");
+
+            string map = await _site.NewClient().GetStringAsync("mobile/ShowMap.aspx?Room=Guest+room&Map=Vault");
+
+            Assert.Contains("data-entryname=\"Vault guest lamp\"", map);
+            Assert.DoesNotContain("data-entryname=\"Attic guest lamp\"", map);
+        }
+
+        [Fact]
         public async Task AMapThatDoesNotExistIsNotShown()
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync("mobile/ShowMap.aspx?map=Nowhere");
