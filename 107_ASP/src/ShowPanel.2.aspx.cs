@@ -235,7 +235,7 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
 		{
 			IFrame.Attributes["src"] = Page.ResolveUrl("~/mobile/Assistants/AlarmZones/AlarmZones.aspx");
 		}
-		else if (HiddenFieldSelectedMenuId.Value.Equals("menu", StringComparison.CurrentCultureIgnoreCase) && HasRightTimeswitch)
+		else if (HiddenFieldSelectedMenuId.Value.Equals("menu", StringComparison.CurrentCultureIgnoreCase) && System.IO.Directory.Exists(System.IO.Path.Combine(InterfacesAndClasses.GlobalParameters.HousBaseRoot, "Controls", "Menu")))
 		{
 			IFrame.Attributes["src"] = Page.ResolveUrl("~/mobile/Assistants/MenuChooser.aspx");
 		}
