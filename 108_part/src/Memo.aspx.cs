@@ -38,6 +38,7 @@ public partial class Panels_Computer_Assistants_Memo_Memo : Visi2PageBase
     [WebMethod]
     public static string SaveMemoChange(object memoData)
     {
+        SecurityHelper.CheckRight("HouseStatus_Show", null);
         JToken token = JObject.Parse(memoData.ToString());
         JToken memoName = token["memoName"];
         JToken memoValue = token["memoValue"];
@@ -48,6 +49,7 @@ public partial class Panels_Computer_Assistants_Memo_Memo : Visi2PageBase
     [WebMethod]
     public static string DiscardMemoChange(object memoData)
     {
+        SecurityHelper.CheckRight("HouseStatus_Show", null);
         JToken token = JObject.Parse(memoData.ToString());
         JToken memoName = token["memoName"];
         return HouseBaseData.Controls.HBMemo.FindMemoryByName(memoName.ToString()).Value;
