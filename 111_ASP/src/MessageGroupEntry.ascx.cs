@@ -155,8 +155,10 @@ public partial class Panels_Computer_Assistants_Messageing_MessageGroupEntry : S
                 {
                     MessageingGroup.AddMember(EditPopUp.TextBoxText);
                     MessageingGroup.RemoveMember(TextBoxMember.Text);
+                    MessageType = HouseBaseData.Controls.Messaging.HBMessageingGroup.DetermineMessageType(EditPopUp.TextBoxText).ToString();
                 }
                 TextBoxMember.Text = EditPopUp.TextBoxText;
+                MessageMember = TextBoxMember.Text;
             }
             else
             {

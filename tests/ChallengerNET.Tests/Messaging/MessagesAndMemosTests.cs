@@ -71,6 +71,28 @@ namespace ChallengerNET.Tests.Messaging
         }
 
         [Fact]
+        public async Task AnEditedRecipientIsTheOneDeletedAfterwards()
+        {
+            string node = Path.Combine("Controls", "Messageing", "Groups", "Choir");
+            _site.WriteProperty(node, "Description", "Choir");
+            _site.WriteProperty(node, "Members", "MAIL;anna@example.org\r\nMAIL;carl@example.org");
+            HttpClient client = _site.NewClient();
+            string page = await client.GetStringAsync(Groups);
+            string entry = Regex.Match(page, "value=\"anna@example.org\"[^>]*name=\"([^\"]*\\$)TextBoxMember\"").Groups[1].Value;
+            Assert.False(string.IsNullOrEmpty(entry), page);
+
+            page = await (await Post(client, Groups, page, null, null, entry + "ButtonEditMember")).Content.ReadAsStringAsync();
+            page = await (await Post(client, Groups, page, entry + "EditPopUp$InputTextbox", "berta@example.org", entry + "EditPopUp$SaveClicked")).Content.ReadAsStringAsync();
+            Assert.Contains("MAIL;berta@example.org", File.ReadAllText(Path.Combine(_site.DataRoot, node, "Members.txt")));
+            HttpResponseMessage deleted = await Post(client, Groups, page, null, null, entry + "ButtonDeleteMember");
+
+            Assert.Equal(HttpStatusCode.Redirect, deleted.StatusCode);
+            string members = File.ReadAllText(Path.Combine(_site.DataRoot, node, "Members.txt"));
+            Assert.DoesNotContain("berta@example.org", members);
+            Assert.Contains("MAIL;carl@example.org", members);
+        }
+
+        [Fact]
         public async Task AMemoIsSavedAndShownAndItsNameIsNotTakenTwice()
         {
             HttpClient client = _site.NewClient();
