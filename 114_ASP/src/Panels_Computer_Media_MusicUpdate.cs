@@ -111,6 +111,11 @@ public class Panels_Computer_Media_MusicUpdate : Visi2PageBase, System.Web.Sessi
     {
         DivInfo.Attributes["style"] = "display:block; margin:0 auto; width:400px;";
         DivInfo.InnerText = string.Empty;
+        if (!SecurityHelper.HasRight("NUR2159", null))
+        {
+            ShowGif("Keine Berechtigung!");
+            return;
+        }
         string filename = FileUpload.FileName;
 
         //  Überprüfungen 
@@ -182,16 +187,23 @@ public class Panels_Computer_Media_MusicUpdate : Visi2PageBase, System.Web.Sessi
 
     private void Entpacken(object Daten)
     {
-        string QName = (string)((ArrayList)Daten)[0];
-        string ZielVerzeichnis = (string)((ArrayList)Daten)[1];
-        //  Zielverzeichnis anlegen, falls nicht vorhanden:
-        if (!Directory.Exists(ZielVerzeichnis))
+        try
         {
-            Directory.CreateDirectory(ZielVerzeichnis);
+            string QName = (string)((ArrayList)Daten)[0];
+            string ZielVerzeichnis = (string)((ArrayList)Daten)[1];
+            //  Zielverzeichnis anlegen, falls nicht vorhanden:
+            if (!Directory.Exists(ZielVerzeichnis))
+            {
+                Directory.CreateDirectory(ZielVerzeichnis);
+            }
+            ZipHelper.UnZipFiles(QName, ZielVerzeichnis, string.Empty, true);
+            //  Meldung das Fertig ist:
+            Session["UploadState"] = "Hintergrundaufgabe fertig";
         }
-        ZipHelper.UnZipFiles(QName, ZielVerzeichnis, string.Empty, true);
-        //  Meldung das Fertig ist:
-        Session["UploadState"] = "Hintergrundaufgabe fertig";
+        catch (Exception exp)
+        {
+            System.Diagnostics.Trace.WriteLine("Entpacken: " + exp.Message);
+        }
     }
 
     private string GetListboxPath()
@@ -227,6 +239,11 @@ public class Panels_Computer_Media_MusicUpdate : Visi2PageBase, System.Web.Sessi
 
     protected void ButtonRenameClicked(object sender, System.EventArgs e)
     {
+        if (!SecurityHelper.HasRight("NUR2159", null))
+        {
+            ShowGif("Keine Berechtigung!");
+            return;
+        }
         string SavedPath = SavedFileName.Value;
         string Ablage = GetListboxPath();
         string ZielName = SavedPath.ToLower().EndsWith(".zip") ? Path.GetFileNameWithoutExtension(TextBoxRename.Text) : TextBoxRename.Text;
