@@ -181,6 +181,7 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
     [global::System.Diagnostics.DebuggerStepThrough()]
     [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     protected void ListBoxFavorites_SelectedIndexChanged(object sender, System.EventArgs e) {
+        if ((SecurityHelper.HasRight(@"changeradiolists", null) == false)) { return; }
         string playlist = this.ListBoxFavorites.SelectedValue;
         try {
             if (string.IsNullOrEmpty(playlist)) { return; }
@@ -238,6 +239,7 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
     [global::System.Diagnostics.DebuggerStepThrough()]
     [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     protected void ButtonCreateNewListClicked(object sender, System.EventArgs e) {
+        if ((SecurityHelper.HasRight(@"changeradiolists", null) == false)) { return; }
         if ((string.IsNullOrEmpty(this.NewList.Value) == true)) {
             ScriptManager.RegisterStartupScript(this, this.GetType(), string.Empty, @"alert('You have to specify a name!'); return false;", true);
             return;
@@ -259,7 +261,7 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
     [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     private void UpdateClients(){
         // update clients
-        ScriptManager.RegisterStartupScript(this, this.GetType(), string.Empty, @"window.close(); window.parent.CWP_PerformCommand('@$ReloadCommand@$'); return false;", true);
+        ScriptManager.RegisterStartupScript(this, this.GetType(), string.Empty, @"window.close(); window.parent.CWP_PerformCommand('@$ReloadCommand@$');", true);
     }
     
     #endregion
