@@ -133,6 +133,7 @@ public partial class Panels_Computer_Media_PopUpEqualizer : Visi2PageBase
         myServerPath.WriteText("EQSystemBass", "25");
         myServerPath.WriteText("EQSystemMiddle", "25");
         myServerPath.WriteText("EQSystemTreble", "25");
+        myServerPath.WriteText("EQSystemBalance", "25");
         TessitureUpdate();
     }
     #endregion
