@@ -110,8 +110,8 @@ public partial class Panels_Computer_Media_PopUpMatrix : Visi2PageBase
 
         if (int.TryParse(myHouseData.ReadText("VidSystemMute", "0"), out myVal))
         {
-            string MuteVal = "1";
-            if (myVal == 0) MuteVal = "0";
+            string MuteVal = "0";
+            if (myVal == 0) MuteVal = "1";
             myHouseData.WriteText("VidSystemMute", MuteVal);
             ButtonMute.Pressed = (MuteVal != "0");
         }
