@@ -84,9 +84,9 @@ public partial class Panels_Computer_Media_RadioUpdate : Visi2PageBase
     {
         var oRadioUpdateAccess = new HouseBaseAccess(Path.Combine(_sRadioUpdatePath, "RadioUpdateShaker"));
         oRadioUpdateAccess.WriteText("CheckBoxRadioShakerGermanOnly", CheckBoxRadioShakerGermanOnly.Checked.ToString());
-        // A missing flag reads as "true" here, so if the flag is absent the click returns without
-        // starting a crawl; the checkbox value is stored first either way.
-        if (oRadioUpdateAccess.ReadBooleanText("ButtonUpdateRadioShakerActive", "true"))
+        // A missing flag reads as "false" here, so the click returns without starting a crawl only
+        // while one is marked active; the checkbox value is stored first either way.
+        if (oRadioUpdateAccess.ReadBooleanText("ButtonUpdateRadioShakerActive", "false"))
             return;
 
         UpdateInfoLabelAndButtonStates();
@@ -143,6 +143,7 @@ public partial class Panels_Computer_Media_RadioUpdate : Visi2PageBase
             // The finally block removes scratch files from the crawl folder after a failure as
             // well as after a normal end; an exception is stored in ButtonUpdateRadioShakerError
             // rather than shown on the page.
+            oRadioUpdateAccess.WriteText("ButtonUpdateRadioShakerActive", "false");
             File.Delete(Path.Combine(sRadioUpdatePath, "1AD3B5C1-3286-49ed-9246-DEB2D9261C8F.htm"));
             File.Delete(Path.Combine(sRadioUpdatePath, "RadioShakerIndex.htm"));
             if (File.Exists(Path.Combine(sRadioUpdatePath, "0B2AE8D3-4A90-43dd-83ED-5048634F724E.htm")))
@@ -210,8 +211,8 @@ public partial class Panels_Computer_Media_RadioUpdate : Visi2PageBase
 
         var haRadioUpdateAccess = new HouseBaseAccess(_sRadioUpdatePath);
         // This reads a different key from the one the crawl writes, and a missing value is read as
-        // "true".
-        bool bRadioUpdateShakerActive = haRadioUpdateAccess.ReadBooleanText("RadioUpdateShakerActive", "true");
+        // "false".
+        bool bRadioUpdateShakerActive = haRadioUpdateAccess.ReadBooleanText("RadioUpdateShakerActive", "false");
         UpdateAltaVioButtonStates(bRadioUpdateShakerActive);
 
         // The vendor list is downloaded only on the first load, so postbacks keep the user's
