@@ -562,6 +562,7 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
     protected void ButtonInputsClicked(object sender, EventArgs e)
     {
         Visi2Helper.WriteCookie(Response, "ShowAVPower", "ONLY-FAVORITES");
+        SwitchToMode("Inputs", string.Empty);
     }
 
     protected void ButtonMatrixClicked(object sender, EventArgs e)
@@ -772,7 +773,7 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
 
     private void playInputEntry(UserControls_MediaEntry me)
     {
-        if (me.Metadata == "AVPower")
+        if (me.Metadata == "|AVPower")
         {
             getMediaAccess().PlayCommand("MEDIA:POWER");
         }
@@ -797,7 +798,7 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
             {
                 ParentEntries.Controls.Clear();
                 DivPanel.Attributes["style"] = string.Empty;
-                IFramePanel.Attributes["style"] = "display:" + IFramePanel.ClientID + " !important; position:absolute; left:0px; top:" + DivPanel.ClientID + " ";
+                IFramePanel.Attributes["style"] = "display:block !important; position:absolute; left:0px; top:0px";
                 IFramePanel.Attributes["src"] = @"../../../Panels/Computer/Media/UITubes/" + xAppUrl + @"/index.html";
                 return;
             }
