@@ -16,7 +16,13 @@ public partial class Panels_Computer_Assistants_SetRCU_ConfigRCU : Visi2PageBase
 
         if (!string.IsNullOrEmpty(Request.QueryString["entryname"]))
         {
-            _entryname = Visi2Helper.UrlDecode(Request.QueryString["entryname"]);
+            string entryname = Visi2Helper.UrlDecode(Request.QueryString["entryname"]);
+            string rcuPath = Path.GetFullPath(Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "RCU"));
+            string entryPath = Path.GetFullPath(Path.Combine(rcuPath, entryname));
+            if (entryPath.StartsWith(rcuPath + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))
+            {
+                _entryname = entryname;
+            }
         }
 
         _hba = new InterfacesAndClasses.HouseBaseAccess(Path.Combine(Visi2Helper.HouseBasePath,
