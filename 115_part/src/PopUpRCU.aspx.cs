@@ -3,7 +3,7 @@ using Resources;
 
 public partial class Panels_Computer_Assistants_SetRCU_PopUpRCU : Visi2PageBase
 {
-    private static string referer = string.Empty;
+    private string referer = string.Empty;
 
     private InterfacesAndClasses.HouseBaseAccess houseBaseAccess;
 
@@ -14,6 +14,11 @@ public partial class Panels_Computer_Assistants_SetRCU_PopUpRCU : Visi2PageBase
         if (!IsPostBack)
         {
             referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+            ViewState["referer"] = referer;
+        }
+        else
+        {
+            referer = ViewState["referer"] as string ?? string.Empty;
         }
 
         if (!SecurityHelper.HasRight("SensorSettings_Edit"))
