@@ -334,7 +334,7 @@ public partial class Panels_Computer_Assistants_SetMeteo_ConfigMeteo : Visi2Page
             // Stripping the suffix gives the row key. A new row, cleared and labelled, starts only
             // the first time a stripped key is seen. Entries for a key must therefore arrive
             // together in the sorted list to share a row.
-            var descrKey = pair.Key.Replace("Min", "").Replace("Max", "").Replace("Avr", "");
+            var descrKey = pair.Key.Replace("Min", "").Replace("Max", "").Replace("Avr", "").Replace("Avg", "");
 
             if (!currentValueDescriptions.Contains(descrKey))
             {
