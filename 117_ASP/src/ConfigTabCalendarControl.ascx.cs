@@ -345,7 +345,7 @@ public partial class Panels_Computer_Assistants_Calendar_ConfigTabCalendarContro
             string errorText = Resource.CONFIG_CALENDAR_THE_FOLLOWING_FUNCTIONS_WHERE_NOT_FOUND + "<br/>";
             foreach (string name in functionNames)
             {
-                errorText += "<b>" + name + "</b><br/>";
+                errorText += "<b>" + Server.HtmlEncode(name) + "</b><br/>";
             }
             LabelErrorEntries.Text = errorText;
         }
