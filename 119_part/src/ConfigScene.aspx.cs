@@ -528,7 +528,7 @@ public partial class Panels_Computer_Assistants_Scenes_ConfigScene : Visi2PageBa
     }
     private void GoBack()
     {
-        var backUrl = BackAds;
+        var backUrl = Visi2Helper.UrlDecode(Request.QueryString["BackAds"]);
         if (!IsLocalUrl(backUrl))
         {
             backUrl = "Scenes.aspx";
