@@ -36,7 +36,7 @@ namespace ASP {
         public panels_computer_assistants_setdimmer_configdimmer_aspx() {
             // The virtual path has to be set before the dependency list is wrapped and before any
             // control is built, because the page resolves relative paths against it.
-            this.AppRelativeVirtualPath = "~/Computer_Assistants/SetDimmer/ConfigDimmer.aspx";
+            this.AppRelativeVirtualPath = "~/Panels_Computer_Assistants/SetDimmer/ConfigDimmer.aspx";
             // The check and the assignment below are not locked. Two first requests that race can
             // both fill the list. Both compute the same array, so the only cost is duplicate work.
             if ((fileDependenciesInitialized == false)) {
