@@ -24,7 +24,7 @@ public partial class Panels_Computer_Assistants_SetDimmer_ConfigDimmer : Visi2Pa
     {
         ((MasterPages_Config)this.Master).SaveClicked += new EventHandler ( Config_SaveClicked );
 
-        if ( ! string.IsNullOrEmpty ( Request.QueryString [ "table" ] ) )
+        if ( ! string.IsNullOrEmpty ( Request.QueryString [ "name" ] ) )
         {
             m_Name = Visi2Helper.UrlDecode ( Request.QueryString [ "name" ] );
         }
