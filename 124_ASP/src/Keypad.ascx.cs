@@ -112,6 +112,7 @@ public class UserControls_Keypad : UserControl
 
             int rowIndex = 0;
             int columnIndex = 0;
+            int maxColumns = 0;
             foreach (string row in rowSeparator.Split(layout))
             {
                 // columnIndex restarts on every row, so after the loop it holds only the last
@@ -209,11 +210,15 @@ public class UserControls_Keypad : UserControl
                     }
                     columnIndex++;
                 }
+                if (columnIndex > maxColumns)
+                {
+                    maxColumns = columnIndex;
+                }
                 rowIndex++;
             }
 
-            // The width uses the last row's column count, not the widest row's.
-            int padWidth = columnIndex * buttonWidth;
+            // The width uses the widest row's column count.
+            int padWidth = maxColumns * buttonWidth;
             int padHeight = rowIndex * buttonHeight + 30;
             KeyPad.Attributes[StringResources.StringLookup.hydkBVKUwe(10710)] =
                 StringResources.StringLookup.hydkBVKUwe(10724) + padWidth +
