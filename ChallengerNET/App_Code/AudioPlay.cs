@@ -48,7 +48,7 @@ public partial class Panels_Computer_Media_AudioPlay
     protected void ButtonGotoClicked(object sender, EventArgs e)
     {
         string script = "top.setTab('Media'); ";
-        script += "top.setTab2('Media', '/Visi2/Panels/Computer/Media/ShowMedia.aspx?mediatube=" + HttpUtility.JavaScriptStringEncode(Tube.EntryName) + "', '', false);";
+        script += "top.setTab2('Media', '/Visi2/Panels/Computer/Media/ShowMedia.aspx?mediatube=" + HttpUtility.JavaScriptStringEncode(Visi2Helper.UrlEncode(Tube.EntryName)) + "', '', false);";
         ScriptManager.RegisterStartupScript(this, GetType(), "GotoMedia", script, true);
     }
 }
