@@ -53,7 +53,7 @@ public partial class Panels_Computer_Assistants_InsertElement_CelloCard : System
         }
         querylist.Add(string.Format("BackAds=" + Visi2Helper.UrlEncode(Request.Url.ToString())));
         string query = string.Empty;
-        if (querylist.Count > 1)
+        if (querylist.Count > 0)
         {
             query = string.Join("&", querylist);
         }
