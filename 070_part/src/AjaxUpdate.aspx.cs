@@ -27,7 +27,7 @@ public partial class Panels_Computer_Main_AjaxUpdate : System.Web.UI.Page
     }
 
     [WebMethod(EnableSession = true)]
-    private static string GetDateTime()
+    public static string GetDateTime()
     {
         return DateTime.Now.ToString("ddd, d. MMMM yyyy HH:mm:ss");
     }
