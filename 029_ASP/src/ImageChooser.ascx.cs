@@ -113,7 +113,7 @@ public class UserControls_ImageChooser : System.Web.UI.UserControl
 
                 if (!Regex.IsMatch(smallIcon, "[^A-Z0-9\\w-.$]$")) // Regex requirement for filenames
                 {
-                    string thumbnailSource = "/Visi2/_Library/CreateThumbnail.aspx?path=" + Path.Combine(Visi2Helper.HouseBasePath, "Ressources", "Icons", smallIcon) + "&Width=32&Height=32";
+                    string thumbnailSource = "/Visi2/_Library/CreateThumbnail.aspx?path=" + Visi2Helper.UrlEncode(Path.Combine(Visi2Helper.HouseBasePath, "Ressources", "Icons", smallIcon)) + "&Width=32&Height=32";
 
                     // dropdown menu item
                     var dropDownMenu = new LiteralControl();
