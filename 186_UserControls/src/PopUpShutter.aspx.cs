@@ -10,7 +10,11 @@ using System.Globalization;
 
 public partial class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
 {
-    private static string referer = string.Empty;
+    private string referer
+    {
+        get { return ViewState["referer"] as string ?? string.Empty; }
+        set { ViewState["referer"] = value; ViewState.SetItemDirty("referer", true); }
+    }
 
     protected void Page_Init(object sender, EventArgs e)
     {
