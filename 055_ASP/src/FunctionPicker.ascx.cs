@@ -130,8 +130,11 @@ public class UserControls_FunctionWizard_FunctionPicker : UserControl
 				break;
 			case "fr":
 			case "fr (schweiz)":
+			case "fr (switzerland)":
 			case "fr (france)":
+			case "french":
 			case "french (schweiz)":
+			case "french (switzerland)":
 			case "french (france)":
 				_listOfFuntions = UserControlScriptAssistant.XmlToFunctionMaperFr.GetFunctionList();
 				break;
