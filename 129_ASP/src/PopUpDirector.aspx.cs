@@ -8,7 +8,11 @@ using System.Web.Security;
 
 public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi2PageBase
 {       
-    private static string referer = string.Empty;      
+    private string referer
+    {
+        get { return (ViewState["referer"] as string) ?? string.Empty; }
+        set { ViewState["referer"] = value; }
+    }
 
     protected void Page_Load(object sender, EventArgs e)
     {
