@@ -15,10 +15,14 @@ using System.Web.UI.WebControls;
 public class Panels_Computer_Assistants_SetItem_PopUpItem : Visi2PageBase, System.Web.SessionState.IRequiresSessionState
 {
     /// <summary>
-    /// Static, so the value is shared by every request and user of this page, not kept per page
-    /// instance; the last first-time load sets it for everyone.
+    /// Kept in the view state, so each page instance keeps its own return address across
+    /// postbacks.
     /// </summary>
-    private static string referer = string.Empty;
+    private string referer
+    {
+        get { return (ViewState["referer"] as string) ?? string.Empty; }
+        set { ViewState["referer"] = value; }
+    }
     protected Image ImageItemPicture;
     protected Label LabelItem;
     protected usercontrols_button_ascx ButtonCfg;
