@@ -11,7 +11,11 @@ public partial class Panels_Computer_Assistants_SetIndicator_PopUpIndicator : Vi
 	protected new DefaultProfile Profile { get { return base.Context.Profile as DefaultProfile; } }
 	protected new global_asax ApplicationInstance { get { return (global_asax)this.Context.ApplicationInstance; } }
 
-	static string referer = string.Empty;
+	string referer
+	{
+		get { return (ViewState["referer"] as string) ?? string.Empty; }
+		set { ViewState["referer"] = value; }
+	}
 
 	private HouseBaseAccess houseBaseAccess;
 
