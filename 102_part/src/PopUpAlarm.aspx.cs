@@ -7,7 +7,11 @@ using ScriptRunner;
 public partial class Panels_Computer_Assistants_SetAlarm_PopUpAlarm : Visi2PageBase
 {
     private HouseBaseAccess houseBaseAccess;
-    private static string referer = string.Empty;
+    private string referer
+    {
+        get { return (ViewState["referer"] as string) ?? string.Empty; }
+        set { ViewState["referer"] = value; }
+    }
     private HouseBaseData.Sensors.HBAlarm _hbAlarm;
     private int top;
     private int left = -55;
