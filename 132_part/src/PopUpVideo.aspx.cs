@@ -12,7 +12,11 @@ using InterfacesAndClasses;
 
 public partial class Panels_Computer_Assistants_SetVideo_PopUpVideo : Visi2PageBase
 {
-    private static String referer = String.Empty;
+    private String referer
+    {
+        get { return (ViewState["referer"] as String) ?? String.Empty; }
+        set { ViewState["referer"] = value; }
+    }
     private HouseBaseAccess _houseBaseAccess;
 
     protected void Page_Load(object sender, EventArgs e)
