@@ -15,7 +15,11 @@ public class Panels_Computer_Assistants_SetDetector_PopUpDetector : Visi2PageBas
     #region Fields
 
     protected ASP.usercontrols_button_ascx ButtonCfg;
-    private static string referer = string.Empty;
+    private string referer
+    {
+        get { return (ViewState["referer"] as string) ?? string.Empty; }
+        set { ViewState["referer"] = value; }
+    }
     private HouseBaseAccess houseBaseAccess;
 
     #endregion Fields
