@@ -27,8 +27,8 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoTrigger : System.W
         {
             this.DrawTime(this.Trigger.Rule);
             ScriptManager.RegisterStartupScript(this,this.GetType(),"initTrigger"+this.ClientID,
-                "initTriggerEntry('"+this.DivMain.ClientID+"',15,"+this.CalculateStepValue()
-                +"," + this.MinValue + "," + this.MaxValue + ");",true);
+                "initTriggerEntry('"+this.DivMain.ClientID+"',15,"+this.CalculateStepValue().ToString(CultureInfo.InvariantCulture)
+                +"," + this.MinValue.ToString(CultureInfo.InvariantCulture) + "," + this.MaxValue.ToString(CultureInfo.InvariantCulture) + ");",true);
 
             this.DragArea.ToolTip = this.Trigger.DisplayName;
         }
