@@ -803,7 +803,7 @@ public class Panels_Computer_Main_Main : Visi2PageBase, System.Web.SessionState.
             if (SecurityHelper.HasRight(TopLevelCategories.Audio, tube.EntryName))
             {
                 string description = tube.ReadText("Description", string.Empty);
-                string url = this.Page.ResolveUrl("~") + "Panels/Computer/Media/ShowMedia.aspx?mediatube=" + tube.EntryName;
+                string url = this.Page.ResolveUrl("~") + "Panels/Computer/Media/ShowMedia.aspx?mediatube=" + Visi2Helper.UrlEncode(tube.EntryName);
                 string id = "Media" + Visi2Helper.GetStringWithoutSpecialChars(tube.EntryName);
                 string name = tube.EntryName;
                 bool disabled = tube.Disabled;
