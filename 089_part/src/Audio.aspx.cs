@@ -43,7 +43,7 @@ public partial class Panels_Computer_Media_Audio : Visi2PageBase, System.Web.Ses
 
         if (!MediaTube.IsCloudMediaTube)
         {
-            Response.Redirect("~/Panels/Computer/Media/ShowMedia.aspx?mediatube=" + tube + "&pdamode=" + pda + "&random=" + DateTime.Now.Ticks);
+            Response.Redirect("~/Panels/Computer/Media/ShowMedia.aspx?mediatube=" + Visi2Helper.UrlEncode(tube) + "&pdamode=" + pda + "&random=" + DateTime.Now.Ticks);
         }
         if (pda)
         {
