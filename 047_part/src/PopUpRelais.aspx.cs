@@ -5,7 +5,6 @@ using InterfacesAndClasses2;
 
 public partial class Panels_Computer_Assistants_SetRelais_PopUpRelais : Visi2PageBase
 {
-    private string referer = string.Empty;
     private InterfacesAndClasses.HouseBaseAccess houseBaseAccess;
 
     protected void Page_Load(object sender, EventArgs e)
@@ -19,12 +18,7 @@ public partial class Panels_Computer_Assistants_SetRelais_PopUpRelais : Visi2Pag
 
         if (!IsPostBack)
         {
-            referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
-            ViewState["referer"] = referer;
-        }
-        else
-        {
-            referer = ViewState["referer"] as string ?? string.Empty;
+            Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
         }
 
         // Ermitteln, ob der Benutzer die Berechtigung zur Bearbeitung hat
@@ -67,7 +61,7 @@ public partial class Panels_Computer_Assistants_SetRelais_PopUpRelais : Visi2Pag
     {
         var configPage = PopUpInfo.Get(PopUpType.Relais).ConfigPage;
         configPage += "?entryname=" + Visi2Helper.UrlEncode(houseBaseAccess.EntryName);
-        configPage += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        configPage += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         ClientScript.RegisterStartupScript(this.GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + configPage + "');", true);
     }
@@ -78,7 +72,7 @@ public partial class Panels_Computer_Assistants_SetRelais_PopUpRelais : Visi2Pag
     {
         var configPage = "/Visi2/Panels/Computer/Assistants/FunctionProfile/ConfigFunctionProfile.aspx";
         configPage += "?subpath=" + Visi2Helper.UrlEncode(Request.QueryString["path"]);
-        configPage += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        configPage += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         ClientScript.RegisterStartupScript(this.GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + configPage + "');", true);
     }

@@ -15,11 +15,6 @@ public class Panels_Computer_Assistants_SetMeteo_PopUpMeteo : Visi2PageBase, Sys
 
     private HBMeteo _hbMeteo;
 
-    private string referer
-    {
-        get { return ViewState["referer"] as string ?? string.Empty; }
-        set { ViewState["referer"] = value; ViewState.SetItemDirty("referer", true); }
-    }
 
     protected System.Web.Profile.DefaultProfile Profile
     {
@@ -41,11 +36,11 @@ public class Panels_Computer_Assistants_SetMeteo_PopUpMeteo : Visi2PageBase, Sys
         {
             if (!string.IsNullOrEmpty(Request.QueryString["BackAds"]))
             {
-                referer = Visi2Helper.UrlDecode(Request.QueryString["BackAds"]);
+                Referer = Visi2Helper.UrlDecode(Request.QueryString["BackAds"]);
             }
             else
             {
-                referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+                Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
             }
         }
 
@@ -86,7 +81,7 @@ public class Panels_Computer_Assistants_SetMeteo_PopUpMeteo : Visi2PageBase, Sys
     {
         string url = "../Assistants/SetMeteo/ShowMeteoData.aspx";
         url = url + "?entryname=" + Visi2Helper.UrlEncode(_hbMeteo.EntryName);
-        url = url + "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        url = url + "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         ClientScript.RegisterStartupScript(GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + url + "');", true);
     }
 
@@ -94,7 +89,7 @@ public class Panels_Computer_Assistants_SetMeteo_PopUpMeteo : Visi2PageBase, Sys
     {
         string url = PopUpInfo.Get(PopUpType.Meteo).ConfigPage;
         url = url + "?entryname=" + Visi2Helper.UrlEncode(_hbMeteo.EntryName);
-        url = url + "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        url = url + "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         ClientScript.RegisterStartupScript(GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + url + "');", true);
     }
 
@@ -103,7 +98,7 @@ public class Panels_Computer_Assistants_SetMeteo_PopUpMeteo : Visi2PageBase, Sys
         string director = _hbMeteo.ReadText("LinkDirector", string.Empty, false);
         string path = Visi2Helper.UrlEncode("\\Actors\\Directors\\" + director);
         string url = "/Visi2/Panels/Computer/Assistants/SetDirector/PopUpDirector.aspx?path=" + path;
-        url = url + "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        url = url + "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         Response.Redirect(url);
     }
 
@@ -111,7 +106,7 @@ public class Panels_Computer_Assistants_SetMeteo_PopUpMeteo : Visi2PageBase, Sys
     {
         string url = "/Visi2/Panels/Computer/Assistants/Positioning/Positions.aspx";
         url = url + "?path=" + Visi2Helper.UrlEncode(_hbMeteo.HouseBasePathRelative);
-        url = url + "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        url = url + "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         ClientScript.RegisterStartupScript(GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + url + "');", true);
     }
 }

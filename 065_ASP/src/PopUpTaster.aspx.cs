@@ -26,11 +26,6 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
     /// </summary>
     private int left = -55;
     private int top;
-    /// <summary>
-    /// Per page instance; set on the first (non-postback) load, kept in the view state for postbacks,
-    /// and later read when building BackAds links.
-    /// </summary>
-    private string referer = string.Empty;
 
     /// <summary>
     /// HouseBaseAccess-Objekt
@@ -73,12 +68,7 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
         {
             // Captured only on the first load, because on a postback the referrer would be this
             // page itself and the back link would point at the pop-up.
-            referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
-            this.ViewState["referer"] = referer;
-        }
-        else
-        {
-            referer = this.ViewState["referer"] as string ?? string.Empty;
+            Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
         }
 
         // Buttons are recreated on every load, postbacks included; dynamically loaded controls
@@ -504,7 +494,7 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
         string url = "/Visi2/Panels/Computer/Assistants/Scenes/ConfigScene.aspx";
 
         url = url + "?Scene=" + Visi2Helper.UrlEncode(name);
-        url = url + "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        url = url + "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         this.ClientScript.RegisterStartupScript(this.GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + url + "');", true);
     }
@@ -551,7 +541,7 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
         string url = PopUpInfo.Get(PopUpType.SetTaster).ConfigPage;
 
         url = url + "?entryname=" + Visi2Helper.UrlEncode(this.houseBaseAccess.EntryName);
-        url = url + "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        url = url + "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         // The configuration page is opened in the current iframe of the top window, with BackAds
         // as the address to return to.

@@ -8,11 +8,6 @@ using HouseBaseData;
 
 public partial class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2PageBase
 {
-    string referer
-    {
-        get { return (string)ViewState["referer"] ?? String.Empty; }
-        set { ViewState["referer"] = value; }
-    }
 
     HouseBaseAccess houseBaseAccess;
     string _prgDefaultRec;
@@ -25,7 +20,7 @@ public partial class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2P
 
         if (!Page.IsPostBack)
         {
-            referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+            Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
         }
 
         if (!SecurityHelper.HasRight("SensorSettings_Edit", null))
@@ -54,10 +49,10 @@ public partial class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2P
     protected void ButtonViewCamPicClicked(object sender, EventArgs e)
     {
         string popUpUrl = "../Assistants/VideoCamera/ViewVideoCamera.aspx?cam=" + Visi2Helper.UrlEncode(houseBaseAccess.EntryName);
-        popUpUrl += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        popUpUrl += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         Page.ClientScript.RegisterStartupScript(GetType(), string.Empty, 
-            ScriptHelper.GetScriptNewParentPage(popUpUrl, houseBaseAccess.EntryName, referer));
+            ScriptHelper.GetScriptNewParentPage(popUpUrl, houseBaseAccess.EntryName, Referer));
     }
     protected void ButtonHistory_Click(object sender, EventArgs e)
     {
@@ -78,7 +73,7 @@ public partial class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2P
         string popUpUrl = @"../Assistants/LogAndRecord/Records.aspx?LogInstance=" + log;
 
         Page.ClientScript.RegisterStartupScript(GetType(), string.Empty, 
-            ScriptHelper.GetScriptNewParentPage(popUpUrl, houseBaseAccess.EntryName, referer));
+            ScriptHelper.GetScriptNewParentPage(popUpUrl, houseBaseAccess.EntryName, Referer));
     }
     protected void ButtonRec_Click(object sender, EventArgs e)
     {
@@ -101,7 +96,7 @@ public partial class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2P
     {
         string popUpUrl = PopUpInfo.Get(PopUpType.ConfigCamera).ConfigPage;
         popUpUrl += "?entryname=" + Visi2Helper.UrlEncode(houseBaseAccess.EntryName);
-        popUpUrl += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        popUpUrl += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         Page.ClientScript.RegisterStartupScript(GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + popUpUrl + "');", true);
     }

@@ -7,11 +7,6 @@ using ScriptRunner;
 public partial class Panels_Computer_Assistants_SetAlarm_PopUpAlarm : Visi2PageBase
 {
     private HouseBaseAccess houseBaseAccess;
-    private string referer
-    {
-        get { return (ViewState["referer"] as string) ?? string.Empty; }
-        set { ViewState["referer"] = value; }
-    }
     private HouseBaseData.Sensors.HBAlarm _hbAlarm;
     private int top;
     private int left = -55;
@@ -47,7 +42,7 @@ public partial class Panels_Computer_Assistants_SetAlarm_PopUpAlarm : Visi2PageB
 
         if (!this.IsPostBack)
         {
-            referer = this.Request.UrlReferrer != null ? this.Request.UrlReferrer.ToString() : string.Empty;
+            Referer = this.Request.UrlReferrer != null ? this.Request.UrlReferrer.ToString() : string.Empty;
         }
         this.CreateButtons();
 
@@ -309,7 +304,7 @@ public partial class Panels_Computer_Assistants_SetAlarm_PopUpAlarm : Visi2PageB
     {
         string popUpPath = PopUpInfo.Get(PopUpType.Alarm).ConfigPage;
         popUpPath += "?entryname=" + Visi2Helper.UrlEncode(this.houseBaseAccess.EntryName);
-        popUpPath += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        popUpPath += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         popUpPath += "&HasPosition=" + this._hbAlarm.HasActPosition;
         this.ClientScript.RegisterStartupScript(this.GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + popUpPath + "');", true);
     }
@@ -318,7 +313,7 @@ public partial class Panels_Computer_Assistants_SetAlarm_PopUpAlarm : Visi2PageB
     {
         string popUpPath = "/Visi2/Panels/Computer/Assistants/Positioning/Positions.aspx";
         popUpPath += "?path=" + Visi2Helper.UrlEncode(this._hbAlarm.HouseBasePathRelative);
-        popUpPath += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        popUpPath += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         this.ClientScript.RegisterStartupScript(this.GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + popUpPath + "');", true);
     }
 }

@@ -3,7 +3,6 @@ using Resources;
 
 public partial class Panels_Computer_Assistants_SetRCU_PopUpRCU : Visi2PageBase
 {
-    private string referer = string.Empty;
 
     private InterfacesAndClasses.HouseBaseAccess houseBaseAccess;
 
@@ -13,12 +12,7 @@ public partial class Panels_Computer_Assistants_SetRCU_PopUpRCU : Visi2PageBase
 
         if (!IsPostBack)
         {
-            referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
-            ViewState["referer"] = referer;
-        }
-        else
-        {
-            referer = ViewState["referer"] as string ?? string.Empty;
+            Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
         }
 
         if (!SecurityHelper.HasRight("SensorSettings_Edit"))
@@ -33,7 +27,7 @@ public partial class Panels_Computer_Assistants_SetRCU_PopUpRCU : Visi2PageBase
     {
         string configurl = PopUpInfo.Get(PopUpType.RcU).ConfigPage;
         configurl += "?entryname=" + Visi2Helper.UrlEncode(houseBaseAccess.EntryName);
-        configurl += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        configurl += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         ClientScript.RegisterStartupScript(GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + configurl + "');", true);
     }
     #endregion

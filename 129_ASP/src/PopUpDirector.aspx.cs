@@ -8,11 +8,6 @@ using System.Web.Security;
 
 public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi2PageBase
 {       
-    private string referer
-    {
-        get { return (ViewState["referer"] as string) ?? string.Empty; }
-        set { ViewState["referer"] = value; }
-    }
 
     protected void Page_Load(object sender, EventArgs e)
     {
@@ -76,7 +71,7 @@ public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi
         // Zurück-Adresse bei erstem Aufruf speichern
         if (!IsPostBack)
         {
-            referer = (Request.UrlReferrer != null) ? Request.UrlReferrer.ToString() : string.Empty;
+            Referer = (Request.UrlReferrer != null) ? Request.UrlReferrer.ToString() : string.Empty;
         }
     }
 
@@ -92,7 +87,7 @@ public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi
     {
         var address = PopUpInfo.Get(PopUpType.Direktor).ConfigPage;
         address += "?entryname=" + Visi2Helper.UrlEncode(_hbNode.EntryName);
-        address += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        address += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         Page.ClientScript.RegisterStartupScript(GetType(), String.Empty, "top.setUrlOfCurrentIframe('" + address + "');", true);
     }
 
@@ -103,7 +98,7 @@ public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi
     {
         string address = "/Visi2/Panels/Computer/Assistants/SetDirector/ConfigPresets.aspx";
         address += "?entryname=" + Visi2Helper.UrlEncode(_hbNode.EntryName);
-        address += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        address += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         Page.ClientScript.RegisterStartupScript(GetType(), String.Empty, "top.setUrlOfCurrentIframe('" + address + "');", true);
     }
 
@@ -129,7 +124,7 @@ public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi
         string adsRoom = _hbNode.ReadText("LinkMeteo");
         string address = "/Visi2/Panels/Computer/Assistants/SetMeteo/ShowMeteoData.aspx";
         address += "?Ads=" + adsRoom;
-        address += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        address += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         Page.ClientScript.RegisterStartupScript(GetType(), String.Empty, "top.setUrlOfCurrentIframe('" + address + "');", true);
     }
 

@@ -12,11 +12,6 @@ using InterfacesAndClasses;
 
 public partial class Panels_Computer_Assistants_SetVideo_PopUpVideo : Visi2PageBase
 {
-    private String referer
-    {
-        get { return (ViewState["referer"] as String) ?? String.Empty; }
-        set { ViewState["referer"] = value; }
-    }
     private HouseBaseAccess _houseBaseAccess;
 
     protected void Page_Load(object sender, EventArgs e)
@@ -28,7 +23,7 @@ public partial class Panels_Computer_Assistants_SetVideo_PopUpVideo : Visi2PageB
 
         if (!IsPostBack)
         {
-            referer = (Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : String.Empty);
+            Referer = (Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : String.Empty);
         }
 
         //////////////// set parameters in user control 
@@ -92,7 +87,7 @@ public partial class Panels_Computer_Assistants_SetVideo_PopUpVideo : Visi2PageB
     {
         String url = PopUpInfo.Get(PopUpType.MediaVideoDev).ConfigPage;
         url += "?entryname=" + Visi2Helper.UrlEncode(_houseBaseAccess.EntryName);
-        url += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        url += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         ScriptManager.RegisterStartupScript(this, GetType(), String.Empty, "top.setUrlOfCurrentIframe('" + url + "');", true);
     }
 

@@ -15,11 +15,6 @@ public class Panels_Computer_Assistants_SetDetector_PopUpDetector : Visi2PageBas
     #region Fields
 
     protected ASP.usercontrols_button_ascx ButtonCfg;
-    private string referer
-    {
-        get { return (ViewState["referer"] as string) ?? string.Empty; }
-        set { ViewState["referer"] = value; }
-    }
     private HouseBaseAccess houseBaseAccess;
 
     #endregion Fields
@@ -40,7 +35,7 @@ public class Panels_Computer_Assistants_SetDetector_PopUpDetector : Visi2PageBas
         string url = PopUpInfo.Get(PopUpType.Detector).ConfigPage;
 
         url += "?entryname=" + Visi2Helper.UrlEncode(((HBA)this.houseBaseAccess).EntryName);
-        url += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        url += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         // Runs in the top frame and replaces the current iframe's address with the config page.
         this.ClientScript.RegisterStartupScript(this.GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + url + "');", true);
@@ -58,7 +53,7 @@ public class Panels_Computer_Assistants_SetDetector_PopUpDetector : Visi2PageBas
         {
             // The referrer is captured only on the first GET. A postback's referrer would be this
             // pop-up itself.
-            referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+            Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
         }
 
         // hiding the edit button if the current user has not write permissions

@@ -5,11 +5,6 @@ using InterfacesAndClasses;
 public partial class Panels_Computer_Assistants_SetRCUSender_PopUpRCUSender : Visi2PageBase, System.Web.SessionState.IRequiresSessionState {
     private HouseBaseAccess houseBaseAccess;
 
-    private string Referer {
-        get { return (string)ViewState["Referer"] ?? string.Empty; }
-        set { ViewState["Referer"] = value; }
-    }
-
     protected void Page_Load(object sender, EventArgs e) {
         houseBaseAccess = new HouseBaseAccess(Visi2Helper.HouseBasePath + HttpUtility.UrlDecode(Request.QueryString["path"]));
         if (!IsPostBack) {

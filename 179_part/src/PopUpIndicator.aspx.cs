@@ -11,11 +11,6 @@ public partial class Panels_Computer_Assistants_SetIndicator_PopUpIndicator : Vi
 	protected new DefaultProfile Profile { get { return base.Context.Profile as DefaultProfile; } }
 	protected new global_asax ApplicationInstance { get { return (global_asax)this.Context.ApplicationInstance; } }
 
-	string referer
-	{
-		get { return (ViewState["referer"] as string) ?? string.Empty; }
-		set { ViewState["referer"] = value; }
-	}
 
 	private HouseBaseAccess houseBaseAccess;
 
@@ -34,7 +29,7 @@ public partial class Panels_Computer_Assistants_SetIndicator_PopUpIndicator : Vi
 		{
 			// The referrer is captured only on the first request, because on a postback it would
 			// be this pop-up itself. It later becomes the configuration page's BackAds target.
-			referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+			Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
 		}
 
 		// This runs on postbacks too, before the click handlers, so the highlight shows the value
@@ -85,7 +80,7 @@ public partial class Panels_Computer_Assistants_SetIndicator_PopUpIndicator : Vi
 	{
 		string url = PopUpInfo.Get(PopUpType.ConfigIndicator).ConfigPage;
 		url += "?entryname=" + Visi2Helper.UrlEncode(this.houseBaseAccess.EntryName);
-		url += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+		url += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         ClientScript.RegisterStartupScript(this.GetType(), string.Empty,
             "top.setUrlOfCurrentIframe('" + url + "');", true);

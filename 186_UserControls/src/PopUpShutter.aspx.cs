@@ -10,11 +10,6 @@ using System.Globalization;
 
 public partial class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
 {
-    private string referer
-    {
-        get { return ViewState["referer"] as string ?? string.Empty; }
-        set { ViewState["referer"] = value; ViewState.SetItemDirty("referer", true); }
-    }
 
     protected void Page_Init(object sender, EventArgs e)
     {
@@ -32,7 +27,7 @@ public partial class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2Pa
 
         if (!IsPostBack)
         {
-            referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+            Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
             var divButtonClose=(HtmlContainerControl)Page.Master.FindControl("DivButtonClose");
             divButtonClose.Attributes["style"] = "display:none";
         }
@@ -133,7 +128,7 @@ public partial class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2Pa
     {
         String configPage = PopUpInfo.Get(PopUpType.Shutter).ConfigPage;
         configPage += "?entryname=" + Visi2Helper.UrlEncode(hbShutter.EntryName);
-        configPage += "&" + "BackAds=" + Visi2Helper.UrlEncode(referer);
+        configPage += "&" + "BackAds=" + Visi2Helper.UrlEncode(Referer);
         ScriptManager.RegisterStartupScript(Page, GetType(), "showConfigPage", "top.setUrlOfCurrentIframe('" + configPage + "');", true);
     }
 

@@ -14,15 +14,6 @@ using System.Web.UI.WebControls;
 /// </summary>
 public class Panels_Computer_Assistants_SetItem_PopUpItem : Visi2PageBase, System.Web.SessionState.IRequiresSessionState
 {
-    /// <summary>
-    /// Kept in the view state, so each page instance keeps its own return address across
-    /// postbacks.
-    /// </summary>
-    private string referer
-    {
-        get { return (ViewState["referer"] as string) ?? string.Empty; }
-        set { ViewState["referer"] = value; }
-    }
     protected Image ImageItemPicture;
     protected Label LabelItem;
     protected usercontrols_button_ascx ButtonCfg;
@@ -95,11 +86,11 @@ public class Panels_Computer_Assistants_SetItem_PopUpItem : Visi2PageBase, Syste
             // neither, the return address is empty.
             if (!string.IsNullOrEmpty(Request.QueryString["BackAds"]))
             {
-                referer = Visi2Helper.UrlDecode(Request.QueryString["BackAds"]);
+                Referer = Visi2Helper.UrlDecode(Request.QueryString["BackAds"]);
             }
             else
             {
-                referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+                Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
             }
         }
 
@@ -152,7 +143,7 @@ public class Panels_Computer_Assistants_SetItem_PopUpItem : Visi2PageBase, Syste
 
         //-------sestav url
         adress += "?entryname=" + Visi2Helper.UrlEncode(_hbItem.EntryName);
-        adress += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        adress += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
         // Sent as the bool's text form, "True" or "False".
         adress += "&HasPosition=" + _hbItem.HasActPosition;
 
@@ -166,7 +157,7 @@ public class Panels_Computer_Assistants_SetItem_PopUpItem : Visi2PageBase, Syste
         // Passes the item's HouseBase-relative path, which Page_Load here also expects in its
         // "path" parameter.
         adress += "?path=" + Visi2Helper.UrlEncode(_hbItem.HouseBasePathRelative);
-        adress += "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        adress += "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         ClientScript.RegisterStartupScript(GetType(), string.Empty, "top.setUrlOfCurrentIframe('" + adress + "');", true);
     }
