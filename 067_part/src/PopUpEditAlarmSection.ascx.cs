@@ -8,7 +8,15 @@ using HouseBaseData.Controls.AlarmZones;
 public partial class Panels_Computer_Assistants_Alarm_PopUpEditAlarmSection : UserControl
 {
     public HBSection AlarmSection;
-    public static HBSection CurentAlarmSection;
+    /// <summary>
+    /// The section this user's pop-up was opened for; kept in the session, so each user saves and
+    /// deletes their own.
+    /// </summary>
+    private HBSection CurentAlarmSection
+    {
+        get { return (HBSection)Session["PopUpEditAlarmSection.CurentAlarmSection"]; }
+        set { Session["PopUpEditAlarmSection.CurentAlarmSection"] = value; }
+    }
 
     public bool PopUpVisible
     {
@@ -24,7 +32,6 @@ public partial class Panels_Computer_Assistants_Alarm_PopUpEditAlarmSection : Us
                 InputTextbox.Text = AlarmSection.Description;
                 CheckBoxAlwaysOn.Checked = AlarmSection.AlwaysArmed;
                 CurentAlarmSection = AlarmSection;
-                Session["PopUpEditAlarmSection.CurentAlarmSection"] = AlarmSection;
                 AutoResetTextBox.Text = AlarmSection.AutoResetTimeInSec.ToString();
             }
         }
@@ -58,14 +65,13 @@ public partial class Panels_Computer_Assistants_Alarm_PopUpEditAlarmSection : Us
     protected void SaveClicked_OnClick(object sender, EventArgs e)
     {
 
-        var section = (HBSection)Session["PopUpEditAlarmSection.CurentAlarmSection"];
-        section.AlwaysArmed = CheckBoxAlwaysOn.Checked;
-        section.Description = InputTextbox.Text;
+        CurentAlarmSection.AlwaysArmed = CheckBoxAlwaysOn.Checked;
+        CurentAlarmSection.Description = InputTextbox.Text;
 
         int time;
         if (int.TryParse(AutoResetTextBox.Text, out time))
         {
-            section.AutoResetTimeInSec = time;
+            CurentAlarmSection.AutoResetTimeInSec = time;
         }
         else
         {
@@ -96,7 +102,7 @@ public partial class Panels_Computer_Assistants_Alarm_PopUpEditAlarmSection : Us
 
     protected void DeleteAlarmSection_OnClick(object sender, EventArgs e)
     {
-        ((HBSection)Session["PopUpEditAlarmSection.CurentAlarmSection"]).Delete();
+        CurentAlarmSection.Delete();
         PopUpVisible = false;
         string rawUrl = Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", "1");
         Response.Redirect(rawUrl);
