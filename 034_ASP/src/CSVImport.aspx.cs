@@ -1113,11 +1113,11 @@ public class Panels_Computer_Assistants_ImportExport_CSVImport : Visi2PageBase {
             }
         }
         string baseDir = System.IO.Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(System.IO.Path.DirectorySeparatorChar) + System.IO.Path.DirectorySeparatorChar;
-        string nodePath = System.IO.Path.GetFullPath(System.IO.Path.Combine(Visi2Helper.HouseBasePath, category, device));
-        if (!nodePath.StartsWith(baseDir, StringComparison.OrdinalIgnoreCase)) {
+        string nodePath = System.IO.Path.Combine(Visi2Helper.HouseBasePath, category, device);
+        if (!System.IO.Path.GetFullPath(nodePath).StartsWith(baseDir, StringComparison.OrdinalIgnoreCase)) {
             throw new UnauthorizedAccessException("Node is not located in the housebase folder.");
         }
-        return new HouseBaseData.HBNode(System.IO.Path.Combine(Visi2Helper.HouseBasePath, category, device));
+        return new HouseBaseData.HBNode(nodePath);
     }
 
     private string GetTemplatePath(string[] fields) {

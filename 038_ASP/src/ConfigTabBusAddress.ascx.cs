@@ -60,8 +60,9 @@ public class Panels_Computer_Assistants_Diagnosis_ConfigTabBusAddress : System.W
         foreach (var dev in devices) {
             Addresses.Add(dev.ReadText("Address", "",false));
             foreach (var item in dev.FindAttributes("*.txt", true)) {
-                if (item.Contains("Address_") && !String.IsNullOrEmpty(dev.ReadText(item, "", false))) {
-                    Addresses.Add(dev.ReadText(item, "", false));
+                string extraAddress = item.Contains("Address_") ? dev.ReadText(item, "", false) : null;
+                if (!String.IsNullOrEmpty(extraAddress)) {
+                    Addresses.Add(extraAddress);
                 }
             }
         }
