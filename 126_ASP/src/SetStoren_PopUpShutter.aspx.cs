@@ -56,7 +56,6 @@ public class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
     protected UserControls_Button ButtonClose;
     protected UserControls_Button ButtonOk;
     protected UpdatePanel UpdatePanelMain;
-    static String sRefUrl = String.Empty;
     #endregion
 
     #region "Page events"
@@ -70,7 +69,7 @@ public class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
         {
             // The referrer is captured only on the first request. It is later passed to the
             // configuration page as the return URL.
-            sRefUrl = (Request.UrlReferrer != null) ? Request.UrlReferrer.ToString() : String.Empty;
+            Referer = (Request.UrlReferrer != null) ? Request.UrlReferrer.ToString() : String.Empty;
 
             // The master's map popup container is hidden on the first load only.
             HtmlContainerControl DivMapPopUp = (HtmlContainerControl)Page.Master.FindControl(StrId.mapPopUp);
@@ -118,9 +117,9 @@ public class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
         DivForced.Attributes[StrId.display] = StrId.none;
 
         // The values are read as floats with 0 as the fallback. SetHeight and SetLamPos parse them
-        // with int.Parse, so they must format as whole numbers.
-        ProcHeight.Value = hba.ReadFloatText(StrId.Height, 0).ToString();
-        ProcLamPos.Value = hba.ReadFloatText(StrId.LamPos, 0).ToString();
+        // with int.Parse, so they are rounded to whole numbers.
+        ProcHeight.Value = ((int)Math.Round(hba.ReadFloatText(StrId.Height, 0))).ToString();
+        ProcLamPos.Value = ((int)Math.Round(hba.ReadFloatText(StrId.LamPos, 0))).ToString();
 
         SetHeight();
         SetLamPos();
@@ -287,9 +286,9 @@ public class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
             // taken up to the first colon. Any failure while reading or matching leaves the list
             // empty, which hides all four force rows.
             var matches = Regex.Matches(hba.ReadText(StrId.Force1Activ, String.Empty), "USER([^:]+): (.+)");
-            foreach (Match match in matches) value.Add(MsgStr.MsgUser + match.Groups[1]);
+            foreach (Match match in matches) value.Add(MsgStr.MsgUser + match.Groups[1] + "|" + match.Groups[2]);
             matches = Regex.Matches(hba.ReadText(StrId.Force2Activ, String.Empty), "USER([^:]+): (.+)");
-            foreach (Match match in matches) value.Add(MsgStr.MsgUser + match.Groups[1]);
+            foreach (Match match in matches) value.Add(MsgStr.MsgUser + match.Groups[1] + "|" + match.Groups[2]);
 
         }
         catch
@@ -448,7 +447,7 @@ public class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
         // return URL are appended URL-encoded.
         String configUrl = PopUpInfo.Get(PopUpType.SetSchalter_PopUpFaceplate).ConfigPage;
         configUrl = configUrl + StrId.Q_EntryName + Visi2Helper.UrlEncode(hba.EntryName);
-        configUrl = configUrl + StrId.Q_RefUrl + Visi2Helper.UrlEncode(sRefUrl);
+        configUrl = configUrl + StrId.Q_RefUrl + Visi2Helper.UrlEncode(Referer);
         ScriptManager.RegisterStartupScript(Page, GetType(), JavaStr.OpenConfigFunction, JavaStr.GetOpenConfigFunction(configUrl), true);
     }
     #endregion
@@ -473,8 +472,8 @@ public class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
         ButtonOk.Visible = false;
         ButtonClose.Visible = true;
 
-        ProcHeight.Value = hba.ReadFloatText(StrId.Height, 0).ToString();
-        ProcLamPos.Value = hba.ReadFloatText(StrId.LamPos, 0).ToString();
+        ProcHeight.Value = ((int)Math.Round(hba.ReadFloatText(StrId.Height, 0))).ToString();
+        ProcLamPos.Value = ((int)Math.Round(hba.ReadFloatText(StrId.LamPos, 0))).ToString();
 
         SetHeight();
         SetLamPos();
