@@ -25,7 +25,7 @@ public partial class Panels_Computer_Assistants_Statistics_GetCSV : Visi2PageBas
 
         StreamReader sr = null;
 
-        if (File.Exists(file))
+        if (File.Exists(file) && Visi2Helper.IsPathWithinHouseBasePath(file))
         {
             for (int i = 1; i <= 10; i++)
             {
