@@ -64,7 +64,7 @@ public partial class Panels_Computer_Assistants_IdentityManagement_RoundButtonCo
         {
             var button = new Button
             {
-                ID = "text1",
+                ID = "text1Button",
                 BackColor = ColorTranslator.FromHtml(string.IsNullOrEmpty(PressColor) || PressColor.StartsWith("#") ? PressColor : "#" + PressColor)
             };
             option1.Controls.Add(button);
