@@ -146,7 +146,7 @@ public class Panels_Computer_Assistants_Functions_Functions : Visi2PageBase, Sys
     }
     
     private void AddFunctionRow(string path) {
-        string name = System.IO.Path.GetFileNameWithoutExtension(path);
+        string name = System.IO.Path.GetFileName(path);
         System.Web.UI.HtmlControls.HtmlTableRow row = new System.Web.UI.HtmlControls.HtmlTableRow();
         
         System.Web.UI.HtmlControls.HtmlTableCell nameCell = new System.Web.UI.HtmlControls.HtmlTableCell();
