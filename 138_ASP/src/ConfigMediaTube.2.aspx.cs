@@ -93,9 +93,9 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : System.Web.U
     private void HandlePostbackEvents()
     {
         #region Switch over Postback event target and set the property value accordingly
-        // Debug.Print calls are compiled only when DEBUG is defined. In other builds neither the
-        // reflection lookup nor the prints run.
-        Debug.Print("Commit postback event for '{0}' with value: {1}", Request.Params["__EVENTARGUMENT"], this.GetType().GetField(Request.Params["__EVENTARGUMENT"]).GetRawConstantValue());
+        // Debug.Print calls are compiled only when DEBUG is defined. In other builds the prints
+        // do not run.
+        Debug.Print("Commit postback event for '{0}'", Request.Params["__EVENTARGUMENT"]);
 
         // __EVENTARGUMENT holds an editor's name, as the case labels show. A value that matches no
         // case falls through the switch and does nothing.
