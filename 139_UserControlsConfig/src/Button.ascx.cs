@@ -25,10 +25,10 @@ public partial class UserControls_Button : System.Web.UI.UserControl
         Button_Custom.Height = new System.Web.UI.WebControls.Unit(_height);
 
         Button_Custom.Font.Size = new System.Web.UI.WebControls.FontUnit(_textSize);
-        // Colors are parsed with Color.FromName. The defaults are hex strings such as "FFFFFF",
-        // which are not known color names.
-        Button_Custom.ForeColor = System.Drawing.Color.FromName(_textColor);
-        Button_Custom.BackColor = System.Drawing.Color.FromName(_backgColor);
+        // Colors given as hex strings such as "FFFFFF" are parsed as hex; other values are parsed
+        // as color names.
+        Button_Custom.ForeColor = ParseColor(_textColor);
+        Button_Custom.BackColor = ParseColor(_backgColor);
 
         Button_Custom.Text = _text;
 
@@ -162,6 +162,16 @@ public partial class UserControls_Button : System.Web.UI.UserControl
         {
             _onClickOut(this, e);
         }
+    }
+
+    private static System.Drawing.Color ParseColor(String value)
+    {
+        int argb;
+        if (Int32.TryParse(value, System.Globalization.NumberStyles.HexNumber, null, out argb))
+        {
+            return System.Drawing.ColorTranslator.FromHtml("#" + value);
+        }
+        return System.Drawing.Color.FromName(value);
     }
 
 
