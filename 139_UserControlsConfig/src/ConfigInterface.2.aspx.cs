@@ -131,6 +131,16 @@ public partial class Panels_Computer_Assistants_Interface_ConfigInterface : Syst
 
 
     /// <summary>
+    /// Stop listening to the event GatewayChanged when the page is unloaded.
+    /// </summary>
+    /// <param name="sender"ref="System.Object"></param>
+    /// <param name="e"ref="System.EventArgs"></param>
+    protected void Page_Unload(System.Object sender, System.EventArgs e)
+    {
+        GlobalVariables.GatewayChanged -= ConfigTabDirectGateway_GatewayChanged;
+    }
+
+    /// <summary>
     /// Initialize the TAB DirectGateway. This procedure is executed when clicking the button BUTTON_CREATE in TAB DirectGateway
     /// for a new item.
     /// 
