@@ -47,7 +47,7 @@ public partial class Panels_Computer_Assistants_Interface_Interfaces : Visi2Page
     {
       // Redirect ends the response here, so a request with "interface" never builds the table.
       Response.Redirect("ConfigInterface.aspx"
-        + "?interface=" + Request.QueryString["interface"]
+        + "?interface=" + Visi2Helper.UrlEncode(Request.QueryString["interface"])
         + "&BackAds=Interfaces.aspx");
     }
 
