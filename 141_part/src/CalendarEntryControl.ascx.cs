@@ -66,7 +66,7 @@ public partial class Panels_Computer_Assistants_Calendar_CalendarEntryControl : 
             var listItem = this.ListBoxFunctions.Items.Cast<System.Web.UI.WebControls.ListItem>().Where(w => w.Value.ToLower() == this.CsvRowSplitted[2].Trim().ToLower()).FirstOrDefault();
             if (listItem != null)
             {
-                this.ListBoxFunctions.SelectedValue = this.CsvRowSplitted[2].Trim();
+                this.ListBoxFunctions.SelectedValue = listItem.Value;
             }
         }
 
