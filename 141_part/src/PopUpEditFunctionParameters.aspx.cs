@@ -15,8 +15,9 @@ public partial class Panels_Computer_Assistants_Calendar_PopUpEditFunctionParame
 		{
             if (!string.IsNullOrEmpty(Request.QueryString["function"]))
 			{
-                var functionPath = Path.Combine(Visi2Helper.HouseBasePath, "Controls", "Functions", "Functions",Visi2Helper.UrlDecode( Request.QueryString["function"]));
-                if (Directory.Exists(functionPath))
+                var functionsBase = Path.GetFullPath(Path.Combine(Visi2Helper.HouseBasePath, "Controls", "Functions", "Functions"));
+                var functionPath = Path.GetFullPath(Path.Combine(functionsBase, Visi2Helper.UrlDecode( Request.QueryString["function"])));
+                if (functionPath.StartsWith(functionsBase.TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) && Directory.Exists(functionPath))
 				{
 					_hba = new HouseBaseAccess(functionPath);
 					LabelP1.Text = _hba.ReadText("Par1_Description", string.Empty);
@@ -27,13 +28,13 @@ public partial class Panels_Computer_Assistants_Calendar_PopUpEditFunctionParame
 				}
 				else
 				{
-                    LabelTitle.Text = string.Format(Resources.Resource.CONFIG_FUNCTION_MSG_ERROR_NOT_FOUND, Visi2Helper.UrlDecode(Request.QueryString["function"]));
+                    LabelTitle.Text = string.Format(Resources.Resource.CONFIG_FUNCTION_MSG_ERROR_NOT_FOUND, HttpUtility.HtmlEncode(Visi2Helper.UrlDecode(Request.QueryString["function"])));
 					return;
 				}
 			}
 			if (!string.IsNullOrEmpty(Request.QueryString["dateandtime"]))
 			{
-                LabelTitle.Text = string.Format(Resources.Resource.CONFIG_FUNCTION_TITLE, _hba.EntryName,Visi2Helper.UrlDecode(Request.QueryString["dateandtime"]));
+                LabelTitle.Text = string.Format(Resources.Resource.CONFIG_FUNCTION_TITLE, _hba.EntryName,HttpUtility.HtmlEncode(Visi2Helper.UrlDecode(Request.QueryString["dateandtime"])));
 			}
 			if (!string.IsNullOrEmpty(Request.QueryString["p1"]))
 			{
