@@ -247,7 +247,7 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Page
             {
                 oListItem = new ListItem(DayListValue[iref + 1], DayListValue[iref]);
                 DayFrom.Items.Add(oListItem);
-                DayTo.Items.Add(oListItem);
+                DayTo.Items.Add(new ListItem(DayListValue[iref + 1], DayListValue[iref]));
             }
 
             // The defaults are day 01 to day 31, to match the full-year month range.
@@ -317,7 +317,7 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Page
                 string[] values = textWeekdays.Split(',');
                 int I = 0;
 
-                for (int i = 0; i < 8; i++)
+                for (int i = 0; i < 10; i++)
                 {
                     switch (i)
                     {
@@ -516,7 +516,7 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Page
                         hourTime = result1;
                     }
 
-                    String TimeString1 = result.Seconds.ToString();
+                    String TimeString1 = result.Minutes.ToString();
                     int result2 = Convert.ToInt32(TimeString1);
                     int minTime;
 
@@ -550,7 +550,7 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Page
                     }
                     else if ((hourTime != 0) && (hourTime < 10) && (minTime == 0))
                     {
-                        timeFormated = leadingZero2 + TimeString + h;
+                        timeFormated = TimeString + h;
                     }
                     else if ((hourTime != 0) && (hourTime >= 10) && (minTime == 0))
                     {
@@ -558,11 +558,11 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Page
                     }
                     else if ((hourTime != 0) && (hourTime < 10) && (minTime < 10))
                     {
-                        timeFormated = leadingZero2 + TimeString + h + TimeString1;
+                        timeFormated = TimeString + h + TimeString1;
                     }
                     else if ((hourTime != 0) && (hourTime < 10) && (minTime >= 10))
                     {
-                        timeFormated = leadingZero2 + TimeString + h + TimeString1;
+                        timeFormated = TimeString + h + TimeString1;
                     }
                     else if ((hourTime != 0) && (hourTime >= 10) && (minTime >= 1) && (minTime <= 9))
                     {
@@ -600,7 +600,7 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Page
                     // With no entry record, the IDs are set to -1 and the values to empty, so the
                     // session keys still exist for later pages.
                     HTTP.NET.HTTP.SessionObject["Choice"] = -1;
-                    HTTP.NET.HTTP.SessionObject["value"] = "";
+                    HTTP.NET.HTTP.SessionObject["ValueType"] = -1;
                     HTTP.NET.HTTP.SessionObject["ValueID"] = -1;
                     HTTP.NET.HTTP.SessionObject["Value"] = "";
                     HTTP.NET.HTTP.SessionObject["ScriptID"] = -1;
