@@ -69,9 +69,10 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Visi
 
 			URL_TextBox.Text = Request.RawUrl + "&Standalone=false";
 		}
-		else
+		if (_sunswitch == null)
 		{
 			ConfigTabTimeSwitch.Tab = "TimeSwitch path not given";
+			return;
 		}
 		if (!IsPostBack)
 		{
@@ -131,7 +132,8 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Visi
 
 	protected void Page_Load(object sender, EventArgs e)
 	{
-		InitSunRiseSet();
+		if (_sunswitch != null)
+			InitSunRiseSet();
 
 		// Mono writes an update panel nested in the tab's panel (the dates, sun heights, assistant) into
 		// the tab's output, which an asynchronous postback sends only when the tab's panel is updated.
@@ -187,12 +189,12 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Visi
 				sunSet = -1;
 			}
 
-			this.SunRise.Value = sunRise.ToString();
-			this.SunSet.Value = sunSet.ToString();
+			this.SunRise.Value = sunRise.ToString(CultureInfo.InvariantCulture);
+			this.SunSet.Value = sunSet.ToString(CultureInfo.InvariantCulture);
 
 			ScriptManager.RegisterStartupScript(this, GetType(), "InitialSunSettings",
 				"setTimeout(function(){InitiSunSwitch('" + sunSwitchEntryDiv.ClientID + "','" + HttpUtility.JavaScriptStringEncode(_sunswitch.EntryName) +
-				"', " + sunRise + "," + sunSet + ",false,true)},30);", true);
+				"', " + sunRise.ToString(CultureInfo.InvariantCulture) + "," + sunSet.ToString(CultureInfo.InvariantCulture) + ",false,true)},30);", true);
 		}
 		else
 		{
@@ -221,7 +223,8 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Visi
 
     private void MasterOnSaveClicked(object sender, EventArgs eventArgs)
 	{
-		Save();
+		if (_sunswitch != null)
+			Save();
 	}
 
 	protected void ButtonAlways_OnClick(object sender, EventArgs e)
@@ -302,9 +305,9 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchConfig : Visi
 	{
 		_sunswitch.Description = TextBoxDescription.Text;
 
-		_sunswitch.SunUp = CalculateAngleFromPercentage(double.Parse(SunRise.Value));
+		_sunswitch.SunUp = CalculateAngleFromPercentage(double.Parse(SunRise.Value, CultureInfo.InvariantCulture));
 		// Sunset is inverted so a round trip holds: 25 percent gives 9 - 18 = -9, stored as 9.
-		_sunswitch.SunDown = CalculateAngleFromPercentage(double.Parse(SunSet.Value), true);
+		_sunswitch.SunDown = CalculateAngleFromPercentage(double.Parse(SunSet.Value, CultureInfo.InvariantCulture), true);
 
 		var newFromTo = new DateTime(DateTime.Now.Year , int.Parse(MonthFrom.SelectedValue), int.Parse(DayFrom.SelectedValue));
 		var newToFrom = new DateTime(DateTime.Now.Year, int.Parse(MonthTo.SelectedValue), int.Parse(DayTo.SelectedValue));
