@@ -50,7 +50,7 @@ public partial class Panels_Computer_Assistants_Sunswitch_SunswitchEntry : Syste
         entryNameHidden.Value = SunSwitch.EntryName;
         // The key includes EntryName so that each entry on the same page registers its own startup
         // script.
-        ScriptManager.RegisterStartupScript(this, GetType(), "InitialSunSettings" + SunSwitch.EntryName, "setTimeout(function(){InitiSunSwitch('" + sunSwitchEntryDiv.ClientID + "','" + SunSwitch.EntryName + "', " + right + "," + left + ",true,false)},30);", true);
+        ScriptManager.RegisterStartupScript(this, GetType(), "InitialSunSettings" + SunSwitch.EntryName, "setTimeout(function(){InitiSunSwitch('" + sunSwitchEntryDiv.ClientID + "','" + SunSwitch.EntryName + "', " + right.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + left.ToString(System.Globalization.CultureInfo.InvariantCulture) + ",true,false)},30);", true);
     }
 
     /// <summary>
