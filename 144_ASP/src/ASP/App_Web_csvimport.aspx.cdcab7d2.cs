@@ -89,7 +89,8 @@ namespace ASP {
             parameterContainer.Controls[0].RenderControl(__w);
             parameterContainer.Controls[1].RenderControl(__w);
             __w.Write("\r\n                <link rel=\"stylesheet\" type=\"text/css\" href=\"" +
-                    "/BricksAndStyle/StyleSheets/StyleSheetBricks_Advanced_CmsEditorForm.css\"/>\r\n");
+                    "/BricksAndStyle/StyleSheets/StyleSheetBricks_Advanced_CmsEditorForm.css\"/>\r\n" +
+                    "                <link rel=\"stylesheet\" type=\"text/css\" href=\"");
             // ResolveUrl turns the app-relative "~/" path into a path from the site root. The
             // result is written as is, so the markup in the resource slice that follows has to
             // complete the tag around it.
@@ -178,7 +179,7 @@ namespace ASP {
             this.LabelUpload = @__ctrl;
             @__ctrl.ApplyStyleSheetSkin(((System.Web.UI.Page)(this)));
             @__ctrl.ID = "LabelUpload";
-            ((System.Web.UI.IAttributeAccessor)(@__ctrl)).SetAttribute("Text", "The uploaded CSV file will be replace the existing file after import.");
+            @__ctrl.Text = "The uploaded CSV file will be replace the existing file after import.";
             return @__ctrl;
         }
         
