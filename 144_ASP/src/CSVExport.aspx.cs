@@ -200,11 +200,22 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVExport : Visi2Pa
     private string GetPath()
     {
         string sPath = Visi2Helper.HouseBasePath + "emulation\\computerdb_documents\\HouseData\\" + Request.QueryString["File-Sub-Path"] + "\\[" + Request.QueryString["House-Nr"];
+        string sBase = System.IO.Path.GetFullPath(Visi2Helper.HouseBasePath + "emulation\\computerdb_documents\\HouseData\\");
+        if (!System.IO.Path.GetFullPath(sPath).StartsWith(sBase, StringComparison.OrdinalIgnoreCase))
+        {
+            return null;
+        }
         if (!System.IO.Directory.Exists(sPath))
         {
             return null;
         }
         return sPath;
+    }
+
+    private string[] GetNodeDirectories()
+    {
+        string sPath = GetPath();
+        return sPath == null ? new string[0] : System.IO.Directory.GetDirectories(sPath);
     }
 
     private void Step2Init()
@@ -218,7 +229,7 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVExport : Visi2Pa
         }
         this.table_data.Rows.Add(attrRow);
 
-        foreach (string nodeDir in System.IO.Directory.GetDirectories(GetPath()))
+        foreach (string nodeDir in GetNodeDirectories())
         {
             HtmlTableRow contentRow = new HtmlTableRow();
             foreach (string iAttrName in GetAttrColumns())
@@ -315,7 +326,7 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVExport : Visi2Pa
         Response.Write(sbAttrHeader.ToString().TrimEnd(";".ToCharArray()));
         Response.Write(Environment.NewLine);
 
-        foreach (string nodeDir in System.IO.Directory.GetDirectories(GetPath()))
+        foreach (string nodeDir in GetNodeDirectories())
         {
             StringBuilder sbAttrContent = new StringBuilder();
             foreach (string iAttrName in GetAttrColumns())
@@ -373,7 +384,7 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVExport : Visi2Pa
 
     private static void WriteCsvFormat(string content, StringBuilder sb)
     {
-        sb.Append(content.Replace(';', ' '));
+        sb.Append(content.TrimEnd('\r', '\n').Replace(';', ' ').Replace('\r', ' ').Replace('\n', ' '));
         sb.Append(";");
     }
 
