@@ -42,7 +42,6 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : System.
     /// <param name="e"></param>
     protected void ButtonImportClicked(object sender, EventArgs e)
     {
-        ClearSessions();
         ClearLiterals();  
         DataLoadSettings objDataLoadSettings = new DataLoadSettings();
         if (FileuploadSPToStore.HasFile )
@@ -66,6 +65,8 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : System.
             objDataLoadSettings.SupplierPartNumberKeys = hdnSupplierPartNumber.Value.Split('|');
             objDataLoadSettings.StandardDescription = hdnShortDescription .Value;            
 
+            ClearSessions();
+
             string uploadedFilePath = uploadFile(FileuploadSPToStore);
             if (uploadedFilePath != "")
             {
@@ -73,7 +74,7 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : System.
                 {
                     string filePath = uploadedFilePath;
 
-                    WriteLogMessage.WriteToFile(filePath, "File Upload with the File Name:" + filePath);
+                    WriteLogMessage.WriteToFile(Server.MapPath("~/ImportExport/" + FileuploadSPToStore.FileName), "File Upload with the File Name:" + filePath);
 
                     objCSVManageComponent.CSVDataToBeImported = ParseCSV(filePath, objDataLoadSettings);
                     div_step2.Visible = false;
