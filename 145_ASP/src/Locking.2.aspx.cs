@@ -22,12 +22,11 @@ public partial class Panels_Computer_Assistants_Security_Locking : System.Web.UI
 	#region "Event Handlers"
 	protected void KeyPadOkClicked(object sender, EventArgs e){
 		string code = Keypad.Text;
-		if (Session["Password"] == null || (Session["Password"] is string &&
-						    ((string)Session["Password"]) == ""))
-		    code = "9801";
+		bool noPassword = Session["Password"] == null || (Session["Password"] is string &&
+						    ((string)Session["Password"]) == "");
 		
 		if (Session["SystemLocked"] is bool && ((bool) Session["SystemLocked"]) &&
-		    !code.Equals(Encryption.DecryptData((string)Session["Password"]))){
+		    !code.Equals(noPassword ? "9801" : Encryption.DecryptData((string)Session["Password"]))){
 		    
 		    div_error.InnerHtml = (string)WebGlobal.GetGlobalResourceObject("Resource",
 										    "LOCKING_WRONG_CODE");
