@@ -27,7 +27,7 @@ public partial class Panels_Computer_Assistants_Security_PopUpChangePassword : V
         }
 
         LabelTitle.Text = !string.IsNullOrEmpty(this.Request.QueryString["title"])
-            ? Visi2Helper.UrlDecode(this.Request.QueryString["title"])
+            ? HttpUtility.HtmlEncode(Visi2Helper.UrlDecode(this.Request.QueryString["title"]))
             : Resources.Resource.POPUP_PASSWORD_CHANGE_PASSWORD;
     }
 
