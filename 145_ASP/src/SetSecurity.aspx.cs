@@ -55,7 +55,7 @@ public class Panels_Computer_Assistants_Security_SetSecurity : Visi2PageBase
         {
             if (!SecurityHelper.HasRight("Security_Edit_UserRights"))
                 ButtonConfigUserLevels.Parent.Controls.Remove(ButtonConfigUserLevels);
-            if (!SecurityHelper.HasRight("Security_Edit_UserRights") && !SecurityHelper.HasRight("Security_Edit_VisiLockPassword"))
+            if (!SecurityHelper.HasRight("Security_Edit_SecurityLevelPasswords") && !SecurityHelper.HasRight("Security_Edit_VisiLockPassword"))
                 ButtonPasswords.Parent.Controls.Remove(ButtonPasswords);
         }
 
