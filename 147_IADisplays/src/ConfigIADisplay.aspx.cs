@@ -79,6 +79,10 @@ public partial class Panels_Computer_Assistants_IADisplays_ConfigIADisplay : Vis
     /// </summary>
     private static string CombineInside(string basePath, string name)
     {
+        if (String.IsNullOrEmpty(name))
+        {
+            return basePath;
+        }
         string combined = Path.Combine(basePath, name);
         // Appending one separator stops a sibling such as "IADisplays2" from passing the prefix
         // test; the comparison ignores case, as Windows paths do.
