@@ -65,6 +65,9 @@ using HouseBaseData;
                 throw new ArgumentException("The path is outside of the house base folder.");
             }
 
+            // Only users with the right can do changes in the settings
+            SecurityHelper.CheckRight("SensorSettings_Edit");
+
             InitTypesAndDuplicates();
         }
 
