@@ -113,6 +113,7 @@ public class Panels_Computer_Assistants_SetDirector_ConfigTabPresetControl : Sys
                     buttonPressed = ButtonIconKomfort;
                     break;
 
+                case "komfort+":
                 case "komfortplus":
                     buttonPressed = ButtonIconKomfortPlus;
                     break;
@@ -175,8 +176,8 @@ public class Panels_Computer_Assistants_SetDirector_ConfigTabPresetControl : Sys
         }
 
         // correct minimum value
-        float minValue = m_hba.ReadFloatText("MinValue", 0);
-        float maxValue = m_hba.ReadFloatText("MaxValue", 999);
+        float minValue = m_pictureConfigHba.ReadFloatText("MinValue", 0);
+        float maxValue = m_pictureConfigHba.ReadFloatText("MaxValue", 999);
 
         float presetMinValue = FloatMinValue.FloatValue;
         if (presetMinValue < minValue || presetMinValue > maxValue)
@@ -239,7 +240,7 @@ public class Panels_Computer_Assistants_SetDirector_ConfigTabPresetControl : Sys
             System.IO.Directory.Delete(m_hba.HauseBasePath, true);
 
             // delete the main config too if there is no preset context anymore
-            if (!System.IO.Directory.GetDirectories(Path.Combine(m_pictureConfigHba.HauseBasePath, "Kontrolleur")).Any())
+            if (System.IO.Directory.Exists(m_pictureConfigHba.HauseBasePath) && !System.IO.Directory.GetDirectories(Path.Combine(m_pictureConfigHba.HauseBasePath, "Kontrolleur")).Any())
             {
                 if (m_pictureConfigHba.ExistsText("DirectorMinValue"))
                 {
