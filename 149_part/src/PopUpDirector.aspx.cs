@@ -1,4 +1,5 @@
 using System;
+using System.Globalization;
 using System.IO;
 using System.Web;
 using System.Web.UI;
@@ -8,7 +9,6 @@ using InterfacesAndClasses;
 public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi2PageBase
 {
 	HouseBaseAccess houseBaseAccess;
-	static string listsPath = string.Empty;
 
 	protected void Page_Load(object sender, EventArgs e)
 	{
@@ -21,7 +21,7 @@ public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi
 		houseBaseAccess = new HouseBaseAccess(entryPath);
 		if (!IsPostBack)
 		{
-			listsPath = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
+			Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
 			HtmlContainerControl htmlContainerControl = (HtmlContainerControl)Master.FindControl("mainControler");
 			htmlContainerControl.Attributes["class"] = "popUp";
 
@@ -52,10 +52,10 @@ public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi
 			}
 
 			ActualValue.Value = value + string.Empty;
-			ButtonUp.OnClientClick = "inc_Value(" + minLimit + ", " + maxLimit + ", " + step + ");";
-			ButtonUp2.OnClientClick = "inc_Value(" + minLimit + ", " + maxLimit + ", " + bigstep + ");";
-			ButtonDown.OnClientClick = "dec_Value(" + minLimit + ", " + maxLimit + ", " + step + ");";
-			ButtonDown2.OnClientClick = "dec_Value(" + minLimit + ", " + maxLimit + ", " + bigstep + ");";
+			ButtonUp.OnClientClick = "inc_Value(" + minLimit.ToString(CultureInfo.InvariantCulture) + ", " + maxLimit.ToString(CultureInfo.InvariantCulture) + ", " + step.ToString(CultureInfo.InvariantCulture) + ");";
+			ButtonUp2.OnClientClick = "inc_Value(" + minLimit.ToString(CultureInfo.InvariantCulture) + ", " + maxLimit.ToString(CultureInfo.InvariantCulture) + ", " + bigstep.ToString(CultureInfo.InvariantCulture) + ");";
+			ButtonDown.OnClientClick = "dec_Value(" + minLimit.ToString(CultureInfo.InvariantCulture) + ", " + maxLimit.ToString(CultureInfo.InvariantCulture) + ", " + step.ToString(CultureInfo.InvariantCulture) + ");";
+			ButtonDown2.OnClientClick = "dec_Value(" + minLimit.ToString(CultureInfo.InvariantCulture) + ", " + maxLimit.ToString(CultureInfo.InvariantCulture) + ", " + bigstep.ToString(CultureInfo.InvariantCulture) + ");";
 			LabelUnit.Text = unit;
 			ContentPreset.InnerText = houseBaseAccess.ReadText(CstDb.FileNames.PRESETS, string.Empty);	
 		}
@@ -85,7 +85,7 @@ public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi
 	{
 		string popupPath = PopUpInfo.Get(PopUpType.SetDirector).ConfigPage;
 		popupPath = popupPath + "?Entry=" + Visi2Helper.UrlEncode(houseBaseAccess.EntryName);
-		popupPath = popupPath + "&PageBack=" + Visi2Helper.UrlEncode(listsPath);
+		popupPath = popupPath + "&PageBack=" + Visi2Helper.UrlEncode(Referer);
 		ClientScript.RegisterStartupScript(GetType(), string.Empty, "window.parent.frames.location.replace('" + popupPath + "');", true);
 	}
 
@@ -93,7 +93,7 @@ public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi
 	{
 		string popupPath = "PopUp.aspx?Content=SetDirectorPresets.aspx";
 		popupPath = popupPath + "&Entry=" + Visi2Helper.UrlEncode(houseBaseAccess.EntryName);
-		popupPath = popupPath + "&PageBack=" + Visi2Helper.UrlEncode(listsPath);
+		popupPath = popupPath + "&PageBack=" + Visi2Helper.UrlEncode(Referer);
 		ClientScript.RegisterStartupScript(GetType(), string.Empty, "window.parent.frames.location.replace('" + popupPath + "');", true);
 	}
 
