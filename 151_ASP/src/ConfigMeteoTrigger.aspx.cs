@@ -65,7 +65,10 @@ public partial class Panels_Computer_Assistants_SetMeteo_ConfigMeteoTrigger : Vi
             PrgRule.ProgramTextBox.Text = _trigger.Rule;
             // This selects an item only if the stored value matches a value built by
             // SetUpValueTypeDropdown from the sensor's ValueType.
-            DropDownValueType.SelectedValue = _trigger.Value;
+            if (DropDownValueType.Items.FindByValue(_trigger.Value) != null)
+            {
+                DropDownValueType.SelectedValue = _trigger.Value;
+            }
         }
         else
         {
