@@ -108,6 +108,11 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoGraph : System.Web
 
         StringBuilder sb = new StringBuilder();
 
+        if (data == null || data.Count == 0)
+        {
+            return "error";
+        }
+
         var fistSample = data.First();
 
         // The first sample is always written, with 0 when its value does not parse, so the series
@@ -117,12 +122,12 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoGraph : System.Web
             fistValue = 0;
         }
 
-        // The epoch milliseconds pass through float before the cast to long, so the timestamp
-        // keeps only float precision.
+        // The epoch milliseconds are parsed as double before the cast to long, so the timestamp
+        // keeps millisecond precision.
         sb.Append(
             string.Format(
                 "{0}&{1}|{2};",
-                new DateTime(1970, 1, 1).Add(TimeSpan.FromMilliseconds((long)float.Parse(fistSample[0]))).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.CurrentUICulture),
+                new DateTime(1970, 1, 1).Add(TimeSpan.FromMilliseconds((long)double.Parse(fistSample[0]))).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.CurrentUICulture),
                 meteo.DisplayName,
                 fistValue.ToString(ValueFormat, NumberFormatInfo.CurrentInfo)));
 
@@ -133,7 +138,7 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoGraph : System.Web
                 sb.Append(
                     string.Format(
                         "{0}&{1}|{2};",
-                        new DateTime(1970, 1, 1).Add(TimeSpan.FromMilliseconds((long)float.Parse(sample[0]))).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.CurrentUICulture),
+                        new DateTime(1970, 1, 1).Add(TimeSpan.FromMilliseconds((long)double.Parse(sample[0]))).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.CurrentUICulture),
                         string.Empty,
                         sampleValue.ToString(ValueFormat, NumberFormatInfo.CurrentInfo)));
             }
@@ -531,7 +536,7 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoGraph : System.Web
         }
 
         // return
-        return filtered;
+        return filtered.OrderBy(o => o.Date).ToList();
     }
 
     /// <summary>
