@@ -14,7 +14,6 @@ using InterfacesAndClasses;
 public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2PageBase
 {
     private InterfacesAndClasses.HouseBaseAccess houseBaseAccess;
-    private static string prevPage = "";
     private int topMargin;             // Height of additional content above
     private int leftMargin = -55;      // Width of additional content left
     #region Control events
@@ -23,7 +22,7 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
         this.houseBaseAccess = new InterfacesAndClasses.HouseBaseAccess(
             GetHouseBaseEntryPath(HttpUtility.UrlDecode(Request.QueryString["PC"])));
         if (!IsPostBack)
-            prevPage = Request.UrlReferrer == null ? string.Empty :
+            Referer = Request.UrlReferrer == null ? string.Empty :
                 Request.UrlReferrer.ToString();
         AddStuff();
         if (!IsPostBack && topMargin > 0)
@@ -196,16 +195,21 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
         string prgInfo = houseBaseAccess.ReadText(prgName, string.Empty);
         int pos1 = -1;
         if (prgInfo.Contains("MAIN LEVEL"))
-            pos1 = prgInfo.IndexOf("<PRG>", prgInfo.IndexOf("<SRT>")) + 1;
+            pos1 = prgInfo.IndexOf("<SRT>");
         else if (prgInfo.Contains("MOOD LEVEL"))
-            pos1 = prgInfo.IndexOf("<PRG>", prgInfo.IndexOf("<DIM")) + 1;
+            pos1 = prgInfo.IndexOf("<DIM");
+        if (pos1 >= 0)
+            pos1 = prgInfo.IndexOf("<PRG>", pos1);
         if (pos1 < 0)
             return;
+        pos1 += "<PRG>".Length;
         int pos2 = prgInfo.IndexOf("</PRG>", pos1);
+        if (pos2 < 0)
+            return;
         string prgId = prgInfo.Substring(pos1, pos2 - pos1);
         ClientScript.RegisterStartupScript(GetType(), string.Empty,
             ScriptHelper.GetScriptNewParentPage("EditScene.aspx?PC=" +
-                Visi2Helper.UrlEncode(prgId), string.Empty, prevPage));
+                Visi2Helper.UrlEncode(prgId), string.Empty, Referer));
     }
 
     protected void ButtonShortClicked(object sender, EventArgs e)
@@ -295,7 +299,7 @@ public partial class Panels_Computer_Assistants_SetTaster_PopUpTaster : Visi2Pag
     {
         string cfgPage = PopUpInfo.Get(PopUpType.Taster).ConfigPage;
         cfgPage += "?PC=" + Visi2Helper.UrlEncode(houseBaseAccess.EntryName);
-        cfgPage += "&PS=" + Visi2Helper.UrlEncode(prevPage);
+        cfgPage += "&PS=" + Visi2Helper.UrlEncode(Referer);
         ClientScript.RegisterStartupScript(GetType(), string.Empty,
             @"window.location.href=GetApplicationPath() + '" + cfgPage + @"';", true);
     }
