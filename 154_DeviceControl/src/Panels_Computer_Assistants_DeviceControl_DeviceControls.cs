@@ -77,11 +77,11 @@ public class Panels_Computer_Assistants_DeviceControl_DeviceControls : Visi2Page
         var row = new HtmlTableRow();
 
         var cell = new HtmlTableCell(); 
-        cell.InnerHtml = hba.EntryName; 
+        cell.InnerHtml = HttpUtility.HtmlEncode(hba.EntryName); 
         row.Cells.Add(cell); 
 
         cell = new HtmlTableCell(); 
-        cell.InnerHtml = hba.ReadText("Description", string.Empty); 
+        cell.InnerHtml = HttpUtility.HtmlEncode(hba.ReadText("Description", string.Empty)); 
         row.Cells.Add(cell); 
 
         cell = new HtmlTableCell(); 
