@@ -99,11 +99,12 @@ public class Panels_Computer_Assistants_Statistics_PopUpStatisticControl : UserC
 
                 var csvPicker = new HBCsvPicker(HbPath);
                 var listOfFiles = csvPicker.CsvFiles;
+                FilePlaceHolder.Controls.Clear();
                 foreach (var csvFile in listOfFiles)
                 {
                     var fileCtrl = (Panels_Computer_Assistants_Statistics_CSVFileControl) LoadControl("CSVFileControl.ascx");
                     fileCtrl.FileName = csvFile;
-                    fileCtrl.FilePath = Path.Combine(HbPath, csvFile + ".csv");
+                    fileCtrl.FilePath = Path.Combine(HbPath, "Files", csvFile + ".csv");
                     fileCtrl.EventShowCSVRequested += FileCtrlOnEventShowCsvRequested;
                     FilePlaceHolder.Controls.Add(fileCtrl);
                 }
