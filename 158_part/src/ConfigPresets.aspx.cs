@@ -69,6 +69,9 @@ public partial class Panels_Computer_Assistants_SetDirector_ConfigPresets : Visi
     /// </summary>
     private void InitPresets()
     {
+        if (_hba == null)
+            return;
+
         var presetsDir = Path.Combine(_hba.HauseBasePath, "Presets");
 
         if (!Directory.Exists(presetsDir))
