@@ -30,7 +30,7 @@ public partial class Panels_Computer_Assistants_LogAndRecord_Records : Visi2Page
         if (!IsPostBack)
         {
             SelectDayCalendar.SelectedDate = DateTime.Today;
-            SelectedDate.Value = SelectDayCalendar.SelectedDate.ToString();
+            SelectedDate.Value = SelectDayCalendar.SelectedDate.ToString(Thread.CurrentThread.CurrentUICulture);
             topIsVisible.Value = "true";
         }
 
