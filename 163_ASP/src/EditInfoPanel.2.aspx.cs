@@ -206,7 +206,7 @@ public partial class Panels_Computer_InfoPanel_EditInfoPanel : System.Web.UI.Pag
                 this.ButtonDeletePicture.Visible = true;
             }
 
-            this.ButtonCreateZip.OnClientClick = String.Format(CONFIG_INFOPANEL_VALIDATE_JAVA_SCRIPT, zip.Path, GetGlobalResourceObject("Resource", "CONFIG_MSG_ERROR_ZIP_NAME_FOUND"), GetGlobalResourceObject("Resource", "CONFIG_MSG_ERROR_ZIP_NAME_EXISTS"));
+            this.ButtonCreateZip.OnClientClick = String.Format(CONFIG_INFOPANEL_VALIDATE_JAVA_SCRIPT, System.Web.HttpUtility.JavaScriptStringEncode(zip.Path), GetGlobalResourceObject("Resource", "CONFIG_MSG_ERROR_ZIP_NAME_FOUND"), GetGlobalResourceObject("Resource", "CONFIG_MSG_ERROR_ZIP_NAME_EXISTS"));
 
             this.ButtonDelete.OnClientClick = String.Format(CONFIG_INFOPANEL_DELETE_JAVA_SCRIPT, GetGlobalResourceObject("Resource", "CONFIG_INFOPANEL_DELETE_MSG"));
             
@@ -372,10 +372,13 @@ public partial class Panels_Computer_InfoPanel_EditInfoPanel : System.Web.UI.Pag
                     if (replaced)
                     {
                         System.IO.File.Delete(Server.MapPath("~/") + path + ".zip");
-                        System.IO.Directory.Delete(Server.MapPath("~/") + "Panels/Computer/InfoPanel/Infopanel-" + this.Configuration.Path, true);
+                        if (IsInPanelFolder(this.Configuration.Path))
+                        {
+                            System.IO.Directory.Delete(Server.MapPath("~/") + "Panels/Computer/InfoPanel/Infopanel-" + this.Configuration.Path, true);
+                        }
                         System.IO.Directory.Delete(Server.MapPath("~/") + path, true);
                     }
-                    else
+                    else if (IsInPanelFolder(this.Configuration.Path))
                     {
                         
                         AltaVioWebSettings sett = AltaVioWebSettings.Load(this.Configuration.Path + "/");
@@ -673,7 +676,7 @@ public partial class Panels_Computer_InfoPanel_EditInfoPanel : System.Web.UI.Pag
                     bool replaced = selmeTia.Service.Service.UpdateZipName(this.Configuration_Folder, ref configuration) && selmeTia.Service.Service.ZipInfoPanel(ref configuration, path);
                     this.Configuration = configuration;
 
-                    if (replaced)
+                    if (replaced && IsInPanelFolder(this.Configuration.Path))
                     {
                         System.IO.File.Delete(Server.MapPath("~/") + path + ".zip");
                         System.IO.Directory.Delete(Server.MapPath("~/") + path, true);
@@ -683,7 +686,7 @@ public partial class Panels_Computer_InfoPanel_EditInfoPanel : System.Web.UI.Pag
                         data = System.IO.File.ReadAllBytes(Server.MapPath("~/") + "Panels/Computer/InfoPanel/" + this.Configuration.Path + ".zip");    
                         Popup.SaveDatas_(data, this.Configuration.Path);
                     }
-                    else
+                    else if (!replaced && IsInPanelFolder(this.Configuration.Path))
                     {
 
                         AltaVioWebSettings sett = AltaVioWebSettings.Load(this.Configuration.Path + "/");
@@ -715,7 +718,7 @@ public partial class Panels_Computer_InfoPanel_EditInfoPanel : System.Web.UI.Pag
         {
             if (selmeTia.Service.Service.Delete(ConfigurationType.INFO_PANEL.ToArrayString(), this.Configuration_Folder))
             {
-                if (System.IO.Directory.Exists(Server.MapPath("~/") + "Panels/Computer/InfoPanel/Infopanel-" + this.Configuration.Path))
+                if (IsInPanelFolder(this.Configuration.Path) && System.IO.Directory.Exists(Server.MapPath("~/") + "Panels/Computer/InfoPanel/Infopanel-" + this.Configuration.Path))
                 {
                     System.IO.Directory.Delete(Server.MapPath("~/") + "Panels/Computer/InfoPanel/Infopanel-" + this.Configuration.Path,true);
 
@@ -819,6 +822,14 @@ public partial class Panels_Computer_InfoPanel_EditInfoPanel : System.Web.UI.Pag
             this.tr_version.Visible = true;
         }
         content.Visible = true;
+    }
+
+    private bool IsInPanelFolder(string name)
+    {
+        string panelFolder = System.IO.Path.GetFullPath(Server.MapPath("~/") + "Panels/Computer/InfoPanel/");
+        string folder = System.IO.Path.GetFullPath(panelFolder + "Infopanel-" + name);
+        string file = System.IO.Path.GetFullPath(panelFolder + name + ".zip");
+        return folder.StartsWith(panelFolder, StringComparison.OrdinalIgnoreCase) && file.StartsWith(panelFolder, StringComparison.OrdinalIgnoreCase);
     }
 
     protected bool UploadPicture(string[] pictureRegistry)
