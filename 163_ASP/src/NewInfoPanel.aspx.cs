@@ -1,5 +1,6 @@
 using System;
 using System.Collections;
+using System.Collections.Generic;
 using System.Linq;
 using System.IO;
 using System.Web;
@@ -20,6 +21,7 @@ public partial class Panels_Computer_InfoPanel_NewInfoPanel : Visi2PageBase, Sys
 {
     private const string DOWNLOAD_URL = "http://downloads.example/InfoApps/xml/";
     Visi2Helper visi2Helper;
+    private readonly Dictionary<string, string> catalogLinks = new Dictionary<string, string>();
     protected void Page_Load(object sender, EventArgs e)
     {
         // security check
@@ -194,14 +196,25 @@ public partial class Panels_Computer_InfoPanel_NewInfoPanel : Visi2PageBase, Sys
         HiddenField hiddenField = new HiddenField();
         hiddenField.ID = "Link" + Visi2Helper.GetStringWithoutSpecialChars(entryName);
         hiddenField.Value = zipSrc;
+        catalogLinks[hiddenField.ID] = zipSrc;
         cell.Controls.Add(hiddenField);
     }
 
     protected void InstallButton_Click(object sender, EventArgs e)
     {
         HiddenField linkHiddenField = ((Control)sender).Parent.Parent.Controls.OfType<HiddenField>().First();
-        string zipfile = DownloadZip(linkHiddenField.Value);
+        string link;
+        if (!catalogLinks.TryGetValue(linkHiddenField.ID, out link))
+        {
+            return;
+        }
+        string zipfile = DownloadZip(link);
         string srcDir = ExtractZip(zipfile);
+        if (srcDir == null)
+        {
+            ScriptManager.RegisterStartupScript(this, this.GetType(), string.Empty, "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.CONFIG_APP_MSG_NO_APP_WAS_INSTALLED) + "');", true);
+            return;
+        }
         InstallInfoApp(srcDir);
         InitInfoApps();
     }
@@ -249,7 +262,10 @@ public partial class Panels_Computer_InfoPanel_NewInfoPanel : Visi2PageBase, Sys
         {
             string zipfile = DownloadZip(zipLink);
             string srcDir = ExtractZip(zipfile);
-            InstallInfoApp(srcDir);
+            if (srcDir != null)
+            {
+                InstallInfoApp(srcDir);
+            }
         }
         ScriptManager.RegisterStartupScript(this, this.GetType(), string.Empty, "top.location.href = '/Visi2';", true);
     }
@@ -270,6 +286,7 @@ public partial class Panels_Computer_InfoPanel_NewInfoPanel : Visi2PageBase, Sys
         }
         catch (WebException)
         {
+            zipFileName = null;
         }
         return zipFileName;
     }
