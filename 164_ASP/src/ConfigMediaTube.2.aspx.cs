@@ -7,6 +7,12 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : System.Web.U
 {
     private ePlatform.Services.ISettingsService SettingsService { get; set; }
 
+    private string storedApiServer = "";
+    private string storedSyncApi = "";
+    private string storedCommandApi = "";
+    private string storedStartStopApi = "";
+    private string storedGetFileNameApi = "";
+
     protected void Page_Load(object sender, EventArgs e)
     {
         // The service is resolved on every request, postbacks included, because the button
@@ -20,7 +26,7 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : System.Web.U
             try
             {
                 ds = SettingsService.GetConfigMediaTube();
-                if (ds.Tables[0].Rows.Count > 0)
+                if (!IsPostBack && ds.Tables[0].Rows.Count > 0)
                 {
                     TextBoxIp.Text = ds.Tables[0].Rows[0]["IpAddress"].ToString();
                     TextBoxPort.Text = ds.Tables[0].Rows[0]["Port"].ToString();
@@ -44,8 +50,8 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : System.Web.U
             }
         }
 
-        // The status, address, port and sound device above are reloaded on every request; only the
-        // templates, update time and config rows below are built on the first load.
+        // The status above is reloaded on every request; the address, port, sound device, templates,
+        // update time and config rows are loaded only on the first load.
         if (!IsPostBack)
         {
             try
@@ -56,18 +62,19 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : System.Web.U
                 {
                     DataRow dr = ds.Tables[0].Rows[0];
 
-                    string apiServer = Convert.ToString(dr["PostApiServer"], CultureInfo.CurrentCulture);
-                    string syncApi = Convert.ToString(dr["PostSyncApi"], CultureInfo.CurrentCulture);
-                    string commandApi = Convert.ToString(dr["PostCommandApi"], CultureInfo.CurrentCulture);
-                    string startStopApi = Convert.ToString(dr["PostStartStopApi"], CultureInfo.CurrentCulture);
-                    string getFileNameApi = Convert.ToString(dr["GetFileNameApi"], CultureInfo.CurrentCulture);
+                    storedApiServer = Convert.ToString(dr["PostApiServer"], CultureInfo.CurrentCulture);
+                    storedSyncApi = Convert.ToString(dr["PostSyncApi"], CultureInfo.CurrentCulture);
+                    storedCommandApi = Convert.ToString(dr["PostCommandApi"], CultureInfo.CurrentCulture);
+                    storedStartStopApi = Convert.ToString(dr["PostStartStopApi"], CultureInfo.CurrentCulture);
+                    storedGetFileNameApi = Convert.ToString(dr["GetFileNameApi"], CultureInfo.CurrentCulture);
 
                     double apiVersion = Convert.ToDouble(dr["ApiVersion"], CultureInfo.CurrentCulture);
                     // An ApiVersion of 0 is read as 1.0, the same version the reset defaults use.
-                    // The result, like the strings above, stays local and is not written to any
-                    // control.
+                    // The result is shown in TextBoxApiVersion and the strings above fill the
+                    // template rows.
                     if (apiVersion == 0.0)
                         apiVersion = 1.0;
+                    TextBoxApiVersion.Text = apiVersion.ToString(CultureInfo.CurrentCulture);
                 }
             }
             catch (Exception ex)
@@ -89,7 +96,7 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : System.Web.U
     }
 
     /// <summary>
-    /// Rebuilds the five template rows. With reset false every value is empty; with reset true the
+    /// Rebuilds the five template rows. With reset false the values read on the first load are used; with reset true the
     /// built-in templates and API version 1.0 are filled in and the last-update text is cleared.
     /// </summary>
     protected void FillControls(bool reset)
@@ -112,11 +119,11 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : System.Web.U
         // reset.
         ConfigRowDynamic.Controls.Clear();
 
-        string apiServer = "";
-        string syncApi = "";
-        string commandApi = "";
-        string startStopApi = "";
-        string getFileNameApi = "";
+        string apiServer = storedApiServer;
+        string syncApi = storedSyncApi;
+        string commandApi = storedCommandApi;
+        string startStopApi = storedStartStopApi;
+        string getFileNameApi = storedGetFileNameApi;
 
         //defaults
         if (reset)
