@@ -678,8 +678,7 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : Visi2PageBas
   #region MixerSave
   /// <summary>
   /// The six tube-switch entries are joined as CRLF-terminated lines into one text. Rows with no
-  /// mixer add nothing, so later rows move up and the line order no longer matches the listbox
-  /// numbers on the next load.
+  /// mixer add an empty line, so the line order matches the listbox numbers on the next load.
   /// </summary>
   private void SaveMixer()
   {
@@ -690,7 +689,7 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : Visi2PageBas
     mixerTubeSwitchText += GetMixerString(ListBoxTubeSwitchMixer4, true);
     mixerTubeSwitchText += GetMixerString(ListBoxTubeSwitchMixer5, true);
     mixerTubeSwitchText += GetMixerString(ListBoxTubeSwitchMixer6, true);
-    _hba.WriteOrDeleteText("MixerTubeSwitch", mixerTubeSwitchText);
+    _hba.WriteOrDeleteText("MixerTubeSwitch", mixerTubeSwitchText.Trim().Length == 0 ? string.Empty : mixerTubeSwitchText);
 
     _hba.WriteOrDeleteText("MixerVolumeControl", GetMixerString(ListBoxVolumeControlMixer));
     _hba.WriteOrDeleteText("MixerBalanceControl", GetMixerString(ListBoxBalanceControlMixer));
@@ -700,8 +699,9 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : Visi2PageBas
 
   /// <summary>
   /// Builds the stored "mixer/output[/input]" string, e.g. "Mixer1/Out2" or "Mixer1/Out2/In3". The
-  /// input part is left out when there is no input list or it is empty. Returns empty when no mixer
-  /// is selected, which makes WriteOrDeleteText remove the key.
+  /// input part is left out when there is no input list or it is empty. Returns empty (or only the
+  /// line break when addCrLfAndEnd is set) when no mixer is selected, which makes WriteOrDeleteText
+  /// remove the key.
   /// </summary>
   private static string GetMixerString(System.Web.UI.WebControls.ListBox listBoxMixer, bool addCrLfAndEnd = false)
   {
@@ -725,7 +725,7 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : Visi2PageBas
       }
       return returnText;
     }
-    return string.Empty;
+    return addCrLfAndEnd ? "\r\n" : string.Empty;
   }
 
   #endregion
