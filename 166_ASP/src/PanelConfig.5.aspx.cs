@@ -12,15 +12,15 @@ using System.Xml.Linq;
 public partial class Panels_Computer_Assistants_PanelData_PanelConfig : System.Web.UI.Page
 {
     /// <summary>
-    /// Static fields are shared by every request in the application. Each request reloads them:
+    /// These fields belong to the current request only. Each request loads them:
     /// from the Status object on first load, and from Session on postback.
     /// </summary>
-    static private int m_ma_panel;
-    static private int m_ma_status;
-    static private int m_ma_behavior;
-    static private int m_alias;
-    static private int m_ma_module;
-    static private int m_ma_type;
+    private int m_ma_panel;
+    private int m_ma_status;
+    private int m_ma_behavior;
+    private int m_alias;
+    private int m_ma_module;
+    private int m_ma_type;
 
     /// <summary>
     /// Registers the wizard buttons on every request. The ids only go into the fields here; no code
@@ -354,9 +354,10 @@ public partial class Panels_Computer_Assistants_PanelData_PanelConfig : System.W
          // The new element starts with only the first attribute of the current X_auto_boot. The
          // rest are set one by one below.
          auto_boot_new = new XElement("X_auto_boot", behavior.Element("X_auto_boot").FirstAttribute);
-        // Reassigns both m_ma_behavior and behavior from the registered data. The attributes below
-        // therefore come from that returned element.
-        conf.GetRegisteredData(m_ma_panel, m_ma_status, out m_ma_behavior, out behavior);
+        // Reassigns m_ma_behavior from the registered data. The attributes below still come from
+        // the edited behavior element.
+        XElement status_registered;
+        conf.GetRegisteredData(m_ma_panel, m_ma_status, out m_ma_behavior, out status_registered);
    
         // The .Value reads on default, max_memo, max_cpu_percent and hour throw if those
         // attributes are missing. The (string) casts on the other attributes give null, and
