@@ -49,7 +49,7 @@ public partial class Panels_Computer_Assistants_PanelData_PanelConfig : System.W
     {
       ListBoxLanguage.Items.Add(language.Name);
       if (language.Name == language.Code)
-        ListBoxLanguage.SelectedItem.Value = language.Code;
+        ListBoxLanguage.SelectedIndex = ListBoxLanguage.Items.Count - 1;
     }
   }
 
