@@ -75,9 +75,9 @@ public partial class Panels_Computer_Media_Config_ConfigExternalSource : ConfigP
         // so makeln wir jetzt die rausbekommenen Daten in die vorhanden Listboxen ein - wir wollen ja nachher auch 100% Übereinstimmung mit Daten die vom Touchscreen etc. kommen bzw. gesetzt werden :).
         for (int index = 0; index < _DeviceData.MixerCount; index++)
         {
-            // Pairs entry index with entry index + MixerCount. With MixerCount 2, index 0 passes
-            // entries 0 and 2, and index 1 passes entries 1 and 3.
-            _DeviceData[index].SetMixerSources(mixerData[index], mixerData[index + _DeviceData.MixerCount]);
+            // Pairs entry 2 * index with entry 2 * index + 1. With MixerCount 2, index 0 passes
+            // entries 0 and 1, and index 1 passes entries 2 and 3.
+            _DeviceData[index].SetMixerSources(mixerData[index * 2], mixerData[index * 2 + 1]);
         }// _DeviceData
     }// MixerChanged event-handler
 
