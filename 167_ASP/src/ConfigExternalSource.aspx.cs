@@ -113,7 +113,7 @@ public partial class Panels_Computer_Media_Config_ConfigExternalSource : Visi2Pa
     private static void FillListBoxMixer(ListBox listBox)
     {
         listBox.Items.Clear();
-        // The leading empty item means "no mixer". GetMixerString skips slots left on it.
+        // The leading empty item means "no mixer". GetMixerString writes a blank line for slots left on it.
         listBox.Items.Add(string.Empty);
         string mixerPath = Path.Combine(Visi2Helper.HouseBasePath, "Actors", "MediaMixers");
         if (!Directory.Exists(mixerPath))
@@ -277,8 +277,8 @@ public partial class Panels_Computer_Media_Config_ConfigExternalSource : Visi2Pa
         content += GetMixerString(ListBoxTubeSwitchMixer4, true);
         content += GetMixerString(ListBoxTubeSwitchMixer5, true);
         content += GetMixerString(ListBoxTubeSwitchMixer6, true);
-        // If all six slots are empty, the content is an empty string.
-        _hba.WriteOrDeleteText("MixerSwitch", content);
+        // If all six slots are empty, only blank lines remain, so an empty string is written.
+        _hba.WriteOrDeleteText("MixerSwitch", content.Trim().Length == 0 ? string.Empty : content);
     }
 
     private static string GetMixerString(ListBox listBoxMixer, bool addCrLfAndEnd = false)
@@ -305,6 +305,6 @@ public partial class Panels_Computer_Media_Config_ConfigExternalSource : Visi2Pa
             }
             return value;
         }
-        return string.Empty;
+        return addCrLfAndEnd ? "\r\n" : string.Empty;
     }
 }
