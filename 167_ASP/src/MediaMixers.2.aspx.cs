@@ -63,7 +63,7 @@ public partial class Panels_Computer_Media_Config_MediaMixers : Visi2PageBase
                 bt.Click += RowButtonEditClicked;
                 LinkButton l1 = new LinkButton();
                 l1.PostBackUrl = "render.aspx?l=!config&v=1&path=" + HttpUtility.HtmlEncode(hba.HauseBasePath);
-                l1.OnClientClick = "window.open('/Visi2/Panels/Computer/Media/RenderConfigMediaMixer.aspx?name=" + c.ID + "','_blank','screenX=0,screenY=0,height=800,width=800,resizable=yes,toolbar=no,menubar=no,location=no')";
+                l1.OnClientClick = "window.open('/Visi2/Panels/Computer/Media/RenderConfigMediaMixer.aspx?name=" + HttpUtility.UrlEncode(hba.EntryName) + "','_blank','screenX=0,screenY=0,height=800,width=800,resizable=yes,toolbar=no,menubar=no,location=no')";
                 l1.PostBackUrl = "#";
 
                 Image img = new Image();
