@@ -118,7 +118,7 @@ public partial class Panels_Computer_Media_Config_MediaMixers : Visi2PageBase
         htr.Cells.Add(htc);
         //Description
         htc = new HtmlTableCell();
-        htc.InnerHtml = hba.ReadText("Description", string.Empty);
+        htc.InnerText = hba.ReadText("Description", string.Empty);
         htr.Cells.Add(htc);
         //state
         htc = new HtmlTableCell();
