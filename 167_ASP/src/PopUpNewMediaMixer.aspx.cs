@@ -44,9 +44,9 @@ public partial class Panels_Computer_Media_Config_PopUpNewMediaMixer : Visi2Page
 
     protected void CustomValidation(Object sender, ServerValidateEventArgs e)
     {
-        // Valid only when no mixer of that name exists yet; the name goes through the same
-        // MakeCompatibleFileName as in ButtonSaveClicked, so check and creation agree.
-        e.IsValid = !Directory.Exists(Path.Combine(Visi2Helper.HouseBasePath, "Actors", "MediaMixers", InterfacesAndClasses.HelperFunctions.MakeCompatibleFileName(TextBoxName.Text)));
+        // Valid only when a type is chosen and no mixer of that name exists yet; the name goes
+        // through the same MakeCompatibleFileName as in ButtonSaveClicked, so check and creation agree.
+        e.IsValid = ListBoxType.SelectedIndex >= 0 && !Directory.Exists(Path.Combine(Visi2Helper.HouseBasePath, "Actors", "MediaMixers", InterfacesAndClasses.HelperFunctions.MakeCompatibleFileName(TextBoxName.Text)));
     }
 
     protected void ButtonSaveClicked(object sender, EventArgs e)

@@ -129,8 +129,8 @@ namespace ASP {
         
         /// <summary>
         /// Has no ControlToValidate, so CustomValidation runs on every server validation of the
-        /// page. The error text says the mixer has no type, so the handler is expected to check the
-        /// type list.
+        /// page. The error text says the mixer has no type, so the handler also checks that a type
+        /// is chosen.
         /// </summary>
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
