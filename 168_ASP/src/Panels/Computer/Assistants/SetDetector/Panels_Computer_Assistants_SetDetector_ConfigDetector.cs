@@ -178,7 +178,7 @@ namespace Panels.Computer.Assistants.SetDetector {
             }
             
             // The visibility set in Init decides whether the key is written.
-            if (ConfigRowInputMode.Visible) {
+            if (ConfigRowInputMode.Visible && (ListBoxInputMode.SelectedItem != null)) {
                 ((InterfacesAndClasses2.HBA)_hba).WriteText("InputMode", ListBoxInputMode.SelectedItem.Value);
             }
         }
