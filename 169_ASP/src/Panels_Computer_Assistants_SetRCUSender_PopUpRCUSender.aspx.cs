@@ -1,4 +1,5 @@
 using System;
+using System.IO;
 using System.Web;
 using InterfacesAndClasses;
 
@@ -6,7 +7,13 @@ public partial class Panels_Computer_Assistants_SetRCUSender_PopUpRCUSender : Vi
     private HouseBaseAccess houseBaseAccess;
 
     protected void Page_Load(object sender, EventArgs e) {
-        houseBaseAccess = new HouseBaseAccess(Visi2Helper.HouseBasePath + HttpUtility.UrlDecode(Request.QueryString["path"]));
+        string path = Visi2Helper.HouseBasePath + HttpUtility.UrlDecode(Request.QueryString["path"]);
+        string baseFull = Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
+        string full = Path.GetFullPath(path).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
+        if (!full.StartsWith(baseFull, StringComparison.OrdinalIgnoreCase)) {
+            throw new HttpException(400, "Invalid path.");
+        }
+        houseBaseAccess = new HouseBaseAccess(path);
         if (!IsPostBack) {
             Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : string.Empty;
         }
