@@ -167,6 +167,7 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchConfig : Visi2PageBa
         LabelErrorEntries.Text = string.Empty;
         NumberOfControls = 0;
 
+        var index = 0;
         foreach (var time in _timeSwitch.Times)
         {
             if (time.TimeOnInMinutes != -1 || time.TimeOffInMinutes != -1)
@@ -174,9 +175,11 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchConfig : Visi2PageBa
                 var control = (mobile_Assistants_Timeswitch_TimeSwitchTime)LoadControl("~/mobile/Assistants/Timeswitch/TimeSwitchTime.ascx");
                 control.Time = time;
                 control.HiddenName = _timeSwitch.EntryName;
-                control.HiddenIndex = NumberOfControls++;
+                control.HiddenIndex = index;
+                NumberOfControls++;
                 PlaceHolderEntries.Controls.Add(control);
             }
+            index++;
         }
     }
 
@@ -419,6 +422,7 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchConfig : Visi2PageBa
     [WebMethod(true)]
     public static string PrePareTimePopUp(object data)
     {
+        if (!SecurityHelper.HasRight(Assistants.Timeswitch, true, UserRightCategory.Show)) return string.Empty;
         JToken jsonObject = Newtonsoft.Json.Linq.JObject.Parse(data.ToString());
         var name = jsonObject["name"];
         var value = jsonObject["value"];
@@ -432,6 +436,7 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchConfig : Visi2PageBa
     [WebMethod(true)]
     public static bool SaveTimePopUp(object data)
     {
+        if (!SecurityHelper.HasRight(Assistants.Timeswitch, true, UserRightCategory.Edit)) return false;
         JToken jsonObject = Newtonsoft.Json.Linq.JObject.Parse(data.ToString());
         var name = jsonObject["name"];
         var index = jsonObject["index"];
@@ -455,6 +460,7 @@ public partial class mobile_Assistants_Timeswitch_TimeswitchConfig : Visi2PageBa
     [WebMethod(true)]
     public static bool RemoveTime(object data)
     {
+        if (!SecurityHelper.HasRight(Assistants.Timeswitch, true, UserRightCategory.Edit)) return false;
         JToken jsonObject = Newtonsoft.Json.Linq.JObject.Parse(data.ToString());
         var name = jsonObject["name"];
         var value = jsonObject["index"];
