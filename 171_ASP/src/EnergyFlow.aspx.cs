@@ -25,6 +25,8 @@ public partial class mobile_Assistants_EnergyFlow : Visi2PageBase
     public static double EnergySold { get; set; }
     public static double Filterammount { get; set; }
 
+    private static readonly object TotalsLock = new object();
+
     public static double EnergyUsedSolar { get; set; }
     public static double EnergyUsedBattery { get; set; }
     public static double EnergyUsedNetz { get; set; }
@@ -35,17 +37,6 @@ public partial class mobile_Assistants_EnergyFlow : Visi2PageBase
     #endregion
     protected void Page_Load(object sender, EventArgs e)
     {
-        // These totals are static and shared by every request, so each page load starts them from
-        // zero before PreRender adds to them.
-        EnerygBought = 0;
-        EnergyUsed = 0;
-        EnergySold = 0;
-        EnergyBalance = 0;
-
-        EnergyUsedSolar = 0;
-        EnergyUsedBattery = 0;
-        EnergyUsedNetz = 0;
-
         // The meter list comes from this object. Both GenerateDataForToday and UpdateValues index
         // it from 0 to 3.
         ProductionConsumption = new HBProductionConsumption();
@@ -57,24 +48,40 @@ public partial class mobile_Assistants_EnergyFlow : Visi2PageBase
 
     protected void Page_PreRender(object sender, EventArgs e)
     {
-        GenerateDataForToday();
+        int valueSolar, valueBattery, valueNetz;
+        double energyuse, energybought, energysold;
+        // These totals are static and shared by every request, so one request at a time starts them
+        // from zero, fills and reads them.
+        lock (TotalsLock)
+        {
+            EnerygBought = 0;
+            EnergyUsed = 0;
+            EnergySold = 0;
+            EnergyBalance = 0;
 
-        // Each mix share is a percentage of total consumption. When EnergyUsed is zero these
-        // divisions give NaN or infinity.
-        int valueSolar = (int)System.Math.Round(EnergyUsedSolar / EnergyUsed * 100, 0);
-        int valueBattery = (int)System.Math.Round(EnergyUsedBattery / EnergyUsed * 100, 0);
-        int valueNetz = (int)System.Math.Round(EnergyUsedNetz / EnergyUsed * 100, 0);
+            EnergyUsedSolar = 0;
+            EnergyUsedBattery = 0;
+            EnergyUsedNetz = 0;
+
+            GenerateDataForToday();
+
+            // Each mix share is a percentage of total consumption. When EnergyUsed is zero the
+            // shares are set to 0.
+            valueSolar = EnergyUsed == 0 ? 0 : (int)System.Math.Round(EnergyUsedSolar / EnergyUsed * 100, 0);
+            valueBattery = EnergyUsed == 0 ? 0 : (int)System.Math.Round(EnergyUsedBattery / EnergyUsed * 100, 0);
+            valueNetz = EnergyUsed == 0 ? 0 : (int)System.Math.Round(EnergyUsedNetz / EnergyUsed * 100, 0);
 
 
-        // Independence is 100 minus the bought share of consumption. Example: 250 bought of 1000
-        // used shows "75.00%".
-        PercentageStandalone = EnerygBought / EnergyUsed * 100;
-        LabelStandalone.Text = (100 - PercentageStandalone).ToString("00.00") + "%";
-        // The summed readings are divided by 1000, 60 and 6, which is 360000 in all. Example: a
-        // sum of 3600000 shows as 10.0.
-        var energyuse = (EnergyUsed / 1000 / 60 / 6);
-        var energybought = (EnerygBought / 1000 / 60 / 6);
-        var energysold = (EnergySold / 1000 / 60 / 6);
+            // Independence is 100 minus the bought share of consumption. Example: 250 bought of 1000
+            // used shows "75.00%".
+            PercentageStandalone = EnergyUsed == 0 ? 0 : EnerygBought / EnergyUsed * 100;
+            LabelStandalone.Text = (100 - PercentageStandalone).ToString("00.00") + "%";
+            // The summed readings are divided by 1000, 60 and 6, which is 360000 in all. Example: a
+            // sum of 3600000 shows as 10.0.
+            energyuse = (EnergyUsed / 1000 / 60 / 6);
+            energybought = (EnerygBought / 1000 / 60 / 6);
+            energysold = (EnergySold / 1000 / 60 / 6);
+        }
 
         LabelEnergyBoughtUsed.Text = energyuse.ToString("0.0") + " / " + energybought.ToString("0.0") + " / " + (energysold * -1).ToString("0.0") + " KW";
 
@@ -159,9 +166,9 @@ public partial class mobile_Assistants_EnergyFlow : Visi2PageBase
 
         foreach (HBProductionConsumption.DataPoint Point in DataPointsForYesterday.DataPoints)
         {
-            // Only points from yesterday stamped at or before this time yesterday are counted. All
+            // Only points from yesterday stamped after this time yesterday are counted. All
             // of today's points are then added.
-            if (!(DateTime.Now.AddHours(-24) < Point.Time))
+            if (DateTime.Now.AddHours(-24) < Point.Time)
             {
                 var length = Point.Values.Count;
                 for (int i = 0; i < length; i++)
