@@ -54,6 +54,7 @@ public partial class mobile_Assistants_MenuChooser : Visi2PageBase
             if (!distinctTypes.Any(o => o.Equals(recipy.Type, StringComparison.CurrentCultureIgnoreCase)))
                 distinctTypes.Add(recipy.Type);
         }
+        if (!IsPostBack)
         foreach (var distinctType in distinctTypes)
         {
             ListItem newItem = new ListItem(distinctType, distinctType);
@@ -227,9 +228,9 @@ public partial class mobile_Assistants_MenuChooser : Visi2PageBase
         int i;
         // At most 250 random draws are made, so fewer than count recipes come back when too few
         // candidates pass the filters below.
-        for (i = 0; newRecipies.Count < count && i < 250; i++)
+        for (i = 0; newRecipies.Count < count && i < 250 && Recipies.Count > 0; i++)
         {
-            // With an empty Recipies list this index is out of range and throws.
+            // With an empty Recipies list the loop does not run, so no index is taken.
             var rRecipy = Recipies[RandomGen.Next(0, Recipies.Count)];
             if (!ignoreSeason)
             {
