@@ -77,16 +77,19 @@ public partial class Panels_Mobile_Assistants_WakeUpConfig : System.Web.UI.Page
         }
         else
         {
-            if (_config.Questions.ContainsKey("question9"))
+            if (ViewState["destDate"] != null)
+                _destDate = (DateTime)ViewState["destDate"];
+            else if (_config.Questions.ContainsKey("question9"))
                 _destDate = DateTime.Parse(_config.Questions["question9"].Item2);
         }
 
-        Page.Title = Config.Name + iBSettings.SubTitle; } private void LoadHour() { Week.LoadFromString(Config.Questions["question9"].Item2); Week.LoadFromString(iBCache.GetDeviceConfigs(1).Configs[0].Questions["question6"].Item2);
+        Page.Title = Config.Name + iBSettings.SubTitle; } private void LoadHour() { if (Config.Questions.ContainsKey("question9")) Week.LoadFromString(Config.Questions["question9"].Item2);
         Week.ColorOn = "#2E57A6";
         Week.ColorOff = "#C0C0C0";
 
         LabelTime.Text = Destination.ToString("HH") + " : " + Destination.ToString("mm");
         LabelTime.ForeColor = System.Drawing.ColorTranslator.FromHtml(Week.ColorOn);
+        ViewState["destDate"] = _destDate;
     }
     
     #region Navigation
@@ -98,9 +101,9 @@ public partial class Panels_Mobile_Assistants_WakeUpConfig : System.Web.UI.Page
         else
         {
             if (!(Destination.Day - 1 < DateTime.Now.Day))
-                _destDate = _destDate.AddDays(-1.0);
+                _destDate = _destDate.AddDays(-1.0).AddHours(+1.0);
             else
-                _destDate = _destDate.AddMinutes(+1.0);
+                _destDate = _destDate.AddHours(+1.0);
         }
 
         LoadHour();
