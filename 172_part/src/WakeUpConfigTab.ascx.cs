@@ -159,7 +159,7 @@ public partial class Panels_Computer_Assistants_WakeUp_WakeUpConfigTab : System.
             Prg_Off.Program = WakeUp.PrgOff;
             Prg_Snooze.Program = WakeUp.PrgSnooze;
         }
-        ScriptManager.RegisterStartupScript(this.Page, this.Page.GetType(), "initAnimate", "InitAnimatedList('" + SnoozeSelect.MainPanelClientID() + "',true,false);", true);
+        ScriptManager.RegisterStartupScript(this.Page, this.Page.GetType(), "initAnimate" + SnoozeSelect.MainPanelClientID(), "InitAnimatedList('" + SnoozeSelect.MainPanelClientID() + "',true,false);", true);
     }
 
     protected void Page_PreRender(object sender, EventArgs e)
