@@ -33,7 +33,7 @@ public partial class Panels_Computer_Assistants_IADisplays_ConfigIADisplay : Vis
         }
         string displayBasePath = System.IO.Path.Combine(Visi2Helper.HouseBasePath,
             Strings.Resources.xmp0Z5mZSY(2186), Strings.Resources.xmp0Z5mZSY(2204));
-        string displayPath = System.IO.Path.Combine(displayBasePath, m_buildingRelativePath);
+        string displayPath = System.IO.Path.Combine(displayBasePath, m_buildingRelativePath ?? String.Empty);
         // Path.Combine drops displayBasePath if the query value is rooted, and ".." segments can
         // climb out of it, so the result is checked before any file access. An empty or missing
         // value leaves displayPath as the base folder itself, which the check accepts.
