@@ -14,7 +14,6 @@ public partial class Panels_Computer_Assistants_IADisplays_PopUpIADisplay : Visi
     #region Private members
 
     private InterfacesAndClasses.HouseBaseAccess _dataNode;
-    private static string _referrer = String.Empty;
     #endregion
 
     #region Events
@@ -32,7 +31,7 @@ public partial class Panels_Computer_Assistants_IADisplays_PopUpIADisplay : Visi
 
         if (!IsPostBack)
         {
-            _referrer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : String.Empty;
+            Referer = Request.UrlReferrer != null ? Request.UrlReferrer.ToString() : String.Empty;
         }
 
         //Indicamos foto
@@ -64,8 +63,8 @@ public partial class Panels_Computer_Assistants_IADisplays_PopUpIADisplay : Visi
     {
         String page = PopUpInfo.Get(PopUpType.IADisplay).ConfigPage;
         page = page + "?entryPath=" + Visi2Helper.UrlEncode(_dataNode.EntryName);
-        page = page + "&referrer=" + Visi2Helper.UrlEncode(_referrer);
-        ClientScript.RegisterStartupScript(this.GetType(), String.Empty, @"<script type='text/javascript'>window.location.href='" + page + @"';</script>", true);
+        page = page + "&referrer=" + Visi2Helper.UrlEncode(Referer);
+        ClientScript.RegisterStartupScript(this.GetType(), String.Empty, @"<script type='text/javascript'>window.location.href='" + page + @"';</script>", false);
     }
 
     #endregion
