@@ -41,7 +41,7 @@ public partial class Panels_Computer_Assistants_IADisplays_PopUpNew : Visi2PageB
         if (!String.IsNullOrEmpty(Request.QueryString["title"]))
         {
             _title = Visi2Helper.UrlDecode(Request.QueryString["title"]);
-            LiteralTitle.Text = _title + @" | New";
+            LiteralTitle.Text = HttpUtility.HtmlEncode(_title) + @" | New";
         }
         else
         {
@@ -134,7 +134,7 @@ public partial class Panels_Computer_Assistants_IADisplays_PopUpNew : Visi2PageB
         //Comprobamos que el nuevo nombre no este ya escogido
         if (Directory.Exists(Path.Combine(_dataNode.HauseBasePath, _menuTabType, InterfacesAndClasses.HelperFunctions.MakeCompatibleFileName(TextBoxName.Text))))
         {
-            cusCustom.ErrorMessage = _title + @" with that name already exists. Please choose another.";
+            cusCustom.ErrorMessage = HttpUtility.HtmlEncode(_title) + @" with that name already exists. Please choose another.";
             e.IsValid = false;
             return;
         }
