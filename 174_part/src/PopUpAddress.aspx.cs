@@ -194,7 +194,7 @@ public partial class Panels_Computer_Assistants_Common_PopUpAddress :
                 this,
                 this.GetType(),
                 string.Empty,
-                "parent.hidePopUp(); parent.__doPostBack('" + this._controlId + "', '');",
+                "parent.hidePopUp(); parent.__doPostBack('" + System.Web.HttpUtility.JavaScriptStringEncode(this._controlId) + "', '');",
                 true);
         }
     }
@@ -222,7 +222,7 @@ public partial class Panels_Computer_Assistants_Common_PopUpAddress :
             this,
             this.GetType(),
             string.Empty,
-            "parent.hidePopUp(); parent.__doPostBack('" + this._controlId + "', '');",
+            "parent.hidePopUp(); parent.__doPostBack('" + System.Web.HttpUtility.JavaScriptStringEncode(this._controlId) + "', '');",
             true);
     }
 
