@@ -13,7 +13,6 @@ using InterfacesAndClasses;
 public class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2PageBase
 {
     private HouseBaseAccess m_currentCamera = null;
-    private static string m_currentSource = string.Empty;
     
     private string m_recScript;
 
@@ -39,7 +38,7 @@ public class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2PageBase
         if( !IsPostBack )
         {
             // Get current picture source
-            m_currentSource = ( Request.UrlReferrer != null ) ?
+            Referer = ( Request.UrlReferrer != null ) ?
                 Request.UrlReferrer.ToString() :
                 string.Empty;
         }
@@ -90,10 +89,10 @@ public class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2PageBase
 
         url += "&HistoryAbsName=";
 
-        url += Visi2Helper.UrlEncode( m_currentSource );
+        url += Visi2Helper.UrlEncode( Referer );
 
         // Open full picture of context's camera in a new browser
-        ClientScript.RegisterStartupScript( GetType(), string.Empty, ScriptHelper.GetScriptNewParentPage( url, m_currentCamera.EntryName, m_currentSource ) );
+        ClientScript.RegisterStartupScript( GetType(), string.Empty, ScriptHelper.GetScriptNewParentPage( url, m_currentCamera.EntryName, Referer ) );
     }
 
     /// <summary>
@@ -107,7 +106,7 @@ public class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2PageBase
         if( string.IsNullOrEmpty( buttonParamAbsName ) ) buttonParamAbsName = m_currentCamera.ReadText( "GenericHistoryLink", string.Empty );
         
         string url = "Panels/Computer_assistants/VideoCamera/ViewVideoCamera.aspx?FileAbsName=" + buttonParamAbsName;
-        ClientScript.RegisterStartupScript( GetType(), string.Empty, ScriptHelper.GetScriptNewParentPage( url, m_currentCamera.EntryName, m_currentSource ) );
+        ClientScript.RegisterStartupScript( GetType(), string.Empty, ScriptHelper.GetScriptNewParentPage( url, m_currentCamera.EntryName, Referer ) );
     }
 
     /// <summary>
@@ -125,7 +124,7 @@ public class Panels_Computer_Assistants_VideoCamera_PopUpCamera : Visi2PageBase
     {
         string url = PopUpInfo.Get( PopUpType.CAMERA ).ConfigPage;
         url += "?entry=" + Visi2Helper.UrlEncode( m_currentCamera.EntryName );
-        url += "&previousPage=" + Visi2Helper.UrlEncode( m_currentSource );
+        url += "&previousPage=" + Visi2Helper.UrlEncode( Referer );
 
         ClientScript.RegisterStartupScript( GetType(), String.Empty, "window.location.href='" + url + "'", true );
     }
