@@ -77,7 +77,7 @@ public partial class Panels_Computer_Assistants_Status_ConfigStatus : Visi2PageB
             {
                 // The tab index comes from the same Index ordering used when building the tabs. If
                 // no name matches, url stays empty when it is passed to the redirect.
-                url = Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "selectedTab", count.ToString());
+                url = Visi2Helper.ReplaceQueryStringValue(Visi2Helper.ReplaceQueryStringValue(Request.RawUrl, "Status", string.Empty), "selectedTab", count.ToString());
             }
             count++;
         }
