@@ -115,7 +115,7 @@ public partial class UserControls_Config_ConfigRowCustomPrgControl : System.Web.
             // Unlike the title, this drops the first four characters without checking for a "prg_"
             // prefix. With desc "prg_Morning" the suffix "_Morning" is appended, giving
             // "Taster_<EntryName>_Morning".
-            if (!(string.IsNullOrWhiteSpace(desc) || string.IsNullOrWhiteSpace(desc.Substring(4))))
+            if (!(string.IsNullOrWhiteSpace(desc) || desc.Length < 4 || string.IsNullOrWhiteSpace(desc.Substring(4))))
             {
                 defaultDesc += "_" + desc.Substring(4);
             }
