@@ -67,7 +67,7 @@ public partial class UserControls_Config_ConfigTabPosition : System.Web.UI.UserC
         // target is attribute-encoded.
         text += " <a target='_blank' href='" + HttpUtility.HtmlAttributeEncode(pd.PositionAsGoogleLink) + "'>" +
           "<span class='" + spanClass + "'>" +
-          pd.Latitude.ToString("0.0000") + "," + pd.Longitude.ToString("0.0000") +
+          pd.Latitude.ToString("0.0000", System.Globalization.CultureInfo.InvariantCulture) + "," + pd.Longitude.ToString("0.0000", System.Globalization.CultureInfo.InvariantCulture) +
           "</span></a>";
         if (!string.IsNullOrEmpty(pd.RSSI))
         {
