@@ -141,12 +141,11 @@ public class UserControls_Config_ConfigTabWeather : System.Web.UI.UserControl
         if (BoolWindSpeedActivated.BoolValue != weather.WindSpeedActivated)
             weather.WindSpeedActivated = BoolWindSpeedActivated.BoolValue;
 
-        // A change is saved only when the difference is greater than 1. With 10.0 stored, an entry
-        // of 10.8 is ignored and 11.5 is written.
-        if (Math.Abs(FloatWindSpeedLimit.FloatValue - weather.WindSpeedLimit) > 1)
+        // A change is saved whenever the entry differs from the stored value.
+        if (Math.Abs(FloatWindSpeedLimit.FloatValue - weather.WindSpeedLimit) > 0)
             weather.WindSpeedLimit = FloatWindSpeedLimit.FloatValue;
 
-        if (Math.Abs(FloatWindSpeedGustLimit.FloatValue - weather.WindSpeedGustLimit) > 1)
+        if (Math.Abs(FloatWindSpeedGustLimit.FloatValue - weather.WindSpeedGustLimit) > 0)
             weather.WindSpeedGustLimit = FloatWindSpeedGustLimit.FloatValue;
 
         // The stored value is a uint and the control value is an int, so the comparison is done on
