@@ -153,7 +153,7 @@ public partial class Panels_Computer_Map_PopUpCreateRelation : Visi2PageBase
             if (ListBoxWhen.SelectedIndex == -1 || // in case of macro...
                 anyProgramsContainCode)
             {
-                if (ListBoxAction.SelectedIndex == 0)
+                if (string.IsNullOrEmpty(ListBoxAction.SelectedValue))
                 {
                     e.IsValid = false;
 
@@ -776,7 +776,7 @@ public partial class Panels_Computer_Map_PopUpCreateRelation : Visi2PageBase
             switch (action)
             {
                 case ACTION_NO_ACTION:
-                    break;
+                    return;
 
                 case ACTION_OVERWRITE:
                     textToWrite = whatValue;
