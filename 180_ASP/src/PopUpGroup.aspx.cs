@@ -56,7 +56,10 @@ public partial class Panels_Computer_Map_PopUpGroup : Visi2PageBase, System.Web.
 
             if (!string.IsNullOrEmpty(Request.QueryString["elem1"]))
             {
-                _hbaGroup = new HouseBaseAccess(Path.Combine(Visi2Helper.HouseBasePath, Visi2Helper.UrlDecode(Request.QueryString["elem1"]).TrimStart('\\')));
+                string elem1Dir = Path.Combine(Visi2Helper.HouseBasePath, Visi2Helper.UrlDecode(Request.QueryString["elem1"]).TrimStart('\\'));
+                if (!Visi2Helper.IsPathWithinHouseBasePath(elem1Dir))
+                    throw new ArgumentException(Resources.Resource.MSG_ERROR_QUERY_MISSING_ELEM_1);
+                _hbaGroup = new HouseBaseAccess(elem1Dir);
                 _groupname = _hbaGroup.ReadText("PosG", string.Empty);
                 _map = _hbaGroup.ReadText("PosP", string.Empty);
                 if (!string.IsNullOrEmpty(_groupname))
@@ -77,7 +80,10 @@ public partial class Panels_Computer_Map_PopUpGroup : Visi2PageBase, System.Web.
 
             if (!string.IsNullOrEmpty(Request.QueryString["elem2"]))
             {
-                _hbaElement = new HouseBaseAccess(Path.Combine(Visi2Helper.HouseBasePath, Visi2Helper.UrlDecode(Request.QueryString["elem2"]).TrimStart('\\')));
+                string elem2Dir = Path.Combine(Visi2Helper.HouseBasePath, Visi2Helper.UrlDecode(Request.QueryString["elem2"]).TrimStart('\\'));
+                if (!Visi2Helper.IsPathWithinHouseBasePath(elem2Dir))
+                    throw new ArgumentException(Resources.Resource.MSG_ERROR_QUERY_MISSING_ELEM_2);
+                _hbaElement = new HouseBaseAccess(elem2Dir);
                 String groupTemp = _hbaElement.ReadText("PosG", string.Empty);
                 // groupTemp muss leer sein (sonst wird das element auch einer anderen group zugewiesen) oder
                 // ungleich groupname
@@ -109,7 +115,7 @@ public partial class Panels_Computer_Map_PopUpGroup : Visi2PageBase, System.Web.
 
             String[] xyArray = xyData.Split('|');
             var hba = new HouseBaseAccess(xyArray[0]);
-            if (hba.Exists())
+            if (Visi2Helper.IsPathWithinHouseBasePath(xyArray[0]) && hba.Exists())
             {
                 hba.WriteText("PosG", TextBoxGroupName.Text);
                 hba.WriteText("PosGy", xyArray[1].Substring(xyArray[1].Length - 3, 1));
@@ -125,7 +131,7 @@ public partial class Panels_Computer_Map_PopUpGroup : Visi2PageBase, System.Web.
                 if (String.IsNullOrEmpty(hbaDir)) continue;
 
                 var hba = new HouseBaseAccess(hbaDir);
-                if (hba.Exists())
+                if (Visi2Helper.IsPathWithinHouseBasePath(hbaDir) && hba.Exists())
                 {
                     hba.DeleteText("PosG");
                     hba.DeleteText("PosGx");
