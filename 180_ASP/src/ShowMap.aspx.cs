@@ -729,6 +729,7 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
         var xPositons = regex.Split(Param2.Value);
         var yPositons = regex.Split(Param3.Value);
 
+        if (!SecurityHelper.HasRight("Maps_Prg")) return;
         if (pathes.Length == 0 || pathes.Length != xPositons.Length && pathes.Length != yPositons.Length) return;
 
         for (var i = 0; i < pathes.Length; i++)
@@ -737,6 +738,7 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
             {
                 continue;
             }
+            if (!IsMapElementPath(Visi2Helper.UrlDecode(pathes[i]))) continue;
 
             var hba = new HouseBaseAccess(Visi2Helper.HouseBasePath + Visi2Helper.UrlDecode(pathes[i]));
             hba.WriteText("PosX", xPositons[i]);
@@ -750,12 +752,14 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
     {
         var regex = new Regex(";");
         var pathes = regex.Split(Param1.Value);
+        if (!SecurityHelper.HasRight("Maps_Prg")) return;
         for (var i = 0; i < pathes.Length; i++)
         {
             if (string.IsNullOrEmpty(pathes[i]))
             {
                 continue;
             }
+            if (!IsMapElementPath(Visi2Helper.UrlDecode(pathes[i]))) continue;
 
             var index = (i + 1).ToString();
             var hba = new HouseBaseAccess(Visi2Helper.HouseBasePath + Visi2Helper.UrlDecode(pathes[i]));
@@ -783,6 +787,21 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
         }
 
         InitElementListForce();
+    }
+
+    private bool IsMapElementPath(string relativePath)
+    {
+        var mapElements = (Hashtable)Session["MapElements"];
+        if (mapElements == null) return false;
+        var fullPath = Path.GetFullPath(Visi2Helper.HouseBasePath + relativePath);
+        foreach (List<string> list in mapElements.Values)
+        {
+            foreach (var entry in list)
+            {
+                if (string.Equals(Path.GetFullPath(entry.Split(';')[0]), fullPath, StringComparison.OrdinalIgnoreCase)) return true;
+            }
+        }
+        return false;
     }
 
     protected void ClickConfig(object sender, EventArgs e)
@@ -1484,6 +1503,7 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
     {
         var regex = new Regex(";");
         var pathes = regex.Split(Param1.Value);
+        if (!SecurityHelper.HasRight("Maps_Prg")) return;
         if (pathes.Length == 0) return;
 
         for (var i = 0; i < pathes.Length; i++)
@@ -1491,6 +1511,7 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
             if (string.IsNullOrEmpty(pathes[i])) continue;
 
             var path = Visi2Helper.UrlDecode(pathes[i]);
+            if (!IsMapElementPath(path)) continue;
 
             // Move node to TEMP, since device might be connected to mobile app
 
