@@ -257,11 +257,12 @@ public partial class Panels_Computer_Map_EditMap : PanelsComputerMap
         // --> Link1Button
         //===
 
+        if (!wasError)
         try
         {
             // The refresh interval is converted inline, so a non-numeric or blank value fails
-            // inside this try and reports the same numeric-data message. Reload still runs when an
-            // earlier field failed to parse, using 0 for that field.
+            // inside this try and reports the same numeric-data message. Reload is skipped when an
+            // earlier field failed to parse.
             Map.Reload(
                 TextBoxEntryName.Text,
                 TextBoxDescription.Text,
@@ -355,15 +356,20 @@ public partial class Panels_Computer_Map_EditMap : PanelsComputerMap
     }
 
     /// <summary>
-    /// Tree depopulation comes first; then the image info, the field values and finally the area
-    /// checkbox are filled.
+    /// Tree depopulation comes first; then the image info and, once per map, the field values and
+    /// finally the area checkbox are filled.
     /// </summary>
     protected void OnLoad(Object sender, EventArgs e)
     {
         Host.HouseExplorer.DepopulateTree();
         FillDivStockwerkMapInfoAndImage();
-        FillDataAndGui();
-        PopulateAreaVisibiltyCheckBox();
+        String mapId = Convert.ToString(Map.Id);
+        if (!mapId.Equals(ViewState["EditMapFilledId"]))
+        {
+            FillDataAndGui();
+            PopulateAreaVisibiltyCheckBox();
+            ViewState["EditMapFilledId"] = mapId;
+        }
     }
 
     /// <summary>
@@ -459,10 +465,10 @@ public partial class Panels_Computer_Map_EditMap : PanelsComputerMap
     }
 
     /// <summary>
-    /// The upload is first saved under the shared name map.&lt;ext&gt;. It is renamed to
+    /// The upload is first saved under overview.upload.&lt;ext&gt;. It is renamed to
     /// overview.map.&lt;ext&gt; and recorded in the DB only when the mode is offOverviewMapImage;
-    /// in any other mode the file stays as map.&lt;ext&gt;. File.Move throws if
-    /// overview.map.&lt;ext&gt; already exists.
+    /// in any other mode the file stays as overview.upload.&lt;ext&gt;. An existing
+    /// overview.map.&lt;ext&gt; is replaced.
     /// </summary>
     protected void ButtonUploadOverviewMapClicked(Object sender, EventArgs e)
     {
@@ -472,7 +478,7 @@ public partial class Panels_Computer_Map_EditMap : PanelsComputerMap
             if (extension == null)
                 return;
 
-            String path = String.Format("{0}/map.{1}", GetMapPath(), extension);
+            String path = String.Format("{0}/overview.upload.{1}", GetMapPath(), extension);
 
             OverviewMapUpload.SaveAs(path);
 
@@ -481,11 +487,13 @@ public partial class Panels_Computer_Map_EditMap : PanelsComputerMap
                 if (Map.OverviewMapMode == OverviewMapMode.offOverviewMapImage)
                 {
                     String file = String.Format("{0}/overview.map.{1}", GetMapPath(), extension);
+                    if (System.IO.File.Exists(file))
+                        System.IO.File.Delete(file);
                     System.IO.File.Move(path, file);
 
-                    // The path written to OverviewMapPath is built from map.<ext> on the web path,
-                    // not from the overview file name.
-                    path = String.Format("{0}/map.{1}", GetMapPathWeb(), extension);
+                    // The path written to OverviewMapPath is built from the overview file name on
+                    // the web path.
+                    path = String.Format("{0}/overview.map.{1}", GetMapPathWeb(), extension);
 
                     Host.DB.ExecuteNonQuery(
                         @"UPDATE altavioMapContainer 
@@ -519,8 +527,8 @@ public partial class Panels_Computer_Map_EditMap : PanelsComputerMap
     }
 
     /// <summary>
-    /// This method adds the zoom and view-mode list items on every call and does not clear them
-    /// first. Calling it twice duplicates the entries.
+    /// This method rebuilds the zoom list and adds the view-mode item only when it is missing, so
+    /// calling it twice does not duplicate the entries.
     /// </summary>
     private void FillDataAndGui()
     {
@@ -559,6 +567,7 @@ public partial class Panels_Computer_Map_EditMap : PanelsComputerMap
         // 0 = unzoomed
         // 1 = zooomed to 65%
         // 2 = zoom to an Object
+        ListBoxZoomMode.Items.Clear();
         ListItem zoomModeChoice01 = new ListItem(GetLanguageString("CONFIG_MAP_ZOOM_CHOICE_UNZOOMED"), "0");
         zoomModeChoice01.Attributes["title"] = GetLanguageString("CONFIG_MAP_ZOOM_CHOICE_UNZOOMED_DESC");
         ListBoxZoomMode.Items.Add(zoomModeChoice01);
@@ -641,7 +650,8 @@ public partial class Panels_Computer_Map_EditMap : PanelsComputerMap
         // 0 = local background image
         ListItem backgroundImageChoiceModeLocal = new ListItem(GetLanguageString("CONFIG_MAP_BACKGROUND_PANEL_CHOICE_LOCAL"), "0");
         backgroundImageChoiceModeLocal.Attributes["title"] = GetLanguageString("CONFIG_MAP_BACKGROUND_PANEL_CHOICE_LOCAL_DESC");
-        ListBoxViewMode.Items.Add(backgroundImageChoiceModeLocal);
+        if (ListBoxViewMode.Items.FindByValue("0") == null)
+            ListBoxViewMode.Items.Add(backgroundImageChoiceModeLocal);
 
         // Each mode sets all three checkboxes explicitly. A mode not listed leaves them as they
         // were.
