@@ -70,7 +70,7 @@ public partial class Panels_Computer_Map_PopUpGroup : PanelsBase
             indexes3.Add(list3);
         }
         // The lists are built before this check, but nothing is saved when the name is empty.
-        if (!String.IsNullOrEmpty(groupName))
+        if (Page.IsValid && !String.IsNullOrEmpty(groupName))
         {
             // serialize the lists
             string json0 = Json.Serialize(indexes0);
