@@ -16,7 +16,7 @@ public partial class Panels_Computer_Map_PopUpPlanBuyIntegrate : Visi2PageBase
         myVisi2Helper.SetShopParameter("NormalIntegrate", "True");
         // Writes to the console only when a console object exists, then returns the top window to
         // the topology tab.
-        String myAwayScript = "if(console)console.log('test');top.setTab('Topo', false);";
+        String myAwayScript = "if(typeof console !== 'undefined')console.log('test');top.setTab('Topo', false);";
         ScriptManager.RegisterStartupScript(this, GetType(), "popUpawayReloadTopo", myAwayScript, true);
     }
 
