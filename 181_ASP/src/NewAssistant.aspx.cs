@@ -940,6 +940,8 @@ public class Panels_Computer_FunctionWizards_NewAssistant : Visi2PageBase, IRequ
     public static string GetDropDownList(
         object objectA)
     {
+        // The page's right (System_Script_Edit) for the terminal; the free version's limit stays with the page.
+        SecurityHelper.CheckRight("System_Script_Edit");
         var jtoken1 = JObject.Parse(objectA.ToString());
         var jtoken2 = jtoken1["path"];
         var jtoken3 = jtoken1["varName"];
