@@ -73,7 +73,7 @@ public partial class Panels_Computer_Assistants_Processors_VisuProcessor : Visi2
 			TimerAutoPostBack.Enabled = false;
 			// The timer waits for the remaining seconds before the next postback, so it is
 			// switched off while the interval changes and then on again.
-			TimerAutoPostBack.Interval = int.Parse(remaining.ToString("000") + 1);
+			TimerAutoPostBack.Interval = (int)Math.Ceiling(remaining * 1000);
 			TimerAutoPostBack.Enabled = true;
 			CountDownLabel.Text = remaining.ToString("00.0");
 		}
