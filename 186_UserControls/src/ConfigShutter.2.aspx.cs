@@ -52,10 +52,6 @@ public partial class Panels_Computer_Assistants_SetStoren_ConfigShutter : System
 
     protected void Page_Unload(object sender, EventArgs e)
     {
-        if ((ConfigTabCommon != null) && (!ConfigTabCommon.SaveData()))
-        {
-            LiteraMessage.Text = this.ReInit();
-        }
     }
     // ------------------------------------------------------------------------
 
@@ -74,13 +70,12 @@ public partial class Panels_Computer_Assistants_SetStoren_ConfigShutter : System
     }
 
     /// <summary>
-    /// Applies the same enable rules as ReInit, but reads the type only from LiteralShutterType.
+    /// Applies the same enable rules as ReInit, reading the type from LiteralShutterType or ST.
     /// </summary>
     private void PostSaveData()
     {
-        // LiteralShutterType must hold the numeric shutter type here, because int.Parse throws on
-        // empty or non-numeric text.
-        ShutterType ShType = (ShutterType)int.Parse(LiteralShutterType.Text);
+        // An empty LiteralShutterType falls back to the stored type ST, as in ReInit.
+        ShutterType ShType = string.IsNullOrEmpty(LiteralShutterType.Text) ? (ShutterType)ST : (ShutterType)int.Parse(LiteralShutterType.Text);
         BoolClosePopUpOnUpStopDown.Enabled = !Utils.ContainsShutterType(ShType, ShutterType.Scene);
         BoolHeightEnabled.Enabled = !Utils.ContainsShutterType(ShType, ShutterType.ToL);
         // Visibility and tilt options need both a type that includes LL and UsedByRoom; manual and
