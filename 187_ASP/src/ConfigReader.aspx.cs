@@ -66,13 +66,13 @@ public partial class Panels_Computer_Assistants_SetReader_ConfigReader : Visi2Pa
 
     private static string GetReaderPath(string entryname)
     {
-        string readerPath = Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Reader", entryname);
+        string readerPath = Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Reader", entryname ?? string.Empty);
         string baseFolder = Path.GetFullPath(Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Reader"))
             .TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
         // The full-path check rejects entry names that resolve outside the Reader folder, such as
         // ".." segments or rooted paths; the trailing separator stops a sibling folder like
         // "ReaderX" from passing as a prefix match.
-        if (!Path.GetFullPath(readerPath).StartsWith(baseFolder, StringComparison.OrdinalIgnoreCase))
+        if (!(Path.GetFullPath(readerPath) + Path.DirectorySeparatorChar).StartsWith(baseFolder, StringComparison.OrdinalIgnoreCase))
         {
             throw new HttpException(400, "Invalid entry name.");
         }
