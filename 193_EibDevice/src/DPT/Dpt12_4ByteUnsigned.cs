@@ -80,12 +80,13 @@ namespace EibDevice.DPT
             if (!TestBytesArray(rawData.DataBytes))
                 throw new EibDptException(
                     "DataBytes array is outside of the range:  length(" + rawData.DataBytes.Length + ")  type: " + this);
-            // Reverses the caller's array in place, so the big-endian bus bytes read correctly
-            // with BitConverter on a little-endian machine; the same EibData then holds reversed
-            // bytes afterwards.
-            Array.Reverse(rawData.DataBytes);
+            // Reverses a copy of the caller's array, so the big-endian bus bytes read correctly
+            // with BitConverter on a little-endian machine; the caller's EibData keeps its
+            // original byte order.
+            byte[] bytes = (byte[])rawData.DataBytes.Clone();
+            Array.Reverse(bytes);
             // Example: bus bytes 00 00 01 2C become 2C 01 00 00, giving 300.
-            uint num = BitConverter.ToUInt32(rawData.DataBytes, 0);
+            uint num = BitConverter.ToUInt32(bytes, 0);
             if (!TestMinMax((object)num))
                 throw new EibDptException("value is outside of the range:  raw(" + num + ")  type: " + this);
             return (object)num;
