@@ -13,7 +13,7 @@ namespace EibDevice.DPT
     {
         public override int DptMainNumber
         {
-            get => 8;
+            get => 13;
         }
         public override int DptSubNumber
         {
