@@ -146,7 +146,7 @@ namespace EibDevice.DPT
             float data = rawData.DataBytes[0] / 2.55f;
 
             // returnType is compared by its runtime type, so a float only comes back when the
-            // caller passes a boxed float value; with null or any other type the truncated byte is
+            // caller passes a boxed float value; with null or any other type the rounded byte is
             // returned.
             if (returnType is float)
             {
@@ -162,9 +162,9 @@ namespace EibDevice.DPT
                 {
                     throw new EibDptException("value is outside of the range:  raw(" + data + ")  type: " + ToString());
                 }
-                // The cast truncates rather than rounds, so raw 128 returns 50 and raw 1 (0.392)
+                // The value is rounded before the cast, so raw 128 returns 50 and raw 1 (0.392)
                 // returns 0.
-                return (byte)data; //convert return to (byte)
+                return (byte)Math.Round(data, MidpointRounding.AwayFromZero); //convert return to (byte)
             }
         }
 
@@ -175,9 +175,9 @@ namespace EibDevice.DPT
             // class, no range check is made here.
             var value = (float)((dynamic)data * 2.55);
 
-            // The cast truncates: 50 gives 127.5 and then 127, 100 gives 255. Values outside 0 to
+            // The value is rounded: 50 gives 127.5 and then 128, 100 gives 255. Values outside 0 to
             // 100 do not raise an error here.
-            return new EibData() { DataBytes = new[] { (byte)(value) } };
+            return new EibData() { DataBytes = new[] { (byte)Math.Round(value, MidpointRounding.AwayFromZero) } };
         }
     }
 
