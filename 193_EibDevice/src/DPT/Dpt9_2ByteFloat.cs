@@ -156,6 +156,10 @@ namespace EibDevice.DPT
             // A negative value is stored as the 11-bit two's complement of its magnitude, using
             // XOR with 2047 and then adding one. This is the inverse of the subtraction of 2048 in
             // FromRawData.
+            if (exponent == 0)
+            {
+                sign = 0;
+            }
             if (sign > 0)
             {
                 exponent ^= (2048 - 1);
