@@ -55,7 +55,7 @@ public partial class Panels_Computer_Assistants_Positioning_Positions : Visi2Pag
             throw new DirectoryNotFoundException("Node not found");
 
         HBSensor.PositionData p = _hbSensor.ActPosition;
-        ScriptManager.RegisterStartupScript(this, GetType(), "setpath", "initParams(" + p.Latitude + ", " + p.Longitude +", '" + Visi2Helper.UrlEncode(_hbSensor.HouseBasePathRelative) + "');", true);
+        ScriptManager.RegisterStartupScript(this, GetType(), "setpath", "initParams(" + Convert.ToString(p.Latitude, System.Globalization.CultureInfo.InvariantCulture) + ", " + Convert.ToString(p.Longitude, System.Globalization.CultureInfo.InvariantCulture) +", '" + Visi2Helper.UrlEncode(_hbSensor.HouseBasePathRelative) + "');", true);
     }
 
     //--- Return data of historical positions for Google.maps ---
@@ -103,6 +103,14 @@ public partial class Panels_Computer_Assistants_Positioning_Positions : Visi2Pag
     protected void ButtonBack_OnClick(object sender, EventArgs e)
     {
         string ads = Request.QueryString["BackAds"];
+        Uri backUri;
+        // The pop-ups pass their own full address, so a relative address or one on this site's host
+        // is followed; anything else is ignored.
+        if (string.IsNullOrEmpty(ads) || ads.StartsWith("//") || ads.StartsWith("/\\") || ads.StartsWith("\\")
+            || !Uri.TryCreate(Request.Url, ads, out backUri)
+            || (backUri.Scheme != Uri.UriSchemeHttp && backUri.Scheme != Uri.UriSchemeHttps)
+            || !string.Equals(backUri.Host, Request.Url.Host, StringComparison.OrdinalIgnoreCase))
+            return;
         Response.Redirect(ads);
     }
 }
