@@ -136,11 +136,11 @@ namespace VIDEOCAPXLib
         void GetButtonAtPosition(POINT POINT, ref int pulButtonIndex);
         
         /// <summary>
-        /// lParam1 is passed by reference; pCmdObj receives an interface reference the caller then
+        /// lParam1 is passed by value; pCmdObj receives an interface reference the caller then
         /// holds.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
-        void GetCmdFromEvent(ref int lParam1, [MarshalAs(UnmanagedType.Interface)] ref IDvdCmd pCmdObj);
+        void GetCmdFromEvent(int lParam1, [MarshalAs(UnmanagedType.Interface)] ref IDvdCmd pCmdObj);
         
         [MethodImpl(MethodImplOptions.InternalCall)]
         void GetDefaultMenuLanguage(ref uint pLanguage);
