@@ -268,9 +268,9 @@ namespace Knx.EibnetIp.Types
 		{
 		    // initialize header & body
 		    m_eServiceType = SvcType.ServiceTypeDescriptionRequest;
-		    // This body defaults to the base CHpai while the others default to CIpv4Hpai.
-		    // ControlEndpoint therefore throws on a fresh object until an IPv4 HPAI is assigned.
-		    m_hpaiControlEndpoint = new CHpai();
+		    // This body defaults to CIpv4Hpai like the others, so ControlEndpoint works on a
+		    // fresh or parsed object until another HPAI type is assigned.
+		    m_hpaiControlEndpoint = new CIpv4Hpai();
 	    }
 
 	    #endregion // constructors and destructors
