@@ -16,9 +16,9 @@ namespace altaVio.Graphics {
                     byte sourceAlpha = sourceColor.A;
                     double h, s, v;
                     ColorCalculations.ColorToHSV(sourceColor, out h, out s, out v);
-                    // Adding 360 * hue before the modulo keeps h in 0 to 360 for hue down to -1;
-                    // for example h 300 with hue 0.25 gives (300 + 90) % 360 = 30.
-                    h = (float)((h + 360 * hue) % 360);
+                    // The modulo, taken again after adding 360, keeps h in 0 to 360 for a negative
+                    // shift too; for example h 300 with hue 0.25 gives (300 + 90) % 360 = 30.
+                    h = (float)(((h + 360 * hue) % 360 + 360) % 360);
                     sourceColor = ColorCalculations.ColorFromHSV(h, s, v);
                     // ColorFromHSV drops the alpha, so the alpha read before the conversion is put
                     // back here.
