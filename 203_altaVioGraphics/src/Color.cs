@@ -43,11 +43,13 @@ namespace altaVio.Graphics {
 
             // With the controller flag on, a brightness near zero would lose the hue, because
             // every RGB channel becomes 0. The colour is therefore built at full brightness so hue
-            // and saturation survive in the controller channels, and only the controller
-            // brightness is set to 0.
+            // and saturation survive in the controller channels; the controller brightness is then
+            // set to 0, and RGB and the HSV brightness follow it to black.
             if (hasAltaVioLogik && Math.Abs(value) < 0.01) {
                 this.SetFromHsv(hue, saturation, 1);
                 this._valuealtaVioLogik = 0;
+                this.CalculateRgbvToRgb();
+                this._value = value;
             }
             else {
                 this.SetFromHsv(hue, saturation, value);
@@ -63,6 +65,7 @@ namespace altaVio.Graphics {
         }
 
         public Color(string color) {
+            this._alpha = 255;
             this.SetFromRgbHexString(color);
         }
 
@@ -276,15 +279,10 @@ namespace altaVio.Graphics {
         // !!! Wenn Equals überschrieben wird muss auch GetHashCode überschrieben werden !!!
         public override int GetHashCode() {
             unchecked {
-                // The hash mixes every field, including alpha, HSV and the controller values, with
-                // the factor 397, and the unchecked block lets the multiplications overflow
-                // without an exception.
-                return ((((((((((this._red.GetHashCode() * 397 ^ this._green.GetHashCode()) * 397
-                    ^ this._blue.GetHashCode()) * 397 ^ this._alpha.GetHashCode()) * 397
-                    ^ this._hasaltaVioLogik.GetHashCode()) * 397 ^ this._redaltaVioLogik.GetHashCode()) * 397
-                    ^ this._greenaltaVioLogik.GetHashCode()) * 397 ^ this._bluealtaVioLogik.GetHashCode()) * 397
-                    ^ this._valuealtaVioLogik.GetHashCode()) * 397 ^ this._hue.GetHashCode()) * 397
-                    ^ this._saturation.GetHashCode()) * 397 ^ this._value.GetHashCode();
+                // The hash mixes the same fields that Equals compares, with the factor 397, and the
+                // unchecked block lets the multiplications overflow without an exception.
+                return (this._red.GetHashCode() * 397 ^ this._green.GetHashCode()) * 397
+                    ^ this._blue.GetHashCode();
             }
         }
 
