@@ -14,6 +14,7 @@ namespace altaVio.Graphics
         private int _dimCountGreen;
         private int _dimCountBlue;
         private int _dimDistCount;
+        private float _dimDivisor = 1f;
         private Color _newColor;
 
         private float _actualValueRed;
@@ -63,9 +64,10 @@ namespace altaVio.Graphics
             // GetNextColor call then returns the target and ends the fade.
             if (maxDifference != 0)
             {
-                _dimCountRed = (newColor.Red - oldColor.Red) / (maxDifference) * divideColorBy;
-                _dimCountGreen = (newColor.Green - oldColor.Green) / (maxDifference) * divideColorBy;
-                _dimCountBlue = (newColor.Blue - oldColor.Blue) / (maxDifference) * divideColorBy;
+                _dimDivisor = maxDifference;
+                _dimCountRed = (newColor.Red - oldColor.Red) * divideColorBy;
+                _dimCountGreen = (newColor.Green - oldColor.Green) * divideColorBy;
+                _dimCountBlue = (newColor.Blue - oldColor.Blue) * divideColorBy;
             }
             else
             {
@@ -87,9 +89,9 @@ namespace altaVio.Graphics
 
         public Color GetNextColor()
         {
-            _actualValueRed += _dimCountRed;
-            _actualValueGreen += _dimCountGreen;
-            _actualValueBlue += _dimCountBlue;
+            _actualValueRed += _dimCountRed / _dimDivisor;
+            _actualValueGreen += _dimCountGreen / _dimDivisor;
+            _actualValueBlue += _dimCountBlue / _dimDivisor;
 
             // The last tick snaps to the target colour. Rounding in the per-step deltas therefore
             // can't leave the fade short of or past the target.
