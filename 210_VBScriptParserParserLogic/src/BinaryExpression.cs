@@ -126,9 +126,11 @@ namespace VBScriptParser.ParserLogic
             {
                 retval.AggregateResult(Left.CheckSemantic(whiteList, blackList));
             }
-            // Right is assumed never to be null here, since every grammar rule supplies a right
-            // operand.
-            retval.AggregateResult(Right.CheckSemantic(whiteList, blackList));
+            // Right can be null when AddElement replaced it with a token that is not an expression.
+            if (Right != null)
+            {
+                retval.AggregateResult(Right.CheckSemantic(whiteList, blackList));
+            }
             return retval.AggregateResult(base.CheckSemantic(whiteList, blackList));
         }
 
