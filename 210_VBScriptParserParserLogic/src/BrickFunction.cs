@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.Runtime.Serialization;
 using bsn.GoldParser.Semantic;
 
@@ -136,10 +137,10 @@ namespace VBScriptParser.ParserLogic
                         else
                         {
                             Double @double;
-                            // Double.TryParse uses the current culture, so how a decimal is
-                            // printed depends on the machine locale.
-                            if (Double.TryParse(expression.ToString(), out @double))
-                                result += " " + @double + ",";
+                            // Decimals are parsed and printed with the invariant culture, so the
+                            // output does not depend on the machine locale.
+                            if (Double.TryParse(expression.ToString(), NumberStyles.Float | NumberStyles.AllowThousands, CultureInfo.InvariantCulture, out @double))
+                                result += " " + @double.ToString(CultureInfo.InvariantCulture) + ",";
                             else
                             {
                                 bool boolExpr;
