@@ -16,9 +16,9 @@ namespace VBScriptParser.ParserLogic
 
         public FloatLiteral(string value)
         {
-            // double.Parse throws on text that does not parse and reads it with the current
+            // double.Parse throws on text that does not parse and reads it with the invariant
             // culture.
-            _value = double.Parse(value);
+            _value = double.Parse(value, CultureInfo.InvariantCulture);
         }
 
         public override string ToString()
