@@ -148,10 +148,12 @@ namespace VBScriptParser.ParserLogic
             if (IsTokenTheSame(this, id))
                 return this;
 
-            // ToExpression is never tested here, so an id inside the To bound is not found by this
-            // search.
+            // ToExpression is tested right after the start expression.
             if (IsTokenTheSame(Expression, id))
                 return Expression;
+
+            if (IsTokenTheSame(ToExpression, id))
+                return ToExpression;
 
             if (IsTokenTheSame(Ident, id))
                 return Ident;
@@ -164,6 +166,9 @@ namespace VBScriptParser.ParserLogic
 
             if (Expression?.FindToken(id) != null)
                 return Expression.FindToken(id);
+
+            if (ToExpression?.FindToken(id) != null)
+                return ToExpression.FindToken(id);
 
             if (Ident?.FindToken(id) != null)
                 return Ident.FindToken(id);
