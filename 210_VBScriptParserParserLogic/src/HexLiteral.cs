@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using bsn.GoldParser.Semantic;
 using System.Runtime.Serialization;
+using System.Globalization;
 
 namespace VBScriptParser.ParserLogic
 {
@@ -16,15 +17,15 @@ namespace VBScriptParser.ParserLogic
 
         public HexLiteral(string value)
         {
-            // Parses as decimal text, so the token value must already be in decimal digits; digits
-            // A to F make it throw.
-            _value = int.Parse(value);
+            // Parses the hex digits after the optional "&H" prefix, ignoring a trailing "&".
+            string digits = value.StartsWith("&H", StringComparison.OrdinalIgnoreCase) ? value.Substring(2) : value;
+            _value = int.Parse(digits.TrimEnd('&'), NumberStyles.HexNumber, CultureInfo.InvariantCulture);
         }
 
         public override string ToString()
         {
-            // Writes the value back in uppercase hex without a prefix, e.g. 255 becomes "FF".
-            return _value.ToString("X");
+            // Writes the value back in uppercase hex with the "&H" prefix, e.g. 255 becomes "&HFF".
+            return "&H" + _value.ToString("X");
         }
 
         public override CheckResult CheckSemantic(List<string> whiteList, List<string> blackList)
