@@ -56,7 +56,7 @@ namespace VBScriptParser.ParserLogic
             {
                 // Otherwise the comment is handed to the body sequence, positioned relative to its
                 // first statement.
-                trues.AddElement(TrueBlocks.FirstOrDefault(), OptionalComment);
+                trues.AddElement(TrueBlocks.FirstOrDefault(), commentOptional);
             }
 
         }
@@ -90,9 +90,8 @@ namespace VBScriptParser.ParserLogic
                             elseIfStmt = elseIfStmt.ElseStatement;
                         }
 
-                        // The walk stops at the first else node with an empty body, so any later
-                        // ElseIf branches are not printed.
-                        if (!elseIfStmt.FalseBlocks.Any())
+                        // A last else node with no condition and an empty body is not printed.
+                        if (!elseIfStmt.FalseBlocks.Any() && elseIfStmt.Expression == null && elseIfStmt.ElseStatement == null)
                         {
                             break;
                         }
@@ -117,7 +116,7 @@ namespace VBScriptParser.ParserLogic
                 }
                 // FalseStatement is printed only inside the TrueBlocks check, so it is skipped
                 // when TrueBlocks is null.
-                if (FalseStatement != null)
+                if (FalseStatement != null && FalseStatement.HasValue)
                 {
                     blocks += "ELSE";
                     blocks += FalseStatement.HasValue ? " " + FalseStatement.Value?.ToString() : string.Empty;
