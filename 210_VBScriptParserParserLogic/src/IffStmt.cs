@@ -66,7 +66,7 @@ namespace VBScriptParser.ParserLogic
         public override string ToString()
         {
             // Always prints with the IFF keyword, even when the source used IIF.
-            return "IFF ( " + Expression?.ToString() + " " + CompareExpression?.ToString() + BinaryOperator?.ToString() + " , " + Trues?.ToString() + " , " + Falses?.ToString() + " ) ";
+            return "IFF ( " + (FunctionId != null ? FunctionId.ToString() + " ( " + FunctionexExpression?.ToString() + " ) " : "") + Expression?.ToString() + " " + CompareExpression?.ToString() + BinaryOperator?.ToString() + " , " + Trues?.ToString() + " , " + Falses?.ToString() + " ) ";
         }
 
         public override CheckResult CheckSemantic(List<string> whiteList, List<string> blackList)
