@@ -63,18 +63,17 @@ namespace VBScriptParser.ParserLogic
                 case 1:
                     return BeginningLoopType.Value + Environment.NewLine + temp + " LOOP" + Environment.NewLine;
                 case 2:
-                    // No space is added between the keyword and the condition, so the expression's
-                    // own text must supply the separation.
-                    return BeginningLoopType.Value + Expression + Environment.NewLine + temp + " WEND" + Environment.NewLine;
+                    // A space separates the keyword from the condition.
+                    return BeginningLoopType.Value + " " + Expression + Environment.NewLine + temp + " WEND" + Environment.NewLine;
                 case 3:
                     // Needs EndCondition set; in this form it is the While or Until keyword after
                     // Loop.
                     return BeginningLoopType.Value + Environment.NewLine + temp +
                           " LOOP " + EndCondition.Value + " " + Expression + Environment.NewLine;
                 default:
-                    // The condition is written after the line break that follows the keywords,
-                    // ahead of the body.
-                    return BeginningLoopType.Value + EndCondition.Value + Environment.NewLine + Expression +
+                    // The condition is written on the same line as the keywords, ahead of the
+                    // body.
+                    return BeginningLoopType.Value + " " + EndCondition.Value + " " + Expression + Environment.NewLine +
                         temp + " LOOP" + Environment.NewLine;
             }
         }
