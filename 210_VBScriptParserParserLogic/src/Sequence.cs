@@ -67,15 +67,20 @@ namespace VBScriptParser.ParserLogic
 
         /// <summary>
         /// Removal copies the following node's item and link into the matching node. If the match
-        /// is the last node, its item becomes null, which enumeration then skips for non-expression
-        /// lists.
+        /// is the last node, it is unlinked from the node before it; only a lone head node has its
+        /// item set to null, which enumeration then skips for non-expression lists.
         /// </summary>
         public override void RemoveElement(VBToken token)
         {
-            for (Sequence<T> node = this; node != null; node = node.next)
+            for (Sequence<T> prev = null, node = this; node != null; prev = node, node = node.next)
             {
                 if (node.item == token)
                 {
+                    if (node.next == null && prev != null)
+                    {
+                        prev.next = null;
+                        break;
+                    }
                     node.item = node.next == null ? null : node.next.item;
                     node.next = node.next != null ? node.next.next : null;
                 }
@@ -110,13 +115,12 @@ namespace VBScriptParser.ParserLogic
 
         public void ReplaceToken(VBToken replaceToken)
         {
-            // Only nodes after the head are checked, so a matching item in the head node is never
-            // replaced.
+            // Every node is checked, including the head, and the first matching item is replaced.
             for (Sequence<T> node = this; node != null; node = node.next)
             {
-                if (node.next != null && IsTokenTheSame(node.next.item, replaceToken))
+                if (node.item != null && IsTokenTheSame(node.item, replaceToken))
                 {
-                    node.next.item = (T) replaceToken;
+                    node.item = (T) replaceToken;
                     break;
                 }
             }
