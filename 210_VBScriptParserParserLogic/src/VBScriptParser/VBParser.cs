@@ -40,6 +40,7 @@ namespace VBScriptParser
                 {
                     // An initialization failure is returned as text rather than thrown, and
                     // callers treat any non-blank text as failure.
+                    _grammar = null;
                     Console.Write(e.Message);
                     return e.Message;
                 }
