@@ -982,8 +982,8 @@ namespace HouseBaseData.Actors
             string actPlayingImageHash = this.ActPlayingImageHash;
 
             // For a URI the string is replaced by the downloaded image re-encoded in its own raw
-            // format as base64. If the download or decode fails, the exception is swallowed and
-            // the hash below is taken over whatever the string holds at that point.
+            // format as base64. If the download or decode fails, an empty pair is returned, as
+            // for a blank image.
             if (TypeChecker.IsUri(image))
             {
                 try
@@ -1006,6 +1006,7 @@ namespace HouseBaseData.Actors
                 catch (Exception ex)
                 {
                     string message = ex.Message;
+                    return new KeyValuePair<string, string>();
                 }
             }
 
