@@ -296,7 +296,7 @@ namespace HouseBaseData.Controls.CloudGateways
             set;
         }
 
-        public new string EntryName() => "Meteo_" + base.EntryName();
+        public new string EntryName() => "Meter_" + base.EntryName();
 
         public override string ToString() => "Meteo " + base.ToString();
     }
