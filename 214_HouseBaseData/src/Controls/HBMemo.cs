@@ -106,13 +106,14 @@ namespace HouseBaseData.Controls
             {
                 if (!string.IsNullOrWhiteSpace(newMemoryName))
                 {
-                    AddMemory(newMemoryName, value);
+                    if (!AddMemory(newMemoryName, value)) return false;
                     RemoveMemory(memoryName);
                 }
                 else
                 {
                     newMemory.WriteText(memoryName, value);
                 }
+                return true;
             }
             return false;
         }
