@@ -327,9 +327,8 @@ namespace HouseBaseData.Controls
                                 + "=" + scene.ColorTemperature + Environment.NewLine;
                     }
                 }
-                // Strips the final newline. An empty list makes LastIndexOf return -1, and
-                // Substring then throws.
-                line = line.Substring(0, line.LastIndexOf(Environment.NewLine, StringComparison.Ordinal));
+                // Strips the final newline. An empty list is written as empty text.
+                line = line.Length == 0 ? line : line.Substring(0, line.LastIndexOf(Environment.NewLine, StringComparison.Ordinal));
                 WriteText("DimmerValues", line);
             }
         }
@@ -397,8 +396,8 @@ namespace HouseBaseData.Controls
                 {
                     line += scene.Name + "=" + (scene.IsOn ? "1" : "0") + Environment.NewLine;
                 }
-                // As with dimmers, an empty list makes LastIndexOf return -1 and Remove throws.
-                line = line.Remove(line.LastIndexOf(Environment.NewLine, StringComparison.InvariantCulture));
+                // As with dimmers, an empty list is written as empty text.
+                line = line.Length == 0 ? line : line.Remove(line.LastIndexOf(Environment.NewLine, StringComparison.InvariantCulture));
                 WriteText("RelaisValues", line);
             }
         }
@@ -446,8 +445,8 @@ namespace HouseBaseData.Controls
                 {
                     line += scene.Name + "=" + scene.Height + "=" + scene.Blinds + Environment.NewLine;
                 }
-                // An empty list throws here as well, because LastIndexOf returns -1.
-                line = line.Substring(0, line.LastIndexOf(Environment.NewLine, StringComparison.Ordinal));
+                // An empty list is written as empty text here as well.
+                line = line.Length == 0 ? line : line.Substring(0, line.LastIndexOf(Environment.NewLine, StringComparison.Ordinal));
                 WriteText("ShutterValues", line);
             }
         }
@@ -596,9 +595,8 @@ namespace HouseBaseData.Controls
             {
                 //remove the line
                 string line = match.Value;
-                // Replace removes every identical copy of that line text, not only the matched
-                // one.
-                attr = attr.Replace(line, string.Empty);
+                // Only the matched line is removed.
+                attr = attr.Remove(match.Index, match.Length);
                 WriteText(attribute, attr);
             }
             // read lines and remove empty lines
