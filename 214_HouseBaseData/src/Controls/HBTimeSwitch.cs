@@ -390,7 +390,7 @@ namespace HouseBaseData.Controls
                     dateTime = dateTime.AddDays(1);
                     // Past the end of the range the search jumps to 1 January of next year, then
                     // on to the from day unless the range starts on day 1.
-                    if (to < dateTime.DayOfYear)
+                    if (to < dateTime.DayOfYear && to >= from)
                     {
                         dateTime = new DateTime(dateTime.Year + 1, 1, 1);
                         if (from != 1)
@@ -1138,9 +1138,8 @@ namespace HouseBaseData.Controls
                 }
                 set
                 {
-                    // float.Parse uses the current culture, so the decimal separator of the
-                    // percentage must match it.
-                    TimeOn = ConvertPercentageToFormattedTime(float.Parse(value));
+                    // float.Parse uses the invariant culture, matching the getter's formatting.
+                    TimeOn = ConvertPercentageToFormattedTime(float.Parse(value, CultureInfo.InvariantCulture));
                 }
             }
 
@@ -1152,7 +1151,7 @@ namespace HouseBaseData.Controls
                 }
                 set
                 {
-                    TimeOff = ConvertPercentageToFormattedTime(float.Parse(value));
+                    TimeOff = ConvertPercentageToFormattedTime(float.Parse(value, CultureInfo.InvariantCulture));
                 }
             }
 
