@@ -97,9 +97,9 @@ namespace HouseBaseData.Controls
 			string sunRiseTimes = source.Substring(0, source.IndexOf(";", StringComparison.Ordinal));
 			string sunSetTimes = source.Substring(source.IndexOf(";", StringComparison.Ordinal) + 1);
 
-			// DateTime.Parse uses the current culture, so it must accept the "dd.MM.yyyy HH:mm:ss"
-			// text that SetSunRiseSetTimes writes.
-			return new KeyValuePair<DateTime, DateTime>(DateTime.Parse(sunRiseTimes), DateTime.Parse(sunSetTimes));
+			// The text is parsed with the same "dd.MM.yyyy HH:mm:ss" format that SetSunRiseSetTimes
+			// writes.
+			return new KeyValuePair<DateTime, DateTime>(DateTime.ParseExact(sunRiseTimes, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture), DateTime.ParseExact(sunSetTimes, "dd.MM.yyyy HH:mm:ss", System.Globalization.CultureInfo.CurrentCulture));
 		}
 
 		public static void SetSunRiseSetTimes(int sunRiseInMinutes, int sunSetInMinutes, string houseBaseRoot = null)
