@@ -1,6 +1,7 @@
 using HouseBaseData.Interface;
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 
@@ -347,7 +348,15 @@ namespace HouseBaseData.Controls
             double snoozeTime = Snooze;
             if (snoozeTime > 0 && countdown <= 0)
             {
-                snoozeTime = Math.Max(0, (snoozeTime * 60 - loopTime) / 60);
+                double snoozeSeconds;
+                if (!double.TryParse(ReadText("SnoozeSeconds"), NumberStyles.Float, CultureInfo.InvariantCulture, out snoozeSeconds)
+                    || Math.Round(snoozeSeconds / 60, MidpointRounding.AwayFromZero) != snoozeTime)
+                {
+                    snoozeSeconds = snoozeTime * 60;
+                }
+                snoozeSeconds = Math.Max(0, snoozeSeconds - loopTime);
+                WriteText("SnoozeSeconds", snoozeSeconds.ToString("R", CultureInfo.InvariantCulture));
+                snoozeTime = snoozeSeconds / 60;
                 Snooze =(int) Math.Round(snoozeTime, MidpointRounding.AwayFromZero);
                 return snoozeTime;
             }
