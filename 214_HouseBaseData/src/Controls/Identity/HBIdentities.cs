@@ -185,8 +185,8 @@ namespace HouseBaseData.Controls.Identity
         //Removes a HouseBaseIdentity(HBI) by hbi name
         public static void RemoveIdentity(string identity)
         {
-            // This looks one level above the "Identities" folder that AddNewIdentity writes into.
-            var removingIdentity = new HBIdentity(new HBIdentities().GetSubNode(identity).HouseBasePath);
+            // This looks in the "Identities" folder that AddNewIdentity writes into.
+            var removingIdentity = new HBIdentity(new HBIdentities().GetSubNode("Identities").GetSubNode(identity).HouseBasePath);
             if (removingIdentity.Exists()) removingIdentity.Delete();
         }
 
