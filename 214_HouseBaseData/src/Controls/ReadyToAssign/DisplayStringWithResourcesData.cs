@@ -81,6 +81,7 @@ namespace HouseBaseData.Controls.ReadyToAssign
                 {
                     if (Parameters != null)
                     {
+                        Object[] formatParameters = (Object[])Parameters.Clone();
                         for (int i = 0; i < Parameters.Length; i++)
                         {
                             Object param = Parameters[i];
@@ -88,19 +89,19 @@ namespace HouseBaseData.Controls.ReadyToAssign
                             {
                                 // A parameter that itself names a resource, e.g. "on" looked up as
                                 // "READY_TO_ASSIGN_TEXT_ON", is replaced by its translation. The
-                                // replacement is written back into Parameters, so later calls see
-                                // translated text.
+                                // replacement goes into a copy, so Parameters keeps its original
+                                // values.
                                 String paramResourceText = resourceManager.GetString("READY_TO_ASSIGN_TEXT_" + param.ToString().ToUpper());
                                 if (paramResourceText != null)
                                 {
-                                    Parameters[i] = paramResourceText;
+                                    formatParameters[i] = paramResourceText;
                                 }
                             }
                         }
                             
                         // A format item in the resource above the parameter count makes
                         // String.Format throw. The catch below rewraps that.
-                        return String.Format(resourceText, Parameters);
+                        return String.Format(resourceText, formatParameters);
                     }
                     else
                     {
