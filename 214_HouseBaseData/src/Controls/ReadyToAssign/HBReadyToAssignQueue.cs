@@ -136,6 +136,7 @@ namespace HouseBaseData.Controls.ReadyToAssign
                 }
             }
 
+            bool isNew = hbReadyToAssignDevice == null;
             if (hbReadyToAssignDevice == null)
             {
                 // Only a new entry gets FirstSeen, so merging keeps the original discovery time.
@@ -143,6 +144,7 @@ namespace HouseBaseData.Controls.ReadyToAssign
                 hbReadyToAssignDevice.MakePath();
                 hbReadyToAssignDevice.FirstSeen = DateTime.UtcNow;
                 hbReadyToAssignDevice.DeviceId = deviceId;
+                ReadyToAssignLastInsert = DateTime.Now;
             }
 
             // Every field is overwritten on merge, including optional ones, so passing null clears
@@ -174,9 +176,9 @@ namespace HouseBaseData.Controls.ReadyToAssign
                 }
             }
 
-            // The counter goes up on every visible call, merges included, so it can run ahead of
-            // the real count until UpdateCounter rescans.
-            if (!hbReadyToAssignDevice.IsHiddenBySystem)
+            // The counter goes up only for new visible entries; UpdateCounter rescans to correct
+            // any drift.
+            if (isNew && !hbReadyToAssignDevice.IsHiddenBySystem)
                 ReadyToAssignCounter++;
 
             return hbReadyToAssignDevice;
