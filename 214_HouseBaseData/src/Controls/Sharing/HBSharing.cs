@@ -58,7 +58,7 @@ namespace HouseBaseData.Controls.Sharing
             if (ele == null)
             {
                 var node = HBNode.GetNode(hbType).GetSubNode(entryName);
-                if (node.Exists() && IsNodeWithinHouseBaseRoot)
+                if (node.Exists() && node.IsNodeWithinHouseBaseRoot)
                     ele = new ShareElement(node, defaultValue);
             }
 
