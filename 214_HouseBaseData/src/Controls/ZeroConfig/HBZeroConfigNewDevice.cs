@@ -454,10 +454,10 @@ namespace HouseBaseData.Controls.ZeroConfig
             try
             {
                 HouseBaseNode instance = InstantiateFromTemplate(input, finalDirectory, desc);
-                instance.WriteText("QueuedDeviceId", this.Interface);
+                instance.WriteText("QueuedDeviceId", this.DeviceIdString);
                 // Every parameter file is copied flat into the new instance with overwrite set. A
                 // parameter therefore replaces a template file that has the same name.
-                foreach (var parameterFile in Directory.GetFiles(this.ParametersPath, "*.*"))
+                foreach (var parameterFile in Directory.Exists(this.ParametersPath) ? Directory.GetFiles(this.ParametersPath, "*.*") : new string[0])
                 {
                     File.Copy(parameterFile, Path.Combine(instance.HouseBasePath, Path.GetFileName(parameterFile)), true);
                 }
