@@ -607,9 +607,9 @@ namespace HouseBaseData
                         HBNetworkDevice knownDevice = HBNetworkDevice.GetHbNetworkDevicePerMac(mac);
                         AddressMAC = mac.ToString();
 
-                        // GetHbNetworkDevicePerMac may return null. Then this line throws,
-                        // although AddressMAC was already written.
-                        if (knownDevice.GetActualIpV4() != null)
+                        // GetHbNetworkDevicePerMac may return null. Then the IP stays as it is
+                        // and the call reports failure.
+                        if (knownDevice != null && knownDevice.GetActualIpV4() != null)
                         {
                             AddressIP = knownDevice.GetActualIpV4().ToString();
                             retVal = true;
