@@ -1427,9 +1427,10 @@ namespace HouseBaseData
       /// <summary> Creates the path of the node type, if this path does not extsts </summary>
       public static void CreateHouseBaseTypePathIfNonExisting(HouseBaseType housebaseType)
       {
-         if (!new HBNode(GetNodePath(housebaseType)).Exists())
+         HBNode node = GetNode(housebaseType);
+         if (node != null && !node.Exists())
          {
-            new HBNode(GetNodePath(housebaseType)).MakePath();
+            node.MakePath();
          }
       }
 
@@ -1621,7 +1622,10 @@ namespace HouseBaseData
                // Removing the consumed tag and message from the text is what ends the loop.
                // Whatever remains after all tags are removed becomes the default entry under the
                // empty key.
-               text = text.Replace("[!" + twoLetterLanguage + "]" + message, string.Empty);
+               string remaining = text.Replace("[!" + twoLetterLanguage + "]" + message, string.Empty);
+               if (remaining == text)
+                  break;
+               text = remaining;
                retVal[twoLetterLanguage.ToLower()] = message.Trim();
             }
             // the default return is without specified language [!de]Allee[!en]Room... will return "Allee"
