@@ -10,10 +10,10 @@ namespace HouseBaseData.Helper.Extensions
     public class IPAddressExtended : IPAddress
     {
         /// <summary>
-        /// The \b anchors let the pattern match an address embedded in longer text, and each octet
+        /// The ^ and $ anchors require the whole text to be one address, and each octet
         /// alternative allows only 0 to 255.
         /// </summary>
-        public static string IpV4RegexPattern = @"\b(([01]?\d?\d|2[0-4]\d|25[0-5])\.){3}([01]?\d?\d|2[0-4]\d|25[0-5])\b";
+        public static string IpV4RegexPattern = @"^(([01]?\d?\d|2[0-4]\d|25[0-5])\.){3}([01]?\d?\d|2[0-4]\d|25[0-5])$";
         static Regex IpV4Regex = new Regex(IpV4RegexPattern, RegexOptions.Compiled);
 
         public IPAddressExtended(long newAddress) : base(newAddress) { }
