@@ -48,7 +48,7 @@ namespace HouseBaseData.Helper
                     continue;
                 }
 
-                if (data[index] >= 0xE0 && data[index] <= 0xF0 && data[index + 1] >= 0x80 && data[index + 1] < 0xC0 && data[index + 2] >= 0x80 && data[index + 2] < 0xC0)
+                if (data[index] >= 0xE0 && data[index] <= 0xEF && data[index + 1] >= 0x80 && data[index + 1] < 0xC0 && data[index + 2] >= 0x80 && data[index + 2] < 0xC0)
                 {
                     index += 3;
                     result = true;
