@@ -242,10 +242,9 @@ namespace HouseBaseData
         [MethodImpl(MethodImplOptions.NoInlining)]
         public float ReadFloatText(string propName, float defaultValue)
         {
-            // The default is written in invariant form but float.TryParse uses the current
-            // culture, so under a comma-decimal culture a missing file can parse to a different
-            // value than the default, for example "1.5" read as 15.
-            var result = ReadText(propName, defaultValue.ToString(CultureInfo.InvariantCulture));
+            // The default is formatted with the current culture, as float.TryParse uses, so a
+            // missing file parses back to the default value.
+            var result = ReadText(propName, defaultValue.ToString(CultureInfo.CurrentCulture));
             float parsedResult;
             var intValue = float.TryParse(result, out parsedResult) ? parsedResult : defaultValue;
             return intValue;
@@ -556,8 +555,8 @@ namespace HouseBaseData
         {
             var resultDict = new Dictionary<string, string>();
             // Unknown and None are filtered here because GetNode returns null for them. Other
-            // types whose folder is missing still make Directory.GetDirectories throw.
-            if(houseBaseType != HouseBaseType.Unknown && houseBaseType != HouseBaseType.None)
+            // types whose folder is missing give an empty result.
+            if(houseBaseType != HouseBaseType.Unknown && houseBaseType != HouseBaseType.None && !string.IsNullOrEmpty(GetNodePath(houseBaseType)))
                 AddAllNodeChildrenInDict(GetNode(houseBaseType), resultDict);
             return resultDict;            
         }
@@ -618,7 +617,7 @@ namespace HouseBaseData
         {
             var resultDict = new Dictionary<string, string>();
             // Iterates every enum value, including Unknown and None, which give empty results; an
-            // enum member with a missing folder makes the whole call throw.
+            // enum member with a missing folder also gives an empty result.
             foreach (HouseBaseType type in System.Enum.GetValues(typeof(HouseBaseType)))
             {
                 var groupsForType = GetAllGroupsForType(type);
