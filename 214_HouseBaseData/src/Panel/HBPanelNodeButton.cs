@@ -283,8 +283,8 @@ namespace HouseBaseData.Panel
             ListItemCollection ret = new ListItemCollection();
             ret.Add(new ListItem(Alarm + " " + Armed, "AlarmZoneSet %device%, \"S1\", \"\""));
             ret.Add(new ListItem(Alarm + " " + Unarmed, "AlarmZoneSet %device%, \"R0\", \"\""));
-            ret.Add(new ListItem(Alarm + " " + Armed + "(" + PressedWhenArmed + ")", "AlarmZoneSet %device%, \"R1\", \"\" | AlarmZoneStatusIs (%device,\"1\")"));
-            ret.Add(new ListItem(Alarm + " " + Armed + "(" + PressedWhenAlarm + ")", "AlarmZoneSet %device%, \"AA\", \"\" |  AlarmZoneStatusIs (%device,\"4\")"));
+            ret.Add(new ListItem(Alarm + " " + Armed + "(" + PressedWhenArmed + ")", "AlarmZoneSet %device%, \"R1\", \"\" | AlarmZoneStatusIs (%device%,\"1\")"));
+            ret.Add(new ListItem(Alarm + " " + Armed + "(" + PressedWhenAlarm + ")", "AlarmZoneSet %device%, \"AA\", \"\" |  AlarmZoneStatusIs (%device%,\"4\")"));
             ret.Add(new ListItem(Alarm + " " + Off, "AlarmZoneSet %device%, \"H0\", \"\""));
             ret.Add(new ListItem(Alarm + " " + Reset + " " + Armed, "AlarmZoneSet %device%, \"R1\", \"\""));
             ret.Add(new ListItem(Alarm + " " + Reset + " " + Unarmed, "AlarmZoneSet %device%, \"R0\", \" \""));
@@ -315,7 +315,7 @@ namespace HouseBaseData.Panel
             ret.Add(new ListItem(On + " " + LastValue + "(" + PressedWhenOn + ")", "ToggleDimmerX  %device% , %speed% |GetDimmerValue(%device%)>0"));
             ret.Add(new ListItem(On + "100%(" + PressedWhenOn + ")", "SetDimmerValue %device%,255,%speed% |GetDimmerValue(%device%)>0"));
             ret.Add(new ListItem(On + "100%(" + PressedWhenFullOn + ")", "SetDimmerValue %device%,255,%speed% |GetDimmerValue(%device%)>250"));
-            ret.Add(new ListItem(Off + "(" + PressedNot + ")", "DimmerOff %device%,%speed% GetDimmerValue(%device%)=-1"));
+            ret.Add(new ListItem(Off + "(" + PressedNot + ")", "DimmerOff %device%,%speed%|GetDimmerValue(%device%)=-1"));
             ret.Add(new ListItem(Off + "(" + PressedWhenOff + ")", "DimmerOff %device%,%speed%|GetDimmerValue(%device%)=0"));
             ret.Add(new ListItem(On + "/" + Off + "(" + PressedWhenOn + ")", "ToggleDimmerX %device%,%speed%|GetDimmerValue(%device%)>1"));
             ret.Add(new ListItem(On + "/" + Off + " 100%(" + PressedWhenOn + ")", "ToggleDimmer %device%,0,255,%speed%|GetdimmerValue(%device%)>1"));
