@@ -229,11 +229,20 @@ namespace HouseBaseData.Sensors
                 double myLockTimeInSec = LockTimeInSec;
                 myLockTimeInSec -= DateTime.Now.Subtract(_lastRun).TotalMilliseconds/1000;
                 if (myLockTimeInSec < 0) myLockTimeInSec = 0;
-                // Changes of 0.1 s or less are not written, which limits file writes when called
-                // frequently.
+                // Changes of 0.1 s or less are not written yet and keep counting from the last
+                // write, which limits file writes when called frequently.
                 if (Math.Abs(LockTimeInSec - myLockTimeInSec) > 0.1)
+                {
                     LockTimeInSec = (float)myLockTimeInSec;
-                _lastRun = DateTime.Now;
+                    _lastRun = DateTime.Now;
+                }
+                else if (myLockTimeInSec <= 0)
+                {
+                    // A remainder of 0.1 s or less is cleared once the lock has run out.
+                    if (LockTimeInSec > 0)
+                        LockTimeInSec = 0;
+                    _lastRun = DateTime.Now;
+                }
             }
 
             public override string ToString()
