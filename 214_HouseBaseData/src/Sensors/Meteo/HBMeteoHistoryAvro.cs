@@ -228,7 +228,7 @@ namespace HouseBaseData.Sensors.Meteo
             // last-date check above remains valid.
             foreach (var date in availableDates.Keys.OrderBy(d => d))
             {
-                var dateTimeUtc = date.ToUniversalTime();
+                var dateTimeUtc = DateTime.SpecifyKind(date, DateTimeKind.Utc);
                 // Only days after that date are appended, and never today, because today's daily
                 // file is still being written.
                 if (dateTimeUtc > lastDate && date < DateTime.Today)
@@ -371,7 +371,7 @@ namespace HouseBaseData.Sensors.Meteo
                     break;
                 case DataTimeSpan.OneYear:
                 case DataTimeSpan.Year:
-                    lastDateTime = new DateTime(date.Year + offset + 1, 1, 1).AddMinutes(-1);
+                    lastDateTime = new DateTime(date.Year + 1, 1, 1).AddMinutes(-1);
                     lastDateTime = lastDateTime.AddDays(-DataInterval[dataTimeSpan].TotalDays * offset);
                     records = ReadAnnualRecords(lastDateTime.Subtract(DataInterval[dataTimeSpan]), lastDateTime);
                     break;
