@@ -127,14 +127,14 @@ namespace HouseBaseData.Sensors.Meters
                 if (!string.IsNullOrWhiteSpace(History.ReadText("InP1h")))
                 {
                     foreach (var historyValue in Regex.Split(History.ReadText("InP1h"), Environment.NewLine))
-                        result.Add(HistoryValue(historyValue));
+                        if (!string.IsNullOrWhiteSpace(historyValue)) result.Add(HistoryValue(historyValue));
                     return result;
                 }
 
                 if (!string.IsNullOrWhiteSpace(History.ReadText("OutP1h")))
                 {
                     foreach (var historyValue in Regex.Split(History.ReadText("OutP1h"), Environment.NewLine))
-                        result.Add(HistoryValue(historyValue));
+                        if (!string.IsNullOrWhiteSpace(historyValue)) result.Add(HistoryValue(historyValue));
                     return result;
                 }
 
@@ -164,7 +164,7 @@ namespace HouseBaseData.Sensors.Meters
             if (!string.IsNullOrWhiteSpace(History.ReadText(fileName)))
             {
                 foreach (var historyValue in Regex.Split(History.ReadText(fileName), Environment.NewLine))
-                    result.Add(HistoryValue(historyValue));
+                    if (!string.IsNullOrWhiteSpace(historyValue)) result.Add(HistoryValue(historyValue));
                 return result;
             }
 
@@ -184,9 +184,8 @@ namespace HouseBaseData.Sensors.Meters
                     if (!string.IsNullOrWhiteSpace(History.ReadText(file)))
                     {
                         foreach (var historyValue in Regex.Split(History.ReadText(file), Environment.NewLine))
-                            if (!result.Any(o => o.Key == HistoryValue(historyValue).Key))
+                            if (!string.IsNullOrWhiteSpace(historyValue) && !result.Any(o => o.Key == HistoryValue(historyValue).Key))
                                 result.Add(HistoryValue(historyValue));
-                        return result;
                     }
                 }
                 return result;
