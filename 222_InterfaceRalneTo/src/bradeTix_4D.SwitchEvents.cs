@@ -725,7 +725,7 @@ namespace Interface_RalneTo
                         {
                             var buttonBase = new InterfacesAndClasses.HouseBaseAccess(houseAccess.HauseBasePath + (string)sceneMap.GetValueList()[position]);
                             var stageDef = buttonBase.ReadText("ButtonDef", "").ToLower();
-                            if (stageDef.StartsWith("true")) stageDef = stageDef.Substring(5);
+                            if (stageDef.StartsWith("true")) stageDef = stageDef.Substring(4);
 
                             switch (stageDef)
                             {
