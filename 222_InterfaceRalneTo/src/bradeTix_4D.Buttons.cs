@@ -177,9 +177,9 @@ namespace Interface_RalneTo
                     {
                         char[] c = { '|' };
                         string[] splitstring = line.Split(c);
-                        // Each line must contain a '|' character. A line without one throws
-                        // IndexOutOfRange, and the lists that follow are then left unfilled.
-                        keyReleaseLog.Add(splitstring[1]);
+                        // Only lines that contain a '|' character are taken. A line without one
+                        // is skipped.
+                        if (splitstring.Length > 1) { keyReleaseLog.Add(splitstring[1]); }
                     }
 
                 }
@@ -285,8 +285,8 @@ namespace Interface_RalneTo
 
                 if (File.Exists(Filename))
                 {
-                    // The loaded image is never disposed, so the file stays locked and a new copy
-                    // is loaded on every redraw.
+                    // The loaded image is disposed after drawing, so the file is released after
+                    // each redraw.
                     Image i = Image.FromFile(Filename);
                     int new_ox = ox + (w / 2) - (i.Width / 2);
                     int new_Width = i.Width;
@@ -303,6 +303,7 @@ namespace Interface_RalneTo
                         new_Height = h;
                     }
                     g.DrawImage(i, new_ox, new_oy, new_Width, new_Height);
+                    i.Dispose();
                 }
 
                 if (Add_Text.Trim() != "")
@@ -334,6 +335,7 @@ namespace Interface_RalneTo
 
                 string Filename;
                 System.Drawing.Image bgImg;
+                bool bgFromFile = false;
 
                 // Takes 2 pixels off the top of the tile before any layout. DrawShutterTile does
                 // the same, so both tile kinds line up.
@@ -347,6 +349,7 @@ namespace Interface_RalneTo
                     if (File.Exists(Filename))
                     {
                         bgImg = Image.FromFile(Filename);
+                        bgFromFile = true;
                     }
                     else
                     {
@@ -364,6 +367,7 @@ namespace Interface_RalneTo
                     if (File.Exists(Filename))
                     {
                         bgImg = Image.FromFile(Filename);
+                        bgFromFile = true;
                     }
                     else
                     {
@@ -414,6 +418,7 @@ namespace Interface_RalneTo
                 // colour underneath.
                 g.FillRectangle(new SolidBrush(coverColor), new_ox + 1, new_oy + 1, new_Width - 2, new_Height - 2);
                 g.DrawImage(bgImg, new_ox, new_oy, new_Width, new_Height);
+                if (bgFromFile) { bgImg.Dispose(); }
 
             }
             catch (Exception ex)
@@ -498,6 +503,7 @@ namespace Interface_RalneTo
                 {
                     g.FillRectangle(new SolidBrush(coverColor), new_ox + 1, new_oy + 1, new_Width - 2, new_Height - 2);
                     g.DrawImage(bgImg, new_ox, new_oy, new_Width, new_Height);
+                    bgImg.Dispose();
                 }
                 else
                 {
