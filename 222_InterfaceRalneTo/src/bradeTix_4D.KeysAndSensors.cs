@@ -47,8 +47,11 @@ HandleSwitchEvent(1, PressKind.BeginDown,0);
 }
 // The first repeat tick fires after pressDelayMs. The tick handler then switches the interval to
 // holdDelayMs.
+if(isLightActive == false)
+{
 keyTimer.Interval = pressDelayMs;
 keyTimer.Start();
+}
 }
 if (e.KeyId == ePositionId.UpperRight)
 {
@@ -69,8 +72,11 @@ else
 upButton.Text="&";
 HandleSwitchEvent(2, PressKind.BeginDown,0); 
 }
+if(isMotionActive == false)
+{
 proximityTimer.Interval = pressDelayMs;
 proximityTimer.Start();
+}
 }
 if (e.KeyId == ePositionId.LowerLeft)
 {
@@ -91,8 +97,11 @@ else
 leftButton.Text="&";
 HandleSwitchEvent(3, PressKind.BeginDown,0); 
 }
+if(isKeyHeld == false)
+{
 position3Timer.Interval = pressDelayMs;
 position3Timer.Start();
+}
 }
 if (e.KeyId == ePositionId.LowerRight)
 {
@@ -106,8 +115,11 @@ else
 downButton.Text="&";
 HandleSwitchEvent(4, PressKind.BeginDown,0); 
 }
+if(isProximityActive == false)
+{
 lightTimer.Interval = pressDelayMs;
 lightTimer.Start();
+}
 }
 // One "*" is appended per accepted press. KeyReleasedEvent clears the label.
 statusLabel.Text = statusLabel.Text+"*";
@@ -557,6 +569,7 @@ if(switchConnector.AudioBusy == false)
 {
  foreach(string pFileName in Directory.GetFiles(houseAccess.HauseBasePath+"\\\\Audio\\\\"+"SOUND\\\\Switch"))
  {  
+ pTempFile = "";
  switch(Path.GetExtension(pFileName).ToUpper())
  {
  case ".WAV":
