@@ -192,7 +192,7 @@ namespace Interface_RalneTo
 				this.keyScriptRunner.SetHBRoot(InterfacesAndClasses.GlobalParameters.HousBaseRoot);
 				// structure init
 				
-				fileName = System.IO.Path.GetFileName(HBPath);
+				fileName = System.IO.Path.GetFileName(HBPath.TrimEnd(System.IO.Path.DirectorySeparatorChar, System.IO.Path.AltDirectorySeparatorChar));
 
 				// display device name
 				entryNameLabel.Text = this.houseAccess.ReadText("Name",this.houseAccess.EntryName); 
