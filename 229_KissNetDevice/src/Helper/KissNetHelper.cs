@@ -159,6 +159,7 @@ namespace KissNetDevice.Helper
                                     case HouseBaseData.Enum.HouseBaseType.None:
                                     case HouseBaseData.Enum.HouseBaseType.Heating:
                                     case HouseBaseData.Enum.HouseBaseType.Scene:
+                                    case HouseBaseData.Enum.HouseBaseType.Sensor:
                                     case HouseBaseData.Enum.HouseBaseType.Binary:
                                     case HouseBaseData.Enum.HouseBaseType.LightControlCct:
                                     case HouseBaseData.Enum.HouseBaseType.LightControlRgb:
