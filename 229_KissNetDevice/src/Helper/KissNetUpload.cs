@@ -29,7 +29,7 @@ namespace KissNetDevice.Helper
                     {
                         if(file.StartsWith("_temp"))
                         {
-                            this._uploadDataDict.TryAdd(file.Replace("_temp_", ""), JsonConvert.DeserializeObject<UploadData>(File.ReadAllText(file, Encoding.Default)));
+                            this._uploadDataDict.TryAdd(file.Replace("_temp_", ""), JsonConvert.DeserializeObject<UploadData>(File.ReadAllText(Path.Combine(HBDataFiles.HouseBasePath, file), Encoding.Default)));
                         }
                     }
                 }
