@@ -305,6 +305,7 @@ namespace KissNetDevice
                     list.AddRange(KissNetDimmer.FindDimmers(hbRoot, deviceAddress));
                     list.AddRange(KissNetColorDimmer.FindDimmers(hbRoot, deviceAddress));
                     list.AddRange(KissNetTunableWhiteDimmer.FindDimmers(hbRoot, deviceAddress));
+                    list.AddRange(KissNetCctDimmer.FindDimmers(hbRoot, deviceAddress));
                     list.AddRange(KissNetShutter.FindShutters(hbRoot, deviceAddress));
                     list.AddRange(KissNetDirector.FindDirectors(hbRoot, deviceAddress));
                     list.AddRange(KissNetMediaTube.FindMediaTubes(hbRoot, deviceAddress));
