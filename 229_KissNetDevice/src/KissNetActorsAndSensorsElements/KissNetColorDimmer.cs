@@ -423,6 +423,8 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                     if (KissNetHelper.GetListOfKissNetInterfaces().Any(o => o.Equals(_interface, StringComparison.CurrentCultureIgnoreCase)))
                     {
                         var dimmer = new KissNetColorDimmer(ele.HouseBasePath);
+                        if (dimmer.ColorChanger != HBDimmer.ColorType.ColorDimmer)
+                            continue;
                         // Everything after the last backslash is used as the house base id. A path
                         // without a backslash is used whole, because LastIndexOf returns -1.
                         foundColorDimmers.Add(new KeyValuePair<KissNetColorDimmer, string>(dimmer, hb.Substring(hb.LastIndexOf(@"\") + 1)));
