@@ -401,7 +401,8 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                 HasFileChanged(LowPriorityFiles.PWMCycleInMin) ||
                 HasFileChanged(LowPriorityFiles.NonEcoMode) ||
                 HasFileChanged(LowPriorityFiles.TemperatureSet) ||
-                HasFileChanged(LowPriorityFiles.IsCooling))
+                HasFileChanged(LowPriorityFiles.IsCooling) ||
+                HasFileChanged(LowPriorityFiles.DeactivatedIsCooling))
             {
                 CheckConfigFiles(telegrams, forceAll);
             }
