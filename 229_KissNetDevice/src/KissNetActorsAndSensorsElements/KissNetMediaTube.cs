@@ -454,18 +454,18 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             if (_parVolume != ParVolume)
             {
                 this.LogAction("Media volume changed on HouseBase -> from " + _parVolume + " to " + ParVolume + " (channel " + Channel + ")");
-                UpdateCachedVars();
-                // UpdateCachedVars runs before ExecutePrg and the command, so both use the new
-                // value. The log line above runs first, so it still shows the old value. Every
-                // cached value is refreshed here, so any later parameter that also changed will
-                // compare equal further down in this same call.
+                _parVolume = ParVolume;
+                // The volume cache is updated before ExecutePrg and the command, so both use the new
+                // value. The log line above runs first, so it still shows the old value. Only the
+                // volume cache is refreshed here, so other changed parameters are still detected
+                // further down in this same call.
                 this.ExecutePrg("ParVolume", _parVolume);
                 telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
                     Address, Channel, KissNetData.Enums.MediaCommand.SYS_SOUND_VOLUME_SET, _parVolume.ToString()));
             }
             if (_parTrebles != ParTrebles)
             {
-                UpdateCachedVars();
+                _parTrebles = ParTrebles;
                 this.LogAction("Media trebles changed on HouseBase -> " + _parTrebles + " (channel " + Channel + ")");
                 this.ExecutePrg("ParTrebles", _parTrebles);
                 telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
@@ -473,7 +473,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             } 
             if (_parBalance != ParBalance)
             {
-                UpdateCachedVars();
+                _parBalance = ParBalance;
                 this.LogAction("Media balance changed on HouseBase -> " + _parBalance + " (channel " + Channel + ")");
                 this.ExecutePrg("ParBalance", _parBalance);
                 telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
@@ -481,7 +481,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             }
             if (_parBass != ParBass)
             {
-                UpdateCachedVars();
+                _parBass = ParBass;
                 this.LogAction("Media bass changed on HouseBase -> " + _parBass + " (channel " + Channel + ")");
                 this.ExecutePrg("ParBass", _parBass);
                 telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
@@ -489,7 +489,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             }
             if (_parMiddle != ParMiddle)
             {
-                UpdateCachedVars();
+                _parMiddle = ParMiddle;
                 this.LogAction("Media middle changed on HouseBase -> " + _parMiddle + " (channel " + Channel + ")");
                 this.ExecutePrg("ParMiddle", _parMiddle);
                 telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
@@ -497,7 +497,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             }
             if (_parMute != ParMute)
             {
-                UpdateCachedVars();
+                _parMute = ParMute;
                 this.LogAction("Media mute changed on HouseBase -> " + _parMute + " (channel " + Channel + ")");
                 this.ExecutePrg("ParMute", _parMute);
                 telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
@@ -529,7 +529,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                     case "playmusicspause":
                         SoundPaused = true;
                         telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
-                            Address, Channel, KissNetData.Enums.MediaCommand.SYS_SOUND_NEXT));
+                            Address, Channel, KissNetData.Enums.MediaCommand.SYS_SOUND_PAUSE));
                         break;
                     case "playlistnext":
                         telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
@@ -541,7 +541,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                         // After any skip offset, a PLAYLIST_PREV command is always added.
                         break;
                     case "skip":
-                        if (int.TryParse(_params[1], out newPosition))
+                        if (_params.Length > 1 && int.TryParse(_params[1], out newPosition))
                         {
                             // A positive offset skips forward, a negative one skips back, and zero
                             // sends no skip command.
