@@ -111,8 +111,8 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             }
             cloudSwitch.DeviceAddress = deviceAddress;
             cloudSwitch.Address = address;
-            // The channel is always stored as 1 here, whatever channel was passed in.
-            cloudSwitch.Channel = 1;
+            // The channel is stored as passed in.
+            cloudSwitch.Channel = channel;
             if (!String.IsNullOrWhiteSpace(description))
                 cloudSwitch.Description = InterfacesAndClasses2.Helper.LanguageHelper.MapLanguageText(description) != null ?
                     InterfacesAndClasses2.Helper.LanguageHelper.MapLanguageText(description).ToString() : description;
