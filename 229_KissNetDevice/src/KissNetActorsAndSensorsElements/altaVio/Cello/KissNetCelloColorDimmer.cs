@@ -1,6 +1,7 @@
 using KissNetData.Command;
 using KissNetData.Event;
 using System;
+using System.Globalization;
 
 namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
 {
@@ -58,9 +59,9 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
                 LogAction($"Dimmer config received [{ConfigEvent.AddressFrom}.{ConfigEvent.Channel}] -> Config={ConfigEvent.Config}, Value={ConfigEvent.Value} (channel {ConfigEvent.Channel})");
                 if (ConfigEvent.Config == LowPriorityFilesCello.DimValueStart)
                 {
-                    // TryParse uses the current culture, so a value like "0.5" may fail to parse
-                    // on a comma-decimal system and fall back to 0.
-                    if (!float.TryParse(ConfigEvent.Value, out float DimValueStart)) DimValueStart = 0;
+                    // TryParse uses the invariant culture, so a value like "0.5" parses on any
+                    // system; a value that does not parse falls back to 0.
+                    if (!float.TryParse(ConfigEvent.Value, NumberStyles.Float, CultureInfo.InvariantCulture, out float DimValueStart)) DimValueStart = 0;
                     WriteText(LowPriorityFilesCello.DimValueStart, DimValueStart.ToString("0.000"));
                     // Last is copied from the file just written, so both hold the same
                     // "0.000"-formatted text and compare equal on the next check.
@@ -70,13 +71,13 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
                 {
                     // The fallback here is 1, matching the default of 1.0 used when DimValueEnd is
                     // read back.
-                    if (!float.TryParse(ConfigEvent.Value, out float DimValueEnd)) DimValueEnd = 1;
+                    if (!float.TryParse(ConfigEvent.Value, NumberStyles.Float, CultureInfo.InvariantCulture, out float DimValueEnd)) DimValueEnd = 1;
                     WriteText(LowPriorityFilesCello.DimValueEnd, DimValueEnd.ToString("0.000"));
                     WriteText("Last" + LowPriorityFilesCello.DimValueEnd, ReadText(LowPriorityFilesCello.DimValueEnd));
                 }
                 else if (ConfigEvent.Config == LowPriorityFilesCello.DimOnValue)
                 {
-                    if (!float.TryParse(ConfigEvent.Value, out float DimOnValue)) DimOnValue = 0;
+                    if (!float.TryParse(ConfigEvent.Value, NumberStyles.Float, CultureInfo.InvariantCulture, out float DimOnValue)) DimOnValue = 0;
                     WriteText(LowPriorityFilesCello.DimOnValue, DimOnValue.ToString("0.000"));
                     WriteText("Last" + LowPriorityFilesCello.DimOnValue, ReadText(LowPriorityFilesCello.DimOnValue));
                 }
@@ -85,7 +86,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
                 {
                     // The fallback here is 0.1, matching the default used when DimValueMin is read
                     // back.
-                    if (!float.TryParse(ConfigEvent.Value, out float DimValueMin)) DimValueMin = 0.1F;
+                    if (!float.TryParse(ConfigEvent.Value, NumberStyles.Float, CultureInfo.InvariantCulture, out float DimValueMin)) DimValueMin = 0.1F;
                     WriteText(LowPriorityFilesCello.DimValueMin, DimValueMin.ToString("0.000"));
                     WriteText("Last" + LowPriorityFilesCello.DimValueMin, ReadText(LowPriorityFilesCello.DimValueMin));
                 }
