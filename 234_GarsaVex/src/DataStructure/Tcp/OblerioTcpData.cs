@@ -126,9 +126,9 @@ namespace GarsaVex.DataStructure.Tcp
             get
             {
                 EnsureParse();
-                // Computed once and cached; a payload whose size changes later, such as a debug
-                // message text, keeps the first length.
-                if (_packetLength <= 0)
+                // Taken from the received buffer when parsed; otherwise computed from the current
+                // payload on every read, so a payload whose size changes gets its new length.
+                if (_packetLength <= 0 || rawData == null)
                 {
                     _packetLength = HeaderLength + (PayloadLength > 0 ? PayloadLength : GetPayloadData().Length);
                 }
