@@ -260,9 +260,9 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
             {
                 if (!_isBlinking)
                 {
-                    // Math.Min caps the blink time at 1 second, so any configured value above 1 is
-                    // sent as 1.
-                    byte blinkTimeInSec = (byte)Math.Min(BlinkTimeInSec, 1);
+                    // Math.Max keeps the blink time at 1 second or more, so a configured value of
+                    // 0 is sent as 1.
+                    byte blinkTimeInSec = (byte)Math.Max(BlinkTimeInSec, 1);
                     color.SetFromRgbHexString(ReadText("Color3", ""));
                     // ActValue 3 marks the blinking state. After blinking ends, _initIndicator
                     // forces the rule colour to be resent even if the rule index still equals the
