@@ -1,6 +1,7 @@
 using System;
 using System.Collections;
 using System.Collections.Generic;
+using System.Collections.Concurrent;
 using HouseBaseData;
 using HouseBaseData.Actors;
 using HouseBaseData.Enum;
@@ -32,11 +33,11 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
         private const int _lowPriorityTimeIntervalInMs = 3000;
         private DateTime _lowPriorityTimeLastCheck = DateTime.Now;
         /// <summary>
-        /// Static, so the field list is built once per concrete class and then shared by every
-        /// instance of it, including subclasses that swap in their own priority file classes.
+        /// Static and keyed by the concrete class, so the field list is built once per class and
+        /// shared by its instances; a subclass that swaps in its own priority file classes gets its own.
         /// </summary>
-        protected static HashSet<string> ListHighPriorityFiles = null;
-        protected static HashSet<string> ListLowPriorityFiles = null;
+        private static readonly ConcurrentDictionary<Type, HashSet<string>> _highPriorityFilesByType = new ConcurrentDictionary<Type, HashSet<string>>();
+        private static readonly ConcurrentDictionary<Type, HashSet<string>> _lowPriorityFilesByType = new ConcurrentDictionary<Type, HashSet<string>>();
 
 
         protected GalraTorHelper.PriorityFilesEmptyClass highPriorityFiles;
@@ -181,13 +182,11 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
         /// </summary>
         public bool HasChanges(bool forceNoPriorityCheck = false, Hashtable listOfFileChanges = null)
         {
-            if (ListHighPriorityFiles == null)
-                ListHighPriorityFiles = GalraTorHelper.GetAllFieldsFromClass(highPriorityFiles);
+            HashSet<string> highFiles = _highPriorityFilesByType.GetOrAdd(GetType(), _ => GalraTorHelper.GetAllFieldsFromClass(highPriorityFiles));
 
-            if (ListLowPriorityFiles == null)
-                ListLowPriorityFiles = GalraTorHelper.GetAllFieldsFromClass(lowPriorityFiles);
+            HashSet<string> lowFiles = _lowPriorityFilesByType.GetOrAdd(GetType(), _ => GalraTorHelper.GetAllFieldsFromClass(lowPriorityFiles));
 
-            foreach (var file in ListHighPriorityFiles)
+            foreach (var file in highFiles)
             {
                 if (HasFileChanged(file, listOfFileChanges: listOfFileChanges))
                 {
@@ -207,7 +206,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                 // The timestamp is updated before the loop, so an early return still counts as a
                 // check.
                 _lowPriorityTimeLastCheck = DateTime.Now;
-                foreach (var file in ListLowPriorityFiles)
+                foreach (var file in lowFiles)
                 {
                     if (HasFileChanged(file, listOfFileChanges: listOfFileChanges))
                     {
