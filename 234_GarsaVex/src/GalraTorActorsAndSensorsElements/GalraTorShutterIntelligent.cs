@@ -390,9 +390,8 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
                     CheckForWeatherChanges(dataList);
                 }
             }
-            // This calls CheckForSpecificChanges, the same hook as CheckForChanges, so subclass
-            // changes can be queued from both paths.
-            CheckForSpecificChanges(dataList);
+            // This calls CheckForSpecificRules, the subclass hook for rules.
+            CheckForSpecificRules(dataList);
             return dataList;
         }
 
