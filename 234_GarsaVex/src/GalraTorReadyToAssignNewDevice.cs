@@ -60,8 +60,7 @@ namespace GarsaVex
             // first needed.
             this._houseBaseRootPath = houseBaseRootPath;
             this._interface = interfaceClass;
-            // The logger may be null, but CreateDevices calls it without a null check whenever it
-            // logs an error.
+            // The logger may be null, in which case CreateDevices skips logging its errors.
             this._logger = logger;
         }
 
@@ -171,12 +170,12 @@ namespace GarsaVex
                             }
                             else
                             {
-                                _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Relay: {0}  NotImplemented: {1}", c, c.DeviceType));
+                                _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Relay: {0}  NotImplemented: {1}", c, c.DeviceType));
                             }
                         }
                         catch (Exception ex)
                         {
-                            _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Relay: {0}  Message: {1}", c, ex.Message));
+                            _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Relay: {0}  Message: {1}", c, ex.Message));
                         }
                     }
                 }
@@ -236,12 +235,12 @@ namespace GarsaVex
                             }
                             else
                             {
-                                _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Dimmer: {0}  NotImplemented: {1}", c, c.DeviceType));
+                                _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Dimmer: {0}  NotImplemented: {1}", c, c.DeviceType));
                             }
                         }
                         catch (Exception ex)
                         {
-                            _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Dimmer: {0}  Message: {1}", c, ex.Message));
+                            _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Dimmer: {0}  Message: {1}", c, ex.Message));
                         }
                     }
                 }
@@ -259,12 +258,12 @@ namespace GarsaVex
                             }
                             else
                             {
-                                _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Director: {0}  NotImplemented: {1}", c, c.DeviceType));
+                                _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Director: {0}  NotImplemented: {1}", c, c.DeviceType));
                             }
                         }
                         catch (Exception ex)
                         {
-                            _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Director: {0}  Message: {1}", c, ex.Message));
+                            _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Director: {0}  Message: {1}", c, ex.Message));
                         }
                     }
                 }
@@ -281,12 +280,12 @@ namespace GarsaVex
                             }
                             else
                             {
-                                _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Shutter: {0}  NotImplemented: {1}", c, c.DeviceType));
+                                _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Shutter: {0}  NotImplemented: {1}", c, c.DeviceType));
                             }
                         }
                         catch (Exception ex)
                         {
-                            _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Shutter: {0}  Message: {1}", c, ex.Message));
+                            _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Shutter: {0}  Message: {1}", c, ex.Message));
                         }
                     }
                 }
@@ -319,12 +318,12 @@ namespace GarsaVex
                             }
                             else
                             {
-                                _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Indicator: {0}  NotImplemented: {1}", c, c.DeviceType));
+                                _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Indicator: {0}  NotImplemented: {1}", c, c.DeviceType));
                             }
                         }
                         catch (Exception ex)
                         {
-                            _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Indicator: {0}  Message: {1}", c, ex.Message));
+                            _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Indicator: {0}  Message: {1}", c, ex.Message));
                         }
                     }
                 }
@@ -349,12 +348,12 @@ namespace GarsaVex
                             }
                             else
                             {
-                                _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Switch: {0}  NotImplemented: {1}", c, c.DeviceType));
+                                _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Switch: {0}  NotImplemented: {1}", c, c.DeviceType));
                             }
                         }
                         catch (Exception ex)
                         {
-                            _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Switch: {0}  Message: {1}", c, ex.Message));
+                            _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Switch: {0}  Message: {1}", c, ex.Message));
                         }
                     }
                 }
@@ -390,12 +389,12 @@ namespace GarsaVex
                             }
                             else
                             {
-                                _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Alarm: {0}  NotImplemented: {1}", c, c.DeviceType));
+                                _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Alarm: {0}  NotImplemented: {1}", c, c.DeviceType));
                             }
                         }
                         catch (Exception ex)
                         {
-                            _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Alarm: {0}  Message: {1}", c, ex.Message));
+                            _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Alarm: {0}  Message: {1}", c, ex.Message));
                         }
                     }
                 }
@@ -445,12 +444,12 @@ namespace GarsaVex
 
                             else
                             {
-                                _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Meteo: {0}  NotImplemented: {1}", c, c.DeviceType));
+                                _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Meteo: {0}  NotImplemented: {1}", c, c.DeviceType));
                             }
                         }
                         catch (Exception ex)
                         {
-                            _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Meteo: {0}  Message: {1}", c, ex.Message));
+                            _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Meteo: {0}  Message: {1}", c, ex.Message));
                         }
                     }
                 }
@@ -469,12 +468,12 @@ namespace GarsaVex
                             }
                             else
                             {
-                                _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Meteo: {0}  NotImplemented: {1}", c, c.DeviceType));
+                                _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Meteo: {0}  NotImplemented: {1}", c, c.DeviceType));
                             }
                         }
                         catch (Exception ex)
                         {
-                            _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Meter: {0}  Message: {1}", c, ex.Message));
+                            _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Meter: {0}  Message: {1}", c, ex.Message));
                         }
                     }
                 }
@@ -491,7 +490,7 @@ namespace GarsaVex
                     }
                     catch (Exception ex)
                     {
-                        _logger.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Devices: {0}  Message: {1}", c, ex.Message));
+                        _logger?.LogAction(string.Format("[ERROR] [ReadyToAssignNewDevice] CreateDevices() Devices: {0}  Message: {1}", c, ex.Message));
                     }
                 }
             }
