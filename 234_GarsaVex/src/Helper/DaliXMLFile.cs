@@ -23,8 +23,7 @@ namespace GarsaVex.Helper
 
         /// <summary>
         /// Returns false without reading anything when nothing changed and force is off, or when no
-        /// archive exists. Any failure, including a leftover extract folder, is wrapped in
-        /// OblerioException.
+        /// archive exists. Any failure is wrapped in OblerioException.
         /// </summary>
         public bool readXMLFiles(HBNode hbaDocsAndTools, bool force = false)
         {
@@ -39,7 +38,9 @@ namespace GarsaVex.Helper
                 File.Copy(wdc2sFile, wco2sFullPath, true);
 
                 // ExtractToDirectory throws if a file in the archive already exists in the target
-                // folder, so the folder must not be left over from an earlier run.
+                // folder, so a folder left over from an earlier run is removed first.
+                if (Directory.Exists(hbaDocsAndTools.HouseBasePath + @"\DALI_Projekt"))
+                    Directory.Delete(hbaDocsAndTools.HouseBasePath + @"\DALI_Projekt", true);
                 ZipFile.ExtractToDirectory(wco2sFullPath, hbaDocsAndTools.HouseBasePath + @"\DALI_Projekt");
                 File.Delete(wco2sFullPath); 
 
