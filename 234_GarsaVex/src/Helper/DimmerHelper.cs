@@ -163,11 +163,10 @@ namespace GarsaVex.Helper
         /// <returns>Erfolg</returns>
         private bool TryParseXY(string item, string XorY, List<uint> ListXorY)
         {
-            // Prefix matching ignores case, but the Replace below removes only the lower-case
-            // prefix.
+            // Prefix matching ignores case, and the prefix is cut off by its length.
             if (item.ToLower().StartsWith(XorY.ToLower() + ";"))
             {
-                var tmp = item.Replace(XorY.ToLower() + ";", "");
+                var tmp = item.Substring(XorY.Length + 1);
                 var split = tmp.Split(new[] { ';' });
                 foreach (var zahl in split)
                 {
@@ -209,9 +208,13 @@ namespace GarsaVex.Helper
                 return value;
             }
             // Example: 100 becomes 100000. The search finds the first point at or above x; if none
-            // is found the index stays 0.
+            // is found the last segment is used and x is limited to the last point.
             uint x = (uint)(value * Multiplikator); //erst multiplikator um genauer zu rechnen
-            int Index = 0;
+            int Index = lang - 1;
+            if (Index < 1)
+            {
+                return value;
+            }
             for (int i = 1; i < lang; i++)
             {
                 if (x <= _xCurvePointsMulti[i])
@@ -220,9 +223,13 @@ namespace GarsaVex.Helper
                     break;
                 }
             }
+            if (x > _xCurvePointsMulti[Index])
+            {
+                x = _xCurvePointsMulti[Index];
+            }
             // With points (64,32) and (128,96), 100 becomes 96000 - 28000*64000/64000 = 68000, so
-            // the result is 68. The uint products wrap once they pass about 4.29e9.
-            uint value1 = (uint)(_yCurvePointsMulti[Index] - (_xCurvePointsMulti[Index] - x) * (_yCurvePointsMulti[Index] - _yCurvePointsMulti[Index - 1]) / (_xCurvePointsMulti[Index] - _xCurvePointsMulti[Index - 1]));
+            // the result is 68. The products are computed as long so they do not wrap.
+            uint value1 = (uint)((long)_yCurvePointsMulti[Index] - ((long)_xCurvePointsMulti[Index] - x) * ((long)_yCurvePointsMulti[Index] - _yCurvePointsMulti[Index - 1]) / ((long)_xCurvePointsMulti[Index] - _xCurvePointsMulti[Index - 1]));
             return (byte)(value1 / Multiplikator); //wieder auf Byte Wert umrechnen
         }
 
@@ -243,7 +250,11 @@ namespace GarsaVex.Helper
             // The mirror search runs over the y points, so the y points must rise for the match to
             // be meaningful.
             uint wert = (uint)(value * Multiplikator); //erst multiplikator um genauer zu rechnen
-            int Index = 0;
+            int Index = lang - 1;
+            if (Index < 1)
+            {
+                return value;
+            }
             for (int i = 1; i < lang; i++)
             {
                 if (wert <= _yCurvePointsMulti[i])
@@ -252,17 +263,21 @@ namespace GarsaVex.Helper
                     break;
                 }
             }
+            if (wert > _yCurvePointsMulti[Index])
+            {
+                wert = _yCurvePointsMulti[Index];
+            }
             // 2.0.0.7-01 #4388: Zwischenrechungsergebnisse falsch, da keine uint - uint = int, nur uint vorhanden, deshalb muß zuerst addiert werden (alles positiv) 
-            uint a = (uint)_xCurvePointsMulti[Index - 1] * wert;
-            uint b = (uint)_xCurvePointsMulti[Index - 1] * (uint)_yCurvePointsMulti[Index];
-            uint Ob = a - b;
-            uint c = (uint)_yCurvePointsMulti[Index - 1] * (uint)_xCurvePointsMulti[Index];
-            uint d = wert * (uint)_xCurvePointsMulti[Index];
-            uint Mu = c - d;
-            // This divisor is y[i-1] - y[i], which wraps to a large number for rising curves and
-            // is zero when two neighbouring y points are equal.
-            uint nZaehler = _yCurvePointsMulti[Index - 1] - _yCurvePointsMulti[Index];
-            uint value1 = ((Ob + Mu) / nZaehler);
+            long a = (long)_xCurvePointsMulti[Index - 1] * wert;
+            long b = (long)_xCurvePointsMulti[Index - 1] * _yCurvePointsMulti[Index];
+            long Ob = a - b;
+            long c = (long)_yCurvePointsMulti[Index - 1] * _xCurvePointsMulti[Index];
+            long d = (long)wert * _xCurvePointsMulti[Index];
+            long Mu = c - d;
+            // This divisor is y[i-1] - y[i], which is negative for rising curves; when two
+            // neighbouring y points are equal the lower x point is used.
+            long nZaehler = (long)_yCurvePointsMulti[Index - 1] - _yCurvePointsMulti[Index];
+            uint value1 = nZaehler == 0 ? _xCurvePointsMulti[Index - 1] : (uint)((Ob + Mu) / nZaehler);
             return (byte)(value1 / Multiplikator); //wieder auf Byte Wert umrechnen
         }
     }
