@@ -32,6 +32,7 @@ namespace GarsaVex.Helper
                 deviceData = new GarmefenDeviceData();
                 if (!Byte.TryParse(deviceDataParts[0], out var address)) { return false; }
                 deviceData.Address = address;
+                if (deviceDataParts.Length < ByteArraySize) { return false; }
                 // The device type name is matched case-insensitively against the enum names.
                 if (!Enum.TryParse(deviceDataParts[1], true, out ETypGarmefenDevice typDeviceAbsolut ))
                 {
