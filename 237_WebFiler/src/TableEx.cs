@@ -120,7 +120,7 @@ namespace WebFiler {
                 cell.Controls.AddAt(Filer.I_ZERO, image);
                 /* navigate up root path hyperlink 2nd icon */
                 DirectoryInfo directoryInfo = new DirectoryInfo(directoryPath);
-                string parentDirectory = directoryInfo.Parent.FullName;
+                string parentDirectory = directoryInfo.Parent != null ? directoryInfo.Parent.FullName : directoryInfo.FullName;
                 HyperLink parentHyperLink = new HyperLink() { Text = Resources.Strings.FolderUpText, NavigateUrl = string.Format(System.Globalization.CultureInfo.InvariantCulture, Resources.Strings.RootNavigate, siteRootDirectory, PathEncoder.Encode(parentDirectory)) };
                 cell.Controls.AddAt(Filer.I_ONE, parentHyperLink);
                 /* create remaining cells for browse up row */
