@@ -1178,22 +1178,22 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
                 Next
             End If
             If Me.Request.Form("DoUndoSaveAll") <> "" AndAlso Directory.Exists(Me.Request.Form("HBPath")) Then
-                For Each undoFile In Directory.GetFiles(Me.Request.Form("HBPath"), "*.last$")
+                For Each undoFile In Directory.GetFiles(Me.Request.Form("HBPath"), "*.last$", SearchOption.AllDirectories)
                     HouseBaseData.IOAccess.FileWriteAllText(Left(undoFile, Len(undoFile) - 6), File.ReadAllText(undoFile))
                     HouseBaseData.IOAccess.FileDelete(undoFile)
                 Next
             End If
-            If Me.Request.Form("DoRename") <> "" AndAlso (Not Me.Request.Form("NewName") = "" And Not Directory.Exists(Path.GetDirectoryName(Me.Request.Form("HBPath")) & "\" & Me.Request.Form("NewName"))) Then
+            If Me.Request.Form("DoRename") <> "" AndAlso (Not Me.Request.Form("NewName") = "" And Not Directory.Exists(Path.GetDirectoryName(Me.Request.Form("HBPath")) & "\" & Me.Request.Form("NewName"))) AndAlso Path.GetFileName(Me.Request.Form("NewName")) = Me.Request.Form("NewName") Then
                 HouseBaseData.IOAccess.DirectoryMove(Me.Request.Form("HBPath"), Path.GetDirectoryName(Me.Request.Form("HBPath")) & "\" & Me.Request.Form("NewName"), False)
             End If
             If Me.Request.Form("DoDupl") <> "" AndAlso (Not Me.Request.Form("DblName") = "" And Not Directory.Exists(Path.GetDirectoryName(Me.Request.Form("HBPath")) & "\" & Me.Request.Form("DblName"))) Then
                 HouseBaseData.IOAccess.DirectoryCreate(Path.GetDirectoryName(Me.Request.Form("HBPath")) & "\" & Me.Request.Form("DBLName"))
                 CopyAll(Me.Request.Form("HBPath"), Path.GetDirectoryName(Me.Request.Form("HBPath")) & "\" & Me.Request.Form("DBLName"))
             End If
-            If Me.Request.Form("DoDelete") <> "" Then
+            If Me.Request.Form("DoDelete") <> "" AndAlso IsInHouseBase(Me.Request.Form("HBPath"), houseBasePath) Then
                 HouseBaseData.IOAccess.DirectoryDelete(Me.Request.Form("HBPath"), True)
             End If
-            If Me.Request.QueryString("DeleteFile") <> "" Then
+            If Me.Request.QueryString("DeleteFile") <> "" AndAlso IsInHouseBase(Me.Request.QueryString("DeleteFile"), houseBasePath) Then
                 If File.Exists(Me.Request.QueryString("DeleteFile")) Then
                     HouseBaseData.IOAccess.FileDelete(Me.Request.QueryString("DeleteFile"))
                 End If
@@ -1211,7 +1211,7 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
                 __w.Write(Me.Server.UrlEncode(Me.Request.QueryString("FileUpload")))
                 __w.Write("' ,'FileUp','height=40,width=600,scrollbars=0');" & vbCrLf & "        " & vbCrLf & "        </script>" & vbCrLf & "    ")
             End If
-            If Me.Request.Form("DoTemplate") <> "" Then
+            If Me.Request.Form("DoTemplate") <> "" AndAlso Path.GetFileName(Me.Request.Form("TemplateName")) = Me.Request.Form("TemplateName") Then
                 dirName = Path.GetDirectoryName(Me.Request.Form("HBPath"))
                 If Directory.Exists(dirName) And Directory.Exists(templatePath) Then
                     hbAccess = New InterfacesAndClasses.HouseBaseAccess(Me.Request.Form("HBPath"))
@@ -1239,12 +1239,16 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
                     ext = "." & ext
                 End If
                 gfx = Graphics.FromImage(bmp)
-                gfx.FillRectangle(Brushes.WhiteSmoke, 0, 0, bmp.Size.Width, bmp.Size.Height)
-                bmp.Save(Me.Request.Form("HBPath") & "\" & fileName & ext)
-                bmp.Dispose()
+                Try
+                    gfx.FillRectangle(Brushes.WhiteSmoke, 0, 0, bmp.Size.Width, bmp.Size.Height)
+                    bmp.Save(Me.Request.Form("HBPath") & "\" & fileName & ext)
+                Finally
+                    gfx.Dispose()
+                    bmp.Dispose()
+                End Try
                 bmp = Nothing
             End If
-            If Not Me.Request.Form("SaveDescriptions") = "" And Not Me.Request.Form("DescFilepath") = "" Then
+            If Not Me.Request.Form("SaveDescriptions") = "" And Not Me.Request.Form("DescFilepath") = "" AndAlso IsInHouseBase(Me.Request.Form("DescFilepath"), houseBasePath) Then
                 writer = New HouseBaseData.IOAccess.IOStreamWriter(Me.Request.Form("DescFilepath") & ".desc", False, System.Text.Encoding.Default)
                 For Each entry In Me.Request.Form
                     If Mid(entry, 1, 4) = "DSC#" Then
@@ -1277,6 +1281,9 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
             If Me.Request.QueryString("EditNode") <> "" Then
                 actPath = Me.Request.QueryString("EditNode")
             End If
+            If Not IsInHouseBase(CStr(actPath), houseBasePath) Then
+                actPath = houseBasePath
+            End If
             Me.WriteUTF8ResourceString(__w, 318, 518, True)
             parameterContainer.Controls(0).RenderControl(__w)
             __w.Write(vbCrLf & "                            </b>" & vbCrLf & "                        </font>" & vbCrLf & "                    </td>" & vbCrLf & "                </tr>" & vbCrLf & vbCrLf & "            </table>" & vbCrLf & "        </font>" & vbCrLf & vbCrLf & "        <div style=""color: white"">" & vbCrLf & "            ")
@@ -1294,7 +1301,7 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
                         __w.Write(""">" & vbCrLf & "                                <input name=""HBPath"" type=""hidden"" value=""")
                         __w.Write(actPath)
                         __w.Write("""/>" & vbCrLf & "                                <input type=""hidden"" name=""H_ScrollY"" value=""")
-                        __w.Write(Me.Request.Form("H_ScrollY"))
+                        __w.Write(HttpUtility.HtmlAttributeEncode(Me.Request.Form("H_ScrollY")))
                         Me.WriteUTF8ResourceString(__w, 1156, 593, True)
                     End If
                     __w.Write(vbCrLf & "                    </td>" & vbCrLf & "                </tr>" & vbCrLf & vbCrLf & "                ")
@@ -1311,7 +1318,7 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
                                         __w.Write(""">" & vbCrLf & "                                    <input type=""hidden"" name=""HBPath"" value=""")
                                         __w.Write(hbFile)
                                         __w.Write("""/>" & vbCrLf & "                                    <input type=""hidden"" name=""HasValueChanged"" value=""""/>" & vbCrLf & "                                    <input type=""hidden"" name=""H_ScrollY"" value=""")
-                                        __w.Write(Me.Request.Form("H_ScrollY"))
+                                        __w.Write(HttpUtility.HtmlAttributeEncode(Me.Request.Form("H_ScrollY")))
                                         Me.WriteUTF8ResourceString(__w, 1749, 279, True)
                                         __w.Write(propDesc.WebColor())
                                         __w.Write(""">" & vbCrLf & "                                        <td valign=""top"" align=""left"" width=""180"" style=""font-style:italic;text-decoration:line-through"">" & vbCrLf & "                                            ")
@@ -1332,7 +1339,7 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
                                     __w.Write(""">" & vbCrLf & "                                        <input type=""hidden"" name=""HBPath"" value=""")
                                     __w.Write(hbFile)
                                     __w.Write("""/>" & vbCrLf & "                                        <input type=""hidden"" name=""HasValueChanged"" value=""""/>" & vbCrLf & "                                        <input type=""hidden"" name=""H_ScrollY"" value=""")
-                                    __w.Write(Me.Request.Form("H_ScrollY"))
+                                    __w.Write(HttpUtility.HtmlAttributeEncode(Me.Request.Form("H_ScrollY")))
                                     Me.WriteUTF8ResourceString(__w, 2897, 504, True)
                                     __w.Write(Path.GetFileNameWithoutExtension(CStr(hbFile)))
                                     __w.Write("&nbsp;&nbsp;&nbsp;</font><br/>" & vbCrLf & "                                        <font face=""Arial"" size=1>")
@@ -1437,7 +1444,7 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
                     __w.Write(""">" & vbCrLf & "                    <input name=""HBPath"" type=""hidden"" value=""")
                     __w.Write(actPath)
                     __w.Write(""">" & vbCrLf & "                    <input type=""hidden"" name=""H_ScrollY"" value=""")
-                    __w.Write(Me.Request.Form("H_ScrollY"))
+                    __w.Write(HttpUtility.HtmlAttributeEncode(Me.Request.Form("H_ScrollY")))
                     Me.WriteUTF8ResourceString(__w, 5397, 936, True)
                 Else
                     editAccess = New InterfacesAndClasses.HouseBaseAccess(CStr(actPath))
@@ -1856,12 +1863,27 @@ Public Class panels_computer_assistants_housebasebrowser_hbbrowser_mainframe_asp
             __w.Write(vbCrLf & vbCrLf & "    </font>" & vbCrLf)
         End If
         If Me.Request.Form("H_ScrollY") <> "" Then
+            Dim scrollY As Double
+            Double.TryParse(Me.Request.Form("H_ScrollY"), NumberStyles.Float, CultureInfo.InvariantCulture, scrollY)
             __w.Write(vbCrLf & "    <script type=""text/javascript"">window.scrollTo(0,")
-            __w.Write(Me.Request.Form("H_ScrollY"))
+            __w.Write(scrollY.ToString(CultureInfo.InvariantCulture))
             __w.Write(");</script>" & vbCrLf)
         End If
         __w.Write(vbCrLf & vbCrLf & "</Body>" & vbCrLf & "</HTML>")
     End Sub
+
+    Private Function IsInHouseBase(ByVal checkPath As String, ByVal basePath As String) As Boolean
+        If checkPath Is Nothing OrElse checkPath = "" OrElse basePath Is Nothing OrElse basePath = "" Then
+            Return False
+        End If
+        Try
+            Dim fullBase As String = Path.GetFullPath(basePath.Replace("\"c, Path.DirectorySeparatorChar)).TrimEnd("\"c, "/"c)
+            Dim fullPath As String = Path.GetFullPath(checkPath.Replace("\"c, Path.DirectorySeparatorChar)).TrimEnd("\"c, "/"c)
+            Return fullPath.Equals(fullBase, StringComparison.OrdinalIgnoreCase) OrElse fullPath.StartsWith(fullBase & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase)
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
 
     <DebuggerNonUserCode()>
     Protected Overrides Sub FrameworkInitialize()
