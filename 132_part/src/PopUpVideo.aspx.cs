@@ -111,6 +111,6 @@ public partial class Panels_Computer_Assistants_SetVideo_PopUpVideo : Visi2PageB
 
     protected void ButtonGotoClicked(object sender, EventArgs e)
     {
-        ScriptManager.RegisterStartupScript(UpdatePanelMain, typeof(String), String.Empty, "top.setTab('Video'); top.setTab2('Video', '/Visi2/Panels/Computer/Video/ShowVideo.aspx?consumer=" + _houseBaseAccess.EntryName + "', '', false);", true);
+        ScriptManager.RegisterStartupScript(UpdatePanelMain, typeof(String), String.Empty, "top.setTab('Video'); top.setTab2('Video', '/Visi2/Panels/Computer/Video/ShowVideo.aspx?consumer=" + HttpUtility.JavaScriptStringEncode(HttpUtility.UrlEncode(_houseBaseAccess.EntryName)) + "', '', false);", true);
     }
 }
