@@ -6,6 +6,7 @@ using System.IO;
 using System.Web.Profile;
 using ASP;
 using System.Web.UI.WebControls;
+using System.Globalization;
 
 /// <summary>
 /// Pop-up page for one item: shows its picture or a default image, its coordinates when known, and
@@ -132,7 +133,7 @@ public class Panels_Computer_Assistants_SetItem_PopUpItem : Visi2PageBase, Syste
 
             // Coordinates are written with five decimals, e.g. 50.0874012 becomes "50.08740"; the
             // "resolve" class marks the span for the client-side address lookup.
-            LabelItem.Text = "<a onclick=\"" + script + "\"><span onclick=\"" + script + "\" style='cursor:pointer' class='coordinates resolve'>" + position.Latitude.ToString("0.00000") + "," + position.Longitude.ToString("0.00000") + "</span></a>";
+            LabelItem.Text = "<a onclick=\"" + script + "\"><span onclick=\"" + script + "\" style='cursor:pointer' class='coordinates resolve'>" + position.Latitude.ToString("0.00000", CultureInfo.InvariantCulture) + "," + position.Longitude.ToString("0.00000", CultureInfo.InvariantCulture) + "</span></a>";
         }
     }
 
