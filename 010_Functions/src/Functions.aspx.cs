@@ -53,7 +53,7 @@ public partial class Panels_Computer_Assistants_Functions_Functions : Visi2PageB
   private void InitializeFunction(string directory)
   {
     // Create new row ...
-    string name = Path.GetFileNameWithoutExtension(directory);
+    string name = Path.GetFileName(directory);
     HtmlTableRow row = new HtmlTableRow();
 
     // Function
