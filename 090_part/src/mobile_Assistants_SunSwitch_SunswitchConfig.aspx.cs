@@ -188,7 +188,7 @@ public partial class mobile_Assistants_SunSwitch_SunswitchConfig : Visi2PageBase
             setSunDown = -1;
         }
 
-        ScriptManager.RegisterStartupScript(this, GetType(), "InitialSunSettings", "setTimeout(function(){InitiSunSwitch('" + suns.ClientID + "','" + HttpUtility.JavaScriptStringEncode(SunSwitch.EntryName) + "'," + setSunUp + "," + setSunDown + ",true," + (!IsPostBack).ToString().ToLower() + ");} , 40);", true);
+        ScriptManager.RegisterStartupScript(this, GetType(), "InitialSunSettings", "setTimeout(function(){InitiSunSwitch('" + suns.ClientID + "','" + HttpUtility.JavaScriptStringEncode(SunSwitch.EntryName) + "'," + setSunUp.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + setSunDown.ToString(System.Globalization.CultureInfo.InvariantCulture) + ",true," + (!IsPostBack).ToString().ToLower() + ");} , 40);", true);
     }
     //****************************************************************************
     void Week_Click(object sender, EventArgs e)
