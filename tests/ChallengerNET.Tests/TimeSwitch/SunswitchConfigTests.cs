@@ -62,6 +62,15 @@ namespace ChallengerNET.Tests.TimeSwitch
             Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, "Controls", "TimeSwitchSun", "Dawn")));
         }
 
+        [Fact]
+        public async Task AnIdOfNoSunSwitchStillOpensThePage()
+        {
+            // A switch deleted in another window: the page shows instead of failing.
+            HttpResponseMessage response = await _site.NewClient().GetAsync("Panels/Computer/Assistants/Sunswitch/SunswitchConfig.aspx?id=Gone");
+
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+        }
+
         private string CreateSwitch(string name)
         {
             _site.WriteProperty("Controls/TimeSwitchSun/" + name, "Description", name);
