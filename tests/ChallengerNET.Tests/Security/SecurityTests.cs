@@ -124,6 +124,26 @@ namespace ChallengerNET.Tests.Security
         }
 
         [Fact]
+        public async Task TheLevelPasswordsRightAloneShowsThePasswordsButton()
+        {
+            // The terminal has level 0: user rights and the lock password are raised above it.
+            _site.WriteProperty("System/Security/UserRights", "Security_Edit_UserRights", "3");
+            _site.WriteProperty("System/Security/UserRights", "Security_Edit_VisiLockPassword", "3");
+            try
+            {
+                WebForm form = await WebForm.OpenAsync(_site.NewClient(), Security + "SetSecurity.aspx?MMIName=LevelPasswords");
+
+                Assert.DoesNotContain("ButtonConfigUserLevels", form.Body);
+                Assert.Contains("ButtonPasswords", form.Body);
+            }
+            finally
+            {
+                _site.DeleteProperty("System/Security/UserRights", "Security_Edit_UserRights");
+                _site.DeleteProperty("System/Security/UserRights", "Security_Edit_VisiLockPassword");
+            }
+        }
+
+        [Fact]
         public async Task TheKeypadsScriptIsWhole()
         {
             WebForm lockPage = await WebForm.OpenAsync(_site.NewClient(), Security + "Locking.aspx");
