@@ -62,6 +62,19 @@ namespace ChallengerNET.Tests.Energy
             Assert.Contains("|47", answer);
         }
 
+        [Fact]
+        public async Task TheWeatherGraphsSamplesKeepTheirHour()
+        {
+            Meteo("Cellar temperature", 12);
+            DateTime time = DateTime.UtcNow.Date.AddDays(-3).AddHours(10).ToLocalTime();
+
+            string answer = await Post(Assistants + "SetMeteo/MeteoWebService.aspx/GetDataForDuration", "meteoData",
+                "{\\\"meteoEntryName\\\":\\\"Cellar temperature\\\",\\\"SelectedTimeSpan\\\":\\\"SevenDays\\\"}");
+
+            Assert.Contains(time.ToString("yyyy-MM-dd HH:mm:ss"), answer);
+            Assert.Contains(time.AddHours(1).ToString("yyyy-MM-dd HH:mm:ss"), answer);
+        }
+
         private async Task<string> Post(string url, string name, string data)
         {
             HttpResponseMessage response = await _site.NewClient().PostAsync(url,
