@@ -75,6 +75,23 @@ namespace ChallengerNET.Tests.Media
         }
 
         [Fact]
+        public async Task ConfigMediaTubeKeepsATubeSwitchAfterAnEmptyRowInItsRow()
+        {
+            _site.WriteProperty("Actors/MediaMixers/Rack/Outputs/Out1", "Description", "Zone 1");
+            _site.WriteProperty("Actors/MediaTubes/Attic", "Description", "Attic");
+            File.WriteAllText(Path.Combine(_site.DataRoot, "Actors", "MediaTubes", "Attic", "MixerTubeSwitch.txt"), "\r\nRack/Out1\r\n");
+            HttpClient client = _site.NewClient();
+            string url = Config + "ConfigMediaTube.aspx?entryname=Attic";
+            string page = await client.GetStringAsync(url);
+
+            await ConfigForm.Post(client, url, page, "ConfigTabCommon$ButtonSave1$ImageButton", new Dictionary<string, string>());
+
+            string[] lines = File.ReadAllLines(Path.Combine(_site.DataRoot, "Actors", "MediaTubes", "Attic", "MixerTubeSwitch.txt"));
+            Assert.Equal("", lines[0]);
+            Assert.Equal("Rack/Out1", lines[1]);
+        }
+
+        [Fact]
         public async Task ConfigMediaMixerRefusesANameOutsideTheMixers()
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync(Config + "ConfigMediaMixer.aspx?entryname=..%5CMediaTubes");
