@@ -72,6 +72,24 @@ namespace ChallengerNET.Tests.Media
         }
 
         [Fact]
+        public async Task ASourcesMixerChosenInTheSecondSlotIsSavedOnTheSecondLine()
+        {
+            Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Actors", "MediaMixers", "Den mixer", "Outputs", "Out1"));
+            string source = Path.Combine(_site.DataRoot, "Actors", "MediaTubes", "Den", "Sources", "Radio");
+            Directory.CreateDirectory(source);
+
+            await Post(Config + "ConfigExternalSource.aspx?Path=" + WebUtility.UrlEncode(source), "ConfigTab$ButtonSave1", new Dictionary<string, string>
+            {
+                ["ListBoxTubeSwitchMixer2"] = "Den mixer",
+            });
+
+            // The first slot is left empty: its line stays, so the mixer loads into the second slot again.
+            string[] lines = File.ReadAllLines(Path.Combine(source, "MixerSwitch.txt"));
+            Assert.Equal(string.Empty, lines[0]);
+            Assert.Equal("Den mixer/", lines[1]);
+        }
+
+        [Fact]
         public async Task PopUpNewMediaStoreRefusesAMissingMusicFolder()
         {
             string page = await Post(Config + "PopUpNewMediaStore.aspx?postbackid=x", "ButtonSave", new Dictionary<string, string>
