@@ -69,6 +69,25 @@ namespace ChallengerNET.Tests.Energy
         }
 
         [Fact]
+        public async Task TheMobileEnergyFlowCountsTheLast24Hours()
+        {
+            // 900 bought of 3600 used half an hour inside the last 24 hours, 1800 of 3600 half an hour before them.
+            DateTime inside = DateTime.UtcNow.AddHours(-23.5), before = DateTime.UtcNow.AddHours(-24.5);
+            HBMeteoHistoryAvro mains = Meteo("Den mains meter", "W", "-900000");
+            mains.WriteRecord(new HBValueRecord { Timestamp = before, Value = -1800000 }, before);
+            mains.WriteRecord(new HBValueRecord { Timestamp = inside, Value = -900000 }, inside);
+            HBMeteoHistoryAvro use = Meteo("Den use", "W", "3600000");
+            use.WriteRecord(new HBValueRecord { Timestamp = before, Value = 3600000 }, before);
+            use.WriteRecord(new HBValueRecord { Timestamp = inside, Value = 3600000 }, inside);
+            _site.WriteProperty("Controls/ProductionConsumption", "Meteos", "Den mains meter;true\nDen use");
+
+            string page = await _site.NewClient().GetStringAsync("mobile/Assistants/EnergyFlow.aspx");
+
+            Assert.Matches("75[.,]00%", page);
+            Assert.Matches("10[.,]0 / 2[.,]5 / ", page);
+        }
+
+        [Fact]
         public async Task TheMobileEnergyFlowsValuesAnswerTheFixedLineWhenFourSensorsAreNotConfigured()
         {
             Meteo("Mains meter", "W", "-900000");
