@@ -2,6 +2,7 @@ using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Net.Http;
+using System.Text.RegularExpressions;
 using System.Threading.Tasks;
 using ChallengerNET.Tests.TimeSwitch;
 using Xunit;
@@ -49,6 +50,18 @@ namespace ChallengerNET.Tests.WakeUp
 
             Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
             Assert.False(File.Exists(Path.Combine(_site.DataRoot, "Controls", "WakeUpCalls", "Daybreak", "TimeHour.txt")));
+        }
+
+        [Fact]
+        public async Task EveryCallsSnoozeListIsSetUp()
+        {
+            HttpClient client = _site.NewClient();
+            await Create(client, "Early");
+            _site.WriteProperty("Controls/WakeUpCalls/Late", "Description", "Wake Late");
+
+            string page = await client.GetStringAsync(Url);
+
+            Assert.Equal(2, Regex.Matches(page, "InitAnimatedList\\('[^']*',true,false\\)").Count);
         }
 
         /// <summary>
