@@ -70,6 +70,8 @@ public class Panels_Computer_Assistants_Energy_Energy : Visi2PageBase
 
     public static double EnergyUsedNetz { get; set; }
 
+    private static readonly object TotalsLock = new object();
+
     public DateTime DesiredDateTime { get; set; }
 
     #endregion Props
@@ -77,17 +79,6 @@ public class Panels_Computer_Assistants_Energy_Energy : Visi2PageBase
 
     protected void Page_Load(Object sender, EventArgs e)
     {
-        // These totals are static and shared by every request. They are zeroed here before
-        // GenerateScriptForDay fills them, because the today branch adds onto whatever value they
-        // already hold.
-        EnerygBought = 0;
-        EnergyUsed = 0;
-        EnergySold = 0;
-        EnergyBalance = 0;
-        EnergyUsedSolar = 0;
-        EnergyUsedBattery = 0;
-        EnergyUsedNetz = 0;
-
         AddScriptReferences();
         ProductionConsumption = new HBProductionConsumption();
         ListOfMeteos = ProductionConsumption.ListOfMeteos;
@@ -175,8 +166,20 @@ public class Panels_Computer_Assistants_Energy_Energy : Visi2PageBase
     protected void Page_PreRender(object sender, EventArgs e)
     {
         
+        // These totals are static and shared by every request, so one request at a time zeroes,
+        // fills and reads them.
+        lock (TotalsLock)
         try
         {
+            // They are zeroed here before GenerateScriptForDay fills them, because the today branch
+            // adds onto whatever value they already hold.
+            EnerygBought = 0;
+            EnergyUsed = 0;
+            EnergySold = 0;
+            EnergyBalance = 0;
+            EnergyUsedSolar = 0;
+            EnergyUsedBattery = 0;
+            EnergyUsedNetz = 0;
             
             // This must run before the percentages and labels below, since it fills the static
             // energy totals they read.
@@ -185,10 +188,11 @@ public class Panels_Computer_Assistants_Energy_Energy : Visi2PageBase
             
 
             // This is each source's share of consumed energy. For example, a used total of 2000
-            // with battery 500, solar 1000 and grid 500 gives 25, 50 and 25.
-            var batteryPercentage = (int)Math.Round((EnergyUsedBattery/EnergyUsed)*100, 0);
-            var solarPercentage = (int)Math.Round((EnergyUsedSolar / EnergyUsed) * 100, 0);
-            var netzPercentage = (int)Math.Round((EnergyUsedNetz / EnergyUsed) * 100, 0);
+            // with battery 500, solar 1000 and grid 500 gives 25, 50 and 25. With nothing used all
+            // three are 0.
+            var batteryPercentage = EnergyUsed == 0 ? 0 : (int)Math.Round((EnergyUsedBattery/EnergyUsed)*100, 0);
+            var solarPercentage = EnergyUsed == 0 ? 0 : (int)Math.Round((EnergyUsedSolar / EnergyUsed) * 100, 0);
+            var netzPercentage = EnergyUsed == 0 ? 0 : (int)Math.Round((EnergyUsedNetz / EnergyUsed) * 100, 0);
 
             // The energy mix is drawn after a 200 ms delay, queued behind the area graph script.
             ScriptManager.RegisterStartupScript(Page, GetType(), "initialGraph", initialGraphData + ";setTimeout(function(){SetupEnergyMix(" + solarPercentage + "," + batteryPercentage + "," + netzPercentage + ")},200);setLabelDate('" + SetDateLabel(DesiredDateTime) + "');", true);
@@ -339,7 +343,7 @@ public class Panels_Computer_Assistants_Energy_Energy : Visi2PageBase
                 first = false;
             }
 
-            PercentageStandalone = (EnerygBought / EnergyUsed * 100);
+            PercentageStandalone = EnergyUsed == 0 ? 0 : (EnerygBought / EnergyUsed * 100);
             // Drops the final ";" that closes the last point.
             var data = stringBuilder.Length > 0 ? stringBuilder.ToString(0, stringBuilder.Length - 1) : "";
             if (data.EndsWith(";"))
@@ -475,7 +479,7 @@ public class Panels_Computer_Assistants_Energy_Energy : Visi2PageBase
             first = false;
         }
 
-        PercentageStandalone = (EnerygBought / EnergyUsed * 100);
+        PercentageStandalone = EnergyUsed == 0 ? 0 : (EnerygBought / EnergyUsed * 100);
         var data2 = stringBuilder.Length > 0 ? stringBuilder.ToString(0, stringBuilder.Length - 1) : "";
         if (data2.EndsWith(";"))
             data2 = data2.Substring(0, stringBuilder.Length - 1);
