@@ -52,6 +52,19 @@ namespace ChallengerNET.Tests.Map
         }
 
         [Fact]
+        public async Task NoActionLeavesTheProgramsCodeAsItWas()
+        {
+            _site.WriteProperty(Switch, "Prg_Short", "RelaisOff \"Garden pump\"");
+            HttpClient client = _site.NewClient();
+            string form = await client.GetStringAsync(Page);
+
+            string answer = await Save(client, form, "");
+            await Save(client, answer, "noaction");
+
+            Assert.Equal("RelaisOff \"Garden pump\"", ReadProgram());
+        }
+
+        [Fact]
         public async Task TheOnOffMacroFillsTheRockersOnAndOffPrograms()
         {
             const string rocker = "Sensors/Switch/Rocker";
