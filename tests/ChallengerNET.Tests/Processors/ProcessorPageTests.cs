@@ -66,5 +66,27 @@ namespace ChallengerNET.Tests.Processors
             Assert.Equal("30", Read("Thermostat", "IntervalInSec"));
             Assert.Equal("Heating control", Read("Thermostat", "Description"));
         }
+
+        [Fact]
+        public async Task TheCountdownTimerWaitsTheSecondsLeftBeforeTheNextRun()
+        {
+            // A running manager (fresh heartbeat) and a processor that ran just now with a 60 s interval.
+            string now = System.DateTime.Now.ToString("dd.MM.yyyy HH:mm:ss");
+            _site.WriteProperty("System/ProcessControl/_Main/HouseBaseManager", "Heartbeat", now);
+            _site.WriteProperty("Controls/Processors/Pump timer", "IntervalInSec", "60");
+            _site.WriteProperty("Controls/Processors/Pump timer", "LastRun", now);
+            try
+            {
+                WebForm page = await WebForm.OpenAsync(_site.NewClient(), Folder + "VisuProcessor.aspx?Processor=Pump+timer");
+
+                Match interval = Regex.Match(page.Html, "\"interval\":(\\d+)");
+                Assert.True(interval.Success, page.Html);
+                Assert.InRange(int.Parse(interval.Groups[1].Value), 50000, 60000);
+            }
+            finally
+            {
+                _site.DeleteProperty("System/ProcessControl/_Main/HouseBaseManager", "Heartbeat");
+            }
+        }
     }
 }
