@@ -64,6 +64,19 @@ namespace ChallengerNET.Tests.Status
         }
 
         [Fact]
+        public async Task AStatusNamedInTheAddressOpensOnItsTabAfterOneRedirect()
+        {
+            _site.WriteProperty("Controls/Status/Shading", "Description", "Shading");
+            HttpClient client = _site.NewClient();
+
+            HttpResponseMessage response = await client.GetAsync(ConfigStatus + "?Status=Shading");
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            response = await client.GetAsync(response.Headers.Location);
+
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+        }
+
+        [Fact]
         public async Task SavingTheTabWritesTheStatusDescription()
         {
             (StatusPage form, string tab) = await OpenAsync("Heating", "Eco");
