@@ -74,10 +74,10 @@
 <script type="text/javascript">
 
     function setColor<%= TextBoxColor.ClientID %>(color) {
-        if (console)console.log('color : ' + color + ' was clicked by '+$(this).attr('id'));
+        if (typeof console !== 'undefined')console.log('color : ' + color + ' was clicked by '+$(this).attr('id'));
         document.getElementById('<%= TextBoxColor.ClientID %>').value = color;
         document.getElementById('<%= ColorDisplay.ClientID %>').style.backgroundColor = color.replace("\"", "").replace("\"", "");
-        if (console) console.log('colorToDisplay : ' + color.replace("\"", "").replace("\"", "") + ' displaying: ' + document.getElementById('<%= ColorDisplay.ClientID %>').style.backgroundColor);
+        if (typeof console !== 'undefined') console.log('colorToDisplay : ' + color.replace("\"", "").replace("\"", "") + ' displaying: ' + document.getElementById('<%= ColorDisplay.ClientID %>').style.backgroundColor);
     }
 
 </script>
