@@ -43,7 +43,7 @@
 
     function showHidePanel(id) {
 
-        if (console) console.log("toggle " + id);
+        if (typeof console !== 'undefined') console.log("toggle " + id);
 
         $('#' + id).toggle(1000);
     }
