@@ -864,7 +864,7 @@ namespace ASP {
             // The function name uses the label's ClientID rather than the hidden field's.
             // Server-side script calls must build the name from ZoneStatusLabel.ClientID.
             __w.Write(this.ZoneStatusLabel.ClientID);
-            __w.Write("(display) {\r\n                if (console)console.log(\'updating zone label....\'+d" +
+            __w.Write("(display) {\r\n                if (typeof console !== \'undefined\')console.log(\'updating zone label....\'+d" +
                     "isplay);\r\n                 $(document.getElementById(\'");
             __w.Write(this.ZoneStatusLabel.ClientID);
             __w.Write("\')).text(display);\r\n            }\r\n            \r\n\r\n        </script>\r\n\r\n     " +
