@@ -2140,7 +2140,7 @@ namespace ASP {
             
             #line default
             #line hidden
-            @__w.Write("(display) {\r\n        if (console) console.log(\'updating zone label....\' + di" +
+            @__w.Write("(display) {\r\n        if (typeof console !== \'undefined\') console.log(\'updating zone label....\' + di" +
                     "splay);\r\n        $(document.getElementById(\'");
             
             #line 701 "D:\software\OTCBroker\OTCBroker\mobile\Assistants\AlarmZones\AlarmZone.aspx"
