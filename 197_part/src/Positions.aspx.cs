@@ -77,9 +77,9 @@ public partial class Panels_Computer_Assistants_Positioning_Positions : Visi2Pag
             m = Math.Min(50 + position.CounterHistorySamePosition, 100);
 
             data += position.DateTime + ";"
-                  + position.Latitude + ";"
-                  + position.Longitude + ";"
-                  + position.Altitude + ";"
+                  + position.Latitude.ToString(System.Globalization.CultureInfo.InvariantCulture) + ";"
+                  + position.Longitude.ToString(System.Globalization.CultureInfo.InvariantCulture) + ";"
+                  + position.Altitude.ToString(System.Globalization.CultureInfo.InvariantCulture) + ";"
                   + position.RSSI + ";"
                   + position.SNR + ";"
                   + position.Color + ";"
@@ -97,7 +97,7 @@ public partial class Panels_Computer_Assistants_Positioning_Positions : Visi2Pag
             throw new AccessViolationException("Access denied!");
         HBSensor.PositionData position;
         position = hbSensor.ActPosition;
-        return position.Latitude + ";" + position.Longitude;
+        return position.Latitude.ToString(System.Globalization.CultureInfo.InvariantCulture) + ";" + position.Longitude.ToString(System.Globalization.CultureInfo.InvariantCulture);
     }
 
     protected void ButtonBack_OnClick(object sender, EventArgs e)
