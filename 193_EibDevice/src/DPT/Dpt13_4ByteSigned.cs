@@ -44,11 +44,12 @@ namespace EibDevice.DPT
                 throw new EibDptException("DataBytes array is outside of the range:  length(" + rawData.DataBytes.Length + ")  type: " + ToString());
             }
 
-            // Reverses the caller's array in place, so rawData.DataBytes is left in reversed order
-            // after this call; the reverse assumes a little-endian host for BitConverter.
-            Array.Reverse (rawData.DataBytes);
+            // Reverses a copy of the caller's array, so rawData.DataBytes keeps its order; the
+            // reverse assumes a little-endian host for BitConverter.
+            byte[] bytes = (byte[])rawData.DataBytes.Clone();
+            Array.Reverse (bytes);
             // Telegram bytes 0xFF 0xFF 0xFF 0xFE become -2 after the reverse.
-            Int32 data = BitConverter.ToInt32(rawData.DataBytes, 0);
+            Int32 data = BitConverter.ToInt32(bytes, 0);
 
             if (!TestMinMax(data))
             {
