@@ -31,11 +31,12 @@ namespace EibDevice.DPT
             if (rawData.DataBytes == null) throw new EibDptException(@"rawData.DataBytes == null,  type: " + this.ToString());
             if (!TestBytesArray(rawData.DataBytes)) throw new EibDptException(@"DataBytes array is outside of the range:  length(" + rawData.DataBytes.Length + @")  type: " + this.ToString());
             // Bus bytes arrive most significant first, and BitConverter reads in host order. On a
-            // little-endian host this reversal makes the read correct. The reversal happens in
-            // place, so rawData.DataBytes stays reversed afterwards.
-            Array.Reverse(rawData.DataBytes);
+            // little-endian host this reversal makes the read correct. A copy is reversed, so
+            // rawData.DataBytes keeps its order.
+            byte[] bytes = (byte[])rawData.DataBytes.Clone();
+            Array.Reverse(bytes);
             // Two's complement example: bytes 0xFF 0x38 become -200.
-            Int16 data = BitConverter.ToInt16(rawData.DataBytes, 0);
+            Int16 data = BitConverter.ToInt16(bytes, 0);
             if (!TestMinMax(data)) throw new EibDptException(@"value is outside of the range:  raw(" + data + @")  type: " + this.ToString());
 
             return data;
