@@ -65,10 +65,12 @@ namespace EibDevice.DPT
 			{
 				throw new EibDptException("DataBytes array is outside of the range:  length(" + rawData.DataBytes.Length + ")  type: " + ToString());
 			}
-			// Bytes must be reversed for proper decoding
-			Array.Reverse(rawData.DataBytes);
+			// Bytes must be reversed for proper decoding; a copy is reversed, so the caller's
+			// bytes keep their order
+			byte[] bytes = (byte[])rawData.DataBytes.Clone();
+			Array.Reverse(bytes);
 			// Read float
-			value = BitConverter.ToSingle(rawData.DataBytes, 0);
+			value = BitConverter.ToSingle(bytes, 0);
 			// Any decoded float, including infinities or NaN from arbitrary bytes, is checked
 			// against float.MinValue and float.MaxValue before it is returned.
 			if (!TestMinMax(value))
