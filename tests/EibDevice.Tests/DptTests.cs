@@ -40,7 +40,7 @@ namespace EibDevice.Tests
             Assert.Equal((byte)200, new Dpt5_1ByteUnsigned().FromRawData(Raw(200)));
             Assert.Throws<EibDptException>(() => new Dpt5_1ByteUnsigned().ToRawData(200));
 
-            Assert.Equal(new byte[] { 127 }, new Dpt5_001_Percent().ToRawData(50).DataBytes);
+            Assert.Equal(new byte[] { 128 }, new Dpt5_001_Percent().ToRawData(50).DataBytes);
             Assert.Equal((byte)100, new Dpt5_001_Percent().FromRawData(Raw(255)));
             Assert.Equal(50.196f, (float)new Dpt5_001_Percent().FromRawData(Raw(128), 0f), 3);
         }
