@@ -81,6 +81,14 @@ namespace EibDevice.Tests
         }
 
         [Fact]
+        public void A_telegram_decodes_the_same_for_a_second_sensor()
+        {
+            EibData raw = Raw(0x00, 0x00, 0x01, 0x2C);
+            Assert.Equal(300u, new Dpt12_4ByteUnsigned().FromRawData(raw));
+            Assert.Equal(300u, new Dpt12_4ByteUnsigned().FromRawData(raw));
+        }
+
+        [Fact]
         public void Dpt14_is_the_ieee_float_high_byte_first()
         {
             Assert.Equal(new byte[] { 0x3F, 0xC0, 0, 0 }, new Dpt14_4ByteFloat().ToRawData(1.5f).DataBytes);
