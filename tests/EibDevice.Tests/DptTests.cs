@@ -89,6 +89,13 @@ namespace EibDevice.Tests
         }
 
         [Fact]
+        public void Dpt9_writes_a_tiny_negative_value_as_zero()
+        {
+            EibData raw = new Dpt9_2ByteFloat().ToRawData(-0.005f);
+            Assert.Equal(0f, new Dpt9_2ByteFloat().FromRawData(raw));
+        }
+
+        [Fact]
         public void Dpt14_is_the_ieee_float_high_byte_first()
         {
             Assert.Equal(new byte[] { 0x3F, 0xC0, 0, 0 }, new Dpt14_4ByteFloat().ToRawData(1.5f).DataBytes);
