@@ -34,6 +34,18 @@ namespace VBScriptParser.Tests
         }
 
         [Fact]
+        public void ALoopConditionIsWrittenOnTheLineOfItsOpeningKeyword()
+        {
+            var body = new Sequence<Statement>(new BrickFunction(new ID("SetRelay"), new Sequence<Expression>(new ID("Lamp1"))));
+
+            var doWhile = new LoopStmt(new KeywordToken("Do"), new KeywordToken("While"), new ID("running"), body, null);
+            var whileWend = new LoopStmt(new KeywordToken("While"), new ID("running"), body);
+
+            Assert.StartsWith("Do While running" + Environment.NewLine, doWhile.ToString());
+            Assert.StartsWith("While running" + Environment.NewLine, whileWend.ToString());
+        }
+
+        [Fact]
         public void CalledNamesMustBeWhitelistedAndIdArgumentsNotBlacklisted()
         {
             var statements = new Sequence<Statement>(
