@@ -30,5 +30,27 @@ namespace HouseBaseData.Tests.Controls
                 }
             }
         }
+
+        [Fact]
+        public void Removing_a_dimmer_keeps_a_dimmer_whose_name_ends_alike()
+        {
+            using (var root = new TempRoot())
+            {
+                GlobalParameters.HouseBaseRoot = root.Path;
+                try
+                {
+                    var scene = new HBScene(root.Sub("Controls", "Scenes", "Evening"));
+                    scene.WriteText("DimmerValues", "BigLamp=100" + Environment.NewLine + "Lamp=100");
+
+                    scene.RemoveDimmerFromScene("Lamp");
+
+                    Assert.Equal("BigLamp=100", scene.ReadText("DimmerValues"));
+                }
+                finally
+                {
+                    GlobalParameters.HouseBaseRoot = null;
+                }
+            }
+        }
     }
 }
