@@ -30,5 +30,26 @@ namespace HouseBaseData.Tests.Controls
                 }
             }
         }
+
+        [Fact]
+        public void Next_active_day_in_december_of_a_range_over_new_year_is_the_next_day()
+        {
+            using (var root = new TempRoot())
+            {
+                GlobalParameters.HouseBaseRoot = root.Path;
+                try
+                {
+                    var timeSwitch = new HBTimeSwitch(root.Sub("Controls", "TimeSwitch", "Winter"));
+                    timeSwitch.FromDayOfYear = 335; // 1 December
+                    timeSwitch.ToDayOfYear = 31;    // 31 January
+
+                    Assert.Equal(new DateTime(2025, 12, 11), timeSwitch.GetNextActiveTodayAfterToday(new DateTime(2025, 12, 10)));
+                }
+                finally
+                {
+                    GlobalParameters.HouseBaseRoot = null;
+                }
+            }
+        }
     }
 }
