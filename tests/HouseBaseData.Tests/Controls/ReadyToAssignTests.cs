@@ -36,5 +36,29 @@ namespace HouseBaseData.Tests.Controls
                 }
             }
         }
+
+        [Fact]
+        public void A_device_just_queued_counts_as_new_within_a_day()
+        {
+            using (var root = new TempRoot())
+            {
+                GlobalParameters.HouseBaseRoot = root.Path;
+                try
+                {
+                    Directory.CreateDirectory(root.Sub("Interface", "bus1"));
+                    var queue = new HBReadyToAssignQueue(root.Sub("Controls", "ReadyToAssign"), root.Path, "bus1");
+                    var title = new DisplayStringWithResourcesData { Message = "Lamp" };
+
+                    queue.CreateOrMergeNewDeviceInQueue(
+                        null, "1.2.7", "bus1", title, title, "Eib", "Relais", "", HouseBaseType.Relais, "tmi-relais-on");
+
+                    Assert.True(queue.HasNewDevices(1));
+                }
+                finally
+                {
+                    GlobalParameters.HouseBaseRoot = null;
+                }
+            }
+        }
     }
 }
