@@ -1,4 +1,5 @@
 using System;
+using System.Globalization;
 using KissNetData;
 using KissNetData.Command;
 using KissNetData.Event;
@@ -67,9 +68,9 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
                 this.LogAction("Dimmer config received [" + telegram.AddressFrom + "." + dimConfig.Channel.ToString() + "] -> Config=" + dimConfig.Config + ", Value=" + dimConfig.Value + " (channel " + dimConfig.Channel.ToString() + ")");
                 if (dimConfig.Config == "DimValueStart")
                 {
-                    // The float parse follows the current culture. A value that does not parse
+                    // The float parse uses the invariant culture. A value that does not parse
                     // falls back to 0.0.
-                    if (!float.TryParse(dimConfig.Value, out float DimValueStart))
+                    if (!float.TryParse(dimConfig.Value, NumberStyles.Float, CultureInfo.InvariantCulture, out float DimValueStart))
                     {
                         DimValueStart = 0.0f;
                     }
@@ -83,7 +84,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
                 }
                 else if (dimConfig.Config == "DimValueEnd")
                 {
-                    if (!float.TryParse(dimConfig.Value, out float DimValueEnd))
+                    if (!float.TryParse(dimConfig.Value, NumberStyles.Float, CultureInfo.InvariantCulture, out float DimValueEnd))
                     {
                         // If the value does not parse, the end value falls back to 1.0, not 0.
                         DimValueEnd = 1.0f;
@@ -94,7 +95,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
                 }
                 else if (dimConfig.Config == "DimOnValue")
                 {
-                    if (!float.TryParse(dimConfig.Value, out float DimOnValue))
+                    if (!float.TryParse(dimConfig.Value, NumberStyles.Float, CultureInfo.InvariantCulture, out float DimOnValue))
                     {
                         DimOnValue = 0.0f;
                     }
@@ -104,7 +105,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements.altaVio.Cello
                 }
                 else if (dimConfig.Config == "DimValueMin")
                 {
-                    if (!float.TryParse(dimConfig.Value, out float DimValueMin))
+                    if (!float.TryParse(dimConfig.Value, NumberStyles.Float, CultureInfo.InvariantCulture, out float DimValueMin))
                     {
                         // If the value does not parse, the minimum falls back to 0.1, the same
                         // default the change check uses when reading this file.
