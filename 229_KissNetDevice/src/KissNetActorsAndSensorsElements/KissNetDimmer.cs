@@ -325,6 +325,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                     if (KissNetHelper.GetListOfKissNetInterfaces().Any(o => o.Equals(_interface, StringComparison.CurrentCultureIgnoreCase)))
                     {
                         KissNetDimmer dimmer = new KissNetDimmer(sensor.HouseBasePath);
+                        if (dimmer.ColorChanger != HBDimmer.ColorType.Dimmer) continue;
                         // The value paired with each dimmer is the last path segment after a
                         // backslash; it is stored as the house base identifier in the cache.
                         result.Add(new KeyValuePair<KissNetDimmer, string>(dimmer, houseBase.Substring(houseBase.LastIndexOf("\\") + 1)));
