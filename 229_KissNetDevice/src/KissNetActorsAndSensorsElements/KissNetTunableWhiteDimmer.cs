@@ -317,7 +317,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             return coll;
         }
         /// <summary>
-        /// Lists every known-interface node under Actors\Dimmer without the TunableWhite filter. Each
+        /// Lists every TunableWhite dimmer of a known interface under Actors\Dimmer. Each
         /// result is paired with the last backslash part of the house path.
         /// </summary>
         public static List<KeyValuePair<KissNetTunableWhiteDimmer, string>> FindDimmers(List<string> houseBases)
@@ -332,6 +332,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                     if (KissNetHelper.GetListOfKissNetInterfaces().Any(o => o.Equals(_interface, StringComparison.CurrentCultureIgnoreCase)))
                     {
                         KissNetTunableWhiteDimmer sw = new KissNetTunableWhiteDimmer(hbr.HouseBasePath);
+                        if (sw.ColorChanger != HBDimmer.ColorType.TunableWhite) continue;
                         listFoundDevices.Add(new KeyValuePair<KissNetTunableWhiteDimmer, string>(sw, house.Substring(house.LastIndexOf("\\") + 1)));
                     }
                 }
