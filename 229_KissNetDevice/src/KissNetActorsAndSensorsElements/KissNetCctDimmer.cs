@@ -619,6 +619,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                         continue;
                     }
                     KissNetCctDimmer dmr = new KissNetCctDimmer(node.HouseBasePath);
+                    if (dmr.ColorChanger != HBDimmer.ColorType.Cct) continue;
                     
                     //Key hex address in
                     list.Add(new KeyValuePair<KissNetCctDimmer, string>(dmr,houseBase.Substring(houseBase.LastIndexOf(@"\")+1)));
