@@ -124,6 +124,22 @@ namespace KissNetDevice.Tests
             Assert.Equal("ALTAVIOCLOUD;white01;CommandTunableWhiteDimmerSet;1;4000;0", ReadLine());
         }
 
+        [Fact]
+        public void Volume_and_bass_changed_together_are_both_sent()
+        {
+            var tube = new HBNode(Path.Combine(_root, "Actors", "MediaTubes", "KissNet Tube"));
+            tube.WriteText("Interface", "KissNet");
+            tube.WriteText("Address", "tube01");
+            tube.WriteText("Address_Channel", "1");
+            var kissNetTube = new KissNetActorsAndSensorsElements.KissNetMediaTube(tube.HouseBasePath);
+
+            tube.WriteText("ParVolume", "40");
+            tube.WriteText("ParBass", "5");
+            var telegrams = kissNetTube.CheckForChanges(false);
+            Assert.Equal(new[] { "ALTAVIOCLOUD;tube01;CommandMediaSet;1;SYS_SOUND_VOLUME_SET;40", "ALTAVIOCLOUD;tube01;CommandMediaSet;1;SYS_SOUND_BASS_SET;5" },
+                telegrams.ConvertAll(t => t.DataWithoutCr));
+        }
+
         private void CopySample(string relativePath)
         {
             string dir = AppDomain.CurrentDomain.BaseDirectory;
