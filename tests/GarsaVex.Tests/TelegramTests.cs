@@ -57,6 +57,18 @@ namespace GarsaVex.Tests
         }
 
         [Fact]
+        public void Debug_message_length_follows_a_changed_text()
+        {
+            var message = new OblerioDebugMessage(ETypDebComPrio.Error, ETypDebComArea.System, "short");
+            Assert.Equal(7 + 5 + 5, message.PacketLength);
+
+            message.DebugMessage = "a longer text";
+            byte[] bytes = message.ToByteArray();
+            Assert.Equal(bytes.Length, bytes[3]);
+            Assert.Equal("a longer text", Assert.IsType<OblerioDebugMessage>(OblerioDataFactory.CreateTcpData(bytes)).DebugMessage);
+        }
+
+        [Fact]
         public void Unknown_codes_read_as_Unbekannt_and_a_wrong_length_is_refused()
         {
             byte[] bytes = new OblerioActorEvent(new GalraTorAddress().Parse("R.01.01"), EFunktionEvent.Ein).ToByteArray();
