@@ -425,7 +425,7 @@ public partial class Panels_Computer_Assistants_LogAndRecord_Records : Visi2Page
         panel.ID = record.FileName;
         // Clicking stores the file name in the hidden field and triggers the hidden image button
         // for a server postback. The scroll position is preserved across that postback.
-        panel.Attributes["onclick"] = "if(console)console.log(\"" + record.FileName + "\" + ' ScrollPos:'+ $('#hidScroll').val());$('.HiddenFieldClickedFile input[type=hidden]').val(\"" + record.FileName + "\");PreserveScroll('tableDiv',$('#hidScroll').val());$('.buttonImage').click();";
+        panel.Attributes["onclick"] = "if(typeof console !== 'undefined')console.log(\"" + record.FileName + "\" + ' ScrollPos:'+ $('#hidScroll').val());$('.HiddenFieldClickedFile input[type=hidden]').val(\"" + record.FileName + "\");PreserveScroll('tableDiv',$('#hidScroll').val());$('.buttonImage').click();";
         panel.Attributes["style"] = "cursor:pointer;";
         var label = CreateDateLabel(record.DateCreated);
         var image = new Image();
@@ -474,7 +474,7 @@ public partial class Panels_Computer_Assistants_LogAndRecord_Records : Visi2Page
 
             panel.Controls.Add(image);
             panel.Attributes["style"] = "cursor:pointer;";
-            panel.Attributes["onclick"] = "if(console)console.log(\"" + record.FileName + "\");$('.HiddenFieldClickedFile input[type=hidden]').val(\"" + record.FileName + "\");$('.buttonVideo').click();";
+            panel.Attributes["onclick"] = "if(typeof console !== 'undefined')console.log(\"" + record.FileName + "\");$('.HiddenFieldClickedFile input[type=hidden]').val(\"" + record.FileName + "\");$('.buttonVideo').click();";
         }
 
         cellContent.Controls.Add(panel);
@@ -486,7 +486,7 @@ public partial class Panels_Computer_Assistants_LogAndRecord_Records : Visi2Page
         var text = node.ReadText(record.FileName);
         var panel = new Panel();
         panel.ID = record.FileName;
-        panel.Attributes["onclick"] = "if(console)console.log(\"" + record.FileName + "\");$('.HiddenFieldClickedFile input[type=hidden]').val(\"" + record.FileName + "\");$('.buttonTxt').click();";
+        panel.Attributes["onclick"] = "if(typeof console !== 'undefined')console.log(\"" + record.FileName + "\");$('.HiddenFieldClickedFile input[type=hidden]').val(\"" + record.FileName + "\");$('.buttonTxt').click();";
         panel.Attributes["style"] = "cursor:pointer;";
         var label = CreateDateLabel(record.DateCreated);
         var linebreak = new LiteralControl("<br/>");
@@ -679,7 +679,7 @@ public partial class Panels_Computer_Assistants_LogAndRecord_Records : Visi2Page
             GenerateContent(SelectedInstance.Value);
         }
 
-        ScriptManager.RegisterStartupScript(Page, GetType(), "SetScrollPos", ";if(console)console.log('trigger value : '+$('#hidScroll').val());fScrollMove('tableDiv');", true);
+        ScriptManager.RegisterStartupScript(Page, GetType(), "SetScrollPos", ";if(typeof console !== 'undefined')console.log('trigger value : '+$('#hidScroll').val());fScrollMove('tableDiv');", true);
         if (!IsRecordFile(file))
         {
             return;
