@@ -71,11 +71,11 @@ public partial class Panels_Computer_Assistants_Interface_Interfaces : Visi2Page
     HtmlTableRow tr = new HtmlTableRow();
 
     HtmlTableCell td = new HtmlTableCell();
-    td.InnerHtml = hba.EntryName;
+    td.InnerHtml = HttpUtility.HtmlEncode(hba.EntryName);
     tr.Cells.Add(td);
 
     td = new HtmlTableCell();
-    td.InnerHtml = hba.ReadText("Description", string.Empty);
+    td.InnerHtml = HttpUtility.HtmlEncode(hba.ReadText("Description", string.Empty));
     tr.Cells.Add(td);
 
     td = new HtmlTableCell();
