@@ -9,8 +9,7 @@ public partial class Panels_Computer_Assistants_SetRCU_PopUpRCU : Visi2PageBase
     protected void Page_Load(object sender, EventArgs e)
     {
         string path = Visi2Helper.HouseBasePath + System.Web.HttpUtility.UrlDecode(Request.QueryString["path"]);
-        string baseFull = System.IO.Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(System.IO.Path.DirectorySeparatorChar, System.IO.Path.AltDirectorySeparatorChar) + System.IO.Path.DirectorySeparatorChar;
-        if (!(System.IO.Path.GetFullPath(path).TrimEnd(System.IO.Path.DirectorySeparatorChar, System.IO.Path.AltDirectorySeparatorChar) + System.IO.Path.DirectorySeparatorChar).StartsWith(baseFull, StringComparison.OrdinalIgnoreCase))
+        if (!Visi2Helper.IsPathWithinHouseBasePath(path))
         {
             throw new System.Web.HttpException(400, "Invalid path.");
         }

@@ -26,8 +26,7 @@ public partial class Panels_Computer_Assistants_IADisplays_PopUpIADisplay : Visi
     protected void Page_Load(object sender, EventArgs e)
     {
         string path = Visi2Helper.HouseBasePath + HttpUtility.UrlDecode(Request.QueryString["path"]);
-        string baseFull = Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
-        if (!(Path.GetFullPath(path).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar).StartsWith(baseFull, StringComparison.OrdinalIgnoreCase))
+        if (!Visi2Helper.IsPathWithinHouseBasePath(path))
             throw new HttpException(400, "Invalid path.");
         houseBaseAccess = new HouseBaseAccess(path);
 

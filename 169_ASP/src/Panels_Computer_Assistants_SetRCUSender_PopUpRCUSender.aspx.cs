@@ -1,5 +1,4 @@
 using System;
-using System.IO;
 using System.Web;
 using InterfacesAndClasses;
 
@@ -8,9 +7,7 @@ public partial class Panels_Computer_Assistants_SetRCUSender_PopUpRCUSender : Vi
 
     protected void Page_Load(object sender, EventArgs e) {
         string path = Visi2Helper.HouseBasePath + HttpUtility.UrlDecode(Request.QueryString["path"]);
-        string baseFull = Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
-        string full = Path.GetFullPath(path).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
-        if (!full.StartsWith(baseFull, StringComparison.OrdinalIgnoreCase)) {
+        if (!Visi2Helper.IsPathWithinHouseBasePath(path)) {
             throw new HttpException(400, "Invalid path.");
         }
         houseBaseAccess = new HouseBaseAccess(path);
