@@ -284,23 +284,9 @@ public class Panels_Computer_InfoPanel_EditInfoPanel : Visi2PageBase
     protected void ButtonBackClicked(object sender, EventArgs e)
     {
         var back = Request.QueryString["back"];
-        if (!IsLocalUrl(back))
+        if (!Visi2Helper.IsLocalUrl(back))
             back = string.Empty;
         ScriptManager.RegisterStartupScript(this, GetType(), string.Empty, "location.href = '" + HttpUtility.JavaScriptStringEncode(back) + "';", true);
-    }
-
-    private bool IsLocalUrl(string url)
-    {
-        if (string.IsNullOrEmpty(url)) return false;
-        var u = new string(Array.FindAll(url.ToCharArray(), c => c > ' ')).Replace('\\', '/');
-        if (u.StartsWith("//")) return false;
-        var end = u.IndexOfAny(new[] { '/', '?', '#' });
-        var colon = u.IndexOf(':');
-        if (colon < 0 || (end >= 0 && colon > end)) return true;
-        // ShowInfoPanel sends its own full address, so an http address on this site is kept too.
-        Uri uri;
-        return Uri.TryCreate(u, UriKind.Absolute, out uri) && (uri.Scheme == Uri.UriSchemeHttp || uri.Scheme == Uri.UriSchemeHttps)
-            && uri.Authority.Equals(Request.Url.Authority, StringComparison.OrdinalIgnoreCase);
     }
 
     protected void ButtonUploadPictureClicked(object sender, EventArgs e)

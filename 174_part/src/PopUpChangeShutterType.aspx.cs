@@ -1,5 +1,4 @@
 using System;
-using System.Linq;
 using System.Web;
 using System.Web.UI.WebControls;
 using HouseBaseData.Actors;
@@ -112,7 +111,7 @@ public partial class Panels_Computer_Assistants_Common_PopUpChangeShutterType : 
 
                 string script = "parent.hidePopUp();";
 
-                if (!string.IsNullOrEmpty(_backAds) && IsLocalUrl(Visi2Helper.UrlDecode(_backAds)))
+                if (!string.IsNullOrEmpty(_backAds) && Visi2Helper.IsLocalUrl(Visi2Helper.UrlDecode(_backAds)))
                     script += "top.setUrlOfCurrentIframe('" + HttpUtility.JavaScriptStringEncode(Visi2Helper.UrlDecode(_backAds)) + "');";
 
                 ClientScript.RegisterStartupScript(GetType(), string.Empty, script, true);
@@ -129,24 +128,5 @@ public partial class Panels_Computer_Assistants_Common_PopUpChangeShutterType : 
     }
 
     #endregion Button-Events
-
-    /// <summary>
-    /// Returns true if the url is relative and carries no scheme or host, or is an http or https
-    /// address on the host of this request (the referrer the shutter pop-up passes on as BackAds)
-    /// </summary>
-    private bool IsLocalUrl(string url)
-    {
-        Uri uri;
-        if (Uri.TryCreate(url, UriKind.Absolute, out uri) && (uri.Scheme == Uri.UriSchemeHttp || uri.Scheme == Uri.UriSchemeHttps))
-            return string.Equals(uri.Host, Request.Url.Host, StringComparison.OrdinalIgnoreCase);
-        if (string.IsNullOrEmpty(url) || !Uri.TryCreate(url, UriKind.Relative, out uri))
-            return false;
-        string s = new string(url.Where(c => c > ' ').ToArray()).Replace('\\', '/');
-        if (s.StartsWith("//"))
-            return false;
-        int colon = s.IndexOf(':');
-        int end = s.IndexOfAny(new[] { '/', '?', '#' });
-        return colon < 0 || (end >= 0 && end < colon);
-    }
     #endregion Method
 }

@@ -165,7 +165,7 @@ public partial class Panels_Computer_Assistants_Common_PopUpDuplicate : Visi2Pag
                 string script = "parent.hidePopUp(); parent.altavioAlert('" +
                  Visi2Helper.UrlEncode(Resources.Resource.CONFIG_MSG_DIRECTORY_SUCCESSFULLY_DUPLICATED) + "');";
 
-                if (!string.IsNullOrEmpty(_backAds) && IsLocalUrl(Visi2Helper.UrlDecode(_backAds)))
+                if (!string.IsNullOrEmpty(_backAds) && Visi2Helper.IsLocalUrl(Visi2Helper.UrlDecode(_backAds)))
                     script += "top.setUrlOfCurrentIframe('" + HttpUtility.JavaScriptStringEncode(Visi2Helper.UrlDecode(_backAds)) + "');";
 
                 ClientScript.RegisterStartupScript(GetType(), String.Empty, script, true);
@@ -182,20 +182,5 @@ public partial class Panels_Computer_Assistants_Common_PopUpDuplicate : Visi2Pag
     }
 
     #endregion Button-Events
-
-    /// <summary>
-    /// Returns true if the url is relative and carries no scheme or host, or is an http or https
-    /// address on the host of this request (the referrer a configuration page passes on as BackAds)
-    /// </summary>
-    private bool IsLocalUrl(string url)
-    {
-        Uri uri;
-        if (Uri.TryCreate(url, UriKind.Absolute, out uri) && (uri.Scheme == Uri.UriSchemeHttp || uri.Scheme == Uri.UriSchemeHttps))
-            return string.Equals(uri.Host, Request.Url.Host, StringComparison.OrdinalIgnoreCase);
-        string s = new string(Array.FindAll(url.ToCharArray(), c => c > ' ')).Replace('\\', '/');
-        int colon = s.IndexOf(':');
-        int end = s.IndexOfAny(new[] { '/', '?', '#' });
-        return !s.StartsWith("//") && (colon < 0 || (end >= 0 && end < colon));
-    }
     #endregion Method
 }

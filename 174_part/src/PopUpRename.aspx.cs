@@ -154,7 +154,7 @@ public partial class Panels_Computer_Assistants_Common_PopUpRename : Visi2PageBa
                 ClientScript.RegisterStartupScript(GetType(), string.Empty, script, true);
             } else {
                 string script = "parent.hidePopUp();";
-                if (!string.IsNullOrEmpty(_backAds) && IsLocalUrl(Visi2Helper.UrlDecode(_backAds))) {
+                if (!string.IsNullOrEmpty(_backAds) && Visi2Helper.IsLocalUrl(Visi2Helper.UrlDecode(_backAds))) {
                     script = script + "top.setUrlOfCurrentIframe('" + HttpUtility.JavaScriptStringEncode(Visi2Helper.UrlDecode(_backAds)) + "');";
                 }
                 ClientScript.RegisterStartupScript(GetType(), string.Empty, script, true);
@@ -163,19 +163,5 @@ public partial class Panels_Computer_Assistants_Common_PopUpRename : Visi2PageBa
             string script = "parent.hidePopUp(); parent.altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.CONFIG_MSG_ERROR_DIRECTORY_CANNOT_BE_RENAMED) + "')";
             ClientScript.RegisterStartupScript(GetType(), "renameError", script, true);
         }
-    }
-
-    /// <summary>
-    /// Returns true if the url is relative and carries no scheme or host, or is an http or https
-    /// address on the host of this request (the referrer a configuration page passes on as BackAds)
-    /// </summary>
-    private bool IsLocalUrl(string url) {
-        Uri uri;
-        if (Uri.TryCreate(url, UriKind.Absolute, out uri) && (uri.Scheme == Uri.UriSchemeHttp || uri.Scheme == Uri.UriSchemeHttps))
-            return string.Equals(uri.Host, Request.Url.Host, StringComparison.OrdinalIgnoreCase);
-        string s = new string(Array.FindAll(url.ToCharArray(), c => c > ' ')).Replace('\\', '/');
-        int colon = s.IndexOf(':');
-        int end = s.IndexOfAny(new[] { '/', '?', '#' });
-        return !s.StartsWith("//") && (colon < 0 || (end >= 0 && end < colon));
     }
 }

@@ -186,25 +186,9 @@ public partial class Panels_Computer_Map_EditMap : Visi2PageBase
 
     protected void ButtonBackClicked(object sender, EventArgs e)
     {
-        if (!IsLocalBackUrl(Request.QueryString["back"]))
+        if (!Visi2Helper.IsLocalUrl(Request.QueryString["back"]))
             return;
         ScriptManager.RegisterStartupScript(this, GetType(), string.Empty, "location.href = '" + HttpUtility.JavaScriptStringEncode(Request.QueryString["back"]) + "';", true);
-    }
-
-    private bool IsLocalBackUrl(string url)
-    {
-        if (string.IsNullOrEmpty(url))
-            return false;
-        // ShowMap passes its own absolute address: http or https on this request's host is accepted.
-        Uri uri;
-        if (Uri.TryCreate(url, UriKind.Absolute, out uri) && (uri.Scheme == Uri.UriSchemeHttp || uri.Scheme == Uri.UriSchemeHttps))
-            return string.Equals(uri.Host, Request.Url.Host, StringComparison.OrdinalIgnoreCase);
-        string s = new string(Array.FindAll(url.ToCharArray(), c => c > ' ')).Replace('\\', '/');
-        int colon = s.IndexOf(':');
-        int end = s.IndexOfAny(new[] { '/', '?', '#' });
-        if (colon >= 0 && (end < 0 || colon < end))
-            return false;
-        return !s.StartsWith("//");
     }
 
     protected void ButtonUploadStockwerkMapClicked(object sender, EventArgs e)

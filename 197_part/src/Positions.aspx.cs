@@ -103,13 +103,8 @@ public partial class Panels_Computer_Assistants_Positioning_Positions : Visi2Pag
     protected void ButtonBack_OnClick(object sender, EventArgs e)
     {
         string ads = Request.QueryString["BackAds"];
-        Uri backUri;
-        // The pop-ups pass their own full address, so a relative address or one on this site's host
-        // is followed; anything else is ignored.
-        if (string.IsNullOrEmpty(ads) || ads.StartsWith("//") || ads.StartsWith("/\\") || ads.StartsWith("\\")
-            || !Uri.TryCreate(Request.Url, ads, out backUri)
-            || (backUri.Scheme != Uri.UriSchemeHttp && backUri.Scheme != Uri.UriSchemeHttps)
-            || !string.Equals(backUri.Host, Request.Url.Host, StringComparison.OrdinalIgnoreCase))
+        // The pop-ups pass their own full address; an address off this site is ignored.
+        if (!Visi2Helper.IsLocalUrl(ads))
             return;
         Response.Redirect(ads);
     }

@@ -631,6 +631,23 @@ public partial class Visi2Helper
         return IsPathWithin(path, TemplatePath);
     }
 
+    /// <summary>
+    /// Whether a back address stays on this site: relative with no scheme or host, or an http or
+    /// https address on this request's host and port (pages pass on their own full address).
+    /// </summary>
+    public static bool IsLocalUrl(string url)
+    {
+        if (string.IsNullOrEmpty(url))
+            return false;
+        Uri uri;
+        if (Uri.TryCreate(url, UriKind.Absolute, out uri) && (uri.Scheme == Uri.UriSchemeHttp || uri.Scheme == Uri.UriSchemeHttps))
+            return string.Equals(uri.Authority, HttpContext.Current.Request.Url.Authority, StringComparison.OrdinalIgnoreCase);
+        string s = new string(url.Where(c => c > ' ').ToArray()).Replace('\\', '/');
+        int colon = s.IndexOf(':');
+        int end = s.IndexOfAny(new[] { '/', '?', '#' });
+        return !s.StartsWith("//") && (colon < 0 || (end >= 0 && end < colon));
+    }
+
     private static bool IsPathWithin(string path, string root)
     {
         string folder = Path.GetFullPath(root).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
