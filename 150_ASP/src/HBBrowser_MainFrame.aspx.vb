@@ -82,9 +82,11 @@ Partial Class Panels_Computer_Assistants_HouseBaseBrowser_HBBrowser_MainFrame
             Response.Write("</tr>")
             Response.Write("</table>")
 
-            ' Only a folder whose path starts the open path is expanded. The tree opens along the
-            ' route to the open folder, and other branches stay collapsed.
-            If InStr(OpenPath, Path) = 1 Then
+            ' Only a folder that holds the open path (or is it) is expanded, compared whole folder by
+            ' folder with case ignored and either separator taken, as IsInHouseBase does. The tree
+            ' opens along the route to the open folder, and other branches stay collapsed.
+            Dim Sep As Char = System.IO.Path.DirectorySeparatorChar
+            If (OpenPath.Trim().ToLower().Replace("\"c, Sep) & Sep).StartsWith(Path.Trim().ToLower().Replace("\"c, Sep) & Sep, StringComparison.Ordinal) Then
                 ListDir(Path, OpenPath, Rank + 1)
             End If
 
@@ -114,7 +116,7 @@ Partial Class Panels_Computer_Assistants_HouseBaseBrowser_HBBrowser_MainFrame
             Next
 
             Response.Write("<td valign=""middle"" align=""left"">")
-            Response.Write("&nbsp;&nbsp;<a href=""BHBrowser_NewNode.aspx?Path=" & Server.HtmlEncode(ActPath) & """><font face=""arial"" size=1 color=""#DDDDDD"">" & Resources.Resource.HOUSEBASE_ADD_NODE & "</font></a><br>&nbsp;")
+            Response.Write("&nbsp;&nbsp;<a href=""BHBrowser_NewNode.aspx?Path=" & Server.UrlEncode(ActPath) & """><font face=""arial"" size=1 color=""#DDDDDD"">" & Resources.Resource.HOUSEBASE_ADD_NODE & "</font></a><br>&nbsp;")
             Response.Write("</td>")
 
             Response.Write("</tr>")
