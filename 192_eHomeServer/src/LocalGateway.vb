@@ -85,10 +85,11 @@ Public Class LocalGateway
 
     Private Sub BtSimIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtSimIn.Click
         Try
-            Dim MsgBox As New SimForm
-            MsgBox.ShowDialog()
-            ' No message is sent when the address box is left empty.
-            If MsgBox.TxNummer.Text <> "" Then SendMessage(MsgBox.TxNummer.Text, MsgBox.TxMag.Text)
+            Using MsgBox As New SimForm
+                MsgBox.ShowDialog()
+                ' No message is sent when the address box is left empty.
+                If MsgBox.TxNummer.Text <> "" Then SendMessage(MsgBox.TxNummer.Text, MsgBox.TxMag.Text)
+            End Using
         Catch ex As Exception
             If Not Sync Is Nothing Then
                 mError.RaiseError(PlugInMgrError_NamespaceCalssVB + ":BtSimIn_Click", Err.Number, ex.ToString, ex.Source & "." & Sync.EntryName)
