@@ -127,6 +127,7 @@ Public Class eHomeServer_HandyGateway_Nokia
             ErrorHandler.RaiseError(Localization.StringTable.GetString(2828), _
                                  Err.Number, ex.ToString, _
                                  ex.Source & Localization.StringTable.GetString(2888) & ConfigBase.EntryName & Localization.StringTable.GetString(2898) & ConfigBase.EntryName)
+            Throw
         End Try
 
 
@@ -178,7 +179,7 @@ Public Class eHomeServer_HandyGateway_Nokia
         Catch ex As Exception
             ErrorHandler.RaiseError(Localization.StringTable.GetString(3428), _
                                  Err.Number, ex.ToString, _
-                                 ex.Source & Localization.StringTable.GetString(3494) & ConfigBase.EntryName & Localization.StringTable.GetString(3504) & ConfigBase.EntryName)
+                                 ex.Source & Localization.StringTable.GetString(3494) & If(ConfigBase Is Nothing, "", ConfigBase.EntryName) & Localization.StringTable.GetString(3504) & If(ConfigBase Is Nothing, "", ConfigBase.EntryName))
         End Try
     End Sub
 
@@ -189,13 +190,14 @@ Public Class eHomeServer_HandyGateway_Nokia
 
     Private Sub SimInButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimInButton.Click
         Try
-            Dim SimForm As New SimForm
-            SimForm.ShowDialog()
+            Using SimForm As New SimForm
+                SimForm.ShowDialog()
 
-            ' An empty number after the dialog closes means nothing is simulated.
-            If Not SimForm.TxNummer.Text = "" Then
-                ReceiveSms(SimForm.TxNummer.Text, SimForm.TxMag.Text)
-            End If
+                ' An empty number after the dialog closes means nothing is simulated.
+                If Not SimForm.TxNummer.Text = "" Then
+                    ReceiveSms(SimForm.TxNummer.Text, SimForm.TxMag.Text)
+                End If
+            End Using
 
         Catch ex As Exception
             ErrorHandler.RaiseError(Localization.StringTable.GetString(3514), _
@@ -208,12 +210,13 @@ Public Class eHomeServer_HandyGateway_Nokia
     Private Sub SimOutButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimOutButton.Click
 
         Try
-            Dim SimForm As New SimForm
-            SimForm.ShowDialog()
+            Using SimForm As New SimForm
+                SimForm.ShowDialog()
 
-            If Not SimForm.TxNummer.Text = "" Then
-                SendSms(SimForm.TxNummer.Text, SimForm.TxMag.Text)
-            End If
+                If Not SimForm.TxNummer.Text = "" Then
+                    SendSms(SimForm.TxNummer.Text, SimForm.TxMag.Text)
+                End If
+            End Using
 
         Catch ex As Exception
             ErrorHandler.RaiseError(Localization.StringTable.GetString(3604), _
@@ -259,8 +262,8 @@ Public Class eHomeServer_HandyGateway_Nokia
 						End If
 
 						' The file is deleted only after the send or the display returned. SendSms
-						' handles its own errors and does not rethrow, so this line is reached
-						' either way.
+						' reports and rethrows its errors, so a failed send keeps the file for the
+						' next tick.
 						System.IO.File.Delete(Dateiname)
 						OkLed.LEDValue = False
 					End If
