@@ -41,7 +41,7 @@ Namespace ASP
             Dim TemplatePath As String = Visi2Helper.TemplatePath
 
             If Request.QueryString("Insert") <> "" Then
-                Response.Redirect("HBBrowser_MainFrame.aspx?ActPath=" & Server.HtmlEncode(Request.QueryString("Path")))
+                Response.Redirect("HBBrowser_MainFrame.aspx?ActPath=" & Server.UrlEncode(Request.QueryString("Path")))
             End If
 
             Dim directory As String
@@ -79,9 +79,9 @@ Namespace ASP
                 If isvalid = True Then
                     Response.Write("<tr><td bgcolor=""#eeeeee"">")
                     Response.Write("<Font face=""Arial"" size=2>")
-                    Response.Write("<a href=""BHBrowser_NewNode_Insert.aspx?Path=" & Server.HtmlEncode(Request.QueryString("Path")) & "&Insert=" & Server.HtmlEncode(directory) & """><font color=""#444444"">")
+                    Response.Write("<a href=""BHBrowser_NewNode_Insert.aspx?Path=" & Server.UrlEncode(Request.QueryString("Path")) & "&Insert=" & Server.HtmlEncode(directory) & """><font color=""#444444"">")
                     Response.Write(directoryArray(directoryArray.Length - 1))
-                    Response.Write("</font><a>")
+                    Response.Write("</font></a>")
                     Response.Write("</font>")
                     Response.Write("</td></tr>")
                 End If
@@ -89,15 +89,15 @@ Namespace ASP
 
             Response.Write("<tr><td bgcolor=""#eeeeee"">")
             Response.Write("<Font face=""Arial"" size=2>")
-            Response.Write("<a href=""BHBrowser_NewNode_Insert.aspx?Path=" & Server.HtmlEncode(Request.QueryString("Path")) & """><font color=""#444444"">")
+            Response.Write("<a href=""BHBrowser_NewNode_Insert.aspx?Path=" & Server.UrlEncode(Request.QueryString("Path")) & """><font color=""#444444"">")
             Response.Write(Resources.Resource.HOUSEBASE_NODE_CHOICE_EMPTY)
-            Response.Write("</font><a>")
+            Response.Write("</font></a>")
             Response.Write("</font>")
             Response.Write("</td></tr>")
 
             Response.Write("<tr><td bgcolor=""#ffffff"" align=""left"">")
             Response.Write("<Font face=""Arial"" size=3>")
-            Response.Write("&nbsp;<br><a href=""HBBrowser_MainFrame.aspx?ActPath=" & Server.HtmlEncode(Request.QueryString("Path")) & """><font color=""#777777"">&lt; " & Resources.Resource.BUTTON_BACK & "</font></a>")
+            Response.Write("&nbsp;<br><a href=""HBBrowser_MainFrame.aspx?ActPath=" & Server.UrlEncode(Request.QueryString("Path")) & """><font color=""#777777"">&lt; " & Resources.Resource.BUTTON_BACK & "</font></a>")
             Response.Write("</font>")
             Response.Write("</td></tr>")
 
