@@ -40,6 +40,7 @@ Partial Public Class Panels_Computer_Assistants_HouseBaseBrowser_GetBrowserIcon
             imgInput.Dispose()
             imgInput = Nothing
             imgOutput.Save(strmInput, ImageFormat.Jpeg)
+            imgOutput.Dispose()
 
             Response.BinaryWrite(strmInput.ToArray())
         End If
