@@ -42,6 +42,7 @@ Public Class Panels_Computer_Assistants_HouseBaseBrowser_HBUploadFile
                 Response.Write("</script>")
 
             Catch ex As Exception
+                Response.Write("<script>alert('" & HttpUtility.JavaScriptStringEncode(String.Format(Resources.Resource.MSG_ERROR_0, ex.Message)) & "');</script>")
             End Try
         End If
     End Sub
