@@ -59,7 +59,7 @@ Partial Public Class MainForm
             file = New System.IO.StreamReader(Settings, System.Text.Encoding.Default)
             Dim s As String
             For Each s In Split(file.ReadToEnd, vbNewLine)
-                Dim parts() As String = Split(s, ":")
+                Dim parts() As String = Split(s, ":", 2)
                 ' Pads the split to three entries so parts(1) exists even when a line has no
                 ' colon; such a line then reads as an empty value.
                 ReDim Preserve parts(2)
