@@ -200,7 +200,7 @@ Public Class Panel_Media
                     Case 1
                         Dim liList As New ArrayList
                         Dim tLoop As Integer = 1
-                        Dim mcHaccOSD As New HouseBaseAccess(GlobalParameters.HousBaseRoot & "ModOSD")
+                        Dim mcHaccOSD As New HouseBaseAccess(GlobalParameters.HousBaseRoot & "ModMusicPlayer")
 
                         ' Same rule as Radio: 0 writes "Back", and a page past the last playlist
                         ' writes nothing.
