@@ -131,12 +131,13 @@ Public Class Panel_Switch_Simple_1
             Tracer.Add(ChrW(1) & ChrW(&H6) & ChrW(&H2) & Chr(KeyNr) & Chr(TextX) & Chr(Address + keyon) & (ChrW(&H2)))
 
             If System.IO.File.Exists(acc.HauseBasePath & "\" & "Pic_pos_on.bmp") Then
-                Dim Pic As Bitmap = New Bitmap(acc.HauseBasePath & "\" & "Pic_pos_on.bmp")
-                ' This centres the picture on (TextY, pos) using integer halves. For example, pos
-                ' 64 with a 21-pixel-high picture gives row 64 - 10 = 54. Both results must stay
-                ' within 0 to 255, otherwise CByte throws, and that exception is not caught here.
-                EAHelperClass.SendPicture(CByte(pos - Pic.Height \ 2), CByte(TextY - Pic.Width \ 2), Pic, Tracer)
-                Pic = Nothing
+                Using Pic As Bitmap = New Bitmap(acc.HauseBasePath & "\" & "Pic_pos_on.bmp")
+                    ' This centres the picture on (TextY, pos) using integer halves. For example,
+                    ' pos 64 with a 21-pixel-high picture gives row 64 - 10 = 54. Both results must
+                    ' stay within 0 to 255, otherwise CByte throws, and that exception is not caught
+                    ' here.
+                    EAHelperClass.SendPicture(CByte(pos - Pic.Height \ 2), CByte(TextY - Pic.Width \ 2), Pic, Tracer)
+                End Using
             End If
         End If
 
