@@ -132,8 +132,9 @@ Public Class FS20HelperClasses
             ads_Renamed = ads_Renamed + (Val(Mid(Ads, 4, 1)) - 1) * 1
             Return ads_Renamed
         Catch ex As Exception
-            ' The Catch has no Return, so after the error is reported the function returns 0.
+            ' After the error is reported the exception is passed on, since every Byte is a valid address.
             ErrHandler.RaiseError(My.Resources.Ads2Dec_Function + Ads + My.Resources.Ads2Dec_Function2, Err.Number, ex.ToString, ex.Source)
+            Throw
         End Try
     End Function
 

@@ -46,8 +46,8 @@ Public Class HelperTests
     <InlineData("5111")>
     <InlineData("0111")>
     <InlineData("")>
-    Public Sub AddressDigitsOutsideOneToFourGiveZeroAndAnError(ByVal Digits As String)
-        Assert.Equal(CByte(0), FS20HelperClasses.Ads2Dec(Digits))
+    Public Sub AddressDigitsOutsideOneToFourGiveAnErrorAndNoAddress(ByVal Digits As String)
+        Assert.Throws(Of OverflowException)(Function() FS20HelperClasses.Ads2Dec(Digits))
         Assert.Single(Errors)
     End Sub
 
