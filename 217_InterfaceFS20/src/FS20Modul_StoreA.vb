@@ -123,10 +123,10 @@ Partial Public Class FS20Modul_StoreA
             ' The address is the first two comma-separated fields joined, e.g. "12,34" gives
             ' "1234".
             Dim IOS() As String = Split(_houseBaseAccess.ReadText("IOZone", "KG OG"), ",")
-            ' Ausgabevariablez zusammenfügen um sie dem Device übergeben zu können
-            _deviceAddress = IOS(0) & IOS(1)
             ' ReDim Preserve keeps indexes 0 to 2. Fields beyond the third are dropped.
             ReDim Preserve IOS(2)
+            ' Ausgabevariablez zusammenfügen um sie dem Device übergeben zu können
+            _deviceAddress = IOS(0) & IOS(1)
             _ads1Label.Text = IOS(0)
             _ads2Label.Text = IOS(1)
 
@@ -211,8 +211,8 @@ Partial Public Class FS20Modul_StoreA
                     _houseBaseAccess.WriteText("Usage", "Local")
                     ActionLog.Log(_errorHandler.DisplayName, ActionType.Remote, "Ausfahren der Markise " & _titleLabel.Text & " lokal beobachtet", "")
                 ElseIf ConState = "MDown".ToUpper Then
-                    ' For down, only the exact text "0" gives -1. Any other DTMaxUp value gives 1.
-                    If _houseBaseAccess.ReadText("DTMaxUp", "").Trim = "0" Then
+                    ' For down, only the exact text "255" gives -1. Any other DTMaxUp value gives 1.
+                    If _houseBaseAccess.ReadText("DTMaxUp", "").Trim = "255" Then
                         _motionState = -1
                     Else
                         _motionState = 1
@@ -259,11 +259,10 @@ Partial Public Class FS20Modul_StoreA
 
             ' Zeit-Stempel
             _houseBaseAccess.WriteText("EventTime", CStr(Now))
-            ' _lastAction is updated before ZustandOld is written, so Zustand and ZustandOld both
-            ' receive the value of _pendingAction.
+            ' ZustandOld is written before _lastAction is updated, so it keeps the previous action.
+            _houseBaseAccess.WriteText("ZustandOld", _lastAction)
             _lastAction = _pendingAction
             _houseBaseAccess.WriteText("Zustand", _pendingAction)
-            _houseBaseAccess.WriteText("ZustandOld", _lastAction)
 
             _ledOut.LEDValue = False
         Catch ex As Exception

@@ -73,16 +73,17 @@ Public Class PanelTests
     End Sub
 
     <Fact>
-    Public Sub AnIOZoneWithoutAddressStopsTheModulesStartWithAnError()
+    Public Sub AnIOZoneWithoutAddressStillStartsTheModule()
         Write("Actors/Shutter/Blind", "Interface_Name", "FS20")
         Write("Actors/Shutter/Blind", "Interface_Type", "FS20Modul_StoreA")
         Write("Actors/Shutter/Blind", "IOZone", "12341234")
 
         Using Panel As FS20_MainPanel = StartPanel()
             Dim Modul As FS20Modul_StoreA = Panel.Controls.OfType(Of FS20Modul_StoreA)().Single()
-            Assert.Equal("Temperatur", Shown(Modul, "lTempValue"))
+            Assert.Equal("12341234", Shown(Modul, "lTempValue"))
+            Assert.Equal("", Shown(Modul, "lTempIcon"))
         End Using
-        Assert.Equal({"StoreStartError"}, Errors)
+        Assert.Empty(Errors)
     End Sub
 
     <Fact>
