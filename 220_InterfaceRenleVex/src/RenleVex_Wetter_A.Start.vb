@@ -153,12 +153,12 @@ Partial Public Class RenleVex_Wetter_A
 				_houseBase04.WriteText("IA-TaglichtSüd", "1")
 			End If
 			IA_SonneSued.Text = _houseBase04.ReadText("IA-TaglichtSüd", "Süd1")
-			If Val(_houseBase04.ReadText("IA-TaglichtWest", "Auto")) = 0 Then
-				_houseBase04.WriteText("IA-TaglichtWest", "1")
+			If Val(_houseBase05.ReadText("IA-TaglichtWest", "Auto")) = 0 Then
+				_houseBase05.WriteText("IA-TaglichtWest", "1")
 			End If
 			IA_SonneWest.Text = _houseBase05.ReadText("IA-TaglichtWest", "Süd1")
-			If Val(_houseBase04.ReadText("IA-TaglichtOst", "Auto")) = 0 Then
-				_houseBase04.WriteText("IA-TaglichtOst", "1")
+			If Val(_houseBase06.ReadText("IA-TaglichtOst", "Auto")) = 0 Then
+				_houseBase06.WriteText("IA-TaglichtOst", "1")
 			End If
 			IA_SonneOst.Text = _houseBase06.ReadText("IA-TaglichtOst", "Süd1")
 
