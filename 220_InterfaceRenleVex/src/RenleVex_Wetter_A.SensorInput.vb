@@ -20,6 +20,7 @@ Partial Public Class RenleVex_Wetter_A
             ' rethrow, so the flag stays set even if the write fails.
             _stateFlag09 = True
             WriteValue(_houseBase08, _measuredValue06, "m/s²", ResourceLookup.LocalizedStrings.tLcifWrnZK(52056), ResourceLookup.LocalizedStrings.tLcifWrnZK(52070), 100, "Wind")
+            Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoWind", Err.Number, ex.ToString, ex.Source)
             Return False
@@ -33,6 +34,7 @@ Partial Public Class RenleVex_Wetter_A
             CalculateRain()
             ' The flag is set only if CalculateRain did not throw.
             _rainReceived = True
+            Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoRain", Err.Number, ex.ToString, ex.Source)
             Return False
@@ -50,6 +52,7 @@ Partial Public Class RenleVex_Wetter_A
 
             _stateFlag04 = True
             WriteValue(_houseBase03, _measuredValue01, "°C", ResourceLookup.LocalizedStrings.tLcifWrnZK(52330), ResourceLookup.LocalizedStrings.tLcifWrnZK(52342), 0, "Temp")
+            Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoTemp", Err.Number, ex.ToString, ex.Source)
             Return False
@@ -62,6 +65,7 @@ Partial Public Class RenleVex_Wetter_A
             _measuredValue02 = CSng((Value / 5).ToString("0.0"))
             _stateFlag05 = True
             WriteValue(_houseBase04, _measuredValue02, "Klux", ResourceLookup.LocalizedStrings.tLcifWrnZK(52506), ResourceLookup.LocalizedStrings.tLcifWrnZK(52516), 20, "Sonne")
+            Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoSunS", Err.Number, ex.ToString, ex.Source)
             Return False
@@ -73,6 +77,7 @@ Partial Public Class RenleVex_Wetter_A
             _measuredValue03 = CSng((Value / 5).ToString("0.0"))
             _stateFlag06 = True
             WriteValue(_houseBase05, _measuredValue03, "Klux", ResourceLookup.LocalizedStrings.tLcifWrnZK(52682), ResourceLookup.LocalizedStrings.tLcifWrnZK(52692), 40, "Sonne")
+            Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoSunW", Err.Number, ex.ToString, ex.Source)
             Return False
@@ -83,6 +88,7 @@ Partial Public Class RenleVex_Wetter_A
             _measuredValue04 = CSng((Value / 5).ToString("0.0"))
             _stateFlag07 = True
             WriteValue(_houseBase06, _measuredValue04, "Klux", ResourceLookup.LocalizedStrings.tLcifWrnZK(52858), ResourceLookup.LocalizedStrings.tLcifWrnZK(52868), 60, "Sonne")
+            Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoSunO", Err.Number, ex.ToString, ex.Source)
             Return False
@@ -96,6 +102,7 @@ Partial Public Class RenleVex_Wetter_A
             _luminanceValue = CSng((Value * 10).ToString(ResourceLookup.LocalizedStrings.tLcifWrnZK(53012)))
             _luminanceReceived = True
             WriteValue(_houseBase07, _luminanceValue, "Lux", ResourceLookup.LocalizedStrings.tLcifWrnZK(53028), ResourceLookup.LocalizedStrings.tLcifWrnZK(53038), 80, "Sonne")
+            Return True
 
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoLum", Err.Number, ex.ToString, ex.Source)
