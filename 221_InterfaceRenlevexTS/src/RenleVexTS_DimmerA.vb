@@ -145,7 +145,7 @@ Partial Public Class RenleVexTS_DimmerA
             FileSystemWatcher.EnableRaisingEvents = True
 
             ' Register Change Check
-            RegisterResetTimer.Interval = CDbl(Val(MyHouseBase.ReadText("RegUpdateCycleTime_in_Sec", "120"))) + 30
+            RegisterResetTimer.Interval = (CDbl(Val(MyHouseBase.ReadText("RegUpdateCycleTime_in_Sec", "120"))) + 30) * 1000
             RegisterResetTimer.Enabled = True
 
 
@@ -158,7 +158,7 @@ Partial Public Class RenleVexTS_DimmerA
 
         Catch EX As Exception
 
-            ProgramPointer.RaiseError("30", Err.Number, EX.ToString, EX.Source & " " & MyHouseBase.EntryName & " " & MyHouseBase.EntryName)
+            ProgramPointer.RaiseError("30", Err.Number, EX.ToString, EX.Source & " " & If(MyHouseBase Is Nothing, HouseBasePath, MyHouseBase.EntryName) & " " & If(MyHouseBase Is Nothing, HouseBasePath, MyHouseBase.EntryName))
 
         End Try
     End Sub
