@@ -104,7 +104,7 @@ Partial Public Class RenleVexTS_Interface
                                 ' bytes, so DataCRC = 7 and indices 0 to 9.
                                 ReDim Preserve u8Message(DataCRC + 2)
                                 u8Message(2) = RxData(0)
-                                RxState = 4
+                                RxState = If(DataCRC < 3, 0, 4)
                             Case 4 And Not ReducedModus
                                 RegNum = RxData(0)
                                 u8Message(RxState - 1) = RxData(0)
@@ -157,7 +157,7 @@ Partial Public Class RenleVexTS_Interface
                                                 LedErr.LEDValue = True
                                             Else
                                                 Array.Copy(RegVal, 0, VentilRueckl, RegNum - AdrOffset, RegVal.Length)
-                                                For iChecknew = (RegNum - AdrOffset) To Math.Min((RegNum - AdrOffset) + RegVal.Length, VentilRueckl.Length - 1)
+                                                For iChecknew = (RegNum - AdrOffset) To Math.Min((RegNum - AdrOffset) + RegVal.Length - 1, VentilRueckl.Length - 1)
                                                     ' A value is reported if it differs from the last
                                                     ' reported copy, or if its RegCh flag forces it. The
                                                     ' flag is cleared and the copy updated so it is
@@ -189,7 +189,7 @@ Partial Public Class RenleVexTS_Interface
                                                         LedErr.LEDValue = True
                                                     Else
                                                         Array.Copy(RegVal, 0, Rsp4Array, RegNum - StartRegGR4, RegVal.Length)
-                                                        For iChecknew = (RegNum - StartRegGR4) To Math.Min((RegNum - StartRegGR4) + RegVal.Length, Rsp4Array.Length - 1)
+                                                        For iChecknew = (RegNum - StartRegGR4) To Math.Min((RegNum - StartRegGR4) + RegVal.Length - 1, Rsp4Array.Length - 1)
                                                             If (Rsp4Array(iChecknew) <> Rsp4ArrayAlt(iChecknew)) Or (RegCh_Rsp4Array(iChecknew)) Then
                                                                 RegCh_Rsp4Array(iChecknew) = False
                                                                 LedChng.LEDValue = True
@@ -206,7 +206,7 @@ Partial Public Class RenleVexTS_Interface
                                                         LedErr.LEDValue = True
                                                     Else
                                                         Array.Copy(RegVal, 0, ReglerRspArray, RegNum - StartRegRspArray, RegVal.Length)
-                                                        For iChecknew = (RegNum - StartRegRspArray) To Math.Min((RegNum - StartRegRspArray) + RegVal.Length, ReglerRspArray.Length - 1)
+                                                        For iChecknew = (RegNum - StartRegRspArray) To Math.Min((RegNum - StartRegRspArray) + RegVal.Length - 1, ReglerRspArray.Length - 1)
                                                             If (ReglerRspArray(iChecknew) <> ReglerRspArrayalt(iChecknew)) Or (RegCh_ReglerRsp(iChecknew)) Then
                                                                 RegCh_ReglerRsp(iChecknew) = False
                                                                 LedChng.LEDValue = True
@@ -221,7 +221,7 @@ Partial Public Class RenleVexTS_Interface
                                                         LedErr.LEDValue = True
                                                     Else
                                                         Array.Copy(RegVal, 0, VentilRspArray, RegNum - StartRegVentil2, RegVal.Length)
-                                                        For iChecknew = (RegNum - StartRegVentil2) To Math.Min((RegNum - StartRegVentil2) + RegVal.Length, VentilRspArray.Length - 1)
+                                                        For iChecknew = (RegNum - StartRegVentil2) To Math.Min((RegNum - StartRegVentil2) + RegVal.Length - 1, VentilRspArray.Length - 1)
                                                             If (VentilRspArray(iChecknew) <> VentilRspArrayalt(iChecknew)) Or (RegCh_VentilRsp(iChecknew)) Then
                                                                 RegCh_VentilRsp(iChecknew) = False
                                                                 LedChng.LEDValue = True
@@ -236,7 +236,7 @@ Partial Public Class RenleVexTS_Interface
                                                         LedErr.LEDValue = True
                                                     Else
                                                         Array.Copy(RegVal, 0, DiscreteOutPut, RegNum - StartRegVentil, RegVal.Length)
-                                                        For iChecknew = (RegNum - StartRegVentil) To Math.Min((RegNum - StartRegVentil) + RegVal.Length, DiscreteOutPut.Length - 1)
+                                                        For iChecknew = (RegNum - StartRegVentil) To Math.Min((RegNum - StartRegVentil) + RegVal.Length - 1, DiscreteOutPut.Length - 1)
                                                             If (DiscreteOutPut(iChecknew) <> DiscreteOutPutAlt(iChecknew)) Or (RegCh_DiscreteOutPut(iChecknew)) Then
                                                                 RegCh_DiscreteOutPut(iChecknew) = False
                                                                 LedChng.LEDValue = True
@@ -251,7 +251,7 @@ Partial Public Class RenleVexTS_Interface
                                                         LedErr.LEDValue = True
                                                     Else
                                                         Array.Copy(RegVal, 0, Antwort, RegNum - StartRegDO, RegVal.Length)
-                                                        For iChecknew = (RegNum - StartRegDO) To Math.Min((RegNum - StartRegDO) + RegVal.Length, Antwort.Length - 1)
+                                                        For iChecknew = (RegNum - StartRegDO) To Math.Min((RegNum - StartRegDO) + RegVal.Length - 1, Antwort.Length - 1)
                                                             If (Antwort(iChecknew) <> AntwortAlt(iChecknew)) Or (RegCh_Antwort(iChecknew)) Then
                                                                 RegCh_Antwort(iChecknew) = False
                                                                 LedChng.LEDValue = True
@@ -266,7 +266,7 @@ Partial Public Class RenleVexTS_Interface
                                                         LedErr.LEDValue = True
                                                     Else
                                                         Array.Copy(RegVal, 0, MesswerteArray, RegNum - StartRegMR, RegVal.Length)
-                                                        For iChecknew = (RegNum - StartRegMR) To Math.Min((RegNum - StartRegMR) + RegVal.Length, MesswerteArray.Length - 1)
+                                                        For iChecknew = (RegNum - StartRegMR) To Math.Min((RegNum - StartRegMR) + RegVal.Length - 1, MesswerteArray.Length - 1)
                                                             If (MesswerteArray(iChecknew) <> MesswerteArrayAlt(iChecknew)) Or (RegCh_MesswerteArray(iChecknew)) Then
                                                                 RegCh_MesswerteArray(iChecknew) = False
                                                                 LedChng.LEDValue = True
@@ -282,7 +282,7 @@ Partial Public Class RenleVexTS_Interface
                                                 LedErr.LEDValue = True
                                             Else
                                                 Array.Copy(RegVal, 0, TemperaturArray, RegNum - StartRegTemperaturArray, RegVal.Length)
-                                                For iChecknew = (RegNum - StartRegTemperaturArray) To Math.Min((RegNum - StartRegTemperaturArray) + RegVal.Length, TemperaturArray.Length - 1)
+                                                For iChecknew = (RegNum - StartRegTemperaturArray) To Math.Min((RegNum - StartRegTemperaturArray) + RegVal.Length - 1, TemperaturArray.Length - 1)
                                                     If (TemperaturArray(iChecknew) <> TemperaturArrayalt(iChecknew)) Or (RegCh_TemperaturArray(iChecknew)) Then
                                                         RegCh_TemperaturArray(iChecknew) = False
                                                         LedChng.LEDValue = True
@@ -297,7 +297,7 @@ Partial Public Class RenleVexTS_Interface
                                                 LedErr.LEDValue = True
                                             Else
                                                 Array.Copy(RegVal, 0, InputArray, RegNum - StartRegInput, RegVal.Length)
-                                                For iChecknew = (RegNum - StartRegInput) To Math.Min((RegNum - StartRegInput) + RegVal.Length, InputArray.Length - 1)
+                                                For iChecknew = (RegNum - StartRegInput) To Math.Min((RegNum - StartRegInput) + RegVal.Length - 1, InputArray.Length - 1)
                                                     If (InputArray(iChecknew) <> InputArrayalt(iChecknew)) Or (RegCh_InputArray(iChecknew)) Then
                                                         RegCh_InputArray(iChecknew) = False
                                                         LedChng.LEDValue = True
@@ -329,6 +329,7 @@ Partial Public Class RenleVexTS_Interface
                     ' Val = 0, so 15 ms.
                     System.Threading.Thread.Sleep(Val(HouseBaseAccess.ReadText("9929", "30")) + 15)
                 Catch ex As Exception
+                    RxState = 0
                     LedErr.LEDValue = True
                     ErrorHandler.RaiseError("GetDataFromSimulation", Err.Number, ex.ToString, ex.Source)
                 End Try
