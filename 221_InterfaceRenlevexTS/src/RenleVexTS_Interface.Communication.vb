@@ -47,8 +47,8 @@ Partial Public Class RenleVexTS_Interface
 
             Do
                 Try
-                    ' Receive blocks until a datagram arrives. The inner Catch reports a failure
-                    ' and keeps the loop running.
+                    ' Receive blocks until a datagram arrives. The inner Catch reports a failure,
+                    ' waits and keeps the loop running; a closed client ends the loop.
                     ReceivedData = UDPClient.Receive(endPoint)
 
 
@@ -109,6 +109,11 @@ Partial Public Class RenleVexTS_Interface
                                 ' That frame is STX, A3, CRC low, CRC high, ETX.
                                 Case 3 And (Not CRCc)
                                     IRAddress = IRAddress + recChar(0) * 256
+                                    If IRAddress < 3 Then
+                                        LedErr.LEDValue = True
+                                        Step_Renamed = 0
+                                        Exit Select
+                                    End If
                                     ' IRAddress is the length field. It counts the start register,
                                     ' the count byte and the data bytes. The array holds the
                                     ' command, the two length bytes and that many payload bytes,
@@ -176,12 +181,12 @@ Partial Public Class RenleVexTS_Interface
                                                     Array.Copy(RegisterData, 0, DataPrev, StartIndex, RegisterData.Length)
 
                                                     For q As Integer = StartIndex To EndIndex - 1
-                                                        PrevAddress = PrevAddress & CStr(q + LINEH) & ": " & Hex(DataPrev(q)) & " "
+                                                        PrevAddress = PrevAddress & CStr(LINEH + q - StartIndex) & ": " & Hex(DataPrev(q)) & " "
                                                         ' A register is announced when its value changed or
                                                         ' when PendingData forces one more announcement.
                                                         If DataPrev(q) <> Data(q) Or PendingData(q) Then
                                                             PendingData(q) = False
-                                                            AnounceModule(Registertype, q * 2, DataPrev(q))
+                                                            AnounceModule(Registertype, q * 2, DataPrev(q) And &HFFUS)
                                                             ' Each register is announced as two consecutive
                                                             ' addresses, the second carrying the high byte.
                                                             AnounceModule(Registertype, q * 2 + 1, DataPrev(q) >> 8)
@@ -209,9 +214,12 @@ Partial Public Class RenleVexTS_Interface
                     ' The pause comes after every datagram. Datagrams arriving meanwhile wait in
                     ' the socket buffer.
                     System.Threading.Thread.Sleep(300)
+                Catch ex As ObjectDisposedException
+                    Exit Do
                 Catch ex As System.Exception
                     LedErr.LEDValue = True
                     ErrPointer.RaiseError("UDP_COM", Err.Number, ex.ToString, ex.Source)
+                    System.Threading.Thread.Sleep(300)
 
 
                 End Try
