@@ -195,8 +195,8 @@ Partial Public Class RenleVexTS_Store_Smpl_A
             End If
             '
             '    Rein + Raus (OK)
-            LedOut.LEDValue = True
             If zcVFJvyjLN > 0 Then
+                LedOut.LEDValue = True
                 '******* Send Record *********************************************************************************************
                 '   Rein
                 zXwFHMEbuO.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, GSXF2yK1cG, 1 << dY2FxZZDwv, oISFsWLmBT)
