@@ -171,7 +171,8 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
             LedOut.LEDValue = True
             Send9511Rel = True '' here sends the first timer command 
             DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, RelayEnaOut, 1 << Rel4LedOut, EnaRegGrCh9511relay)
-            ' Starts with whatever interval the timer last had. This method sets none.
+            ' Starts with the configured hold time as the interval.
+            ReleaseButtonTimer.Interval = BCIHOldtime
             ReleaseButtonTimer.Start()
             LedOut.LEDValue = False
         End If
@@ -188,8 +189,8 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
                 DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, ADD_9511, 0, EnaRegGrCh9511relay)
                 LedOut.LEDValue = False
             End If
-            LedOut.LEDValue = True
             If ButSate > 0 Then
+                LedOut.LEDValue = True
                 DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 1 << Rel4LedOut, EnaRegGrCh9511relay)
                 DBComInterface.WriteRegister(RenleVexTS_Interface.e_Regtype.Reg_GR, EnaRegGr9511relay, 0, EnaRegGrCh9511relay)
                 LedOut.LEDValue = False
