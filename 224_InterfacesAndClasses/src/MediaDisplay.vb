@@ -85,12 +85,20 @@ Public Class MediaDisplay
         Dim bmp As Bitmap
         Dim PicGr As Graphics
         Dim BoderSize As Integer
+        Dim TitleFont, LineFont As Font
         If OutputType = e_OutputType.Std Then bmp = New Bitmap(585, 60)
         If OutputType = e_OutputType.Std Then BoderSize = 2
+        If OutputType = e_OutputType.Std Then TitleFont = New Font("Courier New", 20, FontStyle.Regular, GraphicsUnit.Pixel)
+        If OutputType = e_OutputType.Std Then LineFont = New Font("Courier New", 15, FontStyle.Regular, GraphicsUnit.Pixel)
         If OutputType = e_OutputType.PDA Then bmp = New Bitmap(266, 40)
         If OutputType = e_OutputType.PDA Then BoderSize = 2
+        If OutputType = e_OutputType.PDA Then TitleFont = New Font("Courier New", 12, FontStyle.Bold, GraphicsUnit.Pixel)
+        If OutputType = e_OutputType.PDA Then LineFont = New Font("Courier New", 8, FontStyle.Bold, GraphicsUnit.Pixel)
         If OutputType = e_OutputType.Old Then bmp = New Bitmap(380, 50)
         If OutputType = e_OutputType.Old Then BoderSize = 1
+        If OutputType = e_OutputType.Old Then TitleFont = New Font("Courier New", 15, FontStyle.Bold, GraphicsUnit.Pixel)
+        If OutputType = e_OutputType.Old Then LineFont = New Font("Courier New", 10, FontStyle.Bold, GraphicsUnit.Pixel)
+        Dim SeperatorPen As New Pen(ColorSeperator, 1)
         PicGr = Graphics.FromImage(bmp)
         PicGr.Clear(Color.Transparent)
         PicGr.SmoothingMode = SmoothingMode.AntiAlias
@@ -110,16 +118,18 @@ Public Class MediaDisplay
         CurvedBorder.AddArc(Rec3, 360, 90)
         CurvedBorder.AddArc(Rec2, 90, 90)
         CurvedBorder.CloseAllFigures()
-        PicGr.FillPath(New SolidBrush(ColorBG), CurvedBorder)
+        Using Back As New SolidBrush(ColorBG)
+            PicGr.FillPath(Back, CurvedBorder)
+        End Using
         ' With MainIcon Off, only the off marker and the glare are drawn. Separators, texts, signs
         ' and the bar all belong to the on state. TxTitle must not be Nothing here, because it
         ' goes through CutString.
         If CInt(MainIcon) <> 0 Then
-            If OutputType = e_OutputType.Std Then PicGr.DrawLine(New Pen(ColorSeperator, 1), 60, 5, 60, bmp.Height - 5)
-            If OutputType = e_OutputType.Std Then PicGr.DrawLine(New Pen(ColorSeperator, 1), 65, 25, bmp.Width - 5, 25)
-            If OutputType = e_OutputType.PDA Then PicGr.DrawLine(New Pen(ColorSeperator, 1), 40, 3, 40, bmp.Height - 3)
-            If OutputType = e_OutputType.PDA Then PicGr.DrawLine(New Pen(ColorSeperator, 1), 43, 16, bmp.Width - 5, 16)
-            If OutputType = e_OutputType.Old Then PicGr.DrawLine(New Pen(ColorSeperator, 1), 5, 20, bmp.Width - 5, 20)
+            If OutputType = e_OutputType.Std Then PicGr.DrawLine(SeperatorPen, 60, 5, 60, bmp.Height - 5)
+            If OutputType = e_OutputType.Std Then PicGr.DrawLine(SeperatorPen, 65, 25, bmp.Width - 5, 25)
+            If OutputType = e_OutputType.PDA Then PicGr.DrawLine(SeperatorPen, 40, 3, 40, bmp.Height - 3)
+            If OutputType = e_OutputType.PDA Then PicGr.DrawLine(SeperatorPen, 43, 16, bmp.Width - 5, 16)
+            If OutputType = e_OutputType.Old Then PicGr.DrawLine(SeperatorPen, 5, 20, bmp.Width - 5, 20)
             ' An external picture replaces the built-in source icon. The Old layout never draws a
             ' source icon.
             If ExtSourcePic Is Nothing Then
@@ -146,9 +156,9 @@ Public Class MediaDisplay
             End If
             ' Courier New is monospaced, so the character limit passed to CutString fixes the text
             ' width. GraphicsUnit.Pixel keeps sizes in pixels whatever the screen DPI.
-            If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxTitle, ZCountTitle(OutputType), 32), New Font("Courier New", 20, FontStyle.Regular, GraphicsUnit.Pixel), ColorBrush, 65, 3)
-            If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxTitle, ZCountTitle(OutputType), 24), New Font("Courier New", 12, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 43, 2)
-            If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxTitle, ZCountTitle(OutputType), 30), New Font("Courier New", 15, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 5, 3)
+            If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxTitle, ZCountTitle(OutputType), 32), TitleFont, ColorBrush, 65, 3)
+            If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxTitle, ZCountTitle(OutputType), 24), TitleFont, ColorBrush, 43, 2)
+            If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxTitle, ZCountTitle(OutputType), 30), TitleFont, ColorBrush, 5, 3)
             Dim Icon As Bitmap
             If SignPlay = True Then
                 Icon = My.Resources.MediaDisplay.DispPC_Sign_Play
@@ -193,85 +203,90 @@ Public Class MediaDisplay
                 If OutputType = e_OutputType.Old Then PicGr.DrawImage(Icon, New RectangleF(306, 4, 12, 12))
             End If
             If OutputType = e_OutputType.Std Then
-                PicGr.DrawRectangle(New Pen(ColorSeperator, 1), 495, 30, 80, 6)
+                PicGr.DrawRectangle(SeperatorPen, 495, 30, 80, 6)
                 ' TxTimePrecent is expected in 0..100 and maps to the 76 px inside the 80 px
                 ' frame, inset 2 px on each side. Example: 50 gives CInt(38) = 38 px. Values above
                 ' 100 draw past the frame.
                 PicGr.FillRectangle(ColorBrush, 497, 32, CInt(TxTimePrecent / 100 * 76), 2)
             End If
             If OutputType = e_OutputType.Old Then
-                PicGr.DrawRectangle(New Pen(ColorSeperator, 1), 325, 25, 50, 6)
+                PicGr.DrawRectangle(SeperatorPen, 325, 25, 50, 6)
                 PicGr.FillRectangle(ColorBrush, 327, 27, CInt(TxTimePrecent / 100 * 46), 2)
             End If
             ' Station takes priority over artist. An unset TxStation (Nothing) compares equal to
             ' "" in Visual Basic, so it counts as empty here.
             If TxStation <> "" Then
                 If OutputType = e_OutputType.Std Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Station, New PointF(65, 29))
-                If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxStation, ZCountArtist(OutputType), 33), New Font("Courier New", 15, FontStyle.Regular, GraphicsUnit.Pixel), ColorBrush, 79, 26)
+                If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxStation, ZCountArtist(OutputType), 33), LineFont, ColorBrush, 79, 26)
                 If OutputType = e_OutputType.PDA Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Station, New RectangleF(43, 19, 8, 8))
-                If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxStation, ZCountArtist(OutputType), 28), New Font("Courier New", 8, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 52, 19)
+                If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxStation, ZCountArtist(OutputType), 28), LineFont, ColorBrush, 52, 19)
                 If OutputType = e_OutputType.Old Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Station, New RectangleF(5, 24, 10, 10))
-                If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxStation, ZCountArtist(OutputType), 38), New Font("Courier New", 10, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 16, 24)
+                If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxStation, ZCountArtist(OutputType), 38), LineFont, ColorBrush, 16, 24)
             ElseIf TxArtist <> "" Then
                 If OutputType = e_OutputType.Std Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Interpret, New PointF(65, 29))
-                If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxArtist, ZCountArtist(OutputType), 33), New Font("Courier New", 15, FontStyle.Regular, GraphicsUnit.Pixel), ColorBrush, 79, 26)
+                If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxArtist, ZCountArtist(OutputType), 33), LineFont, ColorBrush, 79, 26)
                 If OutputType = e_OutputType.PDA Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Interpret, New RectangleF(43, 19, 8, 8))
-                If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxArtist, ZCountArtist(OutputType), 28), New Font("Courier New", 8, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 52, 19)
+                If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxArtist, ZCountArtist(OutputType), 28), LineFont, ColorBrush, 52, 19)
                 If OutputType = e_OutputType.Old Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Interpret, New RectangleF(5, 24, 10, 10))
-                If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxArtist, ZCountArtist(OutputType), 38), New Font("Courier New", 10, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 16, 24)
+                If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxArtist, ZCountArtist(OutputType), 38), LineFont, ColorBrush, 16, 24)
             End If
             ' Free text takes priority over album on the third line.
             If TxText <> "" Then
                 If OutputType = e_OutputType.Std Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Text, New PointF(65, 44))
-                If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxText, ZCountAlbum(OutputType), 33), New Font("Courier New", 15, FontStyle.Regular, GraphicsUnit.Pixel), ColorBrush, 79, 42)
+                If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxText, ZCountAlbum(OutputType), 33), LineFont, ColorBrush, 79, 42)
                 If OutputType = e_OutputType.PDA Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Text, New RectangleF(43, 29, 8, 8))
-                If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxText, ZCountAlbum(OutputType), 28), New Font("Courier New", 8, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 52, 29)
+                If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxText, ZCountAlbum(OutputType), 28), LineFont, ColorBrush, 52, 29)
                 If OutputType = e_OutputType.Old Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Text, New RectangleF(5, 36, 10, 10))
-                If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxText, ZCountAlbum(OutputType), 37), New Font("Courier New", 10, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 16, 36)
+                If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxText, ZCountAlbum(OutputType), 37), LineFont, ColorBrush, 16, 36)
             ElseIf TxAlbum <> "" Then
                 If OutputType = e_OutputType.Std Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Album, New PointF(65, 44))
-                If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxAlbum, ZCountAlbum(OutputType), 33), New Font("Courier New", 15, FontStyle.Regular, GraphicsUnit.Pixel), ColorBrush, 79, 42)
+                If OutputType = e_OutputType.Std Then PicGr.DrawString(CutString(TxAlbum, ZCountAlbum(OutputType), 33), LineFont, ColorBrush, 79, 42)
                 If OutputType = e_OutputType.PDA Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Album, New RectangleF(43, 29, 8, 8))
-                If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxAlbum, ZCountAlbum(OutputType), 28), New Font("Courier New", 8, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 52, 29)
+                If OutputType = e_OutputType.PDA Then PicGr.DrawString(CutString(TxAlbum, ZCountAlbum(OutputType), 28), LineFont, ColorBrush, 52, 29)
                 If OutputType = e_OutputType.Old Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Album, New RectangleF(5, 36, 10, 10))
-                If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxAlbum, ZCountAlbum(OutputType), 37), New Font("Courier New", 10, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 16, 36)
+                If OutputType = e_OutputType.Old Then PicGr.DrawString(CutString(TxAlbum, ZCountAlbum(OutputType), 37), LineFont, ColorBrush, 16, 36)
             End If
             ' The track line appears only for positive track numbers. "000" pads to three digits;
             ' numbers above 999 print wider.
             If TxTarackAct > 0 Then
                 If OutputType = e_OutputType.Std Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Position, New PointF(400, 29))
-                If OutputType = e_OutputType.Std Then PicGr.DrawString(TxTarackAct.ToString("000") & "/" & TxTarackTotal.ToString("000"), New Font("Courier New", 15, FontStyle.Regular, GraphicsUnit.Pixel), ColorBrush, 414, 26)
+                If OutputType = e_OutputType.Std Then PicGr.DrawString(TxTarackAct.ToString("000") & "/" & TxTarackTotal.ToString("000"), LineFont, ColorBrush, 414, 26)
                 If OutputType = e_OutputType.PDA Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Position, New RectangleF(200, 19, 8, 8))
-                If OutputType = e_OutputType.PDA Then PicGr.DrawString(TxTarackAct.ToString("000") & "/" & TxTarackTotal.ToString("000"), New Font("Courier New", 8, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 209, 19)
+                If OutputType = e_OutputType.PDA Then PicGr.DrawString(TxTarackAct.ToString("000") & "/" & TxTarackTotal.ToString("000"), LineFont, ColorBrush, 209, 19)
                 If OutputType = e_OutputType.Old Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Position, New RectangleF(260, 24, 10, 10))
-                If OutputType = e_OutputType.Old Then PicGr.DrawString(TxTarackAct.ToString("000") & "/" & TxTarackTotal.ToString("000"), New Font("Courier New", 10, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 271, 24)
+                If OutputType = e_OutputType.Old Then PicGr.DrawString(TxTarackAct.ToString("000") & "/" & TxTarackTotal.ToString("000"), LineFont, ColorBrush, 271, 24)
             End If
             ' A running sleep timer replaces the play time. The handheld layout shows only the
             ' current time, without the total, to fit its width.
             If TxSpleep <> "" Then
                 If OutputType = e_OutputType.Std Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Time, New PointF(400, 43))
-                If OutputType = e_OutputType.Std Then PicGr.DrawString("Sleep: " & TxSpleep, New Font("Courier New", 15, FontStyle.Regular, GraphicsUnit.Pixel), ColorBrush, 414, 42)
+                If OutputType = e_OutputType.Std Then PicGr.DrawString("Sleep: " & TxSpleep, LineFont, ColorBrush, 414, 42)
                 If OutputType = e_OutputType.PDA Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Time, New RectangleF(200, 29, 8, 8))
-                If OutputType = e_OutputType.PDA Then PicGr.DrawString("Sp: " & TxSpleep, New Font("Courier New", 8, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 209, 29)
+                If OutputType = e_OutputType.PDA Then PicGr.DrawString("Sp: " & TxSpleep, LineFont, ColorBrush, 209, 29)
                 If OutputType = e_OutputType.Old Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Time, New RectangleF(260, 36, 10, 10))
-                If OutputType = e_OutputType.Old Then PicGr.DrawString("Sleep: " & TxSpleep, New Font("Courier New", 10, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 271, 36)
+                If OutputType = e_OutputType.Old Then PicGr.DrawString("Sleep: " & TxSpleep, LineFont, ColorBrush, 271, 36)
             ElseIf TxTimeAct <> "" Then
                 If OutputType = e_OutputType.Std Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Time, New PointF(400, 43))
-                If OutputType = e_OutputType.Std Then PicGr.DrawString(TxTimeAct & "/" & TxTimeTotal, New Font("Courier New", 15, FontStyle.Regular, GraphicsUnit.Pixel), ColorBrush, 414, 42)
+                If OutputType = e_OutputType.Std Then PicGr.DrawString(TxTimeAct & "/" & TxTimeTotal, LineFont, ColorBrush, 414, 42)
                 If OutputType = e_OutputType.PDA Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Time, New RectangleF(200, 29, 8, 8))
-                If OutputType = e_OutputType.PDA Then PicGr.DrawString(TxTimeAct, New Font("Courier New", 8, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 209, 29)
+                If OutputType = e_OutputType.PDA Then PicGr.DrawString(TxTimeAct, LineFont, ColorBrush, 209, 29)
                 If OutputType = e_OutputType.Old Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Icon_Time, New RectangleF(260, 36, 10, 10))
-                If OutputType = e_OutputType.Old Then PicGr.DrawString(TxTimeAct & "/" & TxTimeTotal, New Font("Courier New", 10, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 271, 36)
+                If OutputType = e_OutputType.Old Then PicGr.DrawString(TxTimeAct & "/" & TxTimeTotal, LineFont, ColorBrush, 271, 36)
             End If
         Else
             If OutputType = e_OutputType.Std Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Src_Off, New PointF(10, 7))
             If OutputType = e_OutputType.PDA Then PicGr.DrawImage(My.Resources.MediaDisplay.DispPC_Src_Off, New RectangleF(8, 4, 25, 30))
-            If OutputType = e_OutputType.Old Then PicGr.DrawString("OFF", New Font("Courier New", 40, FontStyle.Bold, GraphicsUnit.Pixel), ColorBrush, 5, 5)
+            If OutputType = e_OutputType.Old Then
+                Using OffFont As New Font("Courier New", 40, FontStyle.Bold, GraphicsUnit.Pixel)
+                    PicGr.DrawString("OFF", OffFont, ColorBrush, 5, 5)
+                End Using
+            End If
         End If
         ' Glare overlay, drawn last so it lies over text and icons. The path runs from 86% of the
         ' width at the bottom, curves through (65%, middle) to 34% at the top, and closes along
         ' the top-right and bottom-right corner arcs. For Std (585 px) the curve points are x =
         ' 503.1, 380.25 and 198.9.
+        CurvedBorder.Dispose()
         CurvedBorder = New GraphicsPath
         CurvedBorder.AddLine(CInt(bmp.Width * 0.86), bmp.Height, CInt(bmp.Width * 0.5), 1)
         Dim PointPath(2) As PointF
@@ -282,7 +297,14 @@ Public Class MediaDisplay
         CurvedBorder.AddArc(Rec1, 270, 90)
         CurvedBorder.AddArc(Rec3, 360, 90)
         CurvedBorder.CloseAllFigures()
-        PicGr.FillPath(New SolidBrush(Color.FromArgb(20, Color.White)), CurvedBorder)
+        Using Glare As New SolidBrush(Color.FromArgb(20, Color.White))
+            PicGr.FillPath(Glare, CurvedBorder)
+        End Using
+        CurvedBorder.Dispose()
+        SeperatorPen.Dispose()
+        TitleFont.Dispose()
+        LineFont.Dispose()
+        PicGr.Dispose()
         Return bmp
     End Function
 
