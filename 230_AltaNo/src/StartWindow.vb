@@ -45,13 +45,14 @@ Public Class StartWindow
 
         TmpBool = False
 
-        Dim xmlr As XmlTextReader
+        Dim xmlr As XmlTextReader = Nothing
         Dim _PanelName As String
 
-        ' Repeats until one read succeeds. The panel loop below runs after every attempt, so
-        ' panels read before a failure still open.
+        ' Repeats until one read succeeds. The panel loop below only runs after a successful
+        ' read.
         While TmpBool = False
             Try
+                Panels.Clear()
                 Dim xfile As String
                 If CTI_IP.Trim = "" Then
                     xfile = _XMLStr
@@ -82,6 +83,8 @@ Public Class StartWindow
                 IDLEZeit_Fehler = 0
             Catch ex As Exception
                 'XML lesen misslungen
+                If xmlr IsNot Nothing Then xmlr.Close()
+                xmlr = Nothing
                 Dim Fehler As New Fehler
                 ' Wait value grows by 2 per failed attempt, up to 120. After 10 failures it
                 ' reaches 20 and the longer message appears.
@@ -95,6 +98,7 @@ Public Class StartWindow
                 End If
                 My.Forms.Fehler.ShowDialog()
             End Try
+            If Not TmpBool Then Continue While
 
             For Each c As DictionaryEntry In Panels
 
