@@ -63,7 +63,7 @@ Namespace ASP
 
             If Request.Form("Submit") <> "" Then
                 If Request.Form("NodeName") <> "" Then
-                    strvalue = Server.HtmlEncode(Request.Form("InsertPath") & "\" & Request.Form("NodeName"))
+                    strvalue = Request.Form("InsertPath") & "\" & Request.Form("NodeName")
                     Dim BaseFullPath As String = System.IO.Path.GetFullPath(MyHousePath).TrimEnd("\"c, "/"c) & System.IO.Path.DirectorySeparatorChar
                     Dim TargetFullPath As String = System.IO.Path.GetFullPath(CStr(strvalue).Replace("\"c, System.IO.Path.DirectorySeparatorChar))
                     If TargetFullPath.StartsWith(BaseFullPath, StringComparison.OrdinalIgnoreCase) AndAlso (Not System.IO.Directory.Exists(strvalue)) Then
@@ -74,9 +74,9 @@ Namespace ASP
                             End If
                         Next
                     End If
-                    Response.Redirect("HBBrowser_MainFrame.aspx?ActPath=" & strvalue)
+                    Response.Redirect("HBBrowser_MainFrame.aspx?ActPath=" & Server.UrlEncode(CStr(strvalue)))
                 Else
-                    Response.Redirect("HBBrowser_MainFrame.aspx?ActPath=" & Request.Form("InsertPath"))
+                    Response.Redirect("HBBrowser_MainFrame.aspx?ActPath=" & Server.UrlEncode(Request.Form("InsertPath")))
                 End If
             End If
 
