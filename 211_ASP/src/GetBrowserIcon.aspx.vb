@@ -44,6 +44,9 @@ Public Class Panels_Computer_Assistants_HouseBaseBrowser_GetBrowserIcon
                 oGraphic.DrawIcon(oIcon, 0, 0)
 
                 oBmp.Save(str, ImageFormat.Jpeg)
+                oGraphic.Dispose()
+                oIcon.Dispose()
+                oBmp.Dispose()
 
                 Me.Response.BinaryWrite(str.ToArray())
 
