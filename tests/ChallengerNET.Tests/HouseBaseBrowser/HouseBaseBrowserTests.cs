@@ -88,6 +88,19 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
         }
 
         [Fact]
+        public async Task TheNewNodeLinksCarryAFolderPathWithAnAmpersandWhole()
+        {
+            Directory.CreateDirectory(Node("Tools & Parts"));
+            HttpClient client = _site.NewClient();
+
+            string page = await client.GetStringAsync(Browser + "BHBrowser_NewNode.aspx?Path=" + WebUtility.UrlEncode(Node("Tools & Parts")));
+            string link = WebUtility.HtmlDecode(Regex.Match(page, "<a href=\"(BHBrowser_NewNode_Insert\\.aspx\\?Path=[^\"]*)\"").Groups[1].Value);
+            string form = await client.GetStringAsync(Browser + link);
+
+            Assert.Contains("name=\"InsertPath\"  type=\"hidden\" value=\"" + Node("Tools & Parts") + "\"", form);
+        }
+
+        [Fact]
         public async Task ANodeMadeFromATemplateLandsInTheDataRoot()
         {
             string lamp = Template("Workshop.Lamp", "Lamp");
