@@ -145,6 +145,19 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
             Assert.False(Directory.Exists(Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(_site.DataRoot)), "Escaped")));
         }
 
+        [Fact]
+        public async Task ANodeInAFolderWithAnAmpersandIsMadeThereAndOpened()
+        {
+            await InsertAsync(_site.DataRoot, "Nuts & Bolts", "Box");
+
+            HttpResponseMessage response = await InsertAsync(Node("Nuts & Bolts"), "Drawer", "Left");
+
+            Assert.True(Directory.Exists(Node("Nuts & Bolts/Drawer")));
+            string location = response.Headers.Location.OriginalString;
+            string actPath = location.Substring(location.IndexOf("?ActPath=") + "?ActPath=".Length).Split('&')[0];
+            Assert.Equal(Node("Nuts & Bolts") + "\\Drawer", WebUtility.UrlDecode(actPath));
+        }
+
         private async Task<HttpResponseMessage> UploadAsync(string folder, string fileName, string text)
         {
             HttpClient client = _site.NewClient();
