@@ -196,6 +196,16 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
             Assert.False(File.Exists(Path.Combine(outside, "Notes.txt")));
         }
 
+        [Fact]
+        public async Task AnUploadThatCannotBeSavedIsReported()
+        {
+            HttpResponseMessage response = await UploadAsync(Node("Never made"), "Notes.txt", "hello");
+
+            string page = await response.Content.ReadAsStringAsync();
+            Assert.Contains("<script>alert(", page);
+            Assert.DoesNotContain("window.opener.location.href=", page);
+        }
+
         private async Task<Size> ImageSizeAsync(string url)
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync(url);
