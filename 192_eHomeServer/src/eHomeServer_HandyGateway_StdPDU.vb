@@ -129,12 +129,13 @@ Public Class eHomeServer_HandyGateway_StdPDU
 
     Private Sub BtSimIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtSimIn.Click
         Try
-            Dim MyForm As New SimForm
-            MyForm.ShowDialog()
-            ' An empty number means the dialog was left without input; nothing is processed.
-            If MyForm.TxNummer.Text <> "" Then
-                MSGIn(MyForm.TxNummer.Text, MyForm.TxMag.Text)
-            End If
+            Using MyForm As New SimForm
+                MyForm.ShowDialog()
+                ' An empty number means the dialog was left without input; nothing is processed.
+                If MyForm.TxNummer.Text <> "" Then
+                    MSGIn(MyForm.TxNummer.Text, MyForm.TxMag.Text)
+                End If
+            End Using
         Catch ex As Exception
             MyError.RaiseError("BtSimIn_Click", Err.Number, ex.ToString, ex.Source & " Mit der Funktion InClassInitEntry wurde wahrscheinlich versucht auf den Eintrag '" & InClassInitEntry.EntryName & "' zuzugreifen. Dieser Eintrag konnte nicht von der Datenbank ''GateWayConfig'' gefunden werden. Bitte überprüfen Sie, ob unter " & InClassInitEntry.EntryName & " eine Verknüpfung zur ''GatewayConfig'' angelegt ist.")
 
@@ -144,11 +145,12 @@ Public Class eHomeServer_HandyGateway_StdPDU
 
     Private Sub BtSimOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtSimOut.Click
         Try
-            Dim MyForm As New SimForm
-            MyForm.ShowDialog()
-            If MyForm.TxNummer.Text <> "" Then
-                SendePDU(MyForm.TxNummer.Text, MyForm.TxMag.Text)
-            End If
+            Using MyForm As New SimForm
+                MyForm.ShowDialog()
+                If MyForm.TxNummer.Text <> "" Then
+                    SendePDU(MyForm.TxNummer.Text, MyForm.TxMag.Text)
+                End If
+            End Using
         Catch ex As Exception
             MyError.RaiseError("BtSimOut_Click", Err.Number, ex.ToString, ex.Source & " Mit der Funktion InClassInitEntry wurde wahrscheinlich versucht auf den Eintrag '" & InClassInitEntry.EntryName & "' zuzugreifen. Dieser Eintrag konnte nicht von der Datenbank ''GateWayConfig'' gefunden werden. Bitte überprüfen Sie, ob unter " & InClassInitEntry.EntryName & " eine Verknüpfung zur ''GatewayConfig'' angelegt ist.")
 
