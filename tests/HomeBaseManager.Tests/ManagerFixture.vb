@@ -22,7 +22,8 @@ Public Class ManagerFixture
     Public Sub New()
         Temp = Path.Combine(Path.GetTempPath(), "HomeBaseManager.Tests-" & Guid.NewGuid().ToString("N"))
         Root = Path.Combine(Temp, "HouseBase")
-        Templates = Path.Combine(Temp, "Templates")
+        ' As a Windows user's file names it, drive letter and all (no test opens the templates).
+        Templates = "C:\HomeBase\Templates"
         BackupTarget = Path.Combine(Temp, "Backup")
         CopyFolder(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SampleHouseBase"), Root)
 
@@ -37,7 +38,7 @@ Public Class ManagerFixture
         WriteProperty("Updates/filelist.txt", "Backup", BackupTarget)
 
         ' Beside the program, where the form reads it (My.Application.Info: the entry assembly, else
-        ' the manager's): a line without a key, one key in other case and spacing.
+        ' the manager's): a line without a key, one key in other case and spacing, a value with a colon.
         Dim Program As Assembly = If(Assembly.GetEntryAssembly(), GetType(MainForm).Assembly)
         File.WriteAllText(Path.Combine(Path.GetDirectoryName(Program.Location), Program.GetName().Name & ".exe.HomeBase"),
                           "Settings of the tests" & vbCrLf & " HOMEBASE_ROOT :" & Root & vbCrLf & "HomeBase_Templates:" & Templates & vbCrLf)
