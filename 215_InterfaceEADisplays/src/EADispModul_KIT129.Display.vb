@@ -107,9 +107,10 @@ Partial Public Class EADispModul_KIT129
                 ' The picture is chosen by the numeric value of the result, e.g. result "3" picks
                 ' PictureOne3.png, and non-numeric text picks PictureOne0.png.
                 If IO.File.Exists(Fsb.HauseBasePath & "\PictureOne" & Val(Formelanswer).ToString.Trim & ".png") Then
-                  Dim Bmp As New Bitmap(Fsb.HauseBasePath & "\PictureOne" & Val(Formelanswer).ToString.Trim & ".png")
-                  ' Each slot is 11 units wide: slot 1 starts at 0, slot 6 at 55.
-                  EAHelperClass.SendPicture(CByte(106 + zgz), CByte((i - 1) * 11), Bmp, _displayLines)
+                  Using Bmp As New Bitmap(Fsb.HauseBasePath & "\PictureOne" & Val(Formelanswer).ToString.Trim & ".png")
+                    ' Each slot is 11 units wide: slot 1 starts at 0, slot 6 at 55.
+                    EAHelperClass.SendPicture(CByte(106 + zgz), CByte((i - 1) * 11), Bmp, _displayLines)
+                  End Using
                 End If
 
               Case FootCmds.LiveMedia.ToUpper
