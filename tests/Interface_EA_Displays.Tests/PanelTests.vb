@@ -60,4 +60,21 @@ Public Class PanelTests
         Assert.Equal({"EA_Disp_Interface", "EA_Disp_MainPanel"}, Reported)
     End Sub
 
+    <Fact>
+    Public Sub PlaylistKeyOneStoresThePlaylistTheListShows()
+        GlobalParameters.HousBaseRoot = Root & "\"
+        Dim Music As String = Path.Combine(Root, "Music")
+        Directory.CreateDirectory(Path.Combine(Music, "Playlists"))
+        File.WriteAllText(Path.Combine(Music, "Playlists", "Evening.m3u"), "")
+        Call New HouseBaseAccess(Root & "\ModMusicPlayer").WriteText("fMuiscPathRoot", Music & "\")
+        Dim Panel As New Panel_Media(New HouseBaseAccess(Root & "\Display\CD"), 0, Panel_Media.ePaneltype.Playlist)
+
+        ' The list shows a header and one playlist; key 11 moves to the playlist, key 1 takes it.
+        Panel.KeyEvent(11)
+        Panel.DisplayRefresh(New ArrayList)
+        Panel.KeyEvent(1)
+
+        Assert.Equal("Playlists/Evening", New HouseBaseAccess(Root & "\ModMedia").ReadText("Player_Playlist", ""))
+    End Sub
+
 End Class
