@@ -100,4 +100,50 @@ Public Class ProgramTests
         Assert.False(Program.HasExited)
     End Sub
 
+    <Fact>
+    Public Sub APanelListThatBreaksOffIsReadAgainAndOnlyTheWholeListOpens()
+        Dim ListPort = FreePort()
+        Dim Requests As Integer = 0
+        Dim Server As New HttpListener()
+        Server.Prefixes.Add("http://127.0.0.1:" & ListPort & "/")
+        Server.Start()
+        ' The first answer breaks off after its first panel; every later one is whole.
+        Dim Serve As New Thread(Sub()
+                                    Try
+                                        While True
+                                            Dim Context = Server.GetContext()
+                                            Dim Answer As String
+                                            If Interlocked.Increment(Requests) = 1 Then
+                                                Answer = "<PanelViewer><Panel name=""Hall""><property name=""enabled"" value=""yes""/><property name=""url1"" value=""http://127.0.0.1:1/first/""/></Panel><Panel"
+                                            Else
+                                                Answer = "<PanelViewer><Panel name=""Hall""><property name=""enabled"" value=""yes""/><property name=""url1"" value=""http://127.0.0.1:1/second/""/></Panel></PanelViewer>"
+                                            End If
+                                            Dim Body = Text.Encoding.UTF8.GetBytes(Answer)
+                                            Context.Response.ContentLength64 = Body.Length
+                                            Context.Response.OutputStream.Write(Body, 0, Body.Length)
+                                            Context.Response.Close()
+                                        End While
+                                    Catch ex As Exception
+                                        ' The listener was stopped.
+                                    End Try
+                                End Sub) With {.IsBackground = True}
+        Serve.Start()
+        Try
+            File.WriteAllText(Path.Combine(Folder, "PanelViewer.conf"), "remote_xml=http://127.0.0.1:" & ListPort & "/panels.xml" & vbCrLf & "cti=" & vbCrLf)
+            Dim Info As New ProcessStartInfo("mono", "AltaNo.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
+            Info.EnvironmentVariables("MONO_IOMAP") = "all"
+            Info.EnvironmentVariables("MiriTra_ListenPort") = CStr(FreePort())
+            Program = Process.Start(Info)
+
+            Dim Log = Path.Combine(Folder, "log", "EventLog.txt")
+            WaitFor(Function() File.Exists(Log) AndAlso File.ReadAllText(Log).Contains("URL: http://127.0.0.1:1/second/"))
+            Dim Opened = File.ReadAllText(Log)
+            Assert.DoesNotContain("/first/", Opened)
+            Assert.Equal(1, Opened.Split({"URL: "}, StringSplitOptions.None).Length - 1)
+            Assert.False(Program.HasExited)
+        Finally
+            Server.Close()
+        End Try
+    End Sub
+
 End Class
