@@ -72,6 +72,16 @@ Public Class WeatherTests
         Assert.False(Node.ExistsText("01001F07"))
     End Sub
 
+    <Fact>
+    Public Sub AFreshStartGivesTheWestAndEastSunSensorsTheirOwnDaylightEntry()
+        ' The sun nodes are the module's "\01_Daten\Sonne\…", as the module names them.
+        Dim West As New HouseBaseAccess(Node.HauseBasePath & "\01_Daten\Sonne\West")
+        Dim East As New HouseBaseAccess(Node.HauseBasePath & "\01_Daten\Sonne\Ost")
+
+        Assert.Equal("1", West.ReadText("IA-TaglichtWest", ""))
+        Assert.Equal("1", East.ReadText("IA-TaglichtOst", ""))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Weather.Dispose()
         Interf.Dispose()
