@@ -128,7 +128,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             AutoOffTimer.Enabled = True
 
         Catch ex As Exception
-            errpointer.RaiseError("RenleVexTS_RGBColorDimmerA.Start", Err.Number, ex.ToString, ex.Source & "Name: " & TimerHouseBase.EntryName & " Pfad: " & TimerHouseBase.HauseBasePath)
+            errpointer.RaiseError("RenleVexTS_RGBColorDimmerA.Start", Err.Number, ex.ToString, ex.Source & "Name: " & If(TimerHouseBase Is Nothing, HouseBasePath, TimerHouseBase.EntryName) & " Pfad: " & If(TimerHouseBase Is Nothing, HouseBasePath, TimerHouseBase.HauseBasePath))
         End Try
 
     End Sub
