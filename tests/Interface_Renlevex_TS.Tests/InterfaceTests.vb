@@ -50,6 +50,28 @@ Public Class InterfaceTests
     End Sub
 
     <Fact>
+    Public Sub AnAnswerForOneRegisterLeavesTheNextRegisterToItsOwnAnswer()
+        ' Two neighbouring registers, as a module registers them (the weather module uses 771..777).
+        Interf.RegisterSensor(Regtype.Reg_GR4, 773, New RecDeleg(AddressOf Take))
+        Interf.RegisterSensor(Regtype.Reg_GR4, 774, New RecDeleg(AddressOf Take))
+        Interf.UpdateRegister(Regtype.Reg_GR4, 773)
+        Interf.UpdateRegister(Regtype.Reg_GR4, 774)
+        Dev.ReadFrame()
+        Dev.ReadFrame()
+
+        Dev.Send(22, 773, {180})
+        Assert.True(Device.WaitFor(Function() Taken.Count > 0))
+        Threading.Thread.Sleep(200)
+        Application.DoEvents()
+        ' 774 has not been answered yet, so nothing is handed on for it.
+        Assert.Equal({CUShort(180)}, Taken)
+
+        Dev.Send(22, 774, {200})
+        Assert.True(Device.WaitFor(Function() Taken.Count > 1))
+        Assert.Equal({CUShort(180), CUShort(200)}, Taken)
+    End Sub
+
+    <Fact>
     Public Sub AFrameWithAWrongCrcIsDropped()
         Interf.RegisterSensor(Regtype.Reg_OR, 300, New RecDeleg(AddressOf Take))
         Interf.UpdateRegister(Regtype.Reg_OR, 300)
