@@ -44,9 +44,8 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
         MyControlData.AddRecord(Daten.globalControlElementId, MyControl.ID, "true");
         listControlData.Add(new ControlData(MyControlData));
 
-        List<string[]> savedElements = controlElements;
-        if (savedElements.Count == 0 && Daten.globalObjectTyp == "8192")
-            savedElements = ReadControlElements();
+        if (Daten.globalObjectTyp == "8192")
+            ReadControlElements();
 
         foreach (Control control in MyForm.Controls)
         {
@@ -80,9 +79,9 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
                 {
                     ShortcutProcessed = false;
                     
-                    if (savedElements.Count > 0)
+                    if (controlElements.Count > 0)
                     {
-                        foreach (string[] element in savedElements)                    
+                        foreach (string[] element in controlElements)                    
                         {
                             // Index 0 of each entry is the ControlElementId and is compared with
                             // the two characters after "Button_", so "Button_F3" matches an
@@ -316,11 +315,15 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
     public List<string[]> controlElements = new List<string[]>();
     public List<string[]> actionElements = new List<string[]>();
 
-    private List<string[]> ReadControlElements()
+    // Save_Click (before PreRender) and PreRender both need the page's elements; they are read
+    // once per request.
+    private void ReadControlElements()
     {
-        List<string[]> elements = new List<string[]>();
+        if (controlElements.Count > 0) return;
         if (globalConnectionOpen == false) OpenDB();
-        using (SqlCommand cmd = new SqlCommand("PT_GET_PANEL_CONTROL_ELEMENTS", globalConnection))
+        using (SqlCommand cmd = new SqlCommand(
+        "PT_GET_PANEL_CONTROL_ELEMENTS",
+        globalConnection))
         {
             cmd.CommandType = CommandType.StoredProcedure;
             cmd.Parameters.AddWithValue("@iPageId", Daten.globalPageId);
@@ -331,11 +334,19 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
                 {
                     string key1;
                     string Result0 = HBData.LookupWord("Beschreibung.PageId", Daten.globalLanguage, myReader["ControlElementDescriptionKey"].ToString(), out key1);
-                    elements.Add(new string[] { myReader["ControlElementId"].ToString(), Result0, myReader["ControlElementTypeId"].ToString() });
+                    // Entry layout is [ControlElementId, translated description,
+                    // ControlElementTypeId]. Save_Click matches on index 0 and the lists
+                    // display index 1.
+                    string[] newElement = { myReader["ControlElementId"].ToString(), Result0 ,myReader["ControlElementTypeId"].ToString()};
+
+                    controlElements.Add(newElement);
+                    string[] actionElement = { myReader["ControlElementId"].ToString(), myReader["ControlElementScript"].ToString() };
+                    actionElements.Add(actionElement);
                 }
+
             }
+
         }
-        return elements;
     }
     
     
@@ -365,33 +376,7 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
                 break;
 
             case "8192":
-                if (globalConnectionOpen == false) OpenDB();
-                using (SqlCommand cmd = new SqlCommand(
-                "PT_GET_PANEL_CONTROL_ELEMENTS",
-                globalConnection))
-                {
-                    cmd.CommandType = CommandType.StoredProcedure;
-                    cmd.Parameters.AddWithValue("@iPageId", Daten.globalPageId);
-                    cmd.Parameters.AddWithValue("@iLanguage", Daten.globalLanguage);
-                    using (SqlDataReader myReader = cmd.ExecuteReader())
-                    {
-                        while (myReader.Read())
-                        {
-                            string key1;
-                            string Result0 = HBData.LookupWord("Beschreibung.PageId", Daten.globalLanguage, myReader["ControlElementDescriptionKey"].ToString(), out key1);
-                            // Entry layout is [ControlElementId, translated description,
-                            // ControlElementTypeId]. Save_Click matches on index 0 and the lists
-                            // display index 1.
-                            string[] newElement = { myReader["ControlElementId"].ToString(), Result0 ,myReader["ControlElementTypeId"].ToString()};
-
-                            controlElements.Add(newElement);
-                            string[] actionElement = { myReader["ControlElementId"].ToString(), myReader["ControlElementScript"].ToString() };
-                            actionElements.Add(actionElement);
-                        }
-
-                    }
-                    
-                }
+                ReadControlElements();
                 // All four pickers get the same items in the same order, one per element returned
                 // for the page.
                 if (controlElements.Count > 0)
