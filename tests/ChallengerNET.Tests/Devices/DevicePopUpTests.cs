@@ -162,20 +162,13 @@ namespace ChallengerNET.Tests.Devices
             string url = Assistants + "SetRCU/PopUpRCU.aspx?path=" + Path("\\Sensors\\RCU\\Den remote");
             HttpClient client = _site.NewClient();
             client.DefaultRequestHeaders.Referrer = new Uri(client.BaseAddress, "Panels/Computer/Main/Main.aspx");
-            string page = await (await client.GetAsync(url)).Content.ReadAsStringAsync();
+            Scenes.WebForm form = await Scenes.WebForm.OpenAsync(client, url);
             HttpClient other = _site.NewClient();
             other.DefaultRequestHeaders.Referrer = new Uri(other.BaseAddress, "mobile/Dashboard.aspx");
             (await other.GetAsync(url)).EnsureSuccessStatusCode();
 
-            string name = Regex.Match(page, "name=\"([^\"]*ButtonCfg\\$ImageButton)\"").Groups[1].Value;
-            var form = new Dictionary<string, string>
-            {
-                ["__VIEWSTATE"] = Hidden(page, "__VIEWSTATE"),
-                ["__EVENTVALIDATION"] = Hidden(page, "__EVENTVALIDATION"),
-                [name + ".x"] = "5",
-                [name + ".y"] = "5",
-            };
-            string answer = await (await client.PostAsync(url, new FormUrlEncodedContent(form))).Content.ReadAsStringAsync();
+            await form.ClickAsync(form.Field("ButtonCfg$ImageButton"));
+            string answer = form.Html;
 
             Assert.Contains("top.setUrlOfCurrentIframe(", answer);
             Assert.Contains("BackAds=http%3a%2f%2f", answer);
