@@ -38,6 +38,14 @@ Public Class ProgramTests
         Probe.Stop()
     End Function
 
+    Private Sub StartProgram(ByVal PhonePort As Integer)
+        Dim Info As New ProcessStartInfo("mono", "AltaNo.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
+        Info.EnvironmentVariables("MONO_IOMAP") = "all"
+        ' The phone listens here instead of the port the code names (5069).
+        Info.EnvironmentVariables("MiriTra_ListenPort") = CStr(PhonePort)
+        Program = Process.Start(Info)
+    End Sub
+
     Private Shared Sub WaitFor(ByVal Done As Func(Of Boolean))
         Dim Until = DateTime.Now.AddSeconds(30)
         While Not Done() AndAlso DateTime.Now < Until
@@ -55,11 +63,7 @@ Public Class ProgramTests
             "<Panel name=""Hall""><property name=""Enabled"" value=""YES""/><property name=""url1"" value=""http://127.0.0.1:1/hall/""/></Panel>" &
             "<Panel name=""Cellar""><property name=""enabled"" value=""no""/><property name=""url1"" value=""http://127.0.0.1:1/cellar/""/></Panel>" &
             "</PanelViewer>")
-        Dim Info As New ProcessStartInfo("mono", "AltaNo.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
-        Info.EnvironmentVariables("MONO_IOMAP") = "all"
-        ' The phone listens here instead of the port the code names (5069).
-        Info.EnvironmentVariables("MiriTra_ListenPort") = CStr(PhonePort)
-        Program = Process.Start(Info)
+        StartProgram(PhonePort)
 
         Dim Log = Path.Combine(Folder, "log", "EventLog.txt")
         WaitFor(Function() File.Exists(Log) AndAlso File.ReadAllText(Log).Contains("URL: http://127.0.0.1:1/hall/"))
@@ -78,10 +82,7 @@ Public Class ProgramTests
         File.WriteAllText(Path.Combine(Folder, "panels.xml"),
             "<PanelViewer><Panel name=""Hall""><property name=""enabled"" value=""yes""/><property name=""url1"" value=""http://127.0.0.1:1/hall/""/>" &
             "<property name=""license_key"" value=""127.0.0.1""/></Panel></PanelViewer>")
-        Dim Info As New ProcessStartInfo("mono", "AltaNo.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
-        Info.EnvironmentVariables("MONO_IOMAP") = "all"
-        Info.EnvironmentVariables("MiriTra_ListenPort") = CStr(PhonePort)
-        Program = Process.Start(Info)
+        StartProgram(PhonePort)
 
         ' The panel's control port (9920, which the code names) opens at the end of its start, after the phone's.
         WaitFor(Function()
@@ -130,10 +131,7 @@ Public Class ProgramTests
         Serve.Start()
         Try
             File.WriteAllText(Path.Combine(Folder, "PanelViewer.conf"), "remote_xml=http://127.0.0.1:" & ListPort & "/panels.xml" & vbCrLf & "cti=" & vbCrLf)
-            Dim Info As New ProcessStartInfo("mono", "AltaNo.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
-            Info.EnvironmentVariables("MONO_IOMAP") = "all"
-            Info.EnvironmentVariables("MiriTra_ListenPort") = CStr(FreePort())
-            Program = Process.Start(Info)
+            StartProgram(FreePort())
 
             Dim Log = Path.Combine(Folder, "log", "EventLog.txt")
             WaitFor(Function() File.Exists(Log) AndAlso File.ReadAllText(Log).Contains("URL: http://127.0.0.1:1/second/"))
