@@ -214,9 +214,7 @@ public class Panels_Computer_Media_PopUpPlaylist : global::Visi2PageBase, System
     /// </summary>
     [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     private void PageInit(string url) {
-        string sBase = global::System.IO.Path.GetFullPath(global::Visi2Helper.HouseBasePath).TrimEnd('\\') + @"\";
-        string sPath = global::System.IO.Path.GetFullPath(global::Visi2Helper.HouseBasePath + (@"\" + url));
-        if (!sPath.StartsWith(sBase, global::System.StringComparison.OrdinalIgnoreCase)) {
+        if (!global::Visi2Helper.IsPathWithinHouseBasePath(global::Visi2Helper.HouseBasePath + (@"\" + url))) {
             throw new global::System.Web.HttpException(400, "Invalid path.");
         }
         this.m_oHouseBaseConfig = new global::InterfacesAndClasses.HouseBaseAccess((global::Visi2Helper.HouseBasePath + (@"\" + url)));
