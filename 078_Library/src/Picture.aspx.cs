@@ -59,8 +59,7 @@ public partial class _Library_Picture : System.Web.UI.Page
             if (!File.Exists(filenameWithPath))
                 return null;
         }
-        string basePath = Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
-        if (!Path.GetFullPath(filenameWithPath).StartsWith(basePath, StringComparison.OrdinalIgnoreCase))
+        if (!Visi2Helper.IsPathWithinHouseBasePath(filenameWithPath))
             return null;
 
         // Create bitmap
