@@ -36,8 +36,7 @@ public class Panels_Computer_Assistants_SetMedia_PopUpMedia : Visi2PageBase, Sys
         }
 
         string mediaPath = Visi2Helper.HouseBasePath + HttpUtility.UrlDecode(Request.QueryString["path"]);
-        string baseFull = System.IO.Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(System.IO.Path.DirectorySeparatorChar, System.IO.Path.AltDirectorySeparatorChar) + System.IO.Path.DirectorySeparatorChar;
-        if (!System.IO.Path.GetFullPath(mediaPath).StartsWith(baseFull, StringComparison.OrdinalIgnoreCase))
+        if (!Visi2Helper.IsPathWithinHouseBasePath(mediaPath))
             throw new HttpException(403, "Forbidden");
         Tube = new HouseBaseData.Actors.HBMediaTube(mediaPath);
         PlayArea.Tube = Tube;

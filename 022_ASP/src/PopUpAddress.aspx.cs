@@ -58,9 +58,7 @@ public partial class Panels_Computer_Assistants_Common_PopUpAddress : Visi2PageB
         if(!String.IsNullOrEmpty(Request.QueryString["FilePath"]))
         {
             filePath = Visi2Helper.UrlDecode(Request.QueryString["FilePath"]);
-            String fullFilePath = Path.GetFullPath(filePath);
-            String basePath = Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
-            if(!fullFilePath.StartsWith(basePath, StringComparison.OrdinalIgnoreCase))
+            if(!Visi2Helper.IsPathWithinHouseBasePath(filePath))
             {
                 throw new ArgumentException("FilePath is invalid");
             }

@@ -50,8 +50,7 @@ public class Panels_Computer_Assistants_Common_PopUpDuplicate : Visi2PageBase, S
         }
 
         // The entry must be located inside the HouseBase folder.
-        string houseBaseRoot = Visi2Helper.HouseBasePath + System.IO.Path.DirectorySeparatorChar;
-        if (!currentEntryFullName.StartsWith(houseBaseRoot, StringComparison.OrdinalIgnoreCase))
+        if (!Visi2Helper.IsPathWithinHouseBasePath(currentEntryFullName))
         {
             throw new ArgumentException("Invalid entryPath parameter.");
         }

@@ -1112,9 +1112,8 @@ public class Panels_Computer_Assistants_ImportExport_CSVImport : Visi2PageBase {
                 device = ListBoxConditionDevice8.SelectedValue;
             }
         }
-        string baseDir = System.IO.Path.GetFullPath(Visi2Helper.HouseBasePath).TrimEnd(System.IO.Path.DirectorySeparatorChar) + System.IO.Path.DirectorySeparatorChar;
         string nodePath = System.IO.Path.Combine(Visi2Helper.HouseBasePath, category, device);
-        if (!System.IO.Path.GetFullPath(nodePath).StartsWith(baseDir, StringComparison.OrdinalIgnoreCase)) {
+        if (!Visi2Helper.IsPathWithinHouseBasePath(nodePath)) {
             throw new UnauthorizedAccessException("Node is not located in the housebase folder.");
         }
         return new HouseBaseData.HBNode(nodePath);
