@@ -32,8 +32,8 @@ public class Cam : System.Web.IHttpHandler {
         _cam = HttpUtility.UrlDecode(context.Request.QueryString["cam"]);
         if (!string.IsNullOrEmpty(_cam))
         {
-            var camRoot = System.IO.Path.GetFullPath(System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Cameras")).TrimEnd(System.IO.Path.DirectorySeparatorChar) + System.IO.Path.DirectorySeparatorChar;
-            if (System.IO.Path.GetFullPath(System.IO.Path.Combine(camRoot, _cam)).StartsWith(camRoot, StringComparison.OrdinalIgnoreCase))
+            var camRoot = System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Cameras");
+            if (Visi2Helper.IsPathWithin(System.IO.Path.Combine(camRoot, _cam), camRoot))
             {
                 _hba = new HouseBaseAccess(System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Cameras", _cam));
             }

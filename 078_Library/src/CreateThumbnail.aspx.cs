@@ -114,10 +114,8 @@ public partial class _Library_CreateThumbnail : System.Web.UI.Page
     {
       try
       {
-        string full = Path.GetFullPath(path);
-        Func<string, bool> isIn = root => full.StartsWith(Path.GetFullPath(root).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase);
-        return isIn(Request.PhysicalApplicationPath) || isIn(Visi2Helper.HouseBasePath)
-          || HBLogAndRecord.FindAll().Any(instance => isIn(instance.DataPath));
+        return Visi2Helper.IsPathWithin(path, Request.PhysicalApplicationPath) || Visi2Helper.IsPathWithinHouseBasePath(path)
+          || HBLogAndRecord.FindAll().Any(instance => Visi2Helper.IsPathWithin(path, instance.DataPath));
       }
       catch
       {

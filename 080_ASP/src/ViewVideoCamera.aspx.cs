@@ -39,9 +39,8 @@ public class Panels_Computer_Assistants_VideoCamera_ViewVideoCamera : Visi2PageB
 
     protected void Page_Init(object sender, EventArgs e)
     {
-        string camDir = Path.GetFullPath(Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Cameras"));
-        string camPath = Path.GetFullPath(Path.Combine(camDir, Visi2Helper.UrlDecode(Request.QueryString["cam"])));
-        if (!camPath.StartsWith(camDir.TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))
+        string camDir = Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Cameras");
+        if (!Visi2Helper.IsPathWithin(Path.Combine(camDir, Visi2Helper.UrlDecode(Request.QueryString["cam"])), camDir))
             throw new HttpException(404, "Not found");
         _hba = new HouseBaseAccess(Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "Cameras", Visi2Helper.UrlDecode(Request.QueryString["cam"])));
         ConfigTabCam.Title = string.Format(Resources.Resource.CONFIG_CAMERA_DISPLAYING_FEED_FOR_0, HouseBaseHelper.GetDescriptionOrEntryName(_hba));

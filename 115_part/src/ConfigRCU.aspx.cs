@@ -17,9 +17,8 @@ public partial class Panels_Computer_Assistants_SetRCU_ConfigRCU : Visi2PageBase
         if (!string.IsNullOrEmpty(Request.QueryString["entryname"]))
         {
             string entryname = Visi2Helper.UrlDecode(Request.QueryString["entryname"]);
-            string rcuPath = Path.GetFullPath(Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "RCU"));
-            string entryPath = Path.GetFullPath(Path.Combine(rcuPath, entryname));
-            if (entryPath.StartsWith(rcuPath + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))
+            string rcuPath = Path.Combine(Visi2Helper.HouseBasePath, "Sensors", "RCU");
+            if (Visi2Helper.IsPathWithin(Path.Combine(rcuPath, entryname), rcuPath))
             {
                 _entryname = entryname;
             }

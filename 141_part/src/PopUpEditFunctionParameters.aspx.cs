@@ -17,7 +17,7 @@ public partial class Panels_Computer_Assistants_Calendar_PopUpEditFunctionParame
 			{
                 var functionsBase = Path.GetFullPath(Path.Combine(Visi2Helper.HouseBasePath, "Controls", "Functions", "Functions"));
                 var functionPath = Path.GetFullPath(Path.Combine(functionsBase, Visi2Helper.UrlDecode( Request.QueryString["function"])));
-                if (functionPath.StartsWith(functionsBase.TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) && Directory.Exists(functionPath))
+                if (Visi2Helper.IsPathWithin(functionPath, functionsBase) && Directory.Exists(functionPath))
 				{
 					_hba = new HouseBaseAccess(functionPath);
 					LabelP1.Text = _hba.ReadText("Par1_Description", string.Empty);

@@ -827,9 +827,7 @@ public partial class Panels_Computer_InfoPanel_EditInfoPanel : System.Web.UI.Pag
     private bool IsInPanelFolder(string name)
     {
         string panelFolder = System.IO.Path.GetFullPath(Server.MapPath("~/") + "Panels/Computer/InfoPanel/");
-        string folder = System.IO.Path.GetFullPath(panelFolder + "Infopanel-" + name);
-        string file = System.IO.Path.GetFullPath(panelFolder + name + ".zip");
-        return folder.StartsWith(panelFolder, StringComparison.OrdinalIgnoreCase) && file.StartsWith(panelFolder, StringComparison.OrdinalIgnoreCase);
+        return Visi2Helper.IsPathWithin(panelFolder + "Infopanel-" + name, panelFolder) && Visi2Helper.IsPathWithin(panelFolder + name + ".zip", panelFolder);
     }
 
     protected bool UploadPicture(string[] pictureRegistry)

@@ -102,7 +102,7 @@ public partial class Panels_Computer_Media_Config_PopUpNewSource : Visi2PageBase
             {
                 //create entry in House Base Data
                 var path = Path.Combine(Visi2Helper.HouseBasePath, "Actors", "MediaTubes", _mediaTube, "Sources", HelperFunctions.MakeCompatibleFileName(TextBoxName.Text));
-                if (!Path.GetFullPath(path).StartsWith(Path.GetFullPath(Path.Combine(Visi2Helper.HouseBasePath, "Actors", "MediaTubes")) + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))
+                if (!Visi2Helper.IsPathWithin(path, Path.Combine(Visi2Helper.HouseBasePath, "Actors", "MediaTubes")))
                 {
                     return;
                 }

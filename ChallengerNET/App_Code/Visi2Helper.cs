@@ -648,7 +648,10 @@ public partial class Visi2Helper
         return !s.StartsWith("//") && (colon < 0 || (end >= 0 && end < colon));
     }
 
-    private static bool IsPathWithin(string path, string root)
+    /// <summary>
+    /// Whether the path (made absolute, ".." resolved) lies within the folder root.
+    /// </summary>
+    public static bool IsPathWithin(string path, string root)
     {
         string folder = Path.GetFullPath(root).TrimEnd(Path.DirectorySeparatorChar) + Path.DirectorySeparatorChar;
         return Path.GetFullPath(path).StartsWith(folder, StringComparison.OrdinalIgnoreCase);
