@@ -17,16 +17,6 @@ public partial class Panels_Computer_Assistants_SetDimmer_PopUpDimmer : Visi2Pag
         get { return (ASP.global_asax)Context.ApplicationInstance; }
     }
     #endregion
-    /// <summary>
-    /// This is used for the back button.
-    /// Otherwise, we dont have the correct url for the backNaviation.
-    /// 
-    /// </summary>
-    String referer
-    {
-        get { return (ViewState["referer"] as String) ?? string.Empty; }
-        set { ViewState["referer"] = value; }
-    }
 
     HBDimmer _hbNode;
     protected void Page_Init(object sender, EventArgs e)
@@ -94,21 +84,7 @@ public partial class Panels_Computer_Assistants_SetDimmer_PopUpDimmer : Visi2Pag
         if (!IsPostBack)
         {
             // The referrer is stored in the view state of this page, so each request keeps its own.
-            referer = (Request.UrlReferrer != null) ? Request.UrlReferrer.ToString() : string.Empty;
-        }
-    }
-
-    /// <summary>
-    /// Handles the Load event of the Page control.
-    /// </summary>
-    /// <param name="sender">The source of the event.</param>
-    /// <param name="e">The <see cref="EventArgs"/> instance containing the event data.</param>
-    protected void Page_Load(object sender, EventArgs e)
-    {
-        if (!IsPostBack)
-        {
-            // This repeats the assignment from Page_Init on the same request.
-            referer = (Request.UrlReferrer != null) ? Request.UrlReferrer.ToString() : string.Empty;
+            Referer = (Request.UrlReferrer != null) ? Request.UrlReferrer.ToString() : string.Empty;
         }
     }
 
@@ -124,7 +100,7 @@ public partial class Panels_Computer_Assistants_SetDimmer_PopUpDimmer : Visi2Pag
         address = address + "?entryname=" + Visi2Helper.UrlEncode(_hbNode.EntryName);
         // The stored referrer is passed on so the settings page can navigate back to where the
         // popup was opened from.
-        address = address + "&BackAds=" + Visi2Helper.UrlEncode(referer);
+        address = address + "&BackAds=" + Visi2Helper.UrlEncode(Referer);
 
         // The key includes UniqueID so that it does not clash with other startup scripts
         // registered on the page.
