@@ -7,15 +7,6 @@ using Resources;
 
 public partial class Panels_Computer_Assistants_SetMeteo_ShowMeteoData : Visi2PageBase
 {
-    /// <summary>
-    /// Kept in view state, so each visitor of this page has their own back address.
-    /// </summary>
-    public string BackAds
-    {
-        get { return ViewState["BackAds"] as string; }
-        set { ViewState["BackAds"] = value; }
-    }
-
     #region Page_Init(object sender, EventArgs e)
 
     protected void Page_Init(object sender, EventArgs e)
@@ -41,7 +32,7 @@ public partial class Panels_Computer_Assistants_SetMeteo_ShowMeteoData : Visi2Pa
                 {
                     // Read only on the first request; postbacks reuse the value kept in view state for
                     // the back button.
-                    BackAds = Visi2Helper.UrlDecode(Request.QueryString["BackAds"]);
+                    Referer = Visi2Helper.UrlDecode(Request.QueryString["BackAds"]);
                     LoadMeteoValues();
                     Graph.Meteo = Meteo;
                 }
@@ -52,7 +43,7 @@ public partial class Panels_Computer_Assistants_SetMeteo_ShowMeteoData : Visi2Pa
             Desc.Text = Resource.CONFIG_METEO_MSG_ERR_METEO_NOT_FOUND;
         }
 
-        if (string.IsNullOrWhiteSpace(BackAds))
+        if (string.IsNullOrWhiteSpace(Referer))
         {
             buttonBack.Visible = false;
         }
@@ -154,12 +145,12 @@ public partial class Panels_Computer_Assistants_SetMeteo_ShowMeteoData : Visi2Pa
 
     protected void buttonBack_OnClick(object sender, EventArgs e)
     {
-        if (!IsLocalUrl(BackAds))
+        if (!IsLocalUrl(Referer))
         {
             return;
         }
 
-        Response.Redirect(BackAds);
+        Response.Redirect(Referer);
     }
 
     /// <summary>
