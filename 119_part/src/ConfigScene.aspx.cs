@@ -13,7 +13,6 @@ using HouseBaseData.Enum;
 
 public partial class Panels_Computer_Assistants_Scenes_ConfigScene : Visi2PageBase
 {
-    public static string BackAds;
     public HBScene Scene { get; set; }
 
     public bool IsLive
@@ -95,8 +94,6 @@ public partial class Panels_Computer_Assistants_Scenes_ConfigScene : Visi2PageBa
 
         if (!IsPostBack)
         {
-            BackAds = Visi2Helper.UrlDecode(Request.QueryString["BackAds"]);
-
             DescriptionTextBox.Text = Scene.DisplayName;
 
 
