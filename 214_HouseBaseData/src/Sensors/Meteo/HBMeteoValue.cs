@@ -19,7 +19,7 @@ namespace HouseBaseData.Sensors.Meteo
                 var dataType = new HBMeteo(this.ParentNode.HouseBasePath).ValueType;
                 // For H and Rain, "Value" is used as prefix when no matching Now file exists; an
                 // empty type also falls back to "Value".
-                var valueType = ((dataType.Equals("H", StringComparison.CurrentCultureIgnoreCase) && !File.Exists(Path.Combine(this.HouseBasePath, dataType + "Now.txt"))) || (dataType.Equals("Rain", StringComparison.CurrentCultureIgnoreCase) && !File.Exists(Path.Combine(this.HouseBasePath, dataType + "Now.txt"))) || (string.IsNullOrWhiteSpace(dataType))) ? "Value" : dataType;
+                var valueType = ((dataType.Equals("H", StringComparison.CurrentCultureIgnoreCase) && !ExistsText(dataType + "Now")) || (dataType.Equals("Rain", StringComparison.CurrentCultureIgnoreCase) && !ExistsText(dataType + "Now")) || (string.IsNullOrWhiteSpace(dataType))) ? "Value" : dataType;
                 return valueType;
             }
         }
