@@ -122,23 +122,9 @@ namespace HouseBaseData.Sensors.Meters
         {
             get
             {
-                var result = new List<KeyValuePair<DateTime, string>>();
                 //manchmal getrennt
-                if (!string.IsNullOrWhiteSpace(History.ReadText("InP1h")))
-                {
-                    foreach (var historyValue in Regex.Split(History.ReadText("InP1h"), Environment.NewLine))
-                        if (!string.IsNullOrWhiteSpace(historyValue)) result.Add(HistoryValue(historyValue));
-                    return result;
-                }
-
-                if (!string.IsNullOrWhiteSpace(History.ReadText("OutP1h")))
-                {
-                    foreach (var historyValue in Regex.Split(History.ReadText("OutP1h"), Environment.NewLine))
-                        if (!string.IsNullOrWhiteSpace(historyValue)) result.Add(HistoryValue(historyValue));
-                    return result;
-                }
-
-                return result;
+                var result = HistoryValuesByName("InP1h");
+                return result.Any() ? result : HistoryValuesByName("OutP1h");
             }
             set
             {
