@@ -226,12 +226,13 @@ namespace HouseBaseData.Sensors
             /// </summary>
             public void UpdateLockTime()
             {
-                double myLockTimeInSec = LockTimeInSec;
+                float storedLockTimeInSec = LockTimeInSec;
+                double myLockTimeInSec = storedLockTimeInSec;
                 myLockTimeInSec -= DateTime.Now.Subtract(_lastRun).TotalMilliseconds/1000;
                 if (myLockTimeInSec < 0) myLockTimeInSec = 0;
                 // Changes of 0.1 s or less are not written yet and keep counting from the last
                 // write, which limits file writes when called frequently.
-                if (Math.Abs(LockTimeInSec - myLockTimeInSec) > 0.1)
+                if (Math.Abs(storedLockTimeInSec - myLockTimeInSec) > 0.1)
                 {
                     LockTimeInSec = (float)myLockTimeInSec;
                     _lastRun = DateTime.Now;
@@ -239,7 +240,7 @@ namespace HouseBaseData.Sensors
                 else if (myLockTimeInSec <= 0)
                 {
                     // A remainder of 0.1 s or less is cleared once the lock has run out.
-                    if (LockTimeInSec > 0)
+                    if (storedLockTimeInSec > 0)
                         LockTimeInSec = 0;
                     _lastRun = DateTime.Now;
                 }
