@@ -554,10 +554,11 @@ namespace HouseBaseData
         public static Dictionary<string, string> GetAllNodesOfType(HouseBaseData.Enum.HouseBaseType houseBaseType)
         {
             var resultDict = new Dictionary<string, string>();
-            // Unknown and None are filtered here because GetNode returns null for them. Other
-            // types whose folder is missing give an empty result.
-            if(houseBaseType != HouseBaseType.Unknown && houseBaseType != HouseBaseType.None && !string.IsNullOrEmpty(GetNodePath(houseBaseType)))
-                AddAllNodeChildrenInDict(GetNode(houseBaseType), resultDict);
+            // Types without a folder (GetNode gives null, e.g. Unknown and None) and types whose
+            // folder is missing give an empty result.
+            var node = GetNode(houseBaseType);
+            if (node != null && node.Exists())
+                AddAllNodeChildrenInDict(node, resultDict);
             return resultDict;            
         }
 
