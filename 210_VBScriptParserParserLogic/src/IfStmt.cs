@@ -119,7 +119,7 @@ namespace VBScriptParser.ParserLogic
                 if (FalseStatement != null && FalseStatement.HasValue)
                 {
                     blocks += "ELSE";
-                    blocks += FalseStatement.HasValue ? " " + FalseStatement.Value?.ToString() : string.Empty;
+                    blocks += " " + FalseStatement.Value?.ToString();
                     
                 }
             }
