@@ -44,11 +44,8 @@ else
 // sends CommandOff.
 rightButton.Text="&";
 HandleSwitchEvent(1, PressKind.BeginDown,0);
-}
 // The first repeat tick fires after pressDelayMs. The tick handler then switches the interval to
 // holdDelayMs.
-if(isLightActive == false)
-{
 keyTimer.Interval = pressDelayMs;
 keyTimer.Start();
 }
@@ -71,9 +68,6 @@ else
 {
 upButton.Text="&";
 HandleSwitchEvent(2, PressKind.BeginDown,0); 
-}
-if(isMotionActive == false)
-{
 proximityTimer.Interval = pressDelayMs;
 proximityTimer.Start();
 }
@@ -96,9 +90,6 @@ else
 {
 leftButton.Text="&";
 HandleSwitchEvent(3, PressKind.BeginDown,0); 
-}
-if(isKeyHeld == false)
-{
 position3Timer.Interval = pressDelayMs;
 position3Timer.Start();
 }
@@ -114,9 +105,6 @@ else
 {
 downButton.Text="&";
 HandleSwitchEvent(4, PressKind.BeginDown,0); 
-}
-if(isProximityActive == false)
-{
 lightTimer.Interval = pressDelayMs;
 lightTimer.Start();
 }
