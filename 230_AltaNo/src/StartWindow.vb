@@ -48,8 +48,7 @@ Public Class StartWindow
         Dim xmlr As XmlTextReader = Nothing
         Dim _PanelName As String
 
-        ' Repeats until one read succeeds. The panel loop below only runs after a successful
-        ' read.
+        ' Repeats until one read succeeds. The panels are opened after the loop, from that read.
         While TmpBool = False
             Try
                 Panels.Clear()
@@ -98,34 +97,33 @@ Public Class StartWindow
                 End If
                 My.Forms.Fehler.ShowDialog()
             End Try
-            If Not TmpBool Then Continue While
-
-            For Each c As DictionaryEntry In Panels
-
-                If c.Value.GetProperty("enabled".ToLower, "").ToLower = "yes".ToLower() Then
-
-                    c.Value.Panel = New FormWebPanel(c.Value)
-                    c.Value.Panel.Show()
-
-                    If c.Value.GetProperty("EnableScroll".ToLower, "no").Trim.ToLower = "yes".ToLower Then
-                        c.Value.Panel.Top = 0
-                        c.Value.Panel.Left = 0
-                        c.Value.Panel.Height = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height
-                        c.Value.Panel.Width = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width
-                    Else
-                        ' Values are converted implicitly, so a non-numeric value throws.
-                        c.Value.Panel.Top = c.Value.GetProperty("Top".ToLower, "0")
-                        c.Value.Panel.Left = c.Value.GetProperty("Left".ToLower, "0")
-                        c.Value.Panel.Width = c.Value.GetProperty("Width".ToLower, "800")
-                        c.Value.Panel.Height = c.Value.GetProperty("Height".ToLower, "600")
-                    End If
-
-                    ' The panel starts (pages, phone, command port) once it has its place.
-                    c.Value.Panel.Start()
-                    c.Value.Panel.Focus()
-                End If
-            Next
         End While
+
+        For Each c As DictionaryEntry In Panels
+
+            If c.Value.GetProperty("enabled".ToLower, "").ToLower = "yes".ToLower() Then
+
+                c.Value.Panel = New FormWebPanel(c.Value)
+                c.Value.Panel.Show()
+
+                If c.Value.GetProperty("EnableScroll".ToLower, "no").Trim.ToLower = "yes".ToLower Then
+                    c.Value.Panel.Top = 0
+                    c.Value.Panel.Left = 0
+                    c.Value.Panel.Height = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height
+                    c.Value.Panel.Width = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width
+                Else
+                    ' Values are converted implicitly, so a non-numeric value throws.
+                    c.Value.Panel.Top = c.Value.GetProperty("Top".ToLower, "0")
+                    c.Value.Panel.Left = c.Value.GetProperty("Left".ToLower, "0")
+                    c.Value.Panel.Width = c.Value.GetProperty("Width".ToLower, "800")
+                    c.Value.Panel.Height = c.Value.GetProperty("Height".ToLower, "600")
+                End If
+
+                ' The panel starts (pages, phone, command port) once it has its place.
+                c.Value.Panel.Start()
+                c.Value.Panel.Focus()
+            End If
+        Next
     End Sub
 
     Private Sub StartWindow_Load(sender As Object, e As EventArgs) Handles MyBase.Load
