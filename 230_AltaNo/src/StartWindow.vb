@@ -45,7 +45,6 @@ Public Class StartWindow
 
         TmpBool = False
 
-        Dim xmlr As XmlTextReader = Nothing
         Dim _PanelName As String
 
         ' Repeats until one read succeeds. The panels are opened after the loop, from that read.
@@ -58,32 +57,29 @@ Public Class StartWindow
                 Else
                     xfile = _XMLStr & "?CTI_SERVER=" & CTI_IP & "&NOW=" & Now.ToString
                 End If
-                xmlr = New XmlTextReader(xfile) 'Daten holen
-                xmlr.DtdProcessing = DtdProcessing.Prohibit
-                While xmlr.Read()
-                    If xmlr.IsStartElement Then
-                        Select Case xmlr.Name.ToLower
-                            Case "PanelViewer".ToLower
-                                'Panel_Viewer wurde erkannt
-                            Case "Panel".ToLower 'Listelement einfügen
-                                _PanelName = xmlr.GetAttribute("name")
-                                Panels.Add(_PanelName, New c_PanelData(_PanelName))
-                            Case "property".ToLower
-                                ' Names are stored lowercased so GetProperty can match them
-                                ' regardless of case. A property before any Panel element has no
-                                ' panel name and throws.
-                                Panels.Item(_PanelName).Properties.Add(xmlr.GetAttribute("name").ToLower, xmlr.GetAttribute("value"))
-                        End Select
-                    End If
-                End While
-                xmlr.Close()
-                xmlr = Nothing
+                Using xmlr As New XmlTextReader(xfile) 'Daten holen
+                    xmlr.DtdProcessing = DtdProcessing.Prohibit
+                    While xmlr.Read()
+                        If xmlr.IsStartElement Then
+                            Select Case xmlr.Name.ToLower
+                                Case "PanelViewer".ToLower
+                                    'Panel_Viewer wurde erkannt
+                                Case "Panel".ToLower 'Listelement einfügen
+                                    _PanelName = xmlr.GetAttribute("name")
+                                    Panels.Add(_PanelName, New c_PanelData(_PanelName))
+                                Case "property".ToLower
+                                    ' Names are stored lowercased so GetProperty can match them
+                                    ' regardless of case. A property before any Panel element has no
+                                    ' panel name and throws.
+                                    Panels.Item(_PanelName).Properties.Add(xmlr.GetAttribute("name").ToLower, xmlr.GetAttribute("value"))
+                            End Select
+                        End If
+                    End While
+                End Using
                 TmpBool = True
                 IDLEZeit_Fehler = 0
             Catch ex As Exception
                 'XML lesen misslungen
-                If xmlr IsNot Nothing Then xmlr.Close()
-                xmlr = Nothing
                 Dim Fehler As New Fehler
                 ' Wait value grows by 2 per failed attempt, up to 120. After 10 failures it
                 ' reaches 20 and the longer message appears.
