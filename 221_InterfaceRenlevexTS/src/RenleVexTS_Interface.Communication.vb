@@ -47,8 +47,8 @@ Partial Public Class RenleVexTS_Interface
 
             Do
                 Try
-                    ' Receive blocks until a datagram arrives. The inner Catch reports a failure,
-                    ' waits and keeps the loop running; a closed client ends the loop.
+                    ' Receive blocks until a datagram arrives. The inner Catch reports a failure
+                    ' and the loop goes on after the same pause; a closed client ends the loop.
                     ReceivedData = UDPClient.Receive(endPoint)
 
 
@@ -211,18 +211,17 @@ Partial Public Class RenleVexTS_Interface
                         Next
                         LedBC.LEDValue = False
                     End If
-                    ' The pause comes after every datagram. Datagrams arriving meanwhile wait in
-                    ' the socket buffer.
-                    System.Threading.Thread.Sleep(300)
                 Catch ex As ObjectDisposedException
                     Exit Do
                 Catch ex As System.Exception
                     LedErr.LEDValue = True
                     ErrPointer.RaiseError("UDP_COM", Err.Number, ex.ToString, ex.Source)
-                    System.Threading.Thread.Sleep(300)
 
 
                 End Try
+                ' The pause comes after every datagram. Datagrams arriving meanwhile wait in
+                ' the socket buffer.
+                System.Threading.Thread.Sleep(300)
             Loop
 
         Catch ex As System.Exception
