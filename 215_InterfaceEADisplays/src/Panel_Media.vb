@@ -200,12 +200,12 @@ Public Class Panel_Media
                     Case 1
                         Dim liList As New ArrayList
                         Dim tLoop As Integer = 1
-                        Dim mcHaccOSD As New HouseBaseAccess(GlobalParameters.HousBaseRoot & "ModMusicPlayer")
+                        Dim mcHaccMusicPlayer As New HouseBaseAccess(GlobalParameters.HousBaseRoot & "ModMusicPlayer")
 
                         ' Same rule as Radio: 0 writes "Back", and a page past the last playlist
                         ' writes nothing.
                         If liPage > 0 Then
-                            For Each tPlaylist In (IO.Directory.GetFiles(mcHaccOSD.ReadText("fMuiscPathRoot", "") & "Playlists\", "*.m3u"))
+                            For Each tPlaylist In (IO.Directory.GetFiles(mcHaccMusicPlayer.ReadText("fMuiscPathRoot", "") & "Playlists\", "*.m3u"))
                                 If tLoop = liPage Then
                                     ' Stored without the .m3u extension, as in the displayed list.
                                     mcHaccPlayer.WriteText("Player_Playlist", "Playlists/" & IO.Path.GetFileNameWithoutExtension(tPlaylist))
