@@ -66,8 +66,6 @@ public partial class Panels_Computer_Assistants_Groups_ConfigTabGroupControl : S
         }
 
 
-        Entity_Group groupObj = new CManageGroupDataHelper().GetConfigGroups(GroupType, MySettings.HousebaseID);
-
         // A date today or earlier marks the tab invalid, except the two exempt dates 1999-01-01
         // and 0001-01-01. The latter is also the value date keeps if nothing sets it.
         if (DateTime.Compare(date, DateTime.Today) <= 0 && date.Date != new DateTime(1999, 1, 1) && date.Date != new DateTime(1, 1, 1))
