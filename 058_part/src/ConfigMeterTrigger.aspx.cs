@@ -37,8 +37,7 @@ public partial class Panels_Computer_Assistants_Metering_ConfigMeterTrigger : Sy
     //-----------------------------------------
     protected void Page_Load(object sender, EventArgs e)
     {
-        // Replaced further down on every request; the empty instance only matters if the query
-        // below throws first.
+        // Replaced further down on the first load; on a postback it stays this empty instance.
         configObtainedMinMax = new MeterTriggerConfig();
 
         if (!IsPostBack)
@@ -48,23 +47,23 @@ public partial class Panels_Computer_Assistants_Metering_ConfigMeterTrigger : Sy
             this.Page.Master.FindControl("MainUpdatePanel").Visible = false;
 
             UpdateContent();
-        }
 
-        // Runs on every request, postbacks included; the text boxes are filled from the stored
-        // values only on the first load.
-        double minValue, maxValue;
-        configObtainedMinMax = GetMinMaxConfigMeterTriggers();
+            // Runs on the first load only; the text boxes are filled from the stored values, and
+            // postbacks keep their posted text.
+            double minValue, maxValue;
+            configObtainedMinMax = GetMinMaxConfigMeterTriggers();
 
-        // Null means the min/max query returned no rows; the boxes then keep their posted text.
-        if (!IsPostBack && configObtainedMinMax != null)
-        {
-            minValue = configObtainedMinMax.MinValue;
-            maxValue = configObtainedMinMax.MaxValue;
+            // Null means the min/max query returned no rows; the boxes then keep their text.
+            if (configObtainedMinMax != null)
+            {
+                minValue = configObtainedMinMax.MinValue;
+                maxValue = configObtainedMinMax.MaxValue;
 
-            // ToString uses the current culture, so the decimal separator in the boxes depends on
-            // the request culture.
-            TextBoxSetMin.Text = minValue.ToString();
-            TextBoxSetMax.Text = maxValue.ToString();
+                // ToString uses the current culture, so the decimal separator in the boxes depends
+                // on the request culture.
+                TextBoxSetMin.Text = minValue.ToString();
+                TextBoxSetMax.Text = maxValue.ToString();
+            }
         }
     }
     
