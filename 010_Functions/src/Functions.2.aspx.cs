@@ -14,7 +14,8 @@ public partial class Panels_Computer_Assistants_Functions_Functions : PageBase
     /// </summary>
     protected void Page_Load()
     {
-        if (IsPostBack && Request.QueryString["id_house"] != null)
+        // Aufrufen einer Methode zum Laden und Anzeigen von Daten, beim ersten Laden und bei jedem Postback
+        if (Request.QueryString["id_house"] != null)
         {
             LoadAndDisplayData(Convert.ToInt32(Request.QueryString["id_house"]), Convert.ToInt32(Session["id_user"]));
         }
@@ -23,12 +24,7 @@ public partial class Panels_Computer_Assistants_Functions_Functions : PageBase
         {
             if (Request.QueryString["id_house"] != null)
             {
-                int id_house = Convert.ToInt32(Request.QueryString["id_house"]);
-                int id_user = Convert.ToInt32(Session["id_user"]);
                 int id_language = Convert.ToInt32(Session["id_language"]);
-
-                // Aufrufen einer Methode zum Laden und Anzeigen von Daten
-                LoadAndDisplayData(id_house, id_user);
 
                 if (id_language != 1)
                 {
