@@ -52,15 +52,7 @@ public partial class Panels_Computer_Assistants_InsertElement_CelloCard : System
             querylist.Add(string.Format("Y={0}", HttpUtility.UrlEncode(PosY)));
         }
         querylist.Add(string.Format("BackAds=" + Visi2Helper.UrlEncode(Request.Url.ToString())));
-        string query = string.Empty;
-        if (querylist.Count > 0)
-        {
-            query = string.Join("&", querylist);
-        }
-        if (!string.IsNullOrEmpty(query))
-        {
-            query = "?" + query;
-        }
+        string query = "?" + string.Join("&", querylist);
         // Escaped for the single-quoted script string. location.replace means the browser's Back
         // button does not return to this card page.
         ButtonRunPage.ClientClick = String.Format("window.location.replace('{0}{1}');", HttpUtility.JavaScriptStringEncode(Page.ResolveUrl("~/Panels/Computer/Assistants/InsertElement/CelloPage.aspx")), HttpUtility.JavaScriptStringEncode(query));

@@ -59,15 +59,7 @@ public partial class Panels_Computer_Assistants_InsertElement_ManualCard : Syste
             querylist.Add(string.Format("Y={0}", HttpUtility.UrlEncode(PosY)));
         }
         querylist.Add(string.Format("BackAds=" + Visi2Helper.UrlEncode(Request.Url.ToString())));
-        string query = string.Empty;
-        if (querylist.Count > 0)
-        {
-            query = string.Join("&", querylist);
-        }
-        if(!string.IsNullOrEmpty(query))
-        {
-            query = "?" + query;
-        }        
+        string query = "?" + string.Join("&", querylist);
         // JavaScriptStringEncode escapes quotes so the URL fits inside the single-quoted script
         // string. location.replace keeps this card page out of the browser history. Example: Map
         // "Floor 1", X "10" gives "?Map=Floor+1&X=10&BackAds=…".

@@ -53,15 +53,7 @@ public partial class Panels_Computer_Assistants_InsertElement_TalriLinCard : Sys
             querylist.Add(string.Format("Y={0}", HttpUtility.UrlEncode(PosY)));
         }
         querylist.Add(string.Format("BackAds=" + Visi2Helper.UrlEncode(Request.Url.ToString())));
-        string query = string.Empty;
-        if (querylist.Count > 0)
-        {
-            query = string.Join("&", querylist);
-        }
-        if (!string.IsNullOrEmpty(query))
-        {
-            query = "?" + query;
-        }
+        string query = "?" + string.Join("&", querylist);
         // The path and query are escaped for use inside the single-quoted script string.
         // location.replace replaces the current history entry, so Back skips this page.
         ButtonRunPage.ClientClick = String.Format("window.location.replace('{0}{1}');", HttpUtility.JavaScriptStringEncode(Page.ResolveUrl("~/Panels/Computer/Assistants/InsertElement/CreateQuamevexDevice.aspx")), HttpUtility.JavaScriptStringEncode(query));
