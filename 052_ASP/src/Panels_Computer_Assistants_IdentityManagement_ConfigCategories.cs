@@ -20,8 +20,6 @@ public class Panels_Computer_Assistants_IdentityManagement_ConfigCategories : Vi
 	protected ASP.usercontrols_button_ascx NewEntry;
 	protected ASP.usercontrols_config_configrowcontrol_ascx ConfigrowNewEntry;
 	protected ASP.usercontrols_config_configtabcontrol_ascx ConfigTokenTab;
-
-	private bool saveFailed;
 	
 	/// <summary>
 	/// Hides the base Profile with the typed DefaultProfile; the cast fails for any other profile
@@ -87,7 +85,8 @@ public class Panels_Computer_Assistants_IdentityManagement_ConfigCategories : Vi
     /// <summary>
     /// Saves all the categories that are on the page.
     /// </summary>
-    private void Save()
+    /// <returns>False when a repeated key stopped the save.</returns>
+    private bool Save()
 	{
 		// Check for multiple entries + empty data.
 		var keys = new List<string>();
@@ -120,10 +119,11 @@ public class Panels_Computer_Assistants_IdentityManagement_ConfigCategories : Vi
             // The same "alert" key is used by every message, so a later registration with that key
             // in the same request is not added again.
             ScriptManager.RegisterStartupScript(Page, GetType(), "alert", "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.CONFIG_IDENTITY_ATTRIBUTE_MSG_SAVE_SUCCESS) + "');", true);
+            return true;
 		}
 		else {
-            saveFailed = true;
             ScriptManager.RegisterStartupScript(Page, GetType(), "alert", "altavioAlert('" + Visi2Helper.UrlEncode(Resources.Resource.Resource_CONFIG_IDENTITY_ATTRIBUTE_MSG_SAVE_ERROR) + "');", true);
+            return false;
 			}
 
     }
@@ -174,8 +174,7 @@ public class Panels_Computer_Assistants_IdentityManagement_ConfigCategories : Vi
 		}
 
         // Save changes
-        this.Save();
-        if (saveFailed)
+        if (!this.Save())
         {
             return;
         }
