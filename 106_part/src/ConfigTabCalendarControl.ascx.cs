@@ -251,11 +251,6 @@
                 }
             }
 
-            if (!keepEmpty && !ViewStateReadOnly)
-            {
-                ViewState["ViewStateReadOnly"] = null;
-            }
-
             PlaceHolderEntries.Controls.Clear();
             NumberOfControls = 0;
 
