@@ -374,15 +374,9 @@ public partial class UserControls_FunctionWizard_FunctionControl : UserControl, 
                         alertImagePanel.Attributes["title"] = string.Format(Resources.Resource.CONFIG_ASSISTANT_FUNCTION_PARAMETER_MUST_BE_OF_TYPE, parameter.ParameterType.Replace("\"", ""));
                         controlPanel2.Controls.Add(alertImagePanel);
                     }
-
-                    _numberOfInput++;
-
                 }
 
-                if (tempControl == null)
-                {
-                    _numberOfInput++;
-                }
+                _numberOfInput++;
 
                 //Infoimage
                 var infoImagePanel = new Panel
