@@ -1236,38 +1236,19 @@ public partial class UserControls_FunctionWizard_FunctionControl : UserControl, 
             ParamStruct parameter = FunctionXmlElement.Parameters[counter];
             if (parameter.ParameterType.Replace("\"", "").ToLower() == ("int") || parameter.ParameterType.Replace("\"", "").ToLower() == ("integer") || parameter.ParameterType.Replace("\"", "").ToLower() == ("byte 0..255") || parameter.ParameterType.Replace("\"", "").ToLower() == ("byte [0..255]") || parameter.ParameterType.Replace("\"", "").ToLower() == ("byte") || parameter.ParameterType.Replace("\"", "").ToLower() == ("float") || parameter.ParameterType.Replace("\"", "").ToLower() == ("single") || parameter.ParameterType.Replace("\"", "").ToLower() == ("real"))
             {
-                // The first element gets the same "0" fallback and type check as the later
-                // parameters.
+                // Every parameter, the first included: an empty numeric input is written as 0 so
+                // the argument list keeps its positions. Input that does not pass the type check,
+                // for example "abc" for "int", is kept as a StringLiteral rather than dropped, so
+                // the argument count still matches the parameter count.
                 var literal = new IntLiteral(inputs.First());
+                Expression argument = string.IsNullOrEmpty(inputs.First()) ? new IntLiteral("0") : !CrossCheckInputWithType(inputs.First(), parameter.ParameterType.Replace("\"", "").ToLower()) ? new StringLiteral(inputs.First()) : (Expression)literal;
                 if (mySequence == null)
                 {
-                    mySequence = new Sequence<Expression>(string.IsNullOrEmpty(inputs.First()) ? new IntLiteral("0") : !CrossCheckInputWithType(inputs.First(), parameter.ParameterType.Replace("\"", "").ToLower()) ? new StringLiteral(inputs.First()) : (Expression)literal);
+                    mySequence = new Sequence<Expression>(argument);
                 }
                 else
                 {
-                    // An empty numeric input after the first parameter is written as 0 so the
-                    // argument list keeps its positions.
-                    if (!string.IsNullOrEmpty(inputs.First()))
-                    {
-                        // Input that does not pass the type check, for example "abc" for "int", is
-                        // kept as a StringLiteral rather than dropped, so the argument count still
-                        // matches the parameter count.
-                        if (!CrossCheckInputWithType(inputs.First(), FunctionXmlElement.Parameters[counter].ParameterType.Replace("\"", "").ToLower()))
-                        {
-                            var stringLiteral = new StringLiteral(inputs.First());
-                            mySequence.AddElement(null,stringLiteral);
-                        }
-                        else
-                        {
-                            mySequence.AddElement(null, literal);
-                        }
-                    }
-                    else
-                    {
-                        var literalNull = new IntLiteral("0");
-                        mySequence.AddElement(null, literalNull);
-                    }
-                    
+                    mySequence.AddElement(null, argument);
                 }
             }
             else if (parameter.ParameterType.Replace("\"", "").ToLower() == ("bool") || parameter.ParameterType.Replace("\"", "").ToLower() == ("boolean") || parameter.ParameterType.Replace("\"", "").ToLower() == ("bit") || parameter.ParameterType.Replace("\"", "").ToLower() == ("byte 0..1"))
