@@ -315,9 +315,8 @@ public partial class Panels_Mobile_ShowMap : Visi2PageBase
 
         bool isRoomDone = false;
         // typeUnknown lets a bare name match a room on any plan. With an explicit plan the room
-        // must sit on that plan. FirstOrDefault below uses the same condition, so the room is
-        // taken from the requested plan.
-        if (!string.IsNullOrEmpty(roomRequest) && _roomList.Any(o => o.Name.Equals(roomRequest, StringComparison.CurrentCultureIgnoreCase) && (typeUnknown || o.PosP.Equals(mapRequest, StringComparison.CurrentCultureIgnoreCase))))
+        // must sit on that plan.
+        if (!string.IsNullOrEmpty(roomRequest))
         {
             info = _roomList.FirstOrDefault(o => o.Name.Equals(roomRequest, StringComparison.CurrentCultureIgnoreCase) && (typeUnknown || o.PosP.Equals(mapRequest, StringComparison.CurrentCultureIgnoreCase)));
             if (info != null)
