@@ -108,9 +108,9 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
 		if (HasRightHousestate)
 			mainMenus.Add(InitMenuEntry(Resources.Resource.TAB_ASSISTANT_SUB_HOUSESTATE, Enum.Assistants.Status.ToString("G"), (counter++).ToString(), Visi2Helper.GetAssistIcon(Enum.Assistants.Status.ToString("G"))));
 
-		// The menu entry appears only when this directory exists under the house base root. It is
-		// not tied to an assistant right.
-		if (System.IO.Directory.Exists(System.IO.Path.Combine(InterfacesAndClasses.GlobalParameters.HousBaseRoot, "Controls", "Menu")))
+		// The menu entry appears only when the Controls/Menu directory exists under the house base
+		// root. It is not tied to an assistant right.
+		if (HasMenuDirectory)
 			mainMenus.Add(InitMenuEntry("Menu", "menu", (counter++).ToString(), "tmi-cooking-pan"));
 
 		if (HasRightScenes)
@@ -197,6 +197,11 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
 		get { return SecurityHelper.HasRight(Enum.Assistants.Alarmzone, true, Enum.UserRightCategory.Show); }
 	}
 
+	private bool HasMenuDirectory
+	{
+		get { return System.IO.Directory.Exists(System.IO.Path.Combine(InterfacesAndClasses.GlobalParameters.HousBaseRoot, "Controls", "Menu")); }
+	}
+
 	private HtmlGenericControl InitMenuEntry(string text, string id, string index, string symbol)
 	{
 		var menu = new HtmlGenericControl("div");
@@ -235,7 +240,7 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
 		{
 			IFrame.Attributes["src"] = Page.ResolveUrl("~/mobile/Assistants/AlarmZones/AlarmZones.aspx");
 		}
-		else if (HiddenFieldSelectedMenuId.Value.Equals("menu", StringComparison.CurrentCultureIgnoreCase) && System.IO.Directory.Exists(System.IO.Path.Combine(InterfacesAndClasses.GlobalParameters.HousBaseRoot, "Controls", "Menu")))
+		else if (HiddenFieldSelectedMenuId.Value.Equals("menu", StringComparison.CurrentCultureIgnoreCase) && HasMenuDirectory)
 		{
 			IFrame.Attributes["src"] = Page.ResolveUrl("~/mobile/Assistants/MenuChooser.aspx");
 		}
