@@ -89,14 +89,15 @@ public partial class Panels_Mobile_Assistants : Visi2PageBase
         // are read only on the first request; the query string wins over the cookie.
         if (!IsPostBack)
         {
+            string cookieAssistant = Visi2Helper.ReadCookie(Request, "Visi2MobileTabAssistant");
             if (!string.IsNullOrEmpty(Request.QueryString["asst"]))
             {
                 HiddenFieldSelectedMenuId.Value = Visi2Helper.UrlDecode(Request.QueryString["asst"]);
             }
-            else if (!string.IsNullOrEmpty(Visi2Helper.ReadCookie(Request, "Visi2MobileTabAssistant"))
-                && _hbAssistants.Any(a => a.EntryName.Equals(Visi2Helper.ReadCookie(Request, "Visi2MobileTabAssistant"))))
+            else if (!string.IsNullOrEmpty(cookieAssistant)
+                && _hbAssistants.Any(a => a.EntryName.Equals(cookieAssistant)))
             {
-                HiddenFieldSelectedMenuId.Value = Visi2Helper.ReadCookie(Request, "Visi2MobileTabAssistant");
+                HiddenFieldSelectedMenuId.Value = cookieAssistant;
             }
             else if (_hbAssistants.Count > 0)
             {
