@@ -49,18 +49,16 @@ public partial class Panels_Computer_Media_AudioEntry : System.Web.UI.UserContro
         if (string.IsNullOrWhiteSpace(imageString) && AudioType == AudioType.Books)
         {
             imagePanel.Attributes["class"] += " tmi-inputs";
-            AudioContainer.Attributes["onClick"] = "setActPlaying('" + HttpUtility.JavaScriptStringEncode(AudioType + "|" + Content.id) + "');";
         }
         else if (string.IsNullOrWhiteSpace(imageString))
         {
             imagePanel.Attributes["style"] += ";background-image: url('../../../img/placeholder.jpg');";
-            AudioContainer.Attributes["onClick"] = "setActPlaying('" + HttpUtility.JavaScriptStringEncode(AudioType + "|" + Content.id) + "');";
         }
         else
         {
             imagePanel.Attributes["style"] += ";background-image: url('data:image/jpg;base64," + CssStringEscape(imageString) + "');";
-            AudioContainer.Attributes["onClick"] = "setActPlaying('" + HttpUtility.JavaScriptStringEncode(AudioType + "|" + Content.id) + "');";
         }
+        AudioContainer.Attributes["onClick"] = "setActPlaying('" + HttpUtility.JavaScriptStringEncode(AudioType + "|" + Content.id) + "');";
     }
 
     private static string CssStringEscape(string value)
