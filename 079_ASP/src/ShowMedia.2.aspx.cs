@@ -376,12 +376,7 @@ public partial class Panels_Computer_Media_ShowMedia : System.Web.UI.Page
                         // Otherwise it asks the player to show its playlists, retries
                         // once, and shows the list only if that retry succeeds.
                         var resultz = mediaInterface.LoadMedialFolder(thisPcStatus.Instance.GetPath());
-                        if (resultz.Item1 == Status.OK)
-                        {
-                            ShowMediaList(thisPcStatus.Instance.GetPath());
-                            return;
-                        }
-                        else
+                        if (resultz.Item1 != Status.OK)
                         {
                             var dataa = mediaInterface.SetMediaCommand("PLAYLISTS_SHOW");
                             resultz = mediaInterface.LoadMedialFolder(thisPcStatus.Instance.GetPath());
