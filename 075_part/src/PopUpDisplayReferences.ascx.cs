@@ -295,11 +295,9 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
         else
         {
             // If the list is empty or null, a "none found" message is shown. The loading
-            // animation is hidden before the early return.
+            // animation is hidden below, as for a filled list.
             PlaceHolderLinks.Controls.Add(new LiteralControl("<div class=\"clearMediumSpace\" style=\"width:100%;height:10px;\"></div>"));
             PlaceHolderLinks.Controls.Add(new LiteralControl("<span>" + Resource.CONFIG_REFERENCES_NONE_FOUND + "</span>"));
-            HideLoading();
-            return;
         }
         HideLoading();
     }
