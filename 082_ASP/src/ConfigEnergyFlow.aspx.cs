@@ -76,10 +76,8 @@ public partial class Panels_Computer_Assistants_Energy_ConfigEnergyFlow : Visi2P
 
     private void LoadEnergyFlow()
     {
-        // This replaces the object created in Page_Load, using the same Visi2Helper.HouseBasePath
-        // that SaveEnergyFlow writes to.
-        EnergyFlow = HBEnergyFlow.Create(Visi2Helper.HouseBasePath);
-
+        // Reads the object Page_Load created from Visi2Helper.HouseBasePath, the node that
+        // SaveEnergyFlow writes to.
         if (!string.IsNullOrEmpty(EnergyFlow.MeteoSol))
         {
             ListItem itemSol = ListBoxSol.Items.FindByValue(EnergyFlow.MeteoSol);
