@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Linq;
 using System.Text;
 using System.Web;
 using System.Web.Security;
@@ -95,19 +96,17 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
         DivMessagesMessage.InnerHtml = "";
         DivMessagesArchive.InnerHtml = "";
 
-        // Keyed by timestamp, with messages sharing a When kept together in the order added. Types
-        // are queried A, W, I, M, X, which gives that order on a tie. The dictionary sorts
-        // ascending, so the oldest message renders first.
-        SortedDictionary<DateTime, List<Message>> mess2show = new SortedDictionary<DateTime, List<Message>>();
+        // Types are queried A, W, I, M, X. The list is sorted by When, ascending, so the oldest
+        // message renders first; the sort is stable, so messages sharing a When keep the order
+        // added, which gives that type order on a tie.
+        List<Message> mess2show = new List<Message>();
 
         if (type == null || type == Message.TYPE.A)
         {
             Message[] msgs = GetMessages(Message.TYPE.A, fromMessage, FilterHouse.RecordId, FilterRoom.RecordId, FilterSecurityGroup.RecordId, FilterDevice.RecordId);
             foreach (Message m in msgs)
             {
-                if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, new List<Message>());
-                mess2show[m.When].Add(m);
+                mess2show.Add(m);
             }
         }
         if (type == null || type == Message.TYPE.W)
@@ -115,9 +114,7 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
             Message[] msgs = GetMessages(Message.TYPE.W, fromMessage, FilterHouse.RecordId, FilterRoom.RecordId, FilterSecurityGroup.RecordId, FilterDevice.RecordId);
             foreach (Message m in msgs)
             {
-                if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, new List<Message>());
-                mess2show[m.When].Add(m);
+                mess2show.Add(m);
             }
         }
         if (type == null || type == Message.TYPE.I)
@@ -125,9 +122,7 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
             Message[] msgs = GetMessages(Message.TYPE.I, fromMessage, FilterHouse.RecordId, FilterRoom.RecordId, FilterSecurityGroup.RecordId, FilterDevice.RecordId);
             foreach (Message m in msgs)
             {
-                if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, new List<Message>());
-                mess2show[m.When].Add(m);
+                mess2show.Add(m);
             }
         }
         if (type == null || type == Message.TYPE.M)
@@ -135,9 +130,7 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
             Message[] msgs = GetMessages(Message.TYPE.M, fromMessage, FilterHouse.RecordId, FilterRoom.RecordId, FilterSecurityGroup.RecordId, FilterDevice.RecordId);
             foreach (Message m in msgs)
             {
-                if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, new List<Message>());
-                mess2show[m.When].Add(m);
+                mess2show.Add(m);
             }
         }
         if (type == null || type == Message.TYPE.X)
@@ -145,16 +138,13 @@ public partial class Panels_Computer_Messageing_Messaging : altaVioPage
             Message[] msgs = GetMessages(Message.TYPE.X, fromMessage, FilterHouse.RecordId, FilterRoom.RecordId, FilterSecurityGroup.RecordId, FilterDevice.RecordId);
             foreach (Message m in msgs)
             {
-                if (!mess2show.ContainsKey(m.When))
-                    mess2show.Add(m.When, new List<Message>());
-                mess2show[m.When].Add(m);
+                mess2show.Add(m);
             }
         }
 
         // Each builder holds only the current message, because ShowMessage resets it. So appending
         // it to the div once per message builds the list without duplicates.
-        foreach (List<Message> sameTime in mess2show.Values)
-        foreach (Message m in sameTime)
+        foreach (Message m in mess2show.OrderBy(o => o.When))
         {
             switch (m.Type)
             {
