@@ -81,12 +81,6 @@ using HouseBaseData;
             return fullPath.StartsWith(basePath, StringComparison.OrdinalIgnoreCase);
         }
 
-        protected void Page_Load(object sender, EventArgs e)
-        {
-            // Only users with the right can do changes in the settings
-            SecurityHelper.CheckRight("SensorSettings_Edit");
-        }
-
         /// <summary>
         /// Gets the Types and the Duplicates from directory and fills the list box
         /// </summary>
