@@ -18,18 +18,16 @@ public partial class mobile_Assistants_EnergyFlow : Visi2PageBase
     public static HBProductionConsumption ProductionConsumption { get; set; }
     public static List<HBProductionConsumption.ProducionConsumtionMeteo> ListOfMeteos { get; set; }
 
-    public static double PercentageStandalone { get; set; }
-    public static double EnerygBought { get; set; }
-    public static double EnergyUsed { get; set; }
-    public static double EnergyBalance { get; set; }
-    public static double EnergySold { get; set; }
+    public double PercentageStandalone { get; set; }
+    public double EnerygBought { get; set; }
+    public double EnergyUsed { get; set; }
+    public double EnergyBalance { get; set; }
+    public double EnergySold { get; set; }
     public static double Filterammount { get; set; }
 
-    private static readonly object TotalsLock = new object();
-
-    public static double EnergyUsedSolar { get; set; }
-    public static double EnergyUsedBattery { get; set; }
-    public static double EnergyUsedNetz { get; set; }
+    public double EnergyUsedSolar { get; set; }
+    public double EnergyUsedBattery { get; set; }
+    public double EnergyUsedNetz { get; set; }
 
     public DateTime DesiredDateTime { get; set; }    
 
@@ -48,40 +46,24 @@ public partial class mobile_Assistants_EnergyFlow : Visi2PageBase
 
     protected void Page_PreRender(object sender, EventArgs e)
     {
-        int valueSolar, valueBattery, valueNetz;
-        double energyuse, energybought, energysold;
-        // These totals are static and shared by every request, so one request at a time starts them
-        // from zero, fills and reads them.
-        lock (TotalsLock)
-        {
-            EnerygBought = 0;
-            EnergyUsed = 0;
-            EnergySold = 0;
-            EnergyBalance = 0;
+        GenerateDataForToday();
 
-            EnergyUsedSolar = 0;
-            EnergyUsedBattery = 0;
-            EnergyUsedNetz = 0;
-
-            GenerateDataForToday();
-
-            // Each mix share is a percentage of total consumption. When EnergyUsed is zero the
-            // shares are set to 0.
-            valueSolar = EnergyUsed == 0 ? 0 : (int)System.Math.Round(EnergyUsedSolar / EnergyUsed * 100, 0);
-            valueBattery = EnergyUsed == 0 ? 0 : (int)System.Math.Round(EnergyUsedBattery / EnergyUsed * 100, 0);
-            valueNetz = EnergyUsed == 0 ? 0 : (int)System.Math.Round(EnergyUsedNetz / EnergyUsed * 100, 0);
+        // Each mix share is a percentage of total consumption. When EnergyUsed is zero the
+        // shares are set to 0.
+        int valueSolar = EnergyUsed == 0 ? 0 : (int)System.Math.Round(EnergyUsedSolar / EnergyUsed * 100, 0);
+        int valueBattery = EnergyUsed == 0 ? 0 : (int)System.Math.Round(EnergyUsedBattery / EnergyUsed * 100, 0);
+        int valueNetz = EnergyUsed == 0 ? 0 : (int)System.Math.Round(EnergyUsedNetz / EnergyUsed * 100, 0);
 
 
-            // Independence is 100 minus the bought share of consumption. Example: 250 bought of 1000
-            // used shows "75.00%".
-            PercentageStandalone = EnergyUsed == 0 ? 0 : EnerygBought / EnergyUsed * 100;
-            LabelStandalone.Text = (100 - PercentageStandalone).ToString("00.00") + "%";
-            // The summed readings are divided by 1000, 60 and 6, which is 360000 in all. Example: a
-            // sum of 3600000 shows as 10.0.
-            energyuse = (EnergyUsed / 1000 / 60 / 6);
-            energybought = (EnerygBought / 1000 / 60 / 6);
-            energysold = (EnergySold / 1000 / 60 / 6);
-        }
+        // Independence is 100 minus the bought share of consumption. Example: 250 bought of 1000
+        // used shows "75.00%".
+        PercentageStandalone = EnergyUsed == 0 ? 0 : EnerygBought / EnergyUsed * 100;
+        LabelStandalone.Text = (100 - PercentageStandalone).ToString("00.00") + "%";
+        // The summed readings are divided by 1000, 60 and 6, which is 360000 in all. Example: a
+        // sum of 3600000 shows as 10.0.
+        var energyuse = (EnergyUsed / 1000 / 60 / 6);
+        var energybought = (EnerygBought / 1000 / 60 / 6);
+        var energysold = (EnergySold / 1000 / 60 / 6);
 
         LabelEnergyBoughtUsed.Text = energyuse.ToString("0.0") + " / " + energybought.ToString("0.0") + " / " + (energysold * -1).ToString("0.0") + " KW";
 
@@ -152,10 +134,10 @@ public partial class mobile_Assistants_EnergyFlow : Visi2PageBase
 
 
     /// <summary>
-    /// Sums the last 24 hours into the static totals. Every value slot works as a running total, so
-    /// the totals must be zeroed first, as Page_Load does.
+    /// Sums the last 24 hours into this page's totals, which start at zero with each request. Every
+    /// value slot works as a running total.
     /// </summary>
-    public static void GenerateDataForToday()
+    public void GenerateDataForToday()
     {
 
         HBProductionConsumption.DayData DataPointsForToday = ProductionConsumption.GetDataPointsForDay(DateTime.Today);
