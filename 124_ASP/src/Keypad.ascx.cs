@@ -111,13 +111,10 @@ public class UserControls_Keypad : UserControl
             }
 
             int rowIndex = 0;
-            int columnIndex = 0;
             int maxColumns = 0;
             foreach (string row in rowSeparator.Split(layout))
             {
-                // columnIndex restarts on every row, so after the loop it holds only the last
-                // row's count.
-                columnIndex = 0;
+                int columnIndex = 0;
                 for (int position = 0; position < row.Length; position++)
                 {
                     HtmlGenericControl cell = new HtmlGenericControl(StringResources.StringLookup.hydkBVKUwe(10154));
@@ -210,10 +207,7 @@ public class UserControls_Keypad : UserControl
                     }
                     columnIndex++;
                 }
-                if (columnIndex > maxColumns)
-                {
-                    maxColumns = columnIndex;
-                }
+                maxColumns = Math.Max(maxColumns, columnIndex);
                 rowIndex++;
             }
 
