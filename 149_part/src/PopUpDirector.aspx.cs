@@ -52,10 +52,14 @@ public partial class Panels_Computer_Assistants_SetDirector_PopUpDirector : Visi
 			}
 
 			ActualValue.Value = value + string.Empty;
-			ButtonUp.OnClientClick = "inc_Value(" + minLimit.ToString(CultureInfo.InvariantCulture) + ", " + maxLimit.ToString(CultureInfo.InvariantCulture) + ", " + step.ToString(CultureInfo.InvariantCulture) + ");";
-			ButtonUp2.OnClientClick = "inc_Value(" + minLimit.ToString(CultureInfo.InvariantCulture) + ", " + maxLimit.ToString(CultureInfo.InvariantCulture) + ", " + bigstep.ToString(CultureInfo.InvariantCulture) + ");";
-			ButtonDown.OnClientClick = "dec_Value(" + minLimit.ToString(CultureInfo.InvariantCulture) + ", " + maxLimit.ToString(CultureInfo.InvariantCulture) + ", " + step.ToString(CultureInfo.InvariantCulture) + ");";
-			ButtonDown2.OnClientClick = "dec_Value(" + minLimit.ToString(CultureInfo.InvariantCulture) + ", " + maxLimit.ToString(CultureInfo.InvariantCulture) + ", " + bigstep.ToString(CultureInfo.InvariantCulture) + ");";
+			string minText = minLimit.ToString(CultureInfo.InvariantCulture);
+			string maxText = maxLimit.ToString(CultureInfo.InvariantCulture);
+			string stepText = step.ToString(CultureInfo.InvariantCulture);
+			string bigstepText = bigstep.ToString(CultureInfo.InvariantCulture);
+			ButtonUp.OnClientClick = "inc_Value(" + minText + ", " + maxText + ", " + stepText + ");";
+			ButtonUp2.OnClientClick = "inc_Value(" + minText + ", " + maxText + ", " + bigstepText + ");";
+			ButtonDown.OnClientClick = "dec_Value(" + minText + ", " + maxText + ", " + stepText + ");";
+			ButtonDown2.OnClientClick = "dec_Value(" + minText + ", " + maxText + ", " + bigstepText + ");";
 			LabelUnit.Text = unit;
 			ContentPreset.InnerText = houseBaseAccess.ReadText(CstDb.FileNames.PRESETS, string.Empty);	
 		}
