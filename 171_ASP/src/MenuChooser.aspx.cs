@@ -46,19 +46,21 @@ public partial class mobile_Assistants_MenuChooser : Visi2PageBase
         }
 
         //present them to the user
-        List<string> distinctTypes = new List<string>();
-        foreach (var recipy in Recipies)
-        {
-            // Types are deduplicated ignoring case; the first spelling found is kept for the
-            // dropdown.
-            if (!distinctTypes.Any(o => o.Equals(recipy.Type, StringComparison.CurrentCultureIgnoreCase)))
-                distinctTypes.Add(recipy.Type);
-        }
         if (!IsPostBack)
-        foreach (var distinctType in distinctTypes)
         {
-            ListItem newItem = new ListItem(distinctType, distinctType);
-            TypeDropdown.Items.Add(newItem);
+            List<string> distinctTypes = new List<string>();
+            foreach (var recipy in Recipies)
+            {
+                // Types are deduplicated ignoring case; the first spelling found is kept for the
+                // dropdown.
+                if (!distinctTypes.Any(o => o.Equals(recipy.Type, StringComparison.CurrentCultureIgnoreCase)))
+                    distinctTypes.Add(recipy.Type);
+            }
+            foreach (var distinctType in distinctTypes)
+            {
+                ListItem newItem = new ListItem(distinctType, distinctType);
+                TypeDropdown.Items.Add(newItem);
+            }
         }
 
         WeekLabel.InnerText = "Woche " + currWeek;
