@@ -738,9 +738,10 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
             {
                 continue;
             }
-            if (!IsMapElementPath(Visi2Helper.UrlDecode(pathes[i]))) continue;
+            var path = Visi2Helper.UrlDecode(pathes[i]);
+            if (!IsMapElementPath(path)) continue;
 
-            var hba = new HouseBaseAccess(Visi2Helper.HouseBasePath + Visi2Helper.UrlDecode(pathes[i]));
+            var hba = new HouseBaseAccess(Visi2Helper.HouseBasePath + path);
             hba.WriteText("PosX", xPositons[i]);
             hba.WriteText("PosY", yPositons[i]);
         }
@@ -759,10 +760,11 @@ public partial class Panels_Computer_Map_ShowMap : Visi2PageBase, System.Web.Ses
             {
                 continue;
             }
-            if (!IsMapElementPath(Visi2Helper.UrlDecode(pathes[i]))) continue;
+            var path = Visi2Helper.UrlDecode(pathes[i]);
+            if (!IsMapElementPath(path)) continue;
 
             var index = (i + 1).ToString();
-            var hba = new HouseBaseAccess(Visi2Helper.HouseBasePath + Visi2Helper.UrlDecode(pathes[i]));
+            var hba = new HouseBaseAccess(Visi2Helper.HouseBasePath + path);
             hba.WriteText("PosI", index);
 
             var posG = hba.ReadText("PosG", string.Empty);
