@@ -70,11 +70,12 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : System.
             string uploadedFilePath = uploadFile(FileuploadSPToStore);
             if (uploadedFilePath != "")
             {
+                string logFilePath = Server.MapPath("~/ImportExport/" + FileuploadSPToStore.FileName);
                 try
                 {
                     string filePath = uploadedFilePath;
 
-                    WriteLogMessage.WriteToFile(Server.MapPath("~/ImportExport/" + FileuploadSPToStore.FileName), "File Upload with the File Name:" + filePath);
+                    WriteLogMessage.WriteToFile(logFilePath, "File Upload with the File Name:" + filePath);
 
                     objCSVManageComponent.CSVDataToBeImported = ParseCSV(filePath, objDataLoadSettings);
                     div_step2.Visible = false;
@@ -108,9 +109,8 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVImport : System.
                 }
                 catch (Exception ex)
                 {
-                    string exceptionLogFilePath = Server.MapPath("~/ImportExport/" + FileuploadSPToStore.FileName);
-                    WriteLogMessage.WriteToFile(exceptionLogFilePath, "Exception Type : " + ex.GetType());
-                    WriteLogMessage.WriteToFile(exceptionLogFilePath, "Exception Message : " + ex.Message);
+                    WriteLogMessage.WriteToFile(logFilePath, "Exception Type : " + ex.GetType());
+                    WriteLogMessage.WriteToFile(logFilePath, "Exception Message : " + ex.Message);
 
                     LiteralSummaryError.Text = "An error occured during import.";
                     LiteralSummaryErrorMessage.Text = "Contact your IXVEVO administrator.";
