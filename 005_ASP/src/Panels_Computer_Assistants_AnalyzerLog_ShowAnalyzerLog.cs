@@ -475,9 +475,7 @@ public class Panels_Computer_Assistants_AnalyzerLog_ShowAnalyzerLog : Visi2PageB
 			//Log-2015-11-25.txt --> 2015-11-25
 			filenameDate = filenameDate.Substring(4, 10);
 
-			DateTime datetime = DateTime.ParseExact(filenameDate, "yyyy-MM-dd", CultureInfo.InvariantCulture);
-
-			return datetime;
+			return DateTime.ParseExact(filenameDate, "yyyy-MM-dd", CultureInfo.InvariantCulture);
 		}
 		catch (Exception)
 		{

@@ -34,7 +34,7 @@ public partial class Panels_Computer_Assistants_Ecology_Ecology : Visi2PageBase
 
         if (Ecology.IsAssistantDisabled)
         {
-            ((UserControls_BootstrapButton)Button_Assistant).IsDisabled = true;
+            Button_Assistant.IsDisabled = true;
         }
         // A hidden text box is not rendered or posted, but its Text still comes back from view
         // state, so saving while locked writes back the loaded values unchanged.

@@ -40,8 +40,8 @@ public partial class UserControls_FunctionWizard_ExpressionControl : UserControl
     protected void Page_Init(object sender, EventArgs e)
     {
 
-            ((UserControls_FunctionWizard_DefaultControl) DefaultCodeBlock).Token = Token;
-            ((UserControls_FunctionWizard_DefaultControl) DefaultCodeBlock).ParentToken = ParentToken;
+            DefaultCodeBlock.Token = Token;
+            DefaultCodeBlock.ParentToken = ParentToken;
             // Throws if the session holds no "isReturn" entry or a value that is not "True" or
             // "False".
             exchangeBtn.Visible = bool.Parse(Session["isReturn"].ToString());

@@ -962,7 +962,7 @@ public class Panels_Computer_Video_EditConfig : Visi2PageBase, System.Web.Sessio
     protected global::System.Web.UI.HtmlControls.HtmlForm Daten;
     
     private static string GetString(int id) {
-        return Il5AElIAcVrTqi1o7c.j6Woid1VkybMwxPR4p.Neni2brCeB(id);
+        return HiddenStrings.StringTable.GetString(id);
     }
     
     protected void Page_Load(object sender, EventArgs e) {

@@ -562,45 +562,35 @@ public partial class Panels_Computer_Assistants_PanelData_PanelConfig : Visi2Pag
     {
         var panelName = ListBoxPanel.SelectedItem.Value;
         var hbAccess = new HouseBaseAccess(Visi2Helper.HouseBasePath + "\\Sensors\\MMIs\\" + panelName + "\\ViewParameter");
-        var value = hbAccess.ReadText(param, def);
-
-        return value;
+        return hbAccess.ReadText(param, def);
     }
 
     protected String GetParamSecurity(String param, String def)
     {
         var panelName = ListBoxPanel.SelectedItem.Value;
         var hbAccess = new HouseBaseAccess(Visi2Helper.HouseBasePath + "\\Sensors\\MMIs\\" + panelName + "\\Security");
-        var value = hbAccess.ReadText(param, def);
-
-        return value;
+        return hbAccess.ReadText(param, def);
     }
 
     protected String GetParamMainPanelControl(String param, String def)
     {
         var panelName = ListBoxPanel.SelectedItem.Value;
         var hbAccess = new HouseBaseAccess(Visi2Helper.HouseBasePath + "\\Sensors\\MMIs\\" + panelName + "\\Client\\PanelControl\\MainPanel");
-        var value = hbAccess.ReadText(param, def);
-
-        return value;
+        return hbAccess.ReadText(param, def);
     }
 
     protected String GetParamFeatures(String param, String def)
     {
         var panelName = ListBoxPanel.SelectedItem.Value;
         var hbAccess = new HouseBaseAccess(Visi2Helper.HouseBasePath + "\\Sensors\\MMIs\\" + panelName + "\\Features");
-        var value = hbAccess.ReadText(param, def);
-
-        return value;
+        return hbAccess.ReadText(param, def);
     }
 
     protected String GetDescription()
     {
         var panelName = ListBoxPanel.SelectedItem.Value;
         var hbAccess = new HouseBaseAccess(Visi2Helper.HouseBasePath + "\\Sensors\\MMIs\\" + panelName);
-        var value = hbAccess.ReadText("Description", String.Empty);
-
-        return value;
+        return hbAccess.ReadText("Description", String.Empty);
     }
 
     protected void SaveParamViewParameter(String param, String value)

@@ -42,8 +42,8 @@ public partial class Panels_Computer_Assistants_IdentityManagement_CategoryAndAt
 
     public string Value
     {
-        get { return ((TextBox)EntryValue).Text; }
-        set { ((TextBox)EntryValue).Text = value; }
+        get { return EntryValue.Text; }
+        set { EntryValue.Text = value; }
     }
 
     protected void DeleteEntry_OnClick(object sender, EventArgs e)

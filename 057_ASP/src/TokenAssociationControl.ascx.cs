@@ -15,14 +15,14 @@ public partial class Panels_Computer_Assistants_IdentityManagement_TokenAssociat
 
     public string KeyName
     {
-        get { return ((UserControls_Config_ConfigSubRowControl)SubRowTokenAssociation).Title; }
-        set { ((UserControls_Config_ConfigSubRowControl)SubRowTokenAssociation).Title = value; }
+        get { return SubRowTokenAssociation.Title; }
+        set { SubRowTokenAssociation.Title = value; }
     }
 
     public string SubTitle
     {
-        get { return ((UserControls_Config_ConfigSubRowControl)SubRowTokenAssociation).Subtitle; }
-        set { ((UserControls_Config_ConfigSubRowControl)SubRowTokenAssociation).Subtitle = value; }
+        get { return SubRowTokenAssociation.Subtitle; }
+        set { SubRowTokenAssociation.Subtitle = value; }
     }
 
     /// <summary>
@@ -31,8 +31,8 @@ public partial class Panels_Computer_Assistants_IdentityManagement_TokenAssociat
     /// </summary>
     public bool Assosiated
     {
-        get { return ((UserControls_Config_BoolControl) BoolAssosiated).BoolValue; }
-        set { ((UserControls_Config_BoolControl)BoolAssosiated).BoolValue = value; }
+        get { return BoolAssosiated.BoolValue; }
+        set { BoolAssosiated.BoolValue = value; }
     }
 
     /// <summary>

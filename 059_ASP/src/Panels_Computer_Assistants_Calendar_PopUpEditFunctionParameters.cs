@@ -111,7 +111,7 @@ public class Panels_Computer_Assistants_Calendar_PopUpEditFunctionParameters : V
                 catch (Exception ex)
                 {
                     ((Page)Page).ClientScript.RegisterStartupScript(GetType(), string.Empty, InterfacesAndClasses.ErrorPanels.ResolveErrorPanel(
-                        (ettercap_user == null ? string.Empty : ettercap_user.UserName),
+                        (currentUser == null ? string.Empty : currentUser.UserName),
                         new string(new char[] { '*' }),
                         ex.Message.Replace('\'', '\"'),
                         Directory.GetCurrentDirectory()), true);
@@ -191,7 +191,7 @@ public class Panels_Computer_Assistants_Calendar_PopUpEditFunctionParameters : V
                 catch (Exception ex)
                 {
                     ((Page)Page).ClientScript.RegisterStartupScript(GetType(), string.Empty, InterfacesAndClasses.ErrorPanels.ResolveErrorPanel(
-                        (ettercap_user == null ? string.Empty : ettercap_user.UserName),
+                        (currentUser == null ? string.Empty : currentUser.UserName),
                         new string(new char[] { '*' }),
                         ex.Message.Replace('\'', '\"'),
                         Directory.GetCurrentDirectory()), true);

@@ -114,8 +114,7 @@ public partial class Panels_Computer_Dashboard_WidgetAjax : Visi2PageBase
                 //Comp/Widget/MediaTube
                 var tube = HBMediaTube.Get(name);
                 if ((tube == null) || !tube.Exists()) return "[ERR]: not found";
-                var status = tube.IsPlaying ? "play" : "stop";
-                return status;
+                return tube.IsPlaying ? "play" : "stop";
 
             case HBDashboard.WidgetType.Scene:
                 //Comp/Widget/Scene

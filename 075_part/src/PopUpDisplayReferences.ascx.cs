@@ -310,8 +310,7 @@ public partial class Panels_Computer_PopUps_PopUpDisplayReferences : UserControl
         {
             url = url + "&backads=" + CreateLinkBasedOnType(CurrentNode.HouseBaseType, CurrentNode.EntryName);
         }
-        var click = clickc + HttpUtility.JavaScriptStringEncode(url) + "'";
-        return click;
+        return clickc + HttpUtility.JavaScriptStringEncode(url) + "'";
     }
 
     /// <summary>

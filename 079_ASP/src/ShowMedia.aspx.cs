@@ -116,36 +116,36 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
             }
             else if (Command.Value == "SymbolClick")
             {
-                int num = 0;
+                int clickX = 0;
                 if (!string.IsNullOrEmpty(PosX.Value))
                 {
-                    num = Convert.ToInt32(Math.Ceiling(Convert.ToDouble(PosX.Value)));
+                    clickX = Convert.ToInt32(Math.Ceiling(Convert.ToDouble(PosX.Value)));
                 }
-                int x = Math.Abs((int)(num - 6));
-                int num3 = 0;
+                int x = Math.Abs(clickX - 6);
+                int clickY = 0;
                 if (!string.IsNullOrEmpty(PosY.Value))
                 {
-                    num3 = Convert.ToInt32(Math.Ceiling(Convert.ToDouble(PosY.Value)));
+                    clickY = Convert.ToInt32(Math.Ceiling(Convert.ToDouble(PosY.Value)));
                 }
-                int y = Math.Abs((int)(num3 - 11));
-                int num5 = mediaEntryByMetaData.Width + 20;
+                int y = Math.Abs(clickY - 11);
+                int popUpWidth = mediaEntryByMetaData.Width + 20;
                 string script = string.Empty;
                 if (mediaEntryByMetaData.MediaType == MediaType.Radiostation)
                 {
-                    script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpRadio.aspx?id=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&pattern=", HttpUtility.JavaScriptStringEncode(SearchPattern.Value), "&width=", mediaEntryWidth, "', ", num5, ", 265, ", x, ", ", y, ");" });
+                    script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpRadio.aspx?id=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&pattern=", HttpUtility.JavaScriptStringEncode(SearchPattern.Value), "&width=", mediaEntryWidth, "', ", popUpWidth, ", 265, ", x, ", ", y, ");" });
                 }
                 else if ((mediaEntryByMetaData.MediaType == MediaType.MusicSong) || (mediaEntryByMetaData.MediaType == MediaType.MusicArtist) || (mediaEntryByMetaData.MediaType == MediaType.MusicAlbum))
                 {
-                    string str = (mediaEntryByMetaData.MediaType != MediaType.MusicArtist) && (mediaEntryByMetaData.MediaType != MediaType.MusicAlbum) ? "320" : "265";
-                    script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpMusic.aspx?metadata=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&pattern=", HttpUtility.JavaScriptStringEncode(SearchPattern.Value), "&width=", mediaEntryWidth, "', ", num5, ", ", str, ", ", x, ", ", y, ");" });
+                    string popUpHeight = (mediaEntryByMetaData.MediaType != MediaType.MusicArtist) && (mediaEntryByMetaData.MediaType != MediaType.MusicAlbum) ? "320" : "265";
+                    script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpMusic.aspx?metadata=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&pattern=", HttpUtility.JavaScriptStringEncode(SearchPattern.Value), "&width=", mediaEntryWidth, "', ", popUpWidth, ", ", popUpHeight, ", ", x, ", ", y, ");" });
                 }
                 else if ((mediaEntryByMetaData.MediaType == MediaType.MusicPlaylist) || (mediaEntryByMetaData.MediaType == MediaType.MusicPlaylist))
                 {
-                    script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpPlaylist.aspx?mediatube=", HttpUtility.JavaScriptStringEncode(Request.QueryString["mediatube"]), "&metadata=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&pattern=", HttpUtility.JavaScriptStringEncode(SearchPattern.Value), "&width=", mediaEntryWidth, "', ", num5, ", 300, ", x, ", ", y, ");" });
+                    script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpPlaylist.aspx?mediatube=", HttpUtility.JavaScriptStringEncode(Request.QueryString["mediatube"]), "&metadata=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&pattern=", HttpUtility.JavaScriptStringEncode(SearchPattern.Value), "&width=", mediaEntryWidth, "', ", popUpWidth, ", 300, ", x, ", ", y, ");" });
                 }
                 else if (mediaEntryByMetaData.MediaType == MediaType.Matrix)
                 {
-                    script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpMatrix.aspx?metadata=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&width=", mediaEntryWidth, "', ", num5, ", 225, ", x, ", ", y, ");" });
+                    script = string.Concat(new object[] { "showMainPopUp('../../Computer/Media/PopUpMatrix.aspx?metadata=", HttpUtility.JavaScriptStringEncode(mediaEntryByMetaData.Metadata), "&width=", mediaEntryWidth, "', ", popUpWidth, ", 225, ", x, ", ", y, ");" });
                 }
                 ScriptManager.RegisterStartupScript(UpdatePanelMain, typeof(string), "alertScript", script, true);
             }

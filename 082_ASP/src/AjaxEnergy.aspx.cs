@@ -28,8 +28,7 @@ public partial class Panels_Computer_Assistants_Energy_AjaxEnergy : Visi2PageBas
             // lookup runs with a null name.
             getDataDto.Error = "Error serializing Json";
         }
-        string returnString = JsonConvert.SerializeObject(GetMeteoData(getDataDto));
-        return returnString;
+        return JsonConvert.SerializeObject(GetMeteoData(getDataDto));
     }
 
     private static GetMeteoDataDto GetMeteoData(GetMeteoDataDto getDataDto)

@@ -63,24 +63,24 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
     [global::System.Diagnostics.DebuggerStepThrough()]
     [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     protected void Page_Load(object sender, System.EventArgs e) {
-        this.\u005F\u005Fvisi2 = new Visi2Helper(this.Request);
+        this.__visi2 = new Visi2Helper(this.Request);
 
         // get media access instance
         if (this.Application[@"mediaaccess"] != null) {
-            this.\u005F\u005FmediaAccess = ((MediaAccess)(this.Application[@"mediaaccess"]));
+            this.__mediaAccess = ((MediaAccess)(this.Application[@"mediaaccess"]));
         }
 
-        if (((this.\u005F\u005FmediaAccess == null) 
+        if (((this.__mediaAccess == null) 
                     || string.IsNullOrEmpty(this.Request.QueryString[@"ID3Key"]))) {
             return;
         }
 
         string streamId = this.Request.QueryString[@"ID3Key"];
-        this.\u005F\u005FradioEntry = this.\u005F\u005FmediaAccess.GetRadioEntryById(streamId);
+        this.__radioEntry = this.__mediaAccess.GetRadioEntryById(streamId);
 
         string searchPattern = this.Request.QueryString[@"SearchPattern"];
 
-        this.\u005F\u005FsearchPattern = new SearchPattern(searchPattern);
+        this.__searchPattern = new SearchPattern(searchPattern);
 
         int coverQuality = 0;
         int tryCoverQuality;
@@ -90,18 +90,18 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
             coverQuality = tryCoverQuality;
         }
 
-        if ((this.\u005F\u005FradioEntry == null)) { return; }
+        if ((this.__radioEntry == null)) { return; }
 
         // check, if the buttons should be rendered at all
-        if ((this.\u005F\u005FsearchPattern.SearchBy != SearchByEnum.RadioFavoritesList)) { this.divbuttons.Controls.Remove(this.ButtonRemove); }
-        if (((this.\u005F\u005FradioEntry.IsLoaded == false) 
-                    || (this.\u005F\u005FradioEntry.ImportEntry == null))) {
+        if ((this.__searchPattern.SearchBy != SearchByEnum.RadioFavoritesList)) { this.divbuttons.Controls.Remove(this.ButtonRemove); }
+        if (((this.__radioEntry.IsLoaded == false) 
+                    || (this.__radioEntry.ImportEntry == null))) {
             this.divbuttons.Controls.Remove(this.ButtonUpdate);
             this.divbuttons.Controls.Remove(this.ButtonDelete);
         }
-        if ((this.\u005F\u005FradioEntry.IsLoaded == false)) { this.divbuttons.Controls.Remove(this.ButtonEditURL); }
+        if ((this.__radioEntry.IsLoaded == false)) { this.divbuttons.Controls.Remove(this.ButtonEditURL); }
         // populate user control
-        this.mediaentry.Populate(this.\u005F\u005FmediaAccess, this.\u005F\u005FradioEntry, coverQuality);
+        this.mediaentry.Populate(this.__mediaAccess, this.__radioEntry, coverQuality);
         this.mediaentry.DisableClicks = true;
 
         // update button status
@@ -111,7 +111,7 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
         }
 
         this.ButtonEditURL.OnClientClick = (@"return confirm('" 
-                    + (HttpUtility.JavaScriptStringEncode(this.\u005F\u005FradioEntry.StreamUrl) + @"');"));
+                    + (HttpUtility.JavaScriptStringEncode(this.__radioEntry.StreamUrl) + @"');"));
     }
     
     [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
@@ -121,8 +121,8 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
         ListItem emptyItem = new ListItem(string.Empty, string.Empty);
         this.ListBoxFavorites.Items.Add(emptyItem);
 
-        string playlist = this.\u005F\u005Fvisi2.GetPanelParameter(@"favoritelist", string.Empty);
-        ArrayList favoriteLists = ((ArrayList)(this.\u005F\u005FmediaAccess.GetRadioFavoritesLists()));
+        string playlist = this.__visi2.GetPanelParameter(@"favoritelist", string.Empty);
+        ArrayList favoriteLists = ((ArrayList)(this.__mediaAccess.GetRadioFavoritesLists()));
 
         if (favoriteLists.Contains(playlist)) {
             this.ListBoxFavorites.Items.Add(playlist);
@@ -146,7 +146,7 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
     protected void ButtonPlayClicked(object sender, System.EventArgs e) {
         ScriptManager.RegisterStartupScript(this, this.GetType(), string.Empty,
                 @"this.document.close(); PlayRadioEntry('" 
-                    + (HttpUtility.JavaScriptStringEncode(System.Convert.ToString(this.\u005F\u005FradioEntry.Id)) 
+                    + (HttpUtility.JavaScriptStringEncode(System.Convert.ToString(this.__radioEntry.Id)) 
                     + @"');"),
                 true);
     }
@@ -162,12 +162,12 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
     [global::System.Diagnostics.DebuggerStepThrough()]
     [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     protected void ButtonRemoveClicked(object sender, System.EventArgs e) {
-        string playlist = this.\u005F\u005FsearchPattern.SearchKeyword;
+        string playlist = this.__searchPattern.SearchKeyword;
 
         try {
             if (string.IsNullOrEmpty(playlist)) { return; }
 
-            this.\u005F\u005FmediaAccess.RemoveRadioEntryFromList(this.\u005F\u005FradioEntry, playlist);
+            this.__mediaAccess.RemoveRadioEntryFromList(this.__radioEntry, playlist);
 
             this.UpdateClients();
 
@@ -195,7 +195,7 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
                 return;
             }
 
-            this.\u005F\u005FmediaAccess.AddRadioEntryToList(this.\u005F\u005FradioEntry, playlist);
+            this.__mediaAccess.AddRadioEntryToList(this.__radioEntry, playlist);
 
             this.UpdateClients();
 
@@ -210,7 +210,7 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
     [global::System.Diagnostics.DebuggerStepThrough()]
     [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     protected void ButtonUpdateClicked(object sender, System.EventArgs e) {
-        this.\u005F\u005FmediaAccess.ReImportRadioEntry(this.\u005F\u005FradioEntry);
+        this.__mediaAccess.ReImportRadioEntry(this.__radioEntry);
 
         this.UpdateClients();
     }
@@ -218,7 +218,7 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
     [global::System.Diagnostics.DebuggerStepThrough()]
     [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
     protected void ButtonDeleteClicked(object sender, System.EventArgs e) {
-        this.\u005F\u005FmediaAccess.DeleteRadioEntry(this.\u005F\u005FradioEntry);
+        this.__mediaAccess.DeleteRadioEntry(this.__radioEntry);
 
         this.UpdateClients();
     }
@@ -231,7 +231,7 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
             return;
         }
 
-        this.\u005F\u005FmediaAccess.ChangeRadioStreamURL(this.\u005F\u005FradioEntry, this.StreamURL.Value);
+        this.__mediaAccess.ChangeRadioStreamURL(this.__radioEntry, this.StreamURL.Value);
 
         this.UpdateClients();
     }
@@ -247,12 +247,12 @@ public class Panels_Computer_Media_PopUpRadio : global::Visi2PageBase, global::S
 
         string listName = this.NewList.Value;
 
-        if ((this.\u005F\u005FmediaAccess.IsRadioFavoriteListExisting(listName) == false))
+        if ((this.__mediaAccess.IsRadioFavoriteListExisting(listName) == false))
         {
-            listName = this.\u005F\u005FmediaAccess.CreateNewRadioFavorite(listName);
+            listName = this.__mediaAccess.CreateNewRadioFavorite(listName);
         }
 
-        this.\u005F\u005FmediaAccess.AddRadioEntryToList(this.\u005F\u005FradioEntry, listName);
+        this.__mediaAccess.AddRadioEntryToList(this.__radioEntry, listName);
         
         this.UpdateClients();
     }

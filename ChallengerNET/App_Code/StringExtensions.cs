@@ -1,5 +1,5 @@
 /// <summary>
-/// The string test the insert-element cards (008's CelloCard.2) call on their query values.
+/// The string test the insert-element cards (008's CelloCard.PositionAndBackAds) call on their query values.
 /// </summary>
 public static class StringExtensions
 {

@@ -19,7 +19,7 @@ public partial class Visi2Helper
         return Directory.GetDirectories(channels)
             .Where(path => !Path.GetFileName(path).StartsWith("_"))
             .OrderBy(path => path, System.StringComparer.OrdinalIgnoreCase)
-            .Select(path => (HouseBaseAccess)new RadioChannelAccess(path));
+            .Select(path => new RadioChannelAccess(path));
     }
 
     /// <summary>

@@ -1,6 +1,6 @@
 /// <summary>
 /// The controls 008's generated class of ~/Panels/Computer/Assistants/InsertElement/FoundInterface.ascx
-/// (008_ASP/src/ASP/App_Web_g3uox4kq.25.cs) builds.
+/// (008_ASP/src/ASP/panels_computer_assistants_insertelement_foundinterface_ascx.cs) builds.
 /// </summary>
 public partial class Panels_Computer_Assistants_InsertElement_FoundInterface
 {

@@ -1,6 +1,6 @@
 /// <summary>
 /// The controls 030's generated class of ~/Panels/Computer/Assistants/InsertElement/HuePage.aspx
-/// (030_ASP/src/ASP/HuePage.aspx_.cs) builds and the code file does not declare.
+/// (030_ASP/src/ASP/panels_computer_assistants_insertelement_huepage_aspx.cs) builds and the code file does not declare.
 /// </summary>
 public partial class Panels_Computer_Assistants_InsertElement_HuePage
 {

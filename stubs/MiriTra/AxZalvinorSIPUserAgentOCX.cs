@@ -501,7 +501,7 @@ namespace AxMiriTra
             }
             var parts = invite.Substring(7).Trim().Split(new[] { ' ' }, 2);
             var toUri = parts[0];
-            var from = parts.Length > 1 ? parts[1].Trim() : "sip:" + ((IPEndPoint)client.Client.RemoteEndPoint).ToString();
+            var from = parts.Length > 1 ? parts[1].Trim() : "sip:" + client.Client.RemoteEndPoint.ToString();
             var user = Regex.Match(from, "^(?:sips?:)?([^@;:]*)").Groups[1].Value;
             lock (sync)
             {

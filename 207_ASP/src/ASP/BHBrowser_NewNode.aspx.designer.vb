@@ -35,8 +35,6 @@ Namespace ASP
         Private Sub __Render__control1(ByVal __w As System.Web.UI.HtmlTextWriter, ByVal parameterContainer As System.Web.UI.Control)
             __w.Write(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & vbCrLf)
 
-            Dim vis2Lng As String = Resources.Resource.HOUSEBASE_NEW_NODE
-
             Dim HouseBasePath As String = Visi2Helper.HouseBasePath
             Dim TemplatePath As String = Visi2Helper.TemplatePath
 
@@ -51,7 +49,7 @@ Namespace ASP
             Dim isvalid As Boolean
 
             __w.Write(vbCrLf & vbCrLf & "<html>" & vbCrLf & "<head><title></title></head>" & vbCrLf & "<body link=""#000000"" vlink=""#000000"" alink=""#000000"">" & vbCrLf & vbCrLf & "<div style=""font-family:Arial;font-weight:bold;color:#AAAAAA"">" & vbCrLf & "&nbsp;")
-            __w.Write(vis2Lng)
+            __w.Write(Resources.Resource.HOUSEBASE_NEW_NODE)
             __w.Write(vbCrLf & "</div>" & vbCrLf & vbCrLf & "<table border=0 cellspacing=10 width=""550"">" & vbCrLf)
 
             Response.Write("<tr><td bgcolor=""#dddddd"" align=""left"">")

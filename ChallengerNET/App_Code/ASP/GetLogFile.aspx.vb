@@ -44,7 +44,7 @@ Namespace ASP
 
             Dim FileName As String = Request.QueryString("File")
             Dim FileData As String
-            Dim BaseDir As String = Convert.ToString(Visi2Helper.HouseBasePath)
+            Dim BaseDir As String = Visi2Helper.HouseBasePath
             If String.IsNullOrEmpty(BaseDir) Then BaseDir = "."
             Dim FullFileName As String = Nothing
             Try

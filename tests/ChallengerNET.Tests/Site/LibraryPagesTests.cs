@@ -11,7 +11,7 @@ namespace ChallengerNET.Tests.Site
     /// <summary>
     /// First-commit pages brought into the build, reached as the site links them:
     /// the document and icon handlers of ~/_Library (105's File.aspx, 078's MapElement.aspx), the
-    /// icon pop-up (022) and the insert page's cello card (008's CelloCard.2).
+    /// icon pop-up (022) and the insert page's cello card (008's CelloCard.PositionAndBackAds).
     /// </summary>
     [Collection("Site")]
     public class LibraryPagesTests

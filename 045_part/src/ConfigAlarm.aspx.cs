@@ -251,7 +251,7 @@ public partial class Panels_Computer_Assistants_SetAlarm_ConfigAlarm : Visi2Page
     private HouseBaseAccess houseBase;
     
     private static string Text(int offset) {
-        return Gvl7UBLj9UAM9fW0eZ.FJw1KRIFIgFQ10updO.PG6S03FDx(offset);
+        return HiddenStrings.StringTable.GetString(offset);
     }
     
     protected void Page_Init(object sender, EventArgs e) {
