@@ -2,7 +2,7 @@ using System.Runtime.InteropServices;
 
 namespace VIDEOCAPXLib
 {
-	// Interfaces of the VIDEOCAPXLib type library that this part lacks, as far as VideoCapXClass,
+	// Interfaces of the VIDEOCAPXLib type library, as far as VideoCapXClass,
 	// _DVideoCapXEvents_EventProvider and AxVIDEOCAPXLib (195) use them: the CoClass interface, the
 	// managed events of the connection point, and the properties of _DVideoCapX (types and
 	// DispIds as the AxVideoCapX wrapper states them).

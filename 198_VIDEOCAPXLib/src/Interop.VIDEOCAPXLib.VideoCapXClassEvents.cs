@@ -4,8 +4,8 @@ using System.Runtime.InteropServices;
 namespace VIDEOCAPXLib
 {
 	/// <summary>
-	/// The properties and events of the coclass that the part lacks; the runtime supplies them,
-	/// like its extern methods.
+	/// The properties and events of the coclass; the runtime supplies them, like its extern
+	/// methods.
 	/// </summary>
 	public partial class VideoCapXClass
 	{

@@ -1,8 +1,7 @@
 namespace AxMiriTra
 {
     /// <summary>
-    /// The sink callbacks of the hold, transfer, extended registration and session-lost events,
-    /// which the rest of the multicaster lacks.
+    /// The sink callbacks of the hold, transfer, extended registration and session-lost events.
     /// </summary>
     public partial class AxZalvinorSIPUserAgentOCXEventMulticaster
     {

@@ -1,8 +1,7 @@
 namespace AxMiriTra
 {
     // Event classes and handler types of the hold, transfer, extended registration and session-lost
-    // events, which the wrapper (191) raises and the part lacks; same shape as the other event
-    // classes here.
+    // events, which the wrapper (191) raises; same shape as the other event classes here.
 
     public delegate void _DZalvinorSIPUserAgentOCXEvents_OnFailToTransferEventHandler(object sender, _DZalvinorSIPUserAgentOCXEvents_OnFailToTransferEvent e);
 

@@ -2,8 +2,8 @@ namespace SMS3ASuiteLib
 {
     using System.Runtime.InteropServices;
 
-    // Declarations of the SMS3A suite type library that this part lacks, as far as its classes and
-    // eHomeServer (192) use them: the CoClass interfaces, the picture type of IGraphicalMS and the
+    // Declarations of the SMS3A suite type library, as far as its classes and eHomeServer (192)
+    // use them: the CoClass interfaces, the picture type of IGraphicalMS and the
     // managed events of the ISMSReceiveNotify connection point.
 
     /// <summary>

@@ -451,8 +451,7 @@ namespace HouseBaseData
         {
             get
             {
-                var retValue = ReadBooleanText("Address_IPAutoUpdate", false);
-                return retValue;
+                return ReadBooleanText("Address_IPAutoUpdate", false);
             }
             set
             {
@@ -466,8 +465,7 @@ namespace HouseBaseData
         {
             get
             {
-                var retValue = ReadText("Address_IP");
-                return retValue;
+                return ReadText("Address_IP");
             }
             set
             {

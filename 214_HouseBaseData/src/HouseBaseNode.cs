@@ -61,14 +61,12 @@ namespace HouseBaseData
                     _err = new ErrorPointer("Error", "HouseBaseNode");
                     _err.Start();
                 }
-                var result = _err;
-                return result;
+                return _err;
             }
         }
 
         public static string HouseBaseRoot { [MethodImpl(MethodImplOptions.NoInlining)] get {
-            var result = GlobalParameters.HouseBaseRoot;
-            return result;
+            return GlobalParameters.HouseBaseRoot;
         } }
 
         public string HouseBasePath {[MethodImpl(MethodImplOptions.NoInlining)]  get { return _folderPath; } [MethodImpl(MethodImplOptions.NoInlining)]set { _folderPath = value; } }

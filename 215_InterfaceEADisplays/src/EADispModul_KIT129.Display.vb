@@ -20,7 +20,7 @@ Partial Public Class EADispModul_KIT129
       TxPanelNr.Text = CStr(_currentIndex)
       ' Val turns missing or non-numeric setting text into 0, so absent settings read as zero or
       ' False.
-      _firstThreshold = CInt(Val(_houseAccess.ReadText(KeySecCAt, KeySecTx)))
+      _firstThreshold = CInt(Val(_houseAccess.ReadText(KeySecCat, KeySecTx)))
       _displayMode = CInt(Val(_houseAccess.ReadText(HeadSecCat, HeadSecTxt)))
       _autoRefresh = CBool(Val(_houseAccess.ReadBooleanText(LiveEnableSecCat, LiveEnableSecTxt)))
 

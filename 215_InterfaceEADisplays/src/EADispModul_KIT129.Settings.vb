@@ -3,16 +3,16 @@ Partial Public Class EADispModul_KIT129
 
 #Region "Einstellungen"
 
-    ' The module settings RefreshDisplay reads again: the same setting names and defaults that
-    ' start reads for the same fields.
-    Private Shared ReadOnly KeySecCAt As String = StringCatalog.LookupTable.ty2uuamQx7(8142)
-    Private Shared ReadOnly KeySecTx As String = StringCatalog.LookupTable.ty2uuamQx7(8170)
-    Private Shared ReadOnly HeadSecCat As String = StringCatalog.LookupTable.ty2uuamQx7(8180)
-    Private Shared ReadOnly HeadSecTxt As String = StringCatalog.LookupTable.ty2uuamQx7(8208)
-    Private Shared ReadOnly ListcorsorPositionSecCat As String = StringCatalog.LookupTable.ty2uuamQx7(8216)
-    Private Shared ReadOnly ListcorsorPositionSecTxt As String = StringCatalog.LookupTable.ty2uuamQx7(8242)
-    Private Shared ReadOnly LiveEnableSecCat As String = StringCatalog.LookupTable.ty2uuamQx7(8250)
-    Private Shared ReadOnly LiveEnableSecTxt As String = StringCatalog.LookupTable.ty2uuamQx7(8292)
+    ' The module settings that start reads and RefreshDisplay reads again, as setting names and
+    ' defaults.
+    Private Shared ReadOnly KeySecCat As String = StringCatalog.LookupTable.GetString(8142)
+    Private Shared ReadOnly KeySecTx As String = StringCatalog.LookupTable.GetString(8170)
+    Private Shared ReadOnly HeadSecCat As String = StringCatalog.LookupTable.GetString(8180)
+    Private Shared ReadOnly HeadSecTxt As String = StringCatalog.LookupTable.GetString(8208)
+    Private Shared ReadOnly ListcorsorPositionSecCat As String = StringCatalog.LookupTable.GetString(8216)
+    Private Shared ReadOnly ListcorsorPositionSecTxt As String = StringCatalog.LookupTable.GetString(8242)
+    Private Shared ReadOnly LiveEnableSecCat As String = StringCatalog.LookupTable.GetString(8250)
+    Private Shared ReadOnly LiveEnableSecTxt As String = StringCatalog.LookupTable.GetString(8292)
 
     ' Settings of a display page, a footer slot (F1 to F6) and the Info folder, stored under the
     ' names the code gives them.

@@ -26,10 +26,10 @@ Public Class Panel_Media
     End Enum
 
 
-    Public Sub New(ByVal tHacc As HouseBaseAccess, ByVal tAddress As Integer, ByVal tPAneltype As ePaneltype)
+    Public Sub New(ByVal tHacc As HouseBaseAccess, ByVal tAddress As Integer, ByVal tPaneltype As ePaneltype)
         mcHAcc = tHacc
         miDisplayAdress = tAddress
-        miPaneltype = tPAneltype
+        miPaneltype = tPaneltype
     End Sub
 
     Public Overrides Sub DisplayRefresh(ByRef Protocolls As ArrayList)

@@ -6,7 +6,7 @@ Namespace StringCatalog
     ''' </summary>
     Friend NotInheritable Class LookupTable
 
-        Friend Shared Function ty2uuamQx7(ByVal n As Integer) As String
+        Friend Shared Function GetString(ByVal n As Integer) As String
             Return ""
         End Function
 

@@ -10,10 +10,6 @@ Namespace ResourceLookup
             Return ""
         End Function
 
-        Friend Shared Function tLcifWrnZK(ByVal Number As Integer) As String
-            Return ""
-        End Function
-
     End Class
 
 End Namespace

@@ -19,7 +19,7 @@ Partial Public Class RenleVex_Wetter_A
             ' The flag is set before writing. WriteValue reports its own errors and does not
             ' rethrow, so the flag stays set even if the write fails.
             _stateFlag09 = True
-            WriteValue(_houseBase08, _measuredValue06, "m/s²", ResourceLookup.LocalizedStrings.tLcifWrnZK(52056), ResourceLookup.LocalizedStrings.tLcifWrnZK(52070), 100, "Wind")
+            WriteValue(_houseBase08, _measuredValue06, "m/s²", ResourceLookup.LocalizedStrings.GetString(52056), ResourceLookup.LocalizedStrings.GetString(52070), 100, "Wind")
             Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoWind", Err.Number, ex.ToString, ex.Source)
@@ -48,10 +48,10 @@ Partial Public Class RenleVex_Wetter_A
 
             ' Val yields 0 for empty or non-numeric text, so a missing correction leaves the
             ' reading unchanged. Val always expects '.' as the decimal separator.
-            _measuredValue01 = CSng(_measuredValue01 + Val(_houseBase01.ReadText(ResourceLookup.LocalizedStrings.tLcifWrnZK(52300), ResourceLookup.LocalizedStrings.tLcifWrnZK(52316))))
+            _measuredValue01 = CSng(_measuredValue01 + Val(_houseBase01.ReadText(ResourceLookup.LocalizedStrings.GetString(52300), ResourceLookup.LocalizedStrings.GetString(52316))))
 
             _stateFlag04 = True
-            WriteValue(_houseBase03, _measuredValue01, "°C", ResourceLookup.LocalizedStrings.tLcifWrnZK(52330), ResourceLookup.LocalizedStrings.tLcifWrnZK(52342), 0, "Temp")
+            WriteValue(_houseBase03, _measuredValue01, "°C", ResourceLookup.LocalizedStrings.GetString(52330), ResourceLookup.LocalizedStrings.GetString(52342), 0, "Temp")
             Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoTemp", Err.Number, ex.ToString, ex.Source)
@@ -64,7 +64,7 @@ Partial Public Class RenleVex_Wetter_A
             ' For example, 123 gives 24.6 Klux. The west and east sensors use the same scale.
             _measuredValue02 = CSng((Value / 5).ToString("0.0"))
             _stateFlag05 = True
-            WriteValue(_houseBase04, _measuredValue02, "Klux", ResourceLookup.LocalizedStrings.tLcifWrnZK(52506), ResourceLookup.LocalizedStrings.tLcifWrnZK(52516), 20, "Sonne")
+            WriteValue(_houseBase04, _measuredValue02, "Klux", ResourceLookup.LocalizedStrings.GetString(52506), ResourceLookup.LocalizedStrings.GetString(52516), 20, "Sonne")
             Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoSunS", Err.Number, ex.ToString, ex.Source)
@@ -76,7 +76,7 @@ Partial Public Class RenleVex_Wetter_A
         Try
             _measuredValue03 = CSng((Value / 5).ToString("0.0"))
             _stateFlag06 = True
-            WriteValue(_houseBase05, _measuredValue03, "Klux", ResourceLookup.LocalizedStrings.tLcifWrnZK(52682), ResourceLookup.LocalizedStrings.tLcifWrnZK(52692), 40, "Sonne")
+            WriteValue(_houseBase05, _measuredValue03, "Klux", ResourceLookup.LocalizedStrings.GetString(52682), ResourceLookup.LocalizedStrings.GetString(52692), 40, "Sonne")
             Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoSunW", Err.Number, ex.ToString, ex.Source)
@@ -87,7 +87,7 @@ Partial Public Class RenleVex_Wetter_A
         Try
             _measuredValue04 = CSng((Value / 5).ToString("0.0"))
             _stateFlag07 = True
-            WriteValue(_houseBase06, _measuredValue04, "Klux", ResourceLookup.LocalizedStrings.tLcifWrnZK(52858), ResourceLookup.LocalizedStrings.tLcifWrnZK(52868), 60, "Sonne")
+            WriteValue(_houseBase06, _measuredValue04, "Klux", ResourceLookup.LocalizedStrings.GetString(52858), ResourceLookup.LocalizedStrings.GetString(52868), 60, "Sonne")
             Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoSunO", Err.Number, ex.ToString, ex.Source)
@@ -99,9 +99,9 @@ Partial Public Class RenleVex_Wetter_A
         Try
             ' Integer multiplication is overflow-checked, so raw values above 214748364 throw and
             ' end in the Catch block.
-            _luminanceValue = CSng((Value * 10).ToString(ResourceLookup.LocalizedStrings.tLcifWrnZK(53012)))
+            _luminanceValue = CSng((Value * 10).ToString(ResourceLookup.LocalizedStrings.GetString(53012)))
             _luminanceReceived = True
-            WriteValue(_houseBase07, _luminanceValue, "Lux", ResourceLookup.LocalizedStrings.tLcifWrnZK(53028), ResourceLookup.LocalizedStrings.tLcifWrnZK(53038), 80, "Sonne")
+            WriteValue(_houseBase07, _luminanceValue, "Lux", ResourceLookup.LocalizedStrings.GetString(53028), ResourceLookup.LocalizedStrings.GetString(53038), 80, "Sonne")
             Return True
 
         Catch ex As Exception
@@ -131,7 +131,7 @@ Partial Public Class RenleVex_Wetter_A
             If tHacc.ReadText("ValueDescription", "").Trim = "" Then tHacc.WriteText("ValueDescription", ValueDescription)
             tHacc.WriteText("Zeitstempel", Now)
             ' The name is a prefix from the module's own entry followed by the value description.
-            If tHacc.ReadText("ValueName", "").Trim = "" Then tHacc.WriteText("ValueName", _houseBase02.ReadText(ResourceLookup.LocalizedStrings.tLcifWrnZK(53414), "") & ValueDescription)
+            If tHacc.ReadText("ValueName", "").Trim = "" Then tHacc.WriteText("ValueName", _houseBase02.ReadText(ResourceLookup.LocalizedStrings.GetString(53414), "") & ValueDescription)
             If tHacc.ReadText("ValueRoom", "").Trim = "" Then tHacc.WriteText("ValueRoom", _houseBase02.ReadText("Room", ""))
             If tHacc.ReadText("ValueHouse", "").Trim = "" Then tHacc.WriteText("ValueHouse", _houseBase02.ReadText("House", ""))
             ' Each value sits below the module's position by its OffsetY (0 to 100 in steps of

@@ -1,12 +1,12 @@
-Namespace Global.n7M4BIhHrHKpRPASx2
+Namespace ResourceLookup
 
     ''' <summary>
     ''' The designers read their texts (names, fonts, captions) from a hidden string table by
     ''' number. The table is not in the sources and is not decoded: every number gives "".
     ''' </summary>
-    Friend NotInheritable Class z9MFcL0N00bYAZksMC
+    Friend NotInheritable Class LocalizedStrings
 
-        Friend Shared Function dHQHcXfeYm(ByVal Number As Integer) As String
+        Friend Shared Function GetString(ByVal Number As Integer) As String
             Return ""
         End Function
 

@@ -27,18 +27,18 @@ Partial Public Class RenleVexTS_Interface
 #End Region
 
     Private Sub BCCommunication()
-        Dim CRCc As Boolean
-        Dim CRC2 As Integer
-        Dim recChar(0) As Byte
+        Dim ReducedModus As Boolean
+        Dim ComputedCrc As Integer
+        Dim RxData(0) As Byte
         Dim DataCount As Integer
         Dim ProtocolData() As Byte
         Dim RegisterData() As UInt16
-        Dim CrcIN As Integer
+        Dim ReceivedCrc As Integer
 
         Dim Aufzeichnungszeit As Date = Now
-        Dim Step_Renamed As Integer
-        Dim LINEH As Integer
-        Dim IRAddress As Integer
+        Dim RxState As Integer
+        Dim RegNum As Integer
+        Dim FrameLength As Integer
         Dim Registertype As e_Regtype
 
         Try
@@ -60,120 +60,121 @@ Partial Public Class RenleVexTS_Interface
                         ' several of them. A gap of more than 5 seconds drops any partial frame
                         ' and waits for a new STX.
                         If Now.Subtract(Aufzeichnungszeit).TotalSeconds > 5 Then
-                            Step_Renamed = 0
+                            RxState = 0
                         End If
 
-                        For wz As Integer = 0 To ReceivedData.Length - 1
+                        For i As Integer = 0 To ReceivedData.Length - 1
                             BytesRead += 1
 
-                            recChar(0) = ReceivedData(wz)
+                            RxData(0) = ReceivedData(i)
                             Aufzeichnungszeit = Now
 
 
-                            Select Case Step_Renamed
+                            Select Case RxState
                                 Case 0
-                                    IRAddress = 0
-                                    If recChar(0) = 2 Then
-                                        Step_Renamed = 1
+                                    FrameLength = 0
+                                    If RxData(0) = 2 Then
+                                        RxState = 1
                                     End If
 
                                     DataCount = 0
                                 Case 1
                                     Registertype = 0
-                                    CRCc = False
-                                    Select Case recChar(0)
+                                    ReducedModus = False
+                                    Select Case RxData(0)
                                         Case 17
                                             Registertype = e_Regtype.Reg_IP
 
                                     End Select
 
-                                    If recChar(0) = &HA3 Then
-                                        CRCc = True
-                                        Step_Renamed = 4 'jump to IR High
+                                    If RxData(0) = &HA3 Then
+                                        ReducedModus = True
+                                        RxState = 4 'jump to CRC low
                                     Else
 
-                                        Step_Renamed = 2 'jump to IR low
+                                        RxState = 2 'jump to length low
 
                                     End If
                                     ReDim ProtocolData(5)
-                                    ProtocolData(0) = recChar(0)
+                                    ProtocolData(0) = RxData(0)
 
                                 Case 2
-                                    IRAddress = recChar(0)
-                                    ProtocolData(1) = recChar(0)
+                                    FrameLength = RxData(0)
+                                    ProtocolData(1) = RxData(0)
 
-                                    Step_Renamed = 3  'jump to IR high
-                                ' When CRCc is True, 3 And (Not CRCc) evaluates to 0, so steps 3
-                                ' to 6 skip these cases. The &HA3 frame then falls through to the
-                                ' CRC cases, which sit at 4, 5 and 6 because IRAddress stayed 0.
+                                    RxState = 3  'jump to length high
+                                ' When ReducedModus is True, 3 And (Not ReducedModus) evaluates to
+                                ' 0, so steps 3 to 6 skip these cases. The &HA3 frame then falls
+                                ' through to the CRC cases, which sit at 4, 5 and 6 because
+                                ' FrameLength stayed 0.
                                 ' That frame is STX, A3, CRC low, CRC high, ETX.
-                                Case 3 And (Not CRCc)
-                                    IRAddress = IRAddress + recChar(0) * 256
-                                    If IRAddress < 3 Then
+                                Case 3 And (Not ReducedModus)
+                                    FrameLength = FrameLength + RxData(0) * 256
+                                    If FrameLength < 3 Then
                                         LedErr.LEDValue = True
-                                        Step_Renamed = 0
+                                        RxState = 0
                                         Exit Select
                                     End If
-                                    ' IRAddress is the length field. It counts the start register,
-                                    ' the count byte and the data bytes. The array holds the
+                                    ' The length field counts the start register, the count byte
+                                    ' and the data bytes. The array holds the
                                     ' command, the two length bytes and that many payload bytes,
                                     ' which is the exact range the CRC covers.
-                                    ReDim Preserve ProtocolData(IRAddress + 2)
-                                    ProtocolData(2) = recChar(0)
-                                    Step_Renamed = 4
-                                Case 4 And (Not CRCc)
-                                    LINEH = recChar(0)
-                                    ProtocolData(Step_Renamed - 1) = recChar(0)
-                                    Step_Renamed = 5
-                                Case 5 And (Not CRCc)
-                                    LINEH = LINEH + recChar(0) * 256
-                                    ProtocolData(Step_Renamed - 1) = recChar(0)
-                                    Step_Renamed = 6
-                                Case 6 And (Not CRCc)
-                                    Dim AnzahlDaten As Integer = recChar(0)
+                                    ReDim Preserve ProtocolData(FrameLength + 2)
+                                    ProtocolData(2) = RxData(0)
+                                    RxState = 4
+                                Case 4 And (Not ReducedModus)
+                                    RegNum = RxData(0)
+                                    ProtocolData(RxState - 1) = RxData(0)
+                                    RxState = 5
+                                Case 5 And (Not ReducedModus)
+                                    RegNum = RegNum + RxData(0) * 256
+                                    ProtocolData(RxState - 1) = RxData(0)
+                                    RxState = 6
+                                Case 6 And (Not ReducedModus)
+                                    Dim AnzahlDaten As Integer = RxData(0)
                                     ReDim RegisterData(AnzahlDaten - 1)
-                                    ProtocolData(Step_Renamed - 1) = recChar(0)
-                                    Step_Renamed = 7
+                                    ProtocolData(RxState - 1) = RxData(0)
+                                    RxState = 7
                                 ' Example: two registers give a count of 2 and a length of 7. Data
                                 ' bytes sit at steps 7 to 10, the CRC at steps 11 and 12, and ETX
                                 ' at step 13.
-                                Case Is < (IRAddress + 4) And (Not CRCc)
+                                Case Is < (FrameLength + 4) And (Not ReducedModus)
                                     'read Data
-                                    ProtocolData(Step_Renamed - 1) = recChar(0)
+                                    ProtocolData(RxState - 1) = RxData(0)
                                     ' Registers arrive low byte first. Data bytes beyond twice the
                                     ' count are not stored but are still covered by the CRC.
                                     If RegisterData.Length * 2 > DataCount Then
                                         If DataCount Mod 2 = 0 Then
-                                            RegisterData(DataCount \ 2) = recChar(0)
+                                            RegisterData(DataCount \ 2) = RxData(0)
                                         Else
-                                            RegisterData(DataCount \ 2) += recChar(0) * &H100
+                                            RegisterData(DataCount \ 2) += RxData(0) * &H100
                                         End If
                                     End If
                                     DataCount += 1
-                                    Step_Renamed = Step_Renamed + 1
+                                    RxState = RxState + 1
 
-                                Case Is = (IRAddress + 4)
+                                Case Is = (FrameLength + 4)
                                     ' first byte CRC
-                                    CrcIN = recChar(0)
-                                    Step_Renamed = Step_Renamed + 1
-                                Case Is = (IRAddress + 5)
-                                    CrcIN = CrcIN + recChar(0) * 256
-                                    CRC2 = CRC16Modbus(ProtocolData)
-                                    Step_Renamed = Step_Renamed + 1
-                                Case Is = (IRAddress + 6)
+                                    ReceivedCrc = RxData(0)
+                                    RxState = RxState + 1
+                                Case Is = (FrameLength + 5)
+                                    ReceivedCrc = ReceivedCrc + RxData(0) * 256
+                                    ComputedCrc = CRC16Modbus(ProtocolData)
+                                    RxState = RxState + 1
+                                Case Is = (FrameLength + 6)
 
-                                    If CRCc = False Then
+                                    If ReducedModus = False Then
 
                                         ' The frame is only accepted when the final byte is ETX
                                         ' (3) and the received CRC matches. Otherwise the error
                                         ' LED is set and nothing is copied.
-                                        If recChar(0) = 3 And CrcIN = CRC2 Then
+                                        If RxData(0) = 3 And ReceivedCrc = ComputedCrc Then
                                             PrevAddress = "Get Reg: "
                                             If Registertype = e_Regtype.Reg_IP Then
-                                                ' LINEH is the first register number. The copy
+                                                ' RegNum is the first register number. The copy
                                                 ' happens only if the whole block fits into
                                                 ' DataPrev, Data and PendingData.
-                                                Dim StartIndex As Integer = LINEH - IpAddressOffset
+                                                Dim StartIndex As Integer = RegNum - IpAddressOffset
                                                 Dim EndIndex As Integer = StartIndex + RegisterData.Length
                                                 If StartIndex < 0 OrElse EndIndex > DataPrev.Length OrElse EndIndex > Data.Length OrElse EndIndex > PendingData.Length Then
                                                     LedErr.LEDValue = True
@@ -181,7 +182,7 @@ Partial Public Class RenleVexTS_Interface
                                                     Array.Copy(RegisterData, 0, DataPrev, StartIndex, RegisterData.Length)
 
                                                     For q As Integer = StartIndex To EndIndex - 1
-                                                        PrevAddress = PrevAddress & CStr(LINEH + q - StartIndex) & ": " & Hex(DataPrev(q)) & " "
+                                                        PrevAddress = PrevAddress & CStr(RegNum + q - StartIndex) & ": " & Hex(DataPrev(q)) & " "
                                                         ' A register is announced when its value changed or
                                                         ' when PendingData forces one more announcement.
                                                         If DataPrev(q) <> Data(q) Or PendingData(q) Then
@@ -205,7 +206,7 @@ Partial Public Class RenleVexTS_Interface
                                         End If
                                     End If
 
-                                    Step_Renamed = 0
+                                    RxState = 0
                             End Select
 
                         Next

@@ -38,12 +38,12 @@ Partial Public Class RenleVexTS_Interface
                 b = Val(Mid(Temp.NodeName, 3))
                 ' These are separate Ifs, not ElseIf, so a number inside overlapping ranges is
                 ' written to each of them, and one outside every range is written to none.
-                If b >= SqbnQv3inv And b <= TbTnGy2Ju7 Then WriteRegister(e_Regtype.Reg_GR, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
-                If b >= LmIn22JTFp And b <= WtZnyr2N5v Then WriteRegister(e_Regtype.Reg_GR2, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
-                If b >= l5QntWvjr8 And b <= pUfnAetmRR Then WriteRegister(e_Regtype.Reg_GR3, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
-                If b >= W0LnUl7HUt And b <= uVEnDmYswP Then WriteRegister(e_Regtype.Reg_GR4, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
-                If b >= aaEnljJ0k2 And b <= SqNnv2p1VG Then WriteRegister(e_Regtype.Reg_GR5, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
-                If b >= HGUnmJ5odw And b <= r86nBM9fRT Then WriteRegister(e_Regtype.Reg_GR6, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
+                If b >= GRStart And b <= GREnd Then WriteRegister(e_Regtype.Reg_GR, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
+                If b >= GR2Start And b <= GR2End Then WriteRegister(e_Regtype.Reg_GR2, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
+                If b >= GR3Start And b <= GR3End Then WriteRegister(e_Regtype.Reg_GR3, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
+                If b >= GR4Start And b <= GR4End Then WriteRegister(e_Regtype.Reg_GR4, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
+                If b >= GR5Start And b <= GR5End Then WriteRegister(e_Regtype.Reg_GR5, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
+                If b >= GR6Start And b <= GR6End Then WriteRegister(e_Regtype.Reg_GR6, Val(Mid(Temp.NodeName, 3)), Temp.NumValue, 65535)
             End If
         End If
     End Sub

@@ -72,7 +72,7 @@ Partial Public Class RenleVexTS_Interface
     ''' holds the values written (the cache WriteRegister masks against), the second the values
     ''' received, the third the values last announced, and its flags mark the registers to read.
     ''' </summary>
-    Private Sub eZTqzjCDRn()
+    Private Sub InitializeControlsAndTables()
         InitializeComponent()
 
         RegisterSesorsList = New Hashtable
@@ -92,31 +92,31 @@ Partial Public Class RenleVexTS_Interface
         Next
 
         ' OR 257..496, TR 513..624, IR 257..856
-        OR_RegsUnionStartAd = ATQnRIuTbB : OR_RegsUnionValue = PJSnOY6Zsq : IsORRegisterRead = StxnpFVGO6
-        VentilRueckl = GZDnCW5TnF : VentilRuecklalt = pW6nufuiso : RegCh_VentilRueckl = StxnpFVGO6
-        TR_RegsUnionStartAd = DWbnPlOZUY : TR_RegsUnionValue = pWmnVbXbUC : IsTRRegisterRead = PoUnimf9Kc
-        TemperaturArray = BHan3LAXfN : TemperaturArrayalt = wWEnHCx6l4 : RegCh_TemperaturArray = PoUnimf9Kc
-        IR_RegsUnionStartAd = nATLnLpOuF : IsIRRegisterRead = tJyLF09jyf
-        InputArray = Q6cLaWpNqc : InputArrayalt = OnZL1TFiVu : RegCh_InputArray = tJyLF09jyf
+        OR_RegsUnionStartAd = ORStart : OR_RegsUnionValue = ORWritten : IsORRegisterRead = ORReadFlags
+        VentilRueckl = ORReceived : VentilRuecklalt = ORAnnounced : RegCh_VentilRueckl = ORReadFlags
+        TR_RegsUnionStartAd = TRStart : TR_RegsUnionValue = TRWritten : IsTRRegisterRead = TRReadFlags
+        TemperaturArray = TRReceived : TemperaturArrayalt = TRAnnounced : RegCh_TemperaturArray = TRReadFlags
+        IR_RegsUnionStartAd = IRStart : IsIRRegisterRead = IRReadFlags
+        InputArray = IRReceived : InputArrayalt = IRAnnounced : RegCh_InputArray = IRReadFlags
 
         ' GR 6557..6676, GR2 4225..4265, GR3 6701..6890, GR4 769..780, GR5 6891..6899, GR6 5120..5200
-        GR_RegsUnionStartAd = SqbnQv3inv : System_RegsUnionValue = gDWnE0OKEE : IsGRRegisterRead = XlJnSgUILT
-        ReglerRspArray = N9pnXVZj4O : ReglerRspArrayalt = R2vncAHxgv : RegCh_ReglerRsp = XlJnSgUILT
-        GR_RegsUnionStartAd2 = LmIn22JTFp : System_RegsUnionValue2 = MsDnIKAddy : IsGR2RegisterRead = D6Nn5diJfp
-        GR_RegsUnionStartAd3 = l5QntWvjr8 : System_RegsUnionValue3 = KeSnw3O0MO : IsGR3RegisterRead = zMInJ3kWon
-        DiscreteOutPut = a3inNcVHFB : DiscreteOutPutAlt = VksnY4Iuhh : RegCh_DiscreteOutPut = zMInJ3kWon
-        GR_RegsUnionStartAd4 = W0LnUl7HUt : System_RegsUnionValue4 = SJnndQo62g : IsGR4RegisterRead = j0WnodUTNS
-        Rsp4Array = sEwn8OxkPd : Rsp4ArrayAlt = SAAnfVnD4k : RegCh_Rsp4Array = j0WnodUTNS
-        GR_RegsUnionStartAd5 = aaEnljJ0k2 : System_RegsUnionValue5 = CV2ne1lGXm : IsGR5RegisterRead = Ov0n4PRfWq
-        Antwort = hqynkMGSJv : AntwortAlt = z0UnMC8DOI : RegCh_Antwort = Ov0n4PRfWq
-        GR_RegsUnionStartAd6 = HGUnmJ5odw : System_RegsUnionValue6 = reCnz7kuX2 : IsGR6RegisterRead = U9ZLqOfDgg
+        GR_RegsUnionStartAd = GRStart : System_RegsUnionValue = GRWritten : IsGRRegisterRead = GRReadFlags
+        ReglerRspArray = GRReceived : ReglerRspArrayalt = GRAnnounced : RegCh_ReglerRsp = GRReadFlags
+        GR_RegsUnionStartAd2 = GR2Start : System_RegsUnionValue2 = GR2Written : IsGR2RegisterRead = GR2ReadFlags
+        GR_RegsUnionStartAd3 = GR3Start : System_RegsUnionValue3 = GR3Written : IsGR3RegisterRead = GR3ReadFlags
+        DiscreteOutPut = GR3Received : DiscreteOutPutAlt = GR3Announced : RegCh_DiscreteOutPut = GR3ReadFlags
+        GR_RegsUnionStartAd4 = GR4Start : System_RegsUnionValue4 = GR4Written : IsGR4RegisterRead = GR4ReadFlags
+        Rsp4Array = GR4Received : Rsp4ArrayAlt = GR4Announced : RegCh_Rsp4Array = GR4ReadFlags
+        GR_RegsUnionStartAd5 = GR5Start : System_RegsUnionValue5 = GR5Written : IsGR5RegisterRead = GR5ReadFlags
+        Antwort = GR5Received : AntwortAlt = GR5Announced : RegCh_Antwort = GR5ReadFlags
+        GR_RegsUnionStartAd6 = GR6Start : System_RegsUnionValue6 = GR6Written : IsGR6RegisterRead = GR6ReadFlags
 
         ' GR2 and GR6 answers are numbered above GR (6677..6700 and from 6900), not like their writes.
         ReDim VentilRspArray(StartRegVentil - StartRegVentil2 - 1), VentilRspArrayalt(StartRegVentil - StartRegVentil2 - 1), RegCh_VentilRsp(StartRegVentil - StartRegVentil2 - 1)
         ReDim MesswerteArray(80), MesswerteArrayAlt(80), RegCh_MesswerteArray(80)
 
         ' Broadcast (IP) registers 257..369
-        IpAddressOffset = AfSnTpkFuW : DataPrev = oq9nL44M0e : Data = KsknWKdarO : PendingData = Bcgn1mdPyU
+        IpAddressOffset = IPStart : DataPrev = IPReceived : Data = IPAnnounced : PendingData = IPPending
 
         ' A value is announced under its register number: table index plus the table's first number.
         ORAddressOffset = AdrOffset : TRAddressOffset = StartRegTemperaturArray : IRAddressOffset = StartRegInput

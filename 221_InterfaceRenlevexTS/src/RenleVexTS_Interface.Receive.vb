@@ -15,9 +15,9 @@ Partial Public Class RenleVexTS_Interface
     ''' lo/hi, ETX(3).
     ''' </summary>
     Private Sub GetDataFromSimulation()
-        ' DataCRC holds the frame's length field, not a checksum. It counts the bytes after that
-        ' field: register number (2), count (1) and data.
-        Dim i, DataCRC, ByteCount, RegCount, testback As Integer
+        ' FrameLength holds the frame's length field. It counts the bytes after that field:
+        ' register number (2), count (1) and data.
+        Dim i, FrameLength, ByteCount, RegCount, ComputedCrc As Integer
         Dim RxData(0) As Byte
         Dim u8Message() As Byte
         Dim RegVal() As UShort
@@ -26,7 +26,7 @@ Partial Public Class RenleVexTS_Interface
         Dim regtype As e_Regtype
         Dim RegNum As Integer
         Dim ReducedModus As Boolean
-        Dim CRC_Buffer_Lo As Integer
+        Dim ReceivedCrc As Integer
         Dim iChecknew As Integer
         Try
             While True
@@ -64,7 +64,7 @@ Partial Public Class RenleVexTS_Interface
                             Case 0
                                 ' Bytes before STX are skipped. The counters are reset here so
                                 ' every frame starts from zero.
-                                DataCRC = 0
+                                FrameLength = 0
                                 If RxData(0) = 2 Then RxState = 1
                                 ByteCount = 0
                             Case 1
@@ -76,9 +76,9 @@ Partial Public Class RenleVexTS_Interface
                                 If RxData(0) = 21 Then regtype = e_Regtype.Reg_OR
                                 If RxData(0) = 25 Then regtype = e_Regtype.Reg_TR
                                 If RxData(0) = 20 Then regtype = e_Regtype.Reg_IR
-                                ' Command 163 has no length or register fields. DataCRC stays 0,
-                                ' so state 4 equals DataCRC + 4 and the next two bytes are taken
-                                ' as the CRC.
+                                ' Command 163 has no length or register fields. FrameLength stays
+                                ' 0, so state 4 equals FrameLength + 4 and the next two bytes are
+                                ' taken as the CRC.
                                 If RxData(0) = 163 Then
                                     ReducedModus = 1
                                     RxState = 4
@@ -90,7 +90,7 @@ Partial Public Class RenleVexTS_Interface
                                 ReDim u8Message(5)
                                 u8Message(0) = RxData(0)
                             Case 2
-                                DataCRC = RxData(0)
+                                FrameLength = RxData(0)
                                 u8Message(1) = RxData(0)
                                 RxState = 3
                             ' "And Not ReducedModus" is bitwise. Not False is -1, so the value
@@ -98,13 +98,13 @@ Partial Public Class RenleVexTS_Interface
                             ' which the Case 0 above already takes. The same applies to states 4
                             ' to 6 and to the data Case.
                             Case 3 And Not ReducedModus
-                                DataCRC = DataCRC + RxData(0) * 256
-                                ' The buffer becomes DataCRC + 3 bytes: command, two length bytes,
-                                ' then the counted bytes. Example: two registers give 4 data
-                                ' bytes, so DataCRC = 7 and indices 0 to 9.
-                                ReDim Preserve u8Message(DataCRC + 2)
+                                FrameLength = FrameLength + RxData(0) * 256
+                                ' The buffer becomes FrameLength + 3 bytes: command, two length
+                                ' bytes, then the counted bytes. Example: two registers give 4
+                                ' data bytes, so FrameLength = 7 and indices 0 to 9.
+                                ReDim Preserve u8Message(FrameLength + 2)
                                 u8Message(2) = RxData(0)
-                                RxState = If(DataCRC < 3, 0, 4)
+                                RxState = If(FrameLength < 3, 0, 4)
                             Case 4 And Not ReducedModus
                                 RegNum = RxData(0)
                                 u8Message(RxState - 1) = RxData(0)
@@ -119,9 +119,9 @@ Partial Public Class RenleVexTS_Interface
                                 ReDim RegVal(RegCount - 1)
                                 u8Message(RxState - 1) = RxData(0)
                                 RxState = 7
-                            ' States 7 to DataCRC + 3 are data. Each byte is also written to
+                            ' States 7 to FrameLength + 3 are data. Each byte is also written to
                             ' u8Message at RxState - 1 so the CRC covers it.
-                            Case Is < (DataCRC + 4) And Not ReducedModus
+                            Case Is < (FrameLength + 4) And Not ReducedModus
                                 u8Message(RxState - 1) = RxData(0)
                                 ' Registers are little-endian 16-bit words. Data bytes beyond
                                 ' count * 2 go into the CRC but not into RegVal.
@@ -134,20 +134,20 @@ Partial Public Class RenleVexTS_Interface
                                 End If
                                 ByteCount += 1
                                 RxState += 1
-                            Case DataCRC + 4 'CRC
-                                CRC_Buffer_Lo = RxData(0)
+                            Case FrameLength + 4 'CRC
+                                ReceivedCrc = RxData(0)
                                 RxState += 1
-                            Case DataCRC + 5 'CRC
-                                CRC_Buffer_Lo = CRC_Buffer_Lo + RxData(0) * 256
+                            Case FrameLength + 5 'CRC
+                                ReceivedCrc = ReceivedCrc + RxData(0) * 256
                                 ' The CRC covers command through data, without STX. In reduced
                                 ' mode only byte 0 is set, so the other five bytes are zero.
-                                testback = CRC16Modbus(u8Message)
+                                ComputedCrc = CRC16Modbus(u8Message)
                                 RxState += 1
-                            Case DataCRC + 6
+                            Case FrameLength + 6
                                 If ReducedModus = False Then
                                     ' Values are used only if the end byte is ETX and the CRC
                                     ' matches. Otherwise only the error light is set.
-                                    If RxData(0) = 3 And CRC_Buffer_Lo = testback Then
+                                    If RxData(0) = 3 And ReceivedCrc = ComputedCrc Then
                                         LedInOK.LEDValue = True
                                         If regtype = e_Regtype.Reg_OR Then
                                             ' RegBlockFits turns a register range outside the

@@ -16,94 +16,94 @@ Partial Public Class RenleVexTS_Interface
     ''' initializers run in declaration order, so each pair of bounds must stay above the arrays
     ''' sized from it.
     ''' </summary>
-    Private AfSnTpkFuW As Object = 257
-    Private hOOnnygsWw As Object = 369
+    Private IPStart As Object = 257
+    Private IPEnd As Object = 369
     ''' <summary>
     ''' A VB array bound is the upper index, so each range is inclusive: 369 - 257 = 112 gives
     ''' 113 slots, index 0 for address 257 and index 112 for 369.
     ''' </summary>
-    Private oq9nL44M0e(hOOnnygsWw - AfSnTpkFuW) As UShort
-    Private KsknWKdarO(hOOnnygsWw - AfSnTpkFuW) As UShort
-    Private vp9naxqZdM(hOOnnygsWw - AfSnTpkFuW) As UShort
+    Private IPReceived(IPEnd - IPStart) As UShort
+    Private IPAnnounced(IPEnd - IPStart) As UShort
+    Private IPUnused(IPEnd - IPStart) As UShort
     ''' <summary>
     ''' The three UShort arrays and the Boolean array of a range share one index, address minus
     ''' the range start, and must keep the same size.
     ''' </summary>
-    Private Bcgn1mdPyU(hOOnnygsWw - AfSnTpkFuW) As Boolean
+    Private IPPending(IPEnd - IPStart) As Boolean
 
     ''' <summary>
     ''' This range also starts at 257 and covers 257..496, 240 slots. It has its own arrays,
     ''' separate from the 257..369 set.
     ''' </summary>
-    Private ATQnRIuTbB As Object = 257
-    Private cr7nZTXoiR As Object = 496
-    Private PJSnOY6Zsq(cr7nZTXoiR - ATQnRIuTbB) As UShort
-    Private GZDnCW5TnF(cr7nZTXoiR - ATQnRIuTbB) As UShort
-    Private pW6nufuiso(cr7nZTXoiR - ATQnRIuTbB) As UShort
-    Private StxnpFVGO6(cr7nZTXoiR - ATQnRIuTbB) As Boolean
+    Private ORStart As Object = 257
+    Private OREnd As Object = 496
+    Private ORWritten(OREnd - ORStart) As UShort
+    Private ORReceived(OREnd - ORStart) As UShort
+    Private ORAnnounced(OREnd - ORStart) As UShort
+    Private ORReadFlags(OREnd - ORStart) As Boolean
 
-    Private DWbnPlOZUY As Object = 513
-    Private gEunKWRdnC As Object = 624
-    Private pWmnVbXbUC(gEunKWRdnC - DWbnPlOZUY) As UShort
-    Private BHan3LAXfN(gEunKWRdnC - DWbnPlOZUY) As UShort
-    Private wWEnHCx6l4(gEunKWRdnC - DWbnPlOZUY) As UShort
-    Private PoUnimf9Kc(gEunKWRdnC - DWbnPlOZUY) As Boolean
+    Private TRStart As Object = 513
+    Private TREnd As Object = 624
+    Private TRWritten(TREnd - TRStart) As UShort
+    Private TRReceived(TREnd - TRStart) As UShort
+    Private TRAnnounced(TREnd - TRStart) As UShort
+    Private TRReadFlags(TREnd - TRStart) As Boolean
 
-    Private SqbnQv3inv As Object = 6557
-    Private TbTnGy2Ju7 As Object = 6676
-    Private gDWnE0OKEE(TbTnGy2Ju7 - SqbnQv3inv) As UShort
-    Private N9pnXVZj4O(TbTnGy2Ju7 - SqbnQv3inv) As UShort
-    Private R2vncAHxgv(TbTnGy2Ju7 - SqbnQv3inv) As UShort
-    Private XlJnSgUILT(TbTnGy2Ju7 - SqbnQv3inv) As Boolean
+    Private GRStart As Object = 6557
+    Private GREnd As Object = 6676
+    Private GRWritten(GREnd - GRStart) As UShort
+    Private GRReceived(GREnd - GRStart) As UShort
+    Private GRAnnounced(GREnd - GRStart) As UShort
+    Private GRReadFlags(GREnd - GRStart) As Boolean
 
-    Private LmIn22JTFp As Object = 4225
-    Private WtZnyr2N5v As Object = 4265
-    Private MsDnIKAddy(WtZnyr2N5v - LmIn22JTFp) As UShort
-    Private X9Tns7JVSD(WtZnyr2N5v - LmIn22JTFp) As UShort
-    Private qlDn6gtY5O(WtZnyr2N5v - LmIn22JTFp) As UShort
-    Private D6Nn5diJfp(WtZnyr2N5v - LmIn22JTFp) As Boolean
+    Private GR2Start As Object = 4225
+    Private GR2End As Object = 4265
+    Private GR2Written(GR2End - GR2Start) As UShort
+    Private GR2Received(GR2End - GR2Start) As UShort
+    Private GR2Announced(GR2End - GR2Start) As UShort
+    Private GR2ReadFlags(GR2End - GR2Start) As Boolean
 
-    Private l5QntWvjr8 As Object = 6701
-    Private pUfnAetmRR As Object = 6890
-    Private KeSnw3O0MO(pUfnAetmRR - l5QntWvjr8) As UShort
-    Private a3inNcVHFB(pUfnAetmRR - l5QntWvjr8) As UShort
-    Private VksnY4Iuhh(pUfnAetmRR - l5QntWvjr8) As UShort
-    Private zMInJ3kWon(pUfnAetmRR - l5QntWvjr8) As Boolean
+    Private GR3Start As Object = 6701
+    Private GR3End As Object = 6890
+    Private GR3Written(GR3End - GR3Start) As UShort
+    Private GR3Received(GR3End - GR3Start) As UShort
+    Private GR3Announced(GR3End - GR3Start) As UShort
+    Private GR3ReadFlags(GR3End - GR3Start) As Boolean
 
     ''' <summary>
     ''' Smallest range, 769..780, which is 12 slots.
     ''' </summary>
-    Private W0LnUl7HUt As Object = 769
-    Private uVEnDmYswP As Object = 780
-    Private SJnndQo62g(uVEnDmYswP - W0LnUl7HUt) As UShort
-    Private sEwn8OxkPd(uVEnDmYswP - W0LnUl7HUt) As UShort
-    Private SAAnfVnD4k(uVEnDmYswP - W0LnUl7HUt) As UShort
-    Private j0WnodUTNS(uVEnDmYswP - W0LnUl7HUt) As Boolean
+    Private GR4Start As Object = 769
+    Private GR4End As Object = 780
+    Private GR4Written(GR4End - GR4Start) As UShort
+    Private GR4Received(GR4End - GR4Start) As UShort
+    Private GR4Announced(GR4End - GR4Start) As UShort
+    Private GR4ReadFlags(GR4End - GR4Start) As Boolean
 
-    Private aaEnljJ0k2 As Object = 6891
-    Private SqNnv2p1VG As Object = 6899
-    Private CV2ne1lGXm(SqNnv2p1VG - aaEnljJ0k2) As UShort
-    Private hqynkMGSJv(SqNnv2p1VG - aaEnljJ0k2) As UShort
-    Private z0UnMC8DOI(SqNnv2p1VG - aaEnljJ0k2) As UShort
-    Private Ov0n4PRfWq(SqNnv2p1VG - aaEnljJ0k2) As Boolean
+    Private GR5Start As Object = 6891
+    Private GR5End As Object = 6899
+    Private GR5Written(GR5End - GR5Start) As UShort
+    Private GR5Received(GR5End - GR5Start) As UShort
+    Private GR5Announced(GR5End - GR5Start) As UShort
+    Private GR5ReadFlags(GR5End - GR5Start) As Boolean
 
-    Private HGUnmJ5odw As Object = 5120
-    Private r86nBM9fRT As Object = 5200
-    Private reCnz7kuX2(r86nBM9fRT - HGUnmJ5odw) As UShort
-    Private or7L9hc4CL(r86nBM9fRT - HGUnmJ5odw) As UShort
-    Private yK8L7sWU7V(r86nBM9fRT - HGUnmJ5odw) As UShort
-    Private U9ZLqOfDgg(r86nBM9fRT - HGUnmJ5odw) As Boolean
+    Private GR6Start As Object = 5120
+    Private GR6End As Object = 5200
+    Private GR6Written(GR6End - GR6Start) As UShort
+    Private GR6Received(GR6End - GR6Start) As UShort
+    Private GR6Announced(GR6End - GR6Start) As UShort
+    Private GR6ReadFlags(GR6End - GR6Start) As Boolean
 
     ''' <summary>
     ''' This range, 257..856 with 600 slots, spans several of the ranges above but has its own
     ''' arrays.
     ''' </summary>
-    Private nATLnLpOuF As Object = 257
-    Private Ej5LLbm09m As Object = 856
-    Private O6SLWQIUYh(Ej5LLbm09m - nATLnLpOuF) As UShort
-    Private Q6cLaWpNqc(Ej5LLbm09m - nATLnLpOuF) As UShort
-    Private OnZL1TFiVu(Ej5LLbm09m - nATLnLpOuF) As UShort
-    Private tJyLF09jyf(Ej5LLbm09m - nATLnLpOuF) As Boolean
+    Private IRStart As Object = 257
+    Private IREnd As Object = 856
+    Private IRWritten(IREnd - IRStart) As UShort
+    Private IRReceived(IREnd - IRStart) As UShort
+    Private IRAnnounced(IREnd - IRStart) As UShort
+    Private IRReadFlags(IREnd - IRStart) As Boolean
 
     Public OFfLutDH7I As New ArrayList
     Private D4nLpYoQXY As New ArrayList
@@ -137,7 +137,7 @@ Partial Public Class RenleVexTS_Interface
     ''' Field initializers have already run here, so every table exists before this call.
     ''' </summary>
     Public Sub New()
-        eZTqzjCDRn()
+        InitializeControlsAndTables()
     End Sub
 
 End Class

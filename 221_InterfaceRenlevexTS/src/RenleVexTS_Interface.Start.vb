@@ -37,7 +37,7 @@ Partial Public Class RenleVexTS_Interface
 
             ' This must run after DirectGateway is assigned, because the init step reads its
             ' in-queue path for the folder watcher.
-            ByVal_InterfaceType_Init(InterfaceType)
+            InitInterfaceType(InterfaceType)
 
         Catch ex As Exception
             ErrPointer.RaiseError("Bei der Ausführung des Moduls ist ein Fehler aufgetreten", Err.Number, ex.ToString, ex.Source)
@@ -46,7 +46,7 @@ Partial Public Class RenleVexTS_Interface
     End Sub
     Private Sub StartTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles StartTimer.Tick
     End Sub
-    Private Sub ByVal_InterfaceType_Init(ByVal InterfaceType As String)
+    Private Sub InitInterfaceType(ByVal InterfaceType As String)
         ' One Try covers everything, so a failed TCP connect or UDP bind also skips every timer
         ' and the folder watcher.
         Try

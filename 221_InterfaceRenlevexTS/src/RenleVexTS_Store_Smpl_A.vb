@@ -54,56 +54,56 @@ Partial Public Class RenleVexTS_Store_Smpl_A
         Try
             ' The whole update runs only while this stored text is empty. Otherwise the tick
             ' only writes the timestamp below.
-            If HVUF3O2JM3.ReadText("", "") = "" Then
+            If HouseBase.ReadText("", "") = "" Then
                 ' A force flag is on when its stored text holds anything other than blanks.
-                CBForceDn.Checked = Not (HVUF3O2JM3.ReadText("", "").Trim() = "")
-                CBForceUp.Checked = Not (HVUF3O2JM3.ReadText("", "").Trim() = "")
-                CBForcedSaveRestore.Checked = HVUF3O2JM3.ReadBooleanText("", "")
+                CBForceDn.Checked = Not (HouseBase.ReadText("", "").Trim() = "")
+                CBForceUp.Checked = Not (HouseBase.ReadText("", "").Trim() = "")
+                CBForcedSaveRestore.Checked = HouseBase.ReadBooleanText("", "")
                 If CBForceUp.Checked Or CBForceDn.Checked Then
                     ' This copy runs before the forced writes below, so it keeps the values
                     ' from before forcing. It is skipped once the flag read here is set.
-                    If Not HVUF3O2JM3.ReadBooleanText("", "") Then
-                        HVUF3O2JM3.WriteText("", HVUF3O2JM3.ReadText("", ""))
-                        HVUF3O2JM3.WriteText("", HVUF3O2JM3.ReadText("", ""))
-                        HVUF3O2JM3.WriteText("", "")
+                    If Not HouseBase.ReadBooleanText("", "") Then
+                        HouseBase.WriteText("", HouseBase.ReadText("", ""))
+                        HouseBase.WriteText("", HouseBase.ReadText("", ""))
+                        HouseBase.WriteText("", "")
                     End If
                     ' Forced down writes 0 and forced up writes 255, each only when the stored
                     ' value differs. If both are checked, up is written last and wins.
-                    If CBForceDn.Checked And Not (Val(HVUF3O2JM3.ReadText("", "")) = 0) Then
-                        HVUF3O2JM3.WriteText("", CStr(0))
+                    If CBForceDn.Checked And Not (Val(HouseBase.ReadText("", "")) = 0) Then
+                        HouseBase.WriteText("", CStr(0))
                     End If
-                    If CBForceUp.Checked And Not (Val(HVUF3O2JM3.ReadText("", "")) = 255) Then
-                        HVUF3O2JM3.WriteText("", CStr(255))
+                    If CBForceUp.Checked And Not (Val(HouseBase.ReadText("", "")) = 255) Then
+                        HouseBase.WriteText("", CStr(255))
                     End If
-                ElseIf HVUF3O2JM3.ReadBooleanText("", "") AndAlso CBForcedSaveRestore.Checked Then
-                    HVUF3O2JM3.WriteText("", HVUF3O2JM3.ReadText("", ""))
-                    HVUF3O2JM3.WriteText("", HVUF3O2JM3.ReadText("", ""))
-                    HVUF3O2JM3.WriteText("", "")
+                ElseIf HouseBase.ReadBooleanText("", "") AndAlso CBForcedSaveRestore.Checked Then
+                    HouseBase.WriteText("", HouseBase.ReadText("", ""))
+                    HouseBase.WriteText("", HouseBase.ReadText("", ""))
+                    HouseBase.WriteText("", "")
                 End If
                 ' The target is taken only when the stored value changes, so each change sends
                 ' one move command. Non-numeric text reads as 0.
-                If TargetValue <> Val(HVUF3O2JM3.ReadText("", "")) Then
+                If TargetValue <> Val(HouseBase.ReadText("", "")) Then
                     LedDataRead.LEDValue = True
-                    TargetValue = CInt(Val(HVUF3O2JM3.ReadText("", "")))
+                    TargetValue = CInt(Val(HouseBase.ReadText("", "")))
                     ' Values above 128 move up and values below 128 move down. Exactly 128
                     ' sends nothing. Values -9 to -1 run the special command, and -10 or less
                     ' are ignored.
                     If TargetValue >= 0 Then
                         If TargetValue > 128 Then
-                            VBm16dg74R()
+                            PulseOut()
                         End If
                         If TargetValue < 128 Then
-                            NdU15Z3wft()
+                            PulseIn()
                         End If
                     ElseIf TargetValue > -10 Then
-                        lSZ1xGFOWh()
+                        PulseOutAndIn()
                     End If
                     LedDataRead.LEDValue = False
                 End If
             End If
             ' This is written on every tick that raises no exception, even when the update
             ' above is skipped.
-            HVUF3O2JM3.WriteText("", CStr(Now))
+            HouseBase.WriteText("", CStr(Now))
         Catch ex As Exception
             ErrorHandler.RaiseError("", Err.Number, ex.ToString(), ex.Source)
         End Try
@@ -117,19 +117,19 @@ Partial Public Class RenleVexTS_Store_Smpl_A
         LedErr.LEDValue = False
         ' Each masked field is shifted down to bit 0. SwapDirection exchanges the up and down
         ' meanings. The result must fit 0 to 255, or CByte throws.
-        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = msIFcQfeQZ Then
+        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_OR And Address = ORAddress Then
             LedIn.LEDValue = True
             If Not SwapDirection Then
-                p2IFYvUQCR = CByte((Value And pofFyTjat4) >> RkWF6iAKtW)
-                zcVFJvyjLN = CByte((Value And mBnFIhOktV) >> fYgF5RMEK7)
+                UpInput = CByte((Value And OutMask) >> OutBit)
+                DownInput = CByte((Value And InMask) >> InBit)
             Else
-                zcVFJvyjLN = CByte((Value And pofFyTjat4) >> RkWF6iAKtW)
-                p2IFYvUQCR = CByte((Value And mBnFIhOktV) >> fYgF5RMEK7)
+                DownInput = CByte((Value And OutMask) >> OutBit)
+                UpInput = CByte((Value And InMask) >> InBit)
             End If
-            TxValInOR.Text = "" & CStr(p2IFYvUQCR) & "" & CStr(zcVFJvyjLN)
+            TxValInOR.Text = "" & CStr(UpInput) & "" & CStr(DownInput)
             ORMissing = False
         End If
-        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_TR And Address = enAFSg7P6k Then
+        If Registertype = RenleVexTS_Interface.e_Regtype.Reg_TR And Address = TRAddress Then
             LedIn.LEDValue = True
             If Not SwapDirection Then
                 ' Bit 0 is the up limit and bit 1 is the down limit. For example, Value 2
@@ -143,17 +143,17 @@ Partial Public Class RenleVexTS_Store_Smpl_A
             TxValInTR.Text = "" & CStr(LimitUp) & "" & CStr(LimitDn)
         End If
         ' If both inputs are 1, none of these match and the previous direction display stays.
-        If p2IFYvUQCR = 1 And zcVFJvyjLN = 0 Then
+        If UpInput = 1 And DownInput = 0 Then
             DirectionText = ""
             SigUp.Visible = True
             SigDn.Visible = False
         End If
-        If p2IFYvUQCR = 0 And zcVFJvyjLN = 1 Then
+        If UpInput = 0 And DownInput = 1 Then
             DirectionText = ""
             SigUp.Visible = False
             SigDn.Visible = True
         End If
-        If p2IFYvUQCR = 0 And zcVFJvyjLN = 0 Then
+        If UpInput = 0 And DownInput = 0 Then
             DirectionText = ""
             SigUp.Visible = False
             SigDn.Visible = False
@@ -161,7 +161,7 @@ Partial Public Class RenleVexTS_Store_Smpl_A
         LedCalc.LEDValue = True
         ' Height takes only the values 0, 128 and 255. It is 128 while moving or between
         ' limits. If both limits are set, down is checked last and gives 0.
-        If p2IFYvUQCR = 0 And zcVFJvyjLN = 0 Then
+        If UpInput = 0 And DownInput = 0 Then
             CurrentHeight = 128
             If LimitUp > 0 Then
                 CurrentHeight = 255
@@ -174,19 +174,19 @@ Partial Public Class RenleVexTS_Store_Smpl_A
         End If
         LedCalc.LEDValue = False
         ProgressHeight.ProgressValue = CurrentHeight
-        HVUF3O2JM3.WriteText("", CStr(CurrentHeight))
+        HouseBase.WriteText("", CStr(CurrentHeight))
         If CurrentHeight = 255 Then
-            HVUF3O2JM3.WriteText("", "")
+            HouseBase.WriteText("", "")
         End If
         If CurrentHeight = 0 Then
-            HVUF3O2JM3.WriteText("", "")
+            HouseBase.WriteText("", "")
         End If
-        HVUF3O2JM3.WriteText("", "")
-        HVUF3O2JM3.WriteText("", "")
+        HouseBase.WriteText("", "")
+        HouseBase.WriteText("", "")
         Dim Script As String
         ' Static keeps one runner per control across calls.
         Static Runner As New InterfacesAndClasses.ScriptRunner()
-        Script = HVUF3O2JM3.ReadText("", "")
+        Script = HouseBase.ReadText("", "")
         ' Negative targets never run the script.
         If Not (Script = "") And TargetValue >= 0 Then
             Runner.Value = TargetValue

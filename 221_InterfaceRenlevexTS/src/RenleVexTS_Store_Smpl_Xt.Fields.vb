@@ -46,7 +46,7 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
     ''' The switch inputs (0 or 1) from the OR and TR registers, the state and position (0, 128
     ''' or 255) they give, and the last up and down rules taken from the store.
     ''' </summary>
-    Private Up_Switches, Dn_Switches, MAOfSw, MOVlSw As Byte
+    Private Up_Switches, Dn_Switches, LimitUp, LimitDn As Byte
     Private MainUnit_State As String
     Private MainUnit_PositionInput As Integer
     Private MNUpVal, MNDnVal As Integer

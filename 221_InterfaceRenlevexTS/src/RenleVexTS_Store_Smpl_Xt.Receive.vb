@@ -92,13 +92,13 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
         If Registertype = RenleVexTS_Interface.e_Regtype.Reg_TR And Address = BusBlockAdr Then
             LedIn.LEDValue = True
             If Not SwitchWordInHigh Then
-                MAOfSw = CByte((Value And 1) >> 0)
-                MOVlSw = CByte((Value And 2) >> 1)
+                LimitUp = CByte((Value And 1) >> 0)
+                LimitDn = CByte((Value And 2) >> 1)
             Else
-                MOVlSw = CByte((Value And 1) >> 0)
-                MAOfSw = CByte((Value And 2) >> 1)
+                LimitDn = CByte((Value And 1) >> 0)
+                LimitUp = CByte((Value And 2) >> 1)
             End If
-            TxValInTR.Text = "MO_Sw: " & CStr(MAOfSw) & "    MS_Sw: " & CStr(MOVlSw)
+            TxValInTR.Text = "MO_Sw: " & CStr(LimitUp) & "    MS_Sw: " & CStr(LimitDn)
         End If
         ' Other combinations, such as both switches at 1, leave the previous state and signals
         ' unchanged.
@@ -118,12 +118,12 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
             SigDn.Visible = False
         End If
         LedCalc.LEDValue = True
-        ' Fader switches set the position only while halted. MOVlSw is checked last, so it wins
+        ' Fader switches set the position only while halted. LimitDn is checked last, so it wins
         ' when both are set.
         If Up_Switches = 0 And Dn_Switches = 0 Then
             MainUnit_PositionInput = 128
-            If MAOfSw > 0 Then MainUnit_PositionInput = 255
-            If MOVlSw > 0 Then MainUnit_PositionInput = 0
+            If LimitUp > 0 Then MainUnit_PositionInput = 255
+            If LimitDn > 0 Then MainUnit_PositionInput = 0
         Else
             MainUnit_PositionInput = 128
         End If

@@ -10,6 +10,6 @@ Partial Public Class RenleVex_TS_Wetter_A
 	''' <summary>
 	''' Shared, so every instance of this partial class reports through one error context.
 	''' </summary>
-	Private Shared OO As ErrorPointer = New ErrorPointer("Interface_Renlevex_TS.RenleVex_TS_Wetter", "RenleVex_TS_Wetter.vb")
+	Private Shared ErrorContext As ErrorPointer = New ErrorPointer("Interface_Renlevex_TS.RenleVex_TS_Wetter", "RenleVex_TS_Wetter.vb")
 
 End Class

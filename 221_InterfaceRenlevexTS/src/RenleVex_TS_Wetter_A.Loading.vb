@@ -34,8 +34,8 @@ Inherits System.Windows.Forms.UserControl
             ' be touched then.
             If disposing Then
                 ' The container can stay Nothing, so it is checked before use.
-                If Not (jZTKnBFRvT Is Nothing) Then
-                    jZTKnBFRvT.Dispose()
+                If Not (ContainerToDispose Is Nothing) Then
+                    ContainerToDispose.Dispose()
                 End If
             End If
         Finally
@@ -44,9 +44,10 @@ Inherits System.Windows.Forms.UserControl
     End Sub
 
     ''' <summary>
-    ''' Holds the designer-created components that Dispose releases.
+    ''' The container Dispose releases. Nothing assigns it (InitializeComponent fills components),
+    ''' so it stays Nothing and Dispose releases nothing through it.
     ''' </summary>
-    Private jZTKnBFRvT As System.ComponentModel.IContainer
+    Private ContainerToDispose As System.ComponentModel.IContainer
 
 
 #End Region
@@ -57,7 +58,7 @@ Inherits System.Windows.Forms.UserControl
     ''' Now is local time taken when the control is created. It is not UTC, so it can jump when
     ''' daylight saving changes.
     ''' </summary>
-    Dim tobVxEL1f1 As DateTime = Now
+    Dim CreationTime As DateTime = Now
     ''' <summary>
     ''' VB array bounds are upper bounds, not lengths. (1) gives two slots, indices 0 and 1.
     ''' </summary>
@@ -213,13 +214,13 @@ Inherits System.Windows.Forms.UserControl
     ''' Seven Trigger_Form instances are created with every control, whether or not they are ever
     ''' shown.
     ''' </summary>
-    Dim rErHVt4mgD As New Trigger_Form
-    Dim rRmH31fw10 As New Trigger_Form
-    Dim DgqHH8odH8 As New Trigger_Form
-    Dim Je9HilxrPc As New Trigger_Form
-    Dim ljtHrmIKOR As New Trigger_Form
-    Dim jXTHQclK4c As New Trigger_Form
-    Dim hUvHGEVtoI As New Trigger_Form
+    Dim SimKonfigTriggers As New Trigger_Form
+    Dim SimFloatKonfigTriggers As New Trigger_Form
+    Dim SimFKIAKonfigTriggers As New Trigger_Form
+    Dim SimFKVAKonfigTriggers As New Trigger_Form
+    Dim SimFKSGAKonfigTriggers As New Trigger_Form
+    Dim SimFKSGDKonfigTriggers As New Trigger_Form
+    Dim SimFKDAIKonfigTriggers As New Trigger_Form
 
 #End Region
 

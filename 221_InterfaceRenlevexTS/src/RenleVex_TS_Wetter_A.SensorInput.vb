@@ -48,7 +48,7 @@ Partial Public Class RenleVex_TS_Wetter_A
         Catch ex As Exception
             ' Each handler reports with its own error code, which shows where the failure came
             ' from.
-            OO.RaiseError("39000", Err.Number, ex.ToString, ex.Source)
+            ErrorContext.RaiseError("39000", Err.Number, ex.ToString, ex.Source)
             RecieveProtoWind = False
         End Try
     End Function
@@ -64,7 +64,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             RecieveProtoRainRun = True
             RecieveProtoRain = True
         Catch ex As Exception
-            OO.RaiseError("39300", Err.Number, ex.ToString, ex.Source)
+            ErrorContext.RaiseError("39300", Err.Number, ex.ToString, ex.Source)
             RecieveProtoRain = False
         End Try
     End Function
@@ -83,7 +83,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             Call WriteValue(tHaccTemp, temp_out, "°C", "Info", "Temperatur (Kuppel)", 0, "TEMP")
             RecieveProtoTemp = True
         Catch ex As Exception
-            OO.RaiseError("39600", Err.Number, ex.ToString, ex.Source)
+            ErrorContext.RaiseError("39600", Err.Number, ex.ToString, ex.Source)
             RecieveProtoTemp = False
         End Try
     End Function
@@ -97,7 +97,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             Call WriteValue(tHaccSunS, sun_s, "", "Info", "Sonnen-Süd-Sensor", 20, "SUN")
             RecieveProtoSunS = True
         Catch ex As Exception
-            OO.RaiseError("39900", Err.Number, ex.ToString, ex.Source)
+            ErrorContext.RaiseError("39900", Err.Number, ex.ToString, ex.Source)
             RecieveProtoSunS = False
         End Try
     End Function
@@ -110,7 +110,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             Call WriteValue(tHaccSunW, sun_w, "", "Info", "Sonnen-West-Sensor", 40, "SUN")
             RecieveProtoSunW = True
         Catch ex As Exception
-            OO.RaiseError("40200", Err.Number, ex.ToString, ex.Source)
+            ErrorContext.RaiseError("40200", Err.Number, ex.ToString, ex.Source)
             RecieveProtoSunW = False
         End Try
     End Function
@@ -123,7 +123,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             Call WriteValue(tHaccSunO, sun_o, "", "Info", "Sonnen-Ost-Sensor", 60, "SUN")
             RecieveProtoSunO = True
         Catch ex As Exception
-            OO.RaiseError("40500", Err.Number, ex.ToString, ex.Source)
+            ErrorContext.RaiseError("40500", Err.Number, ex.ToString, ex.Source)
             RecieveProtoSunO = False
         End Try
     End Function
@@ -138,7 +138,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             Call WriteValue(tHaccLum, lum, "", "Info", "Lichttiefsensor", 80, "SUN")
             RecieveProtoLum = True
         Catch ex As Exception
-            OO.RaiseError("40800", Err.Number, ex.ToString, ex.Source)
+            ErrorContext.RaiseError("40800", Err.Number, ex.ToString, ex.Source)
             RecieveProtoLum = False
         End Try
     End Function
@@ -161,7 +161,7 @@ Partial Public Class RenleVex_TS_Wetter_A
             If tHacc.ReadText("PosY", "").Trim = "" Then tHacc.WritePosXY(New Point(HB.ReadPosXY.X, HB.ReadPosXY.Y + OffsetY))
             If tHacc.ReadText("SmartIcon", "").Trim = "" Then tHacc.WriteText("SmartIcon", SmartIconType)
         Catch ex As Exception
-            OO.RaiseError("41220", Err.Number, ex.ToString, ex.Source)
+            ErrorContext.RaiseError("41220", Err.Number, ex.ToString, ex.Source)
         End Try
     End Sub
 

@@ -12,7 +12,7 @@ Partial Public Class RenleVex_TS_Wetter_A
     ByVal HouseBasePath As String, _
     ByRef ComInterface As Object) Implements IModule.Start
 
-    ' Any exception below skips every later step and goes to Fehler.RaiseError. A failure while
+    ' Any exception below skips every later step and goes to ErrorContext.RaiseError. A failure while
     ' reading settings therefore leaves the registers unregistered and both timers stopped.
     Try
 
@@ -168,13 +168,13 @@ Partial Public Class RenleVex_TS_Wetter_A
 
         ' Each trigger set is initialised on the same store as its parameter group, after the
         ' parameters have been set up.
-        rErHVt4mgD.InitTriggers(HBSimKonfig)
-        rRmH31fw10.InitTriggers(HBSimFloatKonfig)
-        DgqHH8odH8.InitTriggers(HBSimFKIAKonfig)
-        Je9HilxrPc.InitTriggers(HBSimFKVAKonfig)
-        ljtHrmIKOR.InitTriggers(HBSimFKSGAKonfig)
-        jXTHQclK4c.InitTriggers(HBSimFKSGDKonfig)
-        hUvHGEVtoI.InitTriggers(HBSimFKDAIKonfig)
+        SimKonfigTriggers.InitTriggers(HBSimKonfig)
+        SimFloatKonfigTriggers.InitTriggers(HBSimFloatKonfig)
+        SimFKIAKonfigTriggers.InitTriggers(HBSimFKIAKonfig)
+        SimFKVAKonfigTriggers.InitTriggers(HBSimFKVAKonfig)
+        SimFKSGAKonfigTriggers.InitTriggers(HBSimFKSGAKonfig)
+        SimFKSGDKonfigTriggers.InitTriggers(HBSimFKSGDKonfig)
+        SimFKDAIKonfigTriggers.InitTriggers(HBSimFKDAIKonfig)
 
         ' An IA value that reads as 0 is overwritten with 100 before it is shown. This covers text
         ' that is "0", non-numeric, or otherwise gives 0 from Val. Only the three sun stores are
@@ -275,7 +275,7 @@ Partial Public Class RenleVex_TS_Wetter_A
       ' Inside the Catch block the VB runtime has loaded the caught exception into Err, so
       ' Err.Number belongs to ex. The method name is passed as fixed text and must be changed if
       ' Start is renamed.
-      OO.RaiseError("RenleVex_TS_Wetter_A.Start", Err.Number, ex.ToString, ex.Source)
+      ErrorContext.RaiseError("RenleVex_TS_Wetter_A.Start", Err.Number, ex.ToString, ex.Source)
 
     End Try
 

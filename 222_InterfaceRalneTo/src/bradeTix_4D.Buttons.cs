@@ -627,7 +627,7 @@ namespace Interface_RalneTo
                 if (ledBlinkModus == 12) { farbe = farbe | BradeTix.ID_LED_COLOR_BLINKMODE.BreathMedium; }
                 if (ledBlinkModus >= 13) { farbe = farbe | BradeTix.ID_LED_COLOR_BLINKMODE.BreathFast; }
 
-                switchConnector.Connector.SetLed(fp35LUawaf, positionId, farbe);
+                switchConnector.Connector.SetLed(switchAddress, positionId, farbe);
 
 
             }
@@ -691,7 +691,7 @@ namespace Interface_RalneTo
                 if (ledBlinkModus == 12) { farbe = farbe | BradeTix.ID_LED_COLOR_BLINKMODE.BreathMedium; }
                 if (ledBlinkModus >= 13) { farbe = farbe | BradeTix.ID_LED_COLOR_BLINKMODE.BreathFast; }
 
-                switchConnector.Connector.SetLed(fp35LUawaf, positionId, farbe);
+                switchConnector.Connector.SetLed(switchAddress, positionId, farbe);
 
 
             }

@@ -52,13 +52,13 @@ namespace Interface_RalneTo
 
         private void HandlePressPosition1(Object e, MouseEventArgs o)
         {
-            // Each handler builds the event arguments from fp35LUawaf, the key state and its fixed
+            // Each handler builds the event arguments from switchAddress, the key state and its fixed
             // position, then raises the event. Exceptions, including an unsubscribed event, are
             // shown in a message box naming the handler instead of propagating into the mouse
             // event.
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyPressed, ePositionId.UpperLeft);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(switchAddress, eKeyState.KeyPressed, ePositionId.UpperLeft);
                 KeyPressedEvent(e, args);
             }
             catch (Exception Ex)
@@ -71,7 +71,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyReleased, ePositionId.UpperLeft);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(switchAddress, eKeyState.KeyReleased, ePositionId.UpperLeft);
                 KeyReleasedEvent(e, args);
             }
             catch (Exception Ex)
@@ -84,7 +84,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyPressed, ePositionId.UpperRight);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(switchAddress, eKeyState.KeyPressed, ePositionId.UpperRight);
                 KeyPressedEvent(e, args);
             }
             catch (Exception Ex)
@@ -97,7 +97,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyReleased, ePositionId.UpperRight);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(switchAddress, eKeyState.KeyReleased, ePositionId.UpperRight);
                 KeyReleasedEvent(e, args);
             }
             catch (Exception Ex)
@@ -110,7 +110,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyPressed, ePositionId.LowerLeft);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(switchAddress, eKeyState.KeyPressed, ePositionId.LowerLeft);
                 KeyPressedEvent(e, args);
             }
             catch (Exception Ex)
@@ -123,7 +123,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyReleased, ePositionId.LowerLeft);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(switchAddress, eKeyState.KeyReleased, ePositionId.LowerLeft);
                 KeyReleasedEvent(e, args);
             }
             catch (Exception Ex)
@@ -136,7 +136,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyPressed, ePositionId.LowerRight);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(switchAddress, eKeyState.KeyPressed, ePositionId.LowerRight);
                 KeyPressedEvent(e, args);
             }
             catch (Exception Ex)
@@ -149,7 +149,7 @@ namespace Interface_RalneTo
         {
             try
             {
-                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(fp35LUawaf, eKeyState.KeyReleased, ePositionId.LowerRight);
+                KeyStateChangedEventArgs args = new KeyStateChangedEventArgs(switchAddress, eKeyState.KeyReleased, ePositionId.LowerRight);
                 KeyReleasedEvent(e, args);
             }
             catch (Exception Ex)

@@ -525,7 +525,7 @@ try
 if (localAddress != null)
 {
 switchConnector.Connector.StopAudio(localAddress);
-switchConnector.Connector.StopAudio(fp35LUawaf);
+switchConnector.Connector.StopAudio(switchAddress);
 }
 }
 catch (Exception ex)
@@ -584,7 +584,7 @@ if(switchConnector.AudioBusy == false)
             {
              pVolume = 100;
             }
-            switchConnector.Connector.PlayRemoteAudio(fp35LUawaf, IPAddress.Any, (byte)pVolume);
+            switchConnector.Connector.PlayRemoteAudio(switchAddress, IPAddress.Any, (byte)pVolume);
            
             using (FileStream pFileStream = new FileStream(pTempFile, FileMode.Open))
             {
@@ -593,14 +593,14 @@ if(switchConnector.AudioBusy == false)
                 if (lastScriptTime <= DateTime.Now)
                 {
                     switchConnector.AudioBusy = true;
-                    switchConnector.Connector.SendAudioStream(fp35LUawaf, pFileStream);
+                    switchConnector.Connector.SendAudioStream(switchAddress, pFileStream);
                     // If SendAudioStream throws, the outer catch resets AudioBusy so later passes
                     // are not blocked forever.
                     switchConnector.AudioBusy = false;
                 }
             }
 
-            switchConnector.Connector.StopAudio(fp35LUawaf);
+            switchConnector.Connector.StopAudio(switchAddress);
             
             try
             { 

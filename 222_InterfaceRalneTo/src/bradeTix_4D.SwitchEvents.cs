@@ -144,9 +144,9 @@ namespace Interface_RalneTo
                                             StopCurrentAudio();
                                             if (localAddress != null)
                                             {
-                                                switchConnector.Connector.PlayRemoteAudio(localAddress, fp35LUawaf,
+                                                switchConnector.Connector.PlayRemoteAudio(localAddress, switchAddress,
                                                     (byte)(panelBase.ReadIntegerText("Volume", 255) * 100 / 255));
-                                                switchConnector.Connector.RecordAndStreamAudio(fp35LUawaf);
+                                                switchConnector.Connector.RecordAndStreamAudio(switchAddress);
                                             }
                                         }
                                     }
@@ -165,7 +165,7 @@ namespace Interface_RalneTo
                                     StopCurrentAudio();
                                     if (localAddress != null)
                                     {
-                                        switchConnector.Connector.PlayRemoteAudio(fp35LUawaf, localAddress,
+                                        switchConnector.Connector.PlayRemoteAudio(switchAddress, localAddress,
                                             (byte)(panelBase.ReadIntegerText("Volume", 255) * 100 / 255));
                                         switchConnector.Connector.RecordAndStreamAudio(localAddress);
                                     }

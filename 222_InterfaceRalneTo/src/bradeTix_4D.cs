@@ -28,7 +28,7 @@ namespace Interface_RalneTo
 		/* HBA base */
 		HouseBaseAccess houseAccess;
 		ralneTo_Interface switchConnector;
-		IPAddress	 fp35LUawaf;
+		IPAddress	 switchAddress;
 
 		private string fileName;
 		int		   holdDelayMs;
@@ -197,7 +197,7 @@ namespace Interface_RalneTo
 				// display device name
 				entryNameLabel.Text = this.houseAccess.ReadText("Name",this.houseAccess.EntryName); 
 				// device IP
-				this.fp35LUawaf = IPAddress.Parse(this.houseAccess.ReadText("IP", "") );
+				this.switchAddress = IPAddress.Parse(this.houseAccess.ReadText("IP", "") );
 				// display interface ID number
 				hardwareLabel.Text = houseAccess.EntryName;
 				// display path of database
@@ -208,7 +208,7 @@ namespace Interface_RalneTo
 				// register event callbacks
 				switchConnector.RegisterEvent_Switch(
 					fileName,
-					this.fp35LUawaf, 
+					this.switchAddress, 
 					new ralneTo_Interface.dKeyEventFunction(this.KeyPressedEvent),
 					new ralneTo_Interface.dKeyEventFunction(this.KeyReleasedEvent),
 					new ralneTo_Interface.dProximityEventFunction(this.ProximityEvent),

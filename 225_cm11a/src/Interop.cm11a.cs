@@ -3,7 +3,7 @@ namespace cm11a
     using System;
     using System.Runtime.InteropServices;
 
-    // Declarations of the CM11A type library that this part lacks, as far as Axcm11a (190) and
+    // Declarations of the CM11A type library, as far as Axcm11a (190) and
     // __controlcm_EventProvider use them.
 
     /// <summary>

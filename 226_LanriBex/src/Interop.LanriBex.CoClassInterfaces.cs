@@ -2,10 +2,10 @@ namespace LanriBex
 {
     using System.Runtime.InteropServices;
 
-    // Declarations of the LanriBex type library that this part lacks, as far as its own classes
-    // use them: the CoClass interface of the adapter, the managed events and the sink of the
-    // IShortMsgNotify connection point, the folder interface, and the item and cell-broadcast
-    // types named in signatures. The cell-broadcast enums' values are unknown: declared empty.
+    // Declarations of the LanriBex type library, as far as its own classes use them: the CoClass
+    // interface of the adapter, the managed events and the sink of the IShortMsgNotify connection
+    // point, the folder interface, and the item and cell-broadcast types named in signatures. The
+    // cell-broadcast enums' values are unknown: declared empty.
 
     /// <summary>
     /// CoClass interface of the SMS adapter.

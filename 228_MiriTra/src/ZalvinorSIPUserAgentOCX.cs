@@ -2,7 +2,7 @@ namespace MiriTra
 {
     using System.Runtime.InteropServices;
 
-    // Declarations of the MiriTra type library that this part lacks: the CoClass interface of the
+    // Declarations of the MiriTra type library: the CoClass interface of the
     // control and the managed events of its connection point, which ZalvinorSIPUserAgentOCXClass,
     // _DZalvinorSIPUserAgentOCXEvents_EventProvider and AxMiriTra (191) use.
 

@@ -15,13 +15,13 @@ Public Class StartWindow
         Dim myReader As IO.StreamReader
         Dim line As String
         Dim arr() As String
-        Dim TmpArr() As String
-        Dim TmpBool As Boolean
+        Dim configLines() As String
+        Dim panelsLoaded As Boolean
 
         Try
             myReader = New StreamReader(cFilePath, System.Text.Encoding.Default)
-            TmpArr = Split(myReader.ReadToEnd, vbCrLf)
-            For Each line In TmpArr
+            configLines = Split(myReader.ReadToEnd, vbCrLf)
+            For Each line In configLines
                 arr = Split(line, "=")
                 ' Pads to three slots so arr(1) exists even for empty lines or lines without "=".
                 ' A value only keeps the text up to its next "=".
@@ -43,12 +43,12 @@ Public Class StartWindow
             End
         End Try
 
-        TmpBool = False
+        panelsLoaded = False
 
         Dim _PanelName As String
 
         ' Repeats until one read succeeds. The panels are opened after the loop, from that read.
-        While TmpBool = False
+        While panelsLoaded = False
             Try
                 Panels.Clear()
                 Dim xfile As String
@@ -76,7 +76,7 @@ Public Class StartWindow
                         End If
                     End While
                 End Using
-                TmpBool = True
+                panelsLoaded = True
                 IDLEZeit_Fehler = 0
             Catch ex As Exception
                 'XML lesen misslungen

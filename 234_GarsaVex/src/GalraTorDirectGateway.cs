@@ -58,9 +58,7 @@ namespace GarsaVex
         /// </summary>
         public bool ProcessTelegram(OblerioTcpData oblerioTcpData)
         {
-            bool hasChanged = false;
-
-            return hasChanged;
+            return false;
         }
     }
 }

@@ -87,9 +87,9 @@ namespace EibDevice.DPT
             Array.Reverse(bytes);
             // Example: bus bytes 00 00 01 2C become 2C 01 00 00, giving 300.
             uint num = BitConverter.ToUInt32(bytes, 0);
-            if (!TestMinMax((object)num))
+            if (!TestMinMax(num))
                 throw new EibDptException("value is outside of the range:  raw(" + num + ")  type: " + this);
-            return (object)num;
+            return num;
         }
 
         public override EibData ToRawData(object data)
@@ -105,7 +105,7 @@ namespace EibDevice.DPT
                     throw new EibDptException("data type is not uint:  raw(" + data + ")  type: " + this);
             }
 
-            if (!TestMinMax((object)num))
+            if (!TestMinMax(num))
                 throw new EibDptException("data is not in 0-4294967295:  raw(" + data + ")  type: " + this);
             // Writes the most significant byte first, the reverse of the decode path; 300 becomes
             // 00 00 01 2C.

@@ -86,7 +86,7 @@ namespace EibDevice.DPT
             // With no zero byte, all the bytes are decoded as text.
             startIndex = startIndex >= 0 ? startIndex : rawData.DataBytes.Length;
             // Bytes above 127 do not map to ASCII and come back as '?'.
-            return (object)Encoding.ASCII.GetString(rawData.DataBytes, 0, startIndex);
+            return Encoding.ASCII.GetString(rawData.DataBytes, 0, startIndex);
         }
 
         public override EibData ToRawData(object data)

@@ -200,7 +200,7 @@ namespace EibDevice.DPT
         {
             // The limit exceeds what one byte can hold, and since this class inherits the base
             // conversion without scaling, raw bytes are returned as 0 to 255 and never reach 360.
-            get { return (int)360; }
+            get { return 360; }
         }
 
         public override string Unit

@@ -1200,31 +1200,31 @@ namespace HouseBaseData.Actors
                 this.Tube.HasFileChanged("ParMute", ".txt");
                 this.Tube.HasFileChanged("PlayCommand", ".txt");
 
-                int num1 = this.Tube.ParVolume;
-                if (this.Volume != num1)
+                int tubeVolume = this.Tube.ParVolume;
+                if (this.Volume != tubeVolume)
                 {
-                    this.Volume = num1;
+                    this.Volume = tubeVolume;
                     this._hasVolumeChanged = true;
                 }
 
-                bool num2 = this.Tube.IsMuted;
-                if (this.Mute != num2)
+                bool tubeMuted = this.Tube.IsMuted;
+                if (this.Mute != tubeMuted)
                 {
-                    this.Mute = num2;
+                    this.Mute = tubeMuted;
                     this._hasMuteChanged = true;
                 }
 
-                bool num3 = this.Tube.Shuffle;
-                if (num3 != this.Shuffle)
+                bool tubeShuffle = this.Tube.Shuffle;
+                if (tubeShuffle != this.Shuffle)
                 {
-                    this.Shuffle = num3;
+                    this.Shuffle = tubeShuffle;
                     this._hasShuffleChanged = true;
                 }
 
-                bool num4 = this.Tube.Repeat;
-                if (num4 != this.Repeat)
+                bool tubeRepeat = this.Tube.Repeat;
+                if (tubeRepeat != this.Repeat)
                 {
-                    this.Repeat = num4;
+                    this.Repeat = tubeRepeat;
                     this._hasRepeatChanged = true;
                 }
 

@@ -1043,8 +1043,7 @@ namespace HouseBaseData.Controls
             // recorded position.
             if (!isBuilded)
                 sortedTimes.Insert(lastInserIndex, currentTime);
-            var result = sortedTimes;
-            return result;
+            return sortedTimes;
         }
 
         public class HbTimeSwitchMemory

@@ -33,18 +33,18 @@ namespace EmbeddedAssemblies {
         }
         
         [MethodImpl(MethodImplOptions.NoInlining)]
-        private System.Reflection.Assembly OnAssemblyResolve(object o, ResolveEventArgs q) {
+        private System.Reflection.Assembly OnAssemblyResolve(object sender, ResolveEventArgs args) {
             // The cache is created lazily on the first resolve request, not in the constructor.
             if ((this.loadedAssemblies == null)) {
                 this.loadedAssemblies = new System.Collections.Hashtable();
             }
             // A name already cached skips the resource lookup entirely and falls through to the
             // cache read below.
-            if ((this.loadedAssemblies[this.GetSimpleName(q.Name.Trim())] == null)) {
+            if ((this.loadedAssemblies[this.GetSimpleName(args.Name.Trim())] == null)) {
                 try {
                     System.Security.Cryptography.RSACryptoServiceProvider.UseMachineKeyStore = true;
                     System.Security.Cryptography.MD5 md5 = new System.Security.Cryptography.MD5CryptoServiceProvider();
-                    byte[] nameBytes = System.Text.Encoding.Unicode.GetBytes(this.GetSimpleName(q.Name.Trim()));
+                    byte[] nameBytes = System.Text.Encoding.Unicode.GetBytes(this.GetSimpleName(args.Name.Trim()));
                     // The resource name is a fixed prefix plus the Base64 MD5 of the simple name
                     // encoded as UTF-16, so version, culture and key token never affect the
                     // lookup.
@@ -78,7 +78,7 @@ namespace EmbeddedAssemblies {
             string hashKey = "";
             System.Reflection.Assembly assembly = null;
             try {
-                assemblyName = q.Name.Trim();
+                assemblyName = args.Name.Trim();
                 hashKey = this.GetSimpleName(assemblyName);
                 if ((this.loadedAssemblies[hashKey] != null)) {
                     assembly = ((System.Reflection.Assembly)(this.loadedAssemblies[hashKey]));
@@ -90,13 +90,13 @@ namespace EmbeddedAssemblies {
         }
         
         [MethodImpl(MethodImplOptions.NoInlining)]
-        private string GetSimpleName(string o) {
-            string q = o.Trim();
-            int index = q.IndexOf(',');
+        private string GetSimpleName(string name) {
+            string simpleName = name.Trim();
+            int index = simpleName.IndexOf(',');
             if ((index >= 0)) {
-                q = q.Substring(0, index);
+                simpleName = simpleName.Substring(0, index);
             }
-            return q;
+            return simpleName;
         }
     }
 }

@@ -97,7 +97,7 @@ namespace Interface_EnOcean.DataStructure
                     if (speed > 250)
                         rampTime = 0;
                     else
-                        rampTime = (int)((((250.0 - speed)) / 250.0) * ((double)127.0) + 1.0);
+                        rampTime = (int)((((250.0 - speed)) / 250.0) * 127.0 + 1.0);
                     tels.Add(EnOceanSTM4ByteSensor.CreateTransmitDimmingTelegram(address, dimValue, rampTime)); // valid ranges 1-127 but it turned out that 0 can be used too and disables ramping
                     break;
             }            

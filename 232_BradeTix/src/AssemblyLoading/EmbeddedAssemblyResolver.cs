@@ -56,12 +56,12 @@ namespace AssemblyLoading
                 try
                 {
                     RSACryptoServiceProvider.UseMachineKeyStore = true;
-                    MD5 mD = new MD5CryptoServiceProvider();
+                    MD5 md5 = new MD5CryptoServiceProvider();
                     byte[] bytes = System.Text.Encoding.Unicode.GetBytes(GetShortName(args.Name.Trim()));
                     // The resource name is a fixed prefix plus the Base64 MD5 of the short name's
                     // UTF-16 bytes, so the packed resource must be named the same way.
-                    string text = StringProtection.StringDecryptor.GetString(4512) + System.Convert.ToBase64String(mD.ComputeHash(bytes));
-                    System.IO.Stream manifestResourceStream = typeof(EmbeddedAssemblyResolver).Assembly.GetManifestResourceStream(text);
+                    string resourceName = StringProtection.StringDecryptor.GetString(4512) + System.Convert.ToBase64String(md5.ComputeHash(bytes));
+                    System.IO.Stream manifestResourceStream = typeof(EmbeddedAssemblyResolver).Assembly.GetManifestResourceStream(resourceName);
 
                     if (manifestResourceStream != null)
                     {
@@ -86,16 +86,16 @@ namespace AssemblyLoading
                 {
                 }
             }
-            string text2 = "";
-            string text3 = "";
+            string requestedName = "";
+            string shortName = "";
             System.Reflection.Assembly result = null;
             try
             {
-                text2 = args.Name.Trim();
-                text3 = GetShortName(text2);
-                if (this.loadedAssemblies[text3] != null)
+                requestedName = args.Name.Trim();
+                shortName = GetShortName(requestedName);
+                if (this.loadedAssemblies[shortName] != null)
                 {
-                    result = (System.Reflection.Assembly)this.loadedAssemblies[text3];
+                    result = (System.Reflection.Assembly)this.loadedAssemblies[shortName];
                 }
             }
             catch { }
@@ -107,13 +107,13 @@ namespace AssemblyLoading
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private string GetShortName(string name)
         {
-            string text = name.Trim();
-            int num = text.IndexOf(',');
-            if (num >= 0)
+            string shortName = name.Trim();
+            int commaIndex = shortName.IndexOf(',');
+            if (commaIndex >= 0)
             {
-                text = text.Substring(0, num);
+                shortName = shortName.Substring(0, commaIndex);
             }
-            return text;
+            return shortName;
         }
     }
 }

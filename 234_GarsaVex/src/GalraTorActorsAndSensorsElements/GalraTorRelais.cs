@@ -289,22 +289,22 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
 
             var result = new List<GalraTorRelais>();
             var deviceList = HouseBaseData.Actors.HBRelais.FindAll(hbRoot.HouseBasePath);
-            foreach (var hbRtsC in deviceList)
+            foreach (var device in deviceList)
             {
                 // check if device is correct
-                if (!GalraTorHelper.CheckInterfaceAndDeviceAddress(interfaceName, deviceAddress, hbRtsC))
+                if (!GalraTorHelper.CheckInterfaceAndDeviceAddress(interfaceName, deviceAddress, device))
                     continue;
 
                 // The 750-530 subclass is picked by a type suffix or the zero-config relay type;
                 // every other relay gets the base class.
-                if (hbRtsC.Type.EndsWith(GalraTorRelais_750_530.ELEMENT_TYPE, StringComparison.CurrentCultureIgnoreCase) ||
-                    string.Equals(hbRtsC.Type, "OblerioZeroConfig.Relais", StringComparison.CurrentCultureIgnoreCase))
+                if (device.Type.EndsWith(GalraTorRelais_750_530.ELEMENT_TYPE, StringComparison.CurrentCultureIgnoreCase) ||
+                    string.Equals(device.Type, "OblerioZeroConfig.Relais", StringComparison.CurrentCultureIgnoreCase))
                 {
-                    result.Add(new GalraTorRelais_750_530(hbRtsC.HouseBasePath));
+                    result.Add(new GalraTorRelais_750_530(device.HouseBasePath));
                 }
                 else
                 {
-                    result.Add(new GalraTorRelais(hbRtsC.HouseBasePath));
+                    result.Add(new GalraTorRelais(device.HouseBasePath));
                 }
             }
 

@@ -275,26 +275,26 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements
 
             var result = new List<GalraTorSwitch>();
             var deviceList = HouseBaseData.Sensors.HBSwitch.FindAll(hbRoot.HouseBasePath);
-            foreach (var hbRtsC in deviceList)
+            foreach (var device in deviceList)
             {
                 // check if device is correct
-                if (!GalraTorHelper.CheckInterfaceAndDeviceAddress(interfaceName, deviceAddress, hbRtsC))
+                if (!GalraTorHelper.CheckInterfaceAndDeviceAddress(interfaceName, deviceAddress, device))
                     continue;
 
                 // Checked in order: 750-1405 or zero-config switches first, then the suffix for
                 // the switch variant, and the plain switch as the fallback.
-                if (hbRtsC.Type.EndsWith(GalraTorSwitch_750_1405.ELEMENT_TYPE, StringComparison.CurrentCultureIgnoreCase) ||
-                    String.Equals(hbRtsC.Type, "OblerioZeroConfig.Switch", StringComparison.CurrentCultureIgnoreCase))
+                if (device.Type.EndsWith(GalraTorSwitch_750_1405.ELEMENT_TYPE, StringComparison.CurrentCultureIgnoreCase) ||
+                    String.Equals(device.Type, "OblerioZeroConfig.Switch", StringComparison.CurrentCultureIgnoreCase))
                 {
-                    result.Add(new GalraTorSwitch_750_1405(hbRtsC.HouseBasePath));
+                    result.Add(new GalraTorSwitch_750_1405(device.HouseBasePath));
                 }
-                else if (hbRtsC.Type.EndsWith(GalraTorSwitch_Garmefen.ELEMENT_TYPE, StringComparison.CurrentCultureIgnoreCase))
+                else if (device.Type.EndsWith(GalraTorSwitch_Garmefen.ELEMENT_TYPE, StringComparison.CurrentCultureIgnoreCase))
                 {
-                    result.Add(new GalraTorSwitch_Garmefen(hbRtsC.HouseBasePath));
+                    result.Add(new GalraTorSwitch_Garmefen(device.HouseBasePath));
                 }
                 else
                 {
-                    result.Add(new GalraTorSwitch(hbRtsC.HouseBasePath));
+                    result.Add(new GalraTorSwitch(device.HouseBasePath));
                 }
             }
 

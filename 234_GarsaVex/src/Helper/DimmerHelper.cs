@@ -267,7 +267,8 @@ namespace GarsaVex.Helper
             {
                 wert = _yCurvePointsMulti[Index];
             }
-            // 2.0.0.7-01 #4388: Zwischenrechungsergebnisse falsch, da keine uint - uint = int, nur uint vorhanden, deshalb muß zuerst addiert werden (alles positiv) 
+            // The products are formed as long: in uint, a difference below zero would wrap around
+            // instead of going negative.
             long a = (long)_xCurvePointsMulti[Index - 1] * wert;
             long b = (long)_xCurvePointsMulti[Index - 1] * _yCurvePointsMulti[Index];
             long Ob = a - b;

@@ -396,8 +396,7 @@ namespace Knx.EibnetIp.Types
 
             public override CoreResult Initialize(ref ArrayList Packet)
             {
-                CoreResult eResult = CoreResult.CoreResultNoError;
-                return eResult;
+                return CoreResult.CoreResultNoError;
             }
 
             /// <summary>
@@ -405,8 +404,7 @@ namespace Knx.EibnetIp.Types
             /// </summary>
             public override int GetSize(int nDerivedTotalSize)
             {
-                int nResult = nDerivedTotalSize;
-                return nResult;
+                return nDerivedTotalSize;
             }
             #endregion
             #endregion
@@ -467,14 +465,12 @@ namespace Knx.EibnetIp.Types
 
             public override CoreResult Initialize(ref ArrayList Packet)
             {
-                CoreResult eResult = CoreResult.CoreResultNoError;
-                return eResult;
+                return CoreResult.CoreResultNoError;
             }
 
             public override int GetSize(int nDerivedTotalSize)
             {
-                int nResult = nDerivedTotalSize;
-                return nResult;
+                return nDerivedTotalSize;
             }
             #endregion
             #endregion

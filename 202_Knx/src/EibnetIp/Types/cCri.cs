@@ -50,9 +50,7 @@ namespace Knx.EibnetIp.Types
 		/// </summary>
 		public override CoreResult Initialize(ref ArrayList Packet)
 		{
-			CoreResult eResult = CoreResult.CoreResultNoError;
-
-			return eResult;
+			return CoreResult.CoreResultNoError;
 		}
 
 

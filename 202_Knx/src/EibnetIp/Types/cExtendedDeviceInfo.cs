@@ -68,9 +68,7 @@ namespace Knx.EibnetIp.Types
 		public override CoreResult Initialize(ref ArrayList Packet)
 		{
 			// Nothing is parsed, so the packet is not advanced for this block.
-			CoreResult eResult = CoreResult.CoreResultNoError;
-			
-			return eResult;
+			return CoreResult.CoreResultNoError;
 		}
 
 		public override int GetSize(int nDerivedTotalSize)

@@ -58,9 +58,7 @@ namespace Knx.EibnetIp.Types
 		/// </summary>
 		public override int GetSize(int nDerivedTotalSize)
 		{
-			int iStructureLength = 1;
-
-			return iStructureLength;
+			return 1;
 		}
 
 

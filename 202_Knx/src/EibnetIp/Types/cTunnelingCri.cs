@@ -84,9 +84,7 @@ namespace Knx.EibnetIp.Types
 		/// <returns>Operation-Result.</returns>
 		public override CoreResult Initialize(ref ArrayList Packet)
 		{
-			CoreResult eResult = CoreResult.CoreResultNoError;
-
-			return eResult;
+			return CoreResult.CoreResultNoError;
 		}
 
 

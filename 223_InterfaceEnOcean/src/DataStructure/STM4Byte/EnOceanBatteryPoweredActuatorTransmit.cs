@@ -14,8 +14,7 @@ namespace Interface_EnOcean.DataStructure.STM4Byte
         /// </summary>
         public int GetCurrentValue()
         {
-            int currentValue = DataByte3;
-            return currentValue;
+            return DataByte3;
         }
         // gibt zurück, ob die Batterie innerhalb der nächsten Tage ausgetauscht werden soll
         public bool ChangeBatteryNextDays

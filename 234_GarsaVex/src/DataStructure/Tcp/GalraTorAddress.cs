@@ -606,8 +606,8 @@ namespace GarsaVex.DataStructure.Tcp
 
         public override bool Equals(object other)
         {
-            var wa2LsqIpAddress = other as GalraTorAddress;
-            if ((object) wa2LsqIpAddress != null) return Equals(wa2LsqIpAddress);
+            var otherAddress = other as GalraTorAddress;
+            if ((object) otherAddress != null) return Equals(otherAddress);
             return false;
         }
 

@@ -4,9 +4,8 @@ using VIDEOCAPXLib;
 
 namespace AxVIDEOCAPXLib {
 
-    // The event side of the AxVideoCapX wrapper, which the part lacks: the event classes and
-    // handler types of the events that carry values, and the sink the control calls, which
-    // raises them on the wrapper.
+    // The event side of the AxVideoCapX wrapper: the event classes and handler types of the
+    // events that carry values, and the sink the control calls, which raises them on the wrapper.
 
     public delegate void _DVideoCapXEvents_ConnectionRequestEventHandler(object sender, _DVideoCapXEvents_ConnectionRequestEvent e);
 

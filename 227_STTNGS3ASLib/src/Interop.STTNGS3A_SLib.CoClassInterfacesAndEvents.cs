@@ -14,10 +14,9 @@ namespace STTNGS3A_SLib
 {
     using System.Runtime.InteropServices;
 
-    // Declarations of the STTNGS3A suite type library that this part lacks, as far as its own
-    // classes use them: the CoClass interfaces, the tone and phone-security interfaces, the managed
-    // events of the notify connection points, and MediaType, whose values are unknown (declared
-    // empty).
+    // Declarations of the STTNGS3A suite type library, as far as this library's own classes use
+    // them: the CoClass interfaces, the tone and phone-security interfaces, the managed events of
+    // the notify connection points, and MediaType, whose values are unknown (declared empty).
 
     /// <summary>
     /// CoClass interface of the phone information suite.
