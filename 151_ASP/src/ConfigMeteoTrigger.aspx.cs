@@ -39,26 +39,26 @@ public partial class Panels_Computer_Assistants_SetMeteo_ConfigMeteoTrigger : Vi
         {
             SetUpValueTypeDropdown(_meteo.ValueType);
             DescTrigger.Text = _trigger.Description;
-            int temp = _trigger.DelayTime;
+            int delayTime = _trigger.DelayTime;
             bool isMinute = false;
-            if (temp > 60)
+            if (delayTime > 60)
             {
                 isMinute = true;
                 // The division is integer division, so seconds are cut down to whole minutes: 90 s
                 // shows as "1m" and 150 s as "2m". A value of exactly 60 stays in seconds and
                 // matches the "60" entry.
-                temp = (int)Math.Round((double)(temp / 60), MidpointRounding.AwayFromZero);
+                delayTime = (int)Math.Round((double)(delayTime / 60), MidpointRounding.AwayFromZero);
             }
-            DelayTimeChooser.SetSelected(temp + (isMinute ? "m" : ""));
+            DelayTimeChooser.SetSelected(delayTime + (isMinute ? "m" : ""));
             DelayTimeChooser.HandleBindingAndPostBackForMe = true;
-            int temp2 = _trigger.BlockTime;
+            int blockTime = _trigger.BlockTime;
             bool isMinute2 = false;
-            if (temp2 > 60)
+            if (blockTime > 60)
             {
                 isMinute2 = true;
-                temp2 = (int)Math.Round((double)(temp2 / 60), MidpointRounding.AwayFromZero);
+                blockTime = (int)Math.Round((double)(blockTime / 60), MidpointRounding.AwayFromZero);
             }
-            BlockTimeChooser.SetSelected(temp2 + (isMinute2 ? "m" : ""));
+            BlockTimeChooser.SetSelected(blockTime + (isMinute2 ? "m" : ""));
             BlockTimeChooser.HandleBindingAndPostBackForMe = true;
 
             PrgMain.ProgramTextBox.Text = _trigger.Prg;
@@ -83,16 +83,16 @@ public partial class Panels_Computer_Assistants_SetMeteo_ConfigMeteoTrigger : Vi
     {
         _trigger.Description = DescTrigger.Text;
 
-        int temp;
+        int delayTime;
         // An unparsable selection leaves the stored delay unchanged.
-        if (GetValueOfChooser(DelayTimeChooser.GetSelectedElement(), out temp))
+        if (GetValueOfChooser(DelayTimeChooser.GetSelectedElement(), out delayTime))
         {
-            _trigger.DelayTime = temp;
+            _trigger.DelayTime = delayTime;
         }
-        int temp2;
-        if (GetValueOfChooser(BlockTimeChooser.GetSelectedElement(), out temp2))
+        int blockTime;
+        if (GetValueOfChooser(BlockTimeChooser.GetSelectedElement(), out blockTime))
         {
-            _trigger.BlockTime = temp2;
+            _trigger.BlockTime = blockTime;
         }
         _trigger.Prg = PrgMain.ProgramTextBox.Text;
         _trigger.Rule = PrgRule.ProgramTextBox.Text;
@@ -117,14 +117,14 @@ public partial class Panels_Computer_Assistants_SetMeteo_ConfigMeteoTrigger : Vi
             isMinutes = true;
             val = val.Replace("m", ""); // lets aim for clean numbers so we remove the type info;
         }
-        int temp;
-        if (int.TryParse(val, out temp))
+        int number;
+        if (int.TryParse(val, out number))
         {
             if (isMinutes)
             {
-                temp = temp * 60;
+                number = number * 60;
             }
-            calculatedInSeconds = temp;
+            calculatedInSeconds = number;
             return true;
         }
         return false;
@@ -159,11 +159,10 @@ public partial class Panels_Computer_Assistants_SetMeteo_ConfigMeteoTrigger : Vi
         }
         for (int i = 5; i <= 60; i += 5)
         {
-            int temp = i;
             UserControls_AnimatedListElements.ControlELement ele = new UserControls_AnimatedListElements.ControlELement()
             {
-                Text = temp + Resources.Resource.CHOICE_MINUTE_SHORT,
-                ControlID = temp + "m",
+                Text = i + Resources.Resource.CHOICE_MINUTE_SHORT,
+                ControlID = i + "m",
             };
             e.Add(ele);
         }

@@ -107,9 +107,7 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoGraph : System.Web
 
     protected override object SaveViewState()
     {
-        object baseView = base.SaveViewState();
-
-        return baseView;
+        return base.SaveViewState();
     }
 
 }
