@@ -54,16 +54,16 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : System.Web.U
             // "/app/Config/ConfigMediaTube.aspx" gives "/app". A path with only one slash makes
             // the second LastIndexOf return -1 and Substring throw.
             int sp = absPath.LastIndexOf("/");
-            string xxx = absPath.Substring(0, sp);
-            string yyy = xxx.Substring(0, xxx.LastIndexOf("/"));
+            string folderPath = absPath.Substring(0, sp);
+            string appPath = folderPath.Substring(0, folderPath.LastIndexOf("/"));
             // For matching host names the address uses the name returned by DNS resolution in
             // place of the typed host. A lookup failure throws here and stops the page load.
             if (this.IsMachine(host))
             {
-                strClientPlaylistImportUri = proto + Dns.GetHostEntry(host).HostName + yyy + "/UploadFromComputerWin.aspx";
+                strClientPlaylistImportUri = proto + Dns.GetHostEntry(host).HostName + appPath + "/UploadFromComputerWin.aspx";
             }
             else
-                strClientPlaylistImportUri = proto + host + yyy + "/UploadFromComputerWin.aspx";
+                strClientPlaylistImportUri = proto + host + appPath + "/UploadFromComputerWin.aspx";
 
             // The upload address is always rebuilt from the current request rather than read from
             // the saved settings.
