@@ -459,10 +459,10 @@ public partial class Panels_Computer_Assistants_PanelData_PanelConfig : System.W
             if (this.TextBoxAutoBootMaxCpu.Text.Trim() != "")
             {
                 // Non-numeric or overflowing text throws here and is reported by the catch below.
-                int m = Convert.ToInt32(this.TextBoxAutoBootMaxCpu.Text);
+                int maxCpuPercent = Convert.ToInt32(this.TextBoxAutoBootMaxCpu.Text);
                 // Accepted range is 0 to 100 inclusive. For example, 100 is stored and 101 is an
                 // error.
-                if (m < 0 || m > 100) throw new Exception("El valor debe estar entre 0 y 100");
+                if (maxCpuPercent < 0 || maxCpuPercent > 100) throw new Exception("El valor debe estar entre 0 y 100");
                 // Each FirstOrDefault on this path throws a NullReferenceException if no behavior
                 // matches the current id.
                 if (this.m_X_configuration.X_register_by_status.
@@ -471,13 +471,13 @@ public partial class Panels_Computer_Assistants_PanelData_PanelConfig : System.W
                 {
                     this.m_X_configuration.X_register_by_status.
                     Elements(DB.SetAttributeId("ma_behavior", m_ma_behavior)).
-                    FirstOrDefault().Element("X_auto_boot").SetAttributeValue("max_cpu_percent", m);
+                    FirstOrDefault().Element("X_auto_boot").SetAttributeValue("max_cpu_percent", maxCpuPercent);
                 }
                 else
                 {
                     this.m_X_configuration.X_register_by_status.
                         Elements(DB.SetAttributeId("ma_behavior", m_ma_behavior)).
-                        FirstOrDefault().Element("X_auto_boot").Attribute("max_cpu_percent").Value = m.ToString();
+                        FirstOrDefault().Element("X_auto_boot").Attribute("max_cpu_percent").Value = maxCpuPercent.ToString();
                 }
             }
             else
@@ -500,8 +500,8 @@ public partial class Panels_Computer_Assistants_PanelData_PanelConfig : System.W
             // to parse are errors.
             if (this.TextBoxAutoBootMaxMemo.Text.Trim() != "")
             {
-                int m = Convert.ToInt32(this.TextBoxAutoBootMaxMemo.Text);
-                if (m < 0) throw new Exception("El valor la memoria no puede ser negativo");
+                int maxMemo = Convert.ToInt32(this.TextBoxAutoBootMaxMemo.Text);
+                if (maxMemo < 0) throw new Exception("El valor la memoria no puede ser negativo");
                
                 if (this.m_X_configuration.X_register_by_status.
                      Elements(DB.SetAttributeId("ma_behavior", m_ma_behavior)).
@@ -509,13 +509,13 @@ public partial class Panels_Computer_Assistants_PanelData_PanelConfig : System.W
                 {
                     this.m_X_configuration.X_register_by_status.
                     Elements(DB.SetAttributeId("ma_behavior", m_ma_behavior)).
-                    FirstOrDefault().Element("X_auto_boot").SetAttributeValue("max_memo", m);
+                    FirstOrDefault().Element("X_auto_boot").SetAttributeValue("max_memo", maxMemo);
                 }
                 else
                 {
                     this.m_X_configuration.X_register_by_status.
                         Elements(DB.SetAttributeId("ma_behavior", m_ma_behavior)).
-                        FirstOrDefault().Element("X_auto_boot").Attribute("max_memo").Value = m.ToString();
+                        FirstOrDefault().Element("X_auto_boot").Attribute("max_memo").Value = maxMemo.ToString();
                 }
                 
             }
