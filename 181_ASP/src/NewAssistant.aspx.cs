@@ -428,15 +428,15 @@ public class Panels_Computer_FunctionWizards_NewAssistant : Visi2PageBase, IRequ
                 ReadOnly = true,
                 Wrap = false
             };
-            string[] strArray = this.InputMultiline.Text.Split(new string[1] { "\n" }, StringSplitOptions.None);
-            int num = 0;
-            string str = string.Empty;
-            foreach (string str2 in strArray)
-                str = str + ++num + (num < 10 ? " : " : ": ") + str2 + (str2.EndsWith("\n") || str2.EndsWith("\r") ? string.Empty : Environment.NewLine);
-            errorConsole.Text = str;
+            string[] scriptLines = this.InputMultiline.Text.Split(new string[1] { "\n" }, StringSplitOptions.None);
+            int lineNumber = 0;
+            string numberedScript = string.Empty;
+            foreach (string line in scriptLines)
+                numberedScript = numberedScript + ++lineNumber + (lineNumber < 10 ? " : " : ": ") + line + (line.EndsWith("\n") || line.EndsWith("\r") ? string.Empty : Environment.NewLine);
+            errorConsole.Text = numberedScript;
             try
             {
-                _ = strArray[tuple.Item2 + 1];
+                _ = scriptLines[tuple.Item2 + 1];
             }
             catch (Exception)
             {
@@ -458,7 +458,7 @@ public class Panels_Computer_FunctionWizards_NewAssistant : Visi2PageBase, IRequ
             errorContainer.Controls.Add(label);
 
             PlaceHolderControls.Controls.Add(errorContainer);
-            PlaceHolderControls.Controls.Add((Control)errorConsole);
+            PlaceHolderControls.Controls.Add(errorConsole);
             this.LastAdd.Visible = false;
             this.FunctionPicker.Visible = false;
             this.ReturnFunctionPicker.Visible = false;
