@@ -99,11 +99,11 @@ public partial class UserControls_Config_ConfigTabPosition : System.Web.UI.UserC
     if (File.Exists(filePath))
     {
       string link = "/Visi2/_Library/File.aspx?File=" + Visi2Helper. UrlEncode(filePath);
-      string text2 = Resources.Resource.DOWNLOAD_FILE + " " + Path.GetFileName(filePath);
+      string linkText = Resources.Resource.DOWNLOAD_FILE + " " + Path.GetFileName(filePath);
 
       HyperLink hl = new HyperLink();
       hl.NavigateUrl = link;
-      hl.Text = text2;
+      hl.Text = linkText;
       hl.Target = "_blank";
       hl.Attributes["style"] = "font-family: Roboto;font-size:normal";
 
