@@ -135,9 +135,9 @@ public class Panels_Mobile_Assistants_WakeUpConfig : Visi2PageBase, System.Web.S
                     ListBoxFavorites.Items.Add(new System.Web.UI.WebControls.ListItem(item.Text, item.Value));
                 }
             }
-            System.Web.UI.WebControls.ListItem item2 = ListBoxFavorites.Items.FindByValue(_hbNode.Favorite);
-            if (item2 != null) {
-                item2.Selected = true;
+            System.Web.UI.WebControls.ListItem favoriteItem = ListBoxFavorites.Items.FindByValue(_hbNode.Favorite);
+            if (favoriteItem != null) {
+                favoriteItem.Selected = true;
             }
             DivSettingsFavorite.Visible = true;
         }
