@@ -389,8 +389,7 @@ public partial class Panels_Computer_Dashboard_Dashboard : Visi2PageBase
                         string ignore = ex.Message;
                         ignore = ignore ?? "";
                     }
-                    string result = writer.ToString();
-                    return result;
+                    return writer.ToString();
                 }
             }
 
@@ -465,8 +464,7 @@ public partial class Panels_Computer_Dashboard_Dashboard : Visi2PageBase
                     string ignore = ex.Message;
                     ignore = ignore ?? "";
                 }
-                string result = writer.ToString();
-                return result;
+                return writer.ToString();
             }
         }
 
