@@ -7,7 +7,7 @@ namespace ASP
     /// <summary>
     /// The master page class of ~/MasterPages/Config.master, which the configuration pages name as
     /// a type and which has neither markup nor a generated class in the tree: the plainest markup
-    /// for what its code-behind (125_ASP/src/App_Web_masterpages_config.master...cs) declares. The
+    /// for what its code-behind (125_ASP/src/Config.Master.cs) declares. The
     /// page's tabs go into ContentPlaceHolder, which stands in the content of the tab control
     /// ConfigTabs, so that control finds them; head and title take the page's head and title.
     /// Served precompiled.

@@ -1,6 +1,6 @@
 <%@ Page Language="C#" MasterPageFile="~/MasterPages/PopUpMain.master" AutoEventWireup="true" Inherits="Panels_Computer_InfoPanel_PopUpNewInfoPanel" %>
 <%@ Register Src="~/UserControls/Button.ascx" TagPrefix="uc" TagName="Button" %>
-<%-- Plainest markup for the code-behind 163_ASP/src/NewInfoPanel.2.aspx.cs (no markup in the tree). --%>
+<%-- Plainest markup for the code-behind 163_ASP/src/PopUpNewInfoPanel.aspx.cs (no markup in the tree). --%>
 <asp:Content ContentPlaceHolderID="title" runat="server"><asp:Label runat="server" Text="<%$ Resources:Resource, CONFIG_INFO_PANEL_TITLE %>" /></asp:Content>
 <asp:Content ContentPlaceHolderID="content" runat="server">
     <asp:TextBox ID="TextBoxName" runat="server" />
