@@ -4,7 +4,7 @@
 // registered". Only the members KnxInteropConnection calls.
 //
 // Not built in Knx.Falcon.Sdk.csproj: these members take the embedded Falcon types that
-// 216_InterfaceEIBConnection declares itself (EIBA/Interop/Falcon), so 216's project compiles
+// Interface_EIB_Connection declares itself (EIBA/Interop/Falcon), so 216's project compiles
 // this file along with its own.
 using System.Runtime.InteropServices;
 
