@@ -200,8 +200,7 @@ public partial class Panels_Computer_Assistants_ImportExport_CSVExport : Visi2Pa
     private string GetPath()
     {
         string sPath = Visi2Helper.HouseBasePath + "emulation\\computerdb_documents\\HouseData\\" + Request.QueryString["File-Sub-Path"] + "\\[" + Request.QueryString["House-Nr"];
-        string sBase = System.IO.Path.GetFullPath(Visi2Helper.HouseBasePath + "emulation\\computerdb_documents\\HouseData\\");
-        if (!System.IO.Path.GetFullPath(sPath).StartsWith(sBase, StringComparison.OrdinalIgnoreCase))
+        if (!Visi2Helper.IsPathWithin(sPath, Visi2Helper.HouseBasePath + "emulation\\computerdb_documents\\HouseData\\"))
         {
             return null;
         }
