@@ -43,9 +43,9 @@ public partial class Panels_Computer_Assistants_Interface_Interfaces : System.We
             ViewState.Clear();
 
             HouseBaseManagerStartStop.ApplicationType = "HouseBaseManager";
-
-            RefreshTable();
         }
+
+        RefreshTable();
     }
 
     /// <summary>
