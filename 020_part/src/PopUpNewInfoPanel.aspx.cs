@@ -34,11 +34,24 @@ public class Panels_Computer_InfoPanel_PopUpNewInfoPanel : Visi2PageBase
         // The base gets exactly one trailing separator, so a sibling such as "InfoPanelsX" cannot
         // pass the StartsWith test.
         string basePath = Path.GetFullPath( baseFolder ).TrimEnd( Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar ) + Path.DirectorySeparatorChar;
-        string fullPath = Path.GetFullPath( Path.Combine( baseFolder, name ) );
-        // Requiring a strictly longer path rejects an empty name or ".", which resolve to the
-        // infopanels folder itself; the prefix check rejects "..\x" or rooted names that resolve
-        // outside it.
-        return fullPath.Length > basePath.Length && fullPath.StartsWith( basePath, StringComparison.OrdinalIgnoreCase );
+        try
+        {
+            string fullPath = Path.GetFullPath( Path.Combine( baseFolder, name ) );
+            // Requiring a strictly longer path rejects an empty name or ".", which resolve to the
+            // infopanels folder itself; the prefix check rejects "..\x" or rooted names that resolve
+            // outside it.
+            return fullPath.Length > basePath.Length && fullPath.StartsWith( basePath, StringComparison.OrdinalIgnoreCase );
+        }
+        // A name with characters a path may not hold (on Windows e.g. ':', '|' or '<') makes the
+        // path calls throw; it is reported invalid as well.
+        catch ( ArgumentException )
+        {
+            return false;
+        }
+        catch ( NotSupportedException )
+        {
+            return false;
+        }
     }
     
     protected void ButtonSaveClicked( object sender, EventArgs e )

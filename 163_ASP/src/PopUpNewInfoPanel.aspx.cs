@@ -42,10 +42,23 @@ public class Panels_Computer_InfoPanel_PopUpNewInfoPanel : Visi2PageBase, System
         // test.
         var basePath = Path.GetFullPath(Path.Combine(Visi2Helper.HouseBasePath, "Panels", "PC_InfoWeb"))
             .TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar;
-        // For a rooted name, Path.Combine returns that name alone, and ".." segments are resolved
-        // here. Either way the result falls outside the base and is rejected.
-        var panelPath = Path.GetFullPath(Path.Combine(basePath, name));
-        return panelPath.StartsWith(basePath, StringComparison.OrdinalIgnoreCase);
+        try
+        {
+            // For a rooted name, Path.Combine returns that name alone, and ".." segments are resolved
+            // here. Either way the result falls outside the base and is rejected.
+            var panelPath = Path.GetFullPath(Path.Combine(basePath, name));
+            return panelPath.StartsWith(basePath, StringComparison.OrdinalIgnoreCase);
+        }
+        // A name with characters a path may not hold (on Windows e.g. ':', '|' or '<') makes the
+        // path calls throw; it is reported invalid as well.
+        catch (ArgumentException)
+        {
+            return false;
+        }
+        catch (NotSupportedException)
+        {
+            return false;
+        }
     }
 
     protected void ButtonSaveClicked(object sender, EventArgs e)
