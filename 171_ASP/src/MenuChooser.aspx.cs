@@ -210,18 +210,18 @@ public partial class mobile_Assistants_MenuChooser : Visi2PageBase
         var newRecipies = new List<Recipy>();
         //get the current season
         DateTime today = DateTime.Now;
-        // Summer is only the starting value; the three branches cover all twelve months, so
-        // currSeason ends as Winter (Nov–Feb), Spring (Mar–Jun) or Autumn (Jul–Oct).
+        // The months the three branches leave out (Jun–Aug) keep the starting value Summer; the
+        // others are Winter (Nov–Feb), Spring (Mar–May) or Autumn (Sep–Oct).
         Season currSeason = Season.Summer;
         if (today.Month == 11 || today.Month == 12 || today.Month == 1 || today.Month == 2)
         {
             currSeason = Season.Winter;
         }
-        else if (today.Month == 3 || today.Month == 4 || today.Month == 5 || today.Month == 6)
+        else if (today.Month == 3 || today.Month == 4 || today.Month == 5)
         {
             currSeason = Season.Spring;
         }
-        else if (today.Month == 7 || today.Month == 8 || today.Month == 9 || today.Month == 10)
+        else if (today.Month == 9 || today.Month == 10)
         {
             currSeason = Season.Autumn;
         }
