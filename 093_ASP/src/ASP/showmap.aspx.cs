@@ -808,13 +808,14 @@ namespace ASP
 "                );
 			}
 			// Index 3 is the single/double click toggle. It is shown only when the panel parameter
-			// reads exactly "ON"; any other value, including a missing one, hides it.
+			// ETOWN_SYMBOLS reads exactly "ON"; any other value, including a missing one (the second
+			// argument is only the default), hides it.
 			if ((visi2Helper.GetPanelParameter("ETOWN_SYMBOLS", "DDP") == "ON")) {
 				parameterContainer.Controls[3].RenderControl(@__w);
 				@__w.Write("\r\n                ");
 			}
-			// Index 4 is the zoom toggle. It follows the same exact "ON" rule, read from the same
-			// parameter group under its own key.
+			// Index 4 is the zoom toggle. It follows the same parameter and the same exact "ON"
+			// rule, so both toggles are shown or hidden together.
 			if ((visi2Helper.GetPanelParameter("ETOWN_SYMBOLS", "DBL") == "ON")) {
 				parameterContainer.Controls[4].RenderControl(@__w);
 				@__w.Write("\r\n                ");
