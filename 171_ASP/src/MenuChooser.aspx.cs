@@ -211,9 +211,9 @@ public partial class mobile_Assistants_MenuChooser : Visi2PageBase
         //get the current season
         DateTime today = DateTime.Now;
         // The months the three branches leave out (Jun–Aug) keep the starting value Summer; the
-        // others are Winter (Nov–Feb), Spring (Mar–May) or Autumn (Sep–Oct).
+        // others are Winter (Dec–Feb), Spring (Mar–May) or Autumn (Sep–Nov).
         Season currSeason = Season.Summer;
-        if (today.Month == 11 || today.Month == 12 || today.Month == 1 || today.Month == 2)
+        if (today.Month == 12 || today.Month == 1 || today.Month == 2)
         {
             currSeason = Season.Winter;
         }
@@ -221,7 +221,7 @@ public partial class mobile_Assistants_MenuChooser : Visi2PageBase
         {
             currSeason = Season.Spring;
         }
-        else if (today.Month == 9 || today.Month == 10)
+        else if (today.Month == 9 || today.Month == 10 || today.Month == 11)
         {
             currSeason = Season.Autumn;
         }
