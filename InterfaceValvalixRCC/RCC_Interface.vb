@@ -280,25 +280,25 @@ Public Class RCC_Interface
     End Sub
     Dim ByteCrossing As Integer
     Dim kTempTimeStamp As Date
+    Dim ByteArray(255) As Byte
+    Dim ChkError As Boolean
+    Dim TmpMsgLenght As UInt32
+    Dim msgSlaveAdress As ULong
+    Dim msgMasterAdress As ULong
+    Dim msgService As Byte
+    Dim msgReplyRequest As Boolean
+    Dim msgRequestSuccess As Boolean
+    Dim msgObjType As UInt32
+    Dim msgObjID As ULong
+    Dim msgPropertyID As UInt32
+    Dim msgPropertyValue() As Byte
     ''' <summary>
-    ''' Polling receiver and sender. Only ByteCrossing and kTempTimeStamp persist between ticks. The
-    ''' decoded fields and ByteArray are rebuilt on each call.
+    ''' Polling receiver and sender. The frame read so far (ByteCrossing, ByteArray and the decoded
+    ''' fields) and kTempTimeStamp persist between ticks, so a frame may arrive over several ticks.
     ''' </summary>
     Private Sub ProtoInTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProtoInTimer.Tick
         Dim i As Integer
         Dim arrivead As Byte
-        Dim ByteArray(255) As Byte
-        Dim ChkError As Boolean
-        Dim TmpMsgLenght As UInt32
-        Dim msgSlaveAdress As ULong
-        Dim msgMasterAdress As ULong
-        Dim msgService As Byte
-        Dim msgReplyRequest As Boolean
-        Dim msgRequestSuccess As Boolean
-        Dim msgObjType As UInt32
-        Dim msgObjID As ULong
-        Dim msgPropertyID As UInt32
-        Dim msgPropertyValue() As Byte
 
         Try
             ' Stopped while the tick runs and restarted in Finally, so an exception never stops

@@ -1,11 +1,13 @@
 Imports System.Reflection
+Imports System.Runtime.InteropServices
 Imports HouseBaseData.Actors
 Imports HouseBaseData.Sensors
 Imports InterfacesAndClasses
 Imports Interface_Valvalix_RCC
 
 ''' <summary>
-''' The panel as HomeBase Manager starts it on a data root of its own, with no RCC on the serial port.
+''' The panel as HomeBase Manager starts it on a data root of its own, with no RCC on the serial port
+''' unless a test plays one.
 ''' </summary>
 <Collection("X display")>
 Public Class PanelTests
@@ -56,6 +58,10 @@ Public Class PanelTests
     Private Shared Function Queued(ByVal Interf As RCC_Interface) As List(Of Byte())
         Dim Field = GetType(RCC_Interface).GetField("Bufferliste", BindingFlags.NonPublic Or BindingFlags.Instance)
         Return CType(Field.GetValue(Interf), ArrayList).Cast(Of Byte()).ToList()
+    End Function
+
+    <DllImport("libc")>
+    Private Shared Function symlink(ByVal Target As String, ByVal LinkPath As String) As Integer
     End Function
 
     Private Shared Sub PumpUntil(ByVal Done As Func(Of Boolean), ByVal Seconds As Double)
@@ -137,6 +143,34 @@ Public Class PanelTests
         Assert.Equal(3, Queued(Interf).Count)
         Assert.Equal(19.0F, Node.ProcValue)
         Assert.Equal(19.0F, Node.ActValue)
+    End Sub
+
+    <Fact>
+    Public Sub AReplyThatArrivesOverTwoTicksReachesItsModule()
+        Using Rcc As New PlayedSerialDevice()
+            ' The interface opens "COM" and the port setting, counted from the folder the tests run in.
+            Dim PortSetting = "RccTest" & Guid.NewGuid().ToString("N")
+            Dim Link = Path.Combine(Environment.CurrentDirectory, "COM" & PortSetting)
+            symlink(Rcc.PortName, Link)
+            Try
+                Node("RCC1", "General", PortSetting)
+                Dim Interf = StartPanel().Controls.OfType(Of RCC_Interface)().Single()
+                Dim Position = GetType(RCC_Interface).GetField("ByteCrossing", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+                ' Object 1001 of device 5 answers 21.5 (a float, length 14); the first 20 bytes
+                ' are read on one tick, the rest on a later one.
+                Dim Reply As Byte() = {&HAA, &H0, &H5, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &HE, &H0, &H12, &H43, &H1, &H1, &H2, &H0, &HE9, &H3, &H0, &H0, &H5, &H0, &H0, &H0, &HAC, &H41, &HE1, &H11}
+                Rcc.Write(Reply.Take(20).ToArray())
+                PumpUntil(Function() CInt(Position.GetValue(Interf)) = 20, 5)
+                Assert.Equal(20, CInt(Position.GetValue(Interf)))
+                Rcc.Write(Reply.Skip(20).ToArray())
+                PumpUntil(Function() CInt(Position.GetValue(Interf)) = 0, 5)
+
+                Assert.Equal(42.0F, New HBMeteo(Path.Combine(Root, "Meteo", "Outside")).ActValue)
+            Finally
+                File.Delete(Link)
+            End Try
+        End Using
     End Sub
 
 End Class
