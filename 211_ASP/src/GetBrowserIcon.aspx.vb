@@ -32,7 +32,8 @@ Public Class Panels_Computer_Assistants_HouseBaseBrowser_GetBrowserIcon
 
         Dim str As New MemoryStream
 
-        If System.IO.Directory.Exists(Path) Then
+        ' Only the data root and its folders are looked in.
+        If System.IO.Directory.Exists(Path) AndAlso Visi2Helper.IsPathWithin(System.IO.Path.Combine(Path, "$BrowserIcon.ICO"), Visi2Helper.HouseBasePath) Then
 
             If System.IO.File.Exists(Path & "\$BrowserIcon.ICO") Then
 
@@ -52,7 +53,7 @@ Public Class Panels_Computer_Assistants_HouseBaseBrowser_GetBrowserIcon
 
             Else
 
-                ' The parent folder; up to the file system's root, where GetDirectoryName gives Nothing.
+                ' The parent folder; up to the data root.
                 SendImage(System.IO.Path.GetDirectoryName(Path))
 
             End If

@@ -272,6 +272,18 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
         }
 
         [Fact]
+        public async Task NoIconIsSentFromAFolderOutsideTheDataRoot()
+        {
+            string outside = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "IconsOutside");
+            WriteIcon(outside);
+
+            HttpResponseMessage response = await _site.NewClient().GetAsync(Browser + "GetBrowserIcon.aspx?HBPath=" + WebUtility.UrlEncode(outside));
+
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+            Assert.Empty(await response.Content.ReadAsByteArrayAsync());
+        }
+
+        [Fact]
         public async Task BrowserVersionShowsTheBrowsersNameEncoded()
         {
             var request = new HttpRequestMessage(HttpMethod.Get, "Panels/Computer/Main/BrowserVersion.aspx");
