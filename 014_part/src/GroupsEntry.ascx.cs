@@ -136,7 +136,6 @@ public class Panels_Computer_Assistants_Groups_GroupsEntry : UserControl
         icon.Attributes["class"] = "CheckBoxButton";
 
         //Set up Onclick Method for changing groups
-        icon.Attributes["onclick"] = "ToggleEntryInGroup($(this))";
         if (SecurityHelper.HasRight(Assistants.Group,false,UserRightCategory.Edit))
         {
             icon.Attributes["onclick"] = "ToggleEntryInGroup($(this))";

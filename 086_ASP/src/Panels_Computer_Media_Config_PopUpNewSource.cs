@@ -29,6 +29,8 @@ public class Panels_Computer_Media_Config_PopUpNewSource : Visi2PageBase, System
     }
     
     protected void Page_Load(object sender, System.EventArgs e) {
+        // Security check
+        SecurityHelper.CheckRight(VisiRight.ADD_REMOVE_ITEM);
         if (!string.IsNullOrEmpty(this.Request.QueryString[RuntimeGuard.DecryptString(30422)])) {
             this.folderName = Visi2Helper.UrlDecode(this.Request.QueryString[RuntimeGuard.DecryptString(30444)]);
         }

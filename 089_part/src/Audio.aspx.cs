@@ -279,6 +279,10 @@ public partial class Panels_Computer_Media_Audio : Visi2PageBase, System.Web.Ses
         HBMediaTube mediaTube = HBMediaTube.Get((string)jTokenTube);
 
         string controlToLoad = jTokenData.ToString();
+        if (!Visi2Helper.IsPathWithin(HttpContext.Current.Server.MapPath(controlToLoad + ".ascx"), HttpContext.Current.Server.MapPath("~/Panels/Computer/Media")))
+        {
+            return "";
+        }
 
         string listHash = jTokenList == null ? "" : jTokenList.ToString();
         string type = jTokenType != null ? jTokenType.ToString() : "";

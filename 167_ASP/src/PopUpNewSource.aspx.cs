@@ -62,6 +62,7 @@ public partial class Panels_Computer_Media_Config_PopUpNewSource : Visi2PageBase
     /// <param name="e">The <see cref="System.EventArgs" /> instance containing the event data.</param>
     protected void Page_Load(object sender, EventArgs e)
     {
+        SecurityHelper.CheckRight("MediaAudio_Add", null);
         if (!string.IsNullOrEmpty(Request.QueryString["mediatube"]))
         {
             _mediaTube = Visi2Helper.UrlDecode(Request.QueryString["mediatube"]);

@@ -69,6 +69,14 @@ namespace ChallengerNET.Tests.Media
         }
 
         [Fact]
+        public async Task AControlOutsideTheMediaFolderIsNotLoaded()
+        {
+            string answer = await Call("LoadAudioControl", "{\"data\":\"~/UserControls/Config/ConfigRowEmptyControl\",\"tube\":\"Terrace\"}");
+
+            Assert.Equal("{\"d\":\"\"}", answer);
+        }
+
+        [Fact]
         public async Task ATubeThatIsNoCloudTubeIsSentToTheMediaPage()
         {
             HttpResponseMessage response = await _site.NewClient().GetAsync(Audio + "?mediatube=Living");

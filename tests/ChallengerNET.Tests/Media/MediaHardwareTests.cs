@@ -72,6 +72,24 @@ namespace ChallengerNET.Tests.Media
         }
 
         [Fact]
+        public async Task PopUpNewSourceIsRefusedWithoutTheAddRight()
+        {
+            // The terminal has level 0; the right is raised above it.
+            _site.WriteProperty("System/Security/UserRights", "MediaAudio_Add", "3");
+            try
+            {
+                HttpResponseMessage response = await _site.NewClient().GetAsync(Config + "PopUpNewSource.aspx?mediatube=Living&postbackid=x");
+
+                Assert.Equal(HttpStatusCode.Found, response.StatusCode);
+                Assert.EndsWith("Errors/GeneralError.aspx", response.Headers.Location.ToString());
+            }
+            finally
+            {
+                _site.DeleteProperty("System/Security/UserRights", "MediaAudio_Add");
+            }
+        }
+
+        [Fact]
         public async Task ASourcesMixerChosenInTheSecondSlotIsSavedOnTheSecondLine()
         {
             Directory.CreateDirectory(Path.Combine(_site.DataRoot, "Actors", "MediaMixers", "Den mixer", "Outputs", "Out1"));
