@@ -17,7 +17,8 @@ Partial Public Class Panels_Computer_Assistants_HouseBaseBrowser_GetBrowserIcon
 
         Dim strmInput As New MemoryStream()
 
-        If System.IO.File.Exists([File]) Then
+        ' Only pictures in the data root's folders are sent.
+        If System.IO.File.Exists([File]) AndAlso Visi2Helper.IsPathWithinHouseBasePath([File]) Then
             Dim imgInput As New Bitmap([File])
             If Height = 0 And Width = 0 Then
                 Width = imgInput.Width

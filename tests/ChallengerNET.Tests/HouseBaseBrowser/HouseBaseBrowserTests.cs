@@ -231,6 +231,20 @@ namespace ChallengerNET.Tests.HouseBaseBrowser
             Assert.Equal(new Size(40, 20), size);
         }
 
+        [Fact]
+        public async Task NoPictureIsSentFromOutsideTheDataRoot()
+        {
+            string outside = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "Photo.bmp");
+            using (var bitmap = new Bitmap(100, 50))
+            {
+                bitmap.Save(outside, ImageFormat.Bmp);
+            }
+
+            HttpResponseMessage response = await _site.NewClient().GetAsync(Browser + "GetPicture.aspx?File=" + WebUtility.UrlEncode(outside) + "&Width=50");
+
+            Assert.Empty(await response.Content.ReadAsByteArrayAsync());
+        }
+
         /// <summary>
         /// A 16x16 icon file (one 32-bit image) at the node, as $BrowserIcon.ICO.
         /// </summary>
