@@ -133,13 +133,13 @@ namespace EibDevice.EibActorsAndSensorsElements
                     return;
                 
                 LogAction($"Director change received [{AddressInput?.ToString()}] -> " + desiredProcValue);
-                this.ProcValue = desiredProcValue;
 
-                // Only a change of more than 0.1 updates ActValue and runs the script; ProcValue
-                // is stored on every telegram, so small jitter on the bus does not retrigger the
-                // program.
+                // Only a change of more than 0.1 updates ProcValue and ActValue and runs the
+                // script; smaller jitter on the bus is dropped, so it neither retriggers the
+                // program nor leaves a gap that CheckForChanges would send back to the bus.
                 if (Math.Abs(this.ActValue - desiredProcValue) > 0.1f)
                 {
+                    this.ProcValue = desiredProcValue;
                     this.ActValue = desiredProcValue;
                     ExecutePrg();
                 }

@@ -13,6 +13,7 @@ namespace EibDevice.Tests
     /// A gateway started from its interface folder, with the stand-in bus played by the test over
     /// UDP on 127.0.0.1.
     /// </summary>
+    [Collection("GlobalParameters.HouseBaseRoot")]
     public class GatewayTests
     {
         [Fact]
