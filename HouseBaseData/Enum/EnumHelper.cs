@@ -257,8 +257,8 @@ namespace HouseBaseData.Enum
 
         /// <summary>
         /// Returns the text between the first occurrence of start and the first occurrence of end
-        /// after searching the whole string. If start is missing, the input is returned unchanged.
-        /// If end is missing, everything after start is returned.
+        /// after it. If start is missing, the input is returned unchanged. If end is missing or
+        /// empty, everything after start is returned.
         /// </summary>
         public static string GetBetween(string text, string start, string end, bool caseInsensitive = true,
                                         bool ifNoEndUseStart = true, bool includeStartAndEnd = false)
@@ -287,10 +287,10 @@ namespace HouseBaseData.Enum
             int startIndex = workText.IndexOf(startSeperator, StringComparison.Ordinal);
             if (!includeStartAndEnd) startIndex += startSeperator.Length;
             if (!workText.Contains(endSeperator)) return text.Substring(startIndex);
-            // The end separator is searched from the beginning of the text, not after start. If it
-            // occurs before start, startIndex > endIndex and the rest after start is returned. For
-            // example, "a&Panel=X" gives "X".
-            int endIndex = workText.IndexOf(endSeperator, StringComparison.Ordinal);
+            // The end separator is searched from start on. If it occurs only before start, or is
+            // empty, endIndex stays below startIndex and the rest after start is returned. For
+            // example, "a&Panel=X" gives "X" and "a&Panel=X&b=1" gives "X".
+            int endIndex = endSeperator.Length == 0 ? -1 : workText.IndexOf(endSeperator, startIndex, StringComparison.Ordinal);
             if (includeStartAndEnd) endIndex += endSeperator.Length;
 
             // For example, "x?Panel=Hall&y=1" with "Panel=" and "&" gives startIndex 8 and
