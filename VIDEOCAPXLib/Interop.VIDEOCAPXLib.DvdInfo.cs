@@ -110,11 +110,11 @@ namespace VIDEOCAPXLib
         void GetTitleParentalLevels(int ulTitle, ref int pulParentalLevels);
         
         /// <summary>
-        /// A string is passed in for an output path; ulMaxSize bounds what the native side writes,
-        /// and pulActualSize reports the length it needed.
+        /// The native side writes the path into pszwPath, whose capacity must be at least
+        /// ulMaxSize characters; pulActualSize reports the length it needed.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
-        void GetDVDDirectory([MarshalAs(UnmanagedType.LPWStr)] string pszwPath, int ulMaxSize, ref int pulActualSize);
+        void GetDVDDirectory([MarshalAs(UnmanagedType.LPWStr)] System.Text.StringBuilder pszwPath, int ulMaxSize, ref int pulActualSize);
         
         [MethodImpl(MethodImplOptions.InternalCall)]
         void IsAudioStreamEnabled(int ulStreamNum, ref int pbEnabled);
