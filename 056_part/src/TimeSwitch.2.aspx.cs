@@ -22,10 +22,14 @@ public partial class Panels_Computer_Assistants_Schaltuhr_TimeSwitch : Authentic
     }
 
     /// <summary>
-    /// Static, so one array is shared by every request and session in the application domain, not
-    /// held per user. It stays null until PreRender fills it or a load task assigns it.
+    /// Kept in the session, so each user has an array of their own that lasts between requests. It
+    /// stays null until PreRender fills it or a load task assigns it.
     /// </summary>
-    private static TimeUnit[] EntryTimes;
+    private TimeUnit[] EntryTimes
+    {
+        get { return (TimeUnit[])Session["TimeSwitchEntryTimes"]; }
+        set { Session["TimeSwitchEntryTimes"] = value; }
+    }
     private Modus currentModus = Modus.idle;
 
     /// <summary>
