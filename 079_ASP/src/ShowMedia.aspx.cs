@@ -259,9 +259,12 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
 	{
 		get
 		{
-			_mediaAccess.HouseBaseAccessMediaTube = _houseBaseAccess;
-			_mediaAccess.RadioStationsPath = Path.Combine(GlobalParameters.HousBaseRoot, "Controls", "MediaServices", "RadioChannels");
-			return _mediaAccess;
+			// The page's own, not the library in Application["MediaStoreList"]: every request shares that one,
+			// so a tube set on it may be another request's by the time a command is written.
+			MediaAccess mediaAccess = new MediaAccess();
+			mediaAccess.HouseBaseAccessMediaTube = _houseBaseAccess;
+			mediaAccess.RadioStationsPath = Path.Combine(GlobalParameters.HousBaseRoot, "Controls", "MediaServices", "RadioChannels");
+			return mediaAccess;
 		}
 	}
 	
@@ -337,7 +340,6 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
 			throw new ApplicationException("Media store list not initialised!");
 		}
         _mediaAccess = (MediaAccess)Application["MediaStoreList"];
-		_mediaAccess.HouseBaseAccessMediaTube = _houseBaseAccess;
 		_mediaAccess.RadioStationsPath = Path.Combine(GlobalParameters.HousBaseRoot, "Controls", "MediaServices", "RadioChannels");
 		_mediaAccess.PanelMaxEntries = _maxEntries;
 		if (!IsPostBack)
