@@ -175,8 +175,11 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
 
     private MediaAccess getMediaAccess()
     {
-        mMediaAccess.HouseBaseAccessMediaTube = eCommand;
-        return mMediaAccess;
+        // The page's own, not the instance in Application["MediaAccessInstance"]: every request shares
+        // that one, so a tube set on it may be another request's by the time a command is written.
+        MediaAccess mediaAccess = new MediaAccess();
+        mediaAccess.HouseBaseAccessMediaTube = eCommand;
+        return mediaAccess;
     }
 
     private static bool isPlainDirectoryName(string name)
@@ -355,7 +358,6 @@ public partial class Panels_Computer_Media_ShowMedia : Visi2PageBase
         }
 
         mMediaAccess = (MediaAccess)Application["MediaAccessInstance"];
-        mMediaAccess.HouseBaseAccessMediaTube = eCommand;
 
         mMediaAccess.PanelMaxEntries = _maxEntries;
 
