@@ -51,6 +51,10 @@ public class Panels_Computer_Assistants_Common_PopUpRename : Visi2PageBase, IReq
         {
             throw new System.ArgumentException("Parameter cannot be null");
         }
+        if (!Visi2Helper.IsPathWithinHouseBasePath(FullPath))
+        {
+            throw new System.ArgumentException("Parameter outside the data root");
+        }
 
         if (!string.IsNullOrEmpty(Request.QueryString["CheckProcessDreMonitorIsRunning"])) { bool.TryParse(Request.QueryString["CheckProcessDreMonitorIsRunning"], out CheckProcessDreMonitorIsRunning); }
         if (!string.IsNullOrEmpty(Request.QueryString["CheckProcessHcWin32IsRunning"]))   { bool.TryParse(Request.QueryString["CheckProcessHcWin32IsRunning"], out CheckProcessHcWin32IsRunning); }

@@ -144,6 +144,10 @@ public partial class UserControls_ControlImageGenerator : Page
 
     private Bitmap CreateFunctionImage(string picLocation, string pic2Location, string saveLoation = "")
     {
+        if (!Visi2Helper.IsPathWithinHouseBasePath(picLocation) || !Visi2Helper.IsPathWithinHouseBasePath(pic2Location))
+        {
+            return null;
+        }
         Image inputPic = new Bitmap(picLocation);
         Image inputPic2 = new Bitmap(pic2Location);
 
@@ -201,6 +205,10 @@ public partial class UserControls_ControlImageGenerator : Page
     private Bitmap CreateMap(string mapPath, string flipHorizontal = null, string flipVertical = null, bool doNotChangeTransparency = false)
     {
         string folderName = Visi2Helper.UrlDecode(mapPath);
+        if (!Visi2Helper.IsPathWithin(folderName, System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Maps")))
+        {
+            return new Bitmap(1, 1);
+        }
         string path = System.IO.Path.Combine(folderName, "map.png");
         if (!System.IO.File.Exists(path))
         {
@@ -835,7 +843,7 @@ public partial class UserControls_ControlImageGenerator : Page
         gp.Clear(Color.Transparent);
 
 
-        if (!string.IsNullOrEmpty(symbol))
+        if (!string.IsNullOrEmpty(symbol) && Visi2Helper.IsPathWithin(Server.MapPath("/Visi2/Theme/Symbols/" + symbol), Request.PhysicalApplicationPath))
         {
             symbol = Server.MapPath("/Visi2/Theme/Symbols/" + symbol);
             try
@@ -1243,18 +1251,18 @@ public partial class UserControls_ControlImageGenerator : Page
             if (symbol.StartsWith(TrueMinimalisticIconsPrefix))
                 return null;
 
-            if (System.IO.File.Exists(Server.MapPath(symbol)))
+            if (System.IO.File.Exists(Server.MapPath(symbol)) && Visi2Helper.IsPathWithin(Server.MapPath(symbol), Request.PhysicalApplicationPath))
                 return Server.MapPath(symbol);
-            if (System.IO.File.Exists(Server.MapPath("/Visi2/Theme/Symbols/" + symbol)))
+            if (System.IO.File.Exists(Server.MapPath("/Visi2/Theme/Symbols/" + symbol)) && Visi2Helper.IsPathWithin(Server.MapPath("/Visi2/Theme/Symbols/" + symbol), Request.PhysicalApplicationPath))
                 return Server.MapPath("/Visi2/Theme/Symbols/" + symbol);
-            if (System.IO.File.Exists(fileName))
+            if (System.IO.File.Exists(fileName) && Visi2Helper.IsPathWithin(fileName, System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Icons")))
                 return fileName;
 
             return null;
         }
         catch (Exception)
         {
-            if (System.IO.File.Exists(fileName))
+            if (System.IO.File.Exists(fileName) && Visi2Helper.IsPathWithin(fileName, System.IO.Path.Combine(Visi2Helper.HouseBasePath, "Icons")))
                 return fileName;
         }
         return null;

@@ -217,6 +217,11 @@ public class Panels_Computer_Media_MusicUpdate : Visi2PageBase, System.Web.Sessi
     protected void ButtonRenameClicked(object sender, EventArgs e)
     {
         string savedFilePath = SavedFileName.Value;
+        if (!Visi2Helper.IsPathWithin(savedFilePath, GetSelectedMusicMediaStorePath()))
+        {
+            ShowError(Resources.Resource.MSG_ERR_FILE_NOT_FOUND);
+            return;
+        }
 
         if (savedFilePath.ToLower().EndsWith(".zip")) // If it's a Zip, we create a new folder for it
         {

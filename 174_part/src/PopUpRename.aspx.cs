@@ -24,6 +24,9 @@ public partial class Panels_Computer_Assistants_Common_PopUpRename : Visi2PageBa
         } else {
             throw new ArgumentException("Query string 'path' missing");
         }
+        if (!Visi2Helper.IsPathWithinHouseBasePath(_oldPath)) {
+            throw new ArgumentException("Query string 'path' outside the data root");
+        }
 
         if (!string.IsNullOrEmpty(Request.QueryString["CheckHouseBaseManager"])) {
             bool.TryParse(Request.QueryString["CheckHouseBaseManager"], out _checkHouseBaseManager);

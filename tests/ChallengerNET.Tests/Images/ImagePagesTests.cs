@@ -97,6 +97,63 @@ namespace ChallengerNET.Tests.Images
             Assert.Equal("Yard video", await video.Content.ReadAsStringAsync());
         }
 
+        [Fact]
+        public async Task AMapFolderOutsideTheMapsIsLeftAlone()
+        {
+            string folder = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "OutsideMap");
+            Directory.CreateDirectory(folder);
+            using (var bitmap = new Bitmap(64, 48))
+            {
+                bitmap.Save(Path.Combine(folder, "map.png"), ImageFormat.Png);
+            }
+
+            using (Bitmap image = await Image("/Visi2/UserControls/ControlImageGenerator.aspx?Type=map&Map=" + WebUtility.UrlEncode(folder), "image/png"))
+            {
+                Assert.Equal(new Size(1, 1), image.Size);
+            }
+            Assert.False(File.Exists(Path.Combine(folder, "map-transparent.png")));
+        }
+
+        [Fact]
+        public async Task ASymbolOutsideTheIconsIsNotDrawn()
+        {
+            string symbol = RedPicture("OutsideSymbol.png");
+
+            using (Bitmap image = await Image("/Visi2/UserControls/ControlImageGenerator.aspx?Type=button&W=60&H=60&Opaque=100&Color=000000&Symbol="
+                + WebUtility.UrlEncode(symbol) + "&SymbolOpaque=100", "image/png"))
+            {
+                Assert.NotEqual(Color.Red.ToArgb(), image.GetPixel(30, 30).ToArgb());
+            }
+        }
+
+        [Fact]
+        public async Task AFunctionImageOutsideTheDataRootIsNotRead()
+        {
+            string picture = RedPicture("OutsideFunction.png");
+
+            HttpResponseMessage response = await _site.NewClient().GetAsync("/Visi2/UserControls/ControlImageGenerator.aspx?Type=functionimage&location1="
+                + WebUtility.UrlEncode(picture) + "&location2=" + WebUtility.UrlEncode(picture));
+
+            Assert.NotEqual(HttpStatusCode.OK, response.StatusCode);
+        }
+
+        /// <summary>
+        /// A red picture of 20 by 20 pixels beside the data root.
+        /// </summary>
+        private string RedPicture(string name)
+        {
+            string path = Path.Combine(Path.GetDirectoryName(_site.DataRoot), name);
+            using (var bitmap = new Bitmap(20, 20))
+            {
+                using (Graphics graphics = Graphics.FromImage(bitmap))
+                {
+                    graphics.Clear(Color.Red);
+                }
+                bitmap.Save(path, ImageFormat.Png);
+            }
+            return path;
+        }
+
         /// <summary>
         /// The first source (src="…" or url(…)) in the page that starts with <paramref name="path"/>, as the browser reads it.
         /// </summary>

@@ -64,6 +64,24 @@ namespace ChallengerNET.Tests.Media
             Assert.Contains(">Jazz<", page);
         }
 
+        [Fact]
+        public async Task TheRenameTakesNoFileFromOutsideTheMediaStore()
+        {
+            await OpenFileManager("ballad.mp3");
+            string outside = Path.Combine(_site.DataRoot, "..", "Outside.mp3");
+            File.WriteAllText(outside, "y");
+
+            await Post(_site.NewClient(), "Panels/Computer/Media/MusicUpdate.aspx", "ButtonRename$ImageButton", new Dictionary<string, string>
+            {
+                ["ListBoxMediaStore"] = "_Main",
+                ["SavedFileName"] = Path.GetFullPath(outside),
+                ["TextBoxRename"] = "Moved.mp3",
+            }, true);
+
+            Assert.True(File.Exists(outside));
+            Assert.False(File.Exists(Path.Combine(_music, "Moved.mp3")));
+        }
+
         private string _music;
 
         /// <summary>

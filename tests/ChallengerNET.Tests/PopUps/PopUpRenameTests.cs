@@ -58,6 +58,19 @@ namespace ChallengerNET.Tests.PopUps
             Assert.True(Directory.Exists(node));
         }
 
+        [Fact]
+        public async Task AFolderOutsideTheDataRootIsNotRenamed()
+        {
+            string folder = Path.Combine(Path.GetDirectoryName(_site.DataRoot), "Outside folder");
+            Directory.CreateDirectory(folder);
+
+            HttpResponseMessage response = await PostRename(folder, "Renamed folder");
+
+            Assert.True(Directory.Exists(folder));
+            Assert.Equal(HttpStatusCode.Redirect, response.StatusCode);
+            Assert.EndsWith("/Visi2/Errors/GeneralError.aspx", response.Headers.Location.ToString());
+        }
+
         private string NewRelais(string name)
         {
             _site.WriteProperty(Path.Combine("Actors", "Relais", name), "Description", name);
@@ -65,6 +78,16 @@ namespace ChallengerNET.Tests.PopUps
         }
 
         private async Task<string> Rename(string node, string newName)
+        {
+            HttpResponseMessage response = await PostRename(node, newName);
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+            return await response.Content.ReadAsStringAsync();
+        }
+
+        /// <summary>
+        /// Opens the pop-up for the node and posts it back with the new name and a click on Rename.
+        /// </summary>
+        private async Task<HttpResponseMessage> PostRename(string node, string newName)
         {
             string url = "Panels/Computer/Assistants/Common/PopUpRename.aspx?path=" + WebUtility.UrlEncode(node);
             HttpClient client = _site.NewClient();
@@ -77,9 +100,7 @@ namespace ChallengerNET.Tests.PopUps
                 ["ctl00$content$ButtonRename$ImageButton.x"] = "5",
                 ["ctl00$content$ButtonRename$ImageButton.y"] = "5",
             };
-            HttpResponseMessage response = await client.PostAsync(url, new FormUrlEncodedContent(form));
-            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
-            return await response.Content.ReadAsStringAsync();
+            return await client.PostAsync(url, new FormUrlEncodedContent(form));
         }
 
         private static string Hidden(string page, string name)
