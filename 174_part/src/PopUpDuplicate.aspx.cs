@@ -37,6 +37,8 @@ public partial class Panels_Computer_Assistants_Common_PopUpDuplicate : Visi2Pag
             _oldPath = Visi2Helper.UrlDecode(Request.QueryString["path"]);
         else
             throw new ArgumentException("Query string 'path' missing");
+        if (!Visi2Helper.IsPathWithinHouseBasePath(_oldPath))
+            throw new ArgumentException("Query string 'path' outside the data root");
 
         _hba = new InterfacesAndClasses.HouseBaseAccess(_oldPath);
 
