@@ -18,7 +18,7 @@
                     <asp:ListBox ID="ListBoxMediaStore" runat="server" Rows="1" SelectionMode="Single" Width="150px" />
                     <asp:FileUpload ID="FileUpload" runat="server" />
                     <asp:Button ID="ButtonUploadFile" runat="server" OnClick="ButtonUploadClicked" />
-                    <img id="ImgAnimatedGif" runat="server" alt="" />
+                    <div id="DivAnimatedGif" runat="server"><img id="ImgAnimatedGif" runat="server" alt="" /></div>
                     <div id="DivInfo" runat="server"></div>
                     <div id="DivRename" runat="server">
                         <asp:HiddenField ID="SavedFileName" runat="server" />

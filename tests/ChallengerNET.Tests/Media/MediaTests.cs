@@ -82,6 +82,28 @@ namespace ChallengerNET.Tests.Media
             Assert.False(File.Exists(Path.Combine(_music, "Moved.mp3")));
         }
 
+        [Fact]
+        public async Task AnUploadedSongIsSavedInTheMediaStoreAndReported()
+        {
+            string store = Path.Combine(_site.DataRoot, "..", "Media-upload");
+            _site.WriteProperty("Controls/MediaServices/MediaStores/_Main", "FilePath", Path.GetFullPath(store));
+            HttpClient client = _site.NewClient();
+            string page = await client.GetStringAsync("Panels/Computer/Media/MusicUpdate.aspx");
+            var form = new MultipartFormDataContent
+            {
+                { new StringContent(Hidden(page, "__VIEWSTATE")), "__VIEWSTATE" },
+                { new StringContent(Hidden(page, "__EVENTVALIDATION")), "__EVENTVALIDATION" },
+                { new StringContent("_Main"), "ListBoxMediaStore" },
+                { new StringContent("x"), "ButtonUploadFile" },
+                { new ByteArrayContent(new byte[] { 1, 2, 3 }), "FileUpload", "upload.mp3" },
+            };
+
+            HttpResponseMessage response = await client.PostAsync("Panels/Computer/Media/MusicUpdate.aspx", form);
+
+            Assert.Equal(HttpStatusCode.OK, response.StatusCode);
+            Assert.True(File.Exists(Path.Combine(store, "Music", "Files", "upload.mp3")));
+        }
+
         private string _music;
 
         /// <summary>
