@@ -33,7 +33,7 @@ Public Class Panels_Computer_Assistants_HouseBaseBrowser_GetBrowserIcon
         Dim str As New MemoryStream
 
         ' Only the data root and its folders are looked in.
-        If System.IO.Directory.Exists(Path) AndAlso Visi2Helper.IsPathWithin(System.IO.Path.Combine(Path, "$BrowserIcon.ICO"), Visi2Helper.HouseBasePath) Then
+        If System.IO.Directory.Exists(Path) AndAlso Visi2Helper.IsPathWithinHouseBasePath(System.IO.Path.Combine(Path, "$BrowserIcon.ICO")) Then
 
             If System.IO.File.Exists(Path & "\$BrowserIcon.ICO") Then
 
