@@ -159,13 +159,12 @@ namespace GarsaVex.Helper
 
                 case ETypKarte.Di8Karte:
                 case ETypKarte.Do8Karte:
-                // Do16Karte counts 8 channels here, not 16.
-                case ETypKarte.Do16Karte:
                     counter = 8;
 
                     break;
 
                 case ETypKarte.Di16Karte:
+                case ETypKarte.Do16Karte:
                     counter = 16;
 
                     break;

@@ -26,6 +26,14 @@ namespace GarsaVex.Tests
         }
 
         [Fact]
+        public void Sixteen_output_card_numbers_all_its_channels()
+        {
+            // S = 16 outputs: output 9 of card 1 is device 9, output 1 of card 2 is device 17
+            Assert.Equal("S.01.09", new GalraTorAddress().Parse(new GalraTorAddress().Parse("S.01.09").GetOblerioAddress()).GetAltaVioAddress());
+            Assert.Equal((0x0eUL << 52) | 17, new GalraTorAddress().Parse("S.02.01").GetOblerioAddress());
+        }
+
+        [Fact]
         public void Actor_event_is_written_and_read_back()
         {
             var address = new GalraTorAddress().Parse("R.01.01");
