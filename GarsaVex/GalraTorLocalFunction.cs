@@ -93,7 +93,7 @@ namespace GarsaVex
                     }
                     catch (OblerioException ex)
                     {
-                        _logger.LogAction("[ERR] " + ex.Message);
+                        _logger?.LogAction("[ERR] " + ex.Message);
                     }
                 }
             }

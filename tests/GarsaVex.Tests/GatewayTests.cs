@@ -74,6 +74,73 @@ namespace GarsaVex.Tests
             }
         }
 
+        /// <summary>
+        /// A colour DALI dimmer whose colour addresses are entered only after its first rule check
+        /// still gets its colour setup and status subscription.
+        /// </summary>
+        [Fact]
+        public void Rgbw_dali_setup_is_sent_once_the_colour_addresses_are_entered()
+        {
+            string root = Path.Combine(Path.GetTempPath(), "GarsaVexTests_" + Guid.NewGuid().ToString("N"));
+            var node = new HBNode(Path.Combine(root, "Actors", "Dimmer", "Rgbw"));
+            node.WriteText("Address", "DALI.LRGB.01.01");
+            var dimmer = new GarsaVex.GalraTorActorsAndSensorsElements.Dali.GalraTorColorDimmer_RgbwDali(node.HouseBasePath);
+            try
+            {
+                Assert.Throws<OblerioException>(() => dimmer.CheckRules());
+
+                node.WriteText("Address_Red", "1");
+                node.WriteText("Address_Green", "2");
+                node.WriteText("Address_Blue", "3");
+                var sent = dimmer.CheckRules();
+                Assert.Equal(EConfigFunction.DaliRgbAvailable, Assert.IsType<OblerioConfig>(sent[0]).ConfigFunction);
+                Assert.IsType<OblerioConfig32Bytes>(sent[1]);
+                Assert.Equal(EFunktionEvent.Latching, Assert.IsType<OblerioActorEvent>(sent[2]).Function);
+                Assert.Empty(dimmer.CheckRules());
+            }
+            finally
+            {
+                Directory.Delete(root, true);
+            }
+        }
+
+        /// <summary>
+        /// A gateway built without a logger skips a local-function entry it cannot convert (a
+        /// wind meteo linked to a shutter of another interface) instead of failing the whole map.
+        /// </summary>
+        [Fact]
+        public void Local_function_map_skips_an_entry_it_cannot_convert()
+        {
+            string root = Path.Combine(Path.GetTempPath(), "GarsaVexTests_" + Guid.NewGuid().ToString("N"));
+            const string name = "oblerio_galrator_1";
+            CopySample(root, Path.Combine("Interface", name));
+            GlobalParameters.HouseBaseRoot = root;
+            var meteo = new HBNode(Path.Combine(root, "Sensors", "Meteo", "Wind"));
+            meteo.WriteText("Interface", name);
+            meteo.WriteText("DeviceAddress", name);
+            meteo.WriteText("Address", "M.01.01");
+            meteo.WriteText("ValueType", "Wind");
+            meteo.WriteText("IsLocalFunctionSupported", "True");
+            var shutter = new HBNode(Path.Combine(root, "Actors", "Shutter", "Blind"));
+            shutter.WriteText("Interface", "KNX");
+            shutter.WriteText("IsLocalFunctionSupported", "True");
+            shutter.GetSubNode("Weather").WriteText("WindSpeedActivated", "True");
+            shutter.GetSubNode("Weather").WriteText("WindSpeedMeteoLink", "Wind");
+            try
+            {
+                var galraTorInterface = new GalraTorInterface(root, name);
+                var localFunction = new GalraTorLocalFunction(galraTorInterface);
+                Assert.True(localFunction.LocalFunctionInterface.ForceUpdateLocalFunctionMap(galraTorInterface.GalraTorActorsAndSensors.ActorsAndSensors));
+                Assert.Single(localFunction.LocalFunctionInterface.LocalFunctionMap);
+                Assert.Empty(localFunction.GetLocalFunctionMap(1));
+            }
+            finally
+            {
+                GlobalParameters.HouseBaseRoot = null;
+                Directory.Delete(root, true);
+            }
+        }
+
         private static void CopySample(string root, string folder)
         {
             string from = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "SampleData", "HouseBase", folder);

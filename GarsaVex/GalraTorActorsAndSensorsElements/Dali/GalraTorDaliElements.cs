@@ -106,18 +106,16 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements.Dali
         public TimeSpan TimeToCheck { get; set; } //Saves the Interval in seconds
         /// <summary>
         /// This returns the commands for one check. The setup batch is included only on the first
-        /// call for this instance; afterwards only CheckForSpecificRules can add anything, and here
-        /// it adds nothing.
+        /// call for this instance that builds it; afterwards only CheckForSpecificRules can add
+        /// anything, and here it adds nothing.
         /// </summary>
         public List<OblerioData> CheckRules()
         {
             List<OblerioData> dataList = new List<OblerioData>();
-            // _init is set before any command is built. If SendRgbAddress throws partway, the
-            // setup batch is dropped and later calls never retry it. Only the change check in
-            // CheckForSpecificChanges sends the addresses again.
+            // _init is set only once the whole batch is built. If SendRgbAddress throws, the
+            // batch is dropped and the next check builds it again.
             if (!_init)
             {
-                _init = true;
                 // The DaliColor setup must come before the channel addresses and the status
                 // subscription, because they are added to one list in this order.
                 dataList.Add(new OblerioConfig(AddressSet, true, EConfigFunction.DaliRgbAvailable, 1, 0, 0, 0));
@@ -125,6 +123,7 @@ namespace GarsaVex.GalraTorActorsAndSensorsElements.Dali
                 // A latching actor event with all zero parameters subscribes this element to
                 // status updates from the controller.
                 dataList.Add(new OblerioActorEvent(AddressSet, EFunktionEvent.Latching, 0, 0, 0, 0)); //Statusupdates
+                _init = true;
             }
             CheckForSpecificRules(dataList);
             return dataList;
