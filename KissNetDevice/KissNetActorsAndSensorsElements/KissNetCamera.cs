@@ -112,7 +112,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             KissNetCamera newDevice = null;
 
             // check for existing device
-            var searchForCameras = FindCameras(new HBRoot(houseBaseRoot), deviceAddress);
+            var searchForCameras = KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindCameras(new HBRoot(houseBaseRoot), interfaceName, deviceAddress));
             // If several cameras match address and channel, the last one found wins. The address
             // comparison ignores case.
             foreach (var searchForCamera in searchForCameras)

@@ -142,7 +142,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             // If several stored dimmers match address and channel, the last one found wins.
             KissNetCctDimmer includeLervel = null;
             //first search to include the lervel only
-            foreach (KissNetCctDimmer orb in FindDimmers(new HBRoot(houseBaseRoot), deviceAddress))
+            foreach (KissNetCctDimmer orb in KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindDimmers(new HBRoot(houseBaseRoot), interfaceName, deviceAddress)))
             {
 
                 //compare original decription with new description

@@ -108,7 +108,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             KissNetColorDimmer cloudDimmer = null;
 
             // If this dimmer already exists, modify it, else create it
-            var colorDimmers = FindDimmers(new HBRoot(houseBaseRoot), deviceAddress);
+            var colorDimmers = KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindDimmers(new HBRoot(houseBaseRoot), interfaceName, deviceAddress));
             // When several entries match, the last one in the list is used.
             foreach (var d in colorDimmers)
                 if (String.Equals(address, d.Address, StringComparison.CurrentCultureIgnoreCase) && channel == d.Channel)

@@ -99,7 +99,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             KissNetDetector cloudDetector = null;
 
             // If this detector already exists, modify it, else create it
-            var detectors = FindDetectors(new HBRoot(houseBaseRoot), deviceAddress);
+            var detectors = KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindDetectors(new HBRoot(houseBaseRoot), interfaceName, deviceAddress));
             foreach (var d in detectors)
                 if (String.Equals(address, d.Address, StringComparison.CurrentCultureIgnoreCase) && channel == d.Channel)
                     cloudDetector = d;

@@ -88,7 +88,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             KissNetDimmer dimmer = null;
             // Matches on address with a case-insensitive comparison and on exact channel; if
             // several records match, the last one found is used.
-            foreach (var actor in FindDimmers(new HBRoot(houseBaseRoot), deviceAddress))
+            foreach (var actor in KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindDimmers(new HBRoot(houseBaseRoot), interfaceName, deviceAddress)))
                 if (string.Equals(address, actor.Address, StringComparison.CurrentCultureIgnoreCase) &&
                     channel == actor.Channel)
                     dimmer = actor;

@@ -152,7 +152,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             KissNetDirector result = null;
             // All directors matching deviceAddress are scanned. If several match the address and
             // channel, the last one found is used.
-            foreach (KissNetDirector existing in FindDirectors(new HBRoot(houseBaseRoot), deviceAddress, "", "", -1))
+            foreach (KissNetDirector existing in KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindDirectors(new HBRoot(houseBaseRoot), interfaceName, deviceAddress, "", -1)))
             {
                 if (string.Equals(address, existing.Address, StringComparison.CurrentCultureIgnoreCase) &&
                     channel == existing.Channel)

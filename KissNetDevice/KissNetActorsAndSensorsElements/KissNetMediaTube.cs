@@ -184,7 +184,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
         {
             KissNetMediaTube _mediaTube = null;
 
-            var mediaTubes = FindMediaTubes(new HBRoot(houseBaseRoot), deviceAddress, "", "", -1);
+            var mediaTubes = KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindMediaTubes(new HBRoot(houseBaseRoot), interfaceName, deviceAddress, "", -1));
 
             // If several tubes match the address (ignoring case) and the channel, the last one
             // wins.

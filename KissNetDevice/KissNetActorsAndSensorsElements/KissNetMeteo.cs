@@ -180,9 +180,8 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             KissNetMeteo meteo = null;
 
             // Only the last matching sensor is kept when several share address and channel; the
-            // second argument of FindMeteos is the interface name, so deviceAddress filters by
-            // interface here.
-            foreach (var dev in FindMeteos(new HBRoot(houseBaseRoot), deviceAddress))
+            // sensors of deviceAddress on every KissNet interface are searched.
+            foreach (var dev in KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindMeteos(new HBRoot(houseBaseRoot), interfaceName, deviceAddress)))
             {
                 if (string.Equals(address, dev.Address, StringComparison.CurrentCultureIgnoreCase) && channel == dev.Channel)
                 {

@@ -131,9 +131,9 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
         {
             KissNetRelais opentherm = null;
 
-            // Only the last matching relay is kept; the second argument is the interface name, so
-            // deviceAddress filters by interface here.
-            foreach (var dev in FindRelaiss(new HBRoot(houseBaseRoot), deviceAddress))
+            // Only the last matching relay is kept; the relays of deviceAddress on every KissNet
+            // interface are searched.
+            foreach (var dev in KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindRelaiss(new HBRoot(houseBaseRoot), interfaceName, deviceAddress)))
             {
                 if (string.Equals(address, dev.Address, StringComparison.CurrentCultureIgnoreCase) && channel == dev.Channel)
                 {

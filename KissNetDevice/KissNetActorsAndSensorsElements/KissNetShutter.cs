@@ -103,7 +103,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
             KissNetShutter shutter = null;
             var hbroot = new HBRoot(houseBaseRoot);
             // With several matches on address and channel, the last one found wins.
-            foreach (KissNetShutter cloudShutter in FindShutters(hbroot, deviceAddress))
+            foreach (KissNetShutter cloudShutter in KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindShutters(hbroot, interfaceName, deviceAddress)))
             {
                 if (string.Equals(address, cloudShutter.Address, StringComparison.CurrentCultureIgnoreCase)
                     && channel == cloudShutter.Channel)

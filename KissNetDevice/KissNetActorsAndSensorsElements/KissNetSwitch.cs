@@ -87,7 +87,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                                                       string floor, string description = "", string room = "")
         {
             KissNetSwitch cloudSwitch = null;
-            List<KissNetSwitch> listAll = FindSwitches(new HBRoot(houseBaseRoot), deviceAddress);
+            List<KissNetSwitch> listAll = KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindSwitches(new HBRoot(houseBaseRoot), interfaceName, deviceAddress)).ToList();
             // If several nodes match, the last one in the list wins.
             foreach (KissNetSwitch sw in listAll) if ((String.Equals(address, sw.Address, StringComparison.CurrentCultureIgnoreCase) == true) && (channel == sw.Channel)) cloudSwitch = sw;      // device found
 

@@ -87,7 +87,7 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                                                                   string floor, string description = "", string room = "")
         {
             KissNetTunableWhiteDimmer cloudDimmer = null;
-            List<KissNetTunableWhiteDimmer> listAll = FindDimmers(new HBRoot(houseBaseRoot), deviceAddress);
+            List<KissNetTunableWhiteDimmer> listAll = KissNetHelper.GetListOfKissNetInterfaces().SelectMany(interfaceName => FindDimmers(new HBRoot(houseBaseRoot), interfaceName, deviceAddress)).ToList();
             // If several nodes match, the last one in the list wins.
             foreach (KissNetTunableWhiteDimmer sw in listAll) if ((String.Equals(address, sw.Address, StringComparison.CurrentCultureIgnoreCase) == true) && (channel == sw.Channel)) cloudDimmer = sw;      // device found
 

@@ -140,6 +140,26 @@ namespace KissNetDevice.Tests
                 telegrams.ConvertAll(t => t.DataWithoutCr));
         }
 
+        [Fact]
+        public void Instantiating_a_colour_dimmer_again_finds_the_one_made_before()
+        {
+            var template = new HBNode(Path.Combine(_root, "Templates", "Cloud.ColorDimmer"));
+            template.WriteText("Interface", "Cloud_KissNet");
+            template.WriteText("ColorChanger", "rgb256");
+            HouseBaseData.GlobalParameters.TemplatesRoot = Path.Combine(_root, "Templates");
+            try
+            {
+                var first = KissNetActorsAndSensorsElements.KissNetColorDimmer.InstantiateDimmer(_root, "philips_hue_0017", "hue01", 1, "EG");
+                var second = KissNetActorsAndSensorsElements.KissNetColorDimmer.InstantiateDimmer(_root, "philips_hue_0017", "hue01", 1, "EG");
+                Assert.Equal(first.HouseBasePath, second.HouseBasePath);
+                Assert.Single(Directory.GetDirectories(Path.Combine(_root, "Actors", "Dimmer")));
+            }
+            finally
+            {
+                HouseBaseData.GlobalParameters.TemplatesRoot = null;
+            }
+        }
+
         private void CopySample(string relativePath)
         {
             string dir = AppDomain.CurrentDomain.BaseDirectory;
