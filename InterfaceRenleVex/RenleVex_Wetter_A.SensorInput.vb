@@ -19,7 +19,7 @@ Partial Public Class RenleVex_Wetter_A
             ' The flag is set before writing. WriteValue reports its own errors and does not
             ' rethrow, so the flag stays set even if the write fails.
             _stateFlag09 = True
-            WriteValue(_houseBase08, _measuredValue06, "m/s²", ResourceLookup.LocalizedStrings.GetString(52056), ResourceLookup.LocalizedStrings.GetString(52070), 100, "Wind")
+            WriteValue(_houseBase08, _measuredValue06, "km/h", ResourceLookup.LocalizedStrings.GetString(52056), ResourceLookup.LocalizedStrings.GetString(52070), 100, "Wind")
             Return True
         Catch ex As Exception
             _errorPointer.RaiseError("RenleVex_Wetter_A.RecieveProtoWind", Err.Number, ex.ToString, ex.Source)

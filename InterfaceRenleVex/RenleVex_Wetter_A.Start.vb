@@ -28,8 +28,8 @@ Partial Public Class RenleVex_Wetter_A
 			_houseBase04 = New HouseBaseAccess(_houseBase02.HauseBasePath & "\01_Daten\Sonne\Süd")
 			_houseBase05 = New HouseBaseAccess(_houseBase02.HauseBasePath & "\01_Daten\Sonne\West")
 			_houseBase06 = New HouseBaseAccess(_houseBase02.HauseBasePath & "\01_Daten\Sonne\Ost")
-			_houseBase07 = New HouseBaseAccess(_houseBase02.HauseBasePath & "\01_Daten\Wetter\Wind")
-			_houseBase08 = New HouseBaseAccess(_houseBase02.HauseBasePath & "\01_Daten\Wetter\Außen-Temp")
+			_houseBase07 = New HouseBaseAccess(_houseBase02.HauseBasePath & "\01_Daten\Sonne\Tageslicht")
+			_houseBase08 = New HouseBaseAccess(_houseBase02.HauseBasePath & "\01_Daten\Wetter\Wind")
 			_houseBase09 = New HouseBaseAccess(_houseBase02.HauseBasePath & "\01_Daten\Regen")
 			' Val returns 0 for empty or non-numeric text, so a missing entry starts as 0 instead
 			' of raising an error.

@@ -82,6 +82,16 @@ Public Class WeatherTests
         Assert.Equal("1", East.ReadText("IA-TaglichtOst", ""))
     End Sub
 
+    <Fact>
+    Public Sub AWindReadingIsStoredInTheWindNodeApartFromTheDaylight()
+        Dim Wind As New HouseBaseAccess(Node.HauseBasePath & "\01_Daten\Wetter\Wind")
+
+        Weather.RecieveProtoWind(50)
+        Weather.RecieveProtoLum(3)
+        Assert.Equal("25", Wind.ReadText("Value", ""))
+        Assert.Equal("km/h", Wind.ReadText("Unit", ""))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Weather.Dispose()
         Interf.Dispose()
