@@ -69,7 +69,7 @@ Partial Public Class RenleVexTS_Store_Smpl_A
             End If
             AddressGroup = AddressGroup - 1
             AddressChannel = CInt(Val(Mid(AddressCode, 3)))
-            If AddressChannel > 16 Or AddressChannel < 1 Then
+            If AddressChannel > 8 Or AddressChannel < 1 Then
                 Ads1.BackColor = Color.Red
             End If
             AddressChannel = AddressChannel - 1

@@ -68,9 +68,9 @@ Partial Public Class RenleVexTS_Store_Smpl_Xt
             ChConnection = InStr("ABCDE", Mid$(AdsCode.ToUpper, 2, 1))
             If ChConnection < 1 Then Ads1.BackColor = Drawing.Color.Red
             ChConnection -= 1
-            ' Everything after the second character is the register number, 1 to 16.
+            ' Everything after the second character is the register number, 1 to 8.
             ModuleRegister = Val(Mid$(AdsCode, 3))
-            If ModuleRegister > 16 Or ModuleRegister < 1 Then Ads1.BackColor = Drawing.Color.Red
+            If ModuleRegister > 8 Or ModuleRegister < 1 Then Ads1.BackColor = Drawing.Color.Red
             ModuleRegister -= 1
             '' Here the registers addresses are calculated
             '' They are different for each module connection posittion
