@@ -116,7 +116,6 @@ Partial Public Class Device_DoorPhone
         Try
             Me.axSipAgent.SetSpkVolume(Me.trkVolume.Value)
             MyHacc.WriteText("speaker", CType(Me.trkVolume.Value, String))
-            Me._baseMicVolume = Me.trkVolume.Value
         Catch ex As Exception
             _errorHandler.RaiseError("DoorPhone.uASliderSpk_Scroll", Err.Number, ex.ToString, ex.Source)
         End Try

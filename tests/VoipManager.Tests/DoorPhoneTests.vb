@@ -112,4 +112,18 @@ Public Class DoorPhoneTests
         Assert.Equal("0", Phone.MyHacc.ReadText("autogaincontrol"))
     End Sub
 
+    <Fact>
+    Public Sub TheSpeakerSliderLeavesTheMicrophoneVolumeTheAutoGainStartsFrom()
+        Start()
+        Dim Scroll = GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        CType(Find("trkIr"), TrackBar).Value = 200
+        Scroll.Invoke(Find("trkIr"), {EventArgs.Empty})
+        CType(Find("trkVolume"), TrackBar).Value = 50
+        Scroll.Invoke(Find("trkVolume"), {EventArgs.Empty})
+
+        Assert.Equal("50", Phone.MyHacc.ReadText("speaker"))
+        Dim BaseMicVolume = GetType(VoipManager.Device_DoorPhone).GetField("_baseMicVolume", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.Equal(200, CInt(BaseMicVolume.GetValue(Phone)))
+    End Sub
+
 End Class
