@@ -48,7 +48,6 @@ Partial Public Class MainForm
             ' stays True.
             If CBErrBeep.Checked And _hasNewError Then Beep()
             LEDMainErr.LEDValue = _hasNewError
-            LEDMainErr.LEDValue = False
         Catch ex As Exception
             _errorMonitor.RaiseError("tmrError_Tick", Err.Number, ex.ToString, ex.Source)
         End Try

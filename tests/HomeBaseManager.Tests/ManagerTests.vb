@@ -46,4 +46,18 @@ Public Class ManagerTests
         Assert.Equal(File.ReadAllText(Path.Combine(Manager.Root, "log", "EventLog.txt")), File.ReadAllText(Path.Combine(Manager.BackupTarget, "log", "EventLog.txt")))
     End Sub
 
+    <Fact>
+    Public Sub TheErrorLedLightsOnceAModuleHasANewError()
+        InterfacesAndClasses.ErrorHandler.RaiseError("Read", 7, "Timeout", "Manager-Test-Module")
+        Dim Tick = GetType(MainForm).GetMethod("tmrError_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+        ' The errors are checked on every 11th tick of the error timer.
+        Assert.True(Manager.OnUi(Function()
+                                     For i As Integer = 1 To 11
+                                         Tick.Invoke(Manager.Form, {Manager.Form.CtrlTimer, EventArgs.Empty})
+                                     Next
+                                     Return Manager.Form.LEDMainErr.LEDValue
+                                 End Function))
+    End Sub
+
 End Class
