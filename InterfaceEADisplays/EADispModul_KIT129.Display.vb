@@ -133,7 +133,7 @@ Partial Public Class EADispModul_KIT129
 
         If Not vgn.Trim = "" Then
           _enabledFlag = CBool(runner.Eval(vgn))
-          InfoBase.WriteText(InfoSecCatTextLiveIsOn, _enabledFlag.ToString)
+          InfoBase.WriteText(InfoSecCatTextFootIsLocked, _enabledFlag.ToString)
         End If
 
       End If

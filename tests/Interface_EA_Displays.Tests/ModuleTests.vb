@@ -113,4 +113,17 @@ Public Class ModuleTests
         Assert.Equal("H" & Chr(128) & "e" & Chr(1), Line.Last.Last)
     End Sub
 
+    <Fact>
+    Public Sub ALiveFormulaSetsTheFooterLockOnEveryRefresh()
+        GlobalParameters.ScriptRunner = New Global.ScriptRunner.ScriptRunnerService()
+        Page("Door", "")
+        Dim Info As New HouseBaseAccess(Folder & "\Info")
+        Info.WriteText("InfoSecCatTextLiveIsOn", "1 = 1")
+        Modul.start(Folder, Line)
+        Modul.RecieveProto("14")
+
+        Assert.Equal("1 = 1", Info.ReadText("InfoSecCatTextLiveIsOn", ""))
+        Assert.Equal("True", Info.ReadText("InfoSecCatTextFootIsLocked", ""))
+    End Sub
+
 End Class
