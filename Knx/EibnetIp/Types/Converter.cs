@@ -955,6 +955,7 @@ namespace Knx.EibnetIp.Types
 
             public CLostMessageInfo()
             {
+                this.m_byStructureLength = m_ConstStructureLength;
             }
 
             #region Mandatory Conversion methods

@@ -1568,6 +1568,9 @@ namespace Knx.EibnetIp.Types
 	    /// <summary> Constructor </summary>
 	    public CRoutingLostMessageBody()
 		{
+		    // Initialize service type and create the lost message info
+		    m_eServiceType = SvcType.ServiceTypeRoutingLostMessage;
+		    m_LostMessageInfo = new CLostMessageInfo();
 	    }
 
 	    #endregion // constructors and destructors
@@ -1608,8 +1611,6 @@ namespace Knx.EibnetIp.Types
             /// <summary>	get the size of the packet's protocol stream representation in bytes. </summary>
             public override int	GetSize(int nDerivedTotalSize) 
 			{
-				// m_LostMessageInfo is only created in Initialize. GetSize and ToProtocolRep on a
-				// constructed but unparsed body therefore need LostMessageInfo set first.
 				int	nRet = 0;
 
 				// get sizes
