@@ -465,7 +465,7 @@ namespace Knx.cEMI
 					return 1;
 
 				// contents
-				for ( int i = FromData ; i < ( Data.Length - AddIL ) ; i++ )
+				for ( int i = FromData ; i < Data.Length ; i++ )
 					if ( Data[i] < other.Data[i + (FromOther - FromData)] )
 						return -1;
 					else if ( Data[i] > other.Data[i + (FromOther - FromData)] )
