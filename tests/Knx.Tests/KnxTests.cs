@@ -89,6 +89,27 @@ namespace Knx.Tests
         }
 
         [Fact]
+        public void CompareDataTo_WithAdditionalInfo_SeesTheLastPayloadByte()
+        {
+            // group value write of two bytes, 12 34
+            var tel = new cEmiTelegram(Hex("29 00 BC E0 11 05 09 01 03 00 80 12 34"));
+            tel.AddWordToAdditionalInfo(AdditionalInformation.ID.TimestampRelative, 0x1234);
+            var other = (cEmiTelegram)tel.Clone();
+            other.Data[other.Data.Length - 1] = 0x80;
+
+            Assert.Equal(-1, tel.CompareDataTo(other));
+        }
+
+        [Fact]
+        public void RoutingLostMessage_BuiltAndFilled_GivesItsBytes()
+        {
+            var lost = new CRoutingLostMessage();
+            lost.Body.LostMessageInfo.LostMessageCount = 5;
+
+            Assert.Equal(Hex("06 10 05 31 00 0A 04 00 00 05"), lost.ToProtocolRep());
+        }
+
+        [Fact]
         public void TunnelingRequest_FromOtherGenericMessage_Throws()
         {
             var ack = new CEibnetIpMsg(Hex("06 10 04 21 00 0A 04 07 03 00"));
