@@ -21,11 +21,19 @@ namespace VBScriptParser.ParserLogic
         /// </summary>
         [Rule(@"<NotExpr> ::= Not <NotExpr>")]
         [Rule(@"<OnlyCompareExpr> ::= Is <ConcatExpr>")]
-        [Rule(@"<OnlyCompareExpr> ::=  ~Is Not <ConcatExpr>")]
         public SpecialExpr(KeywordToken keyword, Expression expression)
         {
             KeywordToken = keyword;
             Right = expression;
+        }
+
+        /// <summary>
+        /// "Is Not y" is kept as Is with the unary Not form on its right, so it prints as such.
+        /// </summary>
+        [Rule(@"<OnlyCompareExpr> ::=  Is Not <ConcatExpr>")]
+        public SpecialExpr(KeywordToken isKeyword, KeywordToken notKeyword, Expression expression)
+            : this(isKeyword, new SpecialExpr(notKeyword, expression))
+        {
         }
 
         [Rule(@"<ImpExpr> ::= <ImpExpr> Imp <EqvExpr>")]
@@ -64,11 +72,11 @@ namespace VBScriptParser.ParserLogic
         public override string ToString()
         {
             // An empty KeywordToken falls back to the And/Or/Xor operator. A keyword whose text is
-            // "not" is printed as "IS NOT", which also applies to the unary Not form, e.g. "Not x"
-            // prints as " IS NOT x".
+            // "not" is printed as "IS NOT" when there is a left operand (a Is Not b); the unary Not
+            // form, e.g. "Not x", prints as " Not x".
             return (_isEnclosed ? "(" : string.Empty) +
                    (Left != null ? Left.ToString() : string.Empty) +
-                   (String.IsNullOrEmpty(KeywordToken + string.Empty) ? (AndOrXor != null ? AndOrXor.ToString() : string.Empty) : " " + (KeywordToken.Value.Equals("not", StringComparison.CurrentCultureIgnoreCase) ? "IS NOT" : KeywordToken.ToString())) +
+                   (String.IsNullOrEmpty(KeywordToken + string.Empty) ? (AndOrXor != null ? AndOrXor.ToString() : string.Empty) : " " + (Left != null && KeywordToken.Value.Equals("not", StringComparison.CurrentCultureIgnoreCase) ? "IS NOT" : KeywordToken.ToString())) +
                    (Right != null ? " " + Right : string.Empty) +
                    (_isEnclosed ? ")" : string.Empty);
         }

@@ -46,6 +46,16 @@ namespace VBScriptParser.Tests
         }
 
         [Fact]
+        public void NotIsWrittenAsNotAndIsNotKeepsItsIs()
+        {
+            var not = new SpecialExpr(new KeywordToken("Not"), new ID("running"));
+            var isNot = new SpecialExpr(new ID("a"), new KeywordToken("Not"), new ID("b"));
+
+            Assert.True(VBParser.CheckParseResult("Not running", not.ToString()));
+            Assert.True(VBParser.CheckParseResult("a Is Not b", isNot.ToString()));
+        }
+
+        [Fact]
         public void CalledNamesMustBeWhitelistedAndIdArgumentsNotBlacklisted()
         {
             var statements = new Sequence<Statement>(
