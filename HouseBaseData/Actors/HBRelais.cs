@@ -151,10 +151,12 @@ namespace HouseBaseData.Actors
 		/// <returns>are all avail system HBRelais</returns>
 		public static List<HBRelais> FindAll(string houseBaseRoot, string room = "")
 		{
-			// room is accepted but not used in the lookup, so every relay under the root is
-			// returned.
+			// An empty room gives every relay under the root; otherwise only those whose PosRoom
+			// names that room, ignoring case.
 			return (from subNode in HBDevice.GetNode(HouseBaseType.Relais, houseBaseRoot).SubNodes
-					select new HBRelais(subNode.HouseBasePath)).ToList();
+					let relais = new HBRelais(subNode.HouseBasePath)
+					where string.IsNullOrEmpty(room) || relais.PosRoom.Equals(room, StringComparison.CurrentCultureIgnoreCase)
+					select relais).ToList();
 		}
 
 		/// <summary>
