@@ -120,6 +120,16 @@ namespace HouseBaseData.Tests
             Assert.Equal(new[] { 2.0, 4.0 }, values);
         }
 
+        [Fact]
+        public void All_gives_every_past_day_in_weekly_steps()
+        {
+            var day = DateTime.Today.AddHours(10);
+
+            var values = Values(HBMeteoHistoryAvro.DataTimeSpan.All, DateTime.Now, day.AddDays(-400), day.AddDays(-20), day.AddDays(-3));
+
+            Assert.Equal(new[] { 1.0, 2.0, 3.0 }, values);
+        }
+
         /// <summary>
         /// Writes one record per time, valued 1, 2, 3 … in order, and gives the span's Max values at date.
         /// </summary>

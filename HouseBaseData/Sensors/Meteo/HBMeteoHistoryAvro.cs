@@ -375,13 +375,22 @@ namespace HouseBaseData.Sensors.Meteo
                     lastDateTime = lastDateTime.AddDays(-DataInterval[dataTimeSpan].TotalDays * offset);
                     records = ReadAnnualRecords(lastDateTime.Subtract(DataInterval[dataTimeSpan]), lastDateTime);
                     break;
+                case DataTimeSpan.All:
+                    // All reads each year that has a daily or annual file (named ..._yyyy), up to
+                    // the year of date, or that year alone when there is none.
+                    lastDateTime = new DateTime(date.Year + 1, 1, 1).AddMinutes(-1);
+                    foreach (var year in FindAttributes("Rec*.avro").Select(name => int.Parse(name.Substring(name.Length - 4))).Where(year => year <= date.Year).DefaultIfEmpty(date.Year).Distinct().OrderBy(year => year))
+                    {
+                        records.AddRange(ReadAnnualRecords(new DateTime(year, 1, 1), new DateTime(year + 1, 1, 1).AddTicks(-1)));
+                    }
+                    break;
             }
 
             // The read methods always return at least one record; with one or none, a single point
-            // at the window start is returned.
+            // at the window start (for All, at the record's time) is returned.
             if (records.Count <= 1)
             {
-                return new List<List<double>> { new List<double> { (lastDateTime.Subtract(DataInterval[dataTimeSpan]) - new DateTime(1970, 1, 1, 0, 0, 0)).TotalSeconds * 1000, (double)records.First().Value } };
+                return new List<List<double>> { new List<double> { ((dataTimeSpan == DataTimeSpan.All ? records.First().Timestamp : lastDateTime.Subtract(DataInterval[dataTimeSpan])) - new DateTime(1970, 1, 1, 0, 0, 0)).TotalSeconds * 1000, (double)records.First().Value } };
             }
 
             records = records.OrderBy(record => record.Timestamp).ToList();
