@@ -588,9 +588,10 @@ namespace ASP
             // UpdatePanel instantiates the template and not directly in the control tree.
             @__ctrl.ContentTemplate = new System.Web.UI.CompiledTemplateBuilder(new System.Web.UI.BuildTemplateMethod(this.__BuildControl__control2));
             @__ctrl.ID = "BulkSingleUpdate";
-            // Always mode makes this panel refresh on every asynchronous postback on the page, not
-            // just its own. Each refresh is followed by the rebind in endRequest.
-            @__ctrl.UpdateMode = global::System.Web.UI.UpdatePanelUpdateMode.Always;
+            // Conditional mode, as the code file's Update calls need (on an Always panel they throw).
+            // The page's UpdatePanel1 around the rows still refreshes this panel on every
+            // asynchronous postback. Each refresh is followed by the rebind in endRequest.
+            @__ctrl.UpdateMode = global::System.Web.UI.UpdatePanelUpdateMode.Conditional;
             return @__ctrl;
         }
         

@@ -51,6 +51,19 @@ namespace ChallengerNET.Tests.ZeroConfig
             Assert.True(Directory.Exists(Path.Combine(_site.DataRoot, Queue, "KissNet_0062")));
         }
 
+        [Fact]
+        public async Task TheRowsAddSectionButtonAnswersThePage()
+        {
+            QueueRelay("KissNet_0063", "Shed lamp");
+            var client = new AssistantClient(_site);
+
+            // The row's handler updates its panel; the page comes back, not the error page.
+            string page = await client.Click(Page, "0063$NewMapAdd$ImageButton",
+                new Dictionary<string, string> { ["0063$ListBoxMaps"] = "SampleMap" });
+
+            Assert.Contains("Shed lamp", page);
+        }
+
         private void QueueRelay(string name, string title)
         {
             _site.WriteProperty(Queue + name, "Interface", "KissNet");
