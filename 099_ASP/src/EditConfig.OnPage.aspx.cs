@@ -308,8 +308,8 @@ public partial class Panels_Computer_Video_EditConfig : System.Web.UI.Page
             globalConnection.Close();
         }
 
-        // load page with last_updated timestamp
-        Server.Transfer("editconfig.aspx");
+        // The request goes on: Save_Click then registers the saved alert and, for type 8192, the
+        // reload of both frames.
     }
 
     public List<string[]> controlElements = new List<string[]>();
