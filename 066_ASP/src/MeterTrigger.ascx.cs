@@ -69,9 +69,9 @@ public partial class Panels_Computer_Assistants_Metering_MeterTrigger : System.W
         {
             Regex regex = new Regex(@"(?i)(?<=value\s*>)\s*[-]{0,1}\d*.?\d*");
             string v = regex.Match(value.ToLower()).Value;
-            float parsedValue = float.Parse(v);
+            float parsedValue = float.Parse(v, CultureInfo.InvariantCulture);
 
-            ValueUpThreshold.Value = parsedValue.ToString("F");
+            ValueUpThreshold.Value = parsedValue.ToString("F", CultureInfo.InvariantCulture);
 
             float percentOffset = (parsedValue - MinValue) * 100 / Range;
 
@@ -104,9 +104,9 @@ public partial class Panels_Computer_Assistants_Metering_MeterTrigger : System.W
         {
             Regex regex = new Regex(@"(?i)(?<=value\s*<)\s*[-]{0,1}\d*.?\d*");
             string v = regex.Match(value.ToLower()).Value;
-            float parsedValue = float.Parse(v);
+            float parsedValue = float.Parse(v, CultureInfo.InvariantCulture);
 
-            ValueDownThreshold.Value = parsedValue.ToString("F");
+            ValueDownThreshold.Value = parsedValue.ToString("F", CultureInfo.InvariantCulture);
 
             float percentOffset = (parsedValue - MinValue) * 100 / Range;
 

@@ -86,14 +86,14 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoTrigger : System.W
         Regex downRegex = new Regex(@"(?i)value\s*<");
         if (upRegex.IsMatch(value.ToLower()))
         {
-            // Takes the optional minus sign and digits that follow "value >"; float.Parse uses the
-            // current culture, so the separator must match it.
+            // Takes the optional minus sign and digits that follow "value >"; the rule is script
+            // text, so its decimal point is read (and written back) in the invariant culture.
             Regex upvalueRegex = new Regex(@"(?i)(?<=value\s*>)\s*[-]{0,1}\d*.?\d*");
             String upValue = upvalueRegex.Match(value.ToLower()).Value;
-            float floatUpValue = float.Parse(upValue);
+            float floatUpValue = float.Parse(upValue, CultureInfo.InvariantCulture);
             // Written to the hidden field so Save can rebuild the rule from the client-side value
             // on postback.
-            this.ValueUpThreshold.Value = floatUpValue.ToString("F");
+            this.ValueUpThreshold.Value = floatUpValue.ToString("F", CultureInfo.InvariantCulture);
             // Percent of the range from MinValue; with -20..50 and a threshold of 30, position is
             // 71.4 and the marker sits at top 28.6%.
             float holderPosition = (floatUpValue - this.MinValue)*100 / this.Range;
@@ -136,8 +136,8 @@ public partial class Panels_Computer_Assistants_SetMeteo_MeteoTrigger : System.W
             Regex downvalueRegex = new Regex(@"(?i)(?<=value\s*<)\s*[-]{0,1}\d*.?\d*");
             String downValue = downvalueRegex.Match(value.ToLower()).Value;
 
-            float floatDownValue = float.Parse(downValue);
-            this.ValueDownThreshold.Value = floatDownValue.ToString("F");
+            float floatDownValue = float.Parse(downValue, CultureInfo.InvariantCulture);
+            this.ValueDownThreshold.Value = floatDownValue.ToString("F", CultureInfo.InvariantCulture);
             float holderPosition = (floatDownValue - this.MinValue)*100/this.Range;
             
             divHolder = new System.Web.UI.HtmlControls.HtmlGenericControl("div");

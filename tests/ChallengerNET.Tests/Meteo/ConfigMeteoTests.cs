@@ -100,6 +100,44 @@ namespace ChallengerNET.Tests.Meteo
             }
         }
 
+        [Fact]
+        public async Task APointDecimalLimitIsKeptWhenTheServerWritesDecimalsWithAComma()
+        {
+            _site.WriteProperty("Sensors/Meteo/Loft", "MaxValue", "99.5");
+            _site.WriteProperty("Sensors/Meteo/Loft/Triggers/Warm", "Rule", "Value > 30.5");
+            string config = Path.Combine(_site.SiteDir, "web.config");
+            string original = File.ReadAllText(config);
+            // The site restarts on the culture set; the scale's top label shows which one it runs on.
+            File.WriteAllText(config, original.Replace("<system.web>", "<system.web><globalization culture=\"de-DE\" />"));
+            try
+            {
+                Panels.WebForm form = await OpenShowing(Page + "Loft", "Max: 99,5");
+                await form.PostAsync(new Dictionary<string, string>(), form.Field("ButtonSave1$ImageButton"));
+
+                Assert.Equal("Value > 30.50", Read("Sensors/Meteo/Loft/Triggers/Warm", "Rule"));
+            }
+            finally
+            {
+                File.WriteAllText(config, original);
+                await OpenShowing(Page + "Loft", "Max: 99.5");
+            }
+        }
+
+        /// <summary>
+        /// Opens the page again until it shows the text given (while the site restarts on a changed
+        /// web.config), for up to two minutes.
+        /// </summary>
+        private async Task<Panels.WebForm> OpenShowing(string url, string text)
+        {
+            Panels.WebForm form = await Panels.WebForm.OpenAsync(_site.NewClient(), url);
+            for (int i = 0; i < 120 && !form.Body.Contains(text); i++)
+            {
+                await Task.Delay(1000);
+                form = await Panels.WebForm.OpenAsync(_site.NewClient(), url);
+            }
+            return form;
+        }
+
         private string Read(string node, string name)
         {
             return File.ReadAllText(Path.Combine(_site.DataRoot, node, name + ".txt")).Trim('\uFEFF', ' ', '\r', '\n');
