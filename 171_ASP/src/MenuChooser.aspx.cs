@@ -12,17 +12,19 @@ public partial class mobile_Assistants_MenuChooser : Visi2PageBase
     {
         RecipyNode = new HBNode(new HBRoot().GetSubNode("Controls").GetSubNode("Menu"));
         int currWeek = GetCurrentWeek();
-        // History file names carry only the week number, e.g. week 5 is "W-5"; the year is not
-        // part of the id.
-        string currWeekId = "W-" + currWeek;
+        // History file names carry the date of the week's first day (a Friday, as in
+        // GetCurrentWeek), e.g. "W-2025-01-31", so a week number that comes round again in another
+        // year, and the weeks before it across New Year, each have an id of their own.
+        DateTime weekStart = DateTime.Today.AddDays(-(((int)DateTime.Today.DayOfWeek - (int)DayOfWeek.Friday + 7) % 7));
+        string currWeekId = "W-" + weekStart.ToString("yyyy-MM-dd");
         // History must exist before the week files below are checked, read or written.
         if (!RecipyNode.GetSubNode("History").Exists())
             RecipyNode.GetSubNode("History").MakePath();
         Recipies = LoadRecepies();
 
-        var lastWeekId = "W-" + (currWeek - 1);
-        var twoWeeksAgoId = "W-" + (currWeek - 2);
-        var threeWeeksAgoId = "W-" + (currWeek - 3);
+        var lastWeekId = "W-" + weekStart.AddDays(-7).ToString("yyyy-MM-dd");
+        var twoWeeksAgoId = "W-" + weekStart.AddDays(-14).ToString("yyyy-MM-dd");
+        var threeWeeksAgoId = "W-" + weekStart.AddDays(-21).ToString("yyyy-MM-dd");
 
         LastXWeeksRecipies = new List<Recipy>();
         if (RecipyNode.GetSubNode("History").ExistsText(lastWeekId))

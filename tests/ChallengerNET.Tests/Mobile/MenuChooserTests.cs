@@ -1,4 +1,6 @@
+using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using System.Threading.Tasks;
 using Xunit;
@@ -40,6 +42,30 @@ namespace ChallengerNET.Tests.Mobile
                 ["TitleTextBox"] = "Mushroom risotto",
             });
             Assert.EndsWith("\n1;Soup;Mushroom risotto", File.ReadAllText(menu).TrimEnd());
+        }
+
+        [Fact]
+        public async Task APlanKeptUnderThisWeeksNumberInAnEarlierYearIsNotShownAgain()
+        {
+            string history = Path.Combine(_site.DataRoot, "Controls", "Menu", "History");
+            Directory.CreateDirectory(history);
+            File.WriteAllText(Path.Combine(_site.DataRoot, "Controls", "Menu", "Menu.txt"), ";Soup;Onion soup\n");
+            // A year ago the page kept its plan under the week's number alone ("W-<week>"), as the
+            // page counts weeks (de-CH's rule, from Friday).
+            var swiss = new CultureInfo("de-CH");
+            int week = swiss.Calendar.GetWeekOfYear(DateTime.Now, swiss.DateTimeFormat.CalendarWeekRule, DayOfWeek.Friday);
+            File.WriteAllText(Path.Combine(history, "W-" + week + ".txt"), "4,1,2,3;Stew;Old stew\n");
+            try
+            {
+                Security.WebForm form = await Security.WebForm.OpenAsync(_site.NewClient(), Page);
+
+                Assert.DoesNotContain("Old stew", form.Body);
+                Assert.Contains("Onion soup", form.Body);
+            }
+            finally
+            {
+                Directory.Delete(history, true);
+            }
         }
     }
 }
