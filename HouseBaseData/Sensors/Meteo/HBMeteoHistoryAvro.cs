@@ -378,7 +378,6 @@ namespace HouseBaseData.Sensors.Meteo
                 case DataTimeSpan.All:
                     // All reads each year that has a daily or annual file (named ..._yyyy), up to
                     // the year of date, or that year alone when there is none.
-                    lastDateTime = new DateTime(date.Year + 1, 1, 1).AddMinutes(-1);
                     foreach (var year in FindAttributes("Rec*.avro").Select(name => int.Parse(name.Substring(name.Length - 4))).Where(year => year <= date.Year).DefaultIfEmpty(date.Year).Distinct().OrderBy(year => year))
                     {
                         records.AddRange(ReadAnnualRecords(new DateTime(year, 1, 1), new DateTime(year + 1, 1, 1).AddTicks(-1)));
