@@ -228,7 +228,7 @@ Partial Public Class EADispModul_KIT129
         _displayLines.Add("S" & Chr(_firstRowCode + &H9) & "")
 
         _displayLines.Add("")
-        _displayLines.Add("" & _activePanel.KBOutputRule(_inputBuffer) & Chr(0))
+        If Not _activePanel Is Nothing Then _displayLines.Add("" & _activePanel.KBOutputRule(_inputBuffer) & Chr(0))
 
         LedReady.LEDValue = True
         Call _comInterface.ShowText(_firstRowCode, _displayLines)
@@ -240,9 +240,9 @@ Partial Public Class EADispModul_KIT129
       _displayLines.Clear()
       _displayLines.Add("" & Chr(_firstRowCode + &HD) & "")
       _displayLines.Add("")
-      _displayLines.Add("" & Now.ToString("dd mm yyyy") & "")
+      _displayLines.Add("" & Now.ToString("dd MM yyyy") & "")
       _displayLines.Add("")
-      _displayLines.Add("" & Now.ToString("hh mm ss") & "")
+      _displayLines.Add("" & Now.ToString("HH mm ss") & "")
       _displayLines.Add("")
       _displayLines.Add("")
 

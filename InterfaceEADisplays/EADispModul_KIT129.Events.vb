@@ -154,7 +154,7 @@ Partial Public Class EADispModul_KIT129
 
                     Case "11"
                         Panel_BaseClass.KeyboardOn = False
-                        Me._activePanel.KeyboardOutput(Me._inputBuffer)
+                        If Not Me._activePanel Is Nothing Then Me._activePanel.KeyboardOutput(Me._inputBuffer)
 
                 End Select
 

@@ -126,4 +126,33 @@ Public Class ModuleTests
         Assert.Equal("True", Info.ReadText("InfoSecCatTextFootIsLocked", ""))
     End Sub
 
+    <Fact>
+    Public Sub TheBuzzerScreenShowsTodaysDateAndTheHourOfTheDay()
+        Page("Door", "")
+        ' The unnamed setting (a hidden name here) feeds the light countdown and the buzzer flag:
+        ' after one second the buzzer screen is sent.
+        File.WriteAllText(Path.Combine(Folder, ".txt"), "1")
+        Modul.start(Folder, Line)
+        Dim Until As Date = Now.AddSeconds(5)
+        While Line.Last.Length <> 7 And Now < Until
+            Application.DoEvents()
+        End While
+
+        Assert.Equal(Now.ToString("dd MM yyyy"), Line.Last(2))
+        Assert.Equal(Now.ToString("HH"), Line.Last(4).Substring(0, 2))
+    End Sub
+
+    <Fact>
+    Public Sub APageWithoutPanelTakesTheKeyboardAnotherDisplayOpened()
+        Page("Door", "")
+        Modul.start(Folder, Line)
+        ' The keyboard flag is shared by all displays, e.g. set by another display's wake-up page.
+        Panel_BaseClass.KeyboardOn = True
+
+        Modul.RecieveProto("7")
+        Assert.Equal("Info", Line.Last(0))
+        Modul.RecieveProto("11")
+        Assert.False(Panel_BaseClass.KeyboardOn)
+    End Sub
+
 End Class
