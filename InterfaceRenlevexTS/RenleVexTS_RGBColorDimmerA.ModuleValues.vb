@@ -23,12 +23,12 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
 #Region "read Value from Module"
     Private Sub ReadModulValue()
 
+        Dim TempFSW As Boolean = Me.FileSystemWatchTimer.Enabled
         Try
 
             LedDataRead.LEDValue = True
             ' The timer is paused while values are read and written, and its earlier state is put
-            ' back near the end.
-            Dim TempFSW As Boolean = Me.FileSystemWatchTimer.Enabled
+            ' back near the end, or in the outer handler when an error ends the update early.
             Me.FileSystemWatchTimer.Enabled = False
 
             If TimerHouseBase Is Nothing Then
@@ -124,6 +124,7 @@ Partial Public Class RenleVexTS_RGBColorDimmerA
             LedDataRead.LEDValue = False
 
         Catch ex As Exception
+            FileSystemWatchTimer.Enabled = TempFSW
             errpointer.RaiseError("ReadModulValue", Err.Number, ex.ToString, ex.Source & " in " & TimerHouseBase.EntryName & "  Script:" & TimerHouseBase.EntryName)
         End Try
 
