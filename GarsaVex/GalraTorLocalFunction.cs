@@ -91,7 +91,7 @@ namespace GarsaVex
                     {
                         ret.Add(ConvertToOblerio(mapEntry, galraTorSpsNumber));
                     }
-                    catch (OblerioException ex)
+                    catch (Exception ex) when (ex is OblerioException || ex is FormatException || ex is OverflowException)
                     {
                         _logger?.LogAction("[ERR] " + ex.Message);
                     }
@@ -187,8 +187,8 @@ namespace GarsaVex
             }
 
             // Byte.Parse throws FormatException or OverflowException for text that is not a number
-            // or is above 255. These are not OblerioExceptions, so the skip in GetLocalFunctionMap
-            // does not catch them.
+            // or is above 255. The skip in GetLocalFunctionMap catches both, so only this entry is
+            // left out.
             var p1 = !string.IsNullOrWhiteSpace(mapEntry.P1) ? Byte.Parse(mapEntry.P1) : (byte)0;
             var p2 = !string.IsNullOrWhiteSpace(mapEntry.P2) ? Byte.Parse(mapEntry.P2) : (byte)0;
             var p3 = !string.IsNullOrWhiteSpace(mapEntry.P3) ? Byte.Parse(mapEntry.P3) : (byte)0;

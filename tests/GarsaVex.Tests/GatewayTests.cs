@@ -1,4 +1,5 @@
 using System;
+using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Net.Sockets;
@@ -7,6 +8,7 @@ using GarsaVex.DataStructure;
 using GarsaVex.DataStructure.Tcp;
 using HouseBaseData;
 using HouseBaseData.Actors;
+using HouseBaseData.LocalFunction;
 using Xunit;
 
 namespace GarsaVex.Tests
@@ -114,6 +116,7 @@ namespace GarsaVex.Tests
             string root = Path.Combine(Path.GetTempPath(), "GarsaVexTests_" + Guid.NewGuid().ToString("N"));
             const string name = "oblerio_galrator_1";
             CopySample(root, Path.Combine("Interface", name));
+            CopySample(root, Path.Combine("Actors", "Relais", "GalraTor Light"));
             GlobalParameters.HouseBaseRoot = root;
             var meteo = new HBNode(Path.Combine(root, "Sensors", "Meteo", "Wind"));
             meteo.WriteText("Interface", name);
@@ -133,11 +136,33 @@ namespace GarsaVex.Tests
                 Assert.True(localFunction.LocalFunctionInterface.ForceUpdateLocalFunctionMap(galraTorInterface.GalraTorActorsAndSensors.ActorsAndSensors));
                 Assert.Single(localFunction.LocalFunctionInterface.LocalFunctionMap);
                 Assert.Empty(localFunction.GetLocalFunctionMap(1));
+
+                // A parameter above 255 skips its entry alone; the entry after it is still sent.
+                localFunction.LocalFunctionInterface.ForceUpdateLocalFunctionMap(new List<HBDevice> { new MapSensor(meteo.HouseBasePath) });
+                Assert.Equal(5, Assert.Single(localFunction.GetLocalFunctionMap(1)).ParamData1);
             }
             finally
             {
                 GlobalParameters.HouseBaseRoot = null;
                 Directory.Delete(root, true);
+            }
+        }
+
+        private class MapSensor : HBDevice, ILocalFunctionSensor
+        {
+            public MapSensor(string houseBasePath) : base(houseBasePath)
+            {
+            }
+
+            public bool IsLocalFunctionSupported => true;
+
+            public List<LocalFunctionMapEntry> GetLocalFunctionMap()
+            {
+                return new List<LocalFunctionMapEntry>
+                {
+                    new LocalFunctionMapEntry { Sensor = "Sensors/Meteo/Wind", Actor = "Actors/Relais/GalraTor Light", LocalFunctionCode = ELocalFunctionCode.Einschalten, P1 = "300" },
+                    new LocalFunctionMapEntry { Sensor = "Sensors/Meteo/Wind", Actor = "Actors/Relais/GalraTor Light", LocalFunctionCode = ELocalFunctionCode.Einschalten, P1 = "5" }
+                };
             }
         }
 
