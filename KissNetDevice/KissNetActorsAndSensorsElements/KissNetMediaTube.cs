@@ -538,7 +538,6 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                     case "playlistprev":
                         telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
                             Address, Channel, KissNetData.Enums.MediaCommand.SYS_SOUND_PLAYLIST_PREV));
-                        // After any skip offset, a PLAYLIST_PREV command is always added.
                         break;
                     case "skip":
                         if (_params.Length > 1 && int.TryParse(_params[1], out newPosition))
@@ -552,8 +551,6 @@ namespace KissNetDevice.KissNetActorsAndSensorsElements
                                 telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
                                     Address, Channel, KissNetData.Enums.MediaCommand.SYS_SOUND_PREV_SKIP, newPosition.ToString()));
                         }
-                        telegramms.Add(new KissNetCommandMediaSet(GlobalParameters.CloudAddress,
-                            Address, Channel, KissNetData.Enums.MediaCommand.SYS_SOUND_PLAYLIST_PREV));
                         break;
                     case "playradio":
                         ActPlaying = "Radio";

@@ -141,6 +141,20 @@ namespace KissNetDevice.Tests
         }
 
         [Fact]
+        public void A_skip_sends_the_skip_alone()
+        {
+            var tube = new HBNode(Path.Combine(_root, "Actors", "MediaTubes", "KissNet Tube"));
+            tube.WriteText("Interface", "KissNet");
+            tube.WriteText("Address", "tube01");
+            tube.WriteText("Address_Channel", "1");
+            var kissNetTube = new KissNetActorsAndSensorsElements.KissNetMediaTube(tube.HouseBasePath);
+
+            tube.WriteText("PlayCommand", "Skip|15");
+            Assert.Equal(new[] { "ALTAVIOCLOUD;tube01;CommandMediaSet;1;SYS_SOUND_NEXT_SKIP;15" },
+                kissNetTube.CheckForChanges(false).ConvertAll(t => t.DataWithoutCr));
+        }
+
+        [Fact]
         public void Instantiating_a_colour_dimmer_again_finds_the_one_made_before()
         {
             var template = new HBNode(Path.Combine(_root, "Templates", "Cloud.ColorDimmer"));
