@@ -36,6 +36,7 @@ if (e.KeyId == ePositionId.UpperLeft)
 isKeyHeld = true;
 if(isLightActive == true)
 {
+position3Timer.Stop();
 PreviousTrack();
 }
 else
@@ -55,6 +56,7 @@ if (e.KeyId == ePositionId.UpperRight)
 isProximityActive = true;
 if(isMotionActive == true)
 {
+lightTimer.Stop();
 if(autoPlayCheck.Checked == true)
 {
 PreviousTrack();
@@ -77,6 +79,7 @@ if (e.KeyId == ePositionId.LowerLeft)
 isLightActive = true;
 if(isKeyHeld == true)
 {
+keyTimer.Stop();
 if(autoPlayCheck.Checked == true)
 {
 NextTrack();
@@ -99,6 +102,7 @@ if (e.KeyId == ePositionId.LowerRight)
 isMotionActive = true;
 if(isProximityActive == true)
 {
+proximityTimer.Stop();
 NextTrack();
 }
 else

@@ -78,5 +78,27 @@ namespace Interface_RalneTo.Tests
                 Trace.Listeners.Remove(listener);
             }
         }
+
+        [Fact]
+        public void A_key_pressed_while_its_partner_is_held_only_steps_the_list()
+        {
+            string path = Path.Combine(_root, "SwitchMaster", "Hall");
+            AddNode(path, "IP", "127.0.0.1", "KeyRepetitionCycleMS", "1");
+            InterfacesAndClasses.GlobalParameters.HousBaseRoot = _root;
+            ralneTo_Interface connector = new ralneTo_Interface();
+            bradeTix_4D tile = new bradeTix_4D();
+            tile.Start(path, ref connector);
+
+            // Upper left held, then lower left: the chord steps the list, and upper left's repeat
+            // count on its button stays where the press left it.
+            tile.KeyPressedEvent(null, new BradeTix.KeyStateChangedEventArgs(System.Net.IPAddress.Loopback, BradeTix.eKeyState.KeyPressed, BradeTix.ePositionId.UpperLeft));
+            tile.KeyPressedEvent(null, new BradeTix.KeyStateChangedEventArgs(System.Net.IPAddress.Loopback, BradeTix.eKeyState.KeyPressed, BradeTix.ePositionId.LowerLeft));
+            for (int i = 0; i < 20; i++)
+            {
+                System.Threading.Thread.Sleep(10);
+                Application.DoEvents();
+            }
+            Assert.Equal("&", tile.Controls["btNo4"].Text);
+        }
     }
 }
