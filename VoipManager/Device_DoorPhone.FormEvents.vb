@@ -123,9 +123,8 @@ Partial Public Class Device_DoorPhone
 
     Private Sub OnSensitivityChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkIrLed.Scroll
         Try
-            ' This uses the same setting key as OnAgcLevelChanged, so the value stored is
-            ' whichever handler wrote last.
-            MyHacc.WriteText("autogaincontrol", CType(Me.trkIrLed.Value, String))
+            ' Stored under the key LoadAudioSettings restores the sensitivity from.
+            MyHacc.WriteText("Prev_PreviewVol", CType(Me.trkIrLed.Value, String))
             Me._retryCount = Me.trkIrLed.Value
         Catch ex As Exception
             _errorHandler.RaiseError("DoorPhone.UASliderAGC_Scroll", Err.Number, ex.ToString, ex.Source)
@@ -256,13 +255,13 @@ Partial Public Class Device_DoorPhone
         ' e.g. 2.5 becomes 2.
         If (Val(txtClientType.Text) > 0) Then
             Me._agcLevel = Val(txtClientType.Text)
-            MyHacc.WriteText("autogaincontrol", CType(Me._agcLevel, String))
+            MyHacc.WriteText("AGC_Volume", CType(Me._agcLevel, String))
             Me.axSipAgent.EnableAGC(Me._agcLevel)
             ' The label is rewritten with the parsed value, e.g. "12abc" becomes "12".
             Me.txtClientType.Text = CStr(Me._agcLevel)
         Else
             Me._agcLevel = 0
-            MyHacc.WriteText("autogaincontrol", CStr(0))
+            MyHacc.WriteText("AGC_Volume", CStr(0))
             Me.axSipAgent.DisableAGC()
             Me.txtClientType.Text = CStr(0)
         End If

@@ -105,11 +105,26 @@ Public Class DoorPhoneTests
         Find("txtClientType").Text = "12abc"
         CType(Find("btnClientType"), Button).PerformClick()
         Assert.Equal("12", Find("txtClientType").Text)
-        Assert.Equal("12", Phone.MyHacc.ReadText("autogaincontrol"))
+        Assert.Equal("12", Phone.MyHacc.ReadText("AGC_Volume"))
         Find("txtClientType").Text = "high"
         CType(Find("btnClientType"), Button).PerformClick()
         Assert.Equal("0", Find("txtClientType").Text)
-        Assert.Equal("0", Phone.MyHacc.ReadText("autogaincontrol"))
+        Assert.Equal("0", Phone.MyHacc.ReadText("AGC_Volume"))
+    End Sub
+
+    <Fact>
+    Public Sub TheAgcLevelAndTheSensitivityAreEachRestoredAtTheNextConnect()
+        Dim Flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Start()
+        Find("txtClientType").Text = "12"
+        CType(Find("btnClientType"), Button).PerformClick()
+        CType(Find("trkIrLed"), TrackBar).Value = 100
+        GetType(TrackBar).GetMethod("OnScroll", Flags).Invoke(Find("trkIrLed"), {EventArgs.Empty})
+        Find("txtClientType").Text = ""
+
+        GetType(VoipManager.Device_DoorPhone).GetMethod("LoadAudioSettings", Flags).Invoke(Phone, Nothing)
+        Assert.Equal("12", Find("txtClientType").Text)
+        Assert.Equal(100, CInt(GetType(VoipManager.Device_DoorPhone).GetField("_retryCount", Flags).GetValue(Phone)))
     End Sub
 
     <Fact>
