@@ -494,7 +494,7 @@ Partial Public Class FormWebPanel
             Dim result As Boolean
             Dim full_uri As String
             If InStr(Number, "sip:", CompareMethod.Binary) > 0 Then
-                full_uri = "sip:" & Number
+                full_uri = Number
             Else
                 full_uri = "sip:" & Number.Trim & "@" & License_key
             End If

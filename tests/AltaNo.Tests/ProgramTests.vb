@@ -102,6 +102,23 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub ASipAddressTypedWithItsSchemeIsDialledAsTyped()
+        ' The panel alone, its phone started without a key (the stand-in refuses every key).
+        Dim Door As New TcpListener(IPAddress.Loopback, 0)
+        Door.Start()
+        Dim Address = "sip:door@127.0.0.1:" & CType(Door.LocalEndpoint, IPEndPoint).Port
+        Using Panel As New FormWebPanel(New StartWindow.c_PanelData("Hall"))
+            Dim Phone = CType(Panel.Controls.Find("VAXSIPUserAgentOCX", True).Single(), AxMiriTra.AxZalvinorSIPUserAgentOCX)
+            Assert.True(Phone.Initialize(False, "127.0.0.1", FreePort(), "", "", "", "", "", False, 1) AndAlso Phone.OpenLine(0, False, "127.0.0.1", 0))
+            Panel.MakeCallOut(Address)
+            Using Ring = Door.AcceptTcpClient(), Reader As New StreamReader(Ring.GetStream())
+                Assert.Equal("INVITE " & Address, Reader.ReadLine())
+            End Using
+        End Using
+        Door.Stop()
+    End Sub
+
+    <Fact>
     Public Sub APanelListThatBreaksOffIsReadAgainAndOnlyTheWholeListOpens()
         Dim ListPort = FreePort()
         Dim Requests As Integer = 0
