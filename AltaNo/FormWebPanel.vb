@@ -628,7 +628,8 @@ Partial Public Class FormWebPanel
                                                 ClientStream.Write(buf, 0, buf.Length)
                                                 ClientStream.WriteByte(13)
                                                 ClientStream.WriteByte(10)
-                                                Me.WebBrowser.Url = New Uri((command(1) & ";" & command(2) & ";" & command(3) & ";" & command(4) & ";" & command(5) & ";" & command(6) & ";" & command(7) & ";" & command(8) & ";" & command(9)).Trim)
+                                                Dim NewUrl As New Uri((command(1) & ";" & command(2) & ";" & command(3) & ";" & command(4) & ";" & command(5) & ";" & command(6) & ";" & command(7) & ";" & command(8) & ";" & command(9)).Trim)
+                                                Me.Invoke(Sub() Me.WebBrowser.Url = NewUrl)
                                             Catch ex As Exception
                                                 buf = System.Text.Encoding.ASCII.GetBytes(ex.ToString)
                                                 ClientStream.Write(buf, 0, buf.Length)
