@@ -175,8 +175,8 @@ Public Class eHomeServer_HandyGateway_StdPDU
                 ' are Nothing, which compares equal to "".
                 ReDim Preserve MyStr(2)
 
-                ' If number or text is empty the file is not deleted and is read again on a later
-                ' tick.
+                ' If number or text is empty the file is not sent, but it is deleted all the same,
+                ' so it does not hold up the files after it.
                 If MyStr(0) <> "" And MyStr(1) <> "" Then
 
                     LedOk.LEDValue = True
@@ -187,9 +187,9 @@ Public Class eHomeServer_HandyGateway_StdPDU
                         TxLastOut.Text = "Nachricht von " & MyStr(0) & " auszusenden :" & MyStr(1) & vbCrLf & TxLastOut.Text
                     End If
 
-                    IO.File.Delete(MyFileName)
                     LedOk.LEDValue = False
                 End If
+                IO.File.Delete(MyFileName)
             End If
             LedScann.LEDValue = False
 

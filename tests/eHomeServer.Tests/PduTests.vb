@@ -1,6 +1,7 @@
 Imports System.Reflection
 Imports eHomeServer
 Imports eHomeServer.PDU.Decoder
+Imports InterfacesAndClasses
 
 ''' <summary>
 ''' The PDU-mode phone gateway: what it queues for the phone to send a text (GSM 03.40 SMS-SUBMIT:
@@ -45,6 +46,23 @@ Public Class PduTests
         Assert.StartsWith("0051000B916407281553F80000FF36050003", Sent(1).Item2)
         Assert.Equal("0202", Sent(1).Item2.Substring(38, 4))
         Assert.Equal(Text, String.Concat(Sent.Select(Function(s) SMSBase.Decode7Bit(s.Item2.Substring(30).TrimEnd(Chr(26)), Convert.ToInt32(s.Item2.Substring(28, 2), 16)).Substring(7))))
+    End Sub
+
+    <Fact>
+    Public Sub AQueuedMessageWithoutTextDoesNotHoldUpTheOthers()
+        ' Number and text, one line each; "A" has no text.
+        Dim Queue As New HouseBaseAccess(Root & "\eHomeServer\Gateways\eHomeServer_HandyGateway\Templates\eHomeServer_HandyGateway_StdPDU")
+        Queue.WriteText("A", "0170123")
+        Queue.WriteText("B", "0170456" & vbCrLf & "Licht an")
+        Dim Gateway = Add(New eHomeServer_HandyGateway_StdPDU)
+        Gateway.Start()
+        CType(Find(Gateway, "CBSim"), CheckBox).Checked = True
+
+        Timer(Gateway, "SenderTimer").Interval = 100
+        PumpUntil(Function() Directory.GetFiles(Queue.HauseBasePath).Length = 0, 5)
+
+        Assert.Empty(Directory.GetFiles(Queue.HauseBasePath))
+        Assert.Contains("0170456 auszusenden :Licht an", Find(Gateway, "TxLastOut").Text)
     End Sub
 
     <Fact>
