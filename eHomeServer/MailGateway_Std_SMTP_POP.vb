@@ -57,7 +57,7 @@ Public Class MailGateway_Std_SMTP_POP
             ReceiveTimer.Start()
 
         Catch ex As Exception
-            DebugOutput.RaiseError("Start: Link to Hausbase failed", Err.Number, ex.ToString, ex.Source & " Link to Hausbase (" & Hausbase_Settings.EntryName & ") within " & Hausbase_Settings.EntryName)
+            DebugOutput.RaiseError("Start: Link to Hausbase failed", Err.Number, ex.ToString, ex.Source & " Link to Hausbase (" & If(Hausbase_Settings Is Nothing, "", Hausbase_Settings.EntryName) & ") within " & If(Hausbase_Settings Is Nothing, "", Hausbase_Settings.EntryName))
         End Try
 
     End Sub

@@ -56,11 +56,11 @@ Public Class eHomeServer_HandyGateway_StdPDU
 
             Catch ex As Exception
 
-                MyError.RaiseError("Start", Err.Number, ex.ToString, ex.Source & " Mit der Funktion InClassInitEntry wurde wahrscheinlich versucht auf den Eintrag '" & InClassInitEntry.EntryName & "' zuzugreifen. Dieser Eintrag konnte nicht von der Datenbank ''GateWayConfig'' gefunden werden. Bitte überprüfen Sie, ob unter " & InClassInitEntry.EntryName & " eine Verknüpfung zur ''GatewayConfig'' angelegt ist.")
+                MyError.RaiseError("Start", Err.Number, ex.ToString, ex.Source & " Mit der Funktion InClassInitEntry wurde wahrscheinlich versucht auf den Eintrag '" & If(InClassInitEntry Is Nothing, "", InClassInitEntry.EntryName) & "' zuzugreifen. Dieser Eintrag konnte nicht von der Datenbank ''GateWayConfig'' gefunden werden. Bitte überprüfen Sie, ob unter " & If(InClassInitEntry Is Nothing, "", InClassInitEntry.EntryName) & " eine Verknüpfung zur ''GatewayConfig'' angelegt ist.")
 
             End Try
         Catch ex As Exception
-            MyError.RaiseError("Start", Err.Number, ex.ToString, ex.Source & " Mit der Funktion InClassInitEntry wurde wahrscheinlich versucht auf den Eintrag '" & InClassInitEntry.EntryName & "' zuzugreifen. Dieser Eintrag konnte nicht von der Datenbank ''GateWayConfig'' gefunden werden. Bitte überprüfen Sie, ob unter " & InClassInitEntry.EntryName & " eine Verknüpfung zur ''GatewayConfig'' angelegt ist.")
+            MyError.RaiseError("Start", Err.Number, ex.ToString, ex.Source & " Mit der Funktion InClassInitEntry wurde wahrscheinlich versucht auf den Eintrag '" & If(InClassInitEntry Is Nothing, "", InClassInitEntry.EntryName) & "' zuzugreifen. Dieser Eintrag konnte nicht von der Datenbank ''GateWayConfig'' gefunden werden. Bitte überprüfen Sie, ob unter " & If(InClassInitEntry Is Nothing, "", InClassInitEntry.EntryName) & " eine Verknüpfung zur ''GatewayConfig'' angelegt ist.")
 
         End Try
 
