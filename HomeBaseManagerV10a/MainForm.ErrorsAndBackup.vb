@@ -127,13 +127,13 @@ Partial Public Class MainForm
             myNewAccess.WriteText("bsChangeReport", "")
             AppendLog("Schreibe Filliste", myNewAccess)
             Dim aktfile, otherwisefile As String
-            ' Sorted by name as Windows lists them; Mono lists them in the file system's order, which
-            ' can put the empty "bsChangeReport" first and end the loop before any copy.
+            ' Sorted by name as Windows lists them; Mono lists them in the file system's order.
             For Each Datei As Object In System.IO.Directory.GetFiles(myNewAccess.HauseBasePath, "*.*").OrderBy(Function(f) f, StringComparer.OrdinalIgnoreCase)
                 ' Each file's name without extension is the key whose value in the file list gives
-                ' a target folder.
+                ' a target folder. A file without an entry (such as the emptied "bsChangeReport")
+                ' is skipped.
                 aktfile = myNewAccess.ReadText(IO.Path.GetFileNameWithoutExtension(CStr(Datei)), "")
-                If String.IsNullOrEmpty(aktfile) Then Exit For
+                If String.IsNullOrEmpty(aktfile) Then Continue For
                 AppendLog("Starte Kopieren von: " & aktfile, myNewAccess)
                 otherwisefile = GlobalParameters.HousBaseRoot
                 ' Only the parent of the target must exist. Missing folders below it are created

@@ -34,6 +34,8 @@ Public Class ManagerTests
         ' The copy the start makes comes first; the button is free again when it is done.
         Manager.WaitFor(Function() Manager.Form.BackupManuell.Enabled)
         Directory.Delete(Manager.BackupTarget, True)
+        ' A file without an entry, listed before "Backup", is passed over.
+        File.WriteAllText(Path.Combine(Manager.Root, "Updates", "filelist.txt", "Alt.txt"), "")
 
         Manager.OnUi(Function()
                          Manager.Form.MainTab.SelectedTab = Manager.Form.TabService
