@@ -151,6 +151,11 @@ Partial Public Class MainForm
             AppendLog("Kopieren abgeschlossen!", myNewAccess)
             AppendLog("Es wurden " & CStr(copiedCount) & " Dateien kopiert.", myNewAccess)
         Catch ex As Exception
+            ' Without the file list the error goes to the form's error pointer.
+            If myNewAccess Is Nothing Then
+                _errorMonitor.RaiseError("RunBackup", Err.Number, ex.ToString, ex.Source)
+                Return
+            End If
             myNewAccess.WriteText("bsChangeReport", "Fehler")
             AppendLog("Fehler beim Kopieren: " & ex.ToString, myNewAccess)
         End Try
