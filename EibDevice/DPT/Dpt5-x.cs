@@ -198,8 +198,7 @@ namespace EibDevice.DPT
 
         public override object MaxValue
         {
-            // The limit exceeds what one byte can hold, and since this class inherits the base
-            // conversion without scaling, raw bytes are returned as 0 to 255 and never reach 360.
+            // Raw bytes 0 to 255 are scaled to 0 to 360 degrees, as 5.001 scales them to percent.
             get { return 360; }
         }
 
@@ -211,6 +210,25 @@ namespace EibDevice.DPT
         public override string ValueTypeName
         {
             get { return "Degree (0-360)"; }
+        }
+
+        public override object FromRawData(EibData rawData, ValueType returnType = null)
+        {
+            // The base checks the array; the byte is then scaled so 255 reads as 360: raw 128
+            // gives 180.706. As for 5.001, a float comes back only for a boxed float returnType,
+            // else the rounded whole degrees (raw 128 returns 181).
+            float data = (byte)base.FromRawData(rawData) * 360f / 255f;
+            if (returnType is float)
+                return data;
+            return (int)Math.Round(data, MidpointRounding.AwayFromZero);
+        }
+
+        public override EibData ToRawData(object data)
+        {
+            // Any numeric type is accepted, as for 5.001: 180 gives 127.5 and then 128, 360 gives
+            // 255. Values outside 0 to 360 do not raise an error here.
+            var value = (float)((dynamic)data * 255 / 360.0);
+            return new EibData() { DataBytes = new[] { (byte)Math.Round(value, MidpointRounding.AwayFromZero) } };
         }
     }
 

@@ -34,7 +34,7 @@ namespace EibDevice.Tests
         }
 
         [Fact]
-        public void Dpt5_is_one_unsigned_byte_and_percent_scales_to_255()
+        public void Dpt5_is_one_unsigned_byte_and_percent_and_angle_scale_to_255()
         {
             Assert.Equal(new byte[] { 200 }, new Dpt5_1ByteUnsigned().ToRawData((byte)200).DataBytes);
             Assert.Equal((byte)200, new Dpt5_1ByteUnsigned().FromRawData(Raw(200)));
@@ -43,6 +43,8 @@ namespace EibDevice.Tests
             Assert.Equal(new byte[] { 128 }, new Dpt5_001_Percent().ToRawData(50).DataBytes);
             Assert.Equal((byte)100, new Dpt5_001_Percent().FromRawData(Raw(255)));
             Assert.Equal(50.196f, (float)new Dpt5_001_Percent().FromRawData(Raw(128), 0f), 3);
+            Assert.Equal(new byte[] { 128 }, new Dpt5_003_Degree().ToRawData(180).DataBytes);
+            Assert.Equal(360, new Dpt5_003_Degree().FromRawData(Raw(255)));
         }
 
         [Fact]
