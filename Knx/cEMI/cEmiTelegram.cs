@@ -672,8 +672,8 @@ namespace Knx.cEMI
 			{
 				fixed(  byte*  dstPtr = dst )
 				{
-					byte* sp = srcPtr;
-					byte* dp = dstPtr;
+					byte* sp = srcPtr + srcIndex;
+					byte* dp = dstPtr + dstIndex;
 
 					// Copies four bytes per step through int pointers, then the remaining count %
 					// 4 bytes one at a time.

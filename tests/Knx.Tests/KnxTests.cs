@@ -37,6 +37,16 @@ namespace Knx.Tests
         }
 
         [Fact]
+        public void Copy_ReadsAndWritesAtTheGivenIndexes()
+        {
+            byte[] dst = new byte[7];
+
+            cEmiTelegram.Copy(Hex("00 01 02 03 04 05 06"), 1, dst, 2, 5);
+
+            Assert.Equal(Hex("00 00 01 02 03 04 05"), dst);
+        }
+
+        [Fact]
         public void AddWordToAdditionalInfo_ShiftsServiceInformationBehindIt()
         {
             var tel = new cEmiTelegram(LDataInd);
