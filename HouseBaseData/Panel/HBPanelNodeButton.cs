@@ -536,7 +536,7 @@ namespace HouseBaseData.Panel
                     break;
 
                 case "function":
-                    ret.Add(new ListItem(Run, "RunFunction %device%  ,\",\",\",\",\""));
+                    ret.Add(new ListItem(Run, "RunFunction %device%  ,\"\",\"\",\"\",\"\",\"\""));
                     break;
 
                 case "panel":
