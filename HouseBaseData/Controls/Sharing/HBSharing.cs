@@ -72,46 +72,43 @@ namespace HouseBaseData.Controls.Sharing
 
         public void AddOrUpdateElement(string apiName, HBNode nodeToAddOrUpdate, bool allowed)
         {
-            try { 
-                var lines = ReadAllLines(apiName, "", false, StringSplitOptions.RemoveEmptyEntries);
+            var lines = ReadAllLines(apiName, "", false, StringSplitOptions.RemoveEmptyEntries);
 
-                var hbRoot = ParentNode.ParentNode.HouseBasePath;
-                var found = false;
-                var newLines = new List<string>();
-                foreach (var line in lines)
+            var hbRoot = ParentNode.ParentNode.HouseBasePath;
+            var found = false;
+            var newLines = new List<string>();
+            foreach (var line in lines)
+            {
+                var els = line.Split(';');
+                if (els.Length > 1)
                 {
-                    var els = line.Split(';');
-                    if (els.Length > 1)
-                    {
-                        var name = els[0];
+                    var name = els[0];
 
-                        var node = new HBNode(Path.Combine(hbRoot, name));
-                        // Lines naming entries that no longer exist are dropped from the rewritten
-                        // file.
-                        if (node.Exists() && IsNodeWithinHouseBaseRoot)
+                    var node = new HBNode(Path.Combine(hbRoot, name));
+                    // Lines naming entries that no longer exist are dropped from the rewritten
+                    // file.
+                    if (node.Exists() && IsNodeWithinHouseBaseRoot)
+                    {
+                        if (node.Equals(nodeToAddOrUpdate))
                         {
-                            if (node.Equals(nodeToAddOrUpdate))
-                            {
-                                // Strips the name and old flag, so any trailing fields on the line
-                                // are kept after the new flag.
-                                var remBy = line.Replace(name + ";" + els[1] + ";", string.Empty);
-                                var newLine = name + ";" + allowed + ";" + remBy;
-                                // Returns without writing when the flag is unchanged.
-                                if (newLine.Equals(line, StringComparison.CurrentCultureIgnoreCase))
-                                    return;
-                                newLines.Add(newLine);
-                                found = true;
-                            } else
-                                newLines.Add(line);
-                        }
+                            // Strips the name and old flag, so any trailing fields on the line
+                            // are kept after the new flag.
+                            var remBy = line.Replace(name + ";" + els[1] + ";", string.Empty);
+                            var newLine = name + ";" + allowed + ";" + remBy;
+                            // Returns without writing when the flag is unchanged.
+                            if (newLine.Equals(line, StringComparison.CurrentCultureIgnoreCase))
+                                return;
+                            newLines.Add(newLine);
+                            found = true;
+                        } else
+                            newLines.Add(line);
                     }
                 }
-
-                if (!found)
-                    newLines.Add(nodeToAddOrUpdate.HouseBasePathRelative + ";" + allowed + ";");
-                WriteAllLines(apiName, newLines, true);
             }
-            catch { }
+
+            if (!found)
+                newLines.Add(nodeToAddOrUpdate.HouseBasePathRelative + ";" + allowed + ";");
+            WriteAllLines(apiName, newLines, true);
         }
     }
 
