@@ -743,7 +743,7 @@ public partial class Panels_Computer_Map_PopUpCreateRelation : Visi2PageBase
     /// </summary>
     private void SaveRelation(HouseBaseAccess hbaSensor, HouseBaseAccess hbaActor, string what, string when, string action, bool isLocalFunction = false)
     {
-        var whatValue = Visi2Helper.UrlDecode(what);
+        var whatValue = what;
         if (isLocalFunction)
         {
             if (!string.IsNullOrEmpty(whatValue))

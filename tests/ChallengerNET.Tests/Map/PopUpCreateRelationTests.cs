@@ -82,11 +82,26 @@ namespace ChallengerNET.Tests.Map
             Assert.Equal("RelaisOff \"KNX Light\" '#HBPath=Actors/Relais/KNX Light#", File.ReadAllText(Path.Combine(node, "Prg_Off.txt")).Trim('\uFEFF'));
         }
 
-        private async Task<string> Save(HttpClient client, string form, string action, string page = Page, string when = "Prg_Short")
+        [Fact]
+        public async Task APlusInTheChosenCommandIsKept()
+        {
+            _site.WriteProperty("Controls/MediaServices/RadioChannels/_Favorites", "Rock+Pop", "");
+            _site.WriteProperty(Switch, "Prg_Short", "");
+            HttpClient client = _site.NewClient();
+            string page = Page.Replace("Relais%5cKNX+Light", "MediaTubes%5cLiving");
+            string form = await client.GetStringAsync(page);
+
+            await Save(client, form, "", page, "Prg_Short", System.Net.WebUtility.HtmlDecode(Regex.Match(form, "value=\"([^\"]*Rock[^\"]*)\"").Groups[1].Value));
+            _site.DeleteProperty("Controls/MediaServices/RadioChannels/_Favorites", "Rock+Pop");
+
+            Assert.Equal("AudioPlayFavRadio \"Living\" , \"Rock+Pop\",\"A\",\"\" '#HBPath=Actors/MediaTubes/Living#", ReadProgram());
+        }
+
+        private async Task<string> Save(HttpClient client, string form, string action, string page = Page, string when = "Prg_Short", string what = null)
         {
             var fields = new Dictionary<string, string>
             {
-                ["ctl00$content$ListBoxWhat"] = Option(form, "ListBoxWhat"),
+                ["ctl00$content$ListBoxWhat"] = what ?? Option(form, "ListBoxWhat"),
                 ["ctl00$content$ListBoxAction"] = action,
                 ["ctl00$content$ButtonSave$ImageButton.x"] = "5",
                 ["ctl00$content$ButtonSave$ImageButton.y"] = "5",
