@@ -18,6 +18,9 @@ public partial class Panels_Computer_Media_Config_ConfigMediaTube : System.Web.U
         // The service is resolved on every request, postbacks included, because the button
         // handlers call it and the property is not kept between requests.
         SettingsService = (ePlatform.Services.ISettingsService)StartUp.ServiceProvider.GetService(typeof(ePlatform.Services.ISettingsService));
+        // The error literal keeps its text in view state, so an earlier request's error is cleared
+        // here: only an error of this request blocks the saves below.
+        LiteralError.Text = "";
         bool isMediaTube = Functions.IsMediaTubeActive();
         LitStarte.Text = (isMediaTube ? "on" : "off");
         DataSet ds;
