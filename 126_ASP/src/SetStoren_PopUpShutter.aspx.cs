@@ -443,9 +443,9 @@ public class Panels_Computer_Assistants_SetStoren_PopUpShutter : Visi2PageBase
     #region Konfiguration
     protected void ButtonCfgClicked(Object sender, EventArgs e)
     {
-        // The configuration page is looked up from the faceplate popup entry. The entry name and
+        // The configuration page is looked up from the shutter popup entry. The entry name and
         // return URL are appended URL-encoded.
-        String configUrl = PopUpInfo.Get(PopUpType.SetSchalter_PopUpFaceplate).ConfigPage;
+        String configUrl = PopUpInfo.Get(PopUpType.SetStoren_PopUpShutter).ConfigPage;
         configUrl = configUrl + StrId.Q_EntryName + Visi2Helper.UrlEncode(hba.EntryName);
         configUrl = configUrl + StrId.Q_RefUrl + Visi2Helper.UrlEncode(Referer);
         ScriptManager.RegisterStartupScript(Page, GetType(), JavaStr.OpenConfigFunction, JavaStr.GetOpenConfigFunction(configUrl), true);
