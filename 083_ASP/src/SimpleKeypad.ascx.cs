@@ -11,12 +11,8 @@ public partial class UserControls_SimpleKeypad : System.Web.UI.UserControl
 {
     protected void Page_Load(object sender, EventArgs e)
     {
-        // Every postback raises OkClick, whatever control caused it, so subscribers must cope with
-        // calls not tied to the OK button.
-        if (IsPostBack)
-        {
-            this.ButtonOkClicked(sender, e);
-        }
+        // OkClick is raised only by the OK buttons, whose Click the control's markup wires to
+        // ButtonOkClicked; other postbacks of the page do not raise it.
     }
 
     protected void ButtonOK_Click(object sender, EventArgs e)

@@ -89,6 +89,26 @@ namespace ChallengerNET.Tests.Security
         }
 
         [Fact]
+        public async Task AKeypadLevelIsSetByTheKeypadsOkAloneNotByClose()
+        {
+            _site.WriteProperty("System/Security/UserLevels/6", "IsPasswordNumeric", "true");
+            _site.WriteProperty("System/Security/UserLevels/6", "Password", "4711");
+            try
+            {
+                WebForm popUp = await WebForm.OpenAsync(_site.NewClient(), Security + "PopUpPassword.aspx?seclevel=6&MMIName=Keypad");
+                await popUp.ClickAsync("content$ButtonClose", new Dictionary<string, string> { ["KeyPadTextBox"] = "4711" });
+                Assert.Null(Read("Sensors/MMIs/Keypad/Security", "ActUserLevel"));
+                await popUp.ClickAsync("KeyPadPassword$ButtonOk", new Dictionary<string, string> { ["KeyPadTextBox"] = "4711" });
+                Assert.Equal("6", Read("Sensors/MMIs/Keypad/Security", "ActUserLevel"));
+            }
+            finally
+            {
+                _site.DeleteProperty("System/Security/UserLevels/6", "IsPasswordNumeric");
+                _site.DeleteProperty("System/Security/UserLevels/6", "Password");
+            }
+        }
+
+        [Fact]
         public async Task AWrongOldPasswordKeepsThePassword()
         {
             await ChangePasswordAsync("System/Security/UserLevels/8", "", "1234");
@@ -167,9 +187,9 @@ namespace ChallengerNET.Tests.Security
                 Assert.Equal("{\"d\":true}", await polled.Content.ReadAsStringAsync());
 
                 WebForm lockPage = await WebForm.OpenAsync(client, Security + "Locking.aspx");
-                await lockPage.PostAsync(new Dictionary<string, string> { ["KeyPadTextBox"] = "9999" });
+                await lockPage.ClickAsync("Keypad$ButtonOk", new Dictionary<string, string> { ["KeyPadTextBox"] = "9999" });
                 Assert.Equal("true", Read("System/Security/VisiLock", "Locked"));
-                await lockPage.PostAsync(new Dictionary<string, string> { ["KeyPadTextBox"] = "1234" });
+                await lockPage.ClickAsync("Keypad$ButtonOk", new Dictionary<string, string> { ["KeyPadTextBox"] = "1234" });
                 Assert.Equal(HttpStatusCode.Redirect, lockPage.Response.StatusCode);
                 Assert.Equal("false", Read("System/Security/VisiLock", "Locked"));
             }
