@@ -192,12 +192,10 @@ public partial class Panels_Computer_Assistants_Functions_Functions : PageBase
     /// <returns>Ein konfigurierter Button zum Bearbeiten der Funktion.</returns>
     private UserControls_Button CreateButton(string toggling_function, int id_house)
     {
-        UserControls_Button button = new UserControls_Button
-        {
-            Width = 120,
-            Height = 30,
-            Text = GetGlobalResourceObject("Resource", "BUTTON_SELECT").ToString()
-        };
+        UserControls_Button button = (UserControls_Button)LoadControl("~/UserControls/Button.ascx");
+        button.Width = 120;
+        button.Height = 30;
+        button.Text = GetGlobalResourceObject("Resource", "BUTTON_SELECT").ToString();
         
         // Sonstige Attribute setzen
         button.Attributes["toggling_function"] = toggling_function; 
