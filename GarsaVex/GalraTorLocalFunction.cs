@@ -91,7 +91,7 @@ namespace GarsaVex
                     {
                         ret.Add(ConvertToOblerio(mapEntry, galraTorSpsNumber));
                     }
-                    catch (Exception ex) when (ex is OblerioException || ex is FormatException || ex is OverflowException)
+                    catch (Exception ex) when (ex is OblerioException || ex is FormatException || ex is OverflowException || ex is InvalidCastException)
                     {
                         _logger?.LogAction("[ERR] " + ex.Message);
                     }
@@ -107,8 +107,7 @@ namespace GarsaVex
         {
             GalraTorAddress? sensor;
             // A direct cast: a device found here that does not implement IGarsaVexSensor
-            // throws InvalidCastException instead of a OblerioException, so the per-entry skip above
-            // does not catch it.
+            // throws InvalidCastException, which the per-entry skip above also takes.
             var deviceSensor = (IGarsaVexSensor)_hbInterface.GalraTorActorsAndSensors.GetActorOrSensorByPath(mapEntry.Sensor.ToString()); // wird beim Sensor verwendet
             if (deviceSensor != null)
             {

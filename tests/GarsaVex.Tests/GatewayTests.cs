@@ -137,7 +137,7 @@ namespace GarsaVex.Tests
                 Assert.Single(localFunction.LocalFunctionInterface.LocalFunctionMap);
                 Assert.Empty(localFunction.GetLocalFunctionMap(1));
 
-                // A parameter above 255 skips its entry alone; the entry after it is still sent.
+                // A parameter above 255, or a sensor path that names an actor, skips its entry alone; the entry after them is still sent.
                 localFunction.LocalFunctionInterface.ForceUpdateLocalFunctionMap(new List<HBDevice> { new MapSensor(meteo.HouseBasePath) });
                 Assert.Equal(5, Assert.Single(localFunction.GetLocalFunctionMap(1)).ParamData1);
             }
@@ -161,6 +161,7 @@ namespace GarsaVex.Tests
                 return new List<LocalFunctionMapEntry>
                 {
                     new LocalFunctionMapEntry { Sensor = "Sensors/Meteo/Wind", Actor = "Actors/Relais/GalraTor Light", LocalFunctionCode = ELocalFunctionCode.Einschalten, P1 = "300" },
+                    new LocalFunctionMapEntry { Sensor = "Actors/Relais/GalraTor Light", Actor = "Actors/Relais/GalraTor Light", LocalFunctionCode = ELocalFunctionCode.Einschalten, P1 = "5" },
                     new LocalFunctionMapEntry { Sensor = "Sensors/Meteo/Wind", Actor = "Actors/Relais/GalraTor Light", LocalFunctionCode = ELocalFunctionCode.Einschalten, P1 = "5" }
                 };
             }
