@@ -181,7 +181,7 @@ Partial Public Class FormWebPanel
         Try
             Dim Navigatingto As String = e.Url.OriginalString
             If Navigatingto.ToLower.StartsWith("tel:") Or Navigatingto.ToLower.StartsWith("sip:") Then
-                Dim SIPNr As String = Mid(Navigatingto, 8)
+                Dim SIPNr As String = Mid(Navigatingto, 5)
                 MakeCallOut(SIPNr)
                 phoneLEDStarted()
                 e.Cancel = True

@@ -119,6 +119,27 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub ATelLinkOnThePageDialsItsWholeNumber()
+        ' No licence key: the number goes to the stand-in's peer port, which the test points at its door.
+        Dim Door As New TcpListener(IPAddress.Loopback, 0)
+        Door.Start()
+        Environment.SetEnvironmentVariable("MiriTra_PeerPort", CType(Door.LocalEndpoint, IPEndPoint).Port.ToString())
+        Try
+            Using Panel As New FormWebPanel(New StartWindow.c_PanelData("Hall"))
+                Dim Phone = CType(Panel.Controls.Find("VAXSIPUserAgentOCX", True).Single(), AxMiriTra.AxZalvinorSIPUserAgentOCX)
+                Assert.True(Phone.Initialize(False, "127.0.0.1", FreePort(), "", "", "", "", "", False, 1) AndAlso Phone.OpenLine(0, False, "127.0.0.1", 0))
+                GetType(FormWebPanel).GetMethod("WebBrowser_Navigating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Panel, {Nothing, New WebBrowserNavigatingEventArgs(New Uri("tel:0041441234567"), "")})
+                Using Ring = Door.AcceptTcpClient(), Reader As New StreamReader(Ring.GetStream())
+                    Assert.StartsWith("INVITE sip:0041441234567@", Reader.ReadLine())
+                End Using
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("MiriTra_PeerPort", Nothing)
+            Door.Stop()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub APanelListThatBreaksOffIsReadAgainAndOnlyTheWholeListOpens()
         Dim ListPort = FreePort()
         Dim Requests As Integer = 0
