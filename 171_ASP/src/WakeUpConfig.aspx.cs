@@ -188,12 +188,12 @@ public partial class Panels_Mobile_Assistants_WakeUpConfig : System.Web.UI.Page
             Conditions.Execute(Config.Questions["question8"].Item2, device.Proxies.Proxy[0].Units.Unit[0].Conditions.Condition[1], false, false);
         }
 
-        if (!(Destination.AddSeconds(60.0) <= Now.AddMinutes(Math.Floor(double.Parse(Request["question6"])))))
-            Config.Questions["question9"] = new Tuple<string, string>(Conditions.CONTROLVALUE, Destination.AddMinutes(Math.Floor(double.Parse(Request["question6"]))).ToString("yyyy-MM-ddTHH:mm"));
+        if (!(Destination.AddSeconds(60.0) <= Now.AddMinutes(Math.Floor(double.Parse(Request["question1"])))))
+            Config.Questions["question9"] = new Tuple<string, string>(Conditions.CONTROLVALUE, Destination.AddMinutes(Math.Floor(double.Parse(Request["question1"]))).ToString("yyyy-MM-ddTHH:mm"));
         else
         {
-            Config.Questions["question9"] = new Tuple<string, string>(Conditions.CONTROLVALUE, Destination.AddDays(1.0).AddMinutes(Math.Floor(double.Parse(Request["question6"]))).ToString("yyyy-MM-ddTHH:mm"));
-            Config.Questions["question10"] = new Tuple<string, string>(Conditions.CONTROLVALUE, Destination.AddDays(1.0).AddMinutes(Math.Floor(double.Parse(Request["question6"]))).ToString("yyyy-MM-ddTHH:mm"));
+            Config.Questions["question9"] = new Tuple<string, string>(Conditions.CONTROLVALUE, Destination.AddDays(1.0).AddMinutes(Math.Floor(double.Parse(Request["question1"]))).ToString("yyyy-MM-ddTHH:mm"));
+            Config.Questions["question10"] = new Tuple<string, string>(Conditions.CONTROLVALUE, Destination.AddDays(1.0).AddMinutes(Math.Floor(double.Parse(Request["question1"]))).ToString("yyyy-MM-ddTHH:mm"));
             _destDate = _destDate.AddDays(1.0);
         }
         
@@ -293,7 +293,7 @@ public partial class Panels_Mobile_Assistants_WakeUpConfig : System.Web.UI.Page
         {
             if (MyLitem.Selected == true)
             {
-                _config.Questions["question6"] = new Tuple<string, string>(Conditions.CONTROLVALUE, MyLitem.Value);
+                _config.Questions["question1"] = new Tuple<string, string>(Conditions.CONTROLVALUE, MyLitem.Value);
             }
         }
         foreach (ListItem MyLitem in ListBoxTube.Items)
@@ -328,7 +328,7 @@ public partial class Panels_Mobile_Assistants_WakeUpConfig : System.Web.UI.Page
         {
             if (MyLitem.Selected == true)
             {
-                _config.Questions["question7"] = new Tuple<string, string>(Conditions.CONTROLVALUE, MyLitem.Value);
+                _config.Questions["question6"] = new Tuple<string, string>(Conditions.CONTROLVALUE, MyLitem.Value);
             }
         }
 
