@@ -168,11 +168,11 @@ public partial class Panels_Computer_Assistants_Calendar_CalendarEntryControl : 
                 // "D;08:05;F;a".
                 if (this.ListBoxFunctions.SelectedIndex > 0)
                 {
-                    result += this.HiddenFieldP1.Value + ";";
-                    result += this.HiddenFieldP2.Value + ";";
-                    result += this.HiddenFieldP3.Value +  ";";
-                    result += this.HiddenFieldP4.Value + ";";
-                    result += this.HiddenFieldP5.Value;
+                    result += Visi2Helper.UrlDecode(this.HiddenFieldP1.Value) + ";";
+                    result += Visi2Helper.UrlDecode(this.HiddenFieldP2.Value) + ";";
+                    result += Visi2Helper.UrlDecode(this.HiddenFieldP3.Value) +  ";";
+                    result += Visi2Helper.UrlDecode(this.HiddenFieldP4.Value) + ";";
+                    result += Visi2Helper.UrlDecode(this.HiddenFieldP5.Value);
                     // If all parameters are empty, the separator after the function is removed as
                     // well, giving "D;08:05;F".
                     result = result.TrimEnd(";".ToCharArray());
