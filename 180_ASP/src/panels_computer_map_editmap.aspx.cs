@@ -385,7 +385,7 @@ public partial class Panels_Computer_Map_EditMap : PanelsComputerMap
     private String[] SearchFiles()
     {
         String path = GetMapPath();
-        return System.IO.Directory.GetFiles(path, "stockwerk.map.*");
+        return System.IO.Directory.GetFiles(path, "map.*");
     }
 
     /// <summary>
