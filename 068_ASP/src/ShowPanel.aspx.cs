@@ -314,7 +314,7 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
             else if(refreshsForManualUpdate > 0)
             {
                 // minimum speed
-                AutoPostBack.Interval = refreshsForManualUpdate;
+                AutoPostBack.Interval = refreshsForManualUpdate * refreshSpeedInMillis;
                 AutoPostBack.Enabled = true;
             }else{
                 AutoPostBack.Enabled = false;
@@ -1612,8 +1612,8 @@ public partial class Panels_Computer_Panel_ShowPanel : Visi2PageBase, IRequiresS
 
         string clipPath = Path.Combine(Visi2Helper.HouseBasePath, @"_CopyAndPaste\" + visi2Helper.Panel + @"\");
 
-        // clear clipboard
-        if (Directory.Exists(clipPath))
+        // clear clipboard (a delete leaves it, with what a cut put there, for the paste)
+        if (clipboardOperation != ClipboardAction.Delete && Directory.Exists(clipPath))
         {
             Directory.Delete(clipPath, true);
         }
